@@ -1,0 +1,2 @@
+Partial Class Ds
+End Class

@@ -1,0 +1,186 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCentroCosto
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCentroCosto))
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.dgvCentroUtilidad = New System.Windows.Forms.DataGridView()
+        Me.cod_centro_costo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_centro_costo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.MainMenu1 = New System.Windows.Forms.MenuStrip()
+        Me.tsmRegistro = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmNuevo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmModificar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmEliminar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmImprimir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmRefrescar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmSalir = New System.Windows.Forms.ToolStripMenuItem()
+        CType(Me.dgvCentroUtilidad, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.MainMenu1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'dgvCentroUtilidad
+        '
+        Me.dgvCentroUtilidad.AllowUserToAddRows = False
+        Me.dgvCentroUtilidad.AllowUserToDeleteRows = False
+        Me.dgvCentroUtilidad.AllowUserToResizeRows = False
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
+        Me.dgvCentroUtilidad.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvCentroUtilidad.BackgroundColor = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.dgvCentroUtilidad.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvCentroUtilidad.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.cod_centro_costo, Me.nom_centro_costo})
+        Me.dgvCentroUtilidad.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvCentroUtilidad.Location = New System.Drawing.Point(0, 0)
+        Me.dgvCentroUtilidad.Name = "dgvCentroUtilidad"
+        Me.dgvCentroUtilidad.ReadOnly = True
+        Me.dgvCentroUtilidad.RowTemplate.Height = 18
+        Me.dgvCentroUtilidad.Size = New System.Drawing.Size(612, 340)
+        Me.dgvCentroUtilidad.TabIndex = 3
+        '
+        'cod_centro_costo
+        '
+        Me.cod_centro_costo.DataPropertyName = "cod_centro_costo"
+        Me.cod_centro_costo.HeaderText = "Codigo"
+        Me.cod_centro_costo.Name = "cod_centro_costo"
+        Me.cod_centro_costo.ReadOnly = True
+        '
+        'nom_centro_costo
+        '
+        Me.nom_centro_costo.DataPropertyName = "nom_centro_costo"
+        Me.nom_centro_costo.HeaderText = "Centro de costo"
+        Me.nom_centro_costo.Name = "nom_centro_costo"
+        Me.nom_centro_costo.ReadOnly = True
+        Me.nom_centro_costo.Width = 600
+        '
+        'MainMenu1
+        '
+        Me.MainMenu1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
+        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmRegistro})
+        Me.MainMenu1.Location = New System.Drawing.Point(0, 0)
+        Me.MainMenu1.Name = "MainMenu1"
+        Me.MainMenu1.Size = New System.Drawing.Size(612, 24)
+        Me.MainMenu1.TabIndex = 14
+        Me.MainMenu1.Visible = False
+        '
+        'tsmRegistro
+        '
+        Me.tsmRegistro.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmNuevo, Me.tsmSep2, Me.tsmModificar, Me.tsmEliminar, Me.tsmSep4, Me.tsmImprimir, Me.tsmSep5, Me.tsmRefrescar, Me.tsmSep6, Me.tsmSalir})
+        Me.tsmRegistro.MergeAction = System.Windows.Forms.MergeAction.Replace
+        Me.tsmRegistro.Name = "tsmRegistro"
+        Me.tsmRegistro.Size = New System.Drawing.Size(62, 20)
+        Me.tsmRegistro.Text = "&Registro"
+        '
+        'tsmNuevo
+        '
+        Me.tsmNuevo.Name = "tsmNuevo"
+        Me.tsmNuevo.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.tsmNuevo.Size = New System.Drawing.Size(170, 22)
+        Me.tsmNuevo.Text = "&Nuevo"
+        '
+        'tsmSep2
+        '
+        Me.tsmSep2.Name = "tsmSep2"
+        Me.tsmSep2.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmModificar
+        '
+        Me.tsmModificar.Name = "tsmModificar"
+        Me.tsmModificar.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.tsmModificar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmModificar.Text = "&Modificar"
+        '
+        'tsmEliminar
+        '
+        Me.tsmEliminar.Name = "tsmEliminar"
+        Me.tsmEliminar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmEliminar.Text = "&Eliminar"
+        '
+        'tsmSep4
+        '
+        Me.tsmSep4.Name = "tsmSep4"
+        Me.tsmSep4.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmImprimir
+        '
+        Me.tsmImprimir.Name = "tsmImprimir"
+        Me.tsmImprimir.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.tsmImprimir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmImprimir.Text = "Im&primir"
+        '
+        'tsmSep5
+        '
+        Me.tsmSep5.Name = "tsmSep5"
+        Me.tsmSep5.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmRefrescar
+        '
+        Me.tsmRefrescar.Name = "tsmRefrescar"
+        Me.tsmRefrescar.ShortcutKeys = System.Windows.Forms.Keys.F5
+        Me.tsmRefrescar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmRefrescar.Text = "&Refrescar"
+        '
+        'tsmSep6
+        '
+        Me.tsmSep6.Name = "tsmSep6"
+        Me.tsmSep6.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmSalir
+        '
+        Me.tsmSalir.Name = "tsmSalir"
+        Me.tsmSalir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmSalir.Text = "&Salir"
+        '
+        'frmCentroCosto
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(612, 340)
+        Me.Controls.Add(Me.MainMenu1)
+        Me.Controls.Add(Me.dgvCentroUtilidad)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "frmCentroCosto"
+        Me.Text = "Centros de costo"
+        CType(Me.dgvCentroUtilidad, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.MainMenu1.ResumeLayout(False)
+        Me.MainMenu1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents dgvCentroUtilidad As System.Windows.Forms.DataGridView
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Private WithEvents tsmRegistro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmNuevo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmModificar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmEliminar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmImprimir As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmRefrescar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSep6 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmSalir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cod_centro_costo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_centro_costo As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,81 @@
+Public Class frmcorreoregistro
+    Private Sub Guardarsalario()
+        Dim cblnEditando As Boolean = True
+        Dim blnEncontrado As Boolean      'Ejecuta la busqueda en la base de datos
+        Dim lblnEditando As Boolean       'Variables para verificar si es un nuevo registro o si es una edicion
+        lblnEditando = g_blnEditando
+        If Not lblnEditando Then
+            ' Quotes are doubled so the text stays inside the SQL literal.
+            blnEncontrado = SqlS.f_blnEncontrado("nom_salario_minimo", "año_salario_minimo='" & Replace(txtCargo.Text, "'", "''") & "' ", "año_salario_minimo", g_strConexion)
+            If blnEncontrado Then    'Si existe ya el codigo
+                MsgBox("El año ya se encuentra registrada.", _
+                MsgBoxStyle.Information + MsgBoxStyle.OkOnly, _
+                My.Application.Info.ProductName)
+                txtCargo.Focus()
+                Exit Sub
+            End If
+            g_Tran = cn.BeginTransaction
+        ElseIf lblnEditando = cblnEditando Then    'Si se trata de editar, actualiza la configuracion de envio
+
+            g_Tran = cn.BeginTransaction
+            ' Sets the flag on every row except cod_entidad '0': 'S' when SI is checked, otherwise
+            ' 'N'.
+            SqlS.f_intSQL("UPDATE Configuracion SET envia = '" & IIf(rbtsi.Checked, "S", "N") & "' " & "WHERE cod_entidad <> '0'", cn, g_Tran)
+        End If
+        ' Both branches begin a transaction first, because g_blnEditando is either False or True;
+        ' a new record commits an empty transaction.
+        g_Tran.Commit()
+        MyBase.Dispose()
+    End Sub
+    Private Function f_blnDatosCorrectos() As Boolean
+        ' Exit Function leaves the default False, so the save is skipped.
+        If txtCargo.Text = "" Then
+            MsgBox("Debe la base de calculo.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, My.Application.Info.ProductName)
+            txtCargo.Focus()
+            Exit Function
+        ElseIf txtnivel.Text = "" Then
+            MsgBox("Debe ingresar los puntos.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, My.Application.Info.ProductName)
+            txtnivel.Focus()
+            Exit Function
+        End If
+        Return True
+    End Function
+
+    Private Sub btnAceptar_Click(ByVal sender As System.Object, _
+        ByVal e As System.EventArgs) Handles btnAceptar.Click
+        If Not f_blnDatosCorrectos() Then Exit Sub
+        If MsgBox("Desea guardar los cambios realizados?", _
+           MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, My.Application.Info.ProductName) = MsgBoxResult.No Then
+            Exit Sub
+        End If
+        ' The label is also reached after a normal run, so rollback depends only on pg.f_blnError
+        ' returning True.
+        On Error GoTo ErrBtnAceptar
+        Guardarsalario()
+        ' Reloaded after the commit so the grid shows the new envia values.
+        With frmpuntos.dgvsalario
+            .DataSource = SqlS.f_dsDataSet("SELECT * FROM configuracion ORDER BY cod_entidad", "nom_entidad", Variables.cn, Nothing)
+            .DataMember = "nom_entidad"
+        End With
+ErrBtnAceptar:
+        Dim strErrMsg As String = ""
+        If pg.f_blnError(strErrMsg) Then
+            SqlS.DeshacerTransaccion(g_Tran)
+        End If
+    End Sub
+    Private Sub frmcorreoRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        MyBase.Dispose()
+    End Sub
+    Public Sub frmcorreoRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' A missing image must not stop the form from loading.
+        On Error Resume Next
+        btnAceptar.Image = My.Resources.Recurso.guardar16
+        btnCancelar.Image = My.Resources.Recurso.cancelar16
+        On Error GoTo 0
+
+        AddHandler txtCargo.GotFocus, AddressOf pg.GotFocus
+        AddHandler txtCargo.LostFocus, AddressOf pg.LostFocus
+        AddHandler txtCargo.KeyPress, AddressOf pg.TextoRequerido
+
+    End Sub
+End Class

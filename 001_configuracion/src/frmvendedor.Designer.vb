@@ -1,0 +1,213 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmvendedor
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmvendedor))
+        Me.dgvCargo = New System.Windows.Forms.DataGridView()
+        Me.cod_cargo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_cargo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ide_nivel_cargo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.tel_vendedor = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cel_vendedor = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.MainMenu1 = New System.Windows.Forms.MenuStrip()
+        Me.tsmRegistro = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmNuevo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmModificar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmEliminar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmImprimir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmRefrescar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmSalir = New System.Windows.Forms.ToolStripMenuItem()
+        CType(Me.dgvCargo, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.MainMenu1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'dgvCargo
+        '
+        Me.dgvCargo.AllowUserToAddRows = False
+        Me.dgvCargo.AllowUserToDeleteRows = False
+        Me.dgvCargo.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        Me.dgvCargo.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvCargo.BackgroundColor = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.dgvCargo.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvCargo.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.cod_cargo, Me.nom_cargo, Me.ide_nivel_cargo, Me.tel_vendedor, Me.cel_vendedor})
+        Me.dgvCargo.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvCargo.Location = New System.Drawing.Point(0, 0)
+        Me.dgvCargo.Name = "dgvCargo"
+        Me.dgvCargo.ReadOnly = True
+        Me.dgvCargo.RowTemplate.Height = 18
+        Me.dgvCargo.Size = New System.Drawing.Size(612, 340)
+        Me.dgvCargo.TabIndex = 0
+        '
+        'cod_cargo
+        '
+        Me.cod_cargo.DataPropertyName = "ide_vendedor"
+        Me.cod_cargo.HeaderText = "Código"
+        Me.cod_cargo.Name = "cod_cargo"
+        Me.cod_cargo.ReadOnly = True
+        '
+        'nom_cargo
+        '
+        Me.nom_cargo.DataPropertyName = "nom_vendedor"
+        Me.nom_cargo.HeaderText = "Nombre"
+        Me.nom_cargo.Name = "nom_cargo"
+        Me.nom_cargo.ReadOnly = True
+        Me.nom_cargo.Width = 600
+        '
+        'ide_nivel_cargo
+        '
+        Me.ide_nivel_cargo.DataPropertyName = "dir_vendedor"
+        Me.ide_nivel_cargo.HeaderText = "Direccion"
+        Me.ide_nivel_cargo.Name = "ide_nivel_cargo"
+        Me.ide_nivel_cargo.ReadOnly = True
+        '
+        'tel_vendedor
+        '
+        Me.tel_vendedor.DataPropertyName = "tel_vendedor"
+        Me.tel_vendedor.HeaderText = "Telefono"
+        Me.tel_vendedor.Name = "tel_vendedor"
+        Me.tel_vendedor.ReadOnly = True
+        '
+        'cel_vendedor
+        '
+        Me.cel_vendedor.DataPropertyName = "cel_vendedor"
+        Me.cel_vendedor.HeaderText = "Celular"
+        Me.cel_vendedor.Name = "cel_vendedor"
+        Me.cel_vendedor.ReadOnly = True
+        '
+        'MainMenu1
+        '
+        Me.MainMenu1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
+        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmRegistro})
+        Me.MainMenu1.Location = New System.Drawing.Point(0, 0)
+        Me.MainMenu1.Name = "MainMenu1"
+        Me.MainMenu1.Size = New System.Drawing.Size(612, 24)
+        Me.MainMenu1.TabIndex = 14
+        Me.MainMenu1.Visible = False
+        '
+        'tsmRegistro
+        '
+        Me.tsmRegistro.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmNuevo, Me.tsmSep2, Me.tsmModificar, Me.tsmEliminar, Me.tsmSep4, Me.tsmImprimir, Me.tsmSep5, Me.tsmRefrescar, Me.tsmSep6, Me.tsmSalir})
+        Me.tsmRegistro.MergeAction = System.Windows.Forms.MergeAction.Replace
+        Me.tsmRegistro.Name = "tsmRegistro"
+        Me.tsmRegistro.Size = New System.Drawing.Size(62, 20)
+        Me.tsmRegistro.Text = "&Registro"
+        '
+        'tsmNuevo
+        '
+        Me.tsmNuevo.Name = "tsmNuevo"
+        Me.tsmNuevo.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.tsmNuevo.Size = New System.Drawing.Size(170, 22)
+        Me.tsmNuevo.Text = "&Nuevo"
+        '
+        'tsmSep2
+        '
+        Me.tsmSep2.Name = "tsmSep2"
+        Me.tsmSep2.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmModificar
+        '
+        Me.tsmModificar.Name = "tsmModificar"
+        Me.tsmModificar.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.tsmModificar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmModificar.Text = "&Modificar"
+        '
+        'tsmEliminar
+        '
+        Me.tsmEliminar.Name = "tsmEliminar"
+        Me.tsmEliminar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmEliminar.Text = "&Eliminar"
+        '
+        'tsmSep4
+        '
+        Me.tsmSep4.Name = "tsmSep4"
+        Me.tsmSep4.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmImprimir
+        '
+        Me.tsmImprimir.Name = "tsmImprimir"
+        Me.tsmImprimir.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.tsmImprimir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmImprimir.Text = "Im&primir"
+        '
+        'tsmSep5
+        '
+        Me.tsmSep5.Name = "tsmSep5"
+        Me.tsmSep5.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmRefrescar
+        '
+        Me.tsmRefrescar.Name = "tsmRefrescar"
+        Me.tsmRefrescar.ShortcutKeys = System.Windows.Forms.Keys.F5
+        Me.tsmRefrescar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmRefrescar.Text = "&Refrescar"
+        '
+        'tsmSep6
+        '
+        Me.tsmSep6.Name = "tsmSep6"
+        Me.tsmSep6.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmSalir
+        '
+        Me.tsmSalir.Name = "tsmSalir"
+        Me.tsmSalir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmSalir.Text = "&Salir"
+        '
+        'frmvendedor
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(612, 340)
+        Me.Controls.Add(Me.MainMenu1)
+        Me.Controls.Add(Me.dgvCargo)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "frmvendedor"
+        Me.Text = "Vendedor"
+        CType(Me.dgvCargo, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.MainMenu1.ResumeLayout(False)
+        Me.MainMenu1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents dgvCargo As System.Windows.Forms.DataGridView
+	Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+	Private WithEvents tsmRegistro As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents tsmNuevo As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents tsmSep2 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents tsmModificar As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents tsmEliminar As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents tsmSep4 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents tsmImprimir As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents tsmSep5 As System.Windows.Forms.ToolStripSeparator
+	Friend WithEvents tsmRefrescar As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents tsmSep6 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents tsmSalir As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents cod_cargo As System.Windows.Forms.DataGridViewTextBoxColumn
+	Friend WithEvents nom_cargo As System.Windows.Forms.DataGridViewTextBoxColumn
+	Friend WithEvents ide_nivel_cargo As System.Windows.Forms.DataGridViewTextBoxColumn
+	Friend WithEvents tel_vendedor As System.Windows.Forms.DataGridViewTextBoxColumn
+	Friend WithEvents cel_vendedor As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,803 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmprimaserviciosregistro
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.btnCancelar = New System.Windows.Forms.Button
+        Me.btnAceptar = New System.Windows.Forms.Button
+        Me._Label1_1 = New System.Windows.Forms.Label
+        Me.txtFondoCesantias = New SySObjects.SySTextBox
+        Me.txtValorFondoCesantias = New SySObjects.SySTextBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtPorcentajeFondoCesantias = New SySObjects.SySTextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.btnSeleccionarCodigoPresupuesto = New System.Windows.Forms.Button
+        Me.Label3 = New System.Windows.Forms.Label
+        Me._lblTitulo_3 = New System.Windows.Forms.Label
+        Me.txtCuentaPresupuesto = New SySObjects.SySTextBox
+        Me.txtCodigoPresupuesto = New SySObjects.SySTextBox
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.txtCodigoCreditoCausacion = New SySObjects.SySTextBox
+        Me.btnSeleccionarCodigoCredito = New System.Windows.Forms.Button
+        Me.txtCuentaCreditoCausacion = New SySObjects.SySTextBox
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.txtCodigoDebitoCausacion = New SySObjects.SySTextBox
+        Me.btnSeleccionarCodigoDebito = New System.Windows.Forms.Button
+        Me.txtCuentaDebitoCausacion = New SySObjects.SySTextBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox
+        Me._lblTitulo_8 = New System.Windows.Forms.Label
+        Me.cboDepende = New SySObjects.SySComboBox
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox
+        Me.txtCodigo = New SySObjects.SySTextBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.btnSeleccionarPersonal = New System.Windows.Forms.Button
+        Me.txtIdentificacion = New SySObjects.SySTextBox
+        Me.txtNombre = New SySObjects.SySTextBox
+        Me._Label1_14 = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.txtCodigoBancoPago = New SySObjects.SySTextBox
+        Me.btnSeleccionarCuenta = New System.Windows.Forms.Button
+        Me.txtCuentaBancoPago = New SySObjects.SySTextBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.cboSeccion = New SySObjects.SySComboBox
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.cboClaseFondoCesantias = New SySObjects.SySComboBox
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'btnCancelar
+        '
+        Me.btnCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancelar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCancelar.Location = New System.Drawing.Point(260, 516)
+        Me.btnCancelar.Name = "btnCancelar"
+        Me.btnCancelar.Size = New System.Drawing.Size(90, 28)
+        Me.btnCancelar.TabIndex = 11
+        Me.btnCancelar.Text = "&Cancelar"
+        Me.btnCancelar.UseVisualStyleBackColor = True
+        '
+        'btnAceptar
+        '
+        Me.btnAceptar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnAceptar.Location = New System.Drawing.Point(157, 516)
+        Me.btnAceptar.Name = "btnAceptar"
+        Me.btnAceptar.Size = New System.Drawing.Size(90, 28)
+        Me.btnAceptar.TabIndex = 10
+        Me.btnAceptar.Text = "&Aceptar"
+        Me.btnAceptar.UseVisualStyleBackColor = True
+        '
+        '_Label1_1
+        '
+        Me._Label1_1.AutoSize = True
+        Me._Label1_1.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_1.Location = New System.Drawing.Point(8, 40)
+        Me._Label1_1.Name = "_Label1_1"
+        Me._Label1_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_1.Size = New System.Drawing.Size(50, 13)
+        Me._Label1_1.TabIndex = 2
+        Me._Label1_1.Text = "Nombre :"
+        '
+        'txtFondoCesantias
+        '
+        Me.txtFondoCesantias.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtFondoCesantias.Location = New System.Drawing.Point(108, 36)
+        Me.txtFondoCesantias.MaxLength = 255
+        Me.txtFondoCesantias.Name = "txtFondoCesantias"
+        Me.txtFondoCesantias.Size = New System.Drawing.Size(256, 20)
+        Me.txtFondoCesantias.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtFondoCesantias.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtFondoCesantias.SyS.FormatText = Nothing
+        Me.txtFondoCesantias.SyS.MaxValue = 0
+        Me.txtFondoCesantias.SyS.MinValue = 0
+        Me.txtFondoCesantias.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtFondoCesantias.TabIndex = 3
+        '
+        'txtValorFondoCesantias
+        '
+        Me.txtValorFondoCesantias.Location = New System.Drawing.Point(96, 52)
+        Me.txtValorFondoCesantias.MaxLength = 20
+        Me.txtValorFondoCesantias.Name = "txtValorFondoCesantias"
+        Me.txtValorFondoCesantias.Size = New System.Drawing.Size(128, 20)
+        Me.txtValorFondoCesantias.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtValorFondoCesantias.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtValorFondoCesantias.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Double
+        Me.txtValorFondoCesantias.SyS.FormatText = Nothing
+        Me.txtValorFondoCesantias.SyS.MaxValue = 1.7976931348623157E+308
+        Me.txtValorFondoCesantias.SyS.MinValue = -1.7976931348623157E+308
+        Me.txtValorFondoCesantias.SyS.NullValue = "0"
+        Me.txtValorFondoCesantias.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtValorFondoCesantias.TabIndex = 3
+        Me.txtValorFondoCesantias.Text = "0"
+        Me.txtValorFondoCesantias.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(8, 56)
+        Me.Label1.Name = "Label1"
+        Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1.Size = New System.Drawing.Size(62, 13)
+        Me.Label1.TabIndex = 2
+        Me.Label1.Text = "Valor prima:"
+        '
+        'txtPorcentajeFondoCesantias
+        '
+        Me.txtPorcentajeFondoCesantias.Location = New System.Drawing.Point(348, 52)
+        Me.txtPorcentajeFondoCesantias.MaxLength = 20
+        Me.txtPorcentajeFondoCesantias.Name = "txtPorcentajeFondoCesantias"
+        Me.txtPorcentajeFondoCesantias.Size = New System.Drawing.Size(128, 20)
+        Me.txtPorcentajeFondoCesantias.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtPorcentajeFondoCesantias.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtPorcentajeFondoCesantias.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Double
+        Me.txtPorcentajeFondoCesantias.SyS.FormatText = Nothing
+        Me.txtPorcentajeFondoCesantias.SyS.MaxValue = 1.7976931348623157E+308
+        Me.txtPorcentajeFondoCesantias.SyS.MinValue = -1.7976931348623157E+308
+        Me.txtPorcentajeFondoCesantias.SyS.NullValue = "0"
+        Me.txtPorcentajeFondoCesantias.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtPorcentajeFondoCesantias.TabIndex = 5
+        Me.txtPorcentajeFondoCesantias.Text = "0"
+        Me.txtPorcentajeFondoCesantias.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.SystemColors.Control
+        Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.Location = New System.Drawing.Point(236, 56)
+        Me.Label2.Name = "Label2"
+        Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label2.Size = New System.Drawing.Size(89, 13)
+        Me.Label2.TabIndex = 4
+        Me.Label2.Text = "Porcentaje prima:"
+        '
+        'btnSeleccionarCodigoPresupuesto
+        '
+        Me.btnSeleccionarCodigoPresupuesto.BackColor = System.Drawing.Color.Transparent
+        Me.btnSeleccionarCodigoPresupuesto.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSeleccionarCodigoPresupuesto.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnSeleccionarCodigoPresupuesto.Location = New System.Drawing.Point(232, 20)
+        Me.btnSeleccionarCodigoPresupuesto.Name = "btnSeleccionarCodigoPresupuesto"
+        Me.btnSeleccionarCodigoPresupuesto.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.btnSeleccionarCodigoPresupuesto.Size = New System.Drawing.Size(29, 22)
+        Me.btnSeleccionarCodigoPresupuesto.TabIndex = 2
+        Me.btnSeleccionarCodigoPresupuesto.Text = "..."
+        Me.btnSeleccionarCodigoPresupuesto.UseVisualStyleBackColor = False
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label3.Location = New System.Drawing.Point(8, 52)
+        Me.Label3.Name = "Label3"
+        Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label3.Size = New System.Drawing.Size(83, 13)
+        Me.Label3.TabIndex = 3
+        Me.Label3.Text = "Nombre cuenta:"
+        '
+        '_lblTitulo_3
+        '
+        Me._lblTitulo_3.AutoSize = True
+        Me._lblTitulo_3.BackColor = System.Drawing.Color.Transparent
+        Me._lblTitulo_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblTitulo_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._lblTitulo_3.Location = New System.Drawing.Point(8, 24)
+        Me._lblTitulo_3.Name = "_lblTitulo_3"
+        Me._lblTitulo_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblTitulo_3.Size = New System.Drawing.Size(79, 13)
+        Me._lblTitulo_3.TabIndex = 0
+        Me._lblTitulo_3.Text = "Código cuenta:"
+        '
+        'txtCuentaPresupuesto
+        '
+        Me.txtCuentaPresupuesto.BackColor = System.Drawing.SystemColors.Control
+        Me.txtCuentaPresupuesto.Enabled = False
+        Me.txtCuentaPresupuesto.Location = New System.Drawing.Point(96, 48)
+        Me.txtCuentaPresupuesto.Name = "txtCuentaPresupuesto"
+        Me.txtCuentaPresupuesto.Size = New System.Drawing.Size(380, 20)
+        Me.txtCuentaPresupuesto.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCuentaPresupuesto.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCuentaPresupuesto.SyS.FormatText = Nothing
+        Me.txtCuentaPresupuesto.SyS.MaxValue = 0
+        Me.txtCuentaPresupuesto.SyS.MinValue = 0
+        Me.txtCuentaPresupuesto.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCuentaPresupuesto.TabIndex = 4
+        Me.txtCuentaPresupuesto.TabStop = False
+        '
+        'txtCodigoPresupuesto
+        '
+        Me.txtCodigoPresupuesto.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtCodigoPresupuesto.Location = New System.Drawing.Point(96, 20)
+        Me.txtCodigoPresupuesto.MaxLength = 30
+        Me.txtCodigoPresupuesto.Name = "txtCodigoPresupuesto"
+        Me.txtCodigoPresupuesto.Size = New System.Drawing.Size(128, 20)
+        Me.txtCodigoPresupuesto.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCodigoPresupuesto.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCodigoPresupuesto.SyS.FormatText = Nothing
+        Me.txtCodigoPresupuesto.SyS.MaxValue = 0
+        Me.txtCodigoPresupuesto.SyS.MinValue = 0
+        Me.txtCodigoPresupuesto.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCodigoPresupuesto.TabIndex = 1
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me._lblTitulo_3)
+        Me.GroupBox1.Controls.Add(Me.txtCodigoPresupuesto)
+        Me.GroupBox1.Controls.Add(Me.btnSeleccionarCodigoPresupuesto)
+        Me.GroupBox1.Controls.Add(Me.txtCuentaPresupuesto)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Location = New System.Drawing.Point(12, 152)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(484, 76)
+        Me.GroupBox1.TabIndex = 7
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Cuenta presupuestal"
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.Label6)
+        Me.GroupBox2.Controls.Add(Me.txtCodigoCreditoCausacion)
+        Me.GroupBox2.Controls.Add(Me.btnSeleccionarCodigoCredito)
+        Me.GroupBox2.Controls.Add(Me.txtCuentaCreditoCausacion)
+        Me.GroupBox2.Controls.Add(Me.Label7)
+        Me.GroupBox2.Controls.Add(Me.Label4)
+        Me.GroupBox2.Controls.Add(Me.txtCodigoDebitoCausacion)
+        Me.GroupBox2.Controls.Add(Me.btnSeleccionarCodigoDebito)
+        Me.GroupBox2.Controls.Add(Me.txtCuentaDebitoCausacion)
+        Me.GroupBox2.Controls.Add(Me.Label5)
+        Me.GroupBox2.Location = New System.Drawing.Point(12, 236)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(484, 132)
+        Me.GroupBox2.TabIndex = 8
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "Cuenta contable causación"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label6.Location = New System.Drawing.Point(8, 80)
+        Me.Label6.Name = "Label6"
+        Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label6.Size = New System.Drawing.Size(78, 13)
+        Me.Label6.TabIndex = 5
+        Me.Label6.Text = "Código crédito:"
+        '
+        'txtCodigoCreditoCausacion
+        '
+        Me.txtCodigoCreditoCausacion.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtCodigoCreditoCausacion.Location = New System.Drawing.Point(96, 76)
+        Me.txtCodigoCreditoCausacion.MaxLength = 16
+        Me.txtCodigoCreditoCausacion.Name = "txtCodigoCreditoCausacion"
+        Me.txtCodigoCreditoCausacion.Size = New System.Drawing.Size(128, 20)
+        Me.txtCodigoCreditoCausacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCodigoCreditoCausacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCodigoCreditoCausacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Long
+        Me.txtCodigoCreditoCausacion.SyS.FormatText = Nothing
+        Me.txtCodigoCreditoCausacion.SyS.MaxValue = 9.2233720368547758E+18
+        Me.txtCodigoCreditoCausacion.SyS.MinValue = -9.2233720368547758E+18
+        Me.txtCodigoCreditoCausacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCodigoCreditoCausacion.TabIndex = 6
+        '
+        'btnSeleccionarCodigoCredito
+        '
+        Me.btnSeleccionarCodigoCredito.BackColor = System.Drawing.Color.Transparent
+        Me.btnSeleccionarCodigoCredito.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSeleccionarCodigoCredito.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnSeleccionarCodigoCredito.Location = New System.Drawing.Point(232, 76)
+        Me.btnSeleccionarCodigoCredito.Name = "btnSeleccionarCodigoCredito"
+        Me.btnSeleccionarCodigoCredito.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.btnSeleccionarCodigoCredito.Size = New System.Drawing.Size(29, 22)
+        Me.btnSeleccionarCodigoCredito.TabIndex = 7
+        Me.btnSeleccionarCodigoCredito.Text = "..."
+        Me.btnSeleccionarCodigoCredito.UseVisualStyleBackColor = False
+        '
+        'txtCuentaCreditoCausacion
+        '
+        Me.txtCuentaCreditoCausacion.BackColor = System.Drawing.SystemColors.Control
+        Me.txtCuentaCreditoCausacion.Enabled = False
+        Me.txtCuentaCreditoCausacion.Location = New System.Drawing.Point(96, 104)
+        Me.txtCuentaCreditoCausacion.Name = "txtCuentaCreditoCausacion"
+        Me.txtCuentaCreditoCausacion.Size = New System.Drawing.Size(380, 20)
+        Me.txtCuentaCreditoCausacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCuentaCreditoCausacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCuentaCreditoCausacion.SyS.FormatText = Nothing
+        Me.txtCuentaCreditoCausacion.SyS.MaxValue = 0
+        Me.txtCuentaCreditoCausacion.SyS.MinValue = 0
+        Me.txtCuentaCreditoCausacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCuentaCreditoCausacion.TabIndex = 9
+        Me.txtCuentaCreditoCausacion.TabStop = False
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.BackColor = System.Drawing.Color.Transparent
+        Me.Label7.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label7.Location = New System.Drawing.Point(8, 108)
+        Me.Label7.Name = "Label7"
+        Me.Label7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label7.Size = New System.Drawing.Size(79, 13)
+        Me.Label7.TabIndex = 8
+        Me.Label7.Text = "Cuenta crédito:"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label4.Location = New System.Drawing.Point(8, 24)
+        Me.Label4.Name = "Label4"
+        Me.Label4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label4.Size = New System.Drawing.Size(75, 13)
+        Me.Label4.TabIndex = 0
+        Me.Label4.Text = "Código débito:"
+        '
+        'txtCodigoDebitoCausacion
+        '
+        Me.txtCodigoDebitoCausacion.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtCodigoDebitoCausacion.Location = New System.Drawing.Point(96, 20)
+        Me.txtCodigoDebitoCausacion.MaxLength = 16
+        Me.txtCodigoDebitoCausacion.Name = "txtCodigoDebitoCausacion"
+        Me.txtCodigoDebitoCausacion.Size = New System.Drawing.Size(128, 20)
+        Me.txtCodigoDebitoCausacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCodigoDebitoCausacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCodigoDebitoCausacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Long
+        Me.txtCodigoDebitoCausacion.SyS.FormatText = Nothing
+        Me.txtCodigoDebitoCausacion.SyS.MaxValue = 9.2233720368547758E+18
+        Me.txtCodigoDebitoCausacion.SyS.MinValue = -9.2233720368547758E+18
+        Me.txtCodigoDebitoCausacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCodigoDebitoCausacion.TabIndex = 1
+        '
+        'btnSeleccionarCodigoDebito
+        '
+        Me.btnSeleccionarCodigoDebito.BackColor = System.Drawing.Color.Transparent
+        Me.btnSeleccionarCodigoDebito.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSeleccionarCodigoDebito.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnSeleccionarCodigoDebito.Location = New System.Drawing.Point(232, 20)
+        Me.btnSeleccionarCodigoDebito.Name = "btnSeleccionarCodigoDebito"
+        Me.btnSeleccionarCodigoDebito.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.btnSeleccionarCodigoDebito.Size = New System.Drawing.Size(29, 22)
+        Me.btnSeleccionarCodigoDebito.TabIndex = 2
+        Me.btnSeleccionarCodigoDebito.Text = "..."
+        Me.btnSeleccionarCodigoDebito.UseVisualStyleBackColor = False
+        '
+        'txtCuentaDebitoCausacion
+        '
+        Me.txtCuentaDebitoCausacion.BackColor = System.Drawing.SystemColors.Control
+        Me.txtCuentaDebitoCausacion.Enabled = False
+        Me.txtCuentaDebitoCausacion.Location = New System.Drawing.Point(96, 48)
+        Me.txtCuentaDebitoCausacion.Name = "txtCuentaDebitoCausacion"
+        Me.txtCuentaDebitoCausacion.Size = New System.Drawing.Size(380, 20)
+        Me.txtCuentaDebitoCausacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCuentaDebitoCausacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCuentaDebitoCausacion.SyS.FormatText = Nothing
+        Me.txtCuentaDebitoCausacion.SyS.MaxValue = 0
+        Me.txtCuentaDebitoCausacion.SyS.MinValue = 0
+        Me.txtCuentaDebitoCausacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCuentaDebitoCausacion.TabIndex = 4
+        Me.txtCuentaDebitoCausacion.TabStop = False
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label5.Location = New System.Drawing.Point(8, 52)
+        Me.Label5.Name = "Label5"
+        Me.Label5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label5.Size = New System.Drawing.Size(76, 13)
+        Me.Label5.TabIndex = 3
+        Me.Label5.Text = "Cuenta débito:"
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me._lblTitulo_8)
+        Me.GroupBox3.Controls.Add(Me.txtPorcentajeFondoCesantias)
+        Me.GroupBox3.Controls.Add(Me.cboDepende)
+        Me.GroupBox3.Controls.Add(Me.Label1)
+        Me.GroupBox3.Controls.Add(Me.txtValorFondoCesantias)
+        Me.GroupBox3.Controls.Add(Me.Label2)
+        Me.GroupBox3.Location = New System.Drawing.Point(12, 64)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(484, 80)
+        Me.GroupBox3.TabIndex = 6
+        Me.GroupBox3.TabStop = False
+        Me.GroupBox3.Text = "Aplicar así"
+        '
+        '_lblTitulo_8
+        '
+        Me._lblTitulo_8.AutoSize = True
+        Me._lblTitulo_8.BackColor = System.Drawing.SystemColors.Control
+        Me._lblTitulo_8.Cursor = System.Windows.Forms.Cursors.Default
+        Me._lblTitulo_8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._lblTitulo_8.Location = New System.Drawing.Point(8, 24)
+        Me._lblTitulo_8.Name = "_lblTitulo_8"
+        Me._lblTitulo_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._lblTitulo_8.Size = New System.Drawing.Size(69, 13)
+        Me._lblTitulo_8.TabIndex = 0
+        Me._lblTitulo_8.Text = "Depende de:"
+        '
+        'cboDepende
+        '
+        Me.cboDepende.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDepende.FormattingEnabled = True
+        Me.cboDepende.Location = New System.Drawing.Point(96, 20)
+        Me.cboDepende.Name = "cboDepende"
+        Me.cboDepende.Size = New System.Drawing.Size(380, 21)
+        Me.cboDepende.SyS.AllowNullValue = False
+        Me.cboDepende.SyS.AutoTab = True
+        Me.cboDepende.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.cboDepende.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.cboDepende.TabIndex = 1
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Controls.Add(Me.txtCodigo)
+        Me.GroupBox4.Controls.Add(Me.Label8)
+        Me.GroupBox4.Controls.Add(Me.btnSeleccionarPersonal)
+        Me.GroupBox4.Controls.Add(Me.txtIdentificacion)
+        Me.GroupBox4.Controls.Add(Me.txtNombre)
+        Me.GroupBox4.Controls.Add(Me._Label1_14)
+        Me.GroupBox4.Controls.Add(Me.Label9)
+        Me.GroupBox4.Controls.Add(Me.Label10)
+        Me.GroupBox4.Controls.Add(Me.txtCodigoBancoPago)
+        Me.GroupBox4.Controls.Add(Me.btnSeleccionarCuenta)
+        Me.GroupBox4.Controls.Add(Me.txtCuentaBancoPago)
+        Me.GroupBox4.Controls.Add(Me.Label11)
+        Me.GroupBox4.Location = New System.Drawing.Point(12, 376)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(484, 132)
+        Me.GroupBox4.TabIndex = 9
+        Me.GroupBox4.TabStop = False
+        Me.GroupBox4.Text = "Cuenta contable banco pago - tercero"
+        '
+        'txtCodigo
+        '
+        Me.txtCodigo.BackColor = System.Drawing.SystemColors.Control
+        Me.txtCodigo.Enabled = False
+        Me.txtCodigo.Location = New System.Drawing.Point(332, 76)
+        Me.txtCodigo.MaxLength = 5
+        Me.txtCodigo.Name = "txtCodigo"
+        Me.txtCodigo.Size = New System.Drawing.Size(144, 20)
+        Me.txtCodigo.SyS.AllowNullValue = True
+        Me.txtCodigo.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCodigo.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCodigo.SyS.FormatText = Nothing
+        Me.txtCodigo.SyS.MaxValue = 0
+        Me.txtCodigo.SyS.MinValue = 0
+        Me.txtCodigo.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCodigo.TabIndex = 9
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        Me.Label8.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label8.Location = New System.Drawing.Point(280, 80)
+        Me.Label8.Name = "Label8"
+        Me.Label8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label8.Size = New System.Drawing.Size(43, 13)
+        Me.Label8.TabIndex = 8
+        Me.Label8.Text = "Código:"
+        '
+        'btnSeleccionarPersonal
+        '
+        Me.btnSeleccionarPersonal.BackColor = System.Drawing.Color.Transparent
+        Me.btnSeleccionarPersonal.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSeleccionarPersonal.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnSeleccionarPersonal.Location = New System.Drawing.Point(232, 76)
+        Me.btnSeleccionarPersonal.Name = "btnSeleccionarPersonal"
+        Me.btnSeleccionarPersonal.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.btnSeleccionarPersonal.Size = New System.Drawing.Size(29, 22)
+        Me.btnSeleccionarPersonal.TabIndex = 7
+        Me.btnSeleccionarPersonal.Text = "..."
+        Me.btnSeleccionarPersonal.UseVisualStyleBackColor = False
+        '
+        'txtIdentificacion
+        '
+        Me.txtIdentificacion.BackColor = System.Drawing.SystemColors.Window
+        Me.txtIdentificacion.Location = New System.Drawing.Point(96, 76)
+        Me.txtIdentificacion.MaxLength = 20
+        Me.txtIdentificacion.Name = "txtIdentificacion"
+        Me.txtIdentificacion.Size = New System.Drawing.Size(128, 20)
+        Me.txtIdentificacion.SyS.AllowNullValue = True
+        Me.txtIdentificacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtIdentificacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtIdentificacion.SyS.FormatText = Nothing
+        Me.txtIdentificacion.SyS.MaxValue = 0
+        Me.txtIdentificacion.SyS.MinValue = 0
+        Me.txtIdentificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtIdentificacion.TabIndex = 6
+        '
+        'txtNombre
+        '
+        Me.txtNombre.BackColor = System.Drawing.SystemColors.Control
+        Me.txtNombre.Enabled = False
+        Me.txtNombre.Location = New System.Drawing.Point(96, 104)
+        Me.txtNombre.MaxLength = 0
+        Me.txtNombre.Name = "txtNombre"
+        Me.txtNombre.Size = New System.Drawing.Size(380, 20)
+        Me.txtNombre.SyS.AllowNullValue = True
+        Me.txtNombre.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtNombre.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtNombre.SyS.FormatText = Nothing
+        Me.txtNombre.SyS.MaxValue = 0
+        Me.txtNombre.SyS.MinValue = 0
+        Me.txtNombre.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtNombre.TabIndex = 11
+        '
+        '_Label1_14
+        '
+        Me._Label1_14.AutoSize = True
+        Me._Label1_14.BackColor = System.Drawing.Color.Transparent
+        Me._Label1_14.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_14.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_14.Location = New System.Drawing.Point(8, 80)
+        Me._Label1_14.Name = "_Label1_14"
+        Me._Label1_14.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_14.Size = New System.Drawing.Size(28, 13)
+        Me._Label1_14.TabIndex = 5
+        Me._Label1_14.Text = "NIT:"
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.BackColor = System.Drawing.Color.Transparent
+        Me.Label9.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label9.Location = New System.Drawing.Point(8, 108)
+        Me.Label9.Name = "Label9"
+        Me.Label9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label9.Size = New System.Drawing.Size(47, 13)
+        Me.Label9.TabIndex = 10
+        Me.Label9.Text = "Nombre:"
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.BackColor = System.Drawing.Color.Transparent
+        Me.Label10.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label10.Location = New System.Drawing.Point(8, 24)
+        Me.Label10.Name = "Label10"
+        Me.Label10.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label10.Size = New System.Drawing.Size(79, 13)
+        Me.Label10.TabIndex = 0
+        Me.Label10.Text = "Código cuenta:"
+        '
+        'txtCodigoBancoPago
+        '
+        Me.txtCodigoBancoPago.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtCodigoBancoPago.Location = New System.Drawing.Point(96, 20)
+        Me.txtCodigoBancoPago.MaxLength = 16
+        Me.txtCodigoBancoPago.Name = "txtCodigoBancoPago"
+        Me.txtCodigoBancoPago.Size = New System.Drawing.Size(128, 20)
+        Me.txtCodigoBancoPago.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCodigoBancoPago.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCodigoBancoPago.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Long
+        Me.txtCodigoBancoPago.SyS.FormatText = Nothing
+        Me.txtCodigoBancoPago.SyS.MaxValue = 9.2233720368547758E+18
+        Me.txtCodigoBancoPago.SyS.MinValue = -9.2233720368547758E+18
+        Me.txtCodigoBancoPago.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCodigoBancoPago.TabIndex = 1
+        '
+        'btnSeleccionarCuenta
+        '
+        Me.btnSeleccionarCuenta.BackColor = System.Drawing.Color.Transparent
+        Me.btnSeleccionarCuenta.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSeleccionarCuenta.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnSeleccionarCuenta.Location = New System.Drawing.Point(232, 20)
+        Me.btnSeleccionarCuenta.Name = "btnSeleccionarCuenta"
+        Me.btnSeleccionarCuenta.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.btnSeleccionarCuenta.Size = New System.Drawing.Size(29, 22)
+        Me.btnSeleccionarCuenta.TabIndex = 2
+        Me.btnSeleccionarCuenta.Text = "..."
+        Me.btnSeleccionarCuenta.UseVisualStyleBackColor = False
+        '
+        'txtCuentaBancoPago
+        '
+        Me.txtCuentaBancoPago.BackColor = System.Drawing.SystemColors.Control
+        Me.txtCuentaBancoPago.Enabled = False
+        Me.txtCuentaBancoPago.Location = New System.Drawing.Point(96, 48)
+        Me.txtCuentaBancoPago.Name = "txtCuentaBancoPago"
+        Me.txtCuentaBancoPago.Size = New System.Drawing.Size(380, 20)
+        Me.txtCuentaBancoPago.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCuentaBancoPago.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCuentaBancoPago.SyS.FormatText = Nothing
+        Me.txtCuentaBancoPago.SyS.MaxValue = 0
+        Me.txtCuentaBancoPago.SyS.MinValue = 0
+        Me.txtCuentaBancoPago.SyS.Trim = SySObjects.SySTextBox.TrimChars.All
+        Me.txtCuentaBancoPago.TabIndex = 4
+        Me.txtCuentaBancoPago.TabStop = False
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.BackColor = System.Drawing.Color.Transparent
+        Me.Label11.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label11.Location = New System.Drawing.Point(8, 52)
+        Me.Label11.Name = "Label11"
+        Me.Label11.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label11.Size = New System.Drawing.Size(83, 13)
+        Me.Label11.TabIndex = 3
+        Me.Label11.Text = "Nombre cuenta:"
+        '
+        'cboSeccion
+        '
+        Me.cboSeccion.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSeccion.FormattingEnabled = True
+        Me.cboSeccion.Location = New System.Drawing.Point(108, 8)
+        Me.cboSeccion.Name = "cboSeccion"
+        Me.cboSeccion.Size = New System.Drawing.Size(388, 21)
+        Me.cboSeccion.SyS.AllowNullValue = False
+        Me.cboSeccion.SyS.AutoTab = True
+        Me.cboSeccion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.cboSeccion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.cboSeccion.TabIndex = 1
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.BackColor = System.Drawing.SystemColors.Control
+        Me.Label12.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label12.Location = New System.Drawing.Point(8, 12)
+        Me.Label12.Name = "Label12"
+        Me.Label12.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label12.Size = New System.Drawing.Size(88, 13)
+        Me.Label12.TabIndex = 0
+        Me.Label12.Text = "Sección Nómina:"
+        '
+        'cboClaseFondoCesantias
+        '
+        Me.cboClaseFondoCesantias.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboClaseFondoCesantias.FormattingEnabled = True
+        Me.cboClaseFondoCesantias.Items.AddRange(New Object() {"Público", "Privado"})
+        Me.cboClaseFondoCesantias.Location = New System.Drawing.Point(412, 36)
+        Me.cboClaseFondoCesantias.Name = "cboClaseFondoCesantias"
+        Me.cboClaseFondoCesantias.Size = New System.Drawing.Size(84, 21)
+        Me.cboClaseFondoCesantias.SyS.AllowNullValue = False
+        Me.cboClaseFondoCesantias.SyS.AutoTab = True
+        Me.cboClaseFondoCesantias.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.cboClaseFondoCesantias.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.cboClaseFondoCesantias.TabIndex = 5
+        '
+        'Label13
+        '
+        Me.Label13.AutoSize = True
+        Me.Label13.BackColor = System.Drawing.SystemColors.Control
+        Me.Label13.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label13.Location = New System.Drawing.Point(372, 40)
+        Me.Label13.Name = "Label13"
+        Me.Label13.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label13.Size = New System.Drawing.Size(36, 13)
+        Me.Label13.TabIndex = 4
+        Me.Label13.Text = "Clase:"
+        '
+        'frmAporteCesantiasRegistro
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.btnCancelar
+        Me.ClientSize = New System.Drawing.Size(503, 552)
+        Me.Controls.Add(Me.Label13)
+        Me.Controls.Add(Me.cboClaseFondoCesantias)
+        Me.Controls.Add(Me.cboSeccion)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.GroupBox4)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.txtFondoCesantias)
+        Me.Controls.Add(Me._Label1_1)
+        Me.Controls.Add(Me.btnCancelar)
+        Me.Controls.Add(Me.btnAceptar)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmAporteCesantiasRegistro"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Registro de prima de servicios"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents btnCancelar As System.Windows.Forms.Button
+    Friend WithEvents btnAceptar As System.Windows.Forms.Button
+    Public WithEvents _Label1_1 As System.Windows.Forms.Label
+    Friend WithEvents txtFondoCesantias As SySObjects.SySTextBox
+    Friend WithEvents txtValorFondoCesantias As SySObjects.SySTextBox
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtPorcentajeFondoCesantias As SySObjects.SySTextBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents btnSeleccionarCodigoPresupuesto As System.Windows.Forms.Button
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents _lblTitulo_3 As System.Windows.Forms.Label
+    Friend WithEvents txtCuentaPresupuesto As SySObjects.SySTextBox
+    Friend WithEvents txtCodigoPresupuesto As SySObjects.SySTextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigoDebitoCausacion As SySObjects.SySTextBox
+    Public WithEvents btnSeleccionarCodigoDebito As System.Windows.Forms.Button
+    Friend WithEvents txtCuentaDebitoCausacion As SySObjects.SySTextBox
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigoCreditoCausacion As SySObjects.SySTextBox
+    Public WithEvents btnSeleccionarCodigoCredito As System.Windows.Forms.Button
+    Friend WithEvents txtCuentaCreditoCausacion As SySObjects.SySTextBox
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Public WithEvents _lblTitulo_8 As System.Windows.Forms.Label
+    Friend WithEvents cboDepende As SySObjects.SySComboBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigoBancoPago As SySObjects.SySTextBox
+    Public WithEvents btnSeleccionarCuenta As System.Windows.Forms.Button
+    Friend WithEvents txtCuentaBancoPago As SySObjects.SySTextBox
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo As SySObjects.SySTextBox
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents btnSeleccionarPersonal As System.Windows.Forms.Button
+    Friend WithEvents txtIdentificacion As SySObjects.SySTextBox
+    Friend WithEvents txtNombre As SySObjects.SySTextBox
+    Public WithEvents _Label1_14 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cboSeccion As SySObjects.SySComboBox
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cboClaseFondoCesantias As SySObjects.SySComboBox
+    Public WithEvents Label13 As System.Windows.Forms.Label
+
+End Class

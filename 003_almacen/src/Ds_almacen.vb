@@ -1,0 +1,2 @@
+Partial Class Ds_almacen
+End Class

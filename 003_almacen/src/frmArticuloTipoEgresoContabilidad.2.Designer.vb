@@ -1,0 +1,54 @@
+Partial Class frmArticuloTipoEgresoContabilidad
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents grp As System.Windows.Forms.GroupBox
+    Private WithEvents btnBuscar As System.Windows.Forms.Button
+    Private WithEvents panel2 As System.Windows.Forms.Panel
+    Private WithEvents rbtArticulo As System.Windows.Forms.RadioButton
+    Private WithEvents rbtCodigo As System.Windows.Forms.RadioButton
+    Friend WithEvents dgvArticulo As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Private WithEvents btnAsignar As System.Windows.Forms.Button
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Private WithEvents tsmRegistro As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSalir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmGuardar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmCerrar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cboTipoEgreso As SySObjects.SySComboBox
+    Friend WithEvents txtArticulo As SySObjects.SySTextBox
+    Friend WithEvents txtCodigo As SySObjects.SySTextBox
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtCodigoCredito As SySObjects.SySTextBox
+    Friend WithEvents txtCodigoDebito As SySObjects.SySTextBox
+    Public WithEvents btnSeleccionarCodigoCredito As Button
+    Public WithEvents txtCuentaCredito As TextBox
+    Public WithEvents Label4 As Label
+    Public WithEvents btnSeleccionarCodigoDebito As Button
+    Public WithEvents txtCuentaDebito As TextBox
+    Public WithEvents Label5 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents cboSubgrupo As SySObjects.SySComboBox
+    Friend WithEvents txtCodigoIVA As SySObjects.SySTextBox
+    Public WithEvents btnSeleccionarCodigoIVA As Button
+    Public WithEvents txtCuentaIVA As TextBox
+    Public WithEvents Label3 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents cbogrupo As SySObjects.SySComboBox
+    Friend WithEvents txtcodigodescuentos As SySObjects.SySTextBox
+    Friend WithEvents txtcodigocosto As SySObjects.SySTextBox
+    Public WithEvents Label8 As Label
+    Public WithEvents Label7 As Label
+    Public WithEvents txtcuentadescuentos As TextBox
+    Public WithEvents txtcuentacosto As TextBox
+    Public WithEvents btnSeleccionarCodigodescuentos As Button
+    Public WithEvents btnSeleccionarCodigocosto As Button
+    Public WithEvents txtcuentadescuentosniif As TextBox
+    Public WithEvents txtcuentacostoniif As TextBox
+    Public WithEvents btnSeleccionarCodigodescuentosniif As Button
+    Public WithEvents btnSeleccionarCodigocostoniif As Button
+    Friend WithEvents txtcodigodescuentosniif As SySObjects.SySTextBox
+    Friend WithEvents txtcodigocostoniif As SySObjects.SySTextBox
+End Class

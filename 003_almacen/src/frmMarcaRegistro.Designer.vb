@@ -1,0 +1,140 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMarcaRegistro
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.btnCancelar = New System.Windows.Forms.Button()
+        Me.btnAceptar = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtCodigo = New SySObjects.SySTextBox()
+        Me.txtMarca = New SySObjects.SySTextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'btnCancelar
+        '
+        Me.btnCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancelar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCancelar.Location = New System.Drawing.Point(232, 66)
+        Me.btnCancelar.Name = "btnCancelar"
+        Me.btnCancelar.Size = New System.Drawing.Size(86, 26)
+        Me.btnCancelar.TabIndex = 5
+        Me.btnCancelar.Text = "&Cancelar"
+        Me.btnCancelar.UseVisualStyleBackColor = True
+        '
+        'btnAceptar
+        '
+        Me.btnAceptar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnAceptar.Location = New System.Drawing.Point(136, 66)
+        Me.btnAceptar.Name = "btnAceptar"
+        Me.btnAceptar.Size = New System.Drawing.Size(86, 26)
+        Me.btnAceptar.TabIndex = 4
+        Me.btnAceptar.Text = "&Aceptar"
+        Me.btnAceptar.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(8, 12)
+        Me.Label1.Name = "Label1"
+        Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1.Size = New System.Drawing.Size(43, 13)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Código:"
+        Me.Label1.Visible = False
+        '
+        'txtCodigo
+        '
+        Me.txtCodigo.Enabled = False
+        Me.txtCodigo.Location = New System.Drawing.Point(54, 8)
+        Me.txtCodigo.MaxLength = 3
+        Me.txtCodigo.Name = "txtCodigo"
+        Me.txtCodigo.Size = New System.Drawing.Size(390, 20)
+        Me.txtCodigo.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCodigo.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCodigo.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Integer
+        Me.txtCodigo.SyS.FormatText = Nothing
+        Me.txtCodigo.SyS.MaxValue = 9.2233720368547758E+18R
+        Me.txtCodigo.SyS.MinValue = -9.2233720368547758E+18R
+        Me.txtCodigo.TabIndex = 1
+        Me.txtCodigo.Visible = False
+        '
+        'txtMarca
+        '
+        Me.txtMarca.Location = New System.Drawing.Point(54, 34)
+        Me.txtMarca.MaxLength = 255
+        Me.txtMarca.Name = "txtMarca"
+        Me.txtMarca.Size = New System.Drawing.Size(390, 20)
+        Me.txtMarca.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtMarca.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtMarca.SyS.FormatText = Nothing
+        Me.txtMarca.SyS.MaxValue = 0R
+        Me.txtMarca.SyS.MinValue = 0R
+        Me.txtMarca.TabIndex = 3
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.SystemColors.Control
+        Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.Location = New System.Drawing.Point(8, 40)
+        Me.Label2.Name = "Label2"
+        Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label2.Size = New System.Drawing.Size(40, 13)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "Marca:"
+        '
+        'frmMarcaRegistro
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.CancelButton = Me.btnCancelar
+        Me.ClientSize = New System.Drawing.Size(454, 103)
+        Me.Controls.Add(Me.txtMarca)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtCodigo)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.btnCancelar)
+        Me.Controls.Add(Me.btnAceptar)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmMarcaRegistro"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Marca"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents btnCancelar As System.Windows.Forms.Button
+    Friend WithEvents btnAceptar As System.Windows.Forms.Button
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo As SySObjects.SySTextBox
+    Friend WithEvents txtMarca As SySObjects.SySTextBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,10 @@
+''' <summary>
+''' Every flag stays False until the caller sets it.
+''' </summary>
+Public Class clsPermiso
+    Public PermisoSelect As Boolean
+    Public PermisoInsert As Boolean
+    Public PermisoUpdate As Boolean
+    Public PermisoDelete As Boolean
+    Public Accion As String
+End Class

@@ -1,0 +1,345 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmAportePatronalRiegos
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.MainMenu1 = New System.Windows.Forms.MenuStrip()
+        Me.tsmRegistro = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmNuevo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmModificar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmEliminar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmSalir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.dgvAportePatronal = New System.Windows.Forms.DataGridView()
+        Me.ide_patronal_arp = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.año_patronal_arp = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_patronal_arp = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.val_patronal_arp = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.por_patronal_arp = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cod_cuenta_presupuesto = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_cuenta_presupuesto = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cod_cuenta_debito_causacion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_cuenta_debito_causacion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cod_cuenta_credito_causacion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_cuenta_credito_causacion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cod_cuenta_banco_pago = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_cuenta_banco_pago = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.cboSeccion = New SySObjects.SySComboBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.MainMenu1.SuspendLayout()
+        CType(Me.dgvAportePatronal, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'MainMenu1
+        '
+        Me.MainMenu1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
+        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmRegistro})
+        Me.MainMenu1.Location = New System.Drawing.Point(0, 0)
+        Me.MainMenu1.Name = "MainMenu1"
+        Me.MainMenu1.Size = New System.Drawing.Size(748, 24)
+        Me.MainMenu1.TabIndex = 11
+        Me.MainMenu1.Visible = False
+        '
+        'tsmRegistro
+        '
+        Me.tsmRegistro.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmNuevo, Me.tsmSep1, Me.tsmModificar, Me.tsmEliminar, Me.tsmSep3, Me.tsmSalir})
+        Me.tsmRegistro.MergeAction = System.Windows.Forms.MergeAction.Replace
+        Me.tsmRegistro.Name = "tsmRegistro"
+        Me.tsmRegistro.Size = New System.Drawing.Size(62, 20)
+        Me.tsmRegistro.Text = "&Registro"
+        '
+        'tsmNuevo
+        '
+        Me.tsmNuevo.Name = "tsmNuevo"
+        Me.tsmNuevo.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.tsmNuevo.Size = New System.Drawing.Size(170, 22)
+        Me.tsmNuevo.Text = "&Nuevo"
+        '
+        'tsmSep1
+        '
+        Me.tsmSep1.Name = "tsmSep1"
+        Me.tsmSep1.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmModificar
+        '
+        Me.tsmModificar.Name = "tsmModificar"
+        Me.tsmModificar.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.tsmModificar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmModificar.Text = "&Modificar"
+        '
+        'tsmEliminar
+        '
+        Me.tsmEliminar.Name = "tsmEliminar"
+        Me.tsmEliminar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmEliminar.Text = "&Eliminar"
+        '
+        'tsmSep3
+        '
+        Me.tsmSep3.Name = "tsmSep3"
+        Me.tsmSep3.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmSalir
+        '
+        Me.tsmSalir.Name = "tsmSalir"
+        Me.tsmSalir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmSalir.Text = "&Salir"
+        '
+        'dgvAportePatronal
+        '
+        Me.dgvAportePatronal.AllowUserToAddRows = False
+        Me.dgvAportePatronal.AllowUserToDeleteRows = False
+        Me.dgvAportePatronal.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        Me.dgvAportePatronal.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvAportePatronal.BackgroundColor = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.dgvAportePatronal.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.dgvAportePatronal.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ide_patronal_arp, Me.año_patronal_arp, Me.nom_patronal_arp, Me.val_patronal_arp, Me.por_patronal_arp, Me.cod_cuenta_presupuesto, Me.nom_cuenta_presupuesto, Me.cod_cuenta_debito_causacion, Me.nom_cuenta_debito_causacion, Me.cod_cuenta_credito_causacion, Me.nom_cuenta_credito_causacion, Me.cod_cuenta_banco_pago, Me.nom_cuenta_banco_pago})
+        Me.dgvAportePatronal.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvAportePatronal.Location = New System.Drawing.Point(3, 65)
+        Me.dgvAportePatronal.Name = "dgvAportePatronal"
+        Me.dgvAportePatronal.ReadOnly = True
+        Me.dgvAportePatronal.RowTemplate.Height = 18
+        Me.dgvAportePatronal.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvAportePatronal.Size = New System.Drawing.Size(742, 357)
+        Me.dgvAportePatronal.TabIndex = 12
+        '
+        'ide_patronal_arp
+        '
+        Me.ide_patronal_arp.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        Me.ide_patronal_arp.DataPropertyName = "ide_patronal_arp"
+        Me.ide_patronal_arp.HeaderText = "Ide"
+        Me.ide_patronal_arp.Name = "ide_patronal_arp"
+        Me.ide_patronal_arp.ReadOnly = True
+        Me.ide_patronal_arp.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.ide_patronal_arp.Width = 50
+        '
+        'año_patronal_arp
+        '
+        Me.año_patronal_arp.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        Me.año_patronal_arp.DataPropertyName = "año_patronal_arp"
+        Me.año_patronal_arp.HeaderText = "Año"
+        Me.año_patronal_arp.Name = "año_patronal_arp"
+        Me.año_patronal_arp.ReadOnly = True
+        Me.año_patronal_arp.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.año_patronal_arp.Width = 50
+        '
+        'nom_patronal_arp
+        '
+        Me.nom_patronal_arp.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        Me.nom_patronal_arp.DataPropertyName = "nom_patronal_arp"
+        Me.nom_patronal_arp.HeaderText = "Aporte patronal"
+        Me.nom_patronal_arp.Name = "nom_patronal_arp"
+        Me.nom_patronal_arp.ReadOnly = True
+        Me.nom_patronal_arp.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.nom_patronal_arp.Width = 200
+        '
+        'val_patronal_arp
+        '
+        Me.val_patronal_arp.DataPropertyName = "val_patronal_arp"
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle2.Format = "N0"
+        DataGridViewCellStyle2.NullValue = Nothing
+        Me.val_patronal_arp.DefaultCellStyle = DataGridViewCellStyle2
+        Me.val_patronal_arp.HeaderText = "Valor"
+        Me.val_patronal_arp.Name = "val_patronal_arp"
+        Me.val_patronal_arp.ReadOnly = True
+        '
+        'por_patronal_arp
+        '
+        Me.por_patronal_arp.DataPropertyName = "por_patronal_arp"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle3.Format = "N4"
+        DataGridViewCellStyle3.NullValue = Nothing
+        Me.por_patronal_arp.DefaultCellStyle = DataGridViewCellStyle3
+        Me.por_patronal_arp.HeaderText = "Porcentaje"
+        Me.por_patronal_arp.Name = "por_patronal_arp"
+        Me.por_patronal_arp.ReadOnly = True
+        Me.por_patronal_arp.Width = 70
+        '
+        'cod_cuenta_presupuesto
+        '
+        Me.cod_cuenta_presupuesto.DataPropertyName = "cod_cuenta_presupuesto"
+        Me.cod_cuenta_presupuesto.HeaderText = "Cód. presupuesto"
+        Me.cod_cuenta_presupuesto.Name = "cod_cuenta_presupuesto"
+        Me.cod_cuenta_presupuesto.ReadOnly = True
+        '
+        'nom_cuenta_presupuesto
+        '
+        Me.nom_cuenta_presupuesto.DataPropertyName = "nom_cuenta_presupuesto"
+        Me.nom_cuenta_presupuesto.HeaderText = "Cuenta presupuesto"
+        Me.nom_cuenta_presupuesto.Name = "nom_cuenta_presupuesto"
+        Me.nom_cuenta_presupuesto.ReadOnly = True
+        Me.nom_cuenta_presupuesto.Width = 200
+        '
+        'cod_cuenta_debito_causacion
+        '
+        Me.cod_cuenta_debito_causacion.DataPropertyName = "cod_cuenta_debito_causacion"
+        Me.cod_cuenta_debito_causacion.HeaderText = "Cód. débito causación"
+        Me.cod_cuenta_debito_causacion.Name = "cod_cuenta_debito_causacion"
+        Me.cod_cuenta_debito_causacion.ReadOnly = True
+        '
+        'nom_cuenta_debito_causacion
+        '
+        Me.nom_cuenta_debito_causacion.DataPropertyName = "nom_cuenta_debito_causacion"
+        Me.nom_cuenta_debito_causacion.HeaderText = "Cuenta débito causación"
+        Me.nom_cuenta_debito_causacion.Name = "nom_cuenta_debito_causacion"
+        Me.nom_cuenta_debito_causacion.ReadOnly = True
+        Me.nom_cuenta_debito_causacion.Width = 200
+        '
+        'cod_cuenta_credito_causacion
+        '
+        Me.cod_cuenta_credito_causacion.DataPropertyName = "cod_cuenta_credito_causacion"
+        Me.cod_cuenta_credito_causacion.HeaderText = "Cód. crédito causación"
+        Me.cod_cuenta_credito_causacion.Name = "cod_cuenta_credito_causacion"
+        Me.cod_cuenta_credito_causacion.ReadOnly = True
+        '
+        'nom_cuenta_credito_causacion
+        '
+        Me.nom_cuenta_credito_causacion.DataPropertyName = "nom_cuenta_credito_causacion"
+        Me.nom_cuenta_credito_causacion.HeaderText = "Cuenta crédito causación"
+        Me.nom_cuenta_credito_causacion.Name = "nom_cuenta_credito_causacion"
+        Me.nom_cuenta_credito_causacion.ReadOnly = True
+        Me.nom_cuenta_credito_causacion.Width = 200
+        '
+        'cod_cuenta_banco_pago
+        '
+        Me.cod_cuenta_banco_pago.DataPropertyName = "cod_cuenta_banco_pago"
+        Me.cod_cuenta_banco_pago.HeaderText = "Cód. cuenta banco pago"
+        Me.cod_cuenta_banco_pago.Name = "cod_cuenta_banco_pago"
+        Me.cod_cuenta_banco_pago.ReadOnly = True
+        '
+        'nom_cuenta_banco_pago
+        '
+        Me.nom_cuenta_banco_pago.DataPropertyName = "nom_cuenta_banco_pago"
+        Me.nom_cuenta_banco_pago.HeaderText = "Nombre cuenta banco pago"
+        Me.nom_cuenta_banco_pago.Name = "nom_cuenta_banco_pago"
+        Me.nom_cuenta_banco_pago.ReadOnly = True
+        Me.nom_cuenta_banco_pago.Width = 200
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.GroupBox1, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.dgvAportePatronal, 0, 1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 2
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 62.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(748, 425)
+        Me.TableLayoutPanel1.TabIndex = 15
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.GroupBox1.Controls.Add(Me.cboSeccion)
+        Me.GroupBox1.Controls.Add(Me.Label8)
+        Me.GroupBox1.Location = New System.Drawing.Point(122, 3)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(504, 52)
+        Me.GroupBox1.TabIndex = 16
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Sección de Nómina"
+        '
+        'cboSeccion
+        '
+        Me.cboSeccion.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSeccion.FormattingEnabled = True
+        Me.cboSeccion.Location = New System.Drawing.Point(120, 20)
+        Me.cboSeccion.Name = "cboSeccion"
+        Me.cboSeccion.Size = New System.Drawing.Size(376, 21)
+        Me.cboSeccion.SyS.AllowNullValue = False
+        Me.cboSeccion.SyS.AutoTab = True
+        Me.cboSeccion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.cboSeccion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.cboSeccion.TabIndex = 15
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.BackColor = System.Drawing.SystemColors.Control
+        Me.Label8.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label8.Location = New System.Drawing.Point(12, 24)
+        Me.Label8.Name = "Label8"
+        Me.Label8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label8.Size = New System.Drawing.Size(103, 13)
+        Me.Label8.TabIndex = 14
+        Me.Label8.Text = "Sección de Nómina:"
+        '
+        'frmAportePatronalRiegos
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.ClientSize = New System.Drawing.Size(748, 425)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.MainMenu1)
+        Me.Name = "frmAportePatronalRiegos"
+        Me.Text = "Aportes patronales riesgos profesionales"
+        Me.MainMenu1.ResumeLayout(False)
+        Me.MainMenu1.PerformLayout()
+        CType(Me.dgvAportePatronal, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Private WithEvents tsmRegistro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmNuevo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmModificar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmEliminar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmSalir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgvAportePatronal As System.Windows.Forms.DataGridView
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboSeccion As SySObjects.SySComboBox
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ide_patronal_arp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents año_patronal_arp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_patronal_arp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents val_patronal_arp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents por_patronal_arp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cod_cuenta_presupuesto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_cuenta_presupuesto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cod_cuenta_debito_causacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_cuenta_debito_causacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cod_cuenta_credito_causacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_cuenta_credito_causacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cod_cuenta_banco_pago As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_cuenta_banco_pago As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,462 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmNovedadDescuento
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.MainMenu1 = New System.Windows.Forms.MenuStrip()
+        Me.tsmRegistro = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmNuevo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmModificar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmEliminar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmBuscar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmImprimir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmSalir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.grp = New System.Windows.Forms.GroupBox()
+        Me.cboSeccion = New SySObjects.SySComboBox()
+        Me.cboPeriodo = New SySObjects.SySComboBox()
+        Me.txtIdentificacion = New SySObjects.SySTextBox()
+        Me.txtPersonal = New SySObjects.SySTextBox()
+        Me.btnBuscar = New System.Windows.Forms.Button()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.rbtIdentificacion = New SySObjects.SySRadioButton()
+        Me.rbtTercero = New SySObjects.SySRadioButton()
+        Me.dgvNovedadDescuento = New System.Windows.Forms.DataGridView()
+        Me.ide_novedad_descuento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cod_ter = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nit_ter = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_ter = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.val_novedad_descuento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ide_descuento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_descuento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ide_periodo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.per_desde = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.per_hasta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.per_cerrado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.MainMenu1.SuspendLayout()
+        Me.grp.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.dgvNovedadDescuento, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'MainMenu1
+        '
+        Me.MainMenu1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
+        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmRegistro})
+        Me.MainMenu1.Location = New System.Drawing.Point(0, 0)
+        Me.MainMenu1.Name = "MainMenu1"
+        Me.MainMenu1.Size = New System.Drawing.Size(804, 24)
+        Me.MainMenu1.TabIndex = 11
+        Me.MainMenu1.Visible = False
+        '
+        'tsmRegistro
+        '
+        Me.tsmRegistro.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmNuevo, Me.tsmSep1, Me.tsmModificar, Me.tsmEliminar, Me.tsmSep3, Me.tsmBuscar, Me.tsmSep4, Me.tsmImprimir, Me.tsmSep5, Me.tsmSalir})
+        Me.tsmRegistro.MergeAction = System.Windows.Forms.MergeAction.Replace
+        Me.tsmRegistro.Name = "tsmRegistro"
+        Me.tsmRegistro.Size = New System.Drawing.Size(62, 20)
+        Me.tsmRegistro.Text = "&Registro"
+        '
+        'tsmNuevo
+        '
+        Me.tsmNuevo.Name = "tsmNuevo"
+        Me.tsmNuevo.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.tsmNuevo.Size = New System.Drawing.Size(170, 22)
+        Me.tsmNuevo.Text = "&Nuevo"
+        '
+        'tsmSep1
+        '
+        Me.tsmSep1.Name = "tsmSep1"
+        Me.tsmSep1.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmModificar
+        '
+        Me.tsmModificar.Name = "tsmModificar"
+        Me.tsmModificar.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.tsmModificar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmModificar.Text = "&Modificar"
+        '
+        'tsmEliminar
+        '
+        Me.tsmEliminar.Name = "tsmEliminar"
+        Me.tsmEliminar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmEliminar.Text = "&Eliminar"
+        '
+        'tsmSep3
+        '
+        Me.tsmSep3.Name = "tsmSep3"
+        Me.tsmSep3.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmBuscar
+        '
+        Me.tsmBuscar.Name = "tsmBuscar"
+        Me.tsmBuscar.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.B), System.Windows.Forms.Keys)
+        Me.tsmBuscar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmBuscar.Text = "&Buscar"
+        '
+        'tsmSep4
+        '
+        Me.tsmSep4.Name = "tsmSep4"
+        Me.tsmSep4.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmImprimir
+        '
+        Me.tsmImprimir.Name = "tsmImprimir"
+        Me.tsmImprimir.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.tsmImprimir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmImprimir.Text = "Im&primir"
+        '
+        'tsmSep5
+        '
+        Me.tsmSep5.Name = "tsmSep5"
+        Me.tsmSep5.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmSalir
+        '
+        Me.tsmSalir.Name = "tsmSalir"
+        Me.tsmSalir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmSalir.Text = "&Salir"
+        '
+        'grp
+        '
+        Me.grp.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.grp.Controls.Add(Me.cboSeccion)
+        Me.grp.Controls.Add(Me.cboPeriodo)
+        Me.grp.Controls.Add(Me.txtIdentificacion)
+        Me.grp.Controls.Add(Me.txtPersonal)
+        Me.grp.Controls.Add(Me.btnBuscar)
+        Me.grp.Controls.Add(Me.Panel1)
+        Me.grp.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp.Location = New System.Drawing.Point(104, 4)
+        Me.grp.Name = "grp"
+        Me.grp.Padding = New System.Windows.Forms.Padding(0)
+        Me.grp.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp.Size = New System.Drawing.Size(536, 140)
+        Me.grp.TabIndex = 0
+        Me.grp.TabStop = False
+        '
+        'cboSeccion
+        '
+        Me.cboSeccion.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSeccion.FormattingEnabled = True
+        Me.cboSeccion.Location = New System.Drawing.Point(120, 16)
+        Me.cboSeccion.Name = "cboSeccion"
+        Me.cboSeccion.Size = New System.Drawing.Size(296, 21)
+        Me.cboSeccion.SyS.AllowNullValue = False
+        Me.cboSeccion.SyS.AutoTab = True
+        Me.cboSeccion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.cboSeccion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.cboSeccion.TabIndex = 1
+        '
+        'cboPeriodo
+        '
+        Me.cboPeriodo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboPeriodo.FormattingEnabled = True
+        Me.cboPeriodo.Location = New System.Drawing.Point(120, 48)
+        Me.cboPeriodo.Name = "cboPeriodo"
+        Me.cboPeriodo.Size = New System.Drawing.Size(296, 21)
+        Me.cboPeriodo.SyS.AllowNullValue = False
+        Me.cboPeriodo.SyS.AutoTab = True
+        Me.cboPeriodo.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.cboPeriodo.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.cboPeriodo.TabIndex = 2
+        '
+        'txtIdentificacion
+        '
+        Me.txtIdentificacion.BackColor = System.Drawing.SystemColors.Control
+        Me.txtIdentificacion.Enabled = False
+        Me.txtIdentificacion.Location = New System.Drawing.Point(120, 108)
+        Me.txtIdentificacion.Name = "txtIdentificacion"
+        Me.txtIdentificacion.Size = New System.Drawing.Size(296, 20)
+        Me.txtIdentificacion.SyS.AllowNullValue = True
+        Me.txtIdentificacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtIdentificacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtIdentificacion.SyS.FormatText = Nothing
+        Me.txtIdentificacion.SyS.MaxValue = 0R
+        Me.txtIdentificacion.SyS.MinValue = 0R
+        Me.txtIdentificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.TrimStartEnd
+        Me.txtIdentificacion.TabIndex = 4
+        '
+        'txtPersonal
+        '
+        Me.txtPersonal.BackColor = System.Drawing.SystemColors.Control
+        Me.txtPersonal.Enabled = False
+        Me.txtPersonal.Location = New System.Drawing.Point(120, 80)
+        Me.txtPersonal.Name = "txtPersonal"
+        Me.txtPersonal.Size = New System.Drawing.Size(296, 20)
+        Me.txtPersonal.SyS.AllowNullValue = True
+        Me.txtPersonal.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtPersonal.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtPersonal.SyS.FormatText = Nothing
+        Me.txtPersonal.SyS.MaxValue = 0R
+        Me.txtPersonal.SyS.MinValue = 0R
+        Me.txtPersonal.SyS.Trim = SySObjects.SySTextBox.TrimChars.TrimStartEnd
+        Me.txtPersonal.TabIndex = 3
+        '
+        'btnBuscar
+        '
+        Me.btnBuscar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnBuscar.Location = New System.Drawing.Point(428, 56)
+        Me.btnBuscar.Name = "btnBuscar"
+        Me.btnBuscar.Size = New System.Drawing.Size(90, 28)
+        Me.btnBuscar.TabIndex = 5
+        Me.btnBuscar.Text = "&Buscar"
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.rbtIdentificacion)
+        Me.Panel1.Controls.Add(Me.rbtTercero)
+        Me.Panel1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Panel1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Panel1.Location = New System.Drawing.Point(8, 8)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Panel1.Size = New System.Drawing.Size(108, 124)
+        Me.Panel1.TabIndex = 0
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(8, 12)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(86, 13)
+        Me.Label2.TabIndex = 0
+        Me.Label2.Text = "Sección nómina:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(8, 44)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(73, 13)
+        Me.Label1.TabIndex = 1
+        Me.Label1.Text = "Periodo pago:"
+        '
+        'rbtIdentificacion
+        '
+        Me.rbtIdentificacion.AutoSize = True
+        Me.rbtIdentificacion.Location = New System.Drawing.Point(8, 100)
+        Me.rbtIdentificacion.Name = "rbtIdentificacion"
+        Me.rbtIdentificacion.Size = New System.Drawing.Size(91, 17)
+        Me.rbtIdentificacion.SyS.AutoTab = True
+        Me.rbtIdentificacion.TabIndex = 3
+        Me.rbtIdentificacion.Text = "&Identificación:"
+        Me.rbtIdentificacion.UseVisualStyleBackColor = True
+        '
+        'rbtTercero
+        '
+        Me.rbtTercero.AutoSize = True
+        Me.rbtTercero.Checked = True
+        Me.rbtTercero.Location = New System.Drawing.Point(8, 72)
+        Me.rbtTercero.Name = "rbtTercero"
+        Me.rbtTercero.Size = New System.Drawing.Size(69, 17)
+        Me.rbtTercero.SyS.AutoTab = True
+        Me.rbtTercero.TabIndex = 2
+        Me.rbtTercero.TabStop = True
+        Me.rbtTercero.Text = "&Personal:"
+        Me.rbtTercero.UseVisualStyleBackColor = True
+        '
+        'dgvNovedadDescuento
+        '
+        Me.dgvNovedadDescuento.AllowUserToAddRows = False
+        Me.dgvNovedadDescuento.AllowUserToDeleteRows = False
+        Me.dgvNovedadDescuento.AllowUserToResizeRows = False
+        DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Control
+        Me.dgvNovedadDescuento.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle6
+        Me.dgvNovedadDescuento.BackgroundColor = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.dgvNovedadDescuento.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ide_novedad_descuento, Me.cod_ter, Me.nit_ter, Me.nom_ter, Me.val_novedad_descuento, Me.ide_descuento, Me.nom_descuento, Me.ide_periodo, Me.per_desde, Me.per_hasta, Me.per_cerrado})
+        Me.dgvNovedadDescuento.Location = New System.Drawing.Point(16, 192)
+        Me.dgvNovedadDescuento.Name = "dgvNovedadDescuento"
+        Me.dgvNovedadDescuento.ReadOnly = True
+        Me.dgvNovedadDescuento.RowTemplate.Height = 18
+        Me.dgvNovedadDescuento.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvNovedadDescuento.Size = New System.Drawing.Size(627, 127)
+        Me.dgvNovedadDescuento.TabIndex = 1
+        '
+        'ide_novedad_descuento
+        '
+        Me.ide_novedad_descuento.DataPropertyName = "ide_novedad_descuento"
+        Me.ide_novedad_descuento.HeaderText = "ide_novedad_descuento"
+        Me.ide_novedad_descuento.Name = "ide_novedad_descuento"
+        Me.ide_novedad_descuento.ReadOnly = True
+        '
+        'cod_ter
+        '
+        Me.cod_ter.DataPropertyName = "cod_ter"
+        Me.cod_ter.HeaderText = "Codigo"
+        Me.cod_ter.Name = "cod_ter"
+        Me.cod_ter.ReadOnly = True
+        Me.cod_ter.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.cod_ter.Width = 50
+        '
+        'nit_ter
+        '
+        Me.nit_ter.DataPropertyName = "nit_ter"
+        Me.nit_ter.HeaderText = "Identificación"
+        Me.nit_ter.Name = "nit_ter"
+        Me.nit_ter.ReadOnly = True
+        Me.nit_ter.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.nit_ter.Width = 80
+        '
+        'nom_ter
+        '
+        Me.nom_ter.DataPropertyName = "nom_ter"
+        Me.nom_ter.HeaderText = "Nombre"
+        Me.nom_ter.Name = "nom_ter"
+        Me.nom_ter.ReadOnly = True
+        Me.nom_ter.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.nom_ter.Width = 250
+        '
+        'val_novedad_descuento
+        '
+        Me.val_novedad_descuento.DataPropertyName = "val_novedad_descuento"
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle7.Format = "N0"
+        DataGridViewCellStyle7.NullValue = Nothing
+        Me.val_novedad_descuento.DefaultCellStyle = DataGridViewCellStyle7
+        Me.val_novedad_descuento.HeaderText = "Valor novedad"
+        Me.val_novedad_descuento.Name = "val_novedad_descuento"
+        Me.val_novedad_descuento.ReadOnly = True
+        Me.val_novedad_descuento.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'ide_descuento
+        '
+        Me.ide_descuento.DataPropertyName = "ide_descuento"
+        Me.ide_descuento.HeaderText = "ide_descuento"
+        Me.ide_descuento.Name = "ide_descuento"
+        Me.ide_descuento.ReadOnly = True
+        '
+        'nom_descuento
+        '
+        Me.nom_descuento.DataPropertyName = "nom_descuento"
+        Me.nom_descuento.HeaderText = "Descuento"
+        Me.nom_descuento.Name = "nom_descuento"
+        Me.nom_descuento.ReadOnly = True
+        Me.nom_descuento.Width = 200
+        '
+        'ide_periodo
+        '
+        Me.ide_periodo.HeaderText = "ide_periodo"
+        Me.ide_periodo.Name = "ide_periodo"
+        Me.ide_periodo.ReadOnly = True
+        '
+        'per_desde
+        '
+        Me.per_desde.DataPropertyName = "per_desde"
+        DataGridViewCellStyle8.Format = "dd - MMM - yyyy"
+        DataGridViewCellStyle8.NullValue = Nothing
+        Me.per_desde.DefaultCellStyle = DataGridViewCellStyle8
+        Me.per_desde.HeaderText = "Desde"
+        Me.per_desde.Name = "per_desde"
+        Me.per_desde.ReadOnly = True
+        '
+        'per_hasta
+        '
+        Me.per_hasta.DataPropertyName = "per_hasta"
+        DataGridViewCellStyle9.Format = "dd - MMM - yyyy"
+        Me.per_hasta.DefaultCellStyle = DataGridViewCellStyle9
+        Me.per_hasta.HeaderText = "Hasta"
+        Me.per_hasta.Name = "per_hasta"
+        Me.per_hasta.ReadOnly = True
+        '
+        'per_cerrado
+        '
+        Me.per_cerrado.DataPropertyName = "per_cerrado"
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle10.ForeColor = System.Drawing.Color.Red
+        Me.per_cerrado.DefaultCellStyle = DataGridViewCellStyle10
+        Me.per_cerrado.HeaderText = "Cerrado"
+        Me.per_cerrado.Name = "per_cerrado"
+        Me.per_cerrado.ReadOnly = True
+        Me.per_cerrado.Width = 70
+        '
+        'frmNovedadDescuento
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.ClientSize = New System.Drawing.Size(668, 352)
+        Me.Controls.Add(Me.dgvNovedadDescuento)
+        Me.Controls.Add(Me.grp)
+        Me.Controls.Add(Me.MainMenu1)
+        Me.Name = "frmNovedadDescuento"
+        Me.Text = "Novedades en descuentos"
+        Me.MainMenu1.ResumeLayout(False)
+        Me.MainMenu1.PerformLayout()
+        Me.grp.ResumeLayout(False)
+        Me.grp.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        CType(Me.dgvNovedadDescuento, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Private WithEvents tsmRegistro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmNuevo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmModificar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmEliminar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmBuscar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmImprimir As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep5 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmSalir As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents grp As System.Windows.Forms.GroupBox
+    Friend WithEvents txtPersonal As SySObjects.SySTextBox
+    Friend WithEvents btnBuscar As System.Windows.Forms.Button
+    Friend WithEvents rbtTercero As SySObjects.SySRadioButton
+    Friend WithEvents txtIdentificacion As SySObjects.SySTextBox
+    Friend WithEvents rbtIdentificacion As SySObjects.SySRadioButton
+    Friend WithEvents cboPeriodo As SySObjects.SySComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents dgvNovedadDescuento As System.Windows.Forms.DataGridView
+    Friend WithEvents ide_novedad_descuento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cod_ter As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nit_ter As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_ter As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents val_novedad_descuento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ide_descuento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_descuento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ide_periodo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents per_desde As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents per_hasta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents per_cerrado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cboSeccion As SySObjects.SySComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,472 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmNovedadhorasextras
+    Inherits System.Windows.Forms.Form
+
+    'Descartar reemplazos de formulario para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle127 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle129 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle131 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle132 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle130 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.MainMenu1 = New System.Windows.Forms.MenuStrip()
+        Me.tsmRegistro = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmNuevo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmModificar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmEliminar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmBuscar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmImprimir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmSep5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmSalir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.grp = New System.Windows.Forms.GroupBox()
+        Me.cboSeccion = New SySObjects.SySComboBox()
+        Me.cboPeriodo = New SySObjects.SySComboBox()
+        Me.txtIdentificacion = New SySObjects.SySTextBox()
+        Me.txtPersonal = New SySObjects.SySTextBox()
+        Me.btnBuscar = New System.Windows.Forms.Button()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.rbtIdentificacion = New SySObjects.SySRadioButton()
+        Me.rbtTercero = New SySObjects.SySRadioButton()
+        Me.dgvNovedadBonificacion = New System.Windows.Forms.DataGridView()
+        Me.ide_novedad_horasextras = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cod_ter = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nit_ter = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_ter = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.can_horasextras = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.val_novedad_horasextras = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ide_horasextras = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.nom_horasextras = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ide_periodo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.per_desde = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.per_hasta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.per_cerrado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.MainMenu1.SuspendLayout()
+        Me.grp.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.dgvNovedadBonificacion, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'MainMenu1
+        '
+        Me.MainMenu1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
+        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmRegistro})
+        Me.MainMenu1.Location = New System.Drawing.Point(0, 0)
+        Me.MainMenu1.Name = "MainMenu1"
+        Me.MainMenu1.Size = New System.Drawing.Size(804, 24)
+        Me.MainMenu1.TabIndex = 11
+        Me.MainMenu1.Visible = False
+        '
+        'tsmRegistro
+        '
+        Me.tsmRegistro.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmNuevo, Me.tsmSep1, Me.tsmModificar, Me.tsmEliminar, Me.tsmSep3, Me.tsmBuscar, Me.tsmSep4, Me.tsmImprimir, Me.tsmSep5, Me.tsmSalir})
+        Me.tsmRegistro.MergeAction = System.Windows.Forms.MergeAction.Replace
+        Me.tsmRegistro.Name = "tsmRegistro"
+        Me.tsmRegistro.Size = New System.Drawing.Size(62, 20)
+        Me.tsmRegistro.Text = "&Registro"
+        '
+        'tsmNuevo
+        '
+        Me.tsmNuevo.Name = "tsmNuevo"
+        Me.tsmNuevo.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.tsmNuevo.Size = New System.Drawing.Size(170, 22)
+        Me.tsmNuevo.Text = "&Nuevo"
+        '
+        'tsmSep1
+        '
+        Me.tsmSep1.Name = "tsmSep1"
+        Me.tsmSep1.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmModificar
+        '
+        Me.tsmModificar.Name = "tsmModificar"
+        Me.tsmModificar.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.tsmModificar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmModificar.Text = "&Modificar"
+        '
+        'tsmEliminar
+        '
+        Me.tsmEliminar.Name = "tsmEliminar"
+        Me.tsmEliminar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmEliminar.Text = "&Eliminar"
+        '
+        'tsmSep3
+        '
+        Me.tsmSep3.Name = "tsmSep3"
+        Me.tsmSep3.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmBuscar
+        '
+        Me.tsmBuscar.Name = "tsmBuscar"
+        Me.tsmBuscar.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.B), System.Windows.Forms.Keys)
+        Me.tsmBuscar.Size = New System.Drawing.Size(170, 22)
+        Me.tsmBuscar.Text = "&Buscar"
+        '
+        'tsmSep4
+        '
+        Me.tsmSep4.Name = "tsmSep4"
+        Me.tsmSep4.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmImprimir
+        '
+        Me.tsmImprimir.Name = "tsmImprimir"
+        Me.tsmImprimir.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.tsmImprimir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmImprimir.Text = "Im&primir"
+        '
+        'tsmSep5
+        '
+        Me.tsmSep5.Name = "tsmSep5"
+        Me.tsmSep5.Size = New System.Drawing.Size(167, 6)
+        '
+        'tsmSalir
+        '
+        Me.tsmSalir.Name = "tsmSalir"
+        Me.tsmSalir.Size = New System.Drawing.Size(170, 22)
+        Me.tsmSalir.Text = "&Salir"
+        '
+        'grp
+        '
+        Me.grp.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.grp.Controls.Add(Me.cboSeccion)
+        Me.grp.Controls.Add(Me.cboPeriodo)
+        Me.grp.Controls.Add(Me.txtIdentificacion)
+        Me.grp.Controls.Add(Me.txtPersonal)
+        Me.grp.Controls.Add(Me.btnBuscar)
+        Me.grp.Controls.Add(Me.Panel1)
+        Me.grp.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp.Location = New System.Drawing.Point(104, 4)
+        Me.grp.Name = "grp"
+        Me.grp.Padding = New System.Windows.Forms.Padding(0)
+        Me.grp.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp.Size = New System.Drawing.Size(536, 140)
+        Me.grp.TabIndex = 0
+        Me.grp.TabStop = False
+        '
+        'cboSeccion
+        '
+        Me.cboSeccion.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSeccion.FormattingEnabled = True
+        Me.cboSeccion.Location = New System.Drawing.Point(120, 16)
+        Me.cboSeccion.Name = "cboSeccion"
+        Me.cboSeccion.Size = New System.Drawing.Size(296, 21)
+        Me.cboSeccion.SyS.AllowNullValue = False
+        Me.cboSeccion.SyS.AutoTab = True
+        Me.cboSeccion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.cboSeccion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.cboSeccion.TabIndex = 1
+        '
+        'cboPeriodo
+        '
+        Me.cboPeriodo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboPeriodo.FormattingEnabled = True
+        Me.cboPeriodo.Location = New System.Drawing.Point(120, 48)
+        Me.cboPeriodo.Name = "cboPeriodo"
+        Me.cboPeriodo.Size = New System.Drawing.Size(296, 21)
+        Me.cboPeriodo.SyS.AllowNullValue = False
+        Me.cboPeriodo.SyS.AutoTab = True
+        Me.cboPeriodo.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.cboPeriodo.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.cboPeriodo.TabIndex = 2
+        '
+        'txtIdentificacion
+        '
+        Me.txtIdentificacion.BackColor = System.Drawing.SystemColors.Control
+        Me.txtIdentificacion.Enabled = False
+        Me.txtIdentificacion.Location = New System.Drawing.Point(120, 108)
+        Me.txtIdentificacion.Name = "txtIdentificacion"
+        Me.txtIdentificacion.Size = New System.Drawing.Size(296, 20)
+        Me.txtIdentificacion.SyS.AllowNullValue = True
+        Me.txtIdentificacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtIdentificacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtIdentificacion.SyS.FormatText = Nothing
+        Me.txtIdentificacion.SyS.MaxValue = 0.0R
+        Me.txtIdentificacion.SyS.MinValue = 0.0R
+        Me.txtIdentificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.Start_End
+        Me.txtIdentificacion.TabIndex = 4
+        '
+        'txtPersonal
+        '
+        Me.txtPersonal.BackColor = System.Drawing.SystemColors.Control
+        Me.txtPersonal.Enabled = False
+        Me.txtPersonal.Location = New System.Drawing.Point(120, 80)
+        Me.txtPersonal.Name = "txtPersonal"
+        Me.txtPersonal.Size = New System.Drawing.Size(296, 20)
+        Me.txtPersonal.SyS.AllowNullValue = True
+        Me.txtPersonal.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtPersonal.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtPersonal.SyS.FormatText = Nothing
+        Me.txtPersonal.SyS.MaxValue = 0.0R
+        Me.txtPersonal.SyS.MinValue = 0.0R
+        Me.txtPersonal.SyS.Trim = SySObjects.SySTextBox.TrimChars.Start_End
+        Me.txtPersonal.TabIndex = 3
+        '
+        'btnBuscar
+        '
+        Me.btnBuscar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnBuscar.Location = New System.Drawing.Point(428, 56)
+        Me.btnBuscar.Name = "btnBuscar"
+        Me.btnBuscar.Size = New System.Drawing.Size(90, 28)
+        Me.btnBuscar.TabIndex = 5
+        Me.btnBuscar.Text = "&Buscar"
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.SystemColors.Control
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.rbtIdentificacion)
+        Me.Panel1.Controls.Add(Me.rbtTercero)
+        Me.Panel1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Panel1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Panel1.Location = New System.Drawing.Point(8, 8)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Panel1.Size = New System.Drawing.Size(108, 124)
+        Me.Panel1.TabIndex = 0
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(8, 12)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(86, 13)
+        Me.Label2.TabIndex = 0
+        Me.Label2.Text = "Sección nómina:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(8, 44)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(73, 13)
+        Me.Label1.TabIndex = 1
+        Me.Label1.Text = "Periodo pago:"
+        '
+        'rbtIdentificacion
+        '
+        Me.rbtIdentificacion.AutoSize = True
+        Me.rbtIdentificacion.Location = New System.Drawing.Point(8, 100)
+        Me.rbtIdentificacion.Name = "rbtIdentificacion"
+        Me.rbtIdentificacion.Size = New System.Drawing.Size(91, 17)
+        Me.rbtIdentificacion.SyS.AutoTab = True
+        Me.rbtIdentificacion.TabIndex = 3
+        Me.rbtIdentificacion.Text = "&Identificación:"
+        Me.rbtIdentificacion.UseVisualStyleBackColor = True
+        '
+        'rbtTercero
+        '
+        Me.rbtTercero.AutoSize = True
+        Me.rbtTercero.Checked = True
+        Me.rbtTercero.Location = New System.Drawing.Point(8, 72)
+        Me.rbtTercero.Name = "rbtTercero"
+        Me.rbtTercero.Size = New System.Drawing.Size(69, 17)
+        Me.rbtTercero.SyS.AutoTab = True
+        Me.rbtTercero.TabIndex = 2
+        Me.rbtTercero.TabStop = True
+        Me.rbtTercero.Text = "&Personal:"
+        Me.rbtTercero.UseVisualStyleBackColor = True
+        '
+        'dgvNovedadBonificacion
+        '
+        Me.dgvNovedadBonificacion.AllowUserToAddRows = False
+        Me.dgvNovedadBonificacion.AllowUserToDeleteRows = False
+        Me.dgvNovedadBonificacion.AllowUserToResizeRows = False
+        DataGridViewCellStyle127.BackColor = System.Drawing.SystemColors.Control
+        Me.dgvNovedadBonificacion.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle127
+        Me.dgvNovedadBonificacion.BackgroundColor = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.dgvNovedadBonificacion.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ide_novedad_horasextras, Me.cod_ter, Me.nit_ter, Me.nom_ter, Me.can_horasextras, Me.val_novedad_horasextras, Me.ide_horasextras, Me.nom_horasextras, Me.ide_periodo, Me.per_desde, Me.per_hasta, Me.per_cerrado})
+        Me.dgvNovedadBonificacion.Location = New System.Drawing.Point(16, 160)
+        Me.dgvNovedadBonificacion.Name = "dgvNovedadBonificacion"
+        Me.dgvNovedadBonificacion.ReadOnly = True
+        Me.dgvNovedadBonificacion.RowTemplate.Height = 18
+        Me.dgvNovedadBonificacion.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvNovedadBonificacion.Size = New System.Drawing.Size(627, 183)
+        Me.dgvNovedadBonificacion.TabIndex = 1
+        '
+        'ide_novedad_horasextras
+        '
+        Me.ide_novedad_horasextras.DataPropertyName = "ide_novedad_horasextras"
+        Me.ide_novedad_horasextras.HeaderText = "ide_novedad_horasextras"
+        Me.ide_novedad_horasextras.Name = "ide_novedad_horasextras"
+        Me.ide_novedad_horasextras.ReadOnly = True
+        '
+        'cod_ter
+        '
+        Me.cod_ter.DataPropertyName = "cod_ter"
+        Me.cod_ter.HeaderText = "Codigo"
+        Me.cod_ter.Name = "cod_ter"
+        Me.cod_ter.ReadOnly = True
+        Me.cod_ter.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.cod_ter.Width = 50
+        '
+        'nit_ter
+        '
+        Me.nit_ter.DataPropertyName = "nit_ter"
+        Me.nit_ter.HeaderText = "Identificación"
+        Me.nit_ter.Name = "nit_ter"
+        Me.nit_ter.ReadOnly = True
+        Me.nit_ter.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.nit_ter.Width = 80
+        '
+        'nom_ter
+        '
+        Me.nom_ter.DataPropertyName = "nom_ter"
+        Me.nom_ter.HeaderText = "Nombre"
+        Me.nom_ter.Name = "nom_ter"
+        Me.nom_ter.ReadOnly = True
+        Me.nom_ter.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.nom_ter.Width = 250
+        '
+        'can_horasextras
+        '
+        Me.can_horasextras.DataPropertyName = "can_horasextras"
+        Me.can_horasextras.HeaderText = "Cantidad"
+        Me.can_horasextras.Name = "can_horasextras"
+        Me.can_horasextras.ReadOnly = True
+        Me.can_horasextras.Width = 55
+        '
+        'val_novedad_horasextras
+        '
+        Me.val_novedad_horasextras.DataPropertyName = "val_novedad_horasextras"
+        DataGridViewCellStyle129.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle129.Format = "N0"
+        DataGridViewCellStyle129.NullValue = Nothing
+        Me.val_novedad_horasextras.DefaultCellStyle = DataGridViewCellStyle129
+        Me.val_novedad_horasextras.HeaderText = "Valor novedad"
+        Me.val_novedad_horasextras.Name = "val_novedad_horasextras"
+        Me.val_novedad_horasextras.ReadOnly = True
+        Me.val_novedad_horasextras.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        '
+        'ide_horasextras
+        '
+        Me.ide_horasextras.DataPropertyName = "ide_horasextras"
+        Me.ide_horasextras.HeaderText = "ide_auxilio"
+        Me.ide_horasextras.Name = "ide_horasextras"
+        Me.ide_horasextras.ReadOnly = True
+        '
+        'nom_horasextras
+        '
+        Me.nom_horasextras.DataPropertyName = "nom_horasextras"
+        Me.nom_horasextras.HeaderText = "Bonificación"
+        Me.nom_horasextras.Name = "nom_horasextras"
+        Me.nom_horasextras.ReadOnly = True
+        Me.nom_horasextras.Width = 200
+        '
+        'ide_periodo
+        '
+        Me.ide_periodo.HeaderText = "ide_periodo"
+        Me.ide_periodo.Name = "ide_periodo"
+        Me.ide_periodo.ReadOnly = True
+        '
+        'per_desde
+        '
+        Me.per_desde.DataPropertyName = "per_desde"
+        DataGridViewCellStyle131.Format = "dd - MMM - yyyy"
+        DataGridViewCellStyle131.NullValue = Nothing
+        Me.per_desde.DefaultCellStyle = DataGridViewCellStyle131
+        Me.per_desde.HeaderText = "Desde"
+        Me.per_desde.Name = "per_desde"
+        Me.per_desde.ReadOnly = True
+        '
+        'per_hasta
+        '
+        Me.per_hasta.DataPropertyName = "per_hasta"
+        DataGridViewCellStyle132.Format = "dd - MMM - yyyy"
+        Me.per_hasta.DefaultCellStyle = DataGridViewCellStyle132
+        Me.per_hasta.HeaderText = "Hasta"
+        Me.per_hasta.Name = "per_hasta"
+        Me.per_hasta.ReadOnly = True
+        '
+        'per_cerrado
+        '
+        Me.per_cerrado.DataPropertyName = "per_cerrado"
+        DataGridViewCellStyle130.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle130.ForeColor = System.Drawing.Color.Red
+        Me.per_cerrado.DefaultCellStyle = DataGridViewCellStyle130
+        Me.per_cerrado.HeaderText = "Cancelado"
+        Me.per_cerrado.Name = "per_cerrado"
+        Me.per_cerrado.ReadOnly = True
+        Me.per_cerrado.Width = 70
+        '
+        'frmNovedadhorasextras
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.ClientSize = New System.Drawing.Size(668, 367)
+        Me.Controls.Add(Me.dgvNovedadBonificacion)
+        Me.Controls.Add(Me.grp)
+        Me.Controls.Add(Me.MainMenu1)
+        Me.Name = "frmNovedadhorasextras"
+        Me.Text = "Novedades en horas extras"
+        Me.MainMenu1.ResumeLayout(False)
+        Me.MainMenu1.PerformLayout()
+        Me.grp.ResumeLayout(False)
+        Me.grp.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        CType(Me.dgvNovedadBonificacion, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Private WithEvents tsmRegistro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmNuevo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmModificar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmEliminar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmBuscar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmImprimir As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tsmSep5 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents tsmSalir As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents grp As System.Windows.Forms.GroupBox
+    Friend WithEvents txtPersonal As SySObjects.SySTextBox
+    Friend WithEvents btnBuscar As System.Windows.Forms.Button
+    Friend WithEvents rbtTercero As SySObjects.SySRadioButton
+    Friend WithEvents txtIdentificacion As SySObjects.SySTextBox
+    Friend WithEvents rbtIdentificacion As SySObjects.SySRadioButton
+    Friend WithEvents cboPeriodo As SySObjects.SySComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents dgvNovedadBonificacion As System.Windows.Forms.DataGridView
+    Friend WithEvents cboSeccion As SySObjects.SySComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ide_novedad_horasextras As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cod_ter As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nit_ter As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_ter As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents can_horasextras As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents val_novedad_horasextras As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ide_horasextras As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nom_horasextras As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ide_periodo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents per_desde As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents per_hasta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents per_cerrado As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

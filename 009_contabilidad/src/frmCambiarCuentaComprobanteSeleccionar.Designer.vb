@@ -1,0 +1,253 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCambiarCuentaComprobanteSeleccionar
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.lblTotReg = New System.Windows.Forms.Label()
+        Me.dgvDatos = New System.Windows.Forms.DataGridView()
+        Me.num_enc = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.des_enc = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.btnCancelar = New System.Windows.Forms.Button()
+        Me.btnAceptar = New System.Windows.Forms.Button()
+        Me.btnBuscar = New System.Windows.Forms.Button()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.txtNombre = New SySObjects.SySTextBox()
+        Me.txtCodigo = New SySObjects.SySTextBox()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.rbtOpcion_0 = New SySObjects.SySRadioButton()
+        Me.rbtOpcion_1 = New SySObjects.SySRadioButton()
+        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        CType(Me.dgvDatos, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'lblTotReg
+        '
+        Me.lblTotReg.AutoSize = True
+        Me.lblTotReg.BackColor = System.Drawing.SystemColors.Control
+        Me.lblTotReg.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblTotReg.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblTotReg.Location = New System.Drawing.Point(8, 480)
+        Me.lblTotReg.Name = "lblTotReg"
+        Me.lblTotReg.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblTotReg.Size = New System.Drawing.Size(79, 13)
+        Me.lblTotReg.TabIndex = 2
+        Me.lblTotReg.Text = "Total registros :"
+        '
+        'dgvDatos
+        '
+        Me.dgvDatos.AllowUserToAddRows = False
+        Me.dgvDatos.AllowUserToDeleteRows = False
+        Me.dgvDatos.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        Me.dgvDatos.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvDatos.BackgroundColor = System.Drawing.SystemColors.GradientInactiveCaption
+        Me.dgvDatos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvDatos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.num_enc, Me.des_enc})
+        Me.dgvDatos.Location = New System.Drawing.Point(3, 92)
+        Me.dgvDatos.Name = "dgvDatos"
+        Me.dgvDatos.ReadOnly = True
+        Me.dgvDatos.RowHeadersWidth = 24
+        Me.dgvDatos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvDatos.Size = New System.Drawing.Size(781, 376)
+        Me.dgvDatos.TabIndex = 1
+        '
+        'num_enc
+        '
+        Me.num_enc.DataPropertyName = "num_enc"
+        Me.num_enc.HeaderText = "Código"
+        Me.num_enc.Name = "num_enc"
+        Me.num_enc.ReadOnly = True
+        '
+        'des_enc
+        '
+        Me.des_enc.DataPropertyName = "des_enc"
+        Me.des_enc.HeaderText = "Comprobante"
+        Me.des_enc.Name = "des_enc"
+        Me.des_enc.ReadOnly = True
+        Me.des_enc.Width = 550
+        '
+        'btnCancelar
+        '
+        Me.btnCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancelar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCancelar.Location = New System.Drawing.Point(401, 481)
+        Me.btnCancelar.Name = "btnCancelar"
+        Me.btnCancelar.Size = New System.Drawing.Size(90, 28)
+        Me.btnCancelar.TabIndex = 4
+        Me.btnCancelar.Text = "&Cancelar"
+        Me.btnCancelar.UseVisualStyleBackColor = True
+        '
+        'btnAceptar
+        '
+        Me.btnAceptar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnAceptar.Location = New System.Drawing.Point(297, 481)
+        Me.btnAceptar.Name = "btnAceptar"
+        Me.btnAceptar.Size = New System.Drawing.Size(90, 28)
+        Me.btnAceptar.TabIndex = 3
+        Me.btnAceptar.Text = "&Aceptar"
+        Me.btnAceptar.UseCompatibleTextRendering = True
+        Me.btnAceptar.UseVisualStyleBackColor = True
+        '
+        'btnBuscar
+        '
+        Me.btnBuscar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnBuscar.Location = New System.Drawing.Point(380, 32)
+        Me.btnBuscar.Name = "btnBuscar"
+        Me.btnBuscar.Size = New System.Drawing.Size(90, 28)
+        Me.btnBuscar.TabIndex = 3
+        Me.btnBuscar.Text = "&Buscar"
+        Me.btnBuscar.UseCompatibleTextRendering = True
+        Me.btnBuscar.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.txtNombre)
+        Me.GroupBox1.Controls.Add(Me.txtCodigo)
+        Me.GroupBox1.Controls.Add(Me.Panel1)
+        Me.GroupBox1.Controls.Add(Me.btnBuscar)
+        Me.GroupBox1.Location = New System.Drawing.Point(152, 6)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(481, 82)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.TabStop = False
+        '
+        'txtNombre
+        '
+        Me.txtNombre.BackColor = System.Drawing.SystemColors.Window
+        Me.txtNombre.Location = New System.Drawing.Point(120, 52)
+        Me.txtNombre.Name = "txtNombre"
+        Me.txtNombre.Size = New System.Drawing.Size(251, 20)
+        Me.txtNombre.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtNombre.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtNombre.SyS.FormatText = Nothing
+        Me.txtNombre.SyS.MaxValue = 0.0R
+        Me.txtNombre.SyS.MinValue = 0.0R
+        Me.txtNombre.TabIndex = 2
+        '
+        'txtCodigo
+        '
+        Me.txtCodigo.BackColor = System.Drawing.SystemColors.Control
+        Me.txtCodigo.Enabled = False
+        Me.txtCodigo.Location = New System.Drawing.Point(121, 24)
+        Me.txtCodigo.Name = "txtCodigo"
+        Me.txtCodigo.Size = New System.Drawing.Size(251, 20)
+        Me.txtCodigo.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCodigo.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCodigo.SyS.FormatText = Nothing
+        Me.txtCodigo.SyS.MaxValue = 0.0R
+        Me.txtCodigo.SyS.MinValue = 0.0R
+        Me.txtCodigo.TabIndex = 1
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.rbtOpcion_0)
+        Me.Panel1.Controls.Add(Me.rbtOpcion_1)
+        Me.Panel1.Location = New System.Drawing.Point(4, 20)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(108, 56)
+        Me.Panel1.TabIndex = 0
+        '
+        'rbtOpcion_0
+        '
+        Me.rbtOpcion_0.AutoSize = True
+        Me.rbtOpcion_0.Checked = True
+        Me.rbtOpcion_0.Location = New System.Drawing.Point(8, 32)
+        Me.rbtOpcion_0.Name = "rbtOpcion_0"
+        Me.rbtOpcion_0.Size = New System.Drawing.Size(62, 17)
+        Me.rbtOpcion_0.SyS.AutoTab = True
+        Me.rbtOpcion_0.TabIndex = 1
+        Me.rbtOpcion_0.TabStop = True
+        Me.rbtOpcion_0.Text = "Nombre"
+        Me.rbtOpcion_0.UseVisualStyleBackColor = True
+        '
+        'rbtOpcion_1
+        '
+        Me.rbtOpcion_1.AutoSize = True
+        Me.rbtOpcion_1.Location = New System.Drawing.Point(9, 4)
+        Me.rbtOpcion_1.Name = "rbtOpcion_1"
+        Me.rbtOpcion_1.Size = New System.Drawing.Size(58, 17)
+        Me.rbtOpcion_1.SyS.AutoTab = True
+        Me.rbtOpcion_1.TabIndex = 0
+        Me.rbtOpcion_1.Text = "Código"
+        Me.rbtOpcion_1.UseVisualStyleBackColor = True
+        '
+        'DataGridViewTextBoxColumn1
+        '
+        Me.DataGridViewTextBoxColumn1.DataPropertyName = "cod_cue"
+        Me.DataGridViewTextBoxColumn1.HeaderText = "Código"
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        '
+        'DataGridViewTextBoxColumn2
+        '
+        Me.DataGridViewTextBoxColumn2.DataPropertyName = "nom_cue"
+        Me.DataGridViewTextBoxColumn2.HeaderText = "Presupuesto"
+        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        Me.DataGridViewTextBoxColumn2.Width = 550
+        '
+        'frmCambiarCuentaComprobanteSeleccionar
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.CancelButton = Me.btnCancelar
+        Me.ClientSize = New System.Drawing.Size(789, 519)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.btnCancelar)
+        Me.Controls.Add(Me.btnAceptar)
+        Me.Controls.Add(Me.dgvDatos)
+        Me.Controls.Add(Me.lblTotReg)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmCambiarCuentaComprobanteSeleccionar"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Seleccionar comprobante cambio cuenta"
+        CType(Me.dgvDatos, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents lblTotReg As System.Windows.Forms.Label
+    Friend WithEvents dgvDatos As System.Windows.Forms.DataGridView
+    Friend WithEvents btnCancelar As System.Windows.Forms.Button
+    Private WithEvents btnAceptar As System.Windows.Forms.Button
+    Private WithEvents btnBuscar As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbtOpcion_0 As SySObjects.SySRadioButton
+    Friend WithEvents rbtOpcion_1 As SySObjects.SySRadioButton
+    Friend WithEvents txtCodigo As SySObjects.SySTextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents txtNombre As SySObjects.SySTextBox
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents num_enc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents des_enc As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,51 @@
+Partial Class mdiContabilidad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmAuxiliaresDeTerceros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmAuxiliarBancos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmBalances As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmBalanceGeneralResumen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmBalanceGeneralComparativo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmBalancePrueba As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmBalanceGeneral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmBalanceGeneralConsolidado As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmBalanceVerificacionCuadre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LibrosCamaraDeComercioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmNumerarHojas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmLibroMayoryBalances As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmLibroDiarioF1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmLibroDiarioF2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CuentasPorCobrarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsultarClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCxCDirectorioDeClientes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCxCEstadoDetalladoCarteraCliente As ToolStripMenuItem
+    Friend WithEvents tsmEstadodeCuentaporCliente As ToolStripMenuItem
+    Friend WithEvents tsmCxCMovimientoporClientes As ToolStripMenuItem
+    Friend WithEvents tsmCxCMovimientoDiariodeClientes As ToolStripMenuItem
+    Friend WithEvents EstadoDeCarteraToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tsmCxCEstadoGeneralCorriente As ToolStripMenuItem
+    Friend WithEvents tsmCxCEstadoGeneralporEdades As ToolStripMenuItem
+    Friend WithEvents tsmCxCEstadoDetalladoporEdades As ToolStripMenuItem
+    Friend WithEvents tsmCxCCarteradePrueba As ToolStripMenuItem
+    Friend WithEvents MovimientoDeCarteraToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tsmCxCMovimientoporCliente As ToolStripMenuItem
+    Friend WithEvents tsmCxCMovimientodeCarteraMovimientoDiariodeCartera As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As ToolStripSeparator
+    Friend WithEvents CuentasPorPagarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ConsultarAcreedoresToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tsmDirectoriodeAcreedores As ToolStripMenuItem
+    Friend WithEvents tsmEstadoDetalladodeAcreedores As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem18 As ToolStripSeparator
+    Friend WithEvents tsmComprabanteDiario As ToolStripMenuItem
+    Friend WithEvents ListadoDeDocumentosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tsmListadoMovimientosCuentaTerceros As ToolStripMenuItem
+End Class

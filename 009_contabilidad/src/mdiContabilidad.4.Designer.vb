@@ -1,0 +1,53 @@
+Partial Class mdiContabilidad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmEstadoCajaBancos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmEstadoPerdidaGanaciasConsilidado As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmLibroDiarioMayorizado As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmPlanCuentas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmEstadodeCuentaporAcreedor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMovimientoporAcreedor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMovimientoDiariodeAcredor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InformeDeCuentasPorPagarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmEstadoGeneralCorriente_Click As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmEstadoGeneralporEdades As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmEstadoDetalladoporEdades As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmEstadodePrueba As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MovimientoDeAcreedoresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCxPMovimientoporAcreedor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMovimientodeAcreedoresMovimientodiariodeAcreedr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmModificarDatosUsuario As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MovimientoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmAjusteInflacion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmComprobanteCierre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmComprobanteContabilidad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmComprobanteNomina As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmNotaCredito As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmNotaDebito As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmAjusteContable As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmNotaContabilidad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmFacturaCompra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmFacturaVenta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaldoInicial As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmComprobanteEgreso As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSplitButton2 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents tsbAjusteInflacion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbComprobanteCierre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,53 @@
+Partial Class mdiContabilidad
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsbComprobanteContabilidad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbComprobanteEgreso As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbFacturaCompra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbFacturaVenta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbComprobanteNomina As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbNotaCredito As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbNotaDebito As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem36 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbAjusteContable As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem37 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbNotaContabilidad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem38 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSaldosIniciales As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmReciboCaja As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem39 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbReciboCaja As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem40 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmComprobanteDiarioContabilidad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem41 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RegistroDeVendedorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImpuestoCREToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InformaciònExogenaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPresupuesto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPresupuesto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaldosInicialesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CrearPresupuestoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents año As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents BuscarActualizacionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sys1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents GraficosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeVentasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VentasPorColaboradorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CostosYGastosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecursosHumanosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VentasPorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductoMasVendidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientesQueRepitenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraficosYEstadisticasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MarcasMasVendidasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RentabilidadDeLaEmpresaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
