@@ -1,9 +1,9 @@
 Imports FirebirdSql.Data.FirebirdClient
 Imports System.Reflection
 
-Module Fb
+Friend NotInheritable Class Fb
 
-    Public Function f_dtDataTable(ByVal SQL As String, ByVal Conexion As String) As DataTable
+    Public Shared Function f_dtDataTable(ByVal SQL As String, ByVal Conexion As String) As DataTable
 
         Dim Dt As New DataTable
         Dim Da As New FbDataAdapter(SQL, Conexion)
@@ -18,7 +18,7 @@ Module Fb
     ''' <param name="Tabla">Tabla a efectuar la búsqueda + 1</param>
     ''' <param name="Campo">Campo a buscar codigo máximo + 1</param>
     ''' <param name="Conexion">Conexión a la base de datos</param>
-    Friend Function f_strMaximoMas1(ByVal Tabla As String, ByVal Campo As String, ByVal Conexion As String) As String
+    Friend Shared Function f_strMaximoMas1(ByVal Tabla As String, ByVal Campo As String, ByVal Conexion As String) As String
 
         Dim rsMaximo As DataTable
         rsMaximo = f_dtDataTable("SELECT MAX(CAST(" & Campo & " AS NUMERIC)) AS Maximo FROM " & Tabla, Conexion)
@@ -44,7 +44,7 @@ Module Fb
     ''' <param name="Tabla">Tabla a efectuar la búsqueda + 1</param>
     ''' <param name="Campo">Campo a buscar codigo máximo + 1</param>
     ''' <param name="Conexion">Conexión a la base de datos</param>
-    Friend Function f_strMaximoMas1(ByVal Tabla As String, ByVal Campo As String, ByVal Condicion As String, ByVal Conexion As String) As String
+    Friend Shared Function f_strMaximoMas1(ByVal Tabla As String, ByVal Campo As String, ByVal Condicion As String, ByVal Conexion As String) As String
 
         Dim rsMaximo As DataTable
         rsMaximo = f_dtDataTable("SELECT MAX(CAST(" & Campo & " AS NUMERIC)) AS maximo " & _
@@ -75,7 +75,7 @@ Module Fb
     ''' <param name="OrdenarPor">Ordenar por...</param>
     ''' <param name="ComboBox">Objeto combobox a manipular</param>
     ''' <param name="Conexion">Cadena de conexión</param>
-    Friend Sub LlenarObjeto(ByVal Tabla As String, ByVal CampoMostrar As String, ByVal CampoItemData As String, _
+    Friend Shared Sub LlenarObjeto(ByVal Tabla As String, ByVal CampoMostrar As String, ByVal CampoItemData As String, _
                        ByVal Condicion As String, ByVal OrdenarPor As String, ByRef ComboBox As ComboBox, _
                        ByVal Conexion As String, Optional ByVal SelectedIndex As Integer = -1)
 
@@ -132,7 +132,7 @@ ErrorG:
     ''' <param name="OrdenarPor">Ordenar por...</param>
     ''' <param name="ListBox">Objeto listbox a manipular</param>
     ''' <param name="Conexion">Cadena de conexión</param>
-    Friend Sub LlenarObjeto(ByVal Tabla As String, ByVal CampoMostrar As String, ByVal CampoItemData As String, _
+    Friend Shared Sub LlenarObjeto(ByVal Tabla As String, ByVal CampoMostrar As String, ByVal CampoItemData As String, _
                        ByVal Condicion As String, ByVal OrdenarPor As String, ByRef ListBox As ListBox, _
                        ByVal Conexion As String)
 
@@ -189,7 +189,7 @@ ErrorG:
     ''' <param name="OrdenarPor">Ordenar por...</param>
     ''' <param name="CheckedListBox">Objeto listbox a manipular</param>
     ''' <param name="Conexion">Cadena de conexión</param>
-    Friend Sub LlenarObjeto(ByVal Tabla As String, ByVal CampoMostrar As String, ByVal CampoItemData As String, _
+    Friend Shared Sub LlenarObjeto(ByVal Tabla As String, ByVal CampoMostrar As String, ByVal CampoItemData As String, _
                        ByVal Condicion As String, ByVal OrdenarPor As String, ByRef CheckedListBox As System.Windows.Forms.CheckedListBox, _
                        ByVal Conexion As String, Optional ByVal SelectedIndex As Integer = -1)
 
@@ -242,7 +242,7 @@ ErrorG:
     ''' <param name="Tabla">Tabla a efectuar la búsqueda + 1</param>
     ''' <param name="CampoDevolver">Campo a devolver</param>
     ''' <param name="Conexion">Conexión a la base de datos</param>
-    Friend Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByVal Conexion As String) As String
+    Friend Shared Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByVal Conexion As String) As String
 
         f_strCampo = ""
         Dim rs As DataTable
@@ -264,7 +264,7 @@ ErrorG:
     ''' <param name="CampoDevolver">Campo a devolver</param>
     ''' <param name="Condicion">Condición de selección escrita en Firebird, Ejemplo: autoInt = 2</param>
     ''' <param name="Conexion">Conexión a la base de datos</param>
-    Friend Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByRef Condicion As String, ByVal Conexion As String) As String
+    Friend Shared Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByRef Condicion As String, ByVal Conexion As String) As String
 
         f_strCampo = ""
         Dim rs As DataTable
@@ -286,7 +286,7 @@ ErrorG:
     ''' <param name="Tabla">Tabla en que se efectuará la búsqueda. Ejemplo: Proveedores</param>
     ''' <param name="Condicion">COndición de la búsqueda. Ejemplo: nom_proveedor like 'P%'</param>
     ''' <param name="Campo">Campo a devolver. Ejemplo: cod_proveedor</param>
-    Friend Function f_blnEncontrado(ByVal Tabla As String, ByVal Condicion As String, ByVal Campo As String, _
+    Friend Shared Function f_blnEncontrado(ByVal Tabla As String, ByVal Condicion As String, ByVal Campo As String, _
                ByRef Conexion As String) As Boolean
 
         Dim strSQL As String
@@ -311,7 +311,7 @@ ErrorG:
     ''' <param name="Tabla">Tabla en que se efectuará la búsqueda. Ejemplo: Proveedores</param>
     ''' <param name="Condicion">COndición de la búsqueda. Ejemplo: nom_proveedor like 'P%'</param>
     ''' <param name="Campo">Campo a devolver. Ejemplo: cod_proveedor</param>
-    Friend Function f_blnEncontrado(ByVal Tabla As String, ByVal Condicion As String, ByVal Campo As String, _
+    Friend Shared Function f_blnEncontrado(ByVal Tabla As String, ByVal Condicion As String, ByVal Campo As String, _
                ByVal Conexion As FbConnection, Optional ByRef Transacccion As FbTransaction = Nothing) As Boolean
 
         Dim strSQL As String
@@ -338,7 +338,7 @@ ErrorG:
     ''' <summary>
     ''' Devuelve la fecha/hora del Servidor de la Aplicación
     ''' </summary>
-    Public Function f_dtmFechaServidor(ByVal Conexion As String) As DateTime
+    Public Shared Function f_dtmFechaServidor(ByVal Conexion As String) As DateTime
 
         Dim rs As DataTable
         rs = Nothing
@@ -355,7 +355,7 @@ ErrorG:
     ''' <param name="Campo">Campo donde se guarda la imagen</param>
     ''' <param name="cn">Conexión a la base de datos</param>
     ''' <param name="tran">Transacción opcional</param>
-    Friend Sub GuardarImagen(ByVal abImagen() As Byte, ByVal Tabla As String, _
+    Friend Shared Sub GuardarImagen(ByVal abImagen() As Byte, ByVal Tabla As String, _
     ByVal Campo As String, ByVal cn As FbConnection, Optional ByVal tran As FbTransaction = Nothing)
 
         Dim cmd As FbCommand = Nothing
@@ -377,7 +377,7 @@ ErrorG:
     ''' <param name="Tabla">Tabla a efectuar la búsqueda + 1</param>
     ''' <param name="Campo">Campo a buscar codigo máximo + 1</param>
     ''' <param name="Conexion">Conexión a la base de datos</param>
-    Friend Function f_strMaximoMas1(ByVal Tabla As String, ByVal Campo As String, ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
+    Friend Shared Function f_strMaximoMas1(ByVal Tabla As String, ByVal Campo As String, ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
 
         Dim ds As DataSet = Nothing
         If Transaccion Is Nothing Then
@@ -401,7 +401,7 @@ ErrorG:
     ''' <param name="Tabla">Tabla a efectuar la búsqueda + 1</param>
     ''' <param name="Campo">Campo a buscar codigo máximo + 1</param>
     ''' <param name="Conexion">Conexión a la base de datos</param>
-    Friend Function f_strMaximoMas1(ByVal Tabla As String, ByVal Campo As String, ByVal Condicion As String, ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
+    Friend Shared Function f_strMaximoMas1(ByVal Tabla As String, ByVal Campo As String, ByVal Condicion As String, ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
 
         Dim ds As DataSet = Nothing
         If Transaccion Is Nothing Then
@@ -426,7 +426,7 @@ ErrorG:
     ''' <summary>
     ''' Devuelve la consulta a modo de Dataset
     ''' </summary>
-    Friend Function f_dsDataSet(ByVal Query As String, ByVal Tabla As String, ByVal Conexion As FbConnection, Optional ByVal Transaccion As FbTransaction = Nothing) As DataSet
+    Friend Shared Function f_dsDataSet(ByVal Query As String, ByVal Tabla As String, ByVal Conexion As FbConnection, Optional ByVal Transaccion As FbTransaction = Nothing) As DataSet
 
         Dim daH1 As New FbDataAdapter
         Dim dS As New DataSet
@@ -445,7 +445,7 @@ ErrorG:
     ''' <summary>
     ''' Deshace la transacción (Rollback)
     ''' </summary>
-    Friend Sub DeshacerTransaccion(ByVal Transaccion As FbTransaction)
+    Friend Shared Sub DeshacerTransaccion(ByVal Transaccion As FbTransaction)
 
         On Error Resume Next
         Transaccion.Rollback()
@@ -455,7 +455,7 @@ ErrorG:
     ''' <summary>
     ''' Ejecuta la sentencia SQL y devuelve el número de registros afectados
     ''' </summary>
-    Friend Function f_intSQL(ByVal SQL As String, ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As Integer
+    Friend Shared Function f_intSQL(ByVal SQL As String, ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As Integer
 
         Dim cmd As New FbCommand(SQL, Conexion)
         With cmd
@@ -473,7 +473,7 @@ ErrorG:
     ''' <param name="Tabla">Tabla a efectuar la búsqueda + 1</param>
     ''' <param name="CampoDevolver">Campo a devolver</param>
     ''' <param name="Conexion">Conexión a la base de datos</param>
-    Friend Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
+    Friend Shared Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
 
         Dim ds As DataSet
         Dim strReturn As String = ""
@@ -501,7 +501,7 @@ ErrorG:
     ''' <param name="CampoDevolver">Campo a devolver</param>
     ''' <param name="Condicion">Condición de selección escrita en Firebird, Ejemplo: autoInt = 2</param>
     ''' <param name="Conexion">Conexión a la base de datos</param>
-    Friend Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByRef Condicion As String, _
+    Friend Shared Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByRef Condicion As String, _
     ByVal Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
 
         Dim ds As DataSet
@@ -521,4 +521,4 @@ ErrorG:
         Return strReturn
 
     End Function
-End Module
+End Class

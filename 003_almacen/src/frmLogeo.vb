@@ -4,7 +4,7 @@ Imports FirebirdSql.Data.FirebirdClient
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Drop-down list item: ToString returns Name, so list controls show Name while bp carries the ID.
+''' Drop-down list item: ToString returns Name, so list controls show Name while ItemData carries the ID.
 ''' </summary>
 Public Class ItemData
     Private strName, strID, strID1 As String
@@ -27,7 +27,7 @@ Public Class ItemData
         strID1 = ID1
     End Sub
 
-    Public Property bp() As String
+    Public Property ItemData() As String
         Get
             Return strID
         End Get

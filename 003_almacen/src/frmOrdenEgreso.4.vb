@@ -397,6 +397,5 @@ Error1:
 
 #Region "TabEgresos"
 
-    Private Property tsmMovimientoContable As System.Windows.Forms.ToolStripMenuItem
 #End Region
 End Class

@@ -1,20 +1,6 @@
 Partial Public Class frmOrdenEgreso
     Inherits System.Windows.Forms.Form
 
-    Private dDeb2 As Double
-    Private dDeb3 As Double
-    Private dDeb4 As Double
-    Private dDeb5 As Double
-    Private dDeb6 As Double
-    Private dDeb7 As Double
-    Private dDeb8 As Double
-    Private dDeb9 As Double
-    Private dDeb10 As Double
-    Private dDeb11 As Double
-    Private dDeb12 As Double
-    Private dCre1, dCre2, dCre3, dCre4, dCre5, dCre6, dCre7, dCre8, dCre9, dCre10, dCre11, dCre12 As Double
-    Private dSal1, dSal2, dSal3, dSal4, dSal5, dSal6, dSal7, dSal8, dSal9, dSal10, dSal11, dSal12 As Double
-
     ''' <summary>
     ''' Posts the grid row's amount to the parent account for g_intAñoProcesar, but only when it
     ''' equals the total of its sub-accounts; otherwise an error is raised and nothing is written.

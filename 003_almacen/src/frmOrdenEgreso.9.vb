@@ -1,11 +1,6 @@
 Partial Public Class frmOrdenEgreso
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' strCampo receives the debit or credit field name, strCampo1 the balance field name, and
-    ''' dblSaldo the resulting balance for that month.
-    ''' </summary>
-    Dim dCantSub As Double
 
     'Selecciono el mes que se afecta
     Private Sub SeleccionarMes()

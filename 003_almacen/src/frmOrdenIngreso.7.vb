@@ -111,7 +111,4 @@ Partial Public Class frmOrdenIngreso
         End With
     End Sub
 
-    Private Function TextoSql(ByVal valor As Object) As String
-        Return Replace(Convert.ToString(valor), "'", "''")
-    End Function
 End Class

@@ -296,7 +296,4 @@ Partial Public Class frmOrdenIngreso
     ''' Converts any cell value to text and doubles each single quote so it can sit inside a quoted
     ''' SQL literal, e.g. it's becomes it''s. Nothing and DBNull both become an empty string.
     ''' </summary>
-    Private Function TextoSql(valor As Object) As String
-        Return Convert.ToString(valor).Replace("'", "''")
-    End Function
 End Class

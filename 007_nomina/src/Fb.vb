@@ -1,13 +1,13 @@
 Imports System.Data
 Imports FirebirdSql.Data.FirebirdClient
-Friend Module Fb
-    Public Function f_dtDataTable(SQL As String, Conexion As String) As DataTable
+Friend NotInheritable Class Fb
+    Public Shared Function f_dtDataTable(SQL As String, Conexion As String) As DataTable
         Dim dt As New DataTable
         Dim da As New FbDataAdapter(SQL, Conexion)
         da.Fill(dt)
         Return dt
     End Function
-    Friend Function f_strMaximoMas1(Tabla As String, Campo As String, Conexion As String) As String
+    Friend Shared Function f_strMaximoMas1(Tabla As String, Campo As String, Conexion As String) As String
         Dim dt As DataTable, PrimerRegistro As DataRow
         Dim Maximo As Long
 
@@ -24,7 +24,7 @@ Friend Module Fb
         dt.Dispose()
         Return Maximo
     End Function
-    Friend Function f_strMaximoMas1(Tabla As String, Campo As String, Condicion As String, Conexion As String) As String
+    Friend Shared Function f_strMaximoMas1(Tabla As String, Campo As String, Condicion As String, Conexion As String) As String
         Dim dt As DataTable, PrimerRegistro As DataRow
         Dim Maximo As Long
 
@@ -43,7 +43,7 @@ Friend Module Fb
         Return Maximo
     End Function
     'LLENAR OBJETORS
-    Friend Sub LlenarObjeto(Tabla As String, CampoMostrar As String, CampoItemData As String, Condicion As String, OrdenarPor As String, ByRef ComboBox As ComboBox, Conexion As String, Optional SelectedIndex As Integer = -1)
+    Friend Shared Sub LlenarObjeto(Tabla As String, CampoMostrar As String, CampoItemData As String, Condicion As String, OrdenarPor As String, ByRef ComboBox As ComboBox, Conexion As String, Optional SelectedIndex As Integer = -1)
         Dim i As Integer
         Dim dt As DataTable, PrimerRegistro As DataRow
         Dim aCampos = CampoItemData.Split(",")
@@ -79,7 +79,7 @@ Err:
         Dim Descripcion As String = ""
         Call f_blnError(Descripcion)
     End Sub
-    Friend Sub LlenarObjeto(Tabla As String, CampoMostrar As String, CampoItemData As String, Condicion As String, OrdenarPor As String, ByRef ListBox As ListBox, Conexion As String)
+    Friend Shared Sub LlenarObjeto(Tabla As String, CampoMostrar As String, CampoItemData As String, Condicion As String, OrdenarPor As String, ByRef ListBox As ListBox, Conexion As String)
         Dim i As Integer
         Dim dt As DataTable, PrimerRegistro As DataRow
         Dim aCampos = CampoItemData.Split(",")
@@ -115,7 +115,7 @@ Err:
         Dim Descripcion As String = ""
         Call f_blnError(Descripcion)
     End Sub
-    Friend Sub LlenarObjeto(Tabla As String, CampoMostrar As String, CampoItemData As String, Condicion As String, OrdenarPor As String, ByRef CheckedListBox As CheckedListBox, Conexion As String, Optional SelectedIndex As Integer = -1)
+    Friend Shared Sub LlenarObjeto(Tabla As String, CampoMostrar As String, CampoItemData As String, Condicion As String, OrdenarPor As String, ByRef CheckedListBox As CheckedListBox, Conexion As String, Optional SelectedIndex As Integer = -1)
         Dim i As Integer
         Dim dt As DataTable, PrimerRegistro As DataRow
         Dim aCampos = CampoItemData.Split(",")
@@ -152,7 +152,7 @@ Err:
         Call f_blnError(Descripcion)
     End Sub
 
-    Friend Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, Conexion As String) As String
+    Friend Shared Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, Conexion As String) As String
         Dim dt As DataTable
         Dim Devolver As String = ""
 
@@ -166,7 +166,7 @@ Err:
         Return Devolver
 
     End Function
-    Friend Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByRef Condicion As String, Conexion As String) As String
+    Friend Shared Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByRef Condicion As String, Conexion As String) As String
         Dim dt As DataTable
         Dim Devolver As String = ""
 
@@ -180,7 +180,7 @@ Err:
         Return Devolver
 
     End Function
-    Friend Function f_blnEncontrado(Tabla As String, Condicion As String, Campo As String, ByRef Conexion As String) As Boolean
+    Friend Shared Function f_blnEncontrado(Tabla As String, Condicion As String, Campo As String, ByRef Conexion As String) As Boolean
         Dim dt As DataTable = f_dtDataTable("SELECT " & IIf(Trim(Campo) <> "", Trim(Campo), "*") & " " & _
                                             "FROM " & Trim(Tabla) & " " & _
                                             "WHERE " & Condicion, Conexion)
@@ -193,14 +193,14 @@ Err:
         Return Devolver
 
     End Function
-    Public Function f_dtmFechaServidor(Conexion As String) As System.DateTime
+    Public Shared Function f_dtmFechaServidor(Conexion As String) As System.DateTime
         Dim row As DataRow
 
         row = f_dtDataTable("SELECT CURRENT_TIMESTAMP AS fecha FROM RDB$DATABASE; ", Conexion).Rows(0)
         Return row.Item("fecha")
     End Function
 
-    Friend Sub GuardarImagen(abImagen() As Byte, Tabla As String, Campo As String, cn As FbConnection, Optional tran As FbTransaction = Nothing)
+    Friend Shared Sub GuardarImagen(abImagen() As Byte, Tabla As String, Campo As String, cn As FbConnection, Optional tran As FbTransaction = Nothing)
         Dim cmd As FbCommand = Nothing
 
         If tran Is Nothing Then
@@ -215,7 +215,7 @@ Err:
         cmd.ExecuteNonQuery()
     End Sub
 
-    Friend Function f_strMaximoMas1(Tabla As String, Campo As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
+    Friend Shared Function f_strMaximoMas1(Tabla As String, Campo As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
 
         Dim ds As DataSet = Nothing
 
@@ -232,7 +232,7 @@ Err:
             End If
         End With
     End Function
-    Friend Function f_strMaximoMas1(Tabla As String, Campo As String, Condicion As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
+    Friend Shared Function f_strMaximoMas1(Tabla As String, Campo As String, Condicion As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
         Dim ds As DataSet = Nothing
 
         If Transaccion Is Nothing Then
@@ -251,7 +251,7 @@ Err:
         End With
     End Function
 
-    Friend Function f_dsDataSet(Query As String, Tabla As String, Conexion As FbConnection, Optional ByVal Transaccion As FbTransaction = Nothing) As DataSet
+    Friend Shared Function f_dsDataSet(Query As String, Tabla As String, Conexion As FbConnection, Optional ByVal Transaccion As FbTransaction = Nothing) As DataSet
         Dim da As New FbDataAdapter
         Dim ds As New DataSet
 
@@ -265,11 +265,11 @@ Err:
         Return ds
     End Function
 
-    Friend Sub DeshacerTransaccion(Transaccion As FbTransaction)
+    Friend Shared Sub DeshacerTransaccion(Transaccion As FbTransaction)
         On Error Resume Next
         Transaccion.Rollback()
     End Sub
-    Friend Function f_intSQL(SQL As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As Integer
+    Friend Shared Function f_intSQL(SQL As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As Integer
         Dim comm As FbCommand
 
         comm = New FbCommand(SQL, Conexion)
@@ -281,7 +281,7 @@ Err:
         Return orows
 
     End Function
-    Friend Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
+    Friend Shared Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
 
         Dim Devolver As String = ""
 
@@ -305,7 +305,7 @@ Err:
 
     End Function
 
-    Friend Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByRef Condicion As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
+    Friend Shared Function f_strCampo(ByRef Tabla As String, ByRef CampoDevolver As String, ByRef Condicion As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
         Dim Devolver As String = ""
 
         Dim ds As DataSet
@@ -326,7 +326,7 @@ Err:
         Return Devolver
 
     End Function
-    Friend Function f_blnEncontrado(Tabla As String, Condicion As String, Campo As String, Conexion As FbConnection, Optional ByRef Transacccion As FbTransaction = Nothing) As Boolean
+    Friend Shared Function f_blnEncontrado(Tabla As String, Condicion As String, Campo As String, Conexion As FbConnection, Optional ByRef Transacccion As FbTransaction = Nothing) As Boolean
 
         Dim ds As DataSet
 
@@ -347,4 +347,4 @@ Err:
 
     End Function
 
-End Module
+End Class

@@ -1,3 +1,4 @@
+Namespace Elementos
 ''' <summary>
 ''' List item whose ToString returns Name, so list controls display the name and the IDs travel with
 ''' the item.
@@ -26,7 +27,7 @@ Public Class ItemData
         strID = ID
         strID1 = ID1
     End Sub
-    Public Property d() As String
+    Public Property ItemData() As String
         Get
             Return strID
         End Get
@@ -58,3 +59,4 @@ Public Class ItemData
     End Function
 
 End Class
+End Namespace

@@ -217,11 +217,4 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
         Next
     End Sub
 
-    ' Returns the value as the content of a single-quoted SQL string literal.
-    Private Shared Function f_strLiteralSql(ByVal valor As Object) As String
-        ' Only doubles single quotes. The result must be placed between single quotes in the SQL
-        ' text. Nothing and DBNull become an empty string.
-        Return Convert.ToString(valor).Replace("'", "''")
-    End Function
-
 End Class

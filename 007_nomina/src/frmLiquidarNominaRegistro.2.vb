@@ -32,7 +32,7 @@ Partial Class frmLiquidarNominaRegistro
         For Lon_i As Integer = 0 To dtb_0.Rows.Count - 1
             ' The item shows the date range, and the period's ide_periodo travels as its data. MMM
             ' takes the month abbreviation from the current culture.
-            cboPeriodo.Items.Add(New ItemData(I_str:=Format(dtb_0.Rows(Lon_i).Item("per_desde"), "dd-MMM-yyyy") + "  -  " + Format(dtb_0.Rows(Lon_i).Item("per_hasta"), "dd-MMM-yyyy"), I_objData:=dtb_0.Rows(Lon_i).Item("ide_periodo")))
+            cboPeriodo.Items.Add(New ItemData(Format(dtb_0.Rows(Lon_i).Item("per_desde"), "dd-MMM-yyyy") + "  -  " + Format(dtb_0.Rows(Lon_i).Item("per_hasta"), "dd-MMM-yyyy"), dtb_0.Rows(Lon_i).Item("ide_periodo")))
         Next
 L0:
         pg.f_blnError()

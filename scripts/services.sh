@@ -1,0 +1,84 @@
+#!/usr/bin/env bash
+# Starts and stops what the programs and the tests need on this machine:
+#  - MariaDB on 127.0.0.1:3307 (data outside the repo), holding the company database sys_empresa
+#    (database/schema.sql + seed.sql) and the licence database gerencie (database/licencias.sql: always refuses);
+#  - the SQL Server stand-in (stubs/sqlserver) on 127.0.0.1:1433, which hands each statement to MariaDB;
+#  - the local Firebird catalogues out/firebird/gerencie.gdb and sys_apolo.gdb (database/catalogo.sql), and the
+#    names under out/ by which the programs' Windows-style paths (<exe dir>\..\firebird\...) reach them and the
+#    Firebird client library.
+# Usage: scripts/services.sh start|stop|env      (start reloads the databases from the files: a fresh state)
+set -euo pipefail
+ROOT=$(cd "$(dirname "$0")/.." && pwd)
+RUN=${SUITE_RUN:-/tmp/suite-run}
+OUT=$ROOT/out
+FBDIR=$(ls -d /usr/lib/*/firebird/3.0 2>/dev/null | head -n1)
+FBLIB=$(ls /usr/lib/*/libfbclient.so.2 2>/dev/null | head -n1)
+STUB=$OUT/stubs/sqlserver/SqlServerStub.exe
+FOLDERS="configuracion bradevex almacen nomina seguridad contabilidad facturacion talentohumano"
+SQL="mysql --protocol=socket -S $RUN/mysql.sock -uroot"
+
+env_lines() {
+  echo "export FIREBIRD=$FBDIR"
+  echo "export MONO_IOMAP=all"
+  echo "export PATH=$ROOT/stubs/bin:\$PATH"
+}
+
+start_mariadb() {
+  mkdir -p "$RUN/mysql"
+  if [ ! -d "$RUN/mysql/mysql" ]; then
+    mysql_install_db --user=root --datadir="$RUN/mysql" --auth-root-authentication-method=normal >"$RUN/install.log" 2>&1
+  fi
+  if ! $SQL -e 'SELECT 1' >/dev/null 2>&1; then
+    (mysqld --user=root --datadir="$RUN/mysql" --socket="$RUN/mysql.sock" --port=3307 --bind-address=127.0.0.1 \
+      --lower_case_table_names=1 --sql-mode='' --character-set-server=utf8mb4 --collation-server=utf8mb4_general_ci \
+      --pid-file="$RUN/mysql.pid" --log-error="$RUN/mysql.err" >/dev/null 2>&1 &)
+    for _ in $(seq 60); do $SQL -e 'SELECT 1' >/dev/null 2>&1 && break; sleep 0.5; done
+  fi
+  $SQL -e "CREATE USER IF NOT EXISTS 'suite'@'127.0.0.1' IDENTIFIED BY 'suite'; GRANT ALL ON *.* TO 'suite'@'127.0.0.1';
+           CREATE USER IF NOT EXISTS 'suite'@'localhost' IDENTIFIED BY 'suite'; GRANT ALL ON *.* TO 'suite'@'localhost';"
+}
+
+load_databases() {
+  $SQL -e "DROP DATABASE IF EXISTS sys_empresa; CREATE DATABASE sys_empresa; DROP DATABASE IF EXISTS gerencie;"
+  $SQL sys_empresa < "$ROOT/database/schema.sql"
+  # work in progress of a session (never in CI): schema fragments not yet in schema.sql
+  local extra=${SUITE_SCHEMA_EXTRA:-$([ -z "${CI:-}" ] && echo /work/schema-parts)}
+  if [ -n "$extra" ] && [ -d "$extra" ]; then cat "$extra"/*.sql 2>/dev/null | $SQL --force sys_empresa || true; fi
+  $SQL sys_empresa < "$ROOT/database/seed.sql"
+  $SQL < "$ROOT/database/licencias.sql"
+}
+
+make_catalogues() {
+  mkdir -p "$OUT/firebird/Firebird_x64" "$OUT/firebird/Firebird_x86"
+  for db in gerencie sys_apolo; do
+    rm -f "$OUT/firebird/$db.gdb"
+    { echo "CREATE DATABASE '$OUT/firebird/$db.gdb' USER 'SYSDBA' PASSWORD 'masterkey' DEFAULT CHARACTER SET UTF8;"
+      cat "$ROOT/database/catalogo.sql"; } | FIREBIRD=$FBDIR isql-fb -q >/dev/null
+  done
+  for arch in x64 x86; do ln -sf "$FBLIB" "$OUT/firebird/Firebird_$arch/fbembed.dll"; done
+  # <exe dir>\..\firebird\X is, on Linux, the file named "<folder>\..\firebird\X" in out/: point it at out/firebird/X.
+  for f in $FOLDERS; do
+    for x in gerencie.gdb sys_apolo.gdb config.ini 'Firebird_x64\fbembed.dll' 'Firebird_x86\fbembed.dll'; do
+      ln -sfn "firebird/${x//\\//}" "$OUT/$f\\..\\firebird\\$x"
+    done
+  done
+}
+
+start_stub() {
+  if [ -f "$RUN/stub.pid" ] && kill -0 "$(cat "$RUN/stub.pid")" 2>/dev/null; then return; fi
+  [ -f "$STUB" ] || { echo "services.sh: $STUB is not built (dotnet build stubs/sqlserver)" >&2; return 1; }
+  SQLSTUB_MYSQL="Server=127.0.0.1;Port=3307;User ID=suite;Password=suite" \
+    nohup mono "$STUB" >"$RUN/stub.log" 2>&1 &
+  echo $! >"$RUN/stub.pid"
+  for _ in $(seq 60); do (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && return; sleep 0.5; done
+  echo "services.sh: the SQL Server stand-in did not start, see $RUN/stub.log" >&2; return 1
+}
+
+case "${1:-}" in
+  start) start_mariadb; load_databases; make_catalogues; start_stub; echo "services started" ;;
+  stop)
+    [ -f "$RUN/stub.pid" ] && kill "$(cat "$RUN/stub.pid")" 2>/dev/null || true; rm -f "$RUN/stub.pid"
+    $SQL -e 'SHUTDOWN' 2>/dev/null || true; echo "services stopped" ;;
+  env) env_lines ;;
+  *) echo "usage: $0 start|stop|env" >&2; exit 2 ;;
+esac

@@ -1,0 +1,28 @@
+#!/usr/bin/env bash
+# Builds the whole suite (suite.sln), starts the services (scripts/services.sh), and runs every test assembly with
+# xunit's console runner under Mono and Xvfb. Prints "N passed, N failed" and exits non-zero on any failure.
+set -euo pipefail
+ROOT=$(cd "$(dirname "$0")/.." && pwd)
+cd "$ROOT"
+dotnet build suite.sln -nologo -v:q -clp:ErrorsOnly
+bash scripts/services.sh start
+eval "$(bash scripts/services.sh env)"
+RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+mapfile -t DLLS < <(ls out/*.Tests.dll out/*/*.Tests.dll tests/*/bin/Debug/net48/*.Tests.dll 2>/dev/null | sort -u)
+RESULTS=$(mktemp -d)
+status=0
+for dll in "${DLLS[@]}"; do
+  name=$(basename "$dll" .dll)
+  echo "== $name"
+  (cd "$(dirname "$dll")" && timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" \
+      mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none -xml "$RESULTS/$name.xml") || status=1
+done
+python3 - "$RESULTS" <<'PY'
+import glob, sys, xml.etree.ElementTree as ET
+p = f = s = 0
+for x in glob.glob(sys.argv[1] + '/*.xml'):
+    for a in ET.parse(x).getroot().iter('assembly'):
+        p += int(a.get('passed', 0)); f += int(a.get('failed', 0)) + int(a.get('errors', 0)); s += int(a.get('skipped', 0))
+print(f'{p} passed, {f} failed, {s} skipped')
+PY
+exit $status
