@@ -68,7 +68,7 @@ Namespace SySObjects
     End Class
 
     ''' <summary>
-    ''' A text box with a button at its right. ButtonClick is raised with the button's MouseEventArgs; Leave is
+    ''' A text box with a button at its right. ButtonClick is raised with the MouseEventArgs of the button's click; Leave is
     ''' raised when focus leaves the whole control.
     ''' </summary>
     Public Class SySTextBoxButton
@@ -80,6 +80,7 @@ Namespace SySObjects
         Private WithEvents btn As New Button
 
         Public Sub New()
+            btn.Name = "Button"
             btn.Text = "..."
             btn.Dock = DockStyle.Right
             btn.Width = 24
@@ -103,8 +104,8 @@ Namespace SySObjects
             End Set
         End Property
 
-        Private Sub btn_MouseClick(sender As Object, e As MouseEventArgs) Handles btn.MouseClick
-            RaiseEvent ButtonClick(Me, e)
+        Private Sub btn_Click(sender As Object, e As EventArgs) Handles btn.Click
+            RaiseEvent ButtonClick(Me, If(TryCast(e, MouseEventArgs), New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
         End Sub
 
         Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txt.TextChanged

@@ -252,7 +252,8 @@ Namespace SySObjects
         End Sub
 
         Protected Overrides Sub OnLeave(e As EventArgs)
-            Text = ValorAlSalir(Text, m_SyS)
+            Dim Valor = ValorAlSalir(Text, m_SyS)
+            If Valor <> Text Then Text = Valor
             If Not m_SyS.BackColorLostFocus.IsEmpty Then BackColor = m_SyS.BackColorLostFocus
             MyBase.OnLeave(e)
         End Sub

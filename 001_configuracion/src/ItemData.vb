@@ -1,3 +1,4 @@
+Namespace Elementos
 ''' <summary>
 ''' List item that shows Name and carries one or two hidden ids.
 ''' </summary>
@@ -26,7 +27,7 @@ Public Class ItemData
         strID1 = ID1
     End Sub
 
-    Public Property strData() As String
+    Public Property ItemData() As String
         Get
             Return strID
         End Get
@@ -59,3 +60,4 @@ Public Class ItemData
         Return strName
     End Function
 End Class
+End Namespace

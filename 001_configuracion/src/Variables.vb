@@ -70,4 +70,19 @@ Module Variables
     Public Const FUNCIONARIO As Int32 = 1
     Public Const PROVEEDOR As Int32 = 2
     Public Const CONTRIBUYENTE As Int32 = 3
+
+    ''' <summary>Option id of the currency list (frmmoneda), checked like its sibling lists.</summary>
+    Public Enum TNiveles
+        clase = CARGO
+    End Enum
 End Module
+
+''' <summary>Option id of the positions list (frmCargo).</summary>
+Public Enum enumModulos
+    Cargo = Variables.CARGO
+End Enum
+
+''' <summary>Option id of the working-year list (frmañotrabajo), checked like its sibling lists.</summary>
+Public Enum GRupoSeguridad
+    areatrabajo = Variables.CARGO
+End Enum

@@ -145,7 +145,7 @@ Class clsFecha
             If El_Día_Existe Then
                 ' DateAdd clamps 31 Jan to 28 Feb; moving each step to its month end keeps later
                 ' steps on 31 Mar, 30 Apr.
-                Do While IsDate(Day(Fecha3) + 1 & "/" & Month(Fecha3) & "/" & Year(Fecha3))
+                Do While IsDate(DateAndTime.Day(Fecha3) + 1 & "/" & Month(Fecha3) & "/" & Year(Fecha3))
                     Fecha3 = DateAdd(DateInterval.Day, 1, Fecha3)
                 Loop
             End If

@@ -201,6 +201,7 @@ L0:
         frmCargoRegistro.ShowDialog()
 
         'Refrescamos los datos
+        LLenarCargo()
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", enumModulos.Cargo, g_strConexion, dgvCargo), Variables.ts, tsmRegistro, dgvCargo).PermisoSelect = False Then
             Me.Dispose()
         End If
@@ -324,6 +325,7 @@ L0:
 
 
         'Refrescamos los datos
+        LLenarCargo()
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", enumModulos.Cargo, g_strConexion, dgvCargo), Variables.ts, tsmRegistro, dgvCargo).PermisoSelect = False Then
             Me.Dispose()
         End If

@@ -278,7 +278,7 @@ L0:
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
         'Para un Departamento Nuevo
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoInsert Then Exit Sub
         ' Cleared before the dialog opens, so an earlier edit does not carry over into a new
         ' record.
         g_blnEditando = False

@@ -58,7 +58,7 @@ Public Class frmMunicipioRegistro
                 'Realiza la transacción del registro
                 g_Tran = cn.BeginTransaction
                 f_intSQL("UPDATE MUNICIPIO SET Nom_Mun = '" & f_strTextoSQL(txtMunicipio.Text) & "' " &
-                         "WHERE cod_mun = '" & f_strTextoSQL(txtCodigo.Text) & "'", cn, g_Tran)
+                         "WHERE cod_mun = '" & f_strTextoSQL(txtCodigo.Text) & "' AND cod_dep = '" & f_strTextoSQL(g_strCodigoDepartamento) & "'", cn, g_Tran)
         End Select
 
         ' Reached only after one Case branch has opened g_Tran, because every early exit returns

@@ -194,7 +194,7 @@ L0:   If f_blnError() Then
       ' Checked before On Error, so a missing permission leaves quietly.
       If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then Exit Sub
       On Error GoTo L0
-      With Reportes.frmReporteNet
+      With frmReporteNet
          System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
          .Text = "Cargos"
          With .g_Reporte

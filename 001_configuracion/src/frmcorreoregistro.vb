@@ -53,7 +53,7 @@ Public Class frmcorreoregistro
         On Error GoTo ErrBtnAceptar
         Guardarsalario()
         ' Reloaded after the commit so the grid shows the new envia values.
-        With frmpuntos.dgvsalario
+        With frmcorreo.dgvsalario
             .DataSource = SqlS.f_dsDataSet("SELECT * FROM configuracion ORDER BY cod_entidad", "nom_entidad", Variables.cn, Nothing)
             .DataMember = "nom_entidad"
         End With

@@ -58,7 +58,7 @@ Public Class frmfacturaregistro
         On Error GoTo DeshacerCambios
 
         Guardarsalario()
-        With frmpuntos.dgvsalario
+        With frmfactura.dgvsalario
             ' The member name must match the table name passed to f_dsDataSet.
             .DataSource = f_dsDataSet("SELECT * FROM configuracion ORDER BY cod_entidad", "nom_entidad", Variables.cn, Nothing)
             .DataMember = "nom_entidad"

@@ -7,7 +7,11 @@ Public Class frmmonedaRegistro
         ' branch runs when g_blnEditando is False and the second when it is True.
         If Variables.g_blnEditando = g_blnGrabar = False Then
             g_Tran = cn.BeginTransaction
-            f_intSQL("INSERT INTO cargo(cod_cargo, nom_cargo, ide_nivel_cargo) VALUES('" & cbomoneda.Items(cbomoneda.SelectedIndex).ItemData & "','" & cbomonedas.Items(cbomoneda.SelectedIndex).ItemData & "','" & "')", cn, g_Tran)
+            Dim cmd As New SqlClient.SqlCommand("INSERT INTO moneda(ide_moneda, nom_moneda, nom_moneda1) VALUES(@ide_moneda, @nom_moneda, @nom_moneda1)", cn, g_Tran)
+            cmd.Parameters.AddWithValue("@ide_moneda", f_strMaximoMas1("moneda", "ide_moneda", g_strConexion))
+            cmd.Parameters.AddWithValue("@nom_moneda", cbomoneda.Text)
+            cmd.Parameters.AddWithValue("@nom_moneda1", cbomonedas.Text)
+            cmd.ExecuteNonQuery()
 
         ElseIf Variables.g_blnEditando = g_blnGrabar = True Then
             g_Tran = cn.BeginTransaction

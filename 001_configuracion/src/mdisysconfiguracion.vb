@@ -26,7 +26,7 @@ Public Class mdisysconfiguracion
         Me.LayoutMdi(MdiLayout.ArrangeIcons)
     End Sub
 
-    Private Sub CloseAllToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CloseAllToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles tsmCerrar.Click
         For Each ChildForm As Form In Me.MdiChildren
             ChildForm.Close()
         Next

@@ -1,3 +1,4 @@
+Namespace Elementos
 Public Class ItemData
 #Region "Variables Privadas"
     Private strName As String
@@ -32,9 +33,9 @@ Public Class ItemData
 
 #Region "Propiedades Públicas"
 
-    Public Property b() As String
+    Public Property ItemData() As String
         Get
-            b = strID
+            ItemData = strID
         End Get
         Set(ByVal Value As String)
             strID = Value
@@ -71,3 +72,4 @@ Public Class ItemData
 
 
 End Class
+End Namespace

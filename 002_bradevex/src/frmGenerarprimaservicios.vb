@@ -413,12 +413,11 @@ Saltar:
             .FechaInicio = "20110601"
             .FechaFinal = "20211210"
             .Tabla = "configuracion"
-            If VerificarCampos("configuracion", .FechaInicio, .FechaFinal) = True Then
+            VerificarCampos("configuracion", .FechaInicio, .FechaFinal)
                 SqlS.f_intSQL("UPDATE configuracion SET c2 ='" & .FechaFinal & "'", cn, g_Tran)
 
                 dsDatos = SqlS.f_dtDataTable("SELECT * FROM configuracion WHERE c2 <'" & Format(CDate(mskFechaNomina.Text), "yyyyMMdd") & "'", g_strConexion)
                 If dsDatos.Rows.Count > 0 Then MsgBox("¡Error crítico de la aplicación!!!.  Consulte con su proveedor. Módulo de Nómina") : Exit Sub
-            End If
         End With
 
         ' The grid is only filled by Buscar. Once filled, it also holds the total row.

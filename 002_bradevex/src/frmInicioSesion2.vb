@@ -160,7 +160,7 @@ L0:
         CrearCampoUsuarioActivo(cn, g_strConexion)
 
         cadenaSQL = "SELECT * FROM seg_usuario WHERE lower(nom_usuario) ='" & txtUsuario.Text.ToLower.Replace("'", "''") & "' AND lower(usuario_activo)='s'"
-        dtUsuarioActivo = f_dtDataTable(cadenaSQL)
+        dtUsuarioActivo = f_dtDataTable(cadenaSQL, g_strConexion)
         If dtUsuarioActivo.Rows.Count = 0 Then
             MessageBox.Show("El usuario no se encuentra activo para ingresar al sistema.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return (False)
@@ -175,7 +175,7 @@ L0:
         Dim cadenaSQL As String
 
         cadenaSQL = "SELECT * FROM seg_usuario WHERE nom_usuario ='" & txtUsuario.Text.ToLower.Replace("'", "''") & "' AND con_usuario ='" & MD5(txtContraseña.Text) & "' "
-        dtUsuario = f_dtDataTable(cadenaSQL)
+        dtUsuario = f_dtDataTable(cadenaSQL, g_strConexion)
 
         If dtUsuario.Rows.Count = 0 Then
             MessageBox.Show("La contraseña de " & txtUsuario.Text.ToUpper & " es incorrecta.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Error)

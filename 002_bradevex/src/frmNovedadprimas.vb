@@ -248,7 +248,7 @@ L0: Dim strError As String = ""
         On Error GoTo L0
         Dim dtTercero As DataTable, dtPrimas As DataTable
 
-        With My.Forms.frmNovedadhorasextrasRegistro
+        With My.Forms.frmNovedadprimasRegistro
             If Not f_ActBarraGeneral(f_Permiso("actualizar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate Then Exit Sub
 
             ' A closed period ("S") blocks editing; with no current row this line raises and jumps

@@ -265,7 +265,7 @@ L0: f_blnError("")
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
         Dim dt, dtVacaciones As DataTable
-        With bradevex.frmNovedadhorasextrasRegistro
+        With bradevex.frmNovedadvacacionesRegistro
             If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1712, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate Then Exit Sub
             ' Entries whose period is marked "S" are never edited. An empty grid has no
             ' CurrentRow, which raises an error and goes to L0.

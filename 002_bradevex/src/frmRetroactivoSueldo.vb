@@ -2,7 +2,6 @@ Option Explicit On
 
 Imports System.Drawing.SystemIcons
 Imports System.Drawing.SystemColors
-Imports System.Windows.Forms.MouseButtons
 
 Public Class frmRetroactivoSueldo
 

@@ -1554,7 +1554,7 @@ Lbl:
         On Error Resume Next
         Dim strRuta As String
 
-        strRuta = Reflection.Assembly.GetExecutingAssembly.Location.ToUpper
+        strRuta = Reflection.Assembly.GetExecutingAssembly.Location
         Select Case strTipo.ToString.ToUpper
             Case "V" : Return " (" & FileVersionInfo.GetVersionInfo(strRuta).FileVersion & ")"
             Case "C" : Return FileVersionInfo.GetVersionInfo(strRuta).LegalCopyright

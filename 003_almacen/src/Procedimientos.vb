@@ -31,6 +31,15 @@ Err_Handler:
         f_blnError()
     End Function
 
+    ''' <summary>
+    ''' Extra condition that limits a chart-of-accounts query to the working branch. The company
+    ''' database keeps a single chart for the whole entity (no branch column), so there is nothing
+    ''' to add and the result is always "".
+    ''' </summary>
+    Friend Function f_strDatosSucursal(ByVal blnIncluirWhere As Boolean, ByVal blnAuxiliar As Boolean) As String
+        Return ""
+    End Function
+
     Public Function f_bytUltimoDia(ByVal Fecha As Date) As Byte
         '====================================================================================
         'SI EL MES ES FEBRERO SE DEBE OBTENER 28 O 29 (SI ES AÑO BISIESTO)

@@ -250,18 +250,18 @@ Public Class frmArticuloMigrarTipoIngreso
             ' through the existence check below.
             strTipoIngreso = cboTipoIngresoAsignar.Items(cboTipoIngresoAsignar.SelectedIndex).ItemData & ""
             strArticulo = dgvAsignar.Rows(m).Cells("cod_articulo1").Value & ""
-            Using cmdBuscar As New FbCommand("SELECT cod_tipo_ingreso FROM alm_articulo_orden_ingreso_tipo_contabilidad " &
+            Using cmdBuscar As New SqlClient.SqlCommand("SELECT cod_tipo_ingreso FROM alm_articulo_orden_ingreso_tipo_contabilidad " &
                                              "WHERE cod_articulo=@cod_articulo and cod_tipo_ingreso=@cod_tipo_ingreso", cn, g_Transaccion)
                 cmdBuscar.Parameters.AddWithValue("@cod_articulo", strArticulo)
                 cmdBuscar.Parameters.AddWithValue("@cod_tipo_ingreso", strTipoIngreso)
-                Using dr As FbDataReader = cmdBuscar.ExecuteReader()
+                Using dr As SqlClient.SqlDataReader = cmdBuscar.ExecuteReader()
                     If dr.Read() Then
                         encontrado = True
                     End If
                 End Using
             End Using
             If Not encontrado Then
-                Using cmdInsertar As New FbCommand("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_tipo_ingreso, cod_articulo, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta) " &
+                Using cmdInsertar As New SqlClient.SqlCommand("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_tipo_ingreso, cod_articulo, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta) " &
                                                    "VALUES (@ide_registro, @cod_tipo_ingreso, @cod_articulo, @debito_codigo, @debito_cuenta, @credito_codigo, @credito_cuenta)", cn, g_Transaccion)
                     ' The key is fetched again for each insert, inside the same transaction,
                     ' rather than once before the loop.

@@ -14,10 +14,10 @@ Partial Public Class frmArticuloTipoIngresoContabilidad   'Esta linea no se pued
         Dim myRegistro As DataTable
 
         ' Doubling apostrophes keeps a typed code inside the SQL literal.
-        myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue ='" + Replace(txtCodigoIVA.Text, "'", "''") + "' AND tradicional='S' and anno_con = " + CStr(g_intAñoProcesar))
+        myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue ='" + Replace(txtCodigoIVA.Text, "'", "''") + "' AND tradicional='S' and anno_con = " + CStr(g_intAñoProcesar), g_strConexion)
         ' With more than one match, only the row marked aux_ter='S' is kept. If none is marked,
         ' the Else branch clears the names.
-        If myRegistro.Rows.Count > 1 Then myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue = '" & Replace(txtCodigoIVA.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & " AND tradicional='S' and aux_ter='S'")
+        If myRegistro.Rows.Count > 1 Then myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue = '" & Replace(txtCodigoIVA.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & " AND tradicional='S' and aux_ter='S'", g_strConexion)
         If myRegistro.Rows.Count <> 0 Then
 
             ' Accounts that are neither movement-receiving nor third-party auxiliary are rejected.
@@ -54,8 +54,8 @@ L0:
         On Error GoTo L0
         Dim myRegistro As DataTable
 
-        myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue ='" + Replace(txtCodigoICA.Text, "'", "''") + "' AND tradicional='S' and anno_con = " + CStr(g_intAñoProcesar))
-        If myRegistro.Rows.Count > 1 Then myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue = '" & Replace(txtCodigoICA.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & " AND tradicional='S' and aux_ter='S'")
+        myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue ='" + Replace(txtCodigoICA.Text, "'", "''") + "' AND tradicional='S' and anno_con = " + CStr(g_intAñoProcesar), g_strConexion)
+        If myRegistro.Rows.Count > 1 Then myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue = '" & Replace(txtCodigoICA.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & " AND tradicional='S' and aux_ter='S'", g_strConexion)
         If myRegistro.Rows.Count <> 0 Then
 
             If myRegistro.Rows(0).Item("Rec_Mov") = "N" And myRegistro.Rows(0).Item("Aux_Ter") = "N" Then
@@ -83,8 +83,8 @@ L0:
         Dim myRegistro As DataTable
 
         ' The string comparison keeps only IFRS codes that sort after '0'.
-        myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif ='" + Replace(txtCodigoIVAniif.Text, "'", "''") + "' AND cod_cue_niif > '0' and anno_con = " + CStr(g_intAñoProcesar))
-        If myRegistro.Rows.Count > 1 Then myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif = '" & Replace(txtCodigoIVAniif.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & " AND cod_cue_niif > '0' and aux_ter='S'")
+        myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif ='" + Replace(txtCodigoIVAniif.Text, "'", "''") + "' AND cod_cue_niif > '0' and anno_con = " + CStr(g_intAñoProcesar), g_strConexion)
+        If myRegistro.Rows.Count > 1 Then myRegistro = SqlS.f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif = '" & Replace(txtCodigoIVAniif.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & " AND cod_cue_niif > '0' and aux_ter='S'", g_strConexion)
         If myRegistro.Rows.Count <> 0 Then
 
             If myRegistro.Rows(0).Item("Rec_Mov") = "N" And myRegistro.Rows(0).Item("Aux_Ter") = "N" Then

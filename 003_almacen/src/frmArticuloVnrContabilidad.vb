@@ -345,12 +345,12 @@ L0:
         On Error GoTo L0
         Dim dtDatos As DataTable
 
-        dtDatos = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif= '" & Replace(Me.txtCodigoDebito.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & "" & SqlS.f_strDatosSucursal(False, False), g_strConexion)
+        dtDatos = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif= '" & Replace(Me.txtCodigoDebito.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & "" & f_strDatosSucursal(False, False), g_strConexion)
 
         ' Several matches are narrowed to the auxiliary-third-party row. If none of them
         ' qualifies, the code counts as not found.
         If dtDatos.Rows.Count > 1 Then
-            dtDatos = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif ='" & Replace(Me.txtCodigoDebito.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & "  AND aux_ter = 'S'" & SqlS.f_strDatosSucursal(False, True), g_strConexion)
+            dtDatos = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif ='" & Replace(Me.txtCodigoDebito.Text, "'", "''") & "' AND anno_con = " & g_intAñoProcesar & "  AND aux_ter = 'S'" & f_strDatosSucursal(False, True), g_strConexion)
         End If
 
 

@@ -304,6 +304,45 @@ Error_Renamed:
 
 
     ''' <summary>
+    ''' Same rules as BuscarCodigoDebito, applied to txtCodigoIVA. The caller has already
+    ''' blanked the name.
+    ''' </summary>
+    Public Sub BuscarCodigoIVA()
+        On Error GoTo Error_Renamed
+        Dim dtbTabla As DataTable
+
+        dtbTabla = f_dtCuentaTradicional(Me.txtCodigoIVA.Text, False)
+        If dtbTabla.Rows.Count > 1 Then dtbTabla = f_dtCuentaTradicional(Me.txtCodigoIVA.Text, True)
+        If dtbTabla.Rows.Count = 0 Then
+            Me.txtCuentaIVA.Text = ""
+        Else
+            If dtbTabla.Rows(0).Item("Rec_Mov") = "N" And dtbTabla.Rows(0).Item("Aux_Ter") = "N" Then
+                Me.txtCodigoIVA.Focus()
+                Exit Sub
+            End If
+            Me.txtCuentaIVA.Text = dtbTabla.Rows(0).Item("nom_cue")
+        End If
+
+Error_Renamed:
+        Dim strError As String = ""
+        pg.f_blnError(strError)
+    End Sub
+
+    ''' <summary>
+    ''' Traditional accounts of the year being processed with the given code; with
+    ''' blnSoloAuxiliar only those with aux_ter = 'S'.
+    ''' </summary>
+    Private Function f_dtCuentaTradicional(ByVal strCodigo As String, ByVal blnSoloAuxiliar As Boolean) As DataTable
+        Dim dtbTabla As New DataTable
+        Using da As New SqlClient.SqlDataAdapter("SELECT * FROM Contabilidad WHERE cod_cue = @cod AND tradicional = 'S' AND anno_con = @anno" & IIf(blnSoloAuxiliar, " AND aux_ter = 'S'", ""), g_strConexion)
+            da.SelectCommand.Parameters.AddWithValue("@cod", strCodigo)
+            da.SelectCommand.Parameters.AddWithValue("@anno", g_intAñoProcesar)
+            da.Fill(dtbTabla)
+        End Using
+        Return dtbTabla
+    End Function
+
+    ''' <summary>
     ''' Same rules as BuscarCodigoDebito, applied to txtCodigoICA. The caller has already
     ''' blanked the name.
     ''' </summary>

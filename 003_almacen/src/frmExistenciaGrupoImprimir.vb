@@ -174,7 +174,7 @@ L0:
         Dim dtbArticulo As System.Data.DataTable
         ' Timer gives seconds since midnight, rounded into a Long. It tags this run's staged rows
         ' so the report query and the later delete touch only them.
-        m_lngIdeRegistro = Timer
+        m_lngIdeRegistro = DateAndTime.Timer
         Dim strSQL As String
         Dim intFila As Integer
         ' Takes one kardex row per article, the one with the highest ide_inventario within the

@@ -186,6 +186,7 @@ Err_Inicio_Sesion_Load:
 
     Private Sub cboAño_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAño.SelectedIndexChanged
         g_intAñoProcesar = cboAño.Text
+        g_intAñoTrabajo = g_intAñoProcesar
     End Sub
 
     Private Sub cboBaseDatos_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBaseDatos.SelectedIndexChanged
@@ -197,9 +198,11 @@ Err_Inicio_Sesion_Load:
             Select Case g_strTipoServidor
                 Case "SQL SERVER"
                     'ESTABLECIENDO LA CADENA DE CONEXION
-                    g_strConexion = "Data Source=" & ItemData1(cboBaseDatos) & ";Initial Catalog=" & ItemData(cboBaseDatos) & ";Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
+                    g_strConexion = "Data Source=" & pg.ItemData1(cboBaseDatos) & ";Initial Catalog=" & pg.ItemData(cboBaseDatos) & ";Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
+                    'Licencias (f_licencia)
+                    g_strConexion1 = "Data Source=" & System.Configuration.ConfigurationManager.AppSettings("ServidorLicencias") & ";Initial Catalog=gerencie;Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
                 Case "FIREBIRDSQL"
-                    g_strConexion = "Server=" & ItemData1(cboBaseDatos) & ";Port=5432;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";Database=ip;"
+                    g_strConexion = "Server=" & pg.ItemData1(cboBaseDatos) & ";Port=5432;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";Database=ip;"
             End Select
 
             cn.ConnectionString = g_strConexion

@@ -131,7 +131,7 @@ Partial Public Class frmOrdenEgreso
         If Me.mskFechaEgreso.Enabled = True Then
             Call ActDesObjeto(False)
             Call LimpiarObjetos()
-            Dim l_nuevo As clsNuevoRegistro
+            Dim l_nuevo As clsPermiso
             l_nuevo = f_ActivarBarra(SqlS.f_Permiso("Seleccionar", CType("1403", Integer), g_strConexion))
             If (l_nuevo.PermisoSelect = False) Then
                 Close() : Exit Sub
@@ -210,7 +210,7 @@ Partial Public Class frmOrdenEgreso
         Return True
     End Function
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        Dim l_nuevo As clsNuevoRegistro
+        Dim l_nuevo As clsPermiso
         ' Creating an order requires insert permission. Without it the form stays as it is.
         l_nuevo = f_ActivarBarra(SqlS.f_Permiso("Insertar", CType("1402", Integer), g_strConexion))
         If (l_nuevo.PermisoInsert = False) Then Exit Sub
@@ -332,7 +332,7 @@ Partial Public Class frmOrdenEgreso
     End Function
 
     Private Sub tsmmodificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
-        Dim l_nuevo As clsNuevoRegistro
+        Dim l_nuevo As clsPermiso
         l_nuevo = f_ActivarBarra(SqlS.f_Permiso("Actualizar", CType("1403", Integer), g_strConexion))
         If (l_nuevo.PermisoSelect = False) Then
             Close() : Exit Sub
@@ -355,7 +355,7 @@ Partial Public Class frmOrdenEgreso
         On Error GoTo Salir1
         GuardarOrdenEgreso()
         Call ActDesObjeto(False)
-        Dim l_nuevo As clsNuevoRegistro
+        Dim l_nuevo As clsPermiso
         l_nuevo = f_ActivarBarra(SqlS.f_Permiso("Seleccionar", CType("1401", Integer), g_strConexion))
         If (l_nuevo.PermisoSelect = False) Then
             Close()

@@ -231,7 +231,7 @@ L0:
     Private Sub btnSeleccionarCentroUtilidad_Click(sender As Object, e As EventArgs)
         'cuando se va seleccionar un CU
         With frmCentroCostoSeleccionar
-            .m_strEnviar = "Imprimir Orden Ingreso"
+            .m_strEnviar = "Imprimir Orden Ingreso Contrato Suministro"
             .ShowDialog()
         End With
     End Sub

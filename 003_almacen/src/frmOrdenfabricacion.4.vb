@@ -152,7 +152,7 @@ Partial Public Class frmOrdenfabricacion
         Dim dt As DataTable
 
         ' ItemData supplies the numeric type code that is concatenated into the filter.
-        dt = f_dtDataTable("SELECT *  FROM alm_orden_egreso_tipo WHERE cod_tipo_egreso = " & ItemData(cboTipoEgreso), g_strConexion)
+        dt = f_dtDataTable("SELECT *  FROM alm_orden_egreso_tipo WHERE cod_tipo_egreso = " & pg.ItemData(cboTipoEgreso), g_strConexion)
 
         If dt.Rows.Count <> 0 Then
             m_strInternoExterno = dt.Rows(0)("interno_externo")

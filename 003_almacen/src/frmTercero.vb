@@ -253,7 +253,17 @@ L0:
 
         dt = f_dtDataTable("SELECT * FROM view_tercero WHERE cod_ter ='" & Replace(dgvTercero.Rows(m_intRow).Cells("cod_ter").Value.ToString, "'", "''") & "'", g_strConexion)
 
+        g_blnEditando = True
         With frmTerceroRegistro
+            If dt.Rows.Count > 0 Then
+                .txtCodigo.Text = pg.f_strNulo(dt.Rows(0)("cod_ter"))
+                .txtIdentificacion.Text = pg.f_strNulo(dt.Rows(0)("nit_ter"))
+                .txtTercero.Text = pg.f_strNulo(dt.Rows(0)("nom_ter"))
+                .txtRepresentante.Text = pg.f_strNulo(dt.Rows(0)("rep_legal"))
+                .txtDireccion.Text = pg.f_strNulo(dt.Rows(0)("dir_ter"))
+                .txtTelefono.Text = pg.f_strNulo(dt.Rows(0)("tel_ter"))
+                .txtEmail.Text = pg.f_strNulo(dt.Rows(0)("email"))
+            End If
             .ShowDialog()
         End With
 

@@ -147,6 +147,7 @@ L0:
     End Sub
 
     Private Sub btncrear_Click(sender As Object, e As EventArgs) Handles btncrear.Click
+        g_blnEditando = False
         With frmTerceroRegistro
             ' A newly created party is not listed until Buscar is pressed again.
             .ShowDialog()

@@ -48,7 +48,7 @@ Public Class mdisysalmacen
         On Error Resume Next
 
         cn.Close()
-        frmInicioSesion2.Close()
+        frmInicioSesion.Close()
     End Sub
 
     ''' <summary>
@@ -136,6 +136,7 @@ Public Class mdisysalmacen
             g_strNombreAlcalde = m_dtDatos.Rows(0)("nom_alcalde")
             g_strNombreAlcaldeCargo = m_dtDatos.Rows(0)("car_alcalde")
             g_strNombreMunicipio = m_dtDatos.Rows(0)("nom_municipio")
+            g_strNombreDepartamento = m_dtDatos.Rows(0)("nom_departamento")
             g_strNormaniif = m_dtDatos.Rows(0)("norma_niif")
 
             g_strMensaje = m_dtDatos.Rows(0)("eslogan_entidad")

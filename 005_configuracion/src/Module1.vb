@@ -19,11 +19,12 @@ Module Module1
         Next
 
         ' Crear accesos directos
+        Dim creados As Integer = 0
         For Each exe In exesEncontrados
-            CrearAccesoDirectoEnEscritorio(exe, desktopPath)
+            If CrearAccesoDirectoEnEscritorio(exe, desktopPath) Then creados += 1
         Next
 
-        MessageBox.Show("Se crearon " & exesEncontrados.Count & " accesos directos en el Escritorio.", "Finalizado", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show("Se crearon " & creados & " accesos directos en el Escritorio.", "Finalizado", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub BuscarExeRecursivo(carpeta As String, ByRef lista As List(Of String))
@@ -37,14 +38,14 @@ Module Module1
         Next
     End Sub
 
-    Private Sub CrearAccesoDirectoEnEscritorio(exePath As String, desktopPath As String)
+    Private Function CrearAccesoDirectoEnEscritorio(exePath As String, desktopPath As String) As Boolean
         Dim nombreExe As String = Path.GetFileNameWithoutExtension(exePath)
         ' Shortcuts are named after the file alone, so of two programs with the same name only the
         ' first one found gets a shortcut.
         Dim shortcutPath As String = Path.Combine(desktopPath, nombreExe & ".lnk")
 
         ' Evitar duplicados
-        If File.Exists(shortcutPath) Then Return
+        If File.Exists(shortcutPath) Then Return False
 
         Dim shell As New WshShell()
         Dim shortcut As IWshShortcut = CType(shell.CreateShortcut(shortcutPath), IWshShortcut)
@@ -55,5 +56,6 @@ Module Module1
         shortcut.Description = "Acceso directo a " & nombreExe
         shortcut.IconLocation = exePath & ",0"
         shortcut.Save()
-    End Sub
+        Return True
+    End Function
 End Module

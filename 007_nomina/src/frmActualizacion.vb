@@ -79,8 +79,8 @@ Public Class frmActualizacion
         Dim FechaUltimaModificacion As Date
         Dim strNombreYRuta As String
         Application.DoEvents()
-        Dim ArchivoModificacion = Version.eliminarArchivoVersion()
-        Dim archivoVersion = Version.VerificarArchivoVersion
+        Version.eliminarArchivoVersion()
+        Version.VerificarArchivoVersion()
 
         FechaUltimaModificacion = Version.f_dtmFechaArchivoVersion(My.Application.Info.DirectoryPath, "version.txt")
 

@@ -366,10 +366,10 @@ AvisoaUsuario:
 
         If strTemp = "1" Then
             ActDes(txtPorcentajeAporte, False)
-            ActDes(txtValorAporte)
+            ActDes(txtValorAporte, True)
             txtValorAporte.Focus()
         Else
-            ActDes(txtPorcentajeAporte)
+            ActDes(txtPorcentajeAporte, True)
             ActDes(txtValorAporte, False)
             txtPorcentajeAporte.Focus()
         End If

@@ -74,7 +74,7 @@ Public Class frmAportePatronalRiegos
 
 
 L0:
-        f_blnError(str.Error)
+        f_blnError()
     End Sub
 
     Private Sub VisibleMenu(Optional ByVal Visible As Boolean = True)
@@ -282,7 +282,7 @@ L0:
         End If
 
 L0:
-        f_blnError(str.Error)
+        f_blnError()
 
     End Sub
 
@@ -320,7 +320,7 @@ L0:
 
 L0:
         ' The rollback runs only when f_blnError returns True.
-        If f_blnError(str.Error) = True Then
+        If f_blnError() = True Then
 
             DeshacerTransaccion(Variables.g_Tran)
 
@@ -359,7 +359,7 @@ L0:
             End With
 
 L0:
-            f_blnError(str.Error)
+            f_blnError()
 
         End If
 

@@ -182,8 +182,8 @@ error_handler:
     Private Sub frm_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Button images are optional. A failure loading them is ignored so the form still opens.
         On Error Resume Next
-        btnAceptar.Image = My.Resources.guardar16
-        btnCancelar.Image = My.Resources.cancelar16
+        btnAceptar.Image = My.Resources.Recursos.guardar16
+        btnCancelar.Image = My.Resources.Recursos.cancelar16
         On Error GoTo 0
 
         On Error GoTo error_handler

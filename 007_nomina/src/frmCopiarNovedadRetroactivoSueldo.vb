@@ -128,15 +128,15 @@ L0:
         Dim strSQL As String
 
         'verificar
-        Dt = f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & ItemData(cboPeriodoDestino) & "'", g_strConexion)
+        Dt = f_dtDataTable("SELECT * FROM nom_novedad_retroactivo WHERE ide_periodo ='" & ItemData(cboPeriodoDestino) & "'", g_strConexion)
         ' Any existing entry in the target period blocks the whole copy; the function then returns
         ' False and the dialog result stays unset.
         If Dt.Rows.Count > 0 Then
-            MsgBox("Las novedades de auxilios o subsidios ya fueron asignados a este periodo.", MsgBoxStyle.Information, g_strApp)
+            MsgBox("Las novedades de retroactivo de sueldo ya fueron asignadas a este periodo.", MsgBoxStyle.Information, g_strApp)
             Exit Function
         End If
         dtCerrar(Dt)
-        Dt = f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & ItemData(cboPeriodoOrigen) & "'", g_strConexion)
+        Dt = f_dtDataTable("SELECT * FROM nom_novedad_retroactivo WHERE ide_periodo ='" & ItemData(cboPeriodoOrigen) & "'", g_strConexion)
 
         ' The transaction opens only after the duplicate check and the source read, so a refusal
         ' leaves no transaction open.
@@ -145,20 +145,20 @@ L0:
         'MOVER REGISTROS
         Dim inti As Integer
         For inti = 0 To Dt.Rows.Count - 1
-            strSQL = "INSERT INTO nom_novedad_auxilio(ide_novedad_auxilio, ide_auxilio, ide_periodo, cod_tercero, val_novedad_auxilio, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) VALUES(" & _
-                    "@ide_novedad_auxilio, @ide_auxilio, @ide_periodo, @cod_tercero, @val_novedad_auxilio, @cod_cuenta_presupuesto, @nom_cuenta_presupuesto, @cod_cuenta_debito_causacion, @nom_cuenta_debito_causacion, @cod_cuenta_credito_causacion, @nom_cuenta_credito_causacion)"
+            strSQL = "INSERT INTO nom_novedad_retroactivo(ide_novedad_retroactivo, ide_retroactivo, ide_periodo, cod_tercero, val_novedad_retroactivo, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) VALUES(" & _
+                    "@ide_novedad_retroactivo, @ide_retroactivo, @ide_periodo, @cod_tercero, @val_novedad_retroactivo, @cod_cuenta_presupuesto, @nom_cuenta_presupuesto, @cod_cuenta_debito_causacion, @nom_cuenta_debito_causacion, @cod_cuenta_credito_causacion, @nom_cuenta_credito_causacion)"
             Using cmd As IDbCommand = cn.CreateCommand()
                 cmd.Transaction = g_Tran
                 cmd.CommandText = strSQL
                 ' The next id is computed per row inside the open transaction, so each call runs
                 ' after the previous row's insert.
-                AgregarParametro(cmd, "@ide_novedad_auxilio", f_strMaximoMas1("nom_novedad_auxilio", "ide_novedad_auxilio", cn, g_Tran))
-                AgregarParametro(cmd, "@ide_auxilio", Dt.Rows(inti).Item("ide_auxilio"))
+                AgregarParametro(cmd, "@ide_novedad_retroactivo", f_strMaximoMas1("nom_novedad_retroactivo", "ide_novedad_retroactivo", cn, g_Tran))
+                AgregarParametro(cmd, "@ide_retroactivo", Dt.Rows(inti).Item("ide_retroactivo"))
                 ' Only the id and the period change; every other column is copied unchanged from
                 ' the source row.
                 AgregarParametro(cmd, "@ide_periodo", ItemData(cboPeriodoDestino, cboPeriodoDestino.SelectedIndex))
                 AgregarParametro(cmd, "@cod_tercero", Dt.Rows(inti).Item("cod_tercero"))
-                AgregarParametro(cmd, "@val_novedad_auxilio", Dt.Rows(inti).Item("val_novedad_auxilio"))
+                AgregarParametro(cmd, "@val_novedad_retroactivo", Dt.Rows(inti).Item("val_novedad_retroactivo"))
                 AgregarParametro(cmd, "@cod_cuenta_presupuesto", Dt.Rows(inti).Item("cod_cuenta_presupuesto"))
                 AgregarParametro(cmd, "@nom_cuenta_presupuesto", Dt.Rows(inti).Item("nom_cuenta_presupuesto"))
                 AgregarParametro(cmd, "@cod_cuenta_debito_causacion", Dt.Rows(inti).Item("cod_cuenta_debito_causacion"))

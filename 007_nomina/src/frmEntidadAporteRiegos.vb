@@ -62,34 +62,34 @@ Err_Llenar_Entidad_Riesgos:
                 tsb = New ToolStripButton
                 tsb.Name = "tsbNuevo"
                 tsb.Text = "Nuevo"
-                tsb.Image = My.Resources.nuevo24
+                tsb.Image = My.Resources.Recursos.nuevo24
                 AddHandler tsb.Click, AddressOf tsmNuevo_Click
                 .Items.Add(tsb)
-                tsmNuevo.Image = My.Resources.nuevo24
+                tsmNuevo.Image = My.Resources.Recursos.nuevo24
                 tsbSep = New ToolStripSeparator
                 tsbSep.Name = "tsbSep1"
                 .Items.Add(tsbSep)
                 tsb = New ToolStripButton
                 tsb.Name = "tsbModificar"
                 tsb.Text = "Modificar"
-                tsb.Image = My.Resources.modificar24
+                tsb.Image = My.Resources.Recursos.modificar24
                 AddHandler tsb.Click, AddressOf tsmModificar_Click
                 .Items.Add(tsb)
-                tsmModificar.Image = My.Resources.modificar24
+                tsmModificar.Image = My.Resources.Recursos.modificar24
                 tsb = New ToolStripButton
                 tsb.Name = "tsbEliminar"
                 tsb.Text = "Eliminar"
-                tsb.Image = My.Resources.eliminar24
+                tsb.Image = My.Resources.Recursos.eliminar24
                 AddHandler tsb.Click, AddressOf tsmEliminar_Click
                 .Items.Add(tsb)
-                tsmEliminar.Image = My.Resources.eliminar24
+                tsmEliminar.Image = My.Resources.Recursos.eliminar24
                 tsbSep = New ToolStripSeparator
                 tsbSep.Name = "tsbSep4"
                 .Items.Add(tsbSep)
                 tsb = New ToolStripButton
                 tsb.Name = "tsbCerrar"
                 tsb.Text = "Cerrar"
-                tsb.Image = My.Resources.cerrar24
+                tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
             Else
@@ -106,7 +106,7 @@ Err_Llenar_Entidad_Riesgos:
                 .Items("tsbCerrar").Dispose()
                 .Items("tsbSep5").Dispose()
             End If
-            tsmSalir.Image = My.Resources.salir24
+            tsmSalir.Image = My.Resources.Recursos.salir24
 
 
         End With

@@ -56,8 +56,8 @@ L0:
 
     Private Sub frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error Resume Next
-        btnAceptar.Image = My.Resources.guardar16
-        btnCancelar.Image = My.Resources.cancelar16
+        btnAceptar.Image = My.Resources.Recursos.guardar16
+        btnCancelar.Image = My.Resources.Recursos.cancelar16
         On Error GoTo 0
     End Sub
 

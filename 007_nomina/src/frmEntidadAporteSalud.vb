@@ -246,7 +246,7 @@ L0:
         With frmReporteNet
             .g_Reporte.Load(My.Application.Info.DirectoryPath & "\Reportes\ENTIDAD_APORTE_SALUD.rpt")
             .g_Reporte.RecordSelectionFormula = m_strReporte
-            .g_Reporte.DataDefinition()
+            Dim rf = .g_Reporte.DataDefinition
             .Text = "Auxulios"
             .ShowDialog()
         End With

@@ -239,7 +239,7 @@ L0:
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
-        With frmNovedadhorasextrasRegistro
+        With frmNovedadprimasRegistro
             With f_ActBarraGeneral(f_Permiso("actualizar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
                 If Not .PermisoUpdate Then
                     Exit Sub

@@ -249,7 +249,7 @@ L0:
             Exit Sub
         End If
 
-        With frmNovedadhorasextrasRegistro
+        With frmNovedadvacacionesRegistro
 
             Dim dtBonificacion, dtTipoBonificacion As DataTable
 

@@ -89,7 +89,7 @@ Public Class frmReporteNet
 
 ' Both success and error reach here; pg.f_blnError decides whether a message shows.
 L0:
-        If pg.f_blnError(strError) Then Global.nomina.pg.msg(strError, Global.nomina.enuMensaje.ERR, Me)
+        If pg.f_blnError(strError) Then pg.msg(strError, enuMensaje.ERR, Me)
     End Sub
 
     Public Sub tsmHorizontal_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles tsmHorizontal.Click

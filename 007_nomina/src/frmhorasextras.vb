@@ -25,16 +25,12 @@ Public Class frmhorasextras
         ' Shown runs the first permission check and fires after the first Activated. Until it sets
         ' m_blnMostrado, this check is skipped so it does not run twice on open.
         If m_blnMostrado Then
-            With SqlS
-                Dim Permiso As clsPermiso = .f_Permiso("Seleccionar", 1704, g_strConexion,
+                Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
                                                        dgvBonificacion)
-                With Variables
-                    Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-                End With
+                    Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
                 ' Permissions are read again on every return to the form; losing select rights
                 ' closes it.
                 If Permiso.PermisoSelect = False Then Close()
-            End With
         End If
     End Sub
     Private Sub Llenar_Bonificacion()
@@ -133,14 +129,10 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
 
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        With SqlS
-            Dim Permiso As clsPermiso = .f_Permiso("Seleccionar", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
                                                    dgvBonificacion)
-            With Variables
-                Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-            End With
+                Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
             If Permiso.PermisoSelect = False Then Close()
-        End With
         WindowState = FormWindowState.Maximized
         ' Set last, so the permission check in Activated starts only after this first check.
         m_blnMostrado = True
@@ -150,13 +142,10 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
         MyBase.Dispose()
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        With SqlS
-            Dim Permiso As clsPermiso = .f_Permiso("Insertar", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("Insertar", 1704, g_strConexion,
                                                    dgvBonificacion)
 
-            With Variables
-                Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-            End With
+                Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
 
             If Permiso.PermisoInsert Then
                 ' Tells frmhorasextrasRegistro to insert a new record; 493 sets it to True for an
@@ -168,14 +157,11 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
                 ' Re-reading "Seleccionar" sets the toolbar back to browse mode after the dialog.
                 Permiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
                                          dgvBonificacion)
-                With Variables
-                    Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-                End With
+                    Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
                 If Permiso.PermisoSelect Then
                 Else : Close()
                 End If
             End If
-        End With
 
     End Sub
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
@@ -183,12 +169,9 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
 
         ' Uses the default instance, so the fields filled below are the ones shown by ShowDialog.
         Dim frm As frmhorasextrasRegistro = frmhorasextrasRegistro
-        With SqlS
-            Dim Permiso As clsPermiso = .f_Permiso("actualizar", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("actualizar", 1704, g_strConexion,
                                                     dgvBonificacion)
-            With Variables
-                Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-            End With
+                Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
             If Permiso.PermisoUpdate = False Then Exit Sub
 
             ' If no row is selected, CurrentRow is Nothing and the error jumps to L0.
@@ -231,12 +214,9 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
 
             Llenar_Bonificacion()
             Permiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion)
-            With Variables
-                Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-            End With
+                Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
 
             If Permiso.PermisoSelect = False Then Close()
-        End With
 L0: Dim strError As String = "" : pg.f_blnError(strError)
 
     End Sub
@@ -247,20 +227,17 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
         ' An empty grid has no CurrentRow to delete.
         If dgvBonificacion.RowCount = 0 Then Exit Sub
 
-        With SqlS
-            Dim Permiso As clsPermiso = .f_Permiso("delete", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("delete", 1704, g_strConexion,
                                                    dgvBonificacion)
 
-            With Variables
-                Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-            End With
+                Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
             If Permiso.PermisoDelete = False Then Exit Sub
             If MsgBox("Desea eliminar el registro seleccionado.", vbQuestion + vbYesNo + vbDefaultButton2,
                 g_strApp) = vbNo Then Exit Sub
 
             ' A failure after this point reaches L0, which rolls back g_Tran.
             g_Tran = cn.BeginTransaction
-            .f_intSQL("DELETE FROM nom_horasextras WHERE ide_horasextras ='" & dgvBonificacion.Item("ide_horasextras", dgvBonificacion.CurrentRow.Index).Value & "'",
+            SqlS.f_intSQL("DELETE FROM nom_horasextras WHERE ide_horasextras ='" & dgvBonificacion.Item("ide_horasextras", dgvBonificacion.CurrentRow.Index).Value & "'",
                       cn, g_Tran)
             g_Tran.Commit()
 
@@ -269,12 +246,9 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
 
             Permiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
                                      dgvBonificacion)
-            With Variables
-                Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-            End With
+                Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
 
             If Permiso.PermisoSelect = False Then Close() : Exit Sub
-        End With
 L0: Dim strError As String = ""
         ' The rollback runs only when f_blnError reports an error, so a committed delete that
         ' falls through to L0 is left alone.
@@ -289,12 +263,9 @@ L0: Dim strError As String = ""
         Close()
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        With SqlS
-            Dim Permiso As clsPermiso = .f_Permiso("Seleccionar", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
                                                    dgvBonificacion)
-            With Variables
-                Permiso = SqlS.f_ActBarraGeneral(Permiso, .ts, tsmRegistro, dgvBonificacion)
-            End With
+                Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
             If Permiso.PermisoSelect = False Then Close() : Exit Sub
             'si se tienen permisos al menos de selección cargamos los datos
 
@@ -307,7 +278,6 @@ L0: Dim strError As String = ""
                 .ShowDialog()
             End With
 L0: Dim strError As String = "" : pg.f_blnError(strError)
-        End With
 
     End Sub
 

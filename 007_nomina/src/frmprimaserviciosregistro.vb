@@ -235,8 +235,8 @@ E:
         ' restored right after.
         On Error Resume Next
 
-        btnAceptar.Image = My.Resources.guardar16
-        btnCancelar.Image = My.Resources.cancelar16
+        btnAceptar.Image = My.Resources.Recursos.guardar16
+        btnCancelar.Image = My.Resources.Recursos.cancelar16
 
         On Error GoTo 0
 

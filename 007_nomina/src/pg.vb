@@ -1466,7 +1466,7 @@ Module pg
 
         Dim strNombrePrograma As String
 
-        strNombrePrograma = Reflection.Assembly.GetExecutingAssembly.Location.ToUpper
+        strNombrePrograma = Reflection.Assembly.GetExecutingAssembly.Location
 
         Select Case strTipo.ToString.ToUpper
             Case "V"
@@ -2035,5 +2035,26 @@ Module pg
         HoraAMPM = 1
         HoraSinAMPM = 2
     End Enum
+
+    ''' <summary>
+    ''' Kind of a message shown by msg: it chooses the icon.
+    ''' </summary>
+    Friend Enum enuMensaje
+        INF = 0
+        ADV = 1
+        ERR = 2
+    End Enum
+    Friend Sub msg(ByVal Mensaje As String, ByVal Tipo As enuMensaje, Optional ByVal Formulario As Form = Nothing)
+        Dim icono As MessageBoxIcon = MessageBoxIcon.Information
+        If Tipo = enuMensaje.ADV Then icono = MessageBoxIcon.Warning
+        If Tipo = enuMensaje.ERR Then icono = MessageBoxIcon.Error
+        MessageBox.Show(Formulario, Mensaje, g_strApp, MessageBoxButtons.OK, icono)
+    End Sub
+    ''' <summary>
+    ''' Holds the user on a message until it is acknowledged; an empty text shows nothing.
+    ''' </summary>
+    Friend Sub f_Pausar(ByVal Mensaje As String)
+        If Not String.IsNullOrEmpty(Mensaje) Then MsgBox(Mensaje, vbExclamation, g_strApp)
+    End Sub
 
 End Module

@@ -66,7 +66,7 @@ Module Imagen
     ''' AutoScrollPosition at run time. A picture larger than the container gets negative Top and
     ''' Left.
     ''' </summary>
-    Friend Sub Centrar_Picturebox(xPic As PictureBox, xContenedor)
+    Friend Sub Centrar_Picturebox(xPic As PictureBox, xContenedor As Object)
         Try
             With xPic
                 .Top = (xContenedor.Height - .Height) \ 2
@@ -81,7 +81,7 @@ Module Imagen
     ''' Sizes xPic to the image size times Escala and centres it. Returns "Dimensiones: W x H", ""
     ''' when there is no image, or "error"; out-of-memory shows no message.
     ''' </summary>
-    Friend Function f_strZoom(xPic As PictureBox, Escala As Single, xContenedor) As String
+    Friend Function f_strZoom(xPic As PictureBox, Escala As Single, xContenedor As Object) As String
         f_strZoom = ""
         Try
             With xPic

@@ -13,7 +13,7 @@ Class frmInicioSesion2
     Dim m_strMesnsaje As String = "Ingrese el usuario y contraseña para iniciar sesión"
     Dim m_blnPrimeraVez As Boolean = True
     Dim m_strTimpoSegundosConexion As Integer = 60
-    Dim m_blnEsSeguridad As Boolean = True
+    Dim m_blnEsSeguridad As Boolean = (PROGRAMA = 16) ' only Seguridad (program 16) admits administrators alone; 011 links this login
     Public Sub New()
         ' This call is required by the designer. 
         InitializeComponent()

@@ -92,7 +92,7 @@ Public Class frmOpcion
         LlenarPrograma()
     End Sub
 
-    Private Sub LlenarPrograma()
+    Friend Sub LlenarPrograma()
         On Error GoTo L0
         stbTotalRegistros.Text = "Realizando búsqueda" : Application.DoEvents()
         With dgvPrograma

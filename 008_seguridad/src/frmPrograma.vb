@@ -94,7 +94,7 @@ Public Class frmPrograma
         dgvPrograma.AutoGenerateColumns = False
         Call LlenarPrograma()
     End Sub
-    Private Sub LlenarPrograma()
+    Friend Sub LlenarPrograma()
         ' Any error jumps to L0, where pg.f_blnError reports it. When rows are found, execution
         ' also falls through to L0. With zero rows it exits before reaching L0.
         On Error GoTo L0

@@ -155,7 +155,7 @@ Public Class frmPropiedadesConexionRed
 
         If f_strArquitecturaOS() = "x86" Then
             If strArg <> "depurando" Then
-                m_strRutaFb = strRutaFb.Substring(0, strRutaFb.LastIndexOf("\")) & "\firebird\Firebird_x86"
+                m_strRutaFb = strRutaFb & "\..\firebird\Firebird_x86"
             Else
                 m_strRutaFb = strRutaFb.Substring(0, strRutaFb.IndexOf("\")) & "\programas\firebird\Firebird_x86"
             End If
@@ -164,7 +164,7 @@ Public Class frmPropiedadesConexionRed
 
         ElseIf f_strArquitecturaOS() = "x64" Then
             If strArg <> "depurando" Then
-                m_strRutaFb = strRutaFb.Substring(0, strRutaFb.LastIndexOf("\")) & "\firebird\Firebird_x64"
+                m_strRutaFb = strRutaFb & "\..\firebird\Firebird_x64"
             Else
                 m_strRutaFb = strRutaFb.Substring(0, strRutaFb.IndexOf("\")) & "\programas\firebird\Firebird_x64"
             End If
@@ -189,7 +189,7 @@ Public Class frmPropiedadesConexionRed
             txtDescripcion.Tag = ""
 
             If cnFb.State = ConnectionState.Open Then cnFb.Close()
-            g_strFb = "pooling=False;initial catalog=" & My.Application.Info.DirectoryPath & "\SYS_APOLO.GDB;character set=UNICODE_FSS;connection lifetime=30;server type=Embedded;user id=SYSDBA;password=MASTERKEY;client library=" & m_strRutaFb & "\fbembed.dll"
+            g_strFb = "pooling=False;initial catalog=" & My.Application.Info.DirectoryPath & "\..\firebird\gerencie.gdb;character set=UNICODE_FSS;connection lifetime=30;server type=Embedded;user id=SYSDBA;password=MASTERKEY;client library=" & m_strRutaFb & "\fbembed.dll"
             cnFb.ConnectionString = g_strFb
 
             cnFb.Open()

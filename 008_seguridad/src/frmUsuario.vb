@@ -368,12 +368,13 @@ L0:
         End Select
         On Error GoTo L0
         If tvwUsuario.SelectedNode IsNot Nothing Then
+            ' A program node (level 1) shows the flag of its user (the parent node).
             Dim dtAdmin As DataTable = SqlS.f_dtDataTable("SELECT adm_usuario FROM seg_usuario " & _
-                                                          "WHERE ide_usuario =" & tvwUsuario.SelectedNode.Name, g_strConexion)
+                                                          "WHERE ide_usuario =" & If(e.Node.Level = 1, e.Node.Parent, e.Node).Name, g_strConexion)
             If dtAdmin.Rows.Count > 0 Then
                 ' Changing CheckState raises chkAdministrador_CheckStateChanged, which writes
-                ' adm_usuario for the selected node's Name. When the value read equals the box, no
-                ' event and no write happen.
+                ' adm_usuario for the same user. When the value read equals the box, no event and
+                ' no write happen.
                 DirectCast(chkAdministrador, CheckBox).CheckState = IIf(dtAdmin.Rows(0).Item("adm_usuario") = "S", CheckState.Checked, CheckState.Unchecked)
             End If
         End If
@@ -465,9 +466,10 @@ L0:
     ''' cell is left, so every click is saved right away.
     ''' </summary>
     Private Sub dgvPermiso_CurrentCellDirtyStateChanged(sender As Object, _
-                                                        e As System.EventArgs) Handles dgvPermiso.CurrentCellDirtyStateChanged
+                                                        e As System.EventArgs) Handles dgvPermiso.CurrentCellDirtyStateChanged, dgvPermiso.CellContentClick
+        ' Mono's grid never reports a dirty cell, so a click on a box (CellContentClick) saves too.
         With dgvPermiso
-            If .IsCurrentCellDirty Then
+            If .IsCurrentCellDirty OrElse .IsCurrentCellInEditMode Then
                 .CommitEdit(DataGridViewDataErrorContexts.Commit)
             End If
         End With
@@ -609,11 +611,11 @@ L0:
     Private Sub chkAdministrador_CheckStateChanged(sender As System.Object, e As System.EventArgs) Handles chkAdministrador.CheckStateChanged
         On Error GoTo L0
         If tvwUsuario.SelectedNode Is Nothing Then Exit Sub
-        ' Each toggle of the admin flag is committed at once for the selected node's Name.
+        ' Each toggle of the admin flag is committed at once for the selected user.
         g_Tran = cn.BeginTransaction
         SqlS.f_intSQL("UPDATE seg_usuario SET adm_usuario ='" & _
                                                IIf(DirectCast(chkAdministrador, CheckBox).CheckState = CheckState.Checked, "S", "N") & "' " & _
-                      "WHERE ide_usuario =" & tvwUsuario.SelectedNode.Name, cn, g_Tran)
+                      "WHERE ide_usuario =" & If(tvwUsuario.SelectedNode.Level = 1, tvwUsuario.SelectedNode.Parent, tvwUsuario.SelectedNode).Name, cn, g_Tran)
         g_Tran.Commit()
 L0:
         If pg.f_blnError Then

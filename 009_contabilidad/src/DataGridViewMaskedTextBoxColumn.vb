@@ -236,6 +236,7 @@ Public Class DataGridViewMaskedTextBoxEditingControl
         Me.dataGridView.NotifyCurrentCellDirty(True)
     End Sub
 End Class
+Namespace Elementos
 ''' <summary>
 ''' List item that shows Name in list controls through ToString and carries up to two string IDs.
 ''' </summary>
@@ -264,7 +265,7 @@ Public Class ItemData
     ''' <summary>
     ''' Reads and writes the first ID, the same value passed as ID to the constructors.
     ''' </summary>
-    Public Property g() As String
+    Public Property ItemData() As String
         Get
             Return strID
         End Get
@@ -296,6 +297,7 @@ Public Class ItemData
     End Function
     Private strName, strID, strID1 As String
 End Class
+End Namespace
 ''' <summary>
 ''' One action name plus four flags for select, insert, update and delete. All four flags start as
 ''' False.

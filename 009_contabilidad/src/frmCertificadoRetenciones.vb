@@ -1,8 +1,4 @@
 Imports System.Data.SqlClient
-Imports Modulo.Procedimientos
-Imports Modulo.SqlS
-Imports Modulo.mdlVariable
-Imports Modulo.MensajesPrograma
 
 Public Class frmCertificadoRetenciones
     ''' <summary>
@@ -194,7 +190,7 @@ L0:
                 .DataDefinition.FormulaFields("Razon_Social").Text = "'" & UCase(g_strNombreEntidad) & "'"
 
                 strSQL = "SELECT * FROM CON_CERTIFICADO_RETENCIONES "
-                .SetDataSource(Modulo.SqlS.f_dtDataTable(strSQL, g_strConexion))
+                .SetDataSource(SqlS.f_dtDataTable(strSQL, g_strConexion))
 
             End With
             Cursor.Current = Cursors.Arrow

@@ -712,7 +712,7 @@ intError:
             If Not f_blnDatosCorrectos() Then Exit Sub
             If Not f_blnUsuarioActivo() Then Exit Sub
             If f_blnConexionExitosa() Then
-                If g_intAño = 0 Then f_Val(cboAño.Text)
+                If g_intAño = 0 Then g_intAño = f_Val(cboAño.Text)
                 tmrAnimarTexto.Enabled = False
 
                 Me.Hide()
@@ -809,7 +809,7 @@ intError:
 
                     If cboBaseDatos.SelectedIndex = -1 Then Exit Sub
 
-                    Dim sRemoto = "203.0.113.10"
+                    Dim sRemoto = System.Configuration.ConfigurationManager.AppSettings("ServidorLicencias")
 
                     'Crea las cadenas de conexión de acuerdo al servidor'
                     Select Case g_strTipoServidor

@@ -407,9 +407,9 @@ Handles tsmModificar.Click
 
         ' Only SQL_SERVER and FIREBIRD load dt. With any other value dt stays Nothing, and the
         ' dt.Rows(0) reads below fail into EventError.
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             dt = SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_tipo_movimiento WHERE id_enc ='" & f_strTexto(dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value) & "'", g_strConexion)
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             dt = SqlS.f_dtDataTable("SELECT * FROM view_con_enc_tipo_movimiento WHERE id_enc ='" & f_strTexto(dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value) & "'", g_strConexion)
         End If
 
@@ -417,7 +417,7 @@ Handles tsmModificar.Click
 
             .txtNro.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("num_enc").Value
             .txtFecha.Text = Format(CDate(dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("fec_enc").Value), "dd/MM/yyyy")
-            .txtDia.Text = Day(CDate(dt.Rows(0)("Fec_Enc")))
+            .txtDia.Text = DateAndTime.Day(CDate(dt.Rows(0)("Fec_Enc")))
             .cboMes.Text = UCase(MonthName(Month(CDate(dt.Rows(0)("Fec_Enc"))), False))
             .txtAño.Text = Year(CDate(dt.Rows(0)("Fec_Enc")))
             .txtDes.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("des_enc").Value

@@ -177,18 +177,18 @@ Public Class frmMovContabilidadDiario
     End Sub
     Private Sub BuscarComprobante()
         Dim strSQL As String = ""
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             strSQL = "SELECT * FROM view_con_encabezado_tipo_movimiento "
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSQL = "SELECT * FROM view_con_enc_tipo_movimiento "
         End If
         If rbtBuscar_0.Checked Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 ' The number search is a prefix match limited to the movement type in Me.Tag and
                 ' the current year. An empty box lists every voucher of that type and year. Quotes
                 ' are doubled to keep the values inside the literals.
                 strSQL = strSQL & "WHERE COD_TMC='" & Replace(Convert.ToString(Me.Tag), "'", "''") & "' AND " & "YEAR(FEC_ENC)=" & g_intAñoActual & " AND NUM_ENC LIKE '" & Replace(Me.txtNoComprobante.Text, "'", "''") & "%'"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 ' Same filter in Firebird syntax, which uses extract(YEAR from ...) in place of
                 ' YEAR().
                 strSQL = strSQL & "WHERE COD_TMC='" & Replace(Convert.ToString(Me.Tag), "'", "''") & "' AND " & "extract (YEAR from FEC_ENC) =" & g_intAñoActual & " AND NUM_ENC LIKE '" & Replace(Me.txtNoComprobante.Text, "'", "''") & "%'"
@@ -268,17 +268,17 @@ ErrHandler:
         ' g_blnEditando and g_blnGuardarEncabezado unchanged.
         If Procedimientos.f_dblPeriodoCerrado(CStr(dgvMovimiento.Item("fec_enc", dgvMovimiento.CurrentRow.Index).Value), CStr(0)) = False Then Exit Sub
         g_blnEditando = True : g_blnGuardarEncabezado = True
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             ' The header is read again by id. The day, month, year and document value below come
             ' from this row rather than from the grid.
             dtEncabezado = SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_tipo_movimiento WHERE id_enc ='" & dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value & "'", g_strConexion)
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             dtEncabezado = SqlS.f_dtDataTable("SELECT * FROM view_con_enc_tipo_movimiento WHERE id_enc ='" & dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value & "'", g_strConexion)
         End If
         With frmMovimientoContabilidadDiarioRegistro
             .txtNro.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("num_enc").Value
             .txtFecha.Text = Format(CDate(dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("fec_enc").Value), "dd/MM/yyyy")
-            .txtDia.Text = Day(CDate(dtEncabezado.Rows(0)!Fec_Enc))
+            .txtDia.Text = DateAndTime.Day(CDate(dtEncabezado.Rows(0)!Fec_Enc))
             .cboMes.Text = UCase(MonthName(Month(CDate(dtEncabezado.Rows(0)!Fec_Enc)), False))
             .txtAño.Text = Year(CDate(dtEncabezado.Rows(0)!Fec_Enc))
             .txtDetalle.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("des_enc").Value
@@ -473,7 +473,7 @@ ErrHandler:
 ErrHandler:
         Dim strMensaje As String = ""
         If f_blnError(strMensaje) = True Then
-            SqlS.DeshacerTransaccion(Tran:=g_Tran)
+            SqlS.DeshacerTransaccion(Transaccion:=g_Tran)
         End If
     End Sub
 
@@ -508,7 +508,7 @@ ErrHandler:
                     MsgBox("La Cuenta seleccionada de este comprobante no puede ser eliminada " & vbNewLine & "porque hace parte de una FACTURA del modulo de facturacion  " & vbNewLine & "El Comprobante que afecta es:  " & dt.Rows(0).Item("num_orden_egreso") & " --> " & " FACTURA DE VENTA", MsgBoxStyle.Information, g_strApp)
                     ' Nothing has been written yet, but the transaction opened above is still
                     ' undone so g_Tran is not left open.
-                    SqlS.DeshacerTransaccion(Tran:=g_Tran)
+                    SqlS.DeshacerTransaccion(Transaccion:=g_Tran)
                     Exit Sub
                 Else
                     'Elimino primero el Detalle
@@ -533,7 +533,7 @@ ErrHandler:
 ErrHandler:
         Dim strMensaje As String = ""
         If f_blnError(strMensaje) = True Then
-            SqlS.DeshacerTransaccion(Tran:=g_Tran)
+            SqlS.DeshacerTransaccion(Transaccion:=g_Tran)
         End If
     End Sub
     Private Sub dgvMovimiento_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.CellContentClick

@@ -210,19 +210,19 @@ Public Class frmMovContabilidadEgreso
     ''' </summary>
     Private Sub BuscarComprobante()
         Dim strSql As String = ""
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             strSql = "SELECT * FROM view_con_encabezado_tipo_movimiento "
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSql = "SELECT * FROM view_con_enc_tipo_movimiento "
         End If
         If rbtBuscar_0.Checked Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 ' Matches by number prefix: "12" matches 12, 120 and 1234. Single quotes in the
                 ' typed text are doubled.
                 strSql &= "WHERE COD_TMC='" & Me.Tag & "' AND " & _
                 "YEAR(FEC_ENC)=" & g_intAñoActual & _
                 " AND NUM_ENC LIKE '" & txtNoComprobante.Text.Replace("'", "''") & "%'"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSql &= "WHERE COD_TMC='" & Me.Tag & "' AND " & _
                 "extract (YEAR from FEC_ENC)=" & g_intAñoActual & _
                 " AND NUM_ENC LIKE '" & txtNoComprobante.Text.Replace("'", "''") & "%'"
@@ -325,16 +325,16 @@ HE:
         g_blnEditando = True
         g_blnGuardarEncabezado = True
         'mostrar registro
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             dtt = SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_tipo_movimiento WHERE id_enc ='" & dgvMovimiento("id_enc", dgvMovimiento.CurrentRow.Index).Value & "'", g_strConexion)
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             dtt = SqlS.f_dtDataTable("SELECT * FROM view_con_enc_tipo_movimiento WHERE id_enc ='" & dgvMovimiento("id_enc", dgvMovimiento.CurrentRow.Index).Value & "'", g_strConexion)
         End If
         dtt1 = SqlS.f_dtDataTable("SELECT * FROM dbo.con_detalle_movimiento WHERE id_enc ='" & dgvMovimiento("id_enc", dgvMovimiento.CurrentRow.Index).Value & "'", g_strConexion)
         With frmMovimientoContabilidadEgresoRegistro
             .txtNro.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("num_enc").Value()
             .txtFecha.Text = Format(CDate(dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("fec_enc").Value), "dd/MM/yyyy")
-            .txtDia.Text = Day(dtt.Rows(0)("Fec_Enc"))
+            .txtDia.Text = DateAndTime.Day(dtt.Rows(0)("Fec_Enc"))
             .cboMes.Text = UCase(MonthName(Month(dtt.Rows(0)("Fec_Enc"))))
             .txtAño.Text = Year(dtt.Rows(0)("Fec_Enc"))
             .txtDes.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("des_enc").Value()

@@ -153,11 +153,11 @@ Public Class frmMovContabilidadFactura
     End Sub
     Private Sub BuscarComprobante()
         Dim strSQL As String = ""
-        ' Only "SQL_SERVER" and "FIREBIRD" select a view. The two servers use different view names
+        ' Only "SQL SERVER" and "FIREBIRDSQL" select a view. The two servers use different view names
         ' and different year syntax below.
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             strSQL = "SELECT * FROM view_con_encabezado_tipo_movimiento "
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSQL = "SELECT * FROM view_con_enc_tipo_movimiento "
 
         End If
@@ -166,9 +166,9 @@ Public Class frmMovContabilidadFactura
         ' year. It matches the typed text as a prefix, so "12" finds 12, 120 and 1234, and an
         ' empty box lists the whole year.
         If Me.rbtBuscar_0.Checked Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 strSQL = strSQL & "WHERE COD_TMC='" & SqlTexto(Me.Tag) & "' AND " & "YEAR(FEC_ENC)=" & g_intAñoActual & " AND NUM_ENC LIKE '" & Replace(Me.txtNoComprobante.Text, "'", "''") & "%'"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = strSQL & "WHERE COD_TMC='" & SqlTexto(Me.Tag) & "' AND " & "extract (YEAR from FEC_ENC)=" & g_intAñoActual & " AND NUM_ENC LIKE '" & Replace(Me.txtNoComprobante.Text, "'", "''") & "%'"
             End If
         ElseIf rbtBuscar_1.Checked Then
@@ -245,9 +245,9 @@ L0:
             g_blnEditando = True
             g_blnGuardarEncabezado = True
 
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 dtbMovimiento = f_dtDataTable("SELECT * FROM view_con_encabezado_tipo_movimiento WHERE id_enc ='" & SqlTexto(Me.dgvMovimiento.Item("id_enc", Me.dgvMovimiento.CurrentRow.Index).Value) & "'", g_strConexion)
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 dtbMovimiento = f_dtDataTable("SELECT * FROM view_con_enc_tipo_movimiento WHERE id_enc ='" & SqlTexto(Me.dgvMovimiento.Item("id_enc", Me.dgvMovimiento.CurrentRow.Index).Value) & "'", g_strConexion)
             End If
 
@@ -257,7 +257,7 @@ L0:
                 .txtFecha.Text = Format(CDate(Me.dgvMovimiento.Rows(Me.dgvMovimiento.CurrentRow.Index).Cells("fec_enc").Value), "dd/MM/yyyy")
                 ' Day, month name and year come from the freshly read header row, not from the
                 ' grid cell.
-                .txtDia.Text = Day(CDate(dtbMovimiento.Rows(0).Item("Fec_Enc")))
+                .txtDia.Text = DateAndTime.Day(CDate(dtbMovimiento.Rows(0).Item("Fec_Enc")))
                 .cboMes.Text = UCase(MonthName(Month(dtbMovimiento.Rows(0).Item("Fec_Enc")), False))
                 .txtAño.Text = Year(CDate(dtbMovimiento.Rows(0).Item("Fec_Enc")))
                 .txtDes.Text = Me.dgvMovimiento.Rows(Me.dgvMovimiento.CurrentRow.Index).Cells("des_enc").Value

@@ -189,20 +189,20 @@ Public Class frmMovContabilidadSaldoInicial
 
     Private Sub BuscarComprobante()
         Dim strSQL As String = ""
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             strSQL = "SELECT * FROM con_encabezado_movimiento_sal_ini "
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSQL = "SELECT * FROM con_encabezado_movimiento_sal_ini "
         End If
         If rbtBuscar_0.Checked Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 ' Number search matches entries of this screen's movement type (Me.Tag) in the
                 ' current year whose number starts with the typed text, so "12" also finds "120".
                 ' Single quotes in the input are doubled.
                 strSQL &= "WHERE COD_TMC='" & Me.Tag & "' AND " & _
                                   "YEAR(FEC_ENC)=" & g_intAñoActual & " AND " & _
                                   "NUM_ENC LIKE '" & Replace(txtNoComprobante.Text, "'", "''") & "%'"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL &= "WHERE COD_TMC='" & Me.Tag & "' AND " & _
                                    "extract (YEAR from FEC_ENC)=" & g_intAñoActual & " AND " & _
                                    "NUM_ENC LIKE '" & Replace(txtNoComprobante.Text, "'", "''") & "%'"

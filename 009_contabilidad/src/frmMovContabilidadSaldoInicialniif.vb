@@ -179,18 +179,18 @@ Public Class frmMovContabilidadSaldoInicialniif
     Private Sub BuscarComprobante()
         Dim strSQL As String = ""
 
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             strSQL = "SELECT * FROM con_encabezado_movimiento_sal_ini "
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSQL = "SELECT * FROM con_encabezado_movimiento_sal_ini "
         End If
 
         If rbtBuscar_0.Checked Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 strSQL &= "WHERE COD_TMC='" & Me.Tag & "' AND " & _
                           "YEAR(FEC_ENC)=" & g_intAñoActual & " AND " & _
                           "NUM_ENC LIKE '" & txtNoComprobante.Text.Replace("'", "''") & "%'"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL &= "WHERE COD_TMC='" & Me.Tag & "' AND " & _
                           "extract (YEAR from FEC_ENC)=" & g_intAñoActual & " AND " & _
                           "NUM_ENC LIKE '" & txtNoComprobante.Text.Replace("'", "''") & "%'"
@@ -296,7 +296,7 @@ CatchError:
         With frmMovimientoContabilidadSaldoInicialRegistroniif
             .txtNro.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("num_enc").Value
             .txtFecha.Text = Format(CDate(dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("fec_enc").Value), "dd/MM/yyyy")
-            .txtDia.Text = Day(CDate(dtTemporal.Rows(0).Item("Fec_Enc")))
+            .txtDia.Text = DateAndTime.Day(CDate(dtTemporal.Rows(0).Item("Fec_Enc")))
             .cboMes.Text = UCase(MonthName(Month(CDate(dtTemporal.Rows(0).Item("Fec_Enc")))))
             .txtAño.Text = Year(CDate(dtTemporal.Rows(0).Item("Fec_Enc")))
             .txtDes.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("des_enc").Value

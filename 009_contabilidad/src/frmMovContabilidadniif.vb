@@ -195,16 +195,16 @@ Public Class frmMovContabilidadniif
     Private Sub BuscarComprobante()
         Dim strSQL As String
 
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             strSQL = "SELECT * FROM view_con_encabezado_tipo_movimiento1 "
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSQL = "SELECT * FROM view_con_enc_tipo_movimiento "
         End If
 
         If rbtBuscar_0.Checked Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 strSQL = strSQL & "WHERE COD_TMC='" & f_strLiteral(Me.Tag) & "' AND " & "YEAR(FEC_ENC)=" & g_intAñoActual & " AND NUM_ENC LIKE '" & txtNoComprobante.Text.Replace("'", "''") & "%'"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = strSQL & "WHERE COD_TMC='" & f_strLiteral(Me.Tag) & "' AND " & "extract (YEAR from FEC_ENC) =" & g_intAñoActual & " AND NUM_ENC LIKE '" & txtNoComprobante.Text.Replace("'", "''") & "%'"
             End If
 
@@ -315,11 +315,11 @@ Err_Renamed:
         g_blnGuardarEncabezado = True
         Dim resp1 As String
 
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             resp1 = "SELECT * FROM view_con_encabezado_tipo_movimiento1 WHERE id_enc ='" & f_strLiteral(dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value) & "'"
             dt = SqlS.f_dtDataTable(resp1, g_strConexion)
 
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             resp1 = "SELECT * FROM view_con_enc_tipo_movimiento WHERE id_enc ='" & f_strLiteral(dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value) & "'"
             dt = SqlS.f_dtDataTable(resp1, g_strConexion)
 
@@ -328,7 +328,7 @@ Err_Renamed:
         With frmMovimientoContabilidadRegistroniif
             .txtNro.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("num_enc").Value
             .txtFecha.Text = Format(CDate(dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("fec_enc").Value), "dd/MM/yyyy")
-            .txtDia.Text = Day(CDate(dt.Rows(0).Item("Fec_Enc")))
+            .txtDia.Text = DateAndTime.Day(CDate(dt.Rows(0).Item("Fec_Enc")))
             .cboMes.Text = UCase(MonthName(Month(dt.Rows(0).Item("Fec_Enc"))))
             .txtAño.Text = Year(CDate(dt.Rows(0).Item("Fec_Enc")))
             .txtDes.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("des_enc").Value

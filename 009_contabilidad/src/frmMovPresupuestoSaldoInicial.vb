@@ -175,18 +175,18 @@ Public Class frmMovpresupuestoSaldoInicial
       Dim strSQL As String = ""
       ' Both server types share this SELECT; only the year syntax in the WHERE clause differs. Any
       ' other server type leaves strSQL empty.
-      If g_strTipoServidor = "SQL_SERVER" Then
+      If g_strTipoServidor = "SQL SERVER" Then
          strSQL = "SELECT * FROM con_encabezado_movimiento_sal_ini "
-      ElseIf g_strTipoServidor = "FIREBIRD" Then
+      ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
          strSQL = "SELECT * FROM con_encabezado_movimiento_sal_ini "
       End If
 
       If rbtBuscar_0.Checked Then
-         If g_strTipoServidor = "SQL_SERVER" Then
+         If g_strTipoServidor = "SQL SERVER" Then
             ' An empty number matches every SIP voucher of the year, because LIKE ends in %.
             ' Single quotes are doubled so typed quotes stay inside the literal.
             strSQL = strSQL & "WHERE COD_TMC= 'SIP' AND YEAR(FEC_ENC)=" & g_intAñoActual & " AND NUM_ENC LIKE '" & Replace(txtNoComprobante.Text, "'", "''") & "%'"
-         ElseIf g_strTipoServidor = "FIREBIRD" Then
+         ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSQL = strSQL & "WHERE COD_TMC='SIP' AND extract (YEAR from FEC_ENC)=" & g_intAñoActual & " AND NUM_ENC LIKE '" & Replace(txtNoComprobante.Text, "'", "''") & "%'"
          End If
       ElseIf rbtBuscar_1.Checked Then
@@ -280,7 +280,7 @@ Err_Renamed:
       With frmMovimientopresupuestoSaldoInicialRegistro
          .txtNro.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("num_enc").Value
          .txtFecha.Text = Format(CDate(dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("fec_enc").Value), "dd/MM/yyyy")
-         .txtDia.Text = Day(dt.Rows(0)("Fec_Enc"))
+         .txtDia.Text = DateAndTime.Day(dt.Rows(0)("Fec_Enc"))
          .cboMes.Text = UCase(MonthName(Month(dt.Rows(0)("Fec_Enc")), False))
          .txtAño.Text = Year(dt.Rows(0)("Fec_Enc"))
          .txtDes.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("des_enc").Value

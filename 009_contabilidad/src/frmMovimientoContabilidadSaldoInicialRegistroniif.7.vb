@@ -164,9 +164,4 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
 
     End Sub
 
-    Private Function TextoSql(ByVal valor As Object) As String
-        If valor Is Nothing OrElse IsDBNull(valor) Then Return ""
-        Return Replace(CStr(valor), "'", "''")
-    End Function
-
 End Class

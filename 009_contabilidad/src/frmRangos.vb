@@ -290,7 +290,7 @@ salir:
                     ' When the range starts on January 1 there are no earlier movements in that
                     ' year, so Sal_0 alone is the opening balance and the movement query is
                     ' skipped.
-                    If Month(CDate(Me.mskFecIni.Text)) = 1 And Day(CDate(Me.mskFecIni.Text)) = 1 Then
+                    If Month(CDate(Me.mskFecIni.Text)) = 1 And DateAndTime.Day(CDate(Me.mskFecIni.Text)) = 1 Then
                         If Me.rbtno.Checked = True Then
                             dblSaldoInicialAuxiliar = dtVariable.Rows(0).Item("Sal_0")
                         Else
@@ -750,7 +750,7 @@ salir:
 
                 If dtsTmp.Tables(0).Rows.Count > 0 Then
 
-                    If Month(CDate(Me.mskFecIni.Text)) = 1 And Day(CDate(Me.mskFecIni.Text)) = 1 Then
+                    If Month(CDate(Me.mskFecIni.Text)) = 1 And DateAndTime.Day(CDate(Me.mskFecIni.Text)) = 1 Then
                         If Me.rbtno.Checked = True Then
                             dblSaldos = .Rows(intCont).Item("sal_0")
                         Else

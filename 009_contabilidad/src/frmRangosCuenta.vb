@@ -144,7 +144,7 @@ L0:
             If dtCuenta.Tables(0).Rows.Count > 0 Then
                 ' Sal_0 is the balance at the start of the year. A period starting on 1 January
                 ' has no earlier movements in that year, so Sal_0 alone is the opening balance.
-                If Month(CDate(mskFecIni.Text)) = 1 And Day(CDate(mskFecIni.Text)) = 1 Then
+                If Month(CDate(mskFecIni.Text)) = 1 And DateAndTime.Day(CDate(mskFecIni.Text)) = 1 Then
                     dblSaldoInicialAuxiliar = CDbl(dtCuenta.Tables(0).Rows(0).Item("Sal_0"))
                 Else
                     Dim dtTemp As DataSet
@@ -256,7 +256,7 @@ L0:
                     ' The opening balance is computed only once per account, on its first row;
                     ' later rows of the same account reuse dblSaldoInicial.
                     If strCodigoCuenta <> dtConsulta.Tables(0).Rows(I).Item("cod_cue") Then
-                        If Month(CDate(mskFecIni.Text)) = 1 And Day(CDate(mskFecIni.Text)) = 1 Then
+                        If Month(CDate(mskFecIni.Text)) = 1 And DateAndTime.Day(CDate(mskFecIni.Text)) = 1 Then
                             If rbtno.Checked = True Then
                                 dblSaldoInicial = dtVerificacion.Tables(0).Rows(0).Item("Sal_0")
                             Else

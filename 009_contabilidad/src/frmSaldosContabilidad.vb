@@ -81,7 +81,7 @@ Public Class frmSaldosContabilidad
 
                 ' The server type picks the SQL dialect: YEAR() and MONTH() on SQL Server, extract
                 ' on Firebird. The year is compared as a quoted literal.
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     If g_manejaniif = "N" Then
                         strSQL = "SELECT SUM(deb_det) AS debito, " & _
                                  "SUM(cre_det) AS credito " & _
@@ -97,7 +97,7 @@ Public Class frmSaldosContabilidad
                                      "cod_cue_niif LIKE '" & TextoSql(.Rows(.CurrentRow.Index).Cells("cod_cue").Value) & "%' AND " & _
                                          "NIIF = 'S' "
                     End If
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     strSQL = "SELECT SUM(deb_det) AS debito, " & _
                              "SUM(cre_det) AS credito " & _
                              "FROM view_con_encabezado_detalle " & _
@@ -106,7 +106,7 @@ Public Class frmSaldosContabilidad
 
                 End If
             Else
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     If g_manejaniif = "N" Then
                         strSQL = "SELECT SUM(deb_det) AS debito, " & _
                                  "SUM(cre_det) AS credito " & _
@@ -124,7 +124,7 @@ Public Class frmSaldosContabilidad
                                          "cod_cue_niif LIKE '" & TextoSql(.Rows(.CurrentRow.Index).Cells("cod_cue").Value) & "%' AND " & _
                                          "NIIF = 'S' "
                     End If
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     strSQL = "SELECT SUM(deb_det) AS debito, " & _
                              "SUM(cre_det) AS credito " & _
                              "FROM view_con_encabezado_detalle " & _
@@ -187,7 +187,7 @@ Public Class frmSaldosContabilidad
             ' When rec_mov is "N" the monthly sums come back as one row per month. Otherwise they
             ' are also grouped by account code.
             If .Rows(.CurrentRow.Index).Cells("rec_mov").Value = "N" Then
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     If g_manejaniif = "N" Then
                         strSQL = "SELECT MONTH(fec_enc) AS mes, " & _
                                  "SUM(deb_det) AS debito, " & _
@@ -207,7 +207,7 @@ Public Class frmSaldosContabilidad
                                          "NIIF = 'S' " & _
                                      "GROUP BY MONTH(fec_enc)"
                     End If
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     strSQL = "SELECT extract (MONTH from fec_enc) AS mes, " & _
                              "SUM(deb_det) AS debito, " & _
                              "SUM(cre_det) AS credito " & _
@@ -218,7 +218,7 @@ Public Class frmSaldosContabilidad
                 End If
             Else
                 If .Rows(.CurrentRow.Index).Cells("cod_ter").Value = "" Then
-                    If g_strTipoServidor = "SQL_SERVER" Then
+                    If g_strTipoServidor = "SQL SERVER" Then
                         If g_manejaniif = "N" Then
                             strSQL = "SELECT cod_cue, MONTH(fec_enc) AS mes, " & _
                                      "SUM(deb_det) AS debito, " & _
@@ -238,7 +238,7 @@ Public Class frmSaldosContabilidad
                                          "NIIF = 'S' " & _
                                      "GROUP BY cod_cue_niif, MONTH(fec_enc)"
                         End If
-                    ElseIf g_strTipoServidor = "FIREBIRD" Then
+                    ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                         strSQL = "SELECT cod_cue, extract (MONTH from fec_enc) AS mes, " & _
                                  "SUM(deb_det) AS debito, " & _
                                  "SUM(cre_det) AS credito " & _
@@ -248,7 +248,7 @@ Public Class frmSaldosContabilidad
                                  "GROUP BY cod_cue, extract (MONTH from fec_enc)"
                     End If
                 Else
-                    If g_strTipoServidor = "SQL_SERVER" Then
+                    If g_strTipoServidor = "SQL SERVER" Then
                         If g_manejaniif = "N" Then
                             strSQL = "SELECT cod_cue, MONTH(fec_enc) AS mes, " & _
                                      "SUM(deb_det) AS debito, " & _
@@ -270,7 +270,7 @@ Public Class frmSaldosContabilidad
                                          "NIIF = 'S' " & _
                                      "GROUP BY cod_cue_niif, MONTH(fec_enc)"
                         End If
-                    ElseIf g_strTipoServidor = "FIREBIRD" Then
+                    ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                         strSQL = "SELECT cod_cue, extract (MONTH from fec_enc) AS mes, " & _
                                  "SUM(deb_det) AS debito, " & _
                                  "SUM(cre_det) AS credito " & _

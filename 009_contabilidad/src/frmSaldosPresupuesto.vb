@@ -57,7 +57,7 @@ Public Class frmSaldosPresupuesto
         ' Both SQL Server branches build the same query. Only the Firebird branch below filters by
         ' cod_ter and cod_pre.
         If frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_ter").Value = " " Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 ' The SQL Server queries sum deb_pre and cre_pre and keep only lines with DEB_DET
                 ' above zero. The Firebird queries sum deb_det and cre_det without that condition.
                 ' The LIKE with a trailing % takes every code that starts with the account code,
@@ -66,19 +66,19 @@ Public Class frmSaldosPresupuesto
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND DEB_DET >'0' AND " & _
                 "cod_pre LIKE '" & TextoSQL(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_cue").Value) & "%'"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND " & _
                 "cod_cue LIKE '" & TextoSQL(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_cue").Value) & "%'"
             End If
         Else
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 strSQL = "SELECT SUM(deb_pre) AS debito, SUM(cre_pre) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND DEB_DET >'0' AND " & _
                 "cod_pre LIKE '" & TextoSQL(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_cue").Value) & "%'"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND " & _
@@ -128,13 +128,13 @@ Public Class frmSaldosPresupuesto
         Cursor.Current = Cursors.WaitCursor
         'Buscando Saldos por mes        
         If frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("rec_mov").Value = "N" Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 strSQL = "SELECT MONTH(fec_enc) AS mes, SUM(deb_pre) AS debito, SUM(cre_pre) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND DEB_DET >'0' AND " & _
                 "cod_pre LIKE '" & TextoSQL(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_cue").Value) & "%' " & _
                 "GROUP BY MONTH(fec_enc)"
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT extract (MONTH from fec_enc) AS mes, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND " & _
@@ -143,13 +143,13 @@ Public Class frmSaldosPresupuesto
             End If
         Else
             If frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_ter").Value = "" Then
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     strSQL = "SELECT cod_pre, MONTH(fec_enc) AS mes, SUM(deb_pre) AS debito, SUM(cre_pre) AS credito " & _
                     "FROM view_con_encabezado_detalle " & _
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND DEB_DET >'0' AND " & _
                     "cod_pre LIKE '" & TextoSQL(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_cue").Value) & "%' " & _
                     "GROUP BY cod_pre, MONTH(fec_enc)"
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     strSQL = "SELECT cod_cue, extract (MONTH from fec_enc) AS mes, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                     "FROM view_con_encabezado_detalle " & _
                     "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND " & _
@@ -157,14 +157,14 @@ Public Class frmSaldosPresupuesto
                     "GROUP BY cod_cue, extract (MONTH from fec_enc)"
                 End If
             Else
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     strSQL = "SELECT cod_pre, MONTH(fec_enc) AS mes, SUM(deb_pre) AS debito, SUM(cre_pre) AS credito " & _
                     "FROM view_con_encabezado_detalle " & _
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND DEB_DET >'0' AND " & _
                     "cod_pre LIKE '" & TextoSQL(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_cue").Value) & "%' AND " & _
                     "cod_ter ='" & TextoSQL(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_ter").Value) & "' " & _
                     "GROUP BY cod_pre, MONTH(fec_enc)"
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     strSQL = "SELECT cod_cue, extract (MONTH from fec_enc) AS mes, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                     "FROM view_con_encabezado_detalle " & _
                     "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND " & _

@@ -86,7 +86,7 @@ Partial Public Class frmSelAnoContraloria
         ' month.
         If pg.ItemData(Me.cboMesInicio, Me.cboMesInicio.SelectedIndex) = 13 Or pg.ItemData(Me.cboMesFin, Me.cboMesFin.SelectedIndex) = 13 Then
 
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
                 If rbtno.Checked = True Then
 
@@ -112,7 +112,7 @@ Partial Public Class frmSelAnoContraloria
 
                 End If
 
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
                 strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " &
                          "FROM view_con_encabezado_detalle " &
@@ -130,7 +130,7 @@ Partial Public Class frmSelAnoContraloria
             ' deb_1/cre_1. The second pass totals the chosen range into deb_2/cre_2. Example:
             ' start 4 and end 6 give months 1 to 3 here and 4 to 6 below. Start 1 returns no rows,
             ' so deb_1/cre_1 stay as Saldos_Cero left them.
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
                 If rbtno.Checked = True Then
 
@@ -155,7 +155,7 @@ Partial Public Class frmSelAnoContraloria
 
                 End If
 
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
                 strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                          "FROM view_con_encabezado_detalle " & _
@@ -211,7 +211,7 @@ Partial Public Class frmSelAnoContraloria
         ' deb_2/cre_2.
         If pg.ItemData(Me.cboMesInicio, Me.cboMesInicio.SelectedIndex) = 13 Or pg.ItemData(Me.cboMesFin, Me.cboMesFin.SelectedIndex) = 13 Then
 
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
                 If rbtno.Checked = True Then
 
@@ -237,7 +237,7 @@ Partial Public Class frmSelAnoContraloria
 
                 End If
 
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
                 strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " &
                          "FROM view_con_encabezado_detalle " &
@@ -250,7 +250,7 @@ Partial Public Class frmSelAnoContraloria
             End If
         Else
 
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
                 If rbtno.Checked = True Then
 
@@ -277,7 +277,7 @@ Partial Public Class frmSelAnoContraloria
                 End If
 
 
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
                 strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                          "FROM view_con_encabezado_detalle " & _

@@ -35,7 +35,7 @@ Partial Public Class frmSelAnoContraloria
         ' Item data 13 in either month combo is the closing period. In that case the opening pass
         ' takes months 1 to 12 for accounts '1' to '399999999999', with no cod_tmc filter.
         If pg.ItemData(cboMesInicio, cboMesInicio.SelectedIndex) = 13 Or pg.ItemData(cboMesFin, cboMesFin.SelectedIndex) = 13 Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
 
                 ' rbtno checked works on cod_cue and tradicional rows; unchecked works on
@@ -50,13 +50,13 @@ Partial Public Class frmSelAnoContraloria
                                 & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
 
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strq = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
                           & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '1' AND '12' AND cod_cue BETWEEN '1' AND '399999999999' " _
                                  & "GROUP BY cod_cue ORDER BY cod_cue"
             End If
         Else
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
                 ' The opening balance covers only months before dblMesInicio. With dblMesInicio =
                 ' 3, that is January and February of g_intAñoActual.
@@ -70,7 +70,7 @@ Partial Public Class frmSelAnoContraloria
                                 & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
 
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strq = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
                      & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) <'" & CStr(dblMesInicio) & "' AND cod_tmc <> 'CCA' " _
                         & "GROUP BY cod_cue ORDER BY cod_cue"
@@ -145,7 +145,7 @@ Partial Public Class frmSelAnoContraloria
         ' Tested again because the second pass picks its range by the same closing-period rule.
         If pg.ItemData(cboMesInicio, cboMesInicio.SelectedIndex) = 13 Or pg.ItemData(cboMesFin, cboMesFin.SelectedIndex) = 13 Then
 
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 'Balance General de Prueba ...
                 If rbtno.Checked Then
                     ' In the closing period, the range pass takes the whole year for accounts '4'
@@ -158,13 +158,13 @@ Partial Public Class frmSelAnoContraloria
                     & "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) BETWEEN '1'  AND '12' AND cod_cue BETWEEN '4' AND '599999999999' and niif = 'S' " _
                      & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strq = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
                           & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '1'  AND '12' AND cod_cue BETWEEN '4' AND '599999999999' " _
                                  & "GROUP BY cod_cue ORDER BY cod_cue"
             End If
         Else
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
                 If rbtno.Checked Then
                     ' The year comes only from g_intAñoActual, so the range cannot cross into
@@ -177,7 +177,7 @@ Partial Public Class frmSelAnoContraloria
                         & "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) BETWEEN '" & CStr(dblMesInicio) & "' AND '" & CStr(dblMesFinal) & "' AND cod_tmc <> 'ICC' and niif = 'S' " _
                              & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strq = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
                      & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '" & CStr(dblMesInicio) & "' AND '" & CStr(dblMesFinal) & "' AND cod_tmc <> 'CCA' " _
                             & "GROUP BY cod_cue ORDER BY cod_cue"

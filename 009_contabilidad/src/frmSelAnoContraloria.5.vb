@@ -23,14 +23,14 @@ Partial Public Class frmSelAnoContraloria
         Dim tbl As DataTable
         ' Only the SQL Server query follows the chart option for ordering; the Firebird query
         ' always orders by cod_cue.
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             If rbtno.Checked Then
                 strSql = "SELECT * FROM contabilidad_aux WHERE LEN(cod_cue) <= 4 and tradicional = 'S' ORDER BY cod_cue"
             Else
                 strSql = "SELECT * FROM contabilidad_aux WHERE LEN(cod_cue) <= 4 and tradicional = 'S' ORDER BY cod_cue_niif"
 
             End If
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSql = "SELECT * FROM contabilidad_aux WHERE CHAR_LENGTH(cod_cue) <= 4 ORDER BY cod_cue"
         End If
         dts = f_dsDataSet(strSql, "t", cn, g_Tran)

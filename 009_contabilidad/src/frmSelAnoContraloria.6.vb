@@ -24,7 +24,7 @@ Partial Public Class frmSelAnoContraloria
             ' SQL Server takes YEAR()/MONTH(), while Firebird needs EXTRACT. Only the SQL Server
             ' branches look at rbtno. Firebird always groups by cod_cue and adds no tradicional
             ' filter.
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 ' When rbtno is checked, rows are grouped by cod_cue and limited to tradicional =
                 ' 'S'. Otherwise they are grouped by cod_cue_niif.
                 If rbtno.Checked = True Then
@@ -43,7 +43,7 @@ Partial Public Class frmSelAnoContraloria
                     " AND cod_cue BETWEEN " & "'1'" & " AND " & "'399999999999'" & _
                     " GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSql = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) =" & "'" & g_intAñoActual & "'" & _
@@ -52,7 +52,7 @@ Partial Public Class frmSelAnoContraloria
                 " GROUP BY cod_cue ORDER BY cod_cue"
             End If
         Else
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
                     ' This takes only months strictly before the start month. With a start month
                     ' of 4 it sums January to March, and with a start month of 1 it returns no
@@ -73,7 +73,7 @@ Partial Public Class frmSelAnoContraloria
                     " AND cod_tmc <> " & "'" & "CCA" & "'" & _
                     " GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSql = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) =" & "'" & g_intAñoActual & "'" & _
@@ -135,7 +135,7 @@ Partial Public Class frmSelAnoContraloria
         ' The same whole-year test as the first pass decides how the range totals are selected.
         If ItemData(cboMesInicio, Me.cboMesInicio.SelectedIndex) = 13 Or _
           ItemData(cboMesFin, Me.cboMesFin.SelectedIndex) = 13 Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
                     strSql = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                     "FROM view_con_encabezado_detalle " & _
@@ -152,7 +152,7 @@ Partial Public Class frmSelAnoContraloria
                     " AND cod_cue_niif BETWEEN " & "'4'" & " AND " & "'599999999999'" & _
                     " GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSql = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) =" & "'" & g_intAñoActual & "'" & _
@@ -161,7 +161,7 @@ Partial Public Class frmSelAnoContraloria
                 " GROUP BY cod_cue ORDER BY cod_cue"
             End If
         Else
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
                     ' BETWEEN includes both months. With a start of 4 and an end of 6 it sums
                     ' April to June, so it meets the first pass (months before 4) with no overlap
@@ -181,7 +181,7 @@ Partial Public Class frmSelAnoContraloria
                     " AND cod_tmc <> " & "'" & "CCA" & "'" & _
                     " GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSql = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
                 "FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) =" & "'" & g_intAñoActual & "'" & _

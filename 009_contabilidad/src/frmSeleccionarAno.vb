@@ -251,7 +251,7 @@ Public Class frmSeleccionarAno
         ' second pass.
         If ItemData(cboMes, cboMes.SelectedIndex) = 13 Then
 
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
                     ' cod_cue is text, so BETWEEN '1' AND '399999999999' compares character by
                     ' character. It takes every code starting with 1, 2 or 3, such as "1105" or
@@ -264,14 +264,14 @@ Public Class frmSeleccionarAno
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) BETWEEN '1' AND '12' AND NIIF = 'S' " & _
                     "AND cod_cue_niif BETWEEN '1' AND '399999999999' GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '1' AND '12' " & _
                 "AND cod_cue BETWEEN '1' AND '399999999999' GROUP BY cod_cue ORDER BY cod_cue"
             End If
 
         Else
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
                     strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) <'" & g_bytMes & "' AND cod_tmc <> 'CCA' and tradicional = 'S' GROUP BY cod_cue ORDER BY cod_cue"
@@ -280,7 +280,7 @@ Public Class frmSeleccionarAno
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) <'" & g_bytMes & "' AND NIIF = 'S' AND cod_tmc <> 'CCA' GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
 
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) <'" & g_bytMes & "' AND cod_tmc <> 'CCA' GROUP BY cod_cue ORDER BY cod_cue"
             End If
@@ -341,7 +341,7 @@ Public Class frmSeleccionarAno
         '*********** SALDO DEL RANGO SELECCIONADO ********
         If ItemData(cboMes, cboMes.SelectedIndex) = 13 Then
 
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
                     strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) BETWEEN '1' " & _
@@ -352,13 +352,13 @@ Public Class frmSeleccionarAno
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) BETWEEN '1' " & _
                     " AND '12' AND NIIF = 'S' AND cod_cue_niif BETWEEN '4' AND '599999999999' GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '1'  AND '12' " & _
                 "AND cod_cue BETWEEN '4' AND '599999999999' GROUP BY cod_cue ORDER BY cod_cue"
             End If
         Else
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
                     strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) ='" & g_bytMes & "' AND cod_tmc <> 'CCA' and tradicional = 'S' GROUP BY cod_cue ORDER BY cod_cue"
@@ -366,7 +366,7 @@ Public Class frmSeleccionarAno
                     strSQL = "SELECT cod_cue_niif, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) ='" & g_bytMes & "' AND NIIF = 'S' AND cod_tmc <> 'ICC' GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                 "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) ='" & g_bytMes & "' AND cod_tmc <> 'CCA' GROUP BY cod_cue ORDER BY cod_cue"
             End If
@@ -953,9 +953,9 @@ Err_Imprimir:
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Libro_Diario_F1.rpt", OpenReportMethod.OpenReportByDefault)  'Cargo el reporte en forma directa con Crystal Report
                 .DataDefinition.FormulaFields("NombreMes").Text = "'" & UCase(MonthName(g_bytMes, False)) & "'"       'Asigno los valores a las propiedades del reporte
                 .DataDefinition.FormulaFields("Año").Text = "'" & g_intAñoActual & "'" 'Asigno los valores a las propiedades del reporte
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     .SetDataSource(f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE MONTH(FEC_ENC) = " & g_bytMes & " AND YEAR(FEC_ENC) = " & g_intAñoActual, g_strConexion))
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     .SetDataSource(f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE extract (MONTH from FEC_ENC) = " & g_bytMes & " AND extract (YEAR from FEC_ENC) = " & g_intAñoActual, g_strConexion))
                 End If
 
@@ -995,9 +995,9 @@ Err_Imprimir:
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Libro_Diario_F2.rpt", OpenReportMethod.OpenReportByDefault) 'Cargo el reporte en forma directa con Crystal Report
                 .DataDefinition.FormulaFields("NombreMes").Text = "'" & UCase(MonthName(g_bytMes, False)) & "'"       'Asigno los valores a las propiedades del reporte
                 .DataDefinition.FormulaFields("Año").Text = "'" & g_intAñoActual & "'" 'Asigno los valores a las propiedades del reporte
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     .SetDataSource(f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE MONTH(FEC_ENC) = " & g_bytMes & " AND YEAR(FEC_ENC) = " & g_intAñoActual, g_strConexion))
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     .SetDataSource(f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE extract (MONTH from FEC_ENC) = " & g_bytMes & " AND extract (YEAR from FEC_ENC) = " & g_intAñoActual, g_strConexion))
                 End If
             End With
@@ -1566,7 +1566,7 @@ Err_Comparativo:
 
         f_intSQL(strSQL, cn, g_Tran)
 
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             If rbtno.Checked = True Then
                 strSQL = "INSERT INTO CON_LIBDIAMAYORIZADO (COD_TMC, NOM_TMC, COD_CUE, NOM_CUE, DEB_LIB, CRE_LIB) " & _
                          "SELECT COD_TMC, NOM_TMC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET " & _
@@ -1579,7 +1579,7 @@ Err_Comparativo:
                          "WHERE MONTH(FEC_ENC)=" & g_bytMes & " AND NIIF = 'S' AND YEAR(FEC_ENC)=" & g_intAñoActual & ";"
 
             End If
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
             strSQL = "INSERT INTO CON_LIBDIAMAYORIZADO (COD_TMC, NOM_TMC, COD_CUE, NOM_CUE, DEB_LIB, CRE_LIB) " & _
                      "SELECT COD_TMC, NOM_TMC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET " & _

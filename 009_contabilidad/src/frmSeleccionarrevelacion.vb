@@ -199,7 +199,7 @@ Public Class frmSeleccionarrevelacion
         ' accounts 1 to 3 and the second the whole year for accounts 4 to 5.
         If pg.ItemData(cboMes, cboMes.SelectedIndex) = 13 Then
 
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
                 If rbtno.Checked = True Then
                     strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM " & _
@@ -213,7 +213,7 @@ Public Class frmSeleccionarrevelacion
                    "' AND MONTH(fec_enc) BETWEEN '1' AND '12' AND cod_cue_niif BETWEEN '1' AND '399999999999' " & _
                    "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM " & _
                        "view_con_encabezado_detalle WHERE extract (YEAR from fec_enc) ='" & CStr(g_intAñoActual) & _
@@ -225,7 +225,7 @@ Public Class frmSeleccionarrevelacion
 
             ' Months before the selected one: for April (4) this is January to March. Entries with
             ' cod_tmc 'CCA' are excluded here and in the month pass.
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
 
                 If rbtno.Checked = True Then
                     strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM " & _
@@ -239,7 +239,7 @@ Public Class frmSeleccionarrevelacion
                    "' AND cod_tmc <> 'CCA' GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
 
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM " & _
                   "view_con_encabezado_detalle WHERE extract (YEAR from fec_enc) ='" & CStr(g_intAñoActual) & _
                   "' AND extract (MONTH from fec_enc) <'" & CStr(g_bytMes) & _
@@ -298,7 +298,7 @@ Public Class frmSeleccionarrevelacion
 
         ' Movement of the selected month only: for April (4), MONTH(fec_enc) = 4.
         If pg.ItemData(cboMes, cboMes.SelectedIndex) = 13 Then
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
                     strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM " & _
                       "view_con_encabezado_detalle WHERE YEAR(fec_enc) ='" & CStr(g_intAñoActual) & _
@@ -310,7 +310,7 @@ Public Class frmSeleccionarrevelacion
                     "' AND MONTH(fec_enc) BETWEEN '1'  AND '12' AND cod_cue_niif BETWEEN '4' AND '599999999999' " & _
                     "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM " & _
                        "view_con_encabezado_detalle WHERE extract (YEAR from fec_enc) ='" & CStr(g_intAñoActual) & _
                        "' AND extract (MONTH from fec_enc) BETWEEN '1'  AND '12' AND cod_cue BETWEEN '4' AND '599999999999' " & _
@@ -318,7 +318,7 @@ Public Class frmSeleccionarrevelacion
 
             End If
         Else
-            If g_strTipoServidor = "SQL_SERVER" Then
+            If g_strTipoServidor = "SQL SERVER" Then
                 If rbtno.Checked = True Then
 
                     strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM " & _
@@ -331,7 +331,7 @@ Public Class frmSeleccionarrevelacion
                   "' AND MONTH(fec_enc) ='" & CStr(g_bytMes) & _
                   "' AND cod_tmc <> 'CCA' GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
-            ElseIf g_strTipoServidor = "FIREBIRD" Then
+            ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM " & _
                   "view_con_encabezado_detalle WHERE extract (YEAR from fec_enc) ='" & CStr(g_intAñoActual) & _
                   "' AND extract (MONTH from fec_enc) ='" & CStr(g_bytMes) & _
@@ -905,10 +905,10 @@ L0:     If f_blnError() Then
                 ' MonthName follows the current culture; the name is upper-cased for the header.
                 .DataDefinition.FormulaFields("NombreMes").Text = "'" & UCase(MonthName(CInt(g_bytMes), False)) & "'"
                 .DataDefinition.FormulaFields("Año").Text = "'" & CStr(g_intAñoActual) & "'"
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE " & _
                                                         "MONTH(FEC_ENC) = " & g_bytMes & " AND YEAR(FEC_ENC) = " & g_intAñoActual, g_strConexion))
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE " & _
                                                         "extract (MONTH from FEC_ENC) = " & g_bytMes & " AND extract (YEAR from FEC_ENC) = " & g_intAñoActual, g_strConexion))
                 End If
@@ -932,10 +932,10 @@ L0:     If f_blnError() Then
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Libro_Diario_F2.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 .DataDefinition.FormulaFields("NombreMes").Text = "'" & UCase(MonthName(CInt(g_bytMes), False)) & "'"
                 .DataDefinition.FormulaFields("Año").Text = "'" & CStr(g_intAñoActual) & "'"
-                If g_strTipoServidor = "SQL_SERVER" Then
+                If g_strTipoServidor = "SQL SERVER" Then
                     .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE " & _
                                                      "MONTH(FEC_ENC) = " & g_bytMes & " AND YEAR(FEC_ENC) = " & g_intAñoActual, g_strConexion))
-                ElseIf g_strTipoServidor = "FIREBIRD" Then
+                ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                     .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE " & _
                                                         "extract (MONTH from FEC_ENC) = " & g_bytMes & " AND extract (YEAR from FEC_ENC) = " & g_intAñoActual, g_strConexion))
                 End If
@@ -1392,7 +1392,7 @@ L0:     If f_blnError() Then
         Dim strSQL As String = "DELETE FROM CON_LIBDIAMAYORIZADO;"
         SqlS.f_intSQL(strSQL, cn, g_Tran)
 
-        If g_strTipoServidor = "SQL_SERVER" Then
+        If g_strTipoServidor = "SQL SERVER" Then
             If rbtno.Checked = True Then
                 strSQL = "INSERT INTO CON_LIBDIAMAYORIZADO (COD_TMC, NOM_TMC, COD_CUE, NOM_CUE, DEB_LIB, " & _
                      "CRE_LIB) SELECT COD_TMC, NOM_TMC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET FROM " & _
@@ -1404,7 +1404,7 @@ L0:     If f_blnError() Then
                     "VIEW_CON_ENCABEZADO_DETALLE WHERE MONTH(FEC_ENC)=" & g_bytMes & " AND YEAR(FEC_ENC)=" & g_intAñoActual & ";"
 
             End If
-        ElseIf g_strTipoServidor = "FIREBIRD" Then
+        ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             strSQL = "INSERT INTO CON_LIBDIAMAYORIZADO (COD_TMC, NOM_TMC, COD_CUE, NOM_CUE, DEB_LIB, " & _
                       "CRE_LIB) SELECT COD_TMC, NOM_TMC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET FROM " & _
                       "VIEW_CON_ENCABEZADO_DETALLE WHERE extract (MONTH from FEC_ENC) =" & g_bytMes & " AND extract (YEAR from FEC_ENC) =" & g_intAñoActual & ";"

@@ -24,6 +24,7 @@ Partial Public Class mdiContabilidad
     ''' runs after Load, so the status bar sees every value set here.
     ''' </summary>
     Private Sub mdiFarmacia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        EstablecerCulturaRegionalColombia()
         ts = tsBarra
         VisibleMenu()
         Call Version.eliminarArchivoVersion()
@@ -177,7 +178,7 @@ fin:
 
     Private Sub AcercaDeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcercaDeToolStripMenuItem.Click
 
-        frmAbout.ShowDialog()
+        frmAbout1.ShowDialog()
     End Sub
 
     Private Sub tsmAuxiliaresEntreFechas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmAuxiliaresEntreFechas.Click

@@ -35,7 +35,7 @@ Partial Public Class mdiContabilidad
             g_Tran = cn.BeginTransaction()
             ' Replace doubles single quotes so a path such as C:\Program's becomes C:\Program''s
             ' and stays inside the SQL literal.
-            strsql = "INSERT INTO version(ruta) VALUES('" & Replace(m_strVersion1, "'", "''") & "')"
+            strsql = "INSERT INTO version(ide_programa, nom_programa, ver_instalada, ruta) VALUES('" & 11 & "', '" & NOMBRE_PROGRAMA & "', '', '" & Replace(m_strVersion1, "'", "''") & "')"
             SqlS.f_intSQL(strsql, cn, g_Tran)
             g_Tran.Commit()
         Else

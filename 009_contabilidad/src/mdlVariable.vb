@@ -7,8 +7,8 @@ Module mdlVariable
 
     'Gestión con Tipos de Servidores
     Friend Const POSTGRESQL As String = "POSTGRESQL"
-    Friend Const FIREBIRD As String = "FIREBIRD"
-    Friend Const SQL_SERVER As String = "SQL_SERVER"
+    Friend Const FIREBIRD As String = "FIREBIRDSQL"
+    Friend Const SQL_SERVER As String = "SQL SERVER"
 
     Friend g_Transaccion As SqlTransaction
     Friend g_TranFb As FbTransaction
@@ -172,4 +172,16 @@ Module mdlVariable
     Friend Const NOTA_CONTABILIDAD_NIIF As String = "INC" 'Colgap
     Friend Const SALDOS_INICIALES_NIIF As String = "NIF" 'Colgap
     Friend Const VNR_INVENTRIOS As String = "VNR"
+
+    'Mensajes de error
+    Friend Const gc_strMensajeErrorGuardarNuevoCTO As String = "No se pudo guardar el registro."
+    Friend Const gc_strMensajeErrorAbrirFormulario As String = "No se pudo abrir el formulario."
+End Module
+
+' Error trace: CatchError writes the pending error to the trace listeners and leaves it in Err for the
+' handler that follows.
+Friend Module Sys_Software
+    Friend Sub CatchError(ByVal Mensaje As String, ByVal Errores As ErrObject)
+        If Errores.Number <> 0 Then Trace.WriteLine(Mensaje & " " & Errores.Number & ": " & Errores.Description)
+    End Sub
 End Module

@@ -301,7 +301,7 @@ Module Procedimientos
                                 ByVal shoConstantePermiso As Short, ByVal strTitulos As String,
                                 Optional ByVal strCondicion As String = Nothing, Optional ByVal blnIncluyeWHERE As Boolean = False)
         On Error GoTo Falla
-        Dim g_objPermisos As SqlPermisos
+        Dim g_objPermisos As clsPermiso
         g_objPermisos = SqlS.f_Permiso("Seleccionar", shoConstantePermiso, g_strConexion)
         If g_objPermisos.PermisoSelect = False Then Exit Sub
         Dim strSQL As String
@@ -402,7 +402,7 @@ Falla:
     Friend Sub ImprimirReporte(ByVal strTablaVista As String, ByVal strReporte As String,
                                 ByVal shoConstantePermiso As Short, ByVal strTitulos As String, ByVal strTitulos1 As String, ByVal strTitulos2 As String,
                                 Optional ByVal strCondicion As String = Nothing, Optional ByVal blnIncluyeWHERE As Boolean = False)
-        Dim g_objPermisos As SqlPermisos
+        Dim g_objPermisos As clsPermiso
         g_objPermisos = SqlS.f_Permiso("Seleccionar", shoConstantePermiso, g_strConexion)
         If g_objPermisos.PermisoSelect = False Then Exit Sub
         Try

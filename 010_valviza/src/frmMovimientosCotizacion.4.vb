@@ -152,7 +152,7 @@ Partial Public Class frmMovimientosCotizacion
         If f_ActBarra(SqlS.f_Permiso("Insertar", 1301, g_strConexion), Me.tsmRegistro).PermisoInsert Then
 
             m_blnEditando = False
-            Me.mskFecha.Text = Format(Now, "MM/dd/yyyy")
+            Me.mskFecha.Text = Format(Now, "dd/MM/yyyy")
             ActDesMenus("N")
 
             Me.tsmCerrar.Text = "Cancelar"
@@ -168,6 +168,10 @@ Partial Public Class frmMovimientosCotizacion
 
         End If
 
+    End Sub
+
+    Private Sub tsmSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSalir.Click
+        mdisysfacturacion.Close()
     End Sub
 
     Private Sub tsmCerrar_Click(sender As Object, e As EventArgs) _
@@ -252,7 +256,7 @@ Partial Public Class frmMovimientosCotizacion
         BuscarCotizacion(l_strArtCodigo)
         ' Only the item lines of the chosen quote stay on screen. Date, number, client and seller
         ' are reset so they are entered again.
-        Me.mskFecha.Text = Format(Now, "MM/dd/yyyy")
+        Me.mskFecha.Text = Format(Now, "dd/MM/yyyy")
         Me.txtNumeroCotizacion.Text = ""
         Me.txtIdentificacionCliente.Text = ""
         Me.txtCliente.Text = ""

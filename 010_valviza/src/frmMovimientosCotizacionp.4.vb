@@ -444,7 +444,7 @@ Partial Public Class frmMovimientosCotizacionp
         If clsPermiso.PermisoInsert = True Then
             m_blnEditando = False
             ' Date is written in MM/dd/yyyy regardless of culture.
-            mskFecha.Text = Format(Now, "MM/dd/yyyy")
+            mskFecha.Text = Format(Now, "dd/MM/yyyy")
 
             ActDesMenus("N")
             tsmCerrar.Text = "Cancelar"
@@ -459,6 +459,10 @@ Partial Public Class frmMovimientosCotizacionp
             If clsPermiso.PermisoSelect = False Then Dispose()
         End If
     End Sub
+    Private Sub tsmSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSalir.Click
+        mdisysfacturacion.Close()
+    End Sub
+
     Private Sub tsmCerrar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmCerrar.Click
         ' A disabled Nuevo means the form is entering, editing or viewing, so the button cancels
         ' back to the idle state instead of closing. Field contents are left as they are.

@@ -33,7 +33,7 @@ Partial Public Class frmMovimientosCotizacionp
 
         ' The "/" in this pattern is the current culture's date separator, so another culture can
         ' produce a different character here.
-        mskFecha.Text = Format(Now, "MM/dd/yyyy")
+        mskFecha.Text = Format(Now, "dd/MM/yyyy")
         txtNumeroCotizacion.Text = ""
         txtIdentificacionCliente.Text = ""
         txtCliente.Text = ""

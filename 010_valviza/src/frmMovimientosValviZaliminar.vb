@@ -319,7 +319,7 @@ Public Class frmMovimientosValviZaliminar
     Private Sub txtNumeroFactura_Leave(sender As Object, e As System.EventArgs) Handles txtNumeroFactura.Leave
 
         BuscarFactura(Me.txtNumeroFactura.Text)
-        mskFechaAnula.Text = Format(Now, "MM/dd/yyyy")
+        mskFechaAnula.Text = Format(Now, "dd/MM/yyyy")
 
 
     End Sub
@@ -330,7 +330,7 @@ Public Class frmMovimientosValviZaliminar
         Call Procedimientos.SeleccionarFactura(Me.txtNumeroFactura.Text)
 
         BuscarFactura(Me.txtNumeroFactura.Text)
-        mskFechaAnula.Text = Format(Now, "MM/dd/yyyy")
+        mskFechaAnula.Text = Format(Now, "dd/MM/yyyy")
     End Sub
 
     Private Sub btnGuardar_Click(sender As Object, e As System.EventArgs) Handles btnGuardar.Click

@@ -154,89 +154,28 @@ L0:
 
     ''' <summary>
     ''' g_strEnviar must equal one Case text exactly, or nothing is written. Values go to the
-    ''' default instances of the target forms.
+    ''' default instance of frmServicioTipoEgresoContabilidad.
     ''' </summary>
     Private Sub EnviarPlanContable()
         Select Case g_strEnviar
-            Case "Codigo debito enlace ingreso"
-                With frmServicioTipoIngresoContabilidad
-                    .txtCodigoUtilidad.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-                End With
-            Case "Codigo credito enlace ingreso"
-                With frmServicioTipoIngresoContabilidad
-                    .txtCodigoCosto.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-                End With
             Case "Codigo debito enlace egreso"
-                With frmArticuloTipoEgresoContabilidad
+                With frmServicioTipoEgresoContabilidad
 
                     .txtCodigoDebito.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-                    ''NIIF
-                    If g_strnormaniif = "S" Then
-                        ' In the egreso cases, the NIIF box is also filled, but only when NIIF is
-                        ' enabled and the row is marked tradicional.
-                        If dgvPlanContable.Item("tradicional", dgvPlanContable.CurrentRow.Index).Value = "S" Then
-                            .txtCodigoDebitoniif.Text = dgvPlanContable.Item("cod_cue_niif", dgvPlanContable.CurrentRow.Index).Value
-                        End If
-                    End If
                 End With
             Case "Codigo credito enlace egreso"
-                With frmArticuloTipoEgresoContabilidad
+                With frmServicioTipoEgresoContabilidad
 
                     .txtCodigoCredito.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-
-                    ''NIIF
-                    If g_strnormaniif = "S" Then
-                        If dgvPlanContable.Item("tradicional", dgvPlanContable.CurrentRow.Index).Value = "S" Then
-                            .txtCodigoCreditoniif.Text = dgvPlanContable.Item("cod_cue_niif", dgvPlanContable.CurrentRow.Index).Value
-                        End If
-                    End If
                 End With
-            Case "Codigo egreso enlace iva"
-                With frmArticuloTipoEgresoContabilidad
+            Case "Codigo iva enlace egreso"
+                With frmServicioTipoEgresoContabilidad
 
                     .txtCodigoIVA.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-
-                    ''NIIF
-                    If g_strnormaniif = "S" Then
-                        If dgvPlanContable.Item("tradicional", dgvPlanContable.CurrentRow.Index).Value = "S" Then
-                            .txtCodigoIVAniif.Text = dgvPlanContable.Item("cod_cue_niif", dgvPlanContable.CurrentRow.Index).Value
-                        End If
-                    End If
                 End With
-            Case "Codigo egreso enlace descuento"
-                With frmArticuloTipoEgresoContabilidad
-                    .txtcodigodescuentos.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-                    ''NIIF
-                    If g_strnormaniif = "S" Then
-                        If dgvPlanContable.Item("tradicional", dgvPlanContable.CurrentRow.Index).Value = "S" Then
-                            .txtcodigodescuentosniif.Text = dgvPlanContable.Item("cod_cue_niif", dgvPlanContable.CurrentRow.Index).Value
-                        End If
-                    End If
-                End With
-
-            Case "Codigo debito enlace egreso niif"
-                With frmArticuloTipoEgresoContabilidad
-
-                    .txtCodigoDebitoniif.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-
-                End With
-
-            Case "Codigo credito enlace egreso niif"
-                With frmArticuloTipoEgresoContabilidad
-
-                    .txtCodigoCreditoniif.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-
-                End With
-            Case "Codigo egreso enlace iva niif"
-                With frmArticuloTipoEgresoContabilidad
-
-                    .txtCodigoIVAniif.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-
-                End With
-            Case "Codigo egreso enlace descuento niif"
-                With frmArticuloTipoEgresoContabilidad
-                    .txtcodigodescuentosniif.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
-
+            Case "Codigo descuento enlace egreso"
+                With frmServicioTipoEgresoContabilidad
+                    .txtcodigodescuento.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
                 End With
         End Select
     End Sub

@@ -332,7 +332,7 @@ Public Class frmReporteRemision
     Private Sub btnImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
         Dim strNumero As String
         Dim strFecha As String
-        Dim p_udtPermisos As g_udtPermiso
+        Dim p_udtPermisos As clsPermiso
 
         ' Permission is checked before any validation. Without read permission the dialog closes
         ' instead of only skipping the print.

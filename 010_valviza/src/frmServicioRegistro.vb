@@ -133,7 +133,7 @@ Public Class frmServicioRegistro
 
         On Error GoTo L0
         GuardarServicio()
-        frmServicio.BuscarServicio()
+        If frmServicioTipoEgresoContabilidad.Visible Then frmServicioTipoEgresoContabilidad.BuscarArticulo()
 L0:
         Dim strError As String = ""
         If pg.f_blnError(strError) Then

@@ -3,8 +3,6 @@ Partial Public Class frmdian
 
     Private WithEvents tsb As System.Windows.Forms.ToolStripButton
 
-    Private Property btnBuscar As System.Windows.Forms.Button
-
     ''' <summary>
     ''' The shared menus belong to this form only while it is active.
     ''' </summary>

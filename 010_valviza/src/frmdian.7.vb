@@ -145,7 +145,7 @@ Partial Public Class frmdian
 
             ' There is no WHERE clause, so every row of alm_configuracion gets the new number.
             consql = "UPDATE alm_configuracion SET num_nominanota = @num_nominanota"
-            Using cmd As New FbCommand(consql, cn, g_Tran)
+            Using cmd As New SqlClient.SqlCommand(consql, cn, g_Tran)
                 cmd.Parameters.AddWithValue("@num_nominanota", consecutivonom)
                 cmd.ExecuteNonQuery()
             End Using
@@ -154,7 +154,7 @@ Partial Public Class frmdian
 
             ' Only the payroll matching ide_nomina has its cost-centre code and name blanked.
             consql2 = "UPDATE nom_liquidar_nomina Set cod_centro_utilidad = '', nom_centro_utilidad = ''  WHERE ide_nomina=@ide_nomina"
-            Using cmd2 As New FbCommand(consql2, cn, g_Tran)
+            Using cmd2 As New SqlClient.SqlCommand(consql2, cn, g_Tran)
                 cmd2.Parameters.AddWithValue("@ide_nomina", idenomina)
                 cmd2.ExecuteNonQuery()
             End Using

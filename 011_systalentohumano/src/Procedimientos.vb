@@ -105,7 +105,7 @@ Module Procedimientos
         On Error GoTo err_Rep
         'Verificar si el usuario tiene permisos
         Dim strComandoSQL As String
-        Dim dm As With_SqlServer
+        Dim dm As clsPermiso
         dm = f_Permiso("Seleccionar", shoConstantePermiso, g_strConexion)
         If Not dm.PermisoSelect Then Exit Sub
         'CARGAR EL REPORTE
@@ -149,7 +149,7 @@ err_Rep:
 
         Try
             'Verificar si el usuario tiene permisos
-            Dim dm As With_SqlServer
+            Dim dm As clsPermiso
             dm = f_Permiso("Seleccionar", shoConstantePermiso, g_strConexion)
             If dm.PermisoSelect = False Then Exit Sub
 
@@ -210,7 +210,7 @@ err_Rep:
 
         On Error GoTo err_Rep
         'Verificar si el usuario tiene permisos
-        Dim dm As With_SqlServer
+        Dim dm As clsPermiso
         dm = f_Permiso("Seleccionar", shoConstantePermiso, g_strConexion)
         If Not dm.PermisoSelect Then Exit Sub
         'CARGAR EL REPORTE

@@ -61,4 +61,13 @@ Module Variables
     Friend Const ACTIVA_TERCERO_NOMINA As Short = 22 * 100 + 4
     Friend Const PAIS As Short = 22 * 100 + 5
 
+    ''' <summary>Program ids (seg_programa, version) this program uses.</summary>
+    Friend Enum enumProgramas
+        Talento_humano = PROGRAMA
+    End Enum
+    ''' <summary>Permission option ids of the screens (seg_opcion).</summary>
+    Friend Enum enumForm
+        frmPais = PAIS
+    End Enum
+
 End Module

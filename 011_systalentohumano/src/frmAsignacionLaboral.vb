@@ -69,7 +69,7 @@ Public Class frmAsignacionLaboral
                 End If
                 ' ItemData returns the cod_centro_costo of the selected item, which is loaded in
                 ' the constructor.
-                m_strSQL = m_strSQL & " AND cod_centro_costo ='" & f_strLiteral(ItemData(cboCentroCosto)) & "' " & strCargoActual
+                m_strSQL = m_strSQL & " AND cod_centro_costo ='" & f_strLiteral(pg.ItemData(cboCentroCosto)) & "' " & strCargoActual
                 strGroupBy = "nom_centro_costo"
             End If
 

@@ -164,7 +164,7 @@ Friend Class clsFecha
             If bolDiasBisiestos Then
                 ' DateAdd clamps to the month end, so a month-end start is moved to the last day
                 ' of each later month, e.g. 30/4 to 30/5 to 31/5.
-                Do While IsDate((Day(dtmTmp) + 1) & _
+                Do While IsDate((DateAndTime.Day(dtmTmp) + 1) & _
                         "/" & Month(dtmTmp) & "/" & Year(dtmTmp))
                     dtmTmp = DateAdd(DateInterval.Day, 1, dtmTmp)
                 Loop
@@ -238,9 +238,9 @@ Public Class ItemData
         strID = ID
         strID1 = ID1
     End Sub
-    Public Property d() As String
+    Public Property ItemData() As String
         Get
-            d = strID
+            ItemData = strID
         End Get
         Set(ByVal Value As String)
             strID = Value

@@ -1,5 +1,3 @@
-Imports valviza
-Namespace Global.facturacion
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmFacturaSeleccionar
     Inherits System.Windows.Forms.Form
@@ -385,4 +383,3 @@ Partial Class frmFacturaSeleccionar
     Friend WithEvents articulos As DataGridViewTextBoxColumn
     Friend WithEvents total As DataGridViewTextBoxColumn
 End Class
-End Namespace

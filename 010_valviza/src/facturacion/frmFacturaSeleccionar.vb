@@ -1,5 +1,3 @@
-Imports valviza
-Namespace Global.facturacion
 Public Class frmFacturaSeleccionar
     ''' <summary>
     ''' Holds the chosen invoice number for the caller. It is set only by btnSeleccionar_Click, so
@@ -162,4 +160,3 @@ Public Class frmFacturaSeleccionar
         Me.Close()
     End Sub
 End Class
-End Namespace

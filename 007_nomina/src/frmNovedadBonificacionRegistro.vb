@@ -1,0 +1,261 @@
+Public Class frmNovedadBonificacionRegistro
+    Dim m_strSQL As String
+    Dim m_strCodigoCuentaPresupuesto, m_strNombreCuentaPresupuesto, m_strCodigoCuentaDebitoCausacion, m_strNombreCuentaDebitoCausacion, m_strCodigoCuentaCreditoCausacion As String
+    Dim m_strNombreCuentaCreditoCausacion, m_strCodigoCuentaDebitoCausacionniif, m_strNombreCuentaDebitoCausacionniif, m_strCodigoCuentaCreditoCausacionniif, m_strNombreCuentaCreditoCausacionniif As String
+
+    Public Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+        Call SqlS.LlenarObjeto("nom_bonificacion", "distinct nom_bonificacion", "ide_bonificacion", "año_bonificacion ='" & g_intAño & "'", "nom_bonificacion", cboBonificacion, g_strConexion, -1)
+        Call Llenar_Seccion()
+
+    End Sub
+
+    Private Sub Llenar_Seccion()
+        Dim intCont As Integer
+        Dim dtDatos As DataTable
+        On Error GoTo Err_Renamed
+
+        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_nomina_seccion WHERE ide_clase_nomina <> '2' ORDER BY nom_seccion", g_strConexion)
+        For intCont = 0 To dtDatos.Rows.Count - 1
+            cboSeccion.Items.Add(New ItemData(dtDatos.Rows(intCont).Item("nom_seccion"), dtDatos.Rows(intCont).Item("ide_seccion")))
+        Next
+        cboSeccion.SelectedIndex = 0
+Err_Renamed:
+        If f_blnError() Then
+        End If
+    End Sub
+
+    Private Sub frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        If g_blnEditando Then Call txtIdentificacion_Leave(Nothing, Nothing)
+    End Sub
+
+    Private Sub frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Me.Dispose()
+    End Sub
+
+    Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        On Error Resume Next
+
+        btnCancelar.Image = My.Resources.Recursos.cancelar16
+        btnAceptar.Image = My.Resources.Recursos.guardar16
+        On Error GoTo 0
+
+    End Sub
+
+    Private Function f_blnDatosCorrectos() As Boolean
+
+        If cboSeccion.Text = "" Then
+            MsgBox("Debe seleccionar la sección de nómina.", MsgBoxStyle.Information, g_strApp)
+            cboSeccion.Focus()
+            Exit Function
+        End If
+
+        If txtPeriodo.Text = "" Then
+            MsgBox("No existe un periodo de pago para asignar la novedad.", MsgBoxStyle.Information, g_strApp)
+            cboSeccion.Focus()
+            Exit Function
+        End If
+
+        If txtPersonal.Text = "" Then
+            MsgBox("Debe seleccionar el personal para asignar el bonificación.", MsgBoxStyle.Information, g_strApp)
+            txtPersonal.Focus()
+            Exit Function
+        End If
+
+        If cboBonificacion.Text = "" Then
+            MsgBox("Debe seleccionar el tipo de bonificación.", MsgBoxStyle.Information, g_strApp)
+            cboBonificacion.Focus()
+            Exit Function
+        End If
+
+        If f_Val(txtTotalValorBonificacion.Text) = "0" And f_Val(txtTotalPorcentajeBonificacion.Text) = "0" Then
+            MsgBox("No se puede asignar el bonificación sin valor.", MsgBoxStyle.Information, g_strApp)
+            cboBonificacion.Focus()
+            Exit Function
+        End If
+
+        Return True
+    End Function
+
+    Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+        If Not f_blnDatosCorrectos() Then Exit Sub
+        If MsgBox("Desea guardar los cambios realizados?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, g_strApp) = MsgBoxResult.No Then Exit Sub
+        On Error GoTo Err_Renamed
+        If Guardar_Novedad_Bonificacion() Then Me.DialogResult = Windows.Forms.DialogResult.OK
+Err_Renamed:
+        If f_blnError() Then SqlS.DeshacerTransaccion(g_Tran)
+    End Sub
+
+    Private Function Guardar_Novedad_Bonificacion() As Boolean
+        Dim dblValor As Double
+
+        If f_Val(txtTotalValorBonificacion.Text) > 0 Then
+            dblValor = f_Val(txtTotalValorBonificacion.Text)
+        ElseIf f_Val(txtTotalPorcentajeBonificacion.Text) > 0 Then
+            dblValor = f_Val(txtTotalPorcentajeBonificacion.Text)
+        End If
+
+        Select Case g_blnEditando
+
+            Case Is = True
+                g_Tran = cn.BeginTransaction()
+
+                If SqlS.f_blnEncontrado("nom_novedad_bonificacion", "ide_bonificacion = '" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "'", "ide_bonificacion, ide_periodo, cod_tercero", g_strConexion) Then
+                    MsgBox("El bonificación ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
+                    g_Tran.Rollback()
+                    Exit Function
+                End If
+                SqlS.f_intSQL("UPDATE nom_novedad_bonificacion SET " & "ide_periodo ='" & txtPeriodo.Tag & "', " & "ide_bonificacion ='" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "', " & "cod_tercero ='" & txtCodigo.Text & "', " & "can_bonificacion ='" & Str(txtCantidad.Text) & "', " & "val_novedad_bonificacion ='" & Str(dblValor) & "' " & "WHERE ide_novedad_bonificacion ='" & frmNovedadBonificacion.dgvNovedadBonificacion.Rows(frmNovedadBonificacion.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_bonificacion").Value & "'", cn, g_Tran)
+            Case Else
+                If SqlS.f_blnEncontrado("nom_novedad_bonificacion", "ide_bonificacion = '" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "'", "ide_bonificacion, ide_periodo, cod_tercero", g_strConexion) Then
+                    MsgBox("El bonificación ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
+                    Exit Function
+                End If
+                g_Tran = cn.BeginTransaction()
+                SqlS.f_intSQL("INSERT INTO nom_novedad_bonificacion(ide_novedad_bonificacion, ide_bonificacion, ide_periodo, cod_tercero, can_bonificacion, val_novedad_bonificacion, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, cod_cuenta_debito_causacion_niif, nom_cuenta_debito_causacion_niif, cod_cuenta_credito_causacion_niif, nom_cuenta_credito_causacion_niif) " & "VALUES('" & SqlS.f_strMaximoMas1("nom_novedad_bonificacion", "ide_novedad_bonificacion", g_strConexion) & "','" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "','" & txtPeriodo.Tag & "','" & txtCodigo.Text & "','" & Str(txtCantidad.Text) & "','" & Str(dblValor) & "','" & m_strCodigoCuentaPresupuesto & "','" & m_strNombreCuentaPresupuesto & "','" & m_strCodigoCuentaDebitoCausacion & "','" & m_strNombreCuentaDebitoCausacion & "','" & m_strCodigoCuentaCreditoCausacion & "','" & m_strNombreCuentaCreditoCausacion & "','" & m_strCodigoCuentaDebitoCausacionniif & "','" & m_strNombreCuentaDebitoCausacionniif & "','" & m_strCodigoCuentaCreditoCausacionniif & "','" & m_strNombreCuentaCreditoCausacionniif & "')", cn, g_Tran)
+        End Select
+        g_Tran.Commit()
+        Me.Close()
+        Guardar_Novedad_Bonificacion = True
+
+    End Function
+
+    Private Sub btnCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelar.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ActDesObjetos()
+        ActDes(txtValorBonificacion, f_Val(txtPorcentajeBonificacion.Text) = 0, Nothing, "Vacio", "Vacio")
+        ActDes(txtCantidad, f_Val(txtPorcentajeBonificacion.Text) = 0, Nothing, "Vacio", "Vacio")
+    End Sub
+
+    Private Sub cboBonificacion_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBonificacion.SelectedIndexChanged
+        Dim m_dtTipo As DataTable
+        On Error GoTo Err_Renamed
+
+        txtTotalValorBonificacion.Text = "0"
+        txtTotalPorcentajeBonificacion.Text = "0"
+        txtValorBonificacion.Text = "0"
+        txtPorcentajeBonificacion.Text = "0"
+        Call ActDesObjetos()
+
+        If cboBonificacion.SelectedIndex <> -1 Then
+            m_dtTipo = SqlS.f_dtDataTable("SELECT * FROM nom_bonificacion WHERE ide_bonificacion ='" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'", g_strConexion)
+            If m_dtTipo.Rows.Count > 0 Then
+                m_strCodigoCuentaPresupuesto = m_dtTipo.Rows(0).Item("cod_cuenta_presupuesto")
+                m_strNombreCuentaPresupuesto = m_dtTipo.Rows(0).Item("nom_cuenta_presupuesto")
+                m_strCodigoCuentaDebitoCausacion = m_dtTipo.Rows(0).Item("cod_cuenta_debito_causacion")
+                m_strNombreCuentaDebitoCausacion = m_dtTipo.Rows(0).Item("nom_cuenta_debito_causacion")
+                m_strCodigoCuentaCreditoCausacion = m_dtTipo.Rows(0).Item("cod_cuenta_credito_causacion")
+                m_strNombreCuentaCreditoCausacion = m_dtTipo.Rows(0).Item("nom_cuenta_credito_causacion")
+                m_strCodigoCuentaDebitoCausacionniif = m_dtTipo.Rows(0).Item("cod_cuenta_debito_causacion_niif")
+                m_strNombreCuentaDebitoCausacionniif = m_dtTipo.Rows(0).Item("nom_cuenta_debito_causacion_niif")
+                m_strCodigoCuentaCreditoCausacionniif = m_dtTipo.Rows(0).Item("cod_cuenta_credito_causacion_niif")
+                m_strNombreCuentaCreditoCausacionniif = m_dtTipo.Rows(0).Item("nom_cuenta_credito_causacion_niif")
+                If f_Val(txtSalario.Text) > m_dtTipo.Rows(0).Item("sal_hasta") Then
+                    MsgBox("La bonificación no puede ser asignado a la persona seleccionada, porque la bonificación no aplica para este salario.", MsgBoxStyle.Information, g_strApp)
+                    cboBonificacion.SelectedIndex = -1
+                    cboBonificacion.Focus()
+                    Exit Sub
+                End If
+
+                txtValorBonificacion.Text = Format(m_dtTipo.Rows(0).Item("val_bonificacion"), "N0")
+                txtPorcentajeBonificacion.Text = Format(m_dtTipo.Rows(0).Item("por_bonificacion"), "N2")
+                If m_dtTipo.Rows(0).Item("cod_depende") = "1" Then
+                    txtTotalValorBonificacion.Text = Format(m_dtTipo.Rows(0).Item("val_bonificacion") * f_Val(txtCantidad.Text), "N0")
+                ElseIf m_dtTipo.Rows(0).Item("cod_depende") = "2" Then
+                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonificacion.Text) / 100) * f_Val(txtSalario.Text)) * f_Val(txtCantidad.Text), "N0")
+                ElseIf m_dtTipo.Rows(0).Item("cod_depende") = "3" Then
+                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonificacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text) * f_Val(txtCantidad.Text), "N0")
+                End If
+
+            End If
+
+            Call dtCerrar(m_dtTipo)
+        End If
+        Call ActDesObjetos()
+Err_Renamed:
+        If f_blnError() Then
+        End If
+    End Sub
+
+    Private Sub txtIdentificacion_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIdentificacion.Leave
+        Dim m_dtSalario As DataTable
+        On Error GoTo Err_Renamed
+
+        m_dtSalario = SqlS.f_dtDataTable("SELECT * FROM nom_salario_tercero WHERE cod_tercero ='" & txtCodigo.Text & "'" & " AND año_salario = " & g_intAño, g_strConexion)
+        If m_dtSalario.Rows.Count = 1 Then
+            txtSalario.Text = Format(f_Val(m_dtSalario.Rows(0).Item("val_salario")), "N0")
+            txtValorHora.Text = Format(f_Val(m_dtSalario.Rows(0).Item("val_hora_salario")), "N0")
+        Else
+            txtSalario.Text = "0"
+            txtValorHora.Text = "0"
+        End If
+        Call dtCerrar(m_dtSalario)
+        cboBonificacion.Focus()
+
+Err_Renamed:
+        If f_blnError() Then
+        End If
+    End Sub
+
+    Private Sub txtIdentificacion_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIdentificacion.TextChanged
+        Dim dtDatos As DataTable
+        On Error GoTo Err_Renamed
+
+        dtDatos = SqlS.f_dtDataTable("SELECT * FROM view_thu_tercero_cargo WHERE num_identificacion ='" & Replace(txtIdentificacion.Text, "'", "''") & "' AND car_actual ='S' AND (est_tercero ='1' OR est_tercero ='2') AND ide_seccion ='" & ItemData(cboSeccion) & "'", g_strConexion)
+
+        If dtDatos.Rows.Count = 1 Then
+            txtPersonal.Text = dtDatos.Rows(0).Item("nom_ter")
+            txtCodigo.Text = dtDatos.Rows(0).Item("cod_ter")
+        Else
+            txtPersonal.Text = ""
+            txtCodigo.Text = ""
+        End If
+        Call dtCerrar(dtDatos)
+
+Err_Renamed:
+        If f_blnError() Then
+        End If
+    End Sub
+
+    Private Sub btnSeleccionarPersonal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarPersonal.Click
+        g_strEnviar = UCase("Codigo Tercero Novedad Bonificacion")
+        frmSelTercero.Tag = ItemData(cboSeccion)
+        frmSelTercero.ShowDialog()
+        txtIdentificacion_Leave(Nothing, Nothing)
+        cboBonificacion.Focus()
+
+    End Sub
+
+    Private Sub cboPeriodo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSeccion.SelectedIndexChanged
+        Dim dt As DataTable
+
+        If cboSeccion.SelectedIndex <> -1 Then
+            dt = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_seccion ='" & ItemData(cboSeccion) & "' AND per_cerrado ='N'", g_strConexion)
+            If dt.Rows.Count > 0 Then
+                txtPeriodo.Text = "Desde: " & Format(dt.Rows(0).Item("per_desde"), "dd-MMM-yyyy") & "  Hasta: " & Format(dt.Rows(0).Item("per_hasta"), "dd-MMM-yyyy") & "  ---> " & dt.Rows(0).Item("mes_periodo")
+                txtPeriodo.Tag = dt.Rows(0).Item("ide_periodo")
+                txtIdentificacion.Focus()
+            Else
+                txtPeriodo.Text = ""
+            End If
+        End If
+        txtIdentificacion.Text = ""
+    End Sub
+
+    Private Sub txtCantidad_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCantidad.Leave, txtValorBonificacion.Leave
+        txtTotalValorBonificacion.Text = Format(f_dblCalcularTotal(), "N2")
+        txtValorBonificacion.Text = Format(f_Val(txtValorBonificacion.Text), "N2")
+    End Sub
+
+    Private Function f_dblCalcularTotal() As Double
+
+        f_dblCalcularTotal = f_Val(txtValorBonificacion.Text) * f_Val(txtCantidad.Text)
+
+    End Function
+
+End Class

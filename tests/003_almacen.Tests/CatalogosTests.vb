@@ -1,0 +1,122 @@
+''' <summary>
+''' ALM-17..26: the catalogue windows (Datos básicos) as their menu items open them: Nuevo opens the *Registro
+''' dialog, Aceptar saves, and the window's grid lists the new row.
+''' </summary>
+Public Class CatalogosTests
+
+    ''' <summary>Opens the list window, clicks Nuevo, fills the dialog with Fill and clicks its Aceptar.</summary>
+    Private Shared Sub Nuevo(Of TLista As Form, TRegistro As Form)(Crear As Func(Of TLista), Fill As Action(Of TRegistro))
+        Ui.Run(Sub(a)
+                   Dim lista = Abrir(Crear())
+                   a.OnForm = Dialogo(Of TRegistro)(Sub(r)
+                                                         Fill(r)
+                                                         Ui.Ctl(Of Button)(r, "btnAceptar").PerformClick()
+                                                     End Sub)
+                   Ui.Item(lista, "tsmNuevo").PerformClick()
+                   Ui.Pump()
+               End Sub, DialogResult.Yes)
+    End Sub
+
+    <Fact>
+    Public Sub Grupo_SeRegistra()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevo(Of frmGrupo, frmGrupoRegistro)(Function() Frm.frmGrupo, Sub(r)
+                                                              r.txtCodigo.Text = "G" & n : r.txtGrupo.Text = "GRUPO " & n : r.txtdeterioro.Text = "5"
+                                                          End Sub)
+        Assert.Equal("GRUPO " & n, Valor("SELECT nom_grupo FROM alm_grupo WHERE cod_grupo='G" & n & "'"))
+        Assert.Equal(5.0, CDbl(Valor("SELECT por_deterioro FROM alm_grupo WHERE cod_grupo='G" & n & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub Subgrupo_SeRegistraEnElGrupoElegido()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO alm_grupo (cod_grupo, nom_grupo, por_deterioro) VALUES ('S" & n & "', 'GRUPO S" & n & "', 0)")
+        Ui.Run(Sub(a)
+                   Dim f = Abrir(Frm.frmSubgrupo)
+                   Dim g = f.dgvGrupo.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_grupo").Value) = "S" & n)
+                   f.dgvGrupo.CurrentCell = g.Cells("cod_grupo")
+                   a.OnForm = Dialogo(Of frmSubgrupoRegistro)(Sub(r)
+                                                                  r.txtCodigo.Text = "S" & n & "01" : r.txtSubgrupo.Text = "SUBGRUPO " & n
+                                                                  Ui.Ctl(Of Button)(r, "btnAceptar").PerformClick()
+                                                              End Sub)
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Ui.Pump()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("S" & n & "/SUBGRUPO " & n, Valor("SELECT CONCAT(cod_grupo, '/', nom_subgrupo) FROM alm_subgrupo WHERE cod_subgrupo='S" & n & "01'"))
+    End Sub
+
+    <Fact>
+    Public Sub Presentacion_SeRegistra()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevo(Of frmPresentacion, frmPresentacionRegistro)(Function() Frm.frmPresentacion, Sub(r)
+                                                                                    r.txtCodigo.Text = "P" & n : r.txtPresentacion.Text = "CAJA " & n
+                                                                                End Sub)
+        Assert.Equal("CAJA " & n, Valor("SELECT nom_presentacion FROM presentacion WHERE cod_presentacion='P" & n & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub UnidadMedida_SeRegistraConSuCodigoDian()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevo(Of frmUnidadMedida, frmUnidadMedidaRegistro)(Function() Frm.frmUnidadMedida, Sub(r)
+                                                                                    r.txtCodigo.Text = "U" & n : r.txtUnidadMedida.Text = "UNIDAD " & n : r.txtdian.Text = "94"
+                                                                                End Sub)
+        Assert.Equal("UNIDAD " & n & "/94", Valor("SELECT CONCAT(nom_unidad_medida, '/', cod_dian) FROM unidad_medida WHERE cod_unidad_medida='U" & n & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub Marca_SeRegistraConElCodigoSiguiente()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Dim siguiente = SqlS.f_strMaximoMas1("alm_marca", "cod_marca", g_strConexion)
+        Nuevo(Of frmMarca, frmMarcaRegistro)(Function() Frm.frmMarca, Sub(r) r.txtMarca.Text = "MARCA " & n)
+        Assert.Equal(siguiente, Valor("SELECT cod_marca FROM alm_marca WHERE nom_marca='MARCA " & n & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub Modelo_SeRegistra()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevo(Of frmModelo, frmModeloRegistro)(Function() Frm.frmModelo, Sub(r) r.txtModelo.Text = "MODELO " & n)
+        Assert.NotEqual("", Valor("SELECT cod_modelo FROM alm_modelo WHERE nom_modelo='MODELO " & n & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub Linea_SeRegistra()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevo(Of frmLinea, frmLineaRegistro)(Function() Frm.frmLinea, Sub(r) r.txtUnidadMedida.Text = "LINEA " & n)
+        Assert.NotEqual("", Valor("SELECT cod_linea FROM alm_linea WHERE nom_linea='LINEA " & n & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub Referencia_SeRegistra()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevo(Of frmReferencia, frmReferenciaRegistro)(Function() Frm.frmReferencia, Sub(r) r.txtReferencia.Text = "REF " & n)
+        Assert.NotEqual("", Valor("SELECT cod_referencia FROM alm_referencia WHERE nom_referencia='REF " & n & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub TipoIngreso_SeRegistraInternoQueAfectaContabilidad()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevo(Of frmTipoIngreso, frmTipoIngresoRegistro)(Function() Frm.frmTipoIngreso, Sub(r)
+                                                                                  r.txtTipoIngreso.Text = "COMPRA " & n : r.rbtInterno.Checked = True : r.rbtSi.Checked = True
+                                                                              End Sub)
+        Assert.Equal("IS", Valor("SELECT CONCAT(interno_externo, afecta_contabilidad) FROM alm_orden_ingreso_tipo WHERE nom_tipo_ingreso='COMPRA " & n & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub TipoEgreso_SeRegistraExternoSinContabilidad()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevo(Of frmTipoEgreso, frmTipoEgresoRegistro)(Function() Frm.frmTipoEgreso, Sub(r)
+                                                                                r.txtTipoEgreso.Text = "CONSUMO " & n : r.rbtExterno.Checked = True : r.rbtNo.Checked = True
+                                                                            End Sub)
+        Assert.Equal("EN", Valor("SELECT CONCAT(interno_externo, afecta_contabilidad) FROM alm_orden_egreso_tipo WHERE nom_tipo_egreso='CONSUMO " & n & "'"))
+    End Sub
+End Class

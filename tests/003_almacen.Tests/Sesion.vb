@@ -1,0 +1,67 @@
+''' <summary>
+''' The session frmInicioSesion leaves behind (the catalogue's company, the seeded user admin, the working year),
+''' and the entity globals the main form's Load reads before its licence check; small reads of the database.
+''' </summary>
+Friend Module Sesion
+    ''' <summary>The program's default form instances (one set per thread: read them inside Ui.Run).</summary>
+    Friend ReadOnly Property Frm As almacen.My.MyProject.MyForms
+        Get
+            Return almacen.My.MyProject.Forms
+        End Get
+    End Property
+
+    Friend Const USUARIO As String = "admin", CONTRASEÑA As String = "admin", AÑO As Integer = 2026
+
+    Friend Sub Iniciar()
+        g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
+        If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
+        g_intAñoProcesar = AÑO : g_intAñoTrabajo = AÑO
+        g_strNombreUsuario = USUARIO : g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA" : g_lngIdeUsuario = 1 : g_intIdeUsuario = 1
+        Dim dt = SqlS.f_dtDataTable("SELECT * FROM configuracion", g_strConexion)
+        g_strNombreEntidad = dt.Rows(0)("nom_entidad") : g_strnit = dt.Rows(0)("nit_entidad") : g_strInformacion = dt.Rows(0)("dat_entidad")
+        g_strAfectarContabilidad = dt.Rows(0)("afectar_contabilidad_almacen") : g_strNormaniif = dt.Rows(0)("norma_niif")
+        g_strNombreDepartamento = dt.Rows(0)("nom_departamento")
+        If ts Is Nothing OrElse ts.IsDisposed Then ts = New ToolStrip()
+    End Sub
+
+    ''' <summary>
+    ''' Opens a window as the main form's menu handlers do (.MdiParent = Me: .Show(): .Activate()). The main form
+    ''' itself cannot be shown (its Load ends the program at the licence check), so a plain MDI container
+    ''' stands in for it as the parent.
+    ''' </summary>
+    Friend Function Abrir(Of T As Form)(f As T) As T
+        Dim host As New Form With {.IsMdiContainer = True, .Width = 1000, .Height = 700}
+        host.Show()
+        f.MdiParent = host
+        f.Show()
+        f.Activate()
+        Ui.Pump()
+        Return f
+    End Function
+
+    ''' <summary>First column of the first row of a query ("" when none).</summary>
+    Friend Function Valor(sql As String) As String
+        Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
+        Return If(dt.Rows.Count = 0, "", pg.f_strNulo(dt.Rows(0)(0)))
+    End Function
+
+    Friend Sub Ejecutar(sql As String)
+        SqlS.f_intSQL(sql, cn)
+    End Sub
+
+    ''' <summary>A number for codes and names that no earlier run used.</summary>
+    Private m_intUltimo As Integer
+    Friend Function Unico() As Integer
+        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 10000000 Mod 800000) + 100000)
+        Return m_intUltimo
+    End Function
+
+    ''' <summary>Answers the next modal dialog of type T with Fill (which clicks its button), after the answerer's tick.</summary>
+    Friend Function Dialogo(Of T As Form)(Fill As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(d)
+                   If Not TypeOf d Is T Then Return False
+                   d.BeginInvoke(New Action(Sub() Fill(DirectCast(d, T))))
+                   Return True
+               End Function
+    End Function
+End Module

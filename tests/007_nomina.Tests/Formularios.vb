@@ -1,0 +1,87 @@
+Imports System.Windows.Forms
+
+''' <summary>Opens the program's forms as its menu handlers do, and fills dialogs as a user would.</summary>
+Public Module Formularios
+    ''' <summary>The program's default instance of a form (what the menu handlers show), by name.</summary>
+    Public Function Forma(Nombre As String) As Form
+        Return DirectCast(Ui.Member(Global.nomina.My.MyProject.Forms, Nombre), Form)
+    End Function
+
+    ''' <summary>Shows a list form (without its MDI parent, whose Load runs the licence check) and activates it.</summary>
+    Public Function AbrirLista(Nombre As String) As Form
+        Dim f = Forma(Nombre)
+        Ui.Show(f)
+        f.Activate()
+        Ui.Pump(200)
+        Return f
+    End Function
+
+    ''' <summary>Clicks a button of the shared MDI toolbar (ts) that the active list form filled.</summary>
+    Public Sub Barra(Nombre As String)
+        Dim b = Variables.ts.Items(Nombre)
+        Assert.True(b IsNot Nothing, "toolbar button " & Nombre & " missing")
+        b.PerformClick()
+        Ui.Pump(200)
+    End Sub
+
+    Private Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each x As Control In c.Controls
+            Yield x
+            For Each y In Todos(x)
+                Yield y
+            Next
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Fills what a user fills in a registration dialog: the person by identification (as typed, then leaving the
+    ''' box), every list left unselected with its first entry, and every empty text box with a value its name asks
+    ''' for (Valores overrides by control name).
+    ''' </summary>
+    Public Sub Llenar(f As Form, Optional Valores As Dictionary(Of String, String) = Nothing)
+        If Valores Is Nothing Then Valores = New Dictionary(Of String, String)
+        Dim ident = f.Controls.Find("txtIdentificacion", True)
+        If ident.Length > 0 AndAlso Not Valores.ContainsKey("txtIdentificacion") Then
+            ident(0).Text = Datos.Identificacion
+            Try
+                Ui.Invoke(f, "txtIdentificacion_Leave", Nothing, EventArgs.Empty)
+            Catch ex As MissingMethodException
+            End Try
+        End If
+        For Each c In Todos(f).OfType(Of ComboBox)()
+            If c.SelectedIndex = -1 AndAlso c.Items.Count > 0 Then c.SelectedIndex = 0
+        Next
+        For Each c In Todos(f).OfType(Of TextBoxBase)()
+            Dim n = c.Name
+            If Valores.ContainsKey(n) Then c.Text = Valores(n) : Continue For
+            If c.Text.Trim <> "" AndAlso c.Text.Trim <> "0" Then Continue For
+            Dim l = n.ToLower
+            If l.Contains("porcentaje") Then
+                If c.Text = "" Then c.Text = "0"
+            ElseIf l.Contains("salariodesde") Then
+                c.Text = "0"
+            ElseIf l.Contains("salariohasta") Then
+                c.Text = "90000000"
+            ElseIf l.Contains("valor") OrElse l.Contains("cantidad") Then
+                c.Text = "1000"
+            ElseIf l.StartsWith("txtcodigo") OrElse l.StartsWith("txtnit") Then
+                c.Text = "1105"
+            ElseIf c.Text = "" Then
+                c.Text = "PRUEBA " & n.Substring(3).ToUpper
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs Accion on the next modal dialog (no message box) the answerer meets, after it has loaded.</summary>
+    Public Sub AlDialogo(a As DialogAnswerer, Accion As Action(Of Form))
+        a.OnForm = Function(dlg)
+                       a.OnForm = Nothing
+                       dlg.BeginInvoke(Sub() Accion(dlg))
+                       Return True
+                   End Function
+    End Sub
+
+    Public Sub Clic(f As Form, Boton As String)
+        DirectCast(f.Controls.Find(Boton, True)(0), Button).PerformClick()
+    End Sub
+End Module

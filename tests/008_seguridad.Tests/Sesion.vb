@@ -1,0 +1,42 @@
+''' <summary>
+''' The session frmInicioSesion2 leaves behind (entity of the catalogue, seeded user admin), and small
+''' reads of the company database for the checks.
+''' </summary>
+Friend Module Sesion
+    ''' <summary>The program's default form instances (My.Forms of seguridad).</summary>
+    Friend ReadOnly Property Frm As seguridad.My.MyProject.MyForms
+        Get
+            Return seguridad.My.MyProject.Forms
+        End Get
+    End Property
+
+    Friend Const USUARIO As String = "admin", CONTRASEÑA As String = "admin"
+
+    Friend Sub Iniciar()
+        g_strTipoServidor = SQL_SERVER
+        g_strBaseDatos = "sys_empresa"
+        Red.g_strNombreServidor = "127.0.0.1"
+        g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;" &
+            "Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
+        If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
+        g_strNombreUsuario = USUARIO : g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA" : g_intIdeUsuario = 1
+        g_intAñoTrabajo = Now.Year
+    End Sub
+
+    ''' <summary>First column of the first row of a query ("" when none).</summary>
+    Friend Function Valor(sql As String) As String
+        Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
+        Return If(dt.Rows.Count = 0, "", pg.f_strNulo(dt.Rows(0)(0)))
+    End Function
+
+    Friend Sub Ejecutar(sql As String)
+        SqlS.f_intSQL(sql, cn)
+    End Sub
+
+    ''' <summary>A number for names and ids that no earlier run used.</summary>
+    Private m_intUltimo As Integer
+    Friend Function Unico() As Integer
+        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 10000000 Mod 800000) + 100000)
+        Return m_intUltimo
+    End Function
+End Module

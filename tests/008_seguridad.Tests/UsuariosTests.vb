@@ -1,0 +1,116 @@
+''' <summary>SEG-04 users and their permissions, SEG-05 reactivating disabled users.</summary>
+Public Class UsuariosTests
+
+    ''' <summary>A program with one option, for permissions; returns the option id.</summary>
+    Private Shared Function ProgramaConOpcion(ide As Integer) As Integer
+        Ejecutar("INSERT INTO seg_programa(ide_programa, nom_programa) VALUES(" & ide & ", 'PRUEBA " & ide & "')")
+        Ejecutar("INSERT INTO seg_opcion(ide_opcion, ide_programa, nom_opcion) VALUES(" & ide & ", " & ide & ", 'OPCION " & ide & "')")
+        Return ide
+    End Function
+
+    ''' <summary>Clicks a permission box of the grid (the box toggles, then the grid reports the click).</summary>
+    Private Shared Sub Pulsar(f As frmUsuario, columna As String)
+        With f.dgvPermiso
+            .CurrentCell = .Rows(0).Cells(columna)
+            Ui.Invoke(f.dgvPermiso, "OnCellContentClick", New DataGridViewCellEventArgs(.Columns(columna).Index, 0))
+        End With
+        Ui.Pump(50)
+    End Sub
+
+    <Fact>
+    Public Sub NuevoUsuario_ObtieneYPierdePermisos()
+        Sesion.Iniciar()
+        Dim n = Unico(), nombre = "usr" & n
+        Dim opcion = ProgramaConOpcion(n)
+        Ui.Run(Sub(a)
+                   Ui.Show(Of mdiMenu)(Frm.mdiMenu)                          ' its Shown opens Frm.frmUsuario
+                   Dim reg = Ui.Show(Of frmUsuarioRegistro)(Frm.frmUsuarioRegistro)     ' Nuevo
+                   reg.txtUsuario.Text = nombre : reg.txtNombreCompleto.Text = "USUARIO DE PRUEBA"
+                   reg.txtContraseña.Text = "clave1" : reg.txtConfirmarContraseña.Text = "clave1"
+                   Ui.Ctl(Of Button)(reg, "btnAceptar").PerformClick()
+                   Dim ide = Valor("SELECT ide_usuario FROM seg_usuario WHERE nom_usuario='" & nombre & "'")
+                   Assert.NotEqual("", ide)
+                   Assert.Equal(pg.MD5("clave1"), Valor("SELECT con_usuario FROM seg_usuario WHERE ide_usuario=" & ide))
+                   Assert.Equal("NS", Valor("SELECT CONCAT(adm_usuario, usuario_activo) FROM seg_usuario WHERE ide_usuario=" & ide))
+                   Assert.Equal("NNNN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=" & ide & " AND ide_opcion=" & opcion))
+
+                   Dim f = Frm.frmUsuario
+                   f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(ide).Nodes(CStr(n))
+                   Ui.Pump()
+                   Assert.Equal(1, f.dgvPermiso.RowCount)
+                   Pulsar(f, "per_update")             ' update needs select: both granted
+                   Assert.Equal("SNSN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=" & ide & " AND ide_opcion=" & opcion))
+                   Pulsar(f, "per_select")            ' without select nothing stays
+                   Assert.Equal("NNNN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=" & ide & " AND ide_opcion=" & opcion))
+               End Sub, DialogResult.Yes)
+    End Sub
+
+    <Fact>
+    Public Sub Usuario_SeModificaSeDesactivaYSeElimina()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(" & n & ", 'mod" & n & "', 'ANTES', 'x', 'N', 'S')")
+        Ui.Run(Sub(a)
+                   Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Dim f = Frm.frmUsuario
+                   f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n))
+                   Dim m = Frm.frmUsuarioModificar
+                   a.OnForm = Function(d)                    ' the dialog Modificar opens: new names, Aceptar
+                                  If d IsNot m Then Return False
+                                  m.txtUsuarioNuevo.Text = "nuevo" & n : m.txtNombreCompletoNuevo.Text = "DESPUES"
+                                  m.btnAceptar.PerformClick()
+                                  Return True
+                              End Function
+                   Console.WriteLine("A " & String.Join("|", a.Messages))
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Console.WriteLine("B " & String.Join("|", a.Messages))
+                   Assert.Equal("nuevo" & n & "/DESPUES", Valor("SELECT CONCAT(nom_usuario, '/', nom_completo) FROM seg_usuario WHERE ide_usuario=" & n))
+
+                   f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n))
+                   Console.WriteLine("C " & String.Join("|", a.Messages))
+                   Ui.Item(f, "tsmDesactivarUsuario").PerformClick()
+                   Console.WriteLine("D " & String.Join("|", a.Messages))
+                   Assert.Equal("N", Valor("SELECT usuario_activo FROM seg_usuario WHERE ide_usuario=" & n))
+                   Assert.False(f.tvwUsuario.Nodes.ContainsKey(CStr(n)))
+               End Sub, DialogResult.Yes)
+        Ejecutar("UPDATE seg_usuario SET usuario_activo='S' WHERE ide_usuario=" & n)
+        Ui.Run(Sub(a)
+                   Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Dim f = Frm.frmUsuario
+                   f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n))
+                   Ui.Item(f, "tsmEliminar").PerformClick()
+                   Assert.Equal("", Valor("SELECT ide_usuario FROM seg_usuario WHERE ide_usuario=" & n))
+               End Sub, DialogResult.Yes)
+    End Sub
+
+    <Fact>
+    Public Sub NodoDePrograma_MuestraElAdministradorDeSuUsuario()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        ProgramaConOpcion(n)
+        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(" & n & ", 'adm" & n & "', 'ADMIN PRUEBA', 'x', 'S', 'S')")
+        Ui.Run(Sub(a)
+                   Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Dim f = Frm.frmUsuario
+                   f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n)).Nodes(CStr(n))
+                   Ui.Pump()
+                   Assert.True(f.chkAdministrador.Checked)
+                   Assert.Equal("S", Valor("SELECT adm_usuario FROM seg_usuario WHERE ide_usuario=" & n))
+               End Sub, DialogResult.Yes)
+    End Sub
+
+    <Fact>
+    Public Sub UsuarioInhabilitado_SeReactiva()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(" & n & ", 'ina" & n & "', 'INACTIVO', 'x', 'N', 'N')")
+        Ui.Run(Sub(a)
+                   Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Dim f = Ui.Show(Of frmUsuarioInhabilitado)(Frm.frmUsuarioInhabilitado)   ' Seguridad > Usuarios Inhabilitados
+                   f.tvwUsuario.Nodes(CStr(n)).Checked = True
+                   Ui.Ctl(Of Button)(f, "btnCambiarEstado").PerformClick()
+                   Assert.Equal("S", Valor("SELECT usuario_activo FROM seg_usuario WHERE ide_usuario=" & n))
+                   Assert.True(Frm.frmUsuario.tvwUsuario.Nodes.ContainsKey(CStr(n)))
+               End Sub, DialogResult.Yes)
+    End Sub
+End Class

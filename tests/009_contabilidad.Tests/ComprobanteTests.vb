@@ -1,0 +1,85 @@
+Imports System.Windows.Forms
+
+''' <summary>CON-02 / CON-06: vouchers through their list (frmMovContabilidad, frmMovContabilidadniif) and the editor it opens.</summary>
+Public Class ComprobanteTests
+    ''' <summary>Fills the voucher editor with lines (account, debit, credit) and saves it.</summary>
+    Private Shared Function Registrar(Descripcion As String, ParamArray Lineas As Object()()) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim r = TryCast(f, frmMovimientoContabilidadRegistro)
+                   If r Is Nothing Then Return False
+                   r.txtDes.Text = Descripcion
+                   For Each l In Lineas
+                       r.txtCodC.Text = CStr(l(0))
+                       r.txtDeb.Text = CStr(l(1))
+                       r.txtCre.Text = CStr(l(2))
+                       r.btnAgregar.PerformClick()
+                   Next
+                   r.btnGuardar.PerformClick()
+                   If r.Visible Then r.DialogResult = DialogResult.Cancel
+                   Return True
+               End Function
+    End Function
+
+    Private Shared Function Abrir(Tipo As String, Titulo As String) As frmMovContabilidad
+        ' ComprobanteDeConsignacionToolStripMenuItem_Click: New frmMovContabilidad, Tag = type, shown, titled
+        Dim f As New frmMovContabilidad With {.Tag = Tipo}
+        Ui.Show(f)
+        f.Text = Titulo
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ComprobanteCuadradoMueveLosSaldosDeSusCuentas()
+        Dim desc = "CONSIGNACION PRUEBA " & Now.Ticks
+        Dim antes = CDbl(Valor("SELECT COALESCE(SUM(deb_det - cre_det), 0) FROM view_con_encabezado_detalle WHERE cod_cue = '910505' AND YEAR(fec_enc) = @p0", Anno))
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Dim f = Abrir("CON", "Comprobante de Consignacion")
+                           ans.OnForm = Registrar(desc, {"910505", "1500,50", ""}, {"914105", "", "1500,50"})
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           Ui.Pump(300)
+                           ' The list shows the new voucher after the editor returns OK
+                           f.rbtBuscar_0.Checked = True
+                           f.txtNoComprobante.Text = ""
+                           f.btnBuscar_Click(Nothing, Nothing)
+                           Assert.Contains(f.dgvMovimiento.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("des_enc").Value) = desc)
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Dim enc = Tabla("SELECT * FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)
+        Assert.Equal(1, enc.Rows.Count)
+        Assert.Equal("CON", CStr(enc.Rows(0)("cod_tmc")))
+        Assert.Equal(1500.5, CDbl(enc.Rows(0)("deb_enc")))
+        Assert.Equal(1500.5, CDbl(enc.Rows(0)("cre_enc")))
+        Dim despues = CDbl(Valor("SELECT SUM(deb_det - cre_det) FROM view_con_encabezado_detalle WHERE cod_cue = '910505' AND YEAR(fec_enc) = @p0", Anno))
+        Assert.Equal(antes + 1500.5, despues)
+        Assert.Equal(-1500.5, CDbl(Valor("SELECT SUM(deb_det - cre_det) FROM view_con_encabezado_detalle WHERE cod_cue = '914105' AND des_enc = @p0", desc)))
+    End Sub
+
+    <Fact>
+    Public Sub ComprobanteDescuadradoNoSeGuarda()
+        Dim desc = "DESCUADRADO " & Now.Ticks
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Dim f = Abrir("CON", "Comprobante de Consignacion")
+                           ans.OnForm = Registrar(desc, {"910505", "100", ""}, {"914105", "", "90"})
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                       End Sub)
+        Assert.Contains(a.Messages, Function(m) m.Contains("no está cuadrado"))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)))
+    End Sub
+
+    <Fact>
+    Public Sub CuentaNoAuxiliarNoRecibeMovimiento()
+        Dim desc = "NO AUXILIAR " & Now.Ticks
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Dim f = Abrir("CON", "Comprobante de Consignacion")
+                           ans.OnForm = Registrar(desc, {"91", "100", ""})
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                       End Sub)
+        Assert.Contains(a.Messages, Function(m) m.Contains("no es auxiliar"))
+    End Sub
+End Class

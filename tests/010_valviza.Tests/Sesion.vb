@@ -1,0 +1,110 @@
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The session frmInicioSesion leaves behind (the catalogue's company, the seeded user admin, the working year) and
+''' the main form mdisysfacturacion that opens every job's window; small reads of the database.
+''' </summary>
+Friend Module Sesion
+    Friend ReadOnly Property Frm As valviza.My.MyProject.MyForms
+        Get
+            Return valviza.My.MyProject.Forms
+        End Get
+    End Property
+
+    Friend Const USUARIO As String = "admin", CONTRASEÑA As String = "admin", AÑO As Integer = 2026
+
+    ''' <summary>What the login sets (frmInicioSesion: connection, user, year).</summary>
+    Friend Sub Iniciar()
+        g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
+        If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
+        g_intAñoProcesar = AÑO
+        g_strNombreUsuario = USUARIO : g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA" : g_intIdeUsuario = 1
+    End Sub
+
+    ''' <summary>The main form as the login shows it (its Load sets ts, the year and the entity globals).</summary>
+    Friend Function Principal() As mdisysfacturacion
+        Dim m = Frm.mdisysfacturacion
+        If Not m.Visible Then Ui.Show(m)
+        Return m
+    End Function
+
+    ''' <summary>Clicks a menu item of the main form and pumps the window it opens.</summary>
+    Friend Sub Menu(nombre As String)
+        Ui.Item(Principal(), nombre).PerformClick()
+        Ui.Pump(300)
+    End Sub
+
+    ''' <summary>First column of the first row of a query ("" when none).</summary>
+    Friend Function Valor(sql As String) As String
+        Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
+        Return If(dt.Rows.Count = 0, "", pg.f_strNulo(dt.Rows(0)(0)))
+    End Function
+
+    Friend Sub Ejecutar(sql As String)
+        SqlS.f_intSQL(sql, cn)
+    End Sub
+
+    ''' <summary>A number for codes and names that no earlier run used.</summary>
+    Private m_intUltimo As Integer
+    Friend Function Unico() As Integer
+        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 10000000 Mod 800000) + 100000)
+        Return m_intUltimo
+    End Function
+
+    ''' <summary>A customer (tercero cod_tipo C) in Cali with the given loyalty points; returns its cod_ter.</summary>
+    Friend Function Cliente(n As Integer, Optional puntos As String = "0") As String
+        Dim cod = "C" & n
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, rep_legal, dir_ter, tel_ter, email, ide_mun, cod_tipo, cla_ter, cod_dependencia) " &
+                 "VALUES ('" & cod & "', '9" & n & "', 'CLIENTE " & n & "', 'REP " & n & "', 'CALLE " & n & "', '555" & n & "', 'c" & n & "@pruebas.example', '76001', 'C', 'C', '" & puntos & "')")
+        Return cod
+    End Function
+
+    ''' <summary>Answers every report viewer the job opens (frmReporteNet) by keeping its report and closing it.</summary>
+    Friend Function Reportes(vistos As List(Of CrystalDecisions.CrystalReports.Engine.ReportDocument)) As Func(Of Form, Boolean)
+        Return Function(d)
+                   If Not TypeOf d Is frmReporteNet Then Return False
+                   vistos.Add(DirectCast(d, frmReporteNet).g_Reporte)
+                   d.BeginInvoke(New Action(Sub() d.Close()))
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Answers the next modal dialog of type T with Fill (which clicks its button), after the answerer's tick.</summary>
+    Friend Function Dialogo(Of T As Form)(Fill As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(d)
+                   If Not TypeOf d Is T Then Return False
+                   d.BeginInvoke(New Action(Sub() Fill(DirectCast(d, T))))
+                   Return True
+               End Function
+    End Function
+End Module
+
+''' <summary>Data the documents need, and typing into a grid cell as a user does.</summary>
+Friend Module Datos
+    ''' <summary>An article with stock, average cost 1000, price 1500 and 19% VAT; returns its code.</summary>
+    Friend Function Articulo(n As Integer, Optional existencias As Integer = 50) As String
+        Dim cod = "A" & n
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, can_articulo, val_promedio, pre_articulo, iva_articulo, con_devolutivo) " &
+                 "VALUES ('" & cod & "', 'ARTICULO " & n & "', " & existencias & ", 1000, 1500, 19, 'S')")
+        Return cod
+    End Function
+
+    ''' <summary>Types a value into a cell of the grid (begin edit, text, end edit). On the grid's new-entry row a row
+    ''' is added first, as the article button of the grids does (Mono moves an edit of the new-entry row to the next row).</summary>
+    Friend Sub Celda(dgv As DataGridView, fila As Integer, columna As String, valor As String)
+        dgv.Focus()
+        If dgv.Rows(fila).IsNewRow Then dgv.Rows.Add()
+        dgv.CurrentCell = dgv.Rows(fila).Cells(columna)
+        dgv.BeginEdit(True)
+        dgv.EditingControl.Text = valor
+        dgv.EndEdit()
+        Ui.Pump(50)
+    End Sub
+
+    ''' <summary>Types the identification into a box and leaves it (its Leave handler looks the party up).</summary>
+    Friend Sub Tercero(caja As Control, nit As String, siguiente As Control)
+        Ui.Focus(caja)
+        caja.Text = nit
+        Ui.Focus(siguiente)
+    End Sub
+End Module
