@@ -3,10 +3,11 @@
 #  - MariaDB on 127.0.0.1:3307 (data outside the repo), holding the company database sys_empresa
 #    (database/schema.sql + seed.sql) and the licence database gerencie (database/licencias.sql: always refuses);
 #  - the SQL Server stand-in (stubs/sqlserver) on 127.0.0.1:1433, which hands each statement to MariaDB;
+#  - the e-invoicing web API stand-in (stubs/einvoice) on 127.0.0.1:8585;
 #  - the local Firebird catalogues out/firebird/gerencie.gdb and sys_apolo.gdb (database/catalogo.sql), and the
 #    names under out/ by which the programs' Windows-style paths (<exe dir>\..\firebird\...) reach them and the
 #    Firebird client library.
-# Usage: scripts/services.sh start|stop|env      (start reloads the databases from the files: a fresh state)
+# Usage: scripts/services.sh start|reset|stop|env   (start loads the databases when their files changed; reset always)
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 RUN=${SUITE_RUN:-/tmp/suite-run}
@@ -39,18 +40,23 @@ start_mariadb() {
 }
 
 load_databases() {
+  # reload only when the files changed since the last load (several runs may share the running services)
+  local extra=${SUITE_SCHEMA_EXTRA:-$([ -z "${CI:-}" ] && echo /work/schema-parts)} sum
+  sum=$(cat "$ROOT"/database/*.sql ${extra:+"$extra"/*.sql} 2>/dev/null | md5sum)
+  if [ "${1:-}" != force ] && [ "$sum" = "$(cat "$RUN/loaded.md5" 2>/dev/null)" ]; then return; fi
   $SQL -e "DROP DATABASE IF EXISTS sys_empresa; CREATE DATABASE sys_empresa; DROP DATABASE IF EXISTS gerencie;"
   $SQL sys_empresa < "$ROOT/database/schema.sql"
   # work in progress of a session (never in CI): schema fragments not yet in schema.sql
-  local extra=${SUITE_SCHEMA_EXTRA:-$([ -z "${CI:-}" ] && echo /work/schema-parts)}
   if [ -n "$extra" ] && [ -d "$extra" ]; then cat "$extra"/*.sql 2>/dev/null | $SQL --force sys_empresa || true; fi
   $SQL sys_empresa < "$ROOT/database/seed.sql"
   $SQL < "$ROOT/database/licencias.sql"
+  echo "$sum" >"$RUN/loaded.md5"
 }
 
 make_catalogues() {
   mkdir -p "$OUT/firebird/Firebird_x64" "$OUT/firebird/Firebird_x86"
   for db in gerencie sys_apolo; do
+    [ "${1:-}" != force ] && [ -f "$OUT/firebird/$db.gdb" ] && continue
     rm -f "$OUT/firebird/$db.gdb"
     { echo "CREATE DATABASE '$OUT/firebird/$db.gdb' USER 'SYSDBA' PASSWORD 'masterkey' DEFAULT CHARACTER SET UTF8;"
       cat "$ROOT/database/catalogo.sql"; } | FIREBIRD=$FBDIR isql-fb -q >/dev/null
@@ -74,11 +80,20 @@ start_stub() {
   echo "services.sh: the SQL Server stand-in did not start, see $RUN/stub.log" >&2; return 1
 }
 
+start_einvoice() {  # the e-invoicing web API stand-in on 127.0.0.1:8585 (010); token and NIT as the seed holds them
+  local exe=$OUT/stubs/einvoice/EInvoiceStub.exe
+  if [ -f "$RUN/einvoice.pid" ] && kill -0 "$(cat "$RUN/einvoice.pid")" 2>/dev/null; then return; fi
+  [ -f "$exe" ] || return 0
+  nohup mono "$exe" --token token-de-pruebas-010 --nit 900000001 --port 8585 --dir "$RUN/einvoice" >"$RUN/einvoice.log" 2>&1 &
+  echo $! >"$RUN/einvoice.pid"
+}
+
 case "${1:-}" in
-  start) start_mariadb; load_databases; make_catalogues; start_stub; echo "services started" ;;
+  start) start_mariadb; load_databases; make_catalogues; start_stub; start_einvoice; echo "services started" ;;
+  reset) start_mariadb; load_databases force; make_catalogues force; start_stub; start_einvoice; echo "services started afresh" ;;
   stop)
-    [ -f "$RUN/stub.pid" ] && kill "$(cat "$RUN/stub.pid")" 2>/dev/null || true; rm -f "$RUN/stub.pid"
+    for p in stub einvoice; do [ -f "$RUN/$p.pid" ] && kill "$(cat "$RUN/$p.pid")" 2>/dev/null || true; rm -f "$RUN/$p.pid"; done
     $SQL -e 'SHUTDOWN' 2>/dev/null || true; echo "services stopped" ;;
   env) env_lines ;;
-  *) echo "usage: $0 start|stop|env" >&2; exit 2 ;;
+  *) echo "usage: $0 start|reset|stop|env" >&2; exit 2 ;;
 esac

@@ -18,7 +18,7 @@ Public Class frmActualizacion
         Else
             m_blnRutaCorrecta = True
         End If
-        rutaDestino = My.Application.Info.DirectoryPath.Substring(0, My.Application.Info.DirectoryPath.LastIndexOf("\"))
+        rutaDestino = IO.Path.GetDirectoryName(My.Application.Info.DirectoryPath)
         If Not File.Exists(rutaDestino & "\sys_act_mod\sys_act_mod.exe") Then
             m_blnRutaCorrecta = False
         Else

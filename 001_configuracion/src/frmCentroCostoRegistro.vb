@@ -49,7 +49,7 @@ Public Class frmCentroCostoRegistro
         ' Both branches open g_Tran before reaching here, and every rejected check leaves with
         ' Exit Sub before any transaction is started.
         g_Tran.Commit()
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 

@@ -51,18 +51,17 @@ Partial Public Class frmDatosGenerales
                          "des_inventario='" & IIf(chkDescargarInventario.CheckState = CheckState.Checked, "S", "N") & "'", cn, g_Tran)
 
         If picEncabezadoIzquierdo.Image IsNot Nothing Then
-
-
+            SqlS.GuardarImagen(pg.Image2Bytes(picEncabezadoIzquierdo.Image), "configuracion", "logo_encabezado_izquierdo", cn, g_Tran)
         End If
 
         If picEncabezadoDerecho.Image IsNot Nothing Then
-
+            SqlS.GuardarImagen(pg.Image2Bytes(picEncabezadoDerecho.Image), "configuracion", "logo_encabezado_derecho", cn, g_Tran)
         End If
 
         ' Commit only after the UPDATE succeeds; the form is released only after the commit.
         g_Tran.Commit()
 
-        Dispose()
+        Close()
 
     End Sub
 

@@ -107,7 +107,7 @@ ManejadorErrores:
 
         ' Runs only after a successful commit, so on a duplicate the dialog stays open for
         ' correction.
-        Dispose()
+        Close()
 
     End Sub
 

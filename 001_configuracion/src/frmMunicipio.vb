@@ -168,7 +168,7 @@ Public Class frmMunicipio
         dgvMunicipio.AutoGenerateColumns = False
         ' Ide_Mun stays in the grid though hidden, because the modify and delete actions read the
         ' key from it.
-        dgvMunicipio.Columns("Ide_Mun").Visible = False
+        dgvMunicipio.Columns("ide_mun").Visible = False
 
         With dgvDepartamento
             .DataSource = f_dsDataSet("SELECT * FROM DEPARTAMENTO ", "DEPARTAMENTO", cn, Nothing)

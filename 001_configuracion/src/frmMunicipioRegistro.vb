@@ -65,7 +65,7 @@ Public Class frmMunicipioRegistro
         ' first.
         g_Tran.Commit()
         ' Closes the dialog once the save is committed.
-        Dispose()
+        Close()
     End Sub
 
     ''' <summary>

@@ -49,7 +49,7 @@ Public Class frmañotrabajoRegistro
         ' Only reached after one of the two branches has begun g_Tran. Every rejection exits
         ' before BeginTransaction, so nothing is left open.
         g_Tran.Commit()
-        MyBase.Dispose()
+        MyBase.Close()
 
     End Sub
 

@@ -25,7 +25,7 @@ Public Class frmcorreoregistro
         ' Both branches begin a transaction first, because g_blnEditando is either False or True;
         ' a new record commits an empty transaction.
         g_Tran.Commit()
-        MyBase.Dispose()
+        MyBase.Close()
     End Sub
     Private Function f_blnDatosCorrectos() As Boolean
         ' Exit Function leaves the default False, so the save is skipped.

@@ -28,7 +28,7 @@ Public Class frmfacturaregistro
 
         ' Both branches reach here, so each must have opened the transaction first.
         Variables.g_Tran.Commit()
-        Dispose()
+        Close()
 
     End Sub
 

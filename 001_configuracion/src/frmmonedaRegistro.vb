@@ -21,7 +21,7 @@ Public Class frmmonedaRegistro
         ' Both branches start g_Tran, so a transaction is always open here.
         g_Tran.Commit()
 
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Function f_blnDatosCorrectos() As Boolean

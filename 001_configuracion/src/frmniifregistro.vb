@@ -11,7 +11,7 @@ Public Class frmniifregistro
         cmd.Parameters.AddWithValue("@norma_niif", IIf(rbtsi.Checked, "S", "N"))
         cmd.ExecuteNonQuery()
         g_Tran.Commit()
-        MyBase.Dispose()
+        MyBase.Close()
     End Sub
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click

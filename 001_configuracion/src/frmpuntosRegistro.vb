@@ -14,7 +14,7 @@ Public Class frmpuntosRegistro
         cmd.Parameters.AddWithValue("@puntos", pg.f_Val(txtnivel.Text))
         cmd.ExecuteNonQuery()
         g_Tran.Commit()
-        MyBase.Dispose()
+        MyBase.Close()
     End Sub
 
     Private Function f_blnDatosCorrectos() As Boolean

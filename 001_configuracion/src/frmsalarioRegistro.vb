@@ -51,7 +51,7 @@ Public Class frmsalarioRegistro
         Variables.g_Tran.Commit()
 
         ' Closes the dialog only after a successful commit.
-        Dispose()
+        Close()
 
     End Sub
 

@@ -34,7 +34,7 @@ Public Class frmvendedorregistro
             f_intSQL("UPDATE vendedor SET nom_vendedor = '" & SqlTexto(txtCargo.Text) & "', dir_vendedor = '" & SqlTexto(txtnivel.Text) & "', tel_vendedor = '" & SqlTexto(txttelf.Text) & "', cel_vendedor = '" & SqlTexto(txtcel.Text) & "' WHERE ide_vendedor = '" & SqlTexto(txtCodigo.Text) & "'", cn, g_Tran)
         End If
         g_Tran.Commit()
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Function f_blnDatosCorrectos() As Boolean
         ' Only the first empty field is reported and focused. Phone and mobile may be left blank.

@@ -457,6 +457,7 @@ L0:
         tlp2.ColumnStyles(3).Width = AnchoColumna4
         tlp2.ColumnStyles(4).Width = AnchoColumna5
         On Error GoTo 0
+        Err.Clear() ' a missing column (while the designer builds the grid) is no error to report later
     End Sub
     Private Sub dgvPermiso_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles dgvPermiso.ColumnWidthChanged
         CuadraTamañoCeldaTablelayoPanel()

@@ -89,7 +89,7 @@ Public Class frmTipoMovimientoContableRegistro
             g_Tran.Commit()
             pgb.Visible = False
             ' The search list is refreshed after the commit, so it shows the stored values.
-            frmCree.btnBuscar_Click(Nothing, Nothing)
+            frmTipoMovimientoContable.btnBuscar_Click(Nothing, Nothing)
             MsgBox("Información almacenada con éxito.", MsgBoxStyle.Information + MsgBoxStyle.ApplicationModal, g_strApp)
             ' Editing closes the dialog. A new entry clears the text boxes for the next one, but
             ' both flags keep their state.

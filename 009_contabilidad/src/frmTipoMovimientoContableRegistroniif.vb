@@ -112,7 +112,7 @@ Public Class frmTipoMovimientoContableRegistroniif
             g_Tran.Commit()
             pgb.Visible = False
             ' Runs after the commit, so the calling list is reloaded with the saved row.
-            frmCree.btnBuscar_Click(Nothing, Nothing)
+            frmTipoMovimientoContableniif.btnBuscar_Click(Nothing, Nothing)
             MsgBox("Información almacenada con éxito.", MsgBoxStyle.Information, g_strApp)
 
             ' An edit closes the dialog; a new entry clears the fields so another one can be

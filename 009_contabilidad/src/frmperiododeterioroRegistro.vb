@@ -114,7 +114,7 @@ Public Class frmperiododeteriororegistro
             g_Tran.Commit()
             pgb.Visible = False
             ' Called after Commit so the list reloads with the saved row included.
-            frmRetencionFuente.btnBuscar_Click(Nothing, Nothing)
+            frmperiododeterioro.btnBuscar_Click(Nothing, Nothing)
             MsgBox("Información almacenada con éxito.", MsgBoxStyle.Information, g_strApp)
 
             'Cerrar el formulario si fue llamado para editar, limpiar e inicializar

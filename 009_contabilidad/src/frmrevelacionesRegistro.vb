@@ -71,7 +71,7 @@ Public Class frmrevelacionesRegistro
         ' returns True.
         On Error GoTo ErrMasterIn
         Call GuardarMarca()
-        frmMarca.LlenarMarca()
+        frmrevelaciones.btnBuscar_Click(Nothing, Nothing)
 
 ErrMasterIn:
         If f_blnError(gc_strMensajeErrorGuardarNuevoCTO) Then

@@ -124,7 +124,7 @@ Partial Public Class frmMovimientosCotizacion
         ' row only.
         With dt.Rows(0)
             txtNumeroCotizacion.Text = .Item("num_cotizacion")
-            mskFecha.Text = Format(.Item("fec_cotizacion"), "MM/dd/yyyy")
+            mskFecha.Text = Format(.Item("fec_cotizacion"), "dd/MM/yyyy")
             txtVigencia.Text = .Item("vig_cotizacion")
             txtIdentificacionCliente.Text = .Item("nit_ter")
 

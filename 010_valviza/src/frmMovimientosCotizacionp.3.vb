@@ -285,7 +285,7 @@ Partial Public Class frmMovimientosCotizacionp
             With dtCotizacion.Rows(0)
                 txtNumeroCotizacion.Text = .Item("num_cotizacion")
                 ' Formatted to match the date mask, whose empty state is set in Limpiar_Objeto.
-                mskFecha.Text = Format(.Item("fec_cotizacion"), "MM/dd/yyyy")
+                mskFecha.Text = Format(.Item("fec_cotizacion"), "dd/MM/yyyy")
                 txtVigencia.Text = .Item("vig_cotizacion")
                 txtIdentificacionCliente.Text = .Item("nit_ter")
                 BuscarTercero(.Item("nit_ter"), txtCliente)

@@ -343,6 +343,7 @@ Partial Public Class frmMovimientosRemision
                     f_intSQL(strSql, cn, g_Tran)
 
                     If g_strDescargarInventario.ToUpper = "S" Then
+                        ActualizarInventario(r, m_strNumeroMovimiento)
                     End If
                 End If
                 ' r never passes RowCount - 1, so the bar stays within Maximum.

@@ -113,7 +113,7 @@ Public Class frmMovimientosValviZaliminar
                 txtNumeroFactura.Text = .Item("num_factura")
 
                 ''--- mskFechaVencimiento        
-                mskFechaVencimiento.Text = Format(.Item("fec_vencimiento"), "MM/dd/yyyy")
+                mskFechaVencimiento.Text = Format(.Item("fec_vencimiento"), "dd/MM/yyyy")
 
                 ''--- txtNumeroCotizacion     
                 txtNumeroCotizacion.Text = .Item("num_cotizacion")
@@ -204,10 +204,10 @@ Public Class frmMovimientosValviZaliminar
 
 
                     ''--- mskFecha        
-                    mskFecha.Text = Format(.Item("fec_factura"), "MM/dd/yyyy")
+                    mskFecha.Text = Format(.Item("fec_factura"), "dd/MM/yyyy")
 
                     ''--- mskFechaVencimiento        
-                    mskFechaVencimiento.Text = Format(.Item("fec_vencimiento"), "MM/dd/yyyy")
+                    mskFechaVencimiento.Text = Format(.Item("fec_vencimiento"), "dd/MM/yyyy")
 
                     ''--- txtCliente        
                     txtCliente.Text = .Item("nombrecliente")

@@ -133,7 +133,7 @@ Public Class frmServicioRegistro
 
         On Error GoTo L0
         GuardarServicio()
-        If frmServicioTipoEgresoContabilidad.Visible Then frmServicioTipoEgresoContabilidad.BuscarArticulo()
+        For Each frmServicio In Application.OpenForms.OfType(Of frmServicioTipoEgresoContabilidad)().ToList() : frmServicio.BuscarArticulo() : Next
 L0:
         Dim strError As String = ""
         If pg.f_blnError(strError) Then

@@ -400,7 +400,7 @@ L0:
         End If
     End Sub
 
-    Private Sub txtCodigoiva_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoDebito.KeyPress
+    Private Sub txtCodigoiva_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = ChrW(13) Then
             If txtCuentaiva.Text = "" Then
                 btnSeleccionarCodigoiva.Focus()
@@ -410,7 +410,7 @@ L0:
         End If
     End Sub
 
-    Private Sub txtCodigoiva_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoDebito.TextChanged
+    Private Sub txtCodigoiva_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         txtCuentaiva.Text = ""
         If txtCodigoiva.Text <> "" Then
             BuscarCodigoiva()

@@ -111,7 +111,7 @@ Public Class frmparqueaderocobro
 
         MessageBox.Show("Información almacenadas con éxito.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1)
 
-        With frmClientes
+        With frmparqueadero
             .btnBuscar_Click(.btnBuscar, New System.EventArgs())
         End With
         If g_blnEditando Then Me.Close()

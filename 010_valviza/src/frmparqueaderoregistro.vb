@@ -93,7 +93,7 @@ Public Class frmparqueaderoregistro
         imprimir()
 
         ' Runs the search on frmClientes again so its list reflects the new entry.
-        With frmClientes
+        With frmparqueadero
             .btnBuscar_Click(.btnBuscar, New System.EventArgs())
         End With
         If g_blnEditando Then

@@ -146,10 +146,13 @@ Public Class mdisysfacturacion
     End Sub
 
     Private Sub tsmConfiguracionParqueadero_Click(sender As Object, e As EventArgs) Handles tsmConfiguracionParqueadero.Click
+        ' The form inserts the single configuration row (codigo '1') or, once it exists, updates it.
+        g_blnEditando = f_blnEncontrado("alm_parqueadero_conf", "codigo='1'", "codigo", g_strConexion)
         frmconfiguracion.ShowDialog()
     End Sub
 
     Private Sub tsmServicioRegistro_Click(sender As Object, e As EventArgs) Handles tsmServicioRegistro.Click
+        g_blnEditando = False
         frmServicioRegistro.ShowDialog()
     End Sub
 

@@ -1,6 +1,5 @@
 Imports Zalravex.FachadaNegocios
 Imports cm = sys_talento_humano.ConstantesComunes
-Imports pg = sys_talento_humano.Procedimientos_Zalravex
 Imports utl = sys_talento_humano.Utilidades
 
 Imports CrystalDecisions.CrystalReports.Engine

@@ -1,4 +1,3 @@
-Imports pg = SyS.SqlCommand
 
 Partial Public Class frmPersonalRegistro
     Inherits System.Windows.Forms.Form

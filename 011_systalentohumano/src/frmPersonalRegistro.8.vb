@@ -1,4 +1,3 @@
-Imports pg = Procedimientos_Generales
 Partial Public Class frmPersonalRegistro
     Inherits System.Windows.Forms.Form
     Private Sub Guardar_Personal()

@@ -279,10 +279,14 @@ Friend Module Translator
                 End If
             Next
         End If
-        ' DELETE t WHERE ... (no FROM)
+        ' CREATE/ALTER TABLE: storage clauses and T-SQL column types
+        If items(i0).IsWord("CREATE", "ALTER") AndAlso NextAt(items, i0 + 1) < items.Count AndAlso items(NextAt(items, i0 + 1)).IsWord("TABLE") Then
+            Ddl(items)
+        End If
+        ' DELETE t WHERE ... (no FROM anywhere)
         If items(i0).IsWord("DELETE") Then
             Dim j As Integer = NextAt(items, i0 + 1)
-            If j < items.Count AndAlso Not items(j).IsWord("FROM") AndAlso (items(j).Kind = TK.Ident OrElse items(j).Kind = TK.QIdent) Then
+            If j < items.Count AndAlso Not items.Exists(Function(x) x.IsWord("FROM")) AndAlso (items(j).Kind = TK.Ident OrElse items(j).Kind = TK.QIdent) Then
                 items.Insert(j, Raw("FROM "))
             End If
         End If
@@ -301,6 +305,39 @@ Friend Module Translator
         End If
         Return items
     End Function
+
+    Private ReadOnly DdlTypes As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+        {"image", "LONGBLOB"}, {"ntext", "LONGTEXT"}, {"text", "LONGTEXT"}, {"money", "DECIMAL(19,4)"},
+        {"smallmoney", "DECIMAL(10,4)"}, {"uniqueidentifier", "CHAR(36)"}, {"smalldatetime", "DATETIME"},
+        {"datetime2", "DATETIME(6)"}, {"xml", "LONGTEXT"}}
+
+    ''' <summary>ON [PRIMARY], CLUSTERED, WITH (...) index options, IDENTITY(a,b), (max) and T-SQL-only types.</summary>
+    Private Sub Ddl(items As List(Of Node))
+        Dim k As Integer = 0
+        While k < items.Count
+            Dim n As Node = items(k)
+            Dim nx As Integer = NextAt(items, k + 1)
+            If n.IsGroup Then
+                Ddl(n.Items)
+            ElseIf n.IsWord("ON", "TEXTIMAGE_ON") AndAlso nx < items.Count AndAlso (items(nx).IsWord("PRIMARY") OrElse (items(nx).Kind = TK.QIdent AndAlso items(nx).Text.Equals("PRIMARY", StringComparison.OrdinalIgnoreCase))) Then
+                items.RemoveRange(k, nx - k + 1) : Continue While
+            ElseIf n.IsWord("CLUSTERED", "NONCLUSTERED") Then
+                items.RemoveAt(k) : Continue While
+            ElseIf n.IsWord("WITH") AndAlso nx < items.Count AndAlso items(nx).IsGroup Then
+                items.RemoveRange(k, nx - k + 1) : Continue While
+            ElseIf n.IsWord("IDENTITY") Then
+                If nx < items.Count AndAlso items(nx).IsGroup Then items.RemoveRange(k + 1, nx - k)
+                items(k) = Tok(TK.Ident, "AUTO_INCREMENT")
+            ElseIf n.Kind = TK.Ident AndAlso nx < items.Count AndAlso items(nx).IsGroup AndAlso n.IsWord("varchar", "nvarchar", "varbinary") AndAlso Trimmed(items(nx).Items).Equals("max", StringComparison.OrdinalIgnoreCase) Then
+                items.RemoveRange(k + 1, nx - k)
+                items(k) = Tok(TK.Ident, If(n.IsWord("varbinary"), "LONGBLOB", "LONGTEXT"))
+            ElseIf n.Kind = TK.Ident AndAlso DdlTypes.ContainsKey(n.Text) AndAlso k > 0 AndAlso PrevAt(items, k - 1) >= 0 AndAlso
+                   (items(PrevAt(items, k - 1)).Kind = TK.QIdent OrElse items(PrevAt(items, k - 1)).Kind = TK.Ident) AndAlso Not IsKeyword(items(PrevAt(items, k - 1))) Then
+                items(k) = Tok(TK.Ident, DdlTypes(n.Text))
+            End If
+            k += 1
+        End While
+    End Sub
 
     ''' <summary>Rewrites one level of items (and, first, the groups inside it).</summary>
     Private Sub Rewrite(items As List(Of Node))
@@ -369,6 +406,8 @@ Friend Module Translator
                 End If
             ElseIf callGroup IsNot Nothing Then
                 RewriteCall(items, i, nx)
+                ' MariaDB parses these built-ins only with "(" right after the name
+                If nx > i + 1 AndAlso items(i).Kind = TK.Ident AndAlso SpecialBuiltins.Contains(items(i).Text) Then items.RemoveRange(i + 1, nx - i - 1)
             End If
             i += 1
         End While
@@ -394,6 +433,11 @@ Friend Module Translator
         End If
         Return False
     End Function
+
+    Private ReadOnly SpecialBuiltins As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+        "ADDDATE", "BIT_AND", "BIT_OR", "BIT_XOR", "CAST", "COUNT", "CURDATE", "CURTIME", "DATE_ADD", "DATE_SUB", "EXTRACT",
+        "GROUP_CONCAT", "MAX", "MID", "MIN", "NOW", "POSITION", "STD", "STDDEV", "SUBDATE", "SUBSTR", "SUBSTRING", "SUM",
+        "SYSDATE", "TRIM", "VARIANCE", "AVG"}
 
     Private ReadOnly Renames As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"GETDATE", "NOW"}, {"GETUTCDATE", "UTC_TIMESTAMP"}, {"ISNULL", "IFNULL"}, {"LEN", "CHAR_LENGTH"},

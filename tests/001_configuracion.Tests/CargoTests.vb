@@ -26,3 +26,4 @@ Public Class CargoTests
         Assert.Equal(0, Consulta("SELECT * FROM cargo WHERE cod_cargo = @p0", Cod).Rows.Count)
     End Sub
 End Class
+

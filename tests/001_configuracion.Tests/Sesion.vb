@@ -26,6 +26,8 @@ Public Module Sesion
         For Each g In {"g_intAño", "g_intAñoTrabajo", "g_intAñoActual"}
             Ui.SetGlobal(Programa, g, 2026)
         Next
+        ' Dates are typed dd/MM/yyyy, as on the machines the program serves.
+        Ui.Invoke(Ui.TypeOfProgram(Programa, "pg"), "EstablecerCulturaRegionalColombia")
         Dim cn = DirectCast(Ui.GetGlobal(Programa, "cn"), SqlConnection)
         If cn.State <> ConnectionState.Closed Then cn.Close()
         cn.ConnectionString = Conexion()
@@ -33,8 +35,15 @@ Public Module Sesion
         Return Ui.Show(Forma("mdisysconfiguracion"))
     End Function
 
-    ''' <summary>Clicks a menu item of a form.</summary>
+    ''' <summary>
+    ''' Clicks a menu item of a form. A child window is activated first, as the user's click on it does: the
+    ''' forms set their menu's state on Activated (after a dialog, Mono has left it disabled).
+    ''' </summary>
     Public Sub Clic(Form As Form, Item As String)
+        If Form.IsMdiChild Then
+            Ui.Invoke(Form, "OnActivated", EventArgs.Empty)
+            Ui.Pump(50)
+        End If
         Ui.Item(Form, Item).PerformClick()
         Ui.Pump()
     End Sub
@@ -74,8 +83,11 @@ Public Module Sesion
                            Reporte = DirectCast(Ui.Member(f, "g_Reporte"), CrystalDecisions.CrystalReports.Engine.ReportDocument)
                            Return False
                        End If
-                       Llenar(f)
-                       Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                       ' Later, outside the answerer's timer tick, so that the dialogs the click opens get answered.
+                       f.BeginInvoke(Sub()
+                                         Llenar(f)
+                                         Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                                     End Sub)
                        Return True
                    End Function
     End Sub

@@ -37,7 +37,8 @@ Friend Module Sesion
             Variables.cn.ConnectionString = Variables.g_strConexion
             Variables.cn.Open()
         End If
-        Dim principal As New mdinomina()
+        ' mdinomina_Load sets ts = tsBarra; the list forms add their buttons to the default instance's tsBarra.
+        Dim principal = Formas.mdinomina
         Variables.ts = principal.tsBarra
         Return principal
     End Function
@@ -56,13 +57,53 @@ Friend Module Sesion
                        If Not TypeOf f Is T Then Return False
                        Try
                            Llenar(DirectCast(f, T))
-                           Ui.Ctl(Of Button)(f, Boton).PerformClick()
+                           ' Clicked from the dialog's own message loop, so the answerer's timer can answer what the click asks.
+                           f.BeginInvoke(New Action(Sub() Ui.Ctl(Of Button)(f, Boton).PerformClick()))
                        Catch ex As Exception
                            a.Messages.Add("Error: " & ex.ToString())
                            f.DialogResult = DialogResult.Cancel
                        End Try
                        Return True
                    End Function
+    End Sub
+
+    ''' <summary>Clicks a button the active list form put on the main tool bar (tsbNuevo, tsbModificar...), else its menu item tsm...</summary>
+    Public Sub Barra(Frm As Form, Boton As String)
+        Dim b = Variables.ts.Items(Boton)
+        If b IsNot Nothing Then b.PerformClick() Else Ui.Item(Frm, "tsm" & Boton.Substring(3)).PerformClick()
+        Ui.Pump(200)
+    End Sub
+
+    ''' <summary>Types a text into a box of a form and leaves it, so its TextChanged and Leave handlers run.</summary>
+    Public Sub Escribir(Frm As Form, Nombre As String, Texto As String)
+        Dim c = Ui.Ctl(Of Control)(Frm, Nombre)
+        Ui.Focus(c)
+        c.Text = Texto
+        Ui.Focus(Ui.Ctl(Of Control)(Frm, "btnCancelar"))
+    End Sub
+
+    ''' <summary>Chooses the first item of a list box of a form.</summary>
+    Public Sub Primero(Frm As Form, Nombre As String)
+        Dim c = Ui.Ctl(Of ComboBox)(Frm, Nombre)
+        If c.Items.Count = 0 Then Throw New ArgumentException(Nombre & " is empty")
+        c.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>Rows the tests share: budget and ledger accounts of the year, a payroll section with an open period,
+    ''' an employee in that section with a salary, and contribution entities.</summary>
+    Public Sub Datos()
+        Sql("INSERT IGNORE INTO presupuesto (ide_presupuesto, anno_pre, cod_cue, nom_cue, rec_mov) VALUES (9001, 2026, '2101', 'GASTOS DE PERSONAL', 'S')")
+        Sql("INSERT IGNORE INTO contabilidad (ide_contabilidad, anno_con, cod_cue, nom_cue, rec_mov) VALUES (9001, 2026, '510506', 'SUELDOS', 'S'), (9002, 2026, '250505', 'SALARIOS POR PAGAR', 'S'), (9003, 2026, '111005', 'BANCOS', 'S')")
+        Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (91, 'ADMINISTRATIVOS', 1)")
+        Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (91, '20260301', '20260331', 'MARZO', 'N', 91)")
+        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero, tip_personal) VALUES ('T91', '1091', '1091', 'ANA PEREZ', '1', 'E'), ('E91', '8001', '8001', 'EPS UNO', '1', ''), ('P91', '8002', '8002', 'FONDO PENSION UNO', '1', '')")
+        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual) VALUES (91, 'T91', 91, 'AUX', 'AUXILIAR', 'S')")
+        Sql("INSERT IGNORE INTO nom_entidad_aporte_salud (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'E91', '8001', 'EPS UNO')")
+        Sql("INSERT IGNORE INTO nom_entidad_aporte_pension (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'P91', '8002', 'FONDO PENSION UNO')")
+        Sql("INSERT IGNORE INTO nom_entidad_aporte_arp (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'E91', '8001', 'EPS UNO')")
+        Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, ide_seccion, cod_depende, por_aporte_cesantias) VALUES (91, 'FONDO CESANTIAS UNO', 2026, 91, 2, 8.33)")
+        Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " &
+            "VALUES (91, 'T91', 2026, 2400000, 80000, 10000, 30, 91, 91, 91, '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
     End Sub
 
     ''' <summary>Clicks a tool-strip/menu item of a form.</summary>

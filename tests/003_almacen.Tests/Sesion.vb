@@ -30,6 +30,7 @@ Friend Module Sesion
     ''' stands in for it as the parent.
     ''' </summary>
     Friend Function Abrir(Of T As Form)(f As T) As T
+        pg.EstablecerCulturaRegionalColombia()       ' dates are typed dd/MM/yyyy, as on the machines the program serves
         Dim host As New Form With {.IsMdiContainer = True, .Width = 1000, .Height = 700}
         host.Show()
         f.MdiParent = host

@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Class CatalogosTests
     <Theory>
-    <InlineData("frmPeriodo", "nom_periodo_liquidacion_pago")>
+    <InlineData("frmPeriodo", "nom_periodo_liquidacion_pago", "cboSeccion=OPERATIVOS;mskFechaDesde=01/02/2026;mskFechaHasta=28/02/2026")>
     <InlineData("frmSeccion", "nom_nomina_seccion")>
     <InlineData("frmSalarioTercero", "nom_salario_tercero")>
     <InlineData("frmAuxilio", "nom_auxilio")>
@@ -28,7 +28,7 @@ Public Class CatalogosTests
     <InlineData("frmEntidadAportePension", "nom_entidad_aporte_pension")>
     <InlineData("frmEntidadAporteRiegos", "nom_entidad_aporte_arp")>
     <InlineData("frmOperadorPlanillaIntegrada", "nom_operador_planilla")>
-    Public Sub NuevoGuardaUnaFila(Lista As String, Tabla As String)
+    Public Sub NuevoGuardaUnaFila(Lista As String, Tabla As String, Optional Valores As String = Nothing)
         Dim antes As Integer
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
@@ -36,11 +36,11 @@ Public Class CatalogosTests
                            antes = Datos.Filas(Tabla)
                            AbrirLista(Lista)
                            AlDialogo(ans, Sub(dlg)
-                                              Llenar(dlg)
+                                              Llenar(dlg, Pares(Valores))
                                               Clic(dlg, "btnAceptar")
                                           End Sub)
                            Barra("tsbNuevo")
-                       End Sub, DialogResult.Yes)
+                       End Sub, DialogResult.Yes, 60)
         Assert.True(Datos.Filas(Tabla) = antes + 1, Lista & ": " & String.Join(" | ", a.Messages))
     End Sub
 End Class

@@ -10,13 +10,13 @@ Public Module Datos
 
     Public Sub Preparar()
         If m_blnListo Then Return
-        Sesion.Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (1, 'ADMINISTRATIVOS', 1)")
+        Sesion.Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (1, 'ADMINISTRATIVOS', 1), (2, 'OPERATIVOS', 1)")
         Sesion.Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) " &
                    "VALUES (1, '20251201', '20251231', 'DICIEMBRE', 'S', 1), (2, '20260101', '20260131', 'ENERO', 'N', 1)")
         Sesion.Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &
                    "VALUES (@p0, @p1, @p1, 'EMPLEADO DE PRUEBA', 'E', '1')", Tercero, Identificacion)
-        Sesion.Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual) " &
-                   "VALUES (1, @p0, 1, 'C01', 'AUXILIAR', 'S')", Tercero)
+        Sesion.Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) " &
+                   "VALUES (1, @p0, 1, 'C01', 'AUXILIAR', 'S', 2000000)", Tercero)
         Sesion.Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados) " &
                    "VALUES (1, @p0, @p1, 2000000, 66667, 8333, 30)", Tercero, Sesion.Anno)
         For Each t In {"nom_entidad_aporte_salud", "nom_entidad_aporte_pension", "nom_entidad_aporte_arp"}

@@ -11,7 +11,8 @@ Public Module Formularios
     Public Function AbrirLista(Nombre As String) As Form
         Dim f = Forma(Nombre)
         Ui.Show(f)
-        f.Activate()
+        ' Without a window manager (Xvfb) the window is never activated: raise what activation raises.
+        Ui.Invoke(f, "OnActivated", EventArgs.Empty)
         Ui.Pump(200)
         Return f
     End Function
@@ -49,14 +50,20 @@ Public Module Formularios
             End Try
         End If
         For Each c In Todos(f).OfType(Of ComboBox)()
-            If c.SelectedIndex = -1 AndAlso c.Items.Count > 0 Then c.SelectedIndex = 0
+            If Valores.ContainsKey(c.Name) Then
+                c.SelectedIndex = c.FindStringExact(Valores(c.Name))
+            ElseIf c.SelectedIndex = -1 AndAlso c.Items.Count > 0 Then
+                c.SelectedIndex = 0
+            End If
         Next
         For Each c In Todos(f).OfType(Of TextBoxBase)()
             Dim n = c.Name
             If Valores.ContainsKey(n) Then c.Text = Valores(n) : Continue For
-            If c.Text.Trim <> "" AndAlso c.Text.Trim <> "0" Then Continue For
+            If c.Text.Trim <> "" AndAlso c.Text.Trim <> "0" AndAlso Not (TypeOf c Is MaskedTextBox AndAlso Not IsDate(c.Text)) Then Continue For
             Dim l = n.ToLower
-            If l.Contains("porcentaje") Then
+            If TypeOf c Is MaskedTextBox Then
+                c.Text = "01/02/" & Sesion.Anno
+            ElseIf l.Contains("porcentaje") Then
                 If c.Text = "" Then c.Text = "0"
             ElseIf l.Contains("salariodesde") Then
                 c.Text = "0"
@@ -76,10 +83,23 @@ Public Module Formularios
     Public Sub AlDialogo(a As DialogAnswerer, Accion As Action(Of Form))
         a.OnForm = Function(dlg)
                        a.OnForm = Nothing
-                       dlg.BeginInvoke(Sub() Accion(dlg))
+                       dlg.BeginInvoke(Sub()
+                                           Accion(dlg)
+                                           ' a dialog the action did not close (refused input) is cancelled, as the user would
+                                           If dlg.Visible AndAlso dlg.Modal Then dlg.DialogResult = DialogResult.Cancel
+                                       End Sub)
                        Return True
                    End Function
     End Sub
+
+    ''' <summary>"control=value;control=value" as a dictionary for Llenar.</summary>
+    Public Function Pares(Texto As String) As Dictionary(Of String, String)
+        Dim d As New Dictionary(Of String, String)
+        For Each p In If(Texto, "").Split(";"c).Where(Function(x) x.Contains("="))
+            d(p.Substring(0, p.IndexOf("="c))) = p.Substring(p.IndexOf("="c) + 1)
+        Next
+        Return d
+    End Function
 
     Public Sub Clic(f As Form, Boton As String)
         DirectCast(f.Controls.Find(Boton, True)(0), Button).PerformClick()

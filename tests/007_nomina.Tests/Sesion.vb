@@ -31,7 +31,7 @@ Public Module Sesion
             Variables.cn.Open()
         End If
         ' mdinomina_Load: ts = tsBarra (the MDI form itself stays closed: its Load runs the licence check)
-        Variables.ts = New mdinomina().tsBarra
+        Variables.ts = Global.nomina.My.MyProject.Forms.mdinomina.tsBarra
     End Sub
 
     Public Function Sql(Texto As String, ParamArray Valores As Object()) As Integer

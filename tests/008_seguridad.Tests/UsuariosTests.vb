@@ -61,15 +61,11 @@ Public Class UsuariosTests
                                   m.btnAceptar.PerformClick()
                                   Return True
                               End Function
-                   Console.WriteLine("A " & String.Join("|", a.Messages))
                    Ui.Item(f, "tsmModificar").PerformClick()
-                   Console.WriteLine("B " & String.Join("|", a.Messages))
                    Assert.Equal("nuevo" & n & "/DESPUES", Valor("SELECT CONCAT(nom_usuario, '/', nom_completo) FROM seg_usuario WHERE ide_usuario=" & n))
 
                    f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n))
-                   Console.WriteLine("C " & String.Join("|", a.Messages))
                    Ui.Item(f, "tsmDesactivarUsuario").PerformClick()
-                   Console.WriteLine("D " & String.Join("|", a.Messages))
                    Assert.Equal("N", Valor("SELECT usuario_activo FROM seg_usuario WHERE ide_usuario=" & n))
                    Assert.False(f.tvwUsuario.Nodes.ContainsKey(CStr(n)))
                End Sub, DialogResult.Yes)

@@ -7,15 +7,18 @@ Public Class ComprobanteTests
         Return Function(f)
                    Dim r = TryCast(f, frmMovimientoContabilidadRegistro)
                    If r Is Nothing Then Return False
-                   r.txtDes.Text = Descripcion
-                   For Each l In Lineas
-                       r.txtCodC.Text = CStr(l(0))
-                       r.txtDeb.Text = CStr(l(1))
-                       r.txtCre.Text = CStr(l(2))
-                       r.btnAgregar.PerformClick()
-                   Next
-                   r.btnGuardar.PerformClick()
-                   If r.Visible Then r.DialogResult = DialogResult.Cancel
+                   ' Posted, so that the editor's own message boxes are answered outside this timer tick
+                   r.BeginInvoke(Sub()
+                                     r.txtDes.Text = Descripcion
+                                     For Each l In Lineas
+                                         r.txtCodC.Text = CStr(l(0))
+                                         r.txtDeb.Text = CStr(l(1))
+                                         r.txtCre.Text = CStr(l(2))
+                                         r.btnAgregar.PerformClick()
+                                     Next
+                                     r.btnGuardar.PerformClick()
+                                     If r.Visible Then r.DialogResult = DialogResult.Cancel
+                                 End Sub)
                    Return True
                End Function
     End Function

@@ -30,7 +30,10 @@ Friend Module Sesion
 
     ''' <summary>Clicks a menu item of the main form and pumps the window it opens.</summary>
     Friend Sub Menu(nombre As String)
-        Ui.Item(Principal(), nombre).PerformClick()
+        Dim item = Ui.Item(Principal(), nombre)
+        ' the user opens the menu before clicking the item, so its drop-down has a window already
+        If item.Owner IsNot Nothing Then item.Owner.CreateControl() : Dim h = item.Owner.Handle
+        item.PerformClick()
         Ui.Pump(300)
     End Sub
 
@@ -84,8 +87,8 @@ Friend Module Datos
     ''' <summary>An article with stock, average cost 1000, price 1500 and 19% VAT; returns its code.</summary>
     Friend Function Articulo(n As Integer, Optional existencias As Integer = 50) As String
         Dim cod = "A" & n
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, can_articulo, val_promedio, pre_articulo, iva_articulo, con_devolutivo) " &
-                 "VALUES ('" & cod & "', 'ARTICULO " & n & "', " & existencias & ", 1000, 1500, 19, 'S')")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, can_articulo, val_promedio, pre_articulo, iva_articulo, con_devolutivo, maneja_serie, val_articulo) " &
+                 "VALUES ('" & cod & "', 'ARTICULO " & n & "', " & existencias & ", 1000, 1500, 19, 'S', 'N', 1000)")
         Return cod
     End Function
 
@@ -106,5 +109,20 @@ Friend Module Datos
         Ui.Focus(caja)
         caja.Text = nit
         Ui.Focus(siguiente)
+    End Sub
+End Module
+
+''' <summary>Invoices as the (missing) invoice form leaves them, with their FVE voucher.</summary>
+Friend Module Facturas
+    ''' <summary>Invoice number n of customer cli, dated today: 2 units of art at 1500 + 19% VAT; its FVE voucher.</summary>
+    Friend Sub Factura(n As Integer, cli As String, ven As String, art As String, Optional fecha As Date = Nothing, Optional archivo As String = "")
+        If fecha = Nothing Then fecha = Today
+        Dim f = fecha.ToString("yyyyMMdd")
+        Ejecutar("INSERT INTO alm_factura_encabezado (num_factura, fec_factura, fec_vencimiento, cod_ter, cod_ter_cliente, cod_ter_vendedor, for_pago, dia_credito, tie_entrega, det_factura, resolucion_facturacion, num_cotizacion, est_factura, ide_usuario, valor_letras, archivodian, enviodian) " &
+                 "VALUES ('" & n & "', '" & f & "', '" & f & "', '" & cli & "', '" & cli & "', '" & ven & "', 'C', 0, 0, 'FACTURA " & n & "', '', '', 'S', 1, '', '" & archivo & "', 'N')")
+        Ejecutar("INSERT INTO alm_factura_detalle (num_factura, cod_articulo, can_articulo, val_articulo, iva_articulo, des_articulo, descripcion, costo_articulo, cant_entregado) VALUES ('" & n & "', '" & art & "', 2, 1500, 19, 0, 'LINEA', 1000, 0)")
+        Dim id = CInt(Valor("SELECT IFNULL(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
+        Ejecutar("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, cod_ter, deb_enc, cre_enc, num_orden_egreso) VALUES (" & id & ", " & n & ", 'FVE', '" & f & "', '" & cli & "', 3570, 3570, '" & n & "')")
+        Ejecutar("INSERT INTO con_detalle_movimiento (ide_det, id_enc, cod_ter, item, cod_cue, deb_det, cre_det, num_factura, cod_tmc) VALUES (" & id * 10 & ", " & id & ", '" & cli & "', 1, '110505', 3570, 0, '" & n & "', 'FVE')")
     End Sub
 End Module

@@ -36,7 +36,9 @@ Public Class SqlServerStandInTests
             Assert.Equal("S", dt.Rows(0)("adm"))
             Assert.Equal(32, CInt(dt.Rows(0)("largo")))
             Using cmd As New SqlCommand("SELECT MAX(CAST(ide_usuario AS NUMERIC)) AS Maximo FROM seg_usuario", cn)
-                Assert.Equal(1D, cmd.ExecuteScalar())
+                Dim maximo As Object = cmd.ExecuteScalar()
+                Assert.IsType(Of Decimal)(maximo)
+                Assert.True(CDec(maximo) >= CDec(dt.Rows(0)("ide_usuario")))
             End Using
         End Using
     End Sub

@@ -66,20 +66,6 @@ Namespace My.Resources
             End Get
         End Property
 
-        '''<summary>
-        '''  The dialog buttons' images (frmCargoRegistro, joined from 011, reads them here); kept in Recurso.
-        '''</summary>
-        Friend ReadOnly Property guardar16() As System.Drawing.Bitmap
-            Get
-                Return Recurso.guardar16
-            End Get
-        End Property
-
-        Friend ReadOnly Property cancelar16() As System.Drawing.Bitmap
-            Get
-                Return Recurso.cancelar16
-            End Get
-        End Property
     End Module
     
     '''<summary>

@@ -1,0 +1,158 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCargoRegistro
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCargoRegistro))
+        Me.txtCargo = New SySObjects.SySTextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtCodigo = New SySObjects.SySTextBox()
+        Me.Nombre = New System.Windows.Forms.Label()
+        Me.btnCancelar = New System.Windows.Forms.Button()
+        Me.btnAceptar = New System.Windows.Forms.Button()
+        Me.txtnivel = New SySObjects.SySTextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'txtCargo
+        '
+        Me.txtCargo.Location = New System.Drawing.Point(60, 37)
+        Me.txtCargo.MaxLength = 60
+        Me.txtCargo.Name = "txtCargo"
+        Me.txtCargo.Size = New System.Drawing.Size(304, 20)
+        Me.txtCargo.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCargo.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCargo.SyS.MaxValue = 0R
+        Me.txtCargo.SyS.MinValue = 0R
+        Me.txtCargo.TabIndex = 3
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(10, 8)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(43, 13)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Código:"
+        '
+        'txtCodigo
+        '
+        Me.txtCodigo.Location = New System.Drawing.Point(60, 6)
+        Me.txtCodigo.MaxLength = 3
+        Me.txtCodigo.Name = "txtCodigo"
+        Me.txtCodigo.Size = New System.Drawing.Size(304, 20)
+        Me.txtCodigo.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtCodigo.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtCodigo.SyS.MaxValue = 0R
+        Me.txtCodigo.SyS.MinValue = 0R
+        Me.txtCodigo.TabIndex = 1
+        '
+        'Nombre
+        '
+        Me.Nombre.AutoSize = True
+        Me.Nombre.Location = New System.Drawing.Point(10, 40)
+        Me.Nombre.Name = "Nombre"
+        Me.Nombre.Size = New System.Drawing.Size(38, 13)
+        Me.Nombre.TabIndex = 2
+        Me.Nombre.Text = "Cargo:"
+        '
+        'btnCancelar
+        '
+        Me.btnCancelar.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancelar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCancelar.Location = New System.Drawing.Point(193, 106)
+        Me.btnCancelar.Name = "btnCancelar"
+        Me.btnCancelar.Size = New System.Drawing.Size(90, 28)
+        Me.btnCancelar.TabIndex = 5
+        Me.btnCancelar.Text = "&Cancelar"
+        Me.btnCancelar.UseCompatibleTextRendering = True
+        Me.btnCancelar.UseVisualStyleBackColor = True
+        '
+        'btnAceptar
+        '
+        Me.btnAceptar.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnAceptar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnAceptar.Location = New System.Drawing.Point(88, 106)
+        Me.btnAceptar.Name = "btnAceptar"
+        Me.btnAceptar.Size = New System.Drawing.Size(90, 28)
+        Me.btnAceptar.TabIndex = 4
+        Me.btnAceptar.Text = "&Aceptar"
+        Me.btnAceptar.UseCompatibleTextRendering = True
+        Me.btnAceptar.UseVisualStyleBackColor = True
+        '
+        'txtnivel
+        '
+        Me.txtnivel.Location = New System.Drawing.Point(60, 63)
+        Me.txtnivel.MaxLength = 1
+        Me.txtnivel.Name = "txtnivel"
+        Me.txtnivel.Size = New System.Drawing.Size(43, 20)
+        Me.txtnivel.SyS.AutoTab = False
+        Me.txtnivel.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtnivel.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtnivel.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Entero
+        Me.txtnivel.SyS.FormatText = Nothing
+        Me.txtnivel.SyS.MaxValue = 9.2233720368547758E+18R
+        Me.txtnivel.SyS.MinValue = -9.2233720368547758E+18R
+        Me.txtnivel.TabIndex = 7
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(10, 70)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(34, 13)
+        Me.Label2.TabIndex = 8
+        Me.Label2.Text = "Nivel:"
+        '
+        'frmCargoRegistro
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.btnCancelar
+        Me.ClientSize = New System.Drawing.Size(374, 146)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtnivel)
+        Me.Controls.Add(Me.btnCancelar)
+        Me.Controls.Add(Me.btnAceptar)
+        Me.Controls.Add(Me.txtCargo)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtCodigo)
+        Me.Controls.Add(Me.Nombre)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmCargoRegistro"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Registro de Cargos"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents txtCargo As SySObjects.SySTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo As SySObjects.SySTextBox
+    Friend WithEvents Nombre As System.Windows.Forms.Label
+    Private WithEvents btnCancelar As System.Windows.Forms.Button
+    Private WithEvents btnAceptar As System.Windows.Forms.Button
+    Friend WithEvents txtnivel As SySObjects.SySTextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

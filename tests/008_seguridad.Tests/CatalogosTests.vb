@@ -1,0 +1,77 @@
+''' <summary>SEG-06 programs and SEG-07 options (Configuración menu).</summary>
+Public Class CatalogosTests
+
+    Private Shared Function Fila(dgv As DataGridView, columna As String, valor As Integer) As DataGridViewRow
+        Return dgv.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells(columna).Value) = CStr(valor))
+    End Function
+
+    <Fact>
+    Public Sub Programa_SeCreaSeModificaYSeElimina()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ui.Run(Sub(a)
+                   Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Ui.Item(m, "tsmProgramas").PerformClick()
+                   Dim f = Frm.frmPrograma
+                   g_blnEditando = False                      ' as tsmNuevo_Click, before its dialog
+                   Dim reg = Ui.Show(Of frmProgramaRegistro)(Frm.frmProgramaRegistro)
+                   reg.txtIdePrograma.Text = CStr(n) : reg.txtPrograma.Text = "PROGRAMA " & n
+                   reg.btnAceptar.PerformClick()
+                   Assert.Equal("PROGRAMA " & n, Valor("SELECT nom_programa FROM seg_programa WHERE ide_programa=" & n))
+                   reg.txtIdePrograma.Text = CStr(n) : reg.txtPrograma.Text = "OTRO"
+                   reg.btnAceptar.PerformClick()               ' the same code twice is refused
+                   Assert.Contains("ya se encuentra registrado", a.LastMessage)
+                   reg.Close()
+                   Assert.NotNull(Fila(f.dgvPrograma, "ide_programa", n))
+
+                   f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")
+                   a.OnForm = Function(d)
+                                  Dim r = TryCast(d, frmProgramaRegistro)
+                                  If r Is Nothing Then Return False
+                                  Assert.False(r.txtIdePrograma.Enabled)
+                                  r.txtPrograma.Text = "RENOMBRADO " & n
+                                  r.btnAceptar.PerformClick()
+                                  Return True
+                              End Function
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Assert.Equal("RENOMBRADO " & n, Valor("SELECT nom_programa FROM seg_programa WHERE ide_programa=" & n))
+
+                   f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")
+                   Ui.Item(f, "tsmEliminar").PerformClick()
+                   Assert.Equal("", Valor("SELECT ide_programa FROM seg_programa WHERE ide_programa=" & n))
+                   Assert.Null(Fila(f.dgvPrograma, "ide_programa", n))
+               End Sub, DialogResult.Yes)
+    End Sub
+
+    <Fact>
+    Public Sub Opcion_SeCreaEnSuProgramaYSeElimina()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO seg_programa(ide_programa, nom_programa) VALUES(" & n & ", 'PROGRAMA " & n & "')")
+        Ui.Run(Sub(a)
+                   Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Ui.Item(m, "tsmOpciones").PerformClick()
+                   Dim f = Frm.frmOpcion
+                   f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")
+                   Ui.Pump()
+                   a.OnForm = Function(d)                     ' Nuevo: the dialog comes with the program chosen
+                                  Dim r = TryCast(d, frmOpcionRegistro)
+                                  If r Is Nothing Then Return False
+                                  Assert.Equal(CStr(n), r.cboPrograma.ItemData)
+                                  r.txtIdeOpcion.Text = CStr(n) : r.txtOpcion.Text = "OPCION " & n
+                                  r.btnAceptar.PerformClick()
+                                  r.Close()
+                                  Return True
+                              End Function
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Assert.Equal(CStr(n), Valor("SELECT ide_programa FROM seg_opcion WHERE ide_opcion=" & n))
+
+                   f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")
+                   Ui.Pump()
+                   Assert.Equal(1, f.dgvOpcion.RowCount)
+                   f.dgvOpcion.CurrentCell = f.dgvOpcion.Rows(0).Cells("nom_opcion")
+                   Ui.Item(f, "tsmEliminar").PerformClick()
+                   Assert.Equal("", Valor("SELECT ide_opcion FROM seg_opcion WHERE ide_opcion=" & n))
+               End Sub, DialogResult.Yes)
+    End Sub
+End Class

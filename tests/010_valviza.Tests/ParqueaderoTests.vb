@@ -1,0 +1,62 @@
+Imports System.IO
+
+''' <summary>VAL-16/17: parking entry with its printed ticket, the exit charge with its ING voucher, and the rates.</summary>
+Public Class ParqueaderoTests
+
+    <Fact>
+    Public Sub Parqueadero_EntradaImprimeTiqueteYLaSalidaCobraConComprobanteING()
+        Sesion.Iniciar()
+        Dim impresora = Path.Combine(Path.GetTempPath(), "valviza-impresora-" & Unico())
+        Environment.SetEnvironmentVariable("CRYSTAL_PRINT_DIR", impresora)
+        Dim placa = "ABC" & (Unico() Mod 1000)
+        Dim ticket As String = ""
+        Dim ing = CInt(Valor("SELECT con_tmc FROM con_tipo_movimiento WHERE cod_tmc='ING'"))
+        Dim tarifa = Valor("SELECT valor FROM alm_parqueadero_conf WHERE codigo='1'")   ' the first hour's rate
+        Ui.Run(Sub(a)
+                   Menu("tsmParqueadero")
+                   Dim f = Frm.frmparqueadero
+                   a.OnForm = Dialogo(Of frmparqueaderoregistro)(Sub(d)
+                                                                     ticket = d.txtcodigo.Text
+                                                                     d.txtIdentificacion.Text = placa
+                                                                     d.btnGuardar.PerformClick()
+                                                                 End Sub)
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Ui.Pump()
+                   a.OnForm = Dialogo(Of frmparqueaderocobro)(Sub(d)
+                                                                  d.txtcodigo.Text = ticket
+                                                                  d.btnGuardar.PerformClick()
+                                                              End Sub)
+                   f.btnBuscar.PerformClick()
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Ui.Pump()
+               End Sub, DialogResult.Yes)
+        Assert.Equal(placa & "/" & tarifa, Valor("SELECT CONCAT(cod_placa, '/', valor) FROM alm_parqueadero WHERE cod_ingreso='" & ticket & "'"))
+        Dim impreso = Directory.GetFiles(impresora, "parqueadero_*.txt").Single()
+        Assert.Contains(placa, File.ReadAllText(impreso))
+        Assert.Equal(tarifa & "/" & tarifa, Valor("SELECT CONCAT(ROUND(SUM(d.deb_det), 2), '/', ROUND(SUM(d.cre_det), 2)) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='ING' AND e.num_enc=" & ing + 1))
+        Assert.Equal("417005", Valor("SELECT d.cod_cue FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='ING' AND e.num_enc=" & ing + 1 & " AND d.cre_det > 0"))
+    End Sub
+End Class
+
+Public Class ParqueaderoConfiguracionTests
+    <Fact>
+    Public Sub Configuracion_GuardaTarifasYCuentasEnLaFilaUno()
+        Sesion.Iniciar()
+        Dim r = Ui.Run(Sub(a)
+                           a.OnForm = Dialogo(Of frmconfiguracion)(Sub(d)
+                                                                       d.txthorario.Text = "LUNES A SABADO"
+                                                                       Tercero(d.txtCodigoContable, "110505", d.txtObservacion)
+                                                                       Tercero(d.txtCodigoContablei, "417005", d.txtObservacion)
+                                                                       d.txtvalor.Text = "5000"
+                                                                       d.txtvalorhora.Text = "2500"
+                                                                       d.txtObservacion.Text = "CONSERVE SU TIQUETE"
+                                                                       Ui.Ctl(Of Button)(d, "btnAceptar").PerformClick()
+                                                                       d.Close()
+                                                                   End Sub)
+                           Menu("tsmConfiguracionParqueadero")
+                       End Sub, DialogResult.Yes)
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_parqueadero_conf"))
+        Assert.Equal("LUNES A SABADO/5000.00/2500.00/301001/301002/CONSERVE SU TIQUETE",
+                     Valor("SELECT CONCAT(horario, '/', valor, '/', valor_hora, '/', cod_contable_debito, '/', cod_contable_credito, '/', observacion) FROM alm_parqueadero_conf WHERE codigo='1'"))
+    End Sub
+End Class
