@@ -144,7 +144,7 @@ Err:
 
         Dim dtDatos As DataTable
 
-        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_auxilio " &
+        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_retroactivo " &
                                      "WHERE ide_periodo ='" & f_strTexto(pg.ItemData(cboPeriodoDestino)) & "'", g_strConexion)
 
         ' Any existing entry in the target period stops the copy, so it cannot be run twice into
@@ -157,7 +157,7 @@ Err:
 
         pg.dtCerrar(dtDatos)
 
-        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_auxilio " &
+        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_retroactivo " &
                                      "WHERE ide_periodo ='" & f_strTexto(pg.ItemData(cboPeriodoOrigen)) & "'", g_strConexion)
 
         ' The reads above run on their own connection. Only the inserts and id lookups use the
@@ -165,15 +165,15 @@ Err:
         g_Tran = cn.BeginTransaction
 
         For intx = 0 To dtDatos.Rows.Count - 1
-            SqlS.f_intSQL("INSERT INTO nom_novedad_auxilio(ide_novedad_auxilio, ide_auxilio, " &
-                          "ide_periodo, cod_tercero, val_novedad_auxilio, cod_cuenta_presupuesto, " &
+            SqlS.f_intSQL("INSERT INTO nom_novedad_retroactivo(ide_novedad_retroactivo, ide_retroactivo, " &
+                          "ide_periodo, cod_tercero, val_novedad_retroactivo, cod_cuenta_presupuesto, " &
                           "nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, " &
                           "cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) VALUES('" &
-                          SqlS.f_strMaximoMas1("nom_novedad_auxilio", "ide_novedad_auxilio", cn, g_Tran) & "','" &
-                          f_strTexto(dtDatos.Rows(intx).Item("ide_auxilio")) & "','" &
+                          SqlS.f_strMaximoMas1("nom_novedad_retroactivo", "ide_novedad_retroactivo", cn, g_Tran) & "','" &
+                          f_strTexto(dtDatos.Rows(intx).Item("ide_retroactivo")) & "','" &
                           f_strTexto(pg.ItemData(cboPeriodoDestino, cboPeriodoDestino.SelectedIndex)) & "','" &
                           f_strTexto(dtDatos.Rows(intx).Item("cod_tercero")) & "','" &
-                          Str(dtDatos.Rows(intx).Item("val_novedad_auxilio")) & "','" &
+                          Str(dtDatos.Rows(intx).Item("val_novedad_retroactivo")) & "','" &
                           f_strTexto(dtDatos.Rows(intx).Item("cod_cuenta_presupuesto")) & "','" &
                           f_strTexto(dtDatos.Rows(intx).Item("nom_cuenta_presupuesto")) & "','" &
                           f_strTexto(dtDatos.Rows(intx).Item("cod_cuenta_debito_causacion")) & "','" &

@@ -113,15 +113,15 @@ ControlError:
 
         ' A destination that already has any bonus rows is refused, which keeps a second copy from
         ' duplicating entries. This read uses g_strConexion, outside the transaction.
-        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_bonificacion WHERE ide_periodo ='" & cboPeriodoDestino.ItemData & "'", g_strConexion)
+        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_horasextras WHERE ide_periodo ='" & cboPeriodoDestino.ItemData & "'", g_strConexion)
 
         If dtDatos.Rows.Count > 0 Then
             MsgBox("Las novedades de bonificaciones ya fueron asignados a este periodo.", MsgBoxStyle.Information, g_strApp)
             Exit Function
         End If
         pg.dtCerrar(dtDatos)
-        ''CONSULTO LAS BONIFICACIONES DEL PERIODO ORIGEN
-        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_bonificacion WHERE ide_periodo ='" & cboPeriodoOrigen.ItemData & "'", g_strConexion)
+        ''CONSULTO LAS HORAS EXTRAS DEL PERIODO ORIGEN
+        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_horasextras WHERE ide_periodo ='" & cboPeriodoOrigen.ItemData & "'", g_strConexion)
         ' The transaction starts only after both reads. If the origin period has no rows, nothing
         ' is inserted and the function still returns True.
         g_Tran = cn.BeginTransaction
@@ -129,18 +129,18 @@ ControlError:
         For lngIndex As Integer = 0 To dtDatos.Rows.Count - 1
             Dim cmdInsertar As System.Data.IDbCommand = cn.CreateCommand()
             cmdInsertar.Transaction = g_Tran
-            cmdInsertar.CommandText = "INSERT INTO nom_novedad_bonificacion(ide_novedad_bonificacion, ide_bonificacion, ide_periodo, cod_tercero, can_bonificacion, val_novedad_bonificacion, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) VALUES(@ide_novedad_bonificacion, @ide_bonificacion, @ide_periodo, @cod_tercero, @can_bonificacion, @val_novedad_bonificacion, @cod_cuenta_presupuesto, @nom_cuenta_presupuesto, @cod_cuenta_debito_causacion, @nom_cuenta_debito_causacion, @cod_cuenta_credito_causacion, @nom_cuenta_credito_causacion)"
+            cmdInsertar.CommandText = "INSERT INTO nom_novedad_horasextras(ide_novedad_horasextras, ide_horasextras, ide_periodo, cod_tercero, can_horasextras, val_novedad_horasextras, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) VALUES(@ide_novedad_horasextras, @ide_horasextras, @ide_periodo, @cod_tercero, @can_horasextras, @val_novedad_horasextras, @cod_cuenta_presupuesto, @nom_cuenta_presupuesto, @cod_cuenta_debito_causacion, @nom_cuenta_debito_causacion, @cod_cuenta_credito_causacion, @nom_cuenta_credito_causacion)"
             ' The id is fetched for each row through cn and g_Tran, after the previous row's
             ' insert has run in the same transaction.
-            AgregarParametro(cmdInsertar, "@ide_novedad_bonificacion", SqlS.f_strMaximoMas1("nom_novedad_bonificacion", "ide_novedad_bonificacion", cn, g_Tran))
-            AgregarParametro(cmdInsertar, "@ide_bonificacion", dtDatos.Rows(lngIndex).Item("ide_bonificacion"))
+            AgregarParametro(cmdInsertar, "@ide_novedad_horasextras", SqlS.f_strMaximoMas1("nom_novedad_horasextras", "ide_novedad_horasextras", cn, g_Tran))
+            AgregarParametro(cmdInsertar, "@ide_horasextras", dtDatos.Rows(lngIndex).Item("ide_horasextras"))
             ' Copied rows keep every column of the source except the id and the period.
             AgregarParametro(cmdInsertar, "@ide_periodo", cboPeriodoDestino.ItemData(cboPeriodoDestino.SelectedIndex))
             AgregarParametro(cmdInsertar, "@cod_tercero", dtDatos.Rows(lngIndex).Item("cod_tercero"))
-            AgregarParametro(cmdInsertar, "@can_bonificacion", dtDatos.Rows(lngIndex).Item("can_bonificacion"))
+            AgregarParametro(cmdInsertar, "@can_horasextras", dtDatos.Rows(lngIndex).Item("can_horasextras"))
             ' Str writes the amount with a "." decimal separator whatever the regional settings,
             ' and adds a leading space for positive values.
-            AgregarParametro(cmdInsertar, "@val_novedad_bonificacion", Str(dtDatos.Rows(lngIndex).Item("val_novedad_bonificacion")))
+            AgregarParametro(cmdInsertar, "@val_novedad_horasextras", Str(dtDatos.Rows(lngIndex).Item("val_novedad_horasextras")))
             AgregarParametro(cmdInsertar, "@cod_cuenta_presupuesto", dtDatos.Rows(lngIndex).Item("cod_cuenta_presupuesto"))
             AgregarParametro(cmdInsertar, "@nom_cuenta_presupuesto", dtDatos.Rows(lngIndex).Item("nom_cuenta_presupuesto"))
             AgregarParametro(cmdInsertar, "@cod_cuenta_debito_causacion", dtDatos.Rows(lngIndex).Item("cod_cuenta_debito_causacion"))

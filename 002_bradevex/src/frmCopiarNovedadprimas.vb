@@ -115,7 +115,7 @@ L0:
         Dim dtDetalle As DataTable
         Dim i As Integer
 
-        dtDetalle = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_bonificacion WHERE ide_periodo ='" & pg.ItemData(cboPeriodoDestino) & "'", g_strConexion)
+        dtDetalle = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & pg.ItemData(cboPeriodoDestino) & "'", g_strConexion)
 
         ' If the target period already has entries, the copy is refused. The function then returns
         ' False, so the dialog stays open.
@@ -125,7 +125,7 @@ L0:
         End If
         dtCerrar(dtDetalle)
 
-        dtDetalle = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_bonificacion WHERE ide_periodo ='" & pg.ItemData(cboPeriodoOrigen) & "'", g_strConexion)
+        dtDetalle = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & pg.ItemData(cboPeriodoOrigen) & "'", g_strConexion)
 
         ' Only the inserts run in g_Tran. The target check and the source read above go through
         ' g_strConexion outside it.
@@ -135,9 +135,9 @@ L0:
             ' Each new key comes from f_strMaximoMas1, called once per row with cn and g_Tran, so
             ' every key is computed inside the transaction. Str always writes a period as the
             ' decimal separator, whatever the culture, so 1500.5 becomes " 1500.5".
-            f_intSQL("INSERT INTO nom_novedad_bonificacion(ide_novedad_bonificacion, ide_bonificacion, ide_periodo, cod_tercero, can_bonificacion, val_novedad_bonificacion, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion)" & _
-                     " VALUES('" & f_strMaximoMas1("nom_novedad_bonificacion", "ide_novedad_bonificacion", cn, g_Tran) & "','" & dtDetalle.Rows(i)("ide_bonificacion") & "','" & pg.ItemData(cboPeriodoDestino, cboPeriodoDestino.SelectedIndex) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("cod_tercero")) & _
-                     "','" & dtDetalle.Rows(i)("can_bonificacion") & "','" & Str(dtDetalle.Rows(i)("val_novedad_bonificacion")) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("cod_cuenta_presupuesto")) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("nom_cuenta_presupuesto")) & _
+            f_intSQL("INSERT INTO nom_novedad_primas(ide_novedad_primas, ide_primas, ide_periodo, cod_tercero, can_primas, val_novedad_primas, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion)" & _
+                     " VALUES('" & f_strMaximoMas1("nom_novedad_primas", "ide_novedad_primas", cn, g_Tran) & "','" & dtDetalle.Rows(i)("ide_primas") & "','" & pg.ItemData(cboPeriodoDestino, cboPeriodoDestino.SelectedIndex) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("cod_tercero")) & _
+                     "','" & dtDetalle.Rows(i)("can_primas") & "','" & Str(dtDetalle.Rows(i)("val_novedad_primas")) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("cod_cuenta_presupuesto")) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("nom_cuenta_presupuesto")) & _
                      "','" & f_strTextoSQL(dtDetalle.Rows(i)("cod_cuenta_debito_causacion")) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("nom_cuenta_debito_causacion")) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("cod_cuenta_credito_causacion")) & "','" & f_strTextoSQL(dtDetalle.Rows(i)("nom_cuenta_credito_causacion")) & "')", cn, g_Tran)
         Next
 

@@ -51,6 +51,7 @@ Public Class frmporcentaje
                 tsb.Name = "tsbNuevo"
                 tsb.Text = "Nuevo"
                 tsb.Image = My.Resources.nuevo24
+                AddHandler tsb.Click, AddressOf tsmNuevo_Click
                 .Items.Add(tsb)
                 Me.tsmNuevo.Image = My.Resources.nuevo24
 
@@ -72,6 +73,7 @@ Public Class frmporcentaje
                 tsb.Name = "tsbEliminar"
                 tsb.Text = "Eliminar"
                 tsb.Image = My.Resources.eliminar24
+                AddHandler tsb.Click, AddressOf tsmEliminar_Click
                 .Items.Add(tsb)
                 Me.tsmEliminar.Image = My.Resources.eliminar24
 

@@ -38,6 +38,22 @@ Public Class frmporcentajeRegistro
                             "por_primaservicios ='" & Str(por_primaservicios.Text) & "' " & _
                             "WHERE ide_porcentaje ='" & frmporcentaje.dgvPeriodo.Rows(frmporcentaje.dgvPeriodo.CurrentRow.Index).Cells("ide_periodo").Value & "'", cn, g_Tran)
 
+            Case False
+                Dim cmdInsertar As New SqlClient.SqlCommand("INSERT INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, por_pension_empleado, por_pension_empleador, por_fondo_solidaridad, por_cesantias, por_cesantias_intereces, por_primaservicios) " &
+                            "VALUES (@ide, @año, @salud_empleado, @salud_empleador, @pension_empleado, @pension_empleador, @fondo_solidaridad, @cesantias, @cesantias_intereces, @primaservicios)", cn, g_Tran)
+                With cmdInsertar.Parameters
+                    .AddWithValue("@ide", SqlS.f_strMaximoMas1("nom_porcentaje_descuentos", "ide_porcentaje", cn, g_Tran))
+                    .AddWithValue("@año", año_porcentaje.Text)
+                    .AddWithValue("@salud_empleado", f_Val(por_salud_empleado.Text))
+                    .AddWithValue("@salud_empleador", f_Val(por_salud_empleador.Text))
+                    .AddWithValue("@pension_empleado", f_Val(por_pension_empleado.Text))
+                    .AddWithValue("@pension_empleador", f_Val(por_pension_empleador.Text))
+                    .AddWithValue("@fondo_solidaridad", f_Val(por_fondo_solidaridad.Text))
+                    .AddWithValue("@cesantias", f_Val(por_cesantias.Text))
+                    .AddWithValue("@cesantias_intereces", f_Val(por_cesantias_intereces.Text))
+                    .AddWithValue("@primaservicios", f_Val(por_primaservicios.Text))
+                End With
+                cmdInsertar.ExecuteNonQuery()
         End Select
 
         g_Tran.Commit()

@@ -35,7 +35,7 @@ Partial Public Class frmOrdenfabricacion
             End With
         ElseIf m_strInternoExterno = "E" Then
             With frmTerceroSeleccionar
-                .m_strEnviar = "Orden de Egreso"
+                .m_strEnviar = "Orden de Produccion"
                 .m_strCodigo = txtIdentificacionTercero.Text
                 .ShowDialog()
             End With
@@ -55,7 +55,7 @@ Partial Public Class frmOrdenfabricacion
         Cursor.Current = Cursors.WaitCursor
         With frmPlanContableSeleccionar
             .g_strNaturalezaCuenta = "C' or nat_cue ='D"
-            .g_strEnviar = "Cuenta Credito Orden Egreso"
+            .g_strEnviar = "Cuenta Credito Orden Produccion"
             .m_strCodigo = txtCodigoCredito.Text
             .ShowDialog()
         End With

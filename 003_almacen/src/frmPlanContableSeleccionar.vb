@@ -170,6 +170,10 @@ L0:
                 With frmOrdenEgreso
                     .txtCodigoCredito.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
                 End With
+            Case "Cuenta Credito Orden Produccion"
+                With frmOrdenfabricacion
+                    .txtCodigoCredito.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
+                End With
             Case "Cuenta Credito Orden Egreso1"
                 With frmDatosGenerales
                     .txtCodigoCredito1.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value

@@ -796,7 +796,7 @@ Error_btnBuscar_Click:
 
 
     Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportar.Click
-        mdlExportarArchivo.f_blnExportarArchivoPlano(grdDetalle, "", ","c, txtArchivoCompraMedicamento.Text, False, True, Nothing, "csv", True, True)
-        mdlExportarArchivo.f_blnExportarArchivoPlano(grdDetalle, "", ","c, txtArchivoEntidad.Text, False, True, Nothing, "csv", True, True)
+        mdlExportarArchivo.f_blnExportarArchivoPlano(grdDetalle, "", ","c, False, True, Nothing, txtArchivoCompraMedicamento.Text, "csv", True, True)
+        mdlExportarArchivo.f_blnExportarArchivoPlano(grdDetalle, "", ","c, False, True, Nothing, txtArchivoEntidad.Text, "csv", True, True)
     End Sub
 End Class

@@ -57,6 +57,16 @@ L0:
                     .txtTercero.Text = Replace(dgvTercero("nom_ter", dgvTercero.CurrentRow.Index).Value, "*", "")
                     .m_strCodigoTercero = dgvTercero("cod_ter", dgvTercero.CurrentRow.Index).Value
                 End With
+            Case "Orden de Produccion"
+                With frmOrdenfabricacion
+                    .txtIdentificacionTercero.Text = dgvTercero("nit_ter", dgvTercero.CurrentRow.Index).Value
+                    .txtTercero.Text = Replace(dgvTercero("nom_ter", dgvTercero.CurrentRow.Index).Value, "*", "")
+                    .m_strCodigoTercero = dgvTercero("cod_ter", dgvTercero.CurrentRow.Index).Value
+                End With
+            Case "Orden de Egreso Actualizar"
+                With frmOrdenEgresoActualizar
+                    .txtIdentificacionTercero.Text = dgvTercero("nit_ter", dgvTercero.CurrentRow.Index).Value
+                End With
             Case "Imprimir Orden Compra"
                 With frmOrdenCompraImprimir
                     .txtIdentificacionTercero.Text = dgvTercero("nit_ter", dgvTercero.CurrentRow.Index).Value

@@ -2,7 +2,7 @@
 Partial Class frmNovedadprimasRegistro
     Inherits System.Windows.Forms.Form
 
-    'Form overrides dispose to clean up the component list.
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
@@ -11,12 +11,12 @@ Partial Class frmNovedadprimasRegistro
         MyBase.Dispose(disposing)
     End Sub
 
-    'Required by the Windows Form Designer
+    'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer
 
-    'NOTE: The following procedure is required by the Windows Form Designer
-    'It can be modified using the Windows Form Designer.  
-    'Do not modify it using the code editor.
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.btnCancelar = New System.Windows.Forms.Button()
@@ -25,7 +25,7 @@ Partial Class frmNovedadprimasRegistro
         Me.Label11 = New System.Windows.Forms.Label()
         Me.txtSalario = New SySObjects.SySTextBox()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.txtPorcentajeBonificacion = New SySObjects.SySTextBox()
+        Me.txtPorcentajeBonficacion = New SySObjects.SySTextBox()
         Me.lblPorcentajeValor = New System.Windows.Forms.Label()
         Me.txtTotalPorcentajeBonificacion = New SySObjects.SySTextBox()
         Me.Label4 = New System.Windows.Forms.Label()
@@ -93,7 +93,7 @@ Partial Class frmNovedadprimasRegistro
         Me.Label11.Location = New System.Drawing.Point(8, 161)
         Me.Label11.Name = "Label11"
         Me.Label11.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label11.Size = New System.Drawing.Size(54, 13)
+        Me.Label11.Size = New System.Drawing.Size(36, 13)
         Me.Label11.TabIndex = 15
         Me.Label11.Text = "Prima:"
         '
@@ -109,12 +109,12 @@ Partial Class frmNovedadprimasRegistro
         Me.txtSalario.SyS.AutoTab = False
         Me.txtSalario.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.txtSalario.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.txtSalario.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Numeric
+        Me.txtSalario.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.double
         Me.txtSalario.SyS.FormatText = Nothing
         Me.txtSalario.SyS.MaxValue = 1.7976931348623157E+308R
         Me.txtSalario.SyS.MinValue = -1.7976931348623157E+308R
         Me.txtSalario.SyS.NullValue = "0"
-        Me.txtSalario.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtSalario.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtSalario.TabIndex = 12
         Me.txtSalario.Text = "0"
         Me.txtSalario.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -132,27 +132,27 @@ Partial Class frmNovedadprimasRegistro
         Me.Label2.TabIndex = 11
         Me.Label2.Text = "Salario:"
         '
-        'txtPorcentajeBonificacion
+        'txtPorcentajeBonficacion
         '
-        Me.txtPorcentajeBonificacion.BackColor = System.Drawing.SystemColors.Control
-        Me.txtPorcentajeBonificacion.Enabled = False
-        Me.txtPorcentajeBonificacion.Location = New System.Drawing.Point(100, 188)
-        Me.txtPorcentajeBonificacion.MaxLength = 20
-        Me.txtPorcentajeBonificacion.Name = "txtPorcentajeBonificacion"
-        Me.txtPorcentajeBonificacion.Size = New System.Drawing.Size(132, 20)
-        Me.txtPorcentajeBonificacion.SyS.AllowNullValue = True
-        Me.txtPorcentajeBonificacion.SyS.AutoTab = False
-        Me.txtPorcentajeBonificacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
-        Me.txtPorcentajeBonificacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.txtPorcentajeBonificacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Numeric
-        Me.txtPorcentajeBonificacion.SyS.FormatText = Nothing
-        Me.txtPorcentajeBonificacion.SyS.MaxValue = 1.7976931348623157E+308R
-        Me.txtPorcentajeBonificacion.SyS.MinValue = -1.7976931348623157E+308R
-        Me.txtPorcentajeBonificacion.SyS.NullValue = "0"
-        Me.txtPorcentajeBonificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
-        Me.txtPorcentajeBonificacion.TabIndex = 18
-        Me.txtPorcentajeBonificacion.Text = "0"
-        Me.txtPorcentajeBonificacion.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtPorcentajeBonficacion.BackColor = System.Drawing.SystemColors.Control
+        Me.txtPorcentajeBonficacion.Enabled = False
+        Me.txtPorcentajeBonficacion.Location = New System.Drawing.Point(100, 188)
+        Me.txtPorcentajeBonficacion.MaxLength = 20
+        Me.txtPorcentajeBonficacion.Name = "txtPorcentajeBonficacion"
+        Me.txtPorcentajeBonficacion.Size = New System.Drawing.Size(132, 20)
+        Me.txtPorcentajeBonficacion.SyS.AllowNullValue = True
+        Me.txtPorcentajeBonficacion.SyS.AutoTab = False
+        Me.txtPorcentajeBonficacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
+        Me.txtPorcentajeBonficacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
+        Me.txtPorcentajeBonficacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.double
+        Me.txtPorcentajeBonficacion.SyS.FormatText = Nothing
+        Me.txtPorcentajeBonficacion.SyS.MaxValue = 1.7976931348623157E+308R
+        Me.txtPorcentajeBonficacion.SyS.MinValue = -1.7976931348623157E+308R
+        Me.txtPorcentajeBonficacion.SyS.NullValue = "0"
+        Me.txtPorcentajeBonficacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
+        Me.txtPorcentajeBonficacion.TabIndex = 18
+        Me.txtPorcentajeBonficacion.Text = "0"
+        Me.txtPorcentajeBonficacion.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lblPorcentajeValor
         '
@@ -179,12 +179,12 @@ Partial Class frmNovedadprimasRegistro
         Me.txtTotalPorcentajeBonificacion.SyS.AutoTab = False
         Me.txtTotalPorcentajeBonificacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.txtTotalPorcentajeBonificacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.txtTotalPorcentajeBonificacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Numeric
+        Me.txtTotalPorcentajeBonificacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.double
         Me.txtTotalPorcentajeBonificacion.SyS.FormatText = Nothing
         Me.txtTotalPorcentajeBonificacion.SyS.MaxValue = 1.7976931348623157E+308R
         Me.txtTotalPorcentajeBonificacion.SyS.MinValue = -1.7976931348623157E+308R
         Me.txtTotalPorcentajeBonificacion.SyS.NullValue = "0"
-        Me.txtTotalPorcentajeBonificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtTotalPorcentajeBonificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtTotalPorcentajeBonificacion.TabIndex = 24
         Me.txtTotalPorcentajeBonificacion.Text = "0"
         Me.txtTotalPorcentajeBonificacion.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -212,12 +212,12 @@ Partial Class frmNovedadprimasRegistro
         Me.txtValorBonificacion.SyS.AllowNullValue = True
         Me.txtValorBonificacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.txtValorBonificacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.txtValorBonificacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Numeric
+        Me.txtValorBonificacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.double
         Me.txtValorBonificacion.SyS.FormatText = Nothing
         Me.txtValorBonificacion.SyS.MaxValue = 1.7976931348623157E+308R
         Me.txtValorBonificacion.SyS.MinValue = -1.7976931348623157E+308R
         Me.txtValorBonificacion.SyS.NullValue = "0"
-        Me.txtValorBonificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtValorBonificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtValorBonificacion.TabIndex = 20
         Me.txtValorBonificacion.Text = "0"
         Me.txtValorBonificacion.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -247,12 +247,12 @@ Partial Class frmNovedadprimasRegistro
         Me.txtValorHora.SyS.AutoTab = False
         Me.txtValorHora.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.txtValorHora.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.txtValorHora.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Numeric
+        Me.txtValorHora.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.double
         Me.txtValorHora.SyS.FormatText = Nothing
         Me.txtValorHora.SyS.MaxValue = 1.7976931348623157E+308R
         Me.txtValorHora.SyS.MinValue = -1.7976931348623157E+308R
         Me.txtValorHora.SyS.NullValue = "0"
-        Me.txtValorHora.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtValorHora.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtValorHora.TabIndex = 14
         Me.txtValorHora.Text = "0"
         Me.txtValorHora.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -282,12 +282,12 @@ Partial Class frmNovedadprimasRegistro
         Me.txtTotalValorBonificacion.SyS.AutoTab = False
         Me.txtTotalValorBonificacion.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.txtTotalValorBonificacion.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.txtTotalValorBonificacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Numeric
-        Me.txtTotalValorBonificacion.SyS.FormatText = Nothing
+        Me.txtTotalValorBonificacion.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.double
+        Me.txtTotalValorBonificacion.SyS.FormatText = "N2"
         Me.txtTotalValorBonificacion.SyS.MaxValue = 1.7976931348623157E+308R
         Me.txtTotalValorBonificacion.SyS.MinValue = -1.7976931348623157E+308R
         Me.txtTotalValorBonificacion.SyS.NullValue = "0"
-        Me.txtTotalValorBonificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtTotalValorBonificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtTotalValorBonificacion.TabIndex = 26
         Me.txtTotalValorBonificacion.Text = "0"
         Me.txtTotalValorBonificacion.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -345,7 +345,7 @@ Partial Class frmNovedadprimasRegistro
         Me.txtCodigo.SyS.FormatText = Nothing
         Me.txtCodigo.SyS.MaxValue = 0.0R
         Me.txtCodigo.SyS.MinValue = 0.0R
-        Me.txtCodigo.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtCodigo.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtCodigo.TabIndex = 8
         '
         'Label8
@@ -387,7 +387,7 @@ Partial Class frmNovedadprimasRegistro
         Me.txtIdentificacion.SyS.FormatText = Nothing
         Me.txtIdentificacion.SyS.MaxValue = 0.0R
         Me.txtIdentificacion.SyS.MinValue = 0.0R
-        Me.txtIdentificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtIdentificacion.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtIdentificacion.TabIndex = 5
         '
         'txtPersonal
@@ -404,7 +404,7 @@ Partial Class frmNovedadprimasRegistro
         Me.txtPersonal.SyS.FormatText = Nothing
         Me.txtPersonal.SyS.MaxValue = 0.0R
         Me.txtPersonal.SyS.MinValue = 0.0R
-        Me.txtPersonal.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtPersonal.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtPersonal.TabIndex = 10
         '
         '_Label1_14
@@ -443,12 +443,12 @@ Partial Class frmNovedadprimasRegistro
         Me.txtCantidad.SyS.AllowNullValue = True
         Me.txtCantidad.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.txtCantidad.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.txtCantidad.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.Numeric_Positive
+        Me.txtCantidad.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.[integer]
         Me.txtCantidad.SyS.FormatText = Nothing
-        Me.txtCantidad.SyS.MaxValue = 9.223372036854776E+18R
-        Me.txtCantidad.SyS.MinValue = -9.223372036854776E+18R
+        Me.txtCantidad.SyS.MaxValue = 9.2233720368547758E+18R
+        Me.txtCantidad.SyS.MinValue = -9.2233720368547758E+18R
         Me.txtCantidad.SyS.NullValue = "1"
-        Me.txtCantidad.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtCantidad.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtCantidad.TabIndex = 22
         Me.txtCantidad.Text = "1"
         Me.txtCantidad.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -480,7 +480,7 @@ Partial Class frmNovedadprimasRegistro
         Me.txtPeriodo.SyS.FormatText = Nothing
         Me.txtPeriodo.SyS.MaxValue = 0.0R
         Me.txtPeriodo.SyS.MinValue = 0.0R
-        Me.txtPeriodo.SyS.Trim = SySObjects.SySTextBox.TrimChars.None
+        Me.txtPeriodo.SyS.Trim = SySObjects.SySTextBox.TrimChars.both
         Me.txtPeriodo.TabIndex = 3
         '
         'Label9
@@ -500,7 +500,6 @@ Partial Class frmNovedadprimasRegistro
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.BackColor = System.Drawing.SystemColors.GradientActiveCaption
         Me.CancelButton = Me.btnCancelar
         Me.ClientSize = New System.Drawing.Size(458, 320)
         Me.Controls.Add(Me.txtPeriodo)
@@ -524,7 +523,7 @@ Partial Class frmNovedadprimasRegistro
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtTotalPorcentajeBonificacion)
         Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.txtPorcentajeBonificacion)
+        Me.Controls.Add(Me.txtPorcentajeBonficacion)
         Me.Controls.Add(Me.lblPorcentajeValor)
         Me.Controls.Add(Me.txtSalario)
         Me.Controls.Add(Me.Label2)
@@ -538,7 +537,7 @@ Partial Class frmNovedadprimasRegistro
         Me.Name = "frmNovedadprimasRegistro"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Registro novedad prima"
+        Me.Text = "Registro novedad prima de servicios"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -549,7 +548,7 @@ Partial Class frmNovedadprimasRegistro
     Public WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents txtSalario As SySObjects.SySTextBox
     Public WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents txtPorcentajeBonificacion As SySObjects.SySTextBox
+    Friend WithEvents txtPorcentajeBonficacion As SySObjects.SySTextBox
     Public WithEvents lblPorcentajeValor As System.Windows.Forms.Label
     Friend WithEvents txtTotalPorcentajeBonificacion As SySObjects.SySTextBox
     Public WithEvents Label4 As System.Windows.Forms.Label
@@ -572,4 +571,5 @@ Partial Class frmNovedadprimasRegistro
     Public WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents txtPeriodo As SySObjects.SySTextBox
     Public WithEvents Label9 As System.Windows.Forms.Label
+
 End Class

@@ -1,38 +1,61 @@
+
 Public Class frmNovedadprimasRegistro
-    Dim m_strSQL As String
-    Dim m_strCodigoCuentaPresupuesto, m_strNombreCuentaPresupuesto, m_strCodigoCuentaDebitoCausacion, m_strNombreCuentaDebitoCausacion, m_strCodigoCuentaCreditoCausacion As String
-    Dim m_strNombreCuentaCreditoCausacion, m_strCodigoCuentaDebitoCausacionniif, m_strNombreCuentaDebitoCausacionniif, m_strCodigoCuentaCreditoCausacionniif, m_strNombreCuentaCreditoCausacionniif As String
+
+#Region "Declaraciones"
+
+    Private m_strSQL As String
+
+    Private m_strCodigoCuentaPresupuesto As String
+    Private m_strNombreCuentaPresupuesto As String
+    Private m_strCodigoCuentaDebitoCausacion As String
+    Private m_strNombreCuentaDebitoCausacion As String
+    Private m_strCodigoCuentaCreditoCausacion As String
+    Private m_strNombreCuentaCreditoCausacion As String
+
+#End Region
+
+#Region "Eventos"
 
     Public Sub New()
-
-        ' This call is required by the designer.
         InitializeComponent()
 
-        Call SqlS.LlenarObjeto("nom_primas", "distinct nom_primas", "ide_primas", "año_primas ='" & g_intAño & "'", "nom_primas", cboBonificacion, g_strConexion, -1)
-        Call Llenar_Seccion()
+        ' Only vacation types for year g_intAño are listed, one entry per distinct name.
+        SqlS.LlenarObjeto("nom_aporte_primaservicios", "distinct nom_aporte_primaservicios", "ide_aporte_primaservicios", "año_aporte_primaservicios ='" & g_intAño & "'", "nom_aporte_primaservicios", cboBonificacion, g_strConexion, -1)
 
+        Llenar_Seccion()
     End Sub
 
     Private Sub Llenar_Seccion()
-        Dim intCont As Integer
-        Dim dtDatos As DataTable
-        On Error GoTo Err_Renamed
+        On Error GoTo error_err
 
-        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_nomina_seccion WHERE ide_clase_nomina <> '2' ORDER BY nom_seccion", g_strConexion)
-        For intCont = 0 To dtDatos.Rows.Count - 1
-            cboSeccion.Items.Add(New ItemData(dtDatos.Rows(intCont).Item("nom_seccion"), dtDatos.Rows(intCont).Item("ide_seccion")))
+        Dim dt As DataTable
+
+        ' Sections of class 2 are never offered. Setting index 0 raises SelectedIndexChanged,
+        ' which loads the open period. With no rows, setting index 0 raises an error that jumps to
+        ' error_err.
+        dt = SqlS.f_dtDataTable("SELECT * FROM nom_nomina_seccion WHERE ide_clase_nomina <> '" & 2 & "' ORDER BY nom_seccion", g_strConexion)
+        Dim i As Integer
+        For i = 0 To dt.Rows.Count - 1
+            cboSeccion.Items.Add(New ItemData(dt.Rows(i)("nom_seccion"), dt.Rows(i)("ide_seccion")))
         Next
         cboSeccion.SelectedIndex = 0
-Err_Renamed:
-        If f_blnError() Then
+
+error_err:
+        Dim strerror As String = ""
+        f_blnError(strerror)
+    End Sub
+
+    ''' <summary>
+    ''' Activated fires each time the form regains focus, so in edit mode salary and hourly rate are
+    ''' reloaded from the current code after any other window closes.
+    ''' </summary>
+    Private Sub frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If g_blnEditando Then
+            txtIdentificacion_Leave(Nothing, Nothing)
         End If
     End Sub
 
-    Private Sub frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        If g_blnEditando Then Call txtIdentificacion_Leave(Nothing, Nothing)
-    End Sub
-
-    Private Sub frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmNovedadprimasRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
@@ -41,38 +64,38 @@ Err_Renamed:
 
         btnCancelar.Image = My.Resources.Recursos.cancelar16
         btnAceptar.Image = My.Resources.Recursos.guardar16
-        On Error GoTo 0
 
+        On Error GoTo 0
     End Sub
 
     Private Function f_blnDatosCorrectos() As Boolean
-
         If cboSeccion.Text = "" Then
-            MsgBox("Debe seleccionar la sección de nómina.", MsgBoxStyle.Information, g_strApp)
+            MsgBox("Debe seleccionar la sección de nómina.", MsgBoxStyle.Information, g_strapp)
             cboSeccion.Focus()
             Exit Function
         End If
 
         If txtPeriodo.Text = "" Then
-            MsgBox("No existe un periodo de pago para asignar la novedad.", MsgBoxStyle.Information, g_strApp)
+            MsgBox("No existe un periodo de pago para asignar la novedad.", MsgBoxStyle.Information, g_strapp)
             cboSeccion.Focus()
             Exit Function
         End If
 
         If txtPersonal.Text = "" Then
-            MsgBox("Debe seleccionar el personal para asignar la prima.", MsgBoxStyle.Information, g_strApp)
+            MsgBox("Debe seleccionar el personal para asignar la prima.", MsgBoxStyle.Information, g_strapp)
             txtPersonal.Focus()
             Exit Function
         End If
 
         If cboBonificacion.Text = "" Then
-            MsgBox("Debe seleccionar el tipo de prima.", MsgBoxStyle.Information, g_strApp)
+            MsgBox("Debe seleccionar el tipo de prima de servicios.", MsgBoxStyle.Information, g_strapp)
             cboBonificacion.Focus()
             Exit Function
         End If
 
+        ' Both totals hold formatted text, so both zero means neither formula produced an amount.
         If f_Val(txtTotalValorBonificacion.Text) = "0" And f_Val(txtTotalPorcentajeBonificacion.Text) = "0" Then
-            MsgBox("No se puede asignar la prima sin valor.", MsgBoxStyle.Information, g_strApp)
+            MsgBox("No se puede asignar la prima sin valor.", MsgBoxStyle.Information, g_strapp)
             cboBonificacion.Focus()
             Exit Function
         End If
@@ -82,16 +105,33 @@ Err_Renamed:
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         If Not f_blnDatosCorrectos() Then Exit Sub
-        If MsgBox("Desea guardar los cambios realizados?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, g_strApp) = MsgBoxResult.No Then Exit Sub
+
+        If MsgBox("Desea guardar los cambios realizados?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, g_strapp) = MsgBoxResult.No Then Exit Sub
+
+        ' The handler is set after the prompt, so only failures in the save path reach
+        ' Err_Renamed. There g_Tran is rolled back when f_blnError returns True.
         On Error GoTo Err_Renamed
-        If Guardar_Novedad_primas() Then Me.DialogResult = Windows.Forms.DialogResult.OK
+
+        If Guardar_Novedad_Bonificacion() Then
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        End If
+
 Err_Renamed:
-        If f_blnError() Then SqlS.DeshacerTransaccion(g_Tran)
+        Dim strerror As String = ""
+        If f_blnError(strerror) Then
+            SqlS.DeshacerTransaccion(g_Tran)
+        End If
     End Sub
 
-    Private Function Guardar_Novedad_primas() As Boolean
+#End Region
+
+#Region "Metodos Usuario"
+
+    Private Function Guardar_Novedad_Bonificacion() As Boolean
         Dim dblValor As Double
 
+        ' A positive fixed-value total wins over the percentage total. If neither is above zero,
+        ' dblValor stays 0.
         If f_Val(txtTotalValorBonificacion.Text) > 0 Then
             dblValor = f_Val(txtTotalValorBonificacion.Text)
         ElseIf f_Val(txtTotalPorcentajeBonificacion.Text) > 0 Then
@@ -99,163 +139,246 @@ Err_Renamed:
         End If
 
         Select Case g_blnEditando
+            Case False
+                ' In insert mode the duplicate check runs on g_strConexion before any transaction
+                ' exists, so exiting here leaves nothing to roll back. The key is type, period and
+                ' employee code.
+                If SqlS.f_blnEncontrado("nom_novedad_primas", "ide_primas = '" & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "' AND " & _
+                                              "ide_periodo ='" & Replace(txtPeriodo.Tag & "", "'", "''") & "' AND " & _
+                                              "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "'", "ide_primas, ide_periodo, cod_tercero", g_strConexion) Then
+                    MsgBox("La prima ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strapp)
+                    Exit Function
+                End If
 
-            Case Is = True
-                g_Tran = cn.BeginTransaction()
+                g_Tran = cn.BeginTransaction
 
-                If SqlS.f_blnEncontrado("nom_novedad_primas", "ide_primas = '" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "'", "ide_primas, ide_periodo, cod_tercero", g_strConexion) Then
-                    MsgBox("El prima ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
+
+                Dim strSql As String = "INSERT INTO nom_novedad_primas(ide_novedad_primas, ide_primas, " & _
+                                                "ide_periodo, cod_tercero, can_primas, val_novedad_primas, cod_cuenta_presupuesto, " & _
+                                                "nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, " & _
+                                                "cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " & _
+                                         "VALUES('" & SqlS.f_strMaximoMas1("nom_novedad_primas", "ide_novedad_primas", g_strConexion) & "','"
+
+                SqlS.f_intSQL(strSql & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "','" & _
+                                       Replace(txtPeriodo.Tag & "", "'", "''") & "','" & _
+                                       Replace(txtCodigo.Text, "'", "''") & "','" & _
+                                       Str(txtCantidad.Text) & "','" & _
+                                       Str(dblValor) & "','" & _
+                                       Replace(m_strCodigoCuentaPresupuesto & "", "'", "''") & "','" & _
+                                       Replace(m_strNombreCuentaPresupuesto & "", "'", "''") & "','" & _
+                                       Replace(m_strCodigoCuentaDebitoCausacion & "", "'", "''") & "','" & _
+                                       Replace(m_strNombreCuentaDebitoCausacion & "", "'", "''") & "','" & _
+                                       Replace(m_strCodigoCuentaCreditoCausacion & "", "'", "''") & "','" & _
+                                       Replace(m_strNombreCuentaCreditoCausacion & "", "'", "''") & "')", _
+                              cn, g_Tran)
+            Case True
+                g_Tran = cn.BeginTransaction
+
+                ' In edit mode the transaction is already open when this check runs, so the
+                ' duplicate branch must roll back before exiting.
+                If SqlS.f_blnEncontrado("nom_novedad_primas", "ide_primas = '" & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "' AND " & _
+                                              "ide_periodo ='" & Replace(txtPeriodo.Tag & "", "'", "''") & "' AND " & _
+                                              "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "'", "ide_primas, ide_periodo, cod_tercero", g_strConexion) Then
+                    MsgBox("La prima ya se asignó a la persona seleccionada.", MsgBoxStyle.Information, g_strapp)
                     g_Tran.Rollback()
                     Exit Function
                 End If
-                SqlS.f_intSQL("UPDATE nom_novedad_primas SET " & "ide_periodo ='" & txtPeriodo.Tag & "', " & "ide_primas ='" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "', " & "cod_tercero ='" & txtCodigo.Text & "', " & "can_primas ='" & Str(txtCantidad.Text) & "', " & "val_novedad_primas ='" & Str(dblValor) & "' " & "WHERE ide_novedad_primas ='" & frmNovedadprimas.dgvNovedadBonificacion.Rows(frmNovedadprimas.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_primas").Value & "'", cn, g_Tran)
-            Case Else
-                If SqlS.f_blnEncontrado("nom_novedad_primas", "ide_primas = '" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "'", "ide_primas, ide_periodo, cod_tercero", g_strConexion) Then
-                    MsgBox("El prima ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
-                    Exit Function
-                End If
-                g_Tran = cn.BeginTransaction()
-                SqlS.f_intSQL("INSERT INTO nom_novedad_primas(ide_novedad_primas, ide_primas, ide_periodo, cod_tercero, can_primas, val_novedad_primas, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, cod_cuenta_debito_causacion_niif, nom_cuenta_debito_causacion_niif, cod_cuenta_credito_causacion_niif, nom_cuenta_credito_causacion_niif) " & "VALUES('" & SqlS.f_strMaximoMas1("nom_novedad_primas", "ide_novedad_primas", g_strConexion) & "','" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "','" & txtPeriodo.Tag & "','" & txtCodigo.Text & "','" & Str(txtCantidad.Text) & "','" & Str(dblValor) & "','" & m_strCodigoCuentaPresupuesto & "','" & m_strNombreCuentaPresupuesto & "','" & m_strCodigoCuentaDebitoCausacion & "','" & m_strNombreCuentaDebitoCausacion & "','" & m_strCodigoCuentaCreditoCausacion & "','" & m_strNombreCuentaCreditoCausacion & "','" & m_strCodigoCuentaDebitoCausacionniif & "','" & m_strNombreCuentaDebitoCausacionniif & "','" & m_strCodigoCuentaCreditoCausacionniif & "','" & m_strNombreCuentaCreditoCausacionniif & "')", cn, g_Tran)
+
+                SqlS.f_intSQL("UPDATE nom_novedad_primas SET ide_periodo ='" & Replace(txtPeriodo.Tag & "", "'", "''") & "', " & _
+                                                          "ide_primas ='" & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "', " & _
+                                                          "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "', " & _
+                                                          "can_primas ='" & Replace(txtCantidad.Text, "'", "''") & "', " & _
+                                                          "val_novedad_primas ='" & Str(dblValor) & "' " & _
+                                           "WHERE ide_novedad_primas ='" & frmNovedadprimas.dgvNovedadBonificacion.Rows(frmNovedadprimas.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_primas").Value & "'", cn, g_Tran)
         End Select
+
+        ' Both branches meet here, so each must leave g_Tran open and uncommitted.
         g_Tran.Commit()
         Me.Close()
-        Guardar_Novedad_primas = True
-
+        Return True
     End Function
+
+#End Region
+
+#Region "Funciones"
 
     Private Sub btnCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelar.Click
         Me.Close()
     End Sub
 
     Private Sub ActDesObjetos()
-        ActDes(txtValorBonificacion, f_Val(txtPorcentajeBonificacion.Text) = 0, Nothing, "Vacio", "Vacio")
-        ActDes(txtCantidad, f_Val(txtPorcentajeBonificacion.Text) = 0, Nothing, "Vacio", "Vacio")
+        pg.ActDes(txtValorBonificacion, f_Val(txtPorcentajeBonficacion.Text) = 0, Nothing, "Vacio", "Vacio")
     End Sub
 
+#End Region
+
+#Region "Validación"
+
     Private Sub cboBonificacion_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBonificacion.SelectedIndexChanged
-        Dim m_dtTipo As DataTable
         On Error GoTo Err_Renamed
 
+        Dim dtsBonificacion As DataTable
+
+        ' Reset everything first, so a type with no row in nom_aporte_primaservicios shows zeros
+        ' rather than the previous type's figures.
         txtTotalValorBonificacion.Text = "0"
         txtTotalPorcentajeBonificacion.Text = "0"
         txtValorBonificacion.Text = "0"
-        txtPorcentajeBonificacion.Text = "0"
-        Call ActDesObjetos()
+        txtPorcentajeBonficacion.Text = "0"
+
+        ActDesObjetos()
 
         If cboBonificacion.SelectedIndex <> -1 Then
-            m_dtTipo = SqlS.f_dtDataTable("SELECT * FROM nom_primas WHERE ide_primas ='" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'", g_strConexion)
-            If m_dtTipo.Rows.Count > 0 Then
-                m_strCodigoCuentaPresupuesto = m_dtTipo.Rows(0).Item("cod_cuenta_presupuesto")
-                m_strNombreCuentaPresupuesto = m_dtTipo.Rows(0).Item("nom_cuenta_presupuesto")
-                m_strCodigoCuentaDebitoCausacion = m_dtTipo.Rows(0).Item("cod_cuenta_debito_causacion")
-                m_strNombreCuentaDebitoCausacion = m_dtTipo.Rows(0).Item("nom_cuenta_debito_causacion")
-                m_strCodigoCuentaCreditoCausacion = m_dtTipo.Rows(0).Item("cod_cuenta_credito_causacion")
-                m_strNombreCuentaCreditoCausacion = m_dtTipo.Rows(0).Item("nom_cuenta_credito_causacion")
-                m_strCodigoCuentaDebitoCausacionniif = m_dtTipo.Rows(0).Item("cod_cuenta_debito_causacion_niif")
-                m_strNombreCuentaDebitoCausacionniif = m_dtTipo.Rows(0).Item("nom_cuenta_debito_causacion_niif")
-                m_strCodigoCuentaCreditoCausacionniif = m_dtTipo.Rows(0).Item("cod_cuenta_credito_causacion_niif")
-                m_strNombreCuentaCreditoCausacionniif = m_dtTipo.Rows(0).Item("nom_cuenta_credito_causacion_niif")
-                If f_Val(txtSalario.Text) > m_dtTipo.Rows(0).Item("sal_hasta") Then
-                    MsgBox("La bonificación no puede ser asignado a la persona seleccionada, porque la bonificación no aplica para este salario.", MsgBoxStyle.Information, g_strApp)
-                    cboBonificacion.SelectedIndex = -1
-                    cboBonificacion.Focus()
-                    Exit Sub
-                End If
+            dtsBonificacion = SqlS.f_dtDataTable("SELECT * FROM nom_aporte_primaservicios WHERE ide_aporte_primaservicios ='" & pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'", g_strConexion)
 
-                txtValorBonificacion.Text = Format(m_dtTipo.Rows(0).Item("val_primas"), "N0")
-                txtPorcentajeBonificacion.Text = Format(m_dtTipo.Rows(0).Item("por_primas"), "N2")
-                If m_dtTipo.Rows(0).Item("cod_depende") = "1" Then
-                    txtTotalValorBonificacion.Text = Format(m_dtTipo.Rows(0).Item("val_primas") * f_Val(txtCantidad.Text), "N0")
-                ElseIf m_dtTipo.Rows(0).Item("cod_depende") = "2" Then
-                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonificacion.Text) / 100) * f_Val(txtSalario.Text)) * f_Val(txtCantidad.Text), "N0")
-                ElseIf m_dtTipo.Rows(0).Item("cod_depende") = "3" Then
-                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonificacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text) * f_Val(txtCantidad.Text), "N0")
-                End If
+            If dtsBonificacion.Rows.Count > 0 Then
+                m_strCodigoCuentaPresupuesto = dtsBonificacion.Rows(0)("cod_cuenta_presupuesto")
+                m_strNombreCuentaPresupuesto = dtsBonificacion.Rows(0)("nom_cuenta_presupuesto")
+                m_strCodigoCuentaDebitoCausacion = dtsBonificacion.Rows(0)("cod_cuenta_debito_causacion")
+                m_strNombreCuentaDebitoCausacion = dtsBonificacion.Rows(0)("nom_cuenta_debito_causacion")
+                m_strCodigoCuentaCreditoCausacion = dtsBonificacion.Rows(0)("cod_cuenta_credito_causacion")
+                m_strNombreCuentaCreditoCausacion = dtsBonificacion.Rows(0)("nom_cuenta_credito_causacion")
 
+                txtValorBonificacion.Text = Format(dtsBonificacion.Rows(0)("val_aporte_primaservicios"), "N0")
+                txtPorcentajeBonficacion.Text = Format(dtsBonificacion.Rows(0)("por_aporte_primaservicios"), "N2")
+
+                If dtsBonificacion.Rows(0)("cod_depende") = "1" Then
+                    txtTotalValorBonificacion.Text = Format(dtsBonificacion.Rows(0)("val_aporte_primaservicios") * f_Val(txtCantidad.Text), "N0")
+                ElseIf dtsBonificacion.Rows(0)("cod_depende") = "2" Then
+                    ' cod_depende picks the formula. "1" is the fixed amount times quantity, e.g.
+                    ' 50,000 × 3 = 150,000. "2" is a percentage of salary times quantity, e.g. 10
+                    ' / 100 × 1,000,000 × 2 = 200,000. These totals use the salary, hourly rate
+                    ' and quantity shown at the moment the type is selected.
+                    txtTotalPorcentajeBonificacion.Text = Format((f_Val(txtPorcentajeBonficacion.Text) / 100) * f_Val(txtSalario.Text) * f_Val(txtCantidad.Text), "N0")
+                ElseIf dtsBonificacion.Rows(0)("cod_depende") = "3" Then
+                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonficacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text) * f_Val(txtCantidad.Text), "N0")
+                End If
             End If
 
-            Call dtCerrar(m_dtTipo)
+            dtCerrar(dtsBonificacion)
         End If
-        Call ActDesObjetos()
+
+        ' Called again after loading, because the enabled state of txtValorBonificacion depends on
+        ' the percentage just read.
+        ActDesObjetos()
+
+        Exit Sub
 Err_Renamed:
-        If f_blnError() Then
-        End If
+        Dim strerror As String = ""
+        f_blnError(strerror)
     End Sub
 
     Private Sub txtIdentificacion_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIdentificacion.Leave
-        Dim m_dtSalario As DataTable
         On Error GoTo Err_Renamed
 
-        m_dtSalario = SqlS.f_dtDataTable("SELECT * FROM nom_salario_tercero WHERE cod_tercero ='" & txtCodigo.Text & "'" & " AND año_salario = " & g_intAño, g_strConexion)
-        If m_dtSalario.Rows.Count = 1 Then
-            txtSalario.Text = Format(f_Val(m_dtSalario.Rows(0).Item("val_salario")), "N0")
-            txtValorHora.Text = Format(f_Val(m_dtSalario.Rows(0).Item("val_hora_salario")), "N0")
+        Dim dtsTercero As DataTable
+
+        ' The salary lookup uses txtCodigo, not the typed identification, so the TextChanged
+        ' handler must have filled the code first. Only exactly one row for g_intAño is used; zero
+        ' or several rows show 0 for salary and hourly rate.
+        dtsTercero = SqlS.f_dtDataTable("SELECT * FROM nom_salario_tercero WHERE cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "' AND año_salario = " & g_intAño, g_strConexion)
+
+        If dtsTercero.Rows.Count = 1 Then
+            txtSalario.Text = Format(f_Val(dtsTercero.Rows(0)("val_salario")), "N0")
+            txtValorHora.Text = Format(f_Val(dtsTercero.Rows(0)("val_hora_salario")), "N0")
         Else
             txtSalario.Text = "0"
             txtValorHora.Text = "0"
         End If
-        Call dtCerrar(m_dtSalario)
+        dtCerrar(dtsTercero)
+
         cboBonificacion.Focus()
 
+        Exit Sub
 Err_Renamed:
-        If f_blnError() Then
-        End If
+        Dim strerror As String = ""
+        f_blnError(strerror)
     End Sub
 
     Private Sub txtIdentificacion_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIdentificacion.TextChanged
-        Dim dtDatos As DataTable
         On Error GoTo Err_Renamed
 
-        dtDatos = SqlS.f_dtDataTable("SELECT * FROM view_thu_tercero_cargo WHERE num_identificacion ='" & Replace(txtIdentificacion.Text, "'", "''") & "' AND car_actual ='S' AND (est_tercero ='1' OR est_tercero ='2') AND ide_seccion ='" & ItemData(cboSeccion) & "'", g_strConexion)
+        Dim dtsNom As DataTable
+        dtsNom = SqlS.f_dtDataTable("SELECT * FROM view_thu_tercero_cargo " & _
+                                    "WHERE num_identificacion ='" & Replace(txtIdentificacion.Text, "'", "''") & "' AND " & _
+                                    "car_actual ='S' AND (est_tercero ='1' OR est_tercero ='2') AND " & _
+                                    "ide_seccion ='" & pg.ItemData(cboSeccion) & "'", g_strConexion)
 
-        If dtDatos.Rows.Count = 1 Then
-            txtPersonal.Text = dtDatos.Rows(0).Item("nom_ter")
-            txtCodigo.Text = dtDatos.Rows(0).Item("cod_ter")
+        ' Only a single match fills name and code. No match, or several, clears both, and the
+        ' empty txtPersonal then blocks saving.
+        If dtsNom.Rows.Count = 1 Then
+            txtPersonal.Text = dtsNom.Rows(0)("nom_ter")
+            txtCodigo.Text = dtsNom.Rows(0)("cod_ter")
         Else
             txtPersonal.Text = ""
             txtCodigo.Text = ""
         End If
-        Call dtCerrar(dtDatos)
 
+        dtCerrar(dtsNom)
+
+        Exit Sub
 Err_Renamed:
-        If f_blnError() Then
-        End If
+        Dim strerror As String = ""
+        f_blnError(strerror)
     End Sub
 
     Private Sub btnSeleccionarPersonal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarPersonal.Click
         g_strEnviar = UCase("Codigo Tercero Novedad primas")
-        frmSelTercero.Tag = ItemData(cboSeccion)
-        frmSelTercero.ShowDialog()
-        txtIdentificacion_Leave(Nothing, Nothing)
-        cboBonificacion.Focus()
 
+        ' Set before ShowDialog so the values are in place while the selector is open. Afterwards
+        ' salary is reloaded for whatever code is now in txtCodigo.
+        frmSelTercero.Tag = pg.ItemData(cboSeccion)
+        frmSelTercero.ShowDialog()
+
+        txtIdentificacion_Leave(Nothing, Nothing)
+
+        cboBonificacion.Focus()
     End Sub
 
     Private Sub cboPeriodo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSeccion.SelectedIndexChanged
-        Dim dt As DataTable
+        Dim dtsNomina As DataTable
 
         If cboSeccion.SelectedIndex <> -1 Then
-            dt = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_seccion ='" & ItemData(cboSeccion) & "' AND per_cerrado ='N'", g_strConexion)
-            If dt.Rows.Count > 0 Then
-                txtPeriodo.Text = "Desde: " & Format(dt.Rows(0).Item("per_desde"), "dd-MMM-yyyy") & "  Hasta: " & Format(dt.Rows(0).Item("per_hasta"), "dd-MMM-yyyy") & "  ---> " & dt.Rows(0).Item("mes_periodo")
-                txtPeriodo.Tag = dt.Rows(0).Item("ide_periodo")
-                txtIdentificacion.Focus()
+            dtsNomina = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_seccion ='" & pg.ItemData(cboSeccion) & "' AND per_cerrado ='N'", g_strConexion)
+
+            ' When several open periods exist for the section, only the first returned row is
+            ' used.
+            If dtsNomina.Rows.Count > 0 Then
+                txtPeriodo.Text = "Desde: " & Format(dtsNomina.Rows(0)("per_desde"), "dd-MMM-yyyy") & _
+                                  "  Hasta: " & Format(dtsNomina.Rows(0)("per_hasta"), "dd-MMM-yyyy") & _
+                                  "  ---> " & dtsNomina.Rows(0)("mes_periodo")
+                ' Tag carries ide_periodo, the key written on save. The Text is display only, and
+                ' validation checks only the Text.
+                txtPeriodo.Tag = dtsNomina.Rows(0)("ide_periodo")
+                Me.txtIdentificacion.Focus()
             Else
                 txtPeriodo.Text = ""
             End If
         End If
+        ' Clearing the identification raises TextChanged, which drops any employee found under the
+        ' previous section.
         txtIdentificacion.Text = ""
     End Sub
 
-    Private Sub txtCantidad_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCantidad.Leave, txtValorBonificacion.Leave
+    ''' <summary>
+    ''' Handles Leave for both the value and the quantity, so only the fixed-value total follows
+    ''' later edits. A percentage total is not recomputed when quantity changes. Example: 50,000 × 3
+    ''' gives 150,000.00.
+    ''' </summary>
+    Private Sub txtValorBonificacion_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValorBonificacion.Leave, txtCantidad.Leave
+        ' The total is computed before the value is reformatted to N2, so it reads the value as it
+        ' was typed.
         txtTotalValorBonificacion.Text = Format(f_dblCalcularTotal(), "N2")
         txtValorBonificacion.Text = Format(f_Val(txtValorBonificacion.Text), "N2")
     End Sub
 
     Private Function f_dblCalcularTotal() As Double
+        Dim dblValor As Double = 0
+        dblValor = f_Val(txtValorBonificacion.Text) * f_Val(txtCantidad.Text)
 
-        f_dblCalcularTotal = f_Val(txtValorBonificacion.Text) * f_Val(txtCantidad.Text)
-
+        Return dblValor
     End Function
+
+#End Region
 
 End Class

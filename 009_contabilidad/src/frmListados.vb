@@ -24,6 +24,8 @@ Public Class frmListadoBase
         dgvLista.ReadOnly = True
         dgvLista.AllowUserToAddRows = False
         dgvLista.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        tsmRegistro.Name = "tsmRegistro" : tsmNuevo.Name = "tsmNuevo" : tsmModificar.Name = "tsmModificar"
+        tsmEliminar.Name = "tsmEliminar" : tsmRefrescar.Name = "tsmRefrescar" : tsmCerrar.Name = "tsmCerrar"
         tsmRegistro.DropDownItems.AddRange(New ToolStripItem() {tsmNuevo, tsmModificar, tsmEliminar, tsmRefrescar, tsmCerrar})
         mnuRegistro.Items.Add(tsmRegistro)
         Controls.Add(dgvLista)

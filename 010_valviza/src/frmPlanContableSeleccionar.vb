@@ -38,7 +38,8 @@ L0:
         ' year is appended unquoted, so it must be numeric.
         Dim strCodigo As String = Replace(txtCodigo.Text, "'", "''")
         Dim strCuenta As String = Replace(txtCuenta.Text, "'", "''")
-        Dim strNaturaleza As String = Replace(g_strNaturalezaCuenta, "'", "''")
+        ' The nature comes from the calling form as a filter fragment ("D' Or nat_cue = 'C"), so it stays as given.
+        Dim strNaturaleza As String = g_strNaturalezaCuenta
 
         Dim strSql As String = "SELECT * FROM contabilidad "
 

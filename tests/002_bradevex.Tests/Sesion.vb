@@ -43,10 +43,17 @@ Friend Module Sesion
         Return principal
     End Function
 
-    ''' <summary>Opens a list form as the menu handlers do (MDI child of the main form) and lets it load.</summary>
+    ''' <summary>
+    ''' Opens a list form (the default instance, as the menu handlers do) and lets it load and activate. The handlers
+    ''' make it an MDI child of mdinomina, which stays hidden here (its Load holds the licence check) and would keep
+    ''' the child hidden, so the form is shown on its own.
+    ''' </summary>
     Public Function Abrir(Of T As Form)(Principal As mdinomina, Frm As T) As T
-        Frm.MdiParent = Principal
         Ui.Show(Frm)
+        ' Xvfb has no window manager to activate the window: raise Activated as activation does (the list forms put
+        ' their Nuevo/Modificar/Eliminar buttons on the main tool bar there).
+        Ui.Invoke(Frm, "OnActivated", EventArgs.Empty)
+        Ui.Pump(200)
         Return Frm
     End Function
 
@@ -97,13 +104,24 @@ Friend Module Sesion
         Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (91, 'ADMINISTRATIVOS', 1)")
         Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (91, '20260301', '20260331', 'MARZO', 'N', 91)")
         Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero, tip_personal) VALUES ('T91', '1091', '1091', 'ANA PEREZ', '1', 'E'), ('E91', '8001', '8001', 'EPS UNO', '1', ''), ('P91', '8002', '8002', 'FONDO PENSION UNO', '1', '')")
-        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual) VALUES (91, 'T91', 91, 'AUX', 'AUXILIAR', 'S')")
+        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) VALUES (91, 'T91', 91, 'AUX', 'AUXILIAR', 'S', 2400000)")
         Sql("INSERT IGNORE INTO nom_entidad_aporte_salud (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'E91', '8001', 'EPS UNO')")
         Sql("INSERT IGNORE INTO nom_entidad_aporte_pension (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'P91', '8002', 'FONDO PENSION UNO')")
         Sql("INSERT IGNORE INTO nom_entidad_aporte_arp (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'E91', '8001', 'EPS UNO')")
         Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, ide_seccion, cod_depende, por_aporte_cesantias) VALUES (91, 'FONDO CESANTIAS UNO', 2026, 91, 2, 8.33)")
         Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " &
             "VALUES (91, 'T91', 2026, 2400000, 80000, 10000, 30, 91, 91, 91, '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
+        Const C6 = "cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion"
+        Const V6 = "'2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
+        For Each c In {"auxilio", "bonificacion", "horasextras", "incentivo", "primas", "vacaciones"}
+            Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende, " & C6 & ") VALUES (91, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 25, 0, 9000000, 1, " & V6 & ")")
+        Next
+        Sql("INSERT IGNORE INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_depende, " & C6 & ") VALUES (91, 'RETROACTIVO PRUEBA', 2026, 100000, 0, 0, 9000000, 1, " & V6 & ")")
+        Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cla_deduccion, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) VALUES (91, 'DEDUCCION PRUEBA', 2026, 30000, 0, '1', 1, '250505', 'SALARIOS POR PAGAR')")
+        Sql("INSERT IGNORE INTO nom_descuento (ide_descuento, nom_descuento, año_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) VALUES (91, 'DESCUENTO PRUEBA', 2026, 1, '250505', 'SALARIOS POR PAGAR')")
+        For Each c In {"primaservicios", "vacaciones"}
+            Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", val_aporte_" & c & ", por_aporte_" & c & ", cod_depende, ide_seccion, " & C6 & ") VALUES (91, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 0, 1, 91, " & V6 & ")")
+        Next
     End Sub
 
     ''' <summary>Clicks a tool-strip/menu item of a form.</summary>

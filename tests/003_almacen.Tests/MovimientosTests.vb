@@ -70,10 +70,14 @@ Public Class MovimientosTests
                            f.txtObservacion.Text = "CONSUMO DE PRUEBA " & n
                            f.txtCodigoArticulo.Text = "A" & n
                            Assert.Equal("10", f.txtExistencias.Text.Split(","c, "."c)(0))
-                           f.txtcan_articulo.Text = "4"
                            Dim pagina As Control = f.btnAsignar
                            Do Until TypeOf pagina Is TabPage : pagina = pagina.Parent : Loop
                            f.tabEgreso.SelectedTab = DirectCast(pagina, TabPage)     ' the articles' tab
+                           f.txtcan_articulo.Text = "11"                              ' more than the stock: refused
+                           f.btnAsignar.PerformClick()
+                           Assert.Equal(0, f.dgvDetalle.RowCount)
+                           Assert.Contains("La can_articulo de artículos a salir supera las existecias.", ans.Messages)
+                           f.txtcan_articulo.Text = "4"
                            f.btnAsignar.PerformClick()
                            Assert.True(1 = f.dgvDetalle.RowCount, String.Join(" | ", ans.Messages))
                            Ui.Item(f, "tsmGuardar").PerformClick()

@@ -12,7 +12,7 @@ Public Class ReportesTests
         Ejecutar("INSERT INTO alm_orden_ingreso_encabezado (num_ingreso, fec_ingreso, cod_tipo_ingreso, cod_ter_centro_costo, det_ingreso) VALUES ('" & n & "', '20260301', '" & n & "', '" & n & "', 'INGRESO " & n & "')")
         Ejecutar("INSERT INTO alm_orden_ingreso_detalle (num_ingreso, cod_articulo, can_articulo, val_articulo) VALUES ('" & n & "', 'A" & n & "', 3, 250)")
         Dim informe As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
-        Ui.Run(Sub(a)
+        Dim r = Ui.Run(Sub(a)
                    pg.EstablecerCulturaRegionalColombia()
                    a.OnForm = Function(d)
                                   If TypeOf d Is frmReporteNet Then
@@ -22,8 +22,9 @@ Public Class ReportesTests
                                       d.BeginInvoke(New Action(Sub()
                                                                    Dim f = DirectCast(d, frmOrdenIngresoImprimir)
                                                                    f.rbtOrdenIngreso.Checked = True
-                                                                   f.chkNumOrden.Checked = True
-                                                                   f.txtDesde.Text = CStr(n) : f.txtHasta.Text = CStr(n)
+                                                                   f.chkFechaOrden.Checked = True
+                                                                   f.mskFechaDesde.Text = "01/03/2026" : f.mskFechaHasta.Text = "01/03/2026"
+                                                                   f.chkArticulo.Checked = True : f.txtCodigoArticulo.Text = "A" & n
                                                                    f.chkIncluirProveedores.Checked = True : f.chkTodosProveedores.Checked = True
                                                                    Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
                                                                    If Not f.IsDisposed Then f.Close()
@@ -35,11 +36,11 @@ Public Class ReportesTests
                               End Function
                    Frm.frmOrdenIngresoImprimir.ShowDialog()          ' as the menu item opens it
                End Sub)
-        Assert.NotNull(informe)
+        Assert.True(informe IsNot Nothing, String.Join(" | ", r.Messages) & " / " & String.Join(",", r.Forms.Select(Function(x) x.Name)))
         Assert.EndsWith("orden_ingreso.rpt", informe.FileName)
-        Assert.Equal(1, informe.Rows.Count)
-        Assert.Equal("A" & n, CStr(informe.Rows(0)("cod_articulo")))
-        Assert.Equal("ARTICULO A" & n, CStr(informe.Rows(0)("nom_articulo")))
+        Dim fila = informe.Rows.Cast(Of DataRow)().Single(Function(x) CStr(x("cod_articulo")) = "A" & n)
+        Assert.Equal("ARTICULO A" & n & "/PROVEEDOR " & n, CStr(fila("nom_articulo")) & "/" & CStr(fila("nom_ter")))
+        Assert.All(informe.Rows.Cast(Of DataRow)(), Sub(x) Assert.Equal(New Date(2026, 3, 1), CDate(x("fec_ingreso")).Date))
         Assert.Equal("'COMERCIALIZADORA DEL VALLE DE PRUEBAS'", informe.DataDefinition.FormulaFields("Entidad").Text)
     End Sub
 End Class

@@ -4,26 +4,69 @@
 ''' working year, and the contribution entities.
 ''' </summary>
 Public Module Datos
-    Public Const Identificacion As String = "1001"
-    Public Const Tercero As String = "T001"
+    Public Const Identificacion As String = "70001"
+    Public Const Seccion As String = "SECCION NOMINA 007"
+    Public Const Tercero As String = "T701"
+    ''' <summary>Distinguishes the names and codes one run enters from those of earlier runs.</summary>
+    Public ReadOnly Marca As String = CStr(DateTime.Now.Ticks \ 10000000 Mod 1000000)
     Private m_blnListo As Boolean
 
     Public Sub Preparar()
         If m_blnListo Then Return
-        Sesion.Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (1, 'ADMINISTRATIVOS', 1), (2, 'OPERATIVOS', 1)")
+        Sesion.Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (701, 'SECCION NOMINA 007', 1), (702, 'SECCION NOMINA 007 B', 1)")
         Sesion.Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) " &
-                   "VALUES (1, '20251201', '20251231', 'DICIEMBRE', 'S', 1), (2, '20260101', '20260131', 'ENERO', 'N', 1)")
+                   "VALUES (701, '20251201', '20251231', 'DICIEMBRE', 'S', 701), (702, '20260101', '20260131', 'ENERO', 'N', 701)")
         Sesion.Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &
                    "VALUES (@p0, @p1, @p1, 'EMPLEADO DE PRUEBA', 'E', '1')", Tercero, Identificacion)
-        Sesion.Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) " &
-                   "VALUES (1, @p0, 1, 'C01', 'AUXILIAR', 'S', 2000000)", Tercero)
-        Sesion.Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados) " &
-                   "VALUES (1, @p0, @p1, 2000000, 66667, 8333, 30)", Tercero, Sesion.Anno)
+        Sesion.Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &
+                   "VALUES ('T702', '70002', '70002', 'EMPLEADO SIN SALARIO', 'E', '1')")
+        Sesion.Sql("REPLACE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) " &
+                   "VALUES (701, @p0, 701, 'C01', 'AUXILIAR', 'S', 2000000), (702, 'T702', 701, 'C01', 'AUXILIAR', 'S', 1500000)", Tercero)
+        Sesion.Sql("REPLACE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, " &
+                   "val_maximo_descuento, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, " & Cuentas("banco_pago") & ") " &
+                   "VALUES (701, @p0, @p1, 2000000, 66667, 8333, 30, 0, 701, 701, 701, " & Valores("banco_pago") & ")", Tercero, Sesion.Anno)
+        Sesion.Sql("UPDATE thu_tercero_cargo SET cod_centro_costo = '01', nom_centro_costo = 'ADMINISTRACION', cod_centro_utilidad = '01', nom_centro_utilidad = 'ADMINISTRACION' WHERE ide_tercero_cargo IN (701, 702)")
         For Each t In {"nom_entidad_aporte_salud", "nom_entidad_aporte_pension", "nom_entidad_aporte_arp"}
-            Sesion.Sql("INSERT IGNORE INTO " & t & " (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (1, 'E01', '800100', 'ENTIDAD " & t.Substring(19).ToUpper & "')")
+            Sesion.Sql("INSERT IGNORE INTO " & t & " (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (701, 'E701', '800100', 'ENTIDAD " & t.Substring(19).ToUpper & "')")
+        Next
+        ' one concept of each kind for the year, a fixed value (cod_depende 1)
+        For Each c In {"auxilio", "bonificacion", "horasextras", "incentivo", "primas"}
+            Sesion.Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende) " &
+                       "VALUES (701, 'CONCEPTO " & c.ToUpper & "', @p0, 50000, 0, 0, 90000000, 1)", Sesion.Anno)
+            Sesion.Sql("UPDATE nom_" & c & " SET " & String.Join(", ", Cuentas().Split(","c).Zip(Valores().Split(","c), Function(k, x) k & " = " & x)) & " WHERE ide_" & c & " = 701")
+        Next
+        Sesion.Sql("INSERT IGNORE INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_depende) " &
+                   "VALUES (701, 'RETROACTIVO', @p0, 50000, 0, 0, 90000000, 1)", Sesion.Anno)
+        Sesion.Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cod_depende) VALUES (701, 'DEDUCCION', @p0, 50000, 0, 1)", Sesion.Anno)
+        Sesion.Sql("INSERT IGNORE INTO nom_descuento (ide_descuento, nom_descuento, año_descuento, cod_depende) VALUES (701, 'DESCUENTO', @p0, 1)", Sesion.Anno)
+        Sesion.Sql("INSERT IGNORE INTO nom_aporte_vacaciones (ide_aporte_vacaciones, nom_aporte_vacaciones, año_aporte_vacaciones, val_aporte_vacaciones, por_aporte_vacaciones, cod_depende) " &
+                   "VALUES (701, 'VACACIONES', @p0, 50000, 0, 1)", Sesion.Anno)
+        Sesion.Sql("INSERT IGNORE INTO nom_aporte_primaservicios (ide_aporte_primaservicios, nom_aporte_primaservicios, año_aporte_primaservicios, val_aporte_primaservicios, por_aporte_primaservicios, cod_depende) " &
+                   "VALUES (701, 'PRIMA DE SERVICIOS', @p0, 50000, 0, 1)", Sesion.Anno)
+        ' the year's provision concepts (cesantías, prima de servicios, vacaciones) with their accounts
+        Sesion.Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, val_aporte_cesantias, por_aporte_cesantias, cod_depende, ide_seccion) " &
+                   "VALUES (701, 'CESANTIAS', @p0, 0, 8.33, 2, 701)", Sesion.Anno)
+        For Each c In {"cesantias", "primaservicios", "vacaciones"}
+            Sesion.Sql("UPDATE nom_aporte_" & c & " SET " & String.Join(", ", Cuentas("banco_pago").Split(","c).Zip(Valores("banco_pago").Split(","c), Function(k, x) k & " = " & x)) &
+                       ", cod_tercero = 'E701', nit_tercero = '800100', nom_tercero = 'FONDO', ide_seccion = 701, por_aporte_" & c & " = 8.33 WHERE ide_aporte_" & c & " = 701")
         Next
         m_blnListo = True
     End Sub
+
+    ''' <summary>The account columns (budget, causation debit/credit, local and NIIF, plus Extra) a concept row carries.</summary>
+    Public Function Cuentas(Optional Extra As String = Nothing) As String
+        Dim c As New List(Of String) From {"cod_cuenta_presupuesto", "nom_cuenta_presupuesto", "cod_cuenta_debito_causacion", "nom_cuenta_debito_causacion",
+            "cod_cuenta_credito_causacion", "nom_cuenta_credito_causacion", "cod_cuenta_debito_causacion_niif", "nom_cuenta_debito_causacion_niif",
+            "cod_cuenta_credito_causacion_niif", "nom_cuenta_credito_causacion_niif"}
+        If Extra IsNot Nothing Then c.AddRange({"cod_cuenta_" & Extra, "nom_cuenta_" & Extra, "cod_cuenta_" & Extra & "_niif", "nom_cuenta_" & Extra & "_niif"})
+        Return String.Join(", ", c)
+    End Function
+
+    Public Function Valores(Optional Extra As String = Nothing) As String
+        Dim v As New List(Of String) From {"'2101'", "'SUELDOS'", "'510506'", "'SUELDOS'", "'250505'", "'SALARIOS POR PAGAR'", "'510506'", "'SUELDOS'", "'250505'", "'SALARIOS POR PAGAR'"}
+        If Extra IsNot Nothing Then v.AddRange({"'111005'", "'BANCOS'", "'111005'", "'BANCOS'"})
+        Return String.Join(", ", v)
+    End Function
 
     Public Function Filas(Tabla As String) As Integer
         Return CInt(Sesion.Valor("SELECT COUNT(*) FROM " & Tabla))

@@ -10,6 +10,10 @@ Public Module Formularios
     ''' <summary>Shows a list form (without its MDI parent, whose Load runs the licence check) and activates it.</summary>
     Public Function AbrirLista(Nombre As String) As Form
         Dim f = Forma(Nombre)
+        ' activating another MDI child deactivates the one that was active (it takes its buttons off the toolbar)
+        For Each otro In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f AndAlso x.Visible).ToList()
+            Ui.Invoke(otro, "OnDeactivate", EventArgs.Empty)
+        Next
         Ui.Show(f)
         ' Without a window manager (Xvfb) the window is never activated: raise what activation raises.
         Ui.Invoke(f, "OnActivated", EventArgs.Empty)
@@ -41,9 +45,15 @@ Public Module Formularios
     ''' </summary>
     Public Sub Llenar(f As Form, Optional Valores As Dictionary(Of String, String) = Nothing)
         If Valores Is Nothing Then Valores = New Dictionary(Of String, String)
+        ' the section first (the person is looked up in it), then the person, then the rest
+        Dim sec = f.Controls.Find("cboSeccion", True)
+        If sec.Length > 0 AndAlso Valores.ContainsKey("cboSeccion") Then
+            DirectCast(sec(0), ComboBox).SelectedIndex = DirectCast(sec(0), ComboBox).FindStringExact(Valores("cboSeccion"))
+        End If
         Dim ident = f.Controls.Find("txtIdentificacion", True)
-        If ident.Length > 0 AndAlso Not Valores.ContainsKey("txtIdentificacion") Then
-            ident(0).Text = Datos.Identificacion
+        If ident.Length > 0 Then
+            ident(0).Text = If(Valores.ContainsKey("txtIdentificacion"), Valores("txtIdentificacion"), Datos.Identificacion)
+            Valores.Remove("txtIdentificacion")
             Try
                 Ui.Invoke(f, "txtIdentificacion_Leave", Nothing, EventArgs.Empty)
             Catch ex As MissingMethodException
@@ -72,9 +82,9 @@ Public Module Formularios
             ElseIf l.Contains("valor") OrElse l.Contains("cantidad") Then
                 c.Text = "1000"
             ElseIf l.StartsWith("txtcodigo") OrElse l.StartsWith("txtnit") Then
-                c.Text = "1105"
+                c.Text = "9" & Datos.Marca
             ElseIf c.Text = "" Then
-                c.Text = "PRUEBA " & n.Substring(3).ToUpper
+                c.Text = "PRUEBA " & n.Substring(3).ToUpper & " " & Datos.Marca
             End If
         Next
     End Sub
@@ -103,5 +113,32 @@ Public Module Formularios
 
     Public Sub Clic(f As Form, Boton As String)
         DirectCast(f.Controls.Find(Boton, True)(0), Button).PerformClick()
+    End Sub
+    ''' <summary>
+    ''' Opens the list form Lista as its menu handler does, clicks the toolbar's Nuevo, fills and saves the dialog it
+    ''' opens; the table must have one row more. Valores: "control=value;…", "lista.control=value" for a list on the
+    ''' list form, "limpiar=condition" for rows of earlier runs the form would refuse as repeated.
+    ''' </summary>
+    Public Sub NuevoGuardaUnaFila(Lista As String, Tabla As String, Optional Valores As String = Nothing)
+        Dim antes As Integer
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Dim v = Pares(Valores)
+                           If v.ContainsKey("limpiar") Then Sesion.Sql("DELETE FROM " & Tabla & " WHERE " & v("limpiar")) : v.Remove("limpiar")
+                           antes = Datos.Filas(Tabla)
+                           Dim f = AbrirLista(Lista)
+                           For Each k In v.Keys.Where(Function(x) x.StartsWith("lista.")).ToList()
+                               Dim c = DirectCast(f.Controls.Find(k.Substring(6), True)(0), ComboBox)
+                               c.SelectedIndex = c.FindStringExact(v(k))
+                               v.Remove(k)
+                           Next
+                           AlDialogo(ans, Sub(dlg)
+                                              Llenar(dlg, v)
+                                              Clic(dlg, "btnAceptar")
+                                          End Sub)
+                           Barra("tsbNuevo")
+                       End Sub, DialogResult.Yes, 60)
+        Assert.True(Datos.Filas(Tabla) = antes + 1, Lista & ": " & String.Join(" | ", a.Messages))
     End Sub
 End Module

@@ -2,10 +2,16 @@
 Public Class InicioTests
 
     Private Shared Function Ingresar(a As DialogAnswerer, contraseña As String) As frmInicioSesion2
-        Dim f = Ui.Show(Of frmInicioSesion2)(Frm.frmInicioSesion2)   ' Load reads the catalogue, Shown connects
+        Console.WriteLine("1 " & Now.ToString("HH:mm:ss"))
+        Dim f = Frm.frmInicioSesion2
+        Console.WriteLine("2 " & Now.ToString("HH:mm:ss") & " " & My.Application.Info.DirectoryPath)
+        Ui.Show(Of frmInicioSesion2)(f)   ' Load reads the catalogue, Shown connects
+        Console.WriteLine("3 " & Now.ToString("HH:mm:ss"))
         Ui.Pump(500)
         f.txtUsuario.Text = USUARIO : f.txtContraseña.Text = contraseña
+        Console.WriteLine("4 " & Now.ToString("HH:mm:ss"))
         f.btnAceptar.PerformClick()
+        Console.WriteLine("5 " & Now.ToString("HH:mm:ss"))
         Ui.Pump()
         Return f
     End Function

@@ -106,6 +106,11 @@ Friend Module Datos
 
     ''' <summary>Types the identification into a box and leaves it (its Leave handler looks the party up).</summary>
     Friend Sub Tercero(caja As Control, nit As String, siguiente As Control)
+        Dim p = caja.Parent   ' a box on a tab page: the user opens that tab first
+        Do While p IsNot Nothing
+            If TypeOf p Is TabPage Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage) : Ui.Pump(50)
+            p = p.Parent
+        Loop
         Ui.Focus(caja)
         caja.Text = nit
         Ui.Focus(siguiente)

@@ -1,0 +1,131 @@
+Imports System.Windows.Forms
+
+''' <summary>NOM-42 …: generating and settling the payroll of the section's open period.</summary>
+Public Class NominaTests
+    ''' <summary>Runs the generation dialog of frmGenerarNomina's Nuevo for the open period: one row per employee is saved.</summary>
+    Public Shared Function Generar(ans As DialogAnswerer) As Integer
+        Sesion.Sql("DELETE FROM nom_generar_nomina WHERE ide_periodo = 702")
+        AbrirLista("frmGenerarNomina")
+        Dim filas As Integer = -1
+        AlDialogo(ans, Sub(dlg)
+                           Llenar(dlg, Pares("cboSeccion=" & Datos.Seccion & ";txtDia=15"))
+                           Dim mes = Ui.Ctl(Of ComboBox)(dlg, "cboMes")
+                           mes.SelectedIndex = 0
+                           Ui.Invoke(dlg, "txtDia_Leave", Nothing, EventArgs.Empty)
+                           Ui.Invoke(dlg, "cboMes_Leave", Nothing, EventArgs.Empty)
+                           Clic(dlg, "btnGenerar")
+                           filas = Ui.Ctl(Of DataGridView)(dlg, "dgvNomina").RowCount
+                           Clic(dlg, "btnAceptar")
+                       End Sub)
+        Barra("tsbNuevo")
+        Return filas
+    End Function
+
+    ''' <summary>Documentos › Causar Nomina (frmGenerarDocumentoNomina) for the generated payroll of the open period.</summary>
+    Public Shared Sub Causar(ans As DialogAnswerer)
+        Variables.g_blnGenerarCausacion = True
+        AlDialogo(ans, Sub(dlg)
+                           Llenar(dlg, Pares("cboSeccion=" & Datos.Seccion & ";txtDia=15"))
+                           Ui.Ctl(Of ComboBox)(dlg, "cboMes").SelectedIndex = 0
+                           Ui.Invoke(dlg, "txtDia_Leave", Nothing, EventArgs.Empty)
+                           Ui.Invoke(dlg, "cboMes_Leave", Nothing, EventArgs.Empty)
+                           Clic(dlg, "btnBuscar")
+                           Clic(dlg, "btnAceptar")
+                       End Sub)
+        Formularios.Forma("frmGenerarDocumentoNomina").ShowDialog()
+    End Sub
+
+    ''' <summary>NOM-44: the causation of the generated payroll is posted (NOM voucher) and marked on it.</summary>
+    <Fact>
+    Public Sub CausarNominaGeneraElComprobante()
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N' WHERE ide_periodo = 702")
+                           Generar(ans)
+                           Causar(ans)
+                       End Sub, DialogResult.Yes, 120)
+        Dim msg = String.Join(" | ", a.Messages)
+        Dim num = Sesion.Valor("SELECT MAX(num_causacion) FROM nom_generar_nomina WHERE ide_periodo = 702 AND gen_causacion = 'S'")
+        Assert.True(Not IsDBNull(num) AndAlso CStr(num) <> "", msg)
+        Assert.True(CInt(Sesion.Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND num_enc = @p0", num)) = 1, msg)
+    End Sub
+
+    <Fact>
+    Public Sub GenerarNominaGuardaLosEmpleadosDelPeriodo()
+        Dim filas As Integer
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           filas = Generar(ans)
+                       End Sub, DialogResult.Yes, 90)
+        Dim msg = String.Join(" | ", a.Messages)
+        Assert.True(filas > 0, "grid empty: " & msg)
+        Assert.True(CInt(Sesion.Valor("SELECT COUNT(*) FROM nom_generar_nomina WHERE ide_periodo = 702 AND ide_seccion = 701")) > 0, msg)
+    End Sub
+
+    ''' <summary>NOM-43: the generated payroll of the open period is settled: rows in nom_liquidar_nomina, period closed.</summary>
+    ''' <summary>Generates, causes and settles the payroll of the open period 2 (without changes); returns the settlement grid's rows.</summary>
+    Public Shared Function Liquidar(ans As DialogAnswerer) As Integer
+        Dim filas As Integer = -1
+        Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N', per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', per_cerrado_vacaciones = 'N' WHERE ide_periodo = 702")
+        Sesion.Sql("DELETE FROM nom_liquidar_nomina WHERE ide_periodo = 702")
+        ' the settlement of a period without changes (the other tests enter changes in it in any order)
+        For Each n In {"auxilio", "bonificacion", "horasextras", "incentivo", "retroactivo", "deduccion", "descuento", "primas", "vacaciones"}
+            Sesion.Sql("DELETE FROM nom_novedad_" & n & " WHERE ide_periodo = 702")
+        Next
+        Generar(ans)
+        Causar(ans)
+        AbrirLista("frmLiquidarNomina")
+        AlDialogo(ans, Sub(dlg)
+                           Llenar(dlg, Pares("cboSeccion=" & Datos.Seccion & ";txtDia=15"))
+                           Ui.Ctl(Of ComboBox)(dlg, "cboMes").SelectedIndex = 0
+                           Ui.Invoke(dlg, "txtDia_Leave", Nothing, EventArgs.Empty)
+                           Ui.Invoke(dlg, "cboMes_Leave", Nothing, EventArgs.Empty)
+                           Clic(dlg, "btnGenerar")
+                           filas = Ui.Ctl(Of DataGridView)(dlg, "dgvNomina").RowCount
+                           Clic(dlg, "btnAceptar")
+                       End Sub)
+        Barra("tsbNuevo")
+        Return filas
+    End Function
+
+    ''' <summary>NOM-43: the generated payroll of the open period is settled: rows in nom_liquidar_nomina, period closed.</summary>
+    <Fact>
+    Public Sub LiquidarNominaCierraElPeriodo()
+        Dim filas As Integer = -1
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           filas = Liquidar(ans)
+                       End Sub, DialogResult.Yes, 120)
+        Dim msg = String.Join(" | ", a.Messages)
+        Assert.True(filas > 0, "grid empty: " & msg)
+        Assert.True(CInt(Sesion.Valor("SELECT COUNT(*) FROM nom_liquidar_nomina WHERE ide_periodo = 702")) > 0, msg)
+        Assert.Equal("S", CStr(Sesion.Valor("SELECT per_cerrado FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702")))
+    End Sub
+
+    ''' <summary>NOM-46, 47, 48: the provision of a settled period is posted and the period is marked for it.</summary>
+    <Theory>
+    <InlineData("frmGenerarcesantias", "per_cerrado_cesantias")>
+    <InlineData("frmGenerarprimaservicios", "per_cerrado_primaservicios")>
+    <InlineData("frmGenerarvacacionesNomina", "per_cerrado_vacaciones")>
+    Public Sub ProvisionarPeriodoLiquidado(Forma As String, Marca As String)
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Liquidar(ans)
+                           Variables.g_blnGenerarCausacion = True
+                           AlDialogo(ans, Sub(dlg)
+                                              Llenar(dlg, Pares("cboSeccion=" & Datos.Seccion & ";txtDia=15"))
+                                              Ui.Ctl(Of ComboBox)(dlg, "cboMes").SelectedIndex = 0
+                                              Ui.Invoke(dlg, "txtDia_Leave", Nothing, EventArgs.Empty)
+                                              Ui.Invoke(dlg, "cboMes_Leave", Nothing, EventArgs.Empty)
+                                              Clic(dlg, "btnBuscar")
+                                              Clic(dlg, "btnAceptar")
+                                          End Sub)
+                           Formularios.Forma(Forma).ShowDialog()
+                       End Sub, DialogResult.Yes, 120)
+        Assert.True("S" = CStr(Sesion.Valor("SELECT " & Marca & " FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702")), String.Join(" | ", a.Messages))
+    End Sub
+End Class

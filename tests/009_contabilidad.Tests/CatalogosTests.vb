@@ -1,0 +1,121 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' Catalogues opened from the menu as list windows with their record dialogs: voucher types (CON-24), closed periods
+''' (CON-26), impairment periods (CON-29), NIIF types (CON-30).
+''' </summary>
+Public Class CatalogosTests
+    ''' <summary>Runs Llenar on the record dialog of type T outside the answerer's tick, then closes it if still open.</summary>
+    Private Shared Function Dialogo(Of T As Form)(Llenar As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   f.BeginInvoke(Sub()
+                                     Llenar(DirectCast(f, T))
+                                     If f.Visible Then f.Close()
+                                 End Sub)
+                   Return True
+               End Function
+    End Function
+
+    <Fact>
+    Public Sub TipoDeComprobanteNuevoQuedaEnLaLista()
+        Dim codigo = "T" & (Now.Ticks Mod 9999)
+        Sql("DELETE FROM con_tipo_movimiento WHERE cod_tmc = @p0", codigo)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           ' tsmTipoMovimientoContable_Click: the default instance, shown
+                           Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmTipoMovimientoContable)
+                           ans.OnForm = Dialogo(Of frmTipoMovimientoContableRegistro)(
+                               Sub(r)
+                                   r.txtCod.Text = codigo : r.txtNom.Text = "PRUEBA " & codigo : r.txtDes.Text = "TIPO DE PRUEBA" : r.txtCon.Text = "0"
+                                   r.btnGuardar.PerformClick()
+                               End Sub)
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           Ui.Pump(300)
+                           Dim dgv = Ui.Ctl(Of DataGridView)(f, "dgvLista")
+                           Assert.Contains(dgv.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("cod_tmc").Value) = codigo)
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("Información almacenada con éxito.", a.Messages)
+        Assert.Equal("PRUEBA " & codigo, CStr(Valor("SELECT nom_tmc FROM con_tipo_movimiento WHERE cod_tmc = @p0", codigo)))
+    End Sub
+
+    <Fact>
+    Public Sub PeriodoCerradoRechazaComprobantesConFechaEnEl()
+        Sql("DELETE FROM con_periodo_cierre WHERE fecha_inicial = '2026-02-01'")
+        Dim desc = "EN PERIODO CERRADO " & Now.Ticks
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           ' CerraToolStripMenuItem_Click: the default instance of frmPeriodoCierre
+                           Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmPeriodoCierre)
+                           ans.OnForm = Dialogo(Of frmPeriodoCierreRegistro)(
+                               Sub(r)
+                                   r.mskFechaInicial.Text = "01/02/2026" : r.mskFechaFinal.Text = "28/02/2026"
+                                   r.btnGuardar.PerformClick()
+                               End Sub)
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           Ui.Pump(300)
+                           Assert.Equal(1, f.dgvPeriodoCierre.Rows.Cast(Of DataGridViewRow)().Count(
+                                        Function(r) CDate(r.Cells("fecha_inicial").Value) = New Date(2026, 2, 1)))
+                           ' A voucher dated in the closed month is refused by its editor
+                           Dim m As New frmMovContabilidad With {.Tag = "CON"}
+                           Ui.Show(m)
+                           ans.OnForm = Dialogo(Of frmMovimientoContabilidadRegistro)(
+                               Sub(r)
+                                   r.txtFecha.Text = "15/02/2026" : r.txtDes.Text = desc
+                                   r.txtCodC.Text = "910505" : r.txtDeb.Text = "10" : r.btnAgregar.PerformClick()
+                                   r.txtCodC.Text = "914105" : r.txtCre.Text = "10" : r.btnAgregar.PerformClick()
+                                   r.btnGuardar.PerformClick()
+                               End Sub)
+                           Ui.Item(m, "tsmNuevo").PerformClick()
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("No se puede realizar esta operación porque el período se encuentra cerrado.", a.Messages)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM con_periodo_cierre WHERE fecha_inicial = '2026-02-01' AND ide_usuario = 1")))
+    End Sub
+
+    <Fact>
+    Public Sub TipoNiifNuevoSeGuardaYNoSeRepite()
+        Dim codigo = "N" & (Now.Ticks Mod 9999)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           ' TiposNIIFToolStripMenuItem_Click: the default instance of frmMarca
+                           Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmMarca)
+                           For Each nombre In {"TIPO " & codigo, "OTRO " & codigo}
+                               Dim n = nombre
+                               ans.OnForm = Dialogo(Of frmMarcaRegistro)(
+                                   Sub(r)
+                                       r.txtCodigo.Text = codigo : r.txtMarca.Text = n
+                                       r.btnGuardar.PerformClick()
+                                   End Sub)
+                               Ui.Item(f, "tsmNuevo").PerformClick()
+                               Ui.Pump(200)
+                           Next
+                           Assert.Contains(f.dgvMarca.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("cod_tipo").Value) = codigo)
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("El código ya se encuentra registrado.", a.Messages)
+        Assert.Equal("TIPO " & codigo, CStr(Valor("SELECT nom_tipo FROM con_tipo_niif WHERE cod_tipo = @p0", codigo)))
+    End Sub
+
+    <Fact>
+    Public Sub PeriodoDeDeterioroNuevoQuedaEnLaLista()
+        Dim codigo = "P" & (Now.Ticks Mod 999)
+        Sql("DELETE FROM con_periodo_deterioro WHERE cod_periodo = @p0", codigo)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           ' PeridoDeterioroToolStripMenuItem_Click: the default instance of frmperiododeterioro
+                           Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmperiododeterioro)
+                           ans.OnForm = Dialogo(Of frmperiododeteriororegistro)(
+                               Sub(r)
+                                   r.txtCod.Text = codigo : r.txtdiainicial.Text = "31" : r.txtdiafinal.Text = "60"
+                                   r.txtPBas.Text = "5" : r.txtLim.Text = "1"
+                                   r.btnGuardar.PerformClick()
+                               End Sub)
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           Ui.Pump(300)
+                           Dim dgv = Ui.Ctl(Of DataGridView)(f, "dgvLista")
+                           Assert.Contains(dgv.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("cod_periodo").Value) = codigo)
+                       End Sub, DialogResult.Yes)
+        Assert.Equal(60, CInt(Valor("SELECT dia_final FROM con_periodo_deterioro WHERE cod_periodo = @p0", codigo)))
+    End Sub
+End Class

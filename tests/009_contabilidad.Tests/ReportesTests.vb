@@ -1,0 +1,92 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' Reports and windows reached through the shared selectors (frmRangos, frmSeleccionarAno): the ledger between dates
+''' (CON-14) and the chart of accounts (CON-01). The report viewer (frmReporteNet) receives the rows the program computed.
+''' </summary>
+Public Class ReportesTests
+    ''' <summary>A balanced voucher of type CON on the given day, written straight to the tables.</summary>
+    Friend Shared Sub Comprobante(Descripcion As String, Fecha As Date, Valor As Double)
+        Dim id = CInt(Sesion.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
+        Dim det = CInt(Sesion.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
+        Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, 'CON', @p1, @p2, @p3, @p3, @p3)",
+            id, Fecha, Descripcion, Valor)
+        Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &
+            "VALUES (@p0, @p1, 1, '910505', 'CAJA DE PRUEBA', '910505', 'CAJA DE PRUEBA', @p2, @p3, 0)", det + 1, id, Descripcion, Valor)
+        Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &
+            "VALUES (@p0, @p1, 2, '914105', 'INGRESOS DE PRUEBA', '914105', 'INGRESOS DE PRUEBA', @p2, 0, @p3)", det + 2, id, Descripcion, Valor)
+    End Sub
+
+    ''' <summary>Handles the modal forms of a report: fills the selector, keeps the report's rows, closes the viewer.</summary>
+    Private Shared Function Informe(Selector As Action(Of Form), Filas As List(Of DataRow)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If TypeOf f Is frmReporteNet Then
+                       Filas.AddRange(DirectCast(f, frmReporteNet).g_Reporte.Rows.Cast(Of DataRow)())
+                       f.BeginInvoke(Sub() f.Close())
+                       Return True
+                   End If
+                   f.BeginInvoke(Sub()
+                                     Selector(f)
+                                     If f.Visible Then f.Close()
+                                 End Sub)
+                   Return True
+               End Function
+    End Function
+
+    <Fact>
+    Public Sub AuxiliaresEntreFechasListanLosMovimientosDelRango()
+        Dim desc = "AUXILIAR " & Now.Ticks
+        Dim filas As New List(Of DataRow)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Comprobante(desc, New Date(2026, 3, 10), 250)
+                           Comprobante(desc & " FUERA", New Date(2026, 4, 10), 70)
+                           ans.OnForm = Informe(Sub(f)
+                                                    Dim r = DirectCast(f, frmRangos)
+                                                    r.mskFecIni.Text = "01/03/2026" : r.mskFecFin.Text = "31/03/2026"
+                                                    Ui.Ctl(Of Button)(r, "btnAceptar").PerformClick()
+                                                End Sub, filas)
+                           ' tsmAuxiliaresEntreFechas_Click
+                           Global.contabilidad.My.MyProject.Forms.frmRangos.blnImpAuxiliaresConta = True
+                           Global.contabilidad.My.MyProject.Forms.frmRangos.ShowDialog()
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Dim mias = filas.Where(Function(r) CStr(r("des_movimiento")).StartsWith(desc)).ToList()
+        Assert.Equal(2, mias.Count)
+        Assert.All(mias, Function(r) CDate(r("fec_encabezado")).Month = 3)
+        Assert.Equal(250.0, mias.Where(Function(r) CStr(r("cod_cuenta")) = "910505").Sum(Function(r) CDbl(r("deb_detalle"))))
+    End Sub
+
+    <Fact>
+    Public Sub PlanContableSeAbreConLasCuentasDelAño()
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           ans.OnForm = Function(f)
+                                            If Not TypeOf f Is frmSeleccionarAno Then Return False
+                                            f.BeginInvoke(Sub()
+                                                              Dim s = DirectCast(f, frmSeleccionarAno)
+                                                              s.txtAno.Text = CStr(Anno)
+                                                              Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           ' tsmPlanContable_Click: the flags of the main form, then the year selector
+                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
+                               .blnBalanceGeneralVeri = False : .blnBalanceCuadre = False : .blnEstadoPG = False
+                               .blnplancontable = True : .blnpresupuesto = False
+                           End With
+                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
+                           Ui.Pump(300)
+                           Dim p = Global.contabilidad.My.MyProject.Forms.frmPlanContable
+                           Assert.True(p.Visible)
+                           p.btnBuscar_Click(Nothing, Nothing)
+                           Ui.Pump(200)
+                           Dim cuentas = p.dgvPlanContable.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("cod_cue").Value)).ToList()
+                           Assert.Contains("910505", cuentas)
+                           Assert.Contains("914105", cuentas)
+                       End Sub)
+        Assert.Empty(a.Messages)
+    End Sub
+End Class

@@ -1,0 +1,127 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>VAL-21..26: the report dialogs of the Reportes menu send their view's rows to the report viewer; invoicing also exports.</summary>
+Public Class ReportesTests
+
+    ''' <summary>Opens the report dialog from the menu, fills it, clicks the button and keeps every report shown.</summary>
+    Private Shared Function Imprimir(Of T As Form)(menu As String, llenar As Action(Of T), Optional boton As String = "btnImprimir") As List(Of ReportDocument)
+        Dim vistos As New List(Of ReportDocument)
+        Ui.Run(Sub(a)
+                   a.OnForm = Function(d)
+                                  If TypeOf d Is frmReporteNet Then Return Reportes(vistos)(d)
+                                  If Not TypeOf d Is T Then Return False
+                                  d.BeginInvoke(New Action(Sub()
+                                                               llenar(DirectCast(d, T))
+                                                               Ui.Ctl(Of Button)(d, boton).PerformClick()
+                                                               d.Close()
+                                                           End Sub))
+                                  Return True
+                              End Function
+                   Sesion.Menu(menu)
+               End Sub, DialogResult.Yes)
+        Return vistos
+    End Function
+
+    Private Shared Sub PorCliente(f As Form, nit As String)
+        Ui.Ctl(Of CheckBox)(f, "chkCliente").Checked = True
+        Tercero(Ui.Ctl(Of TextBox)(f, "txtIdentificacionCliente"), nit, Ui.Ctl(Of CheckBox)(f, "chkCliente"))
+    End Sub
+
+    Private Shared Function Filas(r As ReportDocument, columna As String) As List(Of String)
+        Return r.Rows.Cast(Of DataRow).Select(Function(x) pg.f_strNulo(x(columna))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub Cotizaciones_PorCliente()
+        Sesion.Iniciar()
+        Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
+        RemisionTests.Cotizacion(n, cli, Cliente(n + 500000), art)
+        Dim r = Imprimir(Of frmReporteCotizacion)("tsmReporteCotizacion", Sub(f)
+                                                                                Ui.Ctl(Of RadioButton)(f, "rbtCotizacionCliente").Checked = True
+                                                                                PorCliente(f, "9" & n)
+                                                                            End Sub).Single()
+        Assert.EndsWith("\Reportes\Cotizacion_Cliente.rpt", r.FileName)
+        Assert.Equal({CStr(n)}, Filas(r, "num_cotizacion"))
+        Assert.Equal("'COTIZACIÓN POR CLIENTE'", r.DataDefinition.FormulaFields("encabezado").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Pedidos_Listado()
+        Sesion.Iniciar()
+        Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
+        RemisionTests.Cotizacion(n, cli, Cliente(n + 500000), art)
+        Dim r = Imprimir(Of frmReporteCotizacionp)("tsmReportePedido", Sub(f)
+                                                                             Ui.Ctl(Of RadioButton)(f, "rbtCotizacion").Checked = True
+                                                                             PorCliente(f, "9" & n)
+                                                                         End Sub).Single()
+        Assert.EndsWith("\Reportes\Cotizacionp.rpt", r.FileName)
+        Assert.Equal({art}, Filas(r, "cod_articulo"))
+    End Sub
+
+    <Fact>
+    Public Sub Remisiones_Listado()
+        Sesion.Iniciar()
+        Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
+        Ejecutar("INSERT INTO alm_remision_encabezado (num_remision, fec_remision, cod_ter_cliente, cod_ter_vendedor, det_remision, tip_remision, ide_usuario) VALUES ('" & n & "', '20261201', '" & cli & "', '" & cli & "', 'R', 'R', 1)")
+        Ejecutar("INSERT INTO alm_remision_detalle (num_remision, cod_articulo, can_solicitada, can_atendida, val_articulo) VALUES ('" & n & "', '" & art & "', 3, 3, 1500)")
+        Dim r = Imprimir(Of frmReporteRemision)("tsmReporteRemision", Sub(f)
+                                                                            Ui.Ctl(Of RadioButton)(f, "rbtRemisiones").Checked = True
+                                                                            PorCliente(f, "9" & n)
+                                                                        End Sub).Single()
+        Assert.EndsWith("\Reportes\Remision.rpt", r.FileName)
+        Assert.Equal({CStr(n)}, Filas(r, "num_remision"))
+    End Sub
+
+    <Fact>
+    Public Sub Facturacion_ImprimeYExportaCsv()
+        Sesion.Iniciar()
+        Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
+        Factura(n, cli, Cliente(n + 500000), art)
+        Dim r = Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
+                                                                                  Ui.Ctl(Of RadioButton)(f, "rbtFacturacion").Checked = True
+                                                                                  PorCliente(f, "9" & n)
+                                                                              End Sub).Single()
+        Assert.EndsWith("\Reportes\factura.rpt", r.FileName)
+        Assert.Equal({CStr(n)}, Filas(r, "num_factura"))
+        ' Exportar csv: the same rows land in the main form's export grid, one line per invoice line
+        Dim lineas As Integer, total As Object = Nothing
+        Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
+                                                                          Ui.Ctl(Of RadioButton)(f, "rbtFacturacion").Checked = True
+                                                                          PorCliente(f, "9" & n)
+                                                                      End Sub, "btnplano")
+        Ui.Run(Sub()
+                   Dim g = Principal().dgvfactura
+                   lineas = g.RowCount : total = g.Rows(0).Cells("col38").Value
+               End Sub)
+        Assert.Equal(1, lineas)
+        Assert.Equal(3000.0, CDbl(total))
+    End Sub
+
+    <Fact>
+    Public Sub ListaDePrecios_DeUnArticulo()
+        Sesion.Iniciar()
+        Dim n = Unico(), art = Articulo(n)
+        Dim r = Imprimir(Of frmReporteListaPrecio)("tsmReporteListaPrecio", Sub(f)
+                                                                                  Ui.Ctl(Of CheckBox)(f, "chkArticulo").Checked = True
+                                                                                  Tercero(Ui.Ctl(Of TextBox)(f, "txtCodigoArticulo"), art, Ui.Ctl(Of CheckBox)(f, "chkArticulo"))
+                                                                              End Sub).Single()
+        Assert.EndsWith("\Reportes\Lista_Precio.rpt", r.FileName)
+        Assert.Equal({"1500.0000"}, Filas(r, "pre_articulo"))
+    End Sub
+
+    <Fact>
+    Public Sub Existencias_TarjetaKardexDeUnArticulo()
+        Sesion.Iniciar()
+        Dim n = Unico(), art = Articulo(n)
+        Ejecutar("INSERT INTO alm_kardex (cod_articulo, num_ingreso_egreso, num_movimiento, interno_externo, fec_movimiento, can_entrada, can_salida, val_unitario, can_existencia, val_promedio, det_movimiento) " &
+                 "VALUES ('" & art & "', '1', " & n & ", 'E', '20261201', 0, 2, 1000, 48, 1000, 'REMISION')")
+        Dim r = Imprimir(Of frmReporteExistencias)("tsmReporteExistencias", Sub(f)
+                                                                                  Ui.Ctl(Of RadioButton)(f, "rbtTarjetaKardex").Checked = True
+                                                                                  Ui.Ctl(Of CheckBox)(f, "chkArticulo").Checked = True
+                                                                                  Tercero(Ui.Ctl(Of TextBox)(f, "txtCodigoArticuloIncial"), art, Ui.Ctl(Of CheckBox)(f, "chkArticulo"))
+                                                                                  Tercero(Ui.Ctl(Of TextBox)(f, "txtCodigoArticuloFinal"), art, Ui.Ctl(Of CheckBox)(f, "chkArticulo"))
+                                                                              End Sub).Single()
+        Assert.EndsWith("\Reportes\Tarjeta_Kardex.rpt", r.FileName)
+        Assert.Equal({"48.0000"}, Filas(r, "can_existencia"))
+    End Sub
+End Class
