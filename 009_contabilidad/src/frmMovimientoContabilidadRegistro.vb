@@ -238,7 +238,7 @@ Public Class frmMovimientoContabilidadRegistro
                             "deb_enc, cre_enc, obs_enc) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)", lngId, txtNro.Text,
                             Convert.ToString(Tag), dtmFecha, txtDes.Text, txtObs.Text, pg.f_Val(txtVlrDoc.Text), pg.f_Val(lblDeb.Text),
                             pg.f_Val(lblCre.Text), txtObs.Text)
-                EjecutarSQL("UPDATE con_tipo_movimiento SET con_tmc = @p0 WHERE cod_tmc = @p1", txtNro.Text, Convert.ToString(Tag))
+                EjecutarSQL("UPDATE con_tipo_movimiento SET con_tmc = @p0 WHERE cod_tmc = @p1 AND anno = @p2", txtNro.Text, Convert.ToString(Tag), g_intAñoActual)
             End If
             Dim lngDet As Long = pg.f_Val(f_dtConsulta("SELECT MAX(ide_det) AS id FROM con_detalle_movimiento" & m_strSufijo).Rows(0)("id"))
             For Each r As DataGridViewRow In dgv.Rows

@@ -774,7 +774,6 @@ Public Class frmSeleccionarAno
             Me.Close()
 
         ElseIf Resultado And mdiContabilidad.blnplancontable Then
-            Me.Close()
             With frmPlanContable
                 .MdiParent = mdiContabilidad
                 .Show()

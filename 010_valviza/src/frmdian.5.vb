@@ -63,7 +63,7 @@ Partial Public Class frmdian
         Dim SUMA_VENTAS As String = dtFvta.Rows(0)("vlr_doc")
         Dim Otros_Cargos = "0.00"
         Dim Otros_Cargos_cops = "0.00"
-        Dim RETENCION As String = dtFvta.Rows(0)("ret_enc")
+        Dim RETENCION As String = pg.f_Str(dtFvta.Rows(0)("ret_enc"))
         Dim DESCUENTO_GENERAL As String = dtFvta.Rows(0)("des_enc")
         ' With Option Strict Off, both strings are converted to numbers. For example, "1000" -
         ' "50" gives "950", and the check below turns it into "950.00".

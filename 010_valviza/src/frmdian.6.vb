@@ -168,8 +168,8 @@ Partial Public Class frmdian
         desfe = $"{codigodian(3)} {codigodian(4)} {codigodian(5)}"
 
         ' Crear objetos DateTime a partir de las cadenas concatenadas
-        admission_date = DateTime.ParseExact(descri, "dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
-        settlement_end_date = DateTime.ParseExact(desfe, "dd MMM yyyy", Globalization.CultureInfo.InvariantCulture)
+        admission_date = DateTime.ParseExact(descri, "dd MMM yyyy", Globalization.CultureInfo.CurrentCulture)
+        settlement_end_date = DateTime.ParseExact(desfe, "dd MMM yyyy", Globalization.CultureInfo.CurrentCulture)
 
         ' Obtener las fechas en formato ISO
         s_end_date = admission_date.ToString("yyyy-MM-dd")

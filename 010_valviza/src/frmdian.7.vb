@@ -50,13 +50,13 @@ Partial Public Class frmdian
         Dim startDateString As String = $"{selectedTimes(0)} {selectedTimes(1)} {selectedTimes(2)}"
         ' cboPeriodo.Text must split on " - " into at least six parts, as "dd - MMM - yyyy - dd -
         ' MMM - yyyy". Fewer parts throw IndexOutOfRangeException. Month abbreviations are parsed
-        ' with InvariantCulture, so they must be English, or ParseExact throws FormatException.
+        ' with the current culture, the one the period text was built with.
         Dim endDateString As String = $"{selectedTimes(3)} {selectedTimes(4)} {selectedTimes(5)}"
         ' Convertir la primera fecha a objeto DateTime
-        Dim startDate As DateTime = DateTime.ParseExact(startDateString, "dd MMM yyyy", CultureInfo.InvariantCulture)
+        Dim startDate As DateTime = DateTime.ParseExact(startDateString, "dd MMM yyyy", CultureInfo.CurrentCulture)
 
         ' Convertir la segunda fecha a objeto DateTime
-        Dim endDate As DateTime = DateTime.ParseExact(endDateString, "dd MMM yyyy", CultureInfo.InvariantCulture)
+        Dim endDate As DateTime = DateTime.ParseExact(endDateString, "dd MMM yyyy", CultureInfo.CurrentCulture)
 
         ' Formatear las fechas al formato deseado (año-mes-día)
         Dim formattedStartDate As String = startDate.ToString("yyyy-MM-dd")

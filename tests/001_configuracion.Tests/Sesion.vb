@@ -26,8 +26,6 @@ Public Module Sesion
         For Each g In {"g_intAño", "g_intAñoTrabajo", "g_intAñoActual"}
             Ui.SetGlobal(Programa, g, 2026)
         Next
-        ' Dates are typed dd/MM/yyyy, as on the machines the program serves.
-        Ui.Invoke(Ui.TypeOfProgram(Programa, "pg"), "EstablecerCulturaRegionalColombia")
         Dim cn = DirectCast(Ui.GetGlobal(Programa, "cn"), SqlConnection)
         If cn.State <> ConnectionState.Closed Then cn.Close()
         cn.ConnectionString = Conexion()

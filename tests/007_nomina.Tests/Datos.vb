@@ -9,10 +9,9 @@ Public Module Datos
     Public Const Tercero As String = "T701"
     ''' <summary>Distinguishes the names and codes one run enters from those of earlier runs.</summary>
     Public ReadOnly Marca As String = CStr(DateTime.Now.Ticks \ 10000000 Mod 1000000)
-    Private m_blnListo As Boolean
 
     Public Sub Preparar()
-        If m_blnListo Then Return
+        ' every time: the shared database may have been loaded again meanwhile (scripts/services.sh start)
         Sesion.Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (701, 'SECCION NOMINA 007', 1), (702, 'SECCION NOMINA 007 B', 1)")
         Sesion.Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) " &
                    "VALUES (701, '20251201', '20251231', 'DICIEMBRE', 'S', 701), (702, '20260101', '20260131', 'ENERO', 'N', 701)")
@@ -50,7 +49,6 @@ Public Module Datos
             Sesion.Sql("UPDATE nom_aporte_" & c & " SET " & String.Join(", ", Cuentas("banco_pago").Split(","c).Zip(Valores("banco_pago").Split(","c), Function(k, x) k & " = " & x)) &
                        ", cod_tercero = 'E701', nit_tercero = '800100', nom_tercero = 'FONDO', ide_seccion = 701, por_aporte_" & c & " = 8.33 WHERE ide_aporte_" & c & " = 701")
         Next
-        m_blnListo = True
     End Sub
 
     ''' <summary>The account columns (budget, causation debit/credit, local and NIIF, plus Extra) a concept row carries.</summary>

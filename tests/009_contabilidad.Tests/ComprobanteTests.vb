@@ -85,4 +85,25 @@ Public Class ComprobanteTests
                        End Sub)
         Assert.Contains(a.Messages, Function(m) m.Contains("no es auxiliar"))
     End Sub
+    <Fact>
+    Public Sub ComprobanteNiifSeGuardaEnLasTablasNiif()
+        Dim desc = "NOTA NIIF " & Now.Ticks
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           ' NotaDeContabilidad NIIF: New frmMovContabilidadniif, Tag = INC
+                           Dim f As New frmMovContabilidadniif With {.Tag = "INC"}
+                           Ui.Show(f)
+                           f.Text = "Nota de Contabilidad NIIF"
+                           ans.OnForm = Registrar(desc, {"910505", "80", ""}, {"914105", "", "80"})
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)))
+        Dim lineas = Tabla("SELECT * FROM view_con_encabezado_detalle1 WHERE des_enc = @p0 ORDER BY item", desc)
+        Assert.Equal(2, lineas.Rows.Count)
+        Assert.Equal("INC", CStr(lineas.Rows(0)("cod_tmc")))
+        Assert.Equal(80.0, CDbl(lineas.Rows(0)("deb_det")))
+        Assert.Equal(80.0, CDbl(lineas.Rows(1)("cre_det")))
+    End Sub
 End Class

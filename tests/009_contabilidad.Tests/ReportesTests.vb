@@ -18,7 +18,7 @@ Public Class ReportesTests
     End Sub
 
     ''' <summary>Handles the modal forms of a report: fills the selector, keeps the report's rows, closes the viewer.</summary>
-    Private Shared Function Informe(Selector As Action(Of Form), Filas As List(Of DataRow)) As Func(Of Form, Boolean)
+    Friend Shared Function Informe(Selector As Action(Of Form), Filas As List(Of DataRow)) As Func(Of Form, Boolean)
         Return Function(f)
                    If TypeOf f Is frmReporteNet Then
                        Filas.AddRange(DirectCast(f, frmReporteNet).g_Reporte.Rows.Cast(Of DataRow)())
@@ -80,7 +80,7 @@ Public Class ReportesTests
                            Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
                            Ui.Pump(300)
                            Dim p = Global.contabilidad.My.MyProject.Forms.frmPlanContable
-                           Assert.True(p.Visible)
+                           Assert.Same(Global.contabilidad.My.MyProject.Forms.mdiContabilidad, p.MdiParent)
                            p.btnBuscar_Click(Nothing, Nothing)
                            Ui.Pump(200)
                            Dim cuentas = p.dgvPlanContable.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("cod_cue").Value)).ToList()

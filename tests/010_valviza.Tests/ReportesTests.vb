@@ -4,20 +4,24 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class ReportesTests
 
     ''' <summary>Opens the report dialog from the menu, fills it, clicks the button and keeps every report shown.</summary>
-    Private Shared Function Imprimir(Of T As Form)(menu As String, llenar As Action(Of T), Optional boton As String = "btnImprimir") As List(Of ReportDocument)
+    Private Shared Function Imprimir(Of T As Form)(menu As String, llenar As Action(Of T), Optional boton As String = "btnImprimir", Optional despues As Action = Nothing) As List(Of ReportDocument)
         Dim vistos As New List(Of ReportDocument)
         Ui.Run(Sub(a)
                    a.OnForm = Function(d)
                                   If TypeOf d Is frmReporteNet Then Return Reportes(vistos)(d)
                                   If Not TypeOf d Is T Then Return False
                                   d.BeginInvoke(New Action(Sub()
-                                                               llenar(DirectCast(d, T))
-                                                               Ui.Ctl(Of Button)(d, boton).PerformClick()
-                                                               d.Close()
+                                                               Try
+                                                                   llenar(DirectCast(d, T))
+                                                                   Ui.Ctl(Of Button)(d, boton).PerformClick()
+                                                               Finally
+                                                                   d.Close()
+                                                               End Try
                                                            End Sub))
                                   Return True
                               End Function
                    Sesion.Menu(menu)
+                   If despues IsNot Nothing Then despues()
                End Sub, DialogResult.Yes)
         Return vistos
     End Function
@@ -25,6 +29,13 @@ Public Class ReportesTests
     Private Shared Sub PorCliente(f As Form, nit As String)
         Ui.Ctl(Of CheckBox)(f, "chkCliente").Checked = True
         Tercero(Ui.Ctl(Of TextBox)(f, "txtIdentificacionCliente"), nit, Ui.Ctl(Of CheckBox)(f, "chkCliente"))
+    End Sub
+
+    Private Shared Sub PorNumero(f As Form, caja As String, n As Integer)
+        Ui.Ctl(Of CheckBox)(f, "chkNumero" & caja).Checked = True
+        Dim inicial = f.Controls.Find("txtNumero" & If(caja = "Remision", "RemisionInicio", If(caja = "Factura", "CotizacionInicial", caja & "Inicial")), True).Single()
+        Dim final = f.Controls.Find("txtNumero" & If(caja = "Factura", "Cotizacion", caja) & "Final", True).Single()
+        inicial.Text = CStr(n) : final.Text = CStr(n + 1)
     End Sub
 
     Private Shared Function Filas(r As ReportDocument, columna As String) As List(Of String)
@@ -52,7 +63,7 @@ Public Class ReportesTests
         RemisionTests.Cotizacion(n, cli, Cliente(n + 500000), art)
         Dim r = Imprimir(Of frmReporteCotizacionp)("tsmReportePedido", Sub(f)
                                                                              Ui.Ctl(Of RadioButton)(f, "rbtCotizacion").Checked = True
-                                                                             PorCliente(f, "9" & n)
+                                                                             PorNumero(f, "Cotizacion", n)
                                                                          End Sub).Single()
         Assert.EndsWith("\Reportes\Cotizacionp.rpt", r.FileName)
         Assert.Equal({art}, Filas(r, "cod_articulo"))
@@ -66,7 +77,7 @@ Public Class ReportesTests
         Ejecutar("INSERT INTO alm_remision_detalle (num_remision, cod_articulo, can_solicitada, can_atendida, val_articulo) VALUES ('" & n & "', '" & art & "', 3, 3, 1500)")
         Dim r = Imprimir(Of frmReporteRemision)("tsmReporteRemision", Sub(f)
                                                                             Ui.Ctl(Of RadioButton)(f, "rbtRemisiones").Checked = True
-                                                                            PorCliente(f, "9" & n)
+                                                                            PorNumero(f, "Remision", n)
                                                                         End Sub).Single()
         Assert.EndsWith("\Reportes\Remision.rpt", r.FileName)
         Assert.Equal({CStr(n)}, Filas(r, "num_remision"))
@@ -79,22 +90,21 @@ Public Class ReportesTests
         Factura(n, cli, Cliente(n + 500000), art)
         Dim r = Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
                                                                                   Ui.Ctl(Of RadioButton)(f, "rbtFacturacion").Checked = True
-                                                                                  PorCliente(f, "9" & n)
+                                                                                  PorNumero(f, "Factura", n)
                                                                               End Sub).Single()
         Assert.EndsWith("\Reportes\factura.rpt", r.FileName)
         Assert.Equal({CStr(n)}, Filas(r, "num_factura"))
         ' Exportar csv: the same rows land in the main form's export grid, one line per invoice line
-        Dim lineas As Integer, total As Object = Nothing
+        Dim lineas As Integer, total As String = ""
         Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
                                                                           Ui.Ctl(Of RadioButton)(f, "rbtFacturacion").Checked = True
-                                                                          PorCliente(f, "9" & n)
-                                                                      End Sub, "btnplano")
-        Ui.Run(Sub()
-                   Dim g = Principal().dgvfactura
-                   lineas = g.RowCount : total = g.Rows(0).Cells("col38").Value
-               End Sub)
+                                                                          PorNumero(f, "Factura", n)
+                                                                      End Sub, "btnplano", Sub()
+                                                                                               Dim g = Principal().dgvfactura
+                                                                                               lineas = g.RowCount : total = g.Rows(0).Cells("col1").Value & "/" & g.Rows(0).Cells("col16").Value & "/" & g.Rows(0).Cells("col19").Value
+                                                                                           End Sub)
         Assert.Equal(1, lineas)
-        Assert.Equal(3000.0, CDbl(total))
+        Assert.Equal(n & "/Contado/2", CStr(total).Replace(",0000", ""))
     End Sub
 
     <Fact>
