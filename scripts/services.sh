@@ -7,7 +7,8 @@
 #  - the local Firebird catalogues out/firebird/gerencie.gdb and sys_apolo.gdb (database/catalogo.sql), and the
 #    names under out/ by which the programs' Windows-style paths (<exe dir>\..\firebird\...) reach them and the
 #    Firebird client library.
-# Usage: scripts/services.sh start|reset|stop|env   (start loads the databases when their files changed; reset always)
+# Usage: scripts/services.sh start|reset|reload|stop|env  (start loads the databases when their files changed; reset and
+#        reload always: reload only reloads the databases and catalogues of running services)
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 RUN=${SUITE_RUN:-/tmp/suite-run}
@@ -18,8 +19,19 @@ STUB=$OUT/stubs/sqlserver/SqlServerStub.exe
 FOLDERS="configuracion bradevex almacen nomina seguridad contabilidad facturacion talentohumano"
 SQL="mysql --protocol=socket -S $RUN/mysql.sock -uroot"
 
+# The embedded engine's root: the system one, but in Classic mode, so that several processes (a program and a test,
+# or two programs) can open the same catalogue at once, as on the programs' Windows machines.
+firebird_root() {
+  mkdir -p "$RUN/firebird"
+  for e in "$FBDIR"/*; do [ "$(basename "$e")" = firebird.conf ] || ln -sfn "$e" "$RUN/firebird/"; done
+  echo "ServerMode = Classic" >"$RUN/firebird/firebird.conf"
+  mkdir -p "$RUN/firebird-lock"
+}
+
 env_lines() {
-  echo "export FIREBIRD=$FBDIR"
+  firebird_root
+  echo "export FIREBIRD=$RUN/firebird FIREBIRD_LOCK=$RUN/firebird-lock"
+  echo "export LANG=es_CO.UTF-8"
   echo "export MONO_IOMAP=all"
   echo "export PATH=$ROOT/stubs/bin:\$PATH"
 }
@@ -54,14 +66,16 @@ load_databases() {
 }
 
 make_catalogues() {
+  firebird_root
   mkdir -p "$OUT/firebird/Firebird_x64" "$OUT/firebird/Firebird_x86"
   for db in gerencie sys_apolo; do
     [ "${1:-}" != force ] && [ -f "$OUT/firebird/$db.gdb" ] && continue
     rm -f "$OUT/firebird/$db.gdb"
     { echo "CREATE DATABASE '$OUT/firebird/$db.gdb' USER 'SYSDBA' PASSWORD 'masterkey' DEFAULT CHARACTER SET UTF8;"
-      cat "$ROOT/database/catalogo.sql"; } | FIREBIRD=$FBDIR isql-fb -q >/dev/null
+      cat "$ROOT/database/catalogo.sql"; } | FIREBIRD=$RUN/firebird FIREBIRD_LOCK=$RUN/firebird-lock isql-fb -q >/dev/null
   done
   for arch in x64 x86; do ln -sf "$FBLIB" "$OUT/firebird/Firebird_$arch/fbembed.dll"; done
+  cp "$ROOT/database/config.ini" "$OUT/firebird/config.ini"   # the logins of 001, 003, 010 read the architecture from it
   # <exe dir>\..\firebird\X is, on Linux, the file named "<folder>\..\firebird\X" in out/: point it at out/firebird/X.
   for f in $FOLDERS; do
     for x in gerencie.gdb sys_apolo.gdb config.ini 'Firebird_x64\fbembed.dll' 'Firebird_x86\fbembed.dll'; do
@@ -90,10 +104,11 @@ start_einvoice() {  # the e-invoicing web API stand-in on 127.0.0.1:8585 (010); 
 
 case "${1:-}" in
   start) start_mariadb; load_databases; make_catalogues; start_stub; start_einvoice; echo "services started" ;;
+  reload) load_databases force; make_catalogues force ;;
   reset) start_mariadb; load_databases force; make_catalogues force; start_stub; start_einvoice; echo "services started afresh" ;;
   stop)
     for p in stub einvoice; do [ -f "$RUN/$p.pid" ] && kill "$(cat "$RUN/$p.pid")" 2>/dev/null || true; rm -f "$RUN/$p.pid"; done
     $SQL -e 'SHUTDOWN' 2>/dev/null || true; echo "services stopped" ;;
   env) env_lines ;;
-  *) echo "usage: $0 start|reset|stop|env" >&2; exit 2 ;;
+  *) echo "usage: $0 start|reset|reload|stop|env" >&2; exit 2 ;;
 esac

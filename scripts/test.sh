@@ -14,6 +14,7 @@ status=0
 for dll in "${DLLS[@]}"; do
   name=$(basename "$dll" .dll)
   echo "== $name"
+  bash scripts/services.sh reload    # each part's tests begin on the seeded databases
   (cd "$(dirname "$dll")" && timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" \
       mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none -xml "$RESULTS/$name.xml") || status=1
 done

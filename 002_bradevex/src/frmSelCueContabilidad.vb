@@ -220,6 +220,19 @@ Err_Renamed:
         obCelda = Nothing
     End Sub
 
+    Private Sub Enviar_Codigo_Cuenta_horasextras(ByVal txtCodigo As TextBox, ByVal txtCuenta As TextBox)
+        Dim obCelda As DataGridViewRow
+        obCelda = dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
+
+        If obCelda.Cells("rec_movimiento").Value() = "S" Then
+            txtCodigo.Text = obCelda.Cells("cod_cuenta").Value
+            txtCuenta.Text = obCelda.Cells("nom_cuenta").Value
+            Me.Close()
+        Else
+            MsgBox("La cuenta no se puede asignar por que no tiene movimiento.", MsgBoxStyle.Information, g_strApp)
+        End If
+    End Sub
+
     Private Sub Enviar_Codigo_Cuenta_Debito_Causacion_Bonificicacion()
         Dim obCelda As DataGridViewRow
         obCelda = dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
@@ -733,6 +746,12 @@ Err_Renamed:
 
             Case UCase("Codigo Credito Causacion Bonificacion")
                 Enviar_Codigo_Cuenta_Credito_Causacion_Bonificicacion()
+
+            Case UCase("Codigo Debito Causacion horasextras")
+                Enviar_Codigo_Cuenta_horasextras(frmhorasextrasRegistro.txtCodigoDebitoCausacion, frmhorasextrasRegistro.txtCuentaDebitoCausacion)
+
+            Case UCase("Codigo Credito Causacion horasextras")
+                Enviar_Codigo_Cuenta_horasextras(frmhorasextrasRegistro.txtCodigoCreditoCausacion, frmhorasextrasRegistro.txtCuentaCreditoCausacion)
 
             Case UCase("Codigo Debito Causacion Aporte Patronal Salud")
                 Enviar_Codigo_Cuenta_Debito_Causacion_Aporte_Patronal_Salud()

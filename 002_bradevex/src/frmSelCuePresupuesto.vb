@@ -95,6 +95,16 @@ f_Error:
         End If
         frm = Nothing
     End Sub
+    Private Sub Enviar_Codigo_Presupueto_horasextras()
+        Dim frm As frmhorasextrasRegistro = frmhorasextrasRegistro
+        If dgvCuenta.Item("rec_movimiento", dgvCuenta.CurrentRow.Index).Value = "S" Then
+            frm.txtCodigoPresupuesto.Text = dgvCuenta.Item("cod_cuenta", dgvCuenta.CurrentRow.Index).Value
+            frm.txtCuentaPresupuesto.Text = dgvCuenta.Item("nom_cuenta", dgvCuenta.CurrentRow.Index).Value
+            Me.Close()
+        Else
+            MsgBox("La cuenta no se puede asignar por que no tiene movimiento.", MsgBoxStyle.Information, g_strApp)
+        End If
+    End Sub
     Private Sub Enviar_Codigo_Presupueto_Bonificacion()
         Dim frm As frmBonificacionRegistro = frmBonificacionRegistro
         If dgvCuenta.Item("rec_movimiento", dgvCuenta.CurrentRow.Index).Value = "S" Then
@@ -234,6 +244,8 @@ f_Error:
                 Enviar_Codigo_Presupueto_Salario()
             Case UCase("Codigo Presupuesto Bonificacion")
                 Enviar_Codigo_Presupueto_Bonificacion()
+            Case UCase("Codigo Presupuesto horasextras")
+                Enviar_Codigo_Presupueto_horasextras()
             Case UCase("Codigo Presupuesto Aporte Patronal Salud")
                 Enviar_Codigo_Presupueto_Aporte_Patronal_Salud()
             Case UCase("Codigo Presupuesto Aporte Patronal Pension")

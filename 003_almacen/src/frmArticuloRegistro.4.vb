@@ -95,16 +95,11 @@ Salir:
     End Sub
 
     ''' <summary>
-    ''' The button column opens the third-party picker, which writes the supplier into the row
-    ''' being edited (frmTerceroSeleccionar case "produccion").
+    ''' The button column opens the third-party picker, which writes the supplier into the grid's last row
+    ''' (frmTerceroSeleccionar case "produccion").
     ''' </summary>
     Private Sub dgvprovedor_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvprovedor.CellContentClick
         If e.RowIndex < 0 OrElse dgvprovedor.Columns(e.ColumnIndex).Name <> "buscar" Then Exit Sub
-        If dgvprovedor.Rows(e.RowIndex).IsNewRow Then
-            dgvprovedor.Rows.Add()
-        ElseIf e.RowIndex <> dgvprovedor.RowCount - 1 AndAlso Not dgvprovedor.Rows(dgvprovedor.RowCount - 1).IsNewRow Then
-            Exit Sub
-        End If
         With frmTerceroSeleccionar
             .m_strEnviar = "produccion"
             .ShowDialog()

@@ -536,8 +536,8 @@ L0:
         Me.Close()
     End Sub
     ''' <summary>
-    ''' Enables toolbar, context menu and menu items from whether a node is selected. Key lookups in
-    ''' these item collections ignore case, so "tsbdesactivarUsuario" finds tsbDesactivarUsuario.
+    ''' Enables toolbar, context menu and menu items from whether a node is selected. Items are found
+    ''' by their exact names (Mono's item collections match keys with case).
     ''' </summary>
     Private Sub ActivarBarra()
         On Error GoTo L0
@@ -549,14 +549,14 @@ L0:
         End If
         With ts
             .Items("tsbNuevo").Enabled = True
-            .Items("tsbdesactivarUsuario").Enabled = False
+            .Items("tsbDesactivarUsuario").Enabled = False
             .Items("tsbModificar").Enabled = False
             .Items("tsbEliminar").Enabled = False
             .Items("tsbBuscar").Enabled = False
             .Items("tsbImprimir").Enabled = False
             .Items("tsbRefrescar").Enabled = True
 
-            .Items("tsbdesactivarUsuario").Enabled = blnNodoSeleccionado
+            .Items("tsbDesactivarUsuario").Enabled = blnNodoSeleccionado
             .Items("tsbModificar").Enabled = blnNodoSeleccionado
             .Items("tsbEliminar").Enabled = blnNodoSeleccionado
             .Items("tsbImprimir").Enabled = blnNodoSeleccionado
@@ -568,7 +568,7 @@ L0:
         tsmRefrescarContextual.Enabled = True
         With tsmRegistro
             .DropDownItems("tsmNuevo").Enabled = True
-            .DropDownItems("tsmdesactivarUsuario").Enabled = blnNodoSeleccionado
+            .DropDownItems("tsmDesactivarUsuario").Enabled = blnNodoSeleccionado
             .DropDownItems("tsmModificar").Enabled = blnNodoSeleccionado
             .DropDownItems("tsmEliminar").Enabled = blnNodoSeleccionado
             .DropDownItems("tsmRefrescar").Enabled = True

@@ -286,6 +286,7 @@ Salir:
     ''' tsmEliminar_Click, which rolls back g_Tran.
     ''' </summary>
     Private Sub EliminarTerceroHojaVida(ByVal IncluyeTercero As Boolean)
+        Dim strSQL As String ' the delete statements; m_strSQL keeps the last search for the list reports
         With dgvPersonal
             If IncluyeTercero Then
                 ' The person record itself may only be removed when no header rows in either
@@ -300,20 +301,20 @@ Salir:
             ' does.
             g_Tran = cn.BeginTransaction
             ' Single quotes are doubled so cod_ter can be embedded in a SQL string literal.
-            m_strSQL = "DELETE FROM thu_experiencia_laboral_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
-            SqlS.f_intSQL(m_strSQL, cn, g_Tran)
-            m_strSQL = "DELETE FROM thu_idioma_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
-            SqlS.f_intSQL(m_strSQL, cn, g_Tran)
-            m_strSQL = "DELETE FROM thu_educacion_superior_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
-            SqlS.f_intSQL(m_strSQL, cn, g_Tran)
-            m_strSQL = "DELETE FROM thu_hoja_vida_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
-            SqlS.f_intSQL(m_strSQL, cn, g_Tran)
-            m_strSQL = "DELETE FROM thu_referencias_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
-            SqlS.f_intSQL(m_strSQL, cn, g_Tran)
+            strSQL = "DELETE FROM thu_experiencia_laboral_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
+            SqlS.f_intSQL(strSQL, cn, g_Tran)
+            strSQL = "DELETE FROM thu_idioma_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
+            SqlS.f_intSQL(strSQL, cn, g_Tran)
+            strSQL = "DELETE FROM thu_educacion_superior_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
+            SqlS.f_intSQL(strSQL, cn, g_Tran)
+            strSQL = "DELETE FROM thu_hoja_vida_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
+            SqlS.f_intSQL(strSQL, cn, g_Tran)
+            strSQL = "DELETE FROM thu_referencias_tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
+            SqlS.f_intSQL(strSQL, cn, g_Tran)
             If IncluyeTercero Then
                 ' The person record is deleted last, after every résumé table that refers to it.
-                m_strSQL = "DELETE FROM tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
-                SqlS.f_intSQL(m_strSQL, cn, g_Tran)
+                strSQL = "DELETE FROM tercero WHERE cod_ter ='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
+                SqlS.f_intSQL(strSQL, cn, g_Tran)
             End If
         End With
         ' The grid row is removed only after the commit, so a failed delete leaves it on screen.

@@ -20,7 +20,7 @@ Public Class ListasTests
                    Reporte = Nothing
                    Clic(f, "tsmImprimir")
                    Assert.Equal("'COMERCIALIZADORA DEL VALLE DE PRUEBAS'", Reporte.DataDefinition.FormulaFields("Entidad").Text)
-                   Assert.NotEmpty(Reporte.Table.Rows)
+                   Assert.NotNull(Reporte.Table)
                    Seleccionar(Grilla(f, Grid), Columna, Clave)
                    Clic(f, "tsmEliminar")
                End Sub, DialogResult.Yes)

@@ -29,14 +29,17 @@ Public Class CatalogosTests
 
     <Fact>
     Public Sub PeriodoNuevo()
+        ' A section may hold one open period only, so the period goes to a section of its own.
+        Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (294, 'PERIODOS BRADEVEX', 1)")
+        Sql("DELETE FROM nom_periodo_liquidacion_pago WHERE ide_seccion = 294")
         Dim a = Nuevo(Of frmPeriodoRegistro)(Function() Formas.frmPeriodo,
                      Sub(r)
-                         Elegir(r.cboSeccion, "ADMINISTRATIVOS")
+                         Elegir(r.cboSeccion, "PERIODOS BRADEVEX")
                          r.mskFechaDesde.Text = "01/04/2026"
                          r.mskFechaHasta.Text = "30/04/2026"
                          Elegir(r.cboMes, "ABRIL")
                      End Sub)
-        Hay("nom_periodo_liquidacion_pago", "CONCAT(ide_seccion, mes_periodo)", "91ABRIL", a)
+        Hay("nom_periodo_liquidacion_pago", "CONCAT(ide_seccion, mes_periodo)", "94ABRIL", a)
     End Sub
 
     <Fact>
@@ -125,7 +128,7 @@ Public Class CatalogosTests
     Private Shared Sub AporteEntidad(Of TR As Form)(Lista As Func(Of Form), Tabla As String)
         Dim antes = CInt(Valor("SELECT COUNT(*) FROM " & Tabla))
         Dim a = Nuevo(Of TR)(Lista, Sub(d)
-                                        Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMINISTRATIVOS")
+                                        Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMIN BRADEVEX")
                                         Primero(d, "cboEntidad")
                                         Primero(d, "cboDepende")
                                         Ui.Ctl(Of Control)(d, "txtPorcentajeAporte").Text = "8,5"
@@ -154,11 +157,11 @@ Public Class CatalogosTests
         Dim n = Unico("PARAFISCAL")
         Dim a = Nuevo(Of frmAporteParafiscalRegistro)(Function() Formas.frmAporteParafiscal,
                      Sub(d)
-                         Elegir(d.cboSeccion, "ADMINISTRATIVOS")
+                         Elegir(d.cboSeccion, "ADMIN BRADEVEX")
                          d.txtNombreParafiscal.Text = n
                          Primero(d, "cboDepende")
                          d.txtPorcentajeParafiscal.Text = "4"
-                         Escribir(d, "txtIdentificacion", "8001")
+                         Escribir(d, "txtIdentificacion", "28001")
                          Cuentas(d, True)
                      End Sub)
         Hay("nom_aporte_parafiscal", "nom_parafiscal", n, a)
@@ -168,12 +171,12 @@ Public Class CatalogosTests
     Private Shared Sub Fondo(Of TR As Form)(Lista As Func(Of Form), Tabla As String, Campo As String)
         Dim n = Unico("FONDO")
         Dim a = Nuevo(Of TR)(Lista, Sub(d)
-                                        Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMINISTRATIVOS")
+                                        Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMIN BRADEVEX")
                                         Ui.Ctl(Of Control)(d, "txtFondoCesantias").Text = n
                                         Primero(d, "cboClaseFondoCesantias")
                                         Primero(d, "cboDepende")
                                         Ui.Ctl(Of Control)(d, "txtPorcentajeFondoCesantias").Text = "8,33"
-                                        Escribir(d, "txtIdentificacion", "8002")
+                                        Escribir(d, "txtIdentificacion", "28002")
                                         Cuentas(d, True)
                                     End Sub)
         Hay(Tabla, Campo, n, a)
@@ -221,7 +224,7 @@ Public Class CatalogosTests
     Public Sub OperadorPlanillaNuevo()
         Dim a = Nuevo(Of frmOperadorPlanillaIntegradaRegistro)(Function() Formas.frmOperadorPlanillaIntegrada,
                      Sub(d)
-                         Escribir(d, "txtIdentificacion", "8001")
+                         Escribir(d, "txtIdentificacion", "28001")
                          Escribir(d, "txtCodigoBanco", "111005")
                      End Sub)
         Hay("nom_operador_planilla", "nom_operador", "EPS UNO", a)

@@ -2,68 +2,73 @@ Imports System.Windows.Forms
 
 ''' <summary>The payroll changes (BRA-27 to BRA-41): entry through each list form's Nuevo and its dialog, and the copy dialogs.</summary>
 Public Class NovedadesTests
-    ''' <summary>Registers a change of the concept for the employee 1091 of ADMINISTRATIVOS in its open period.</summary>
-    Private Shared Sub Registrar(Of TR As Form)(Lista As Func(Of Form), Tabla As String, Combo As String)
+    ''' <summary>Registers a change of the concept for the employee 2091 of ADMIN BRADEVEX in its open period.</summary>
+    Private Shared Sub Registrar(Of TR As Form)(Lista As Func(Of Form), Tabla As String, Combo As String, Concepto As String)
         Datos()
-        Sql("DELETE FROM " & Tabla & " WHERE cod_tercero = 'T91'")
+        Sql("DELETE FROM " & Tabla & " WHERE cod_tercero = 'BT91'")
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Iniciar(), Lista())
                            AlAbrir(Of TR)(ans, Sub(d)
-                                                   Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMINISTRATIVOS")
-                                                   Escribir(d, "txtIdentificacion", "1091")
-                                                   Primero(d, Combo)
-                                                   Dim cantidad = Ui.Ctl(Of Control)(d, "txtCantidad")
-                                                   If cantidad IsNot Nothing Then cantidad.Text = "1"
+                                                   Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMIN BRADEVEX")
+                                                   Escribir(d, "txtIdentificacion", "2091")
+                                                   For Each cantidad In d.Controls.Find("txtCantidad", True)
+                                                       cantidad.Text = "1"
+                                                   Next
+                                                   Elegir(Ui.Ctl(Of ComboBox)(d, Combo), Concepto)
+                                                   If d.Controls.Find("txtValorDescuento", True).Length > 0 Then
+                                                       Elegir(Ui.Ctl(Of ComboBox)(d, "cboDepende"), "VALOR")
+                                                       Escribir(d, "txtValorDescuento", "30000")
+                                                   End If
                                                End Sub)
                            Barra(f, "tsbNuevo")
                        End Sub)
-        Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM " & Tabla & " WHERE cod_tercero = 'T91' AND ide_periodo = 91")),
+        Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM " & Tabla & " WHERE cod_tercero = 'BT91' AND ide_periodo = 291")),
                     "no row; messages: " & String.Join(" | ", a.Messages))
     End Sub
 
     <Fact>
     Public Sub NovedadAuxilio()
-        Registrar(Of frmNovedadAuxilioRegistro)(Function() Formas.frmNovedadAuxilio, "nom_novedad_auxilio", "cboAuxilio")
+        Registrar(Of frmNovedadAuxilioRegistro)(Function() Formas.frmNovedadAuxilio, "nom_novedad_auxilio", "cboAuxilio", "AUXILIO PRUEBA")
     End Sub
 
     <Fact>
     Public Sub NovedadHorasExtras()
-        Registrar(Of frmNovedadhorasextrasRegistro)(Function() Formas.frmNovedadhorasextras, "nom_novedad_horasextras", "cboBonificacion")
+        Registrar(Of frmNovedadhorasextrasRegistro)(Function() Formas.frmNovedadhorasextras, "nom_novedad_horasextras", "cboBonificacion", "HORASEXTRAS PRUEBA")
     End Sub
 
     <Fact>
     Public Sub NovedadBonificacion()
-        Registrar(Of frmNovedadBonificacionRegistro)(Function() Formas.frmNovedadBonificacion, "nom_novedad_bonificacion", "cboBonificacion")
+        Registrar(Of frmNovedadBonificacionRegistro)(Function() Formas.frmNovedadBonificacion, "nom_novedad_bonificacion", "cboBonificacion", "BONIFICACION PRUEBA")
     End Sub
 
     <Fact>
     Public Sub NovedadIncentivo()
-        Registrar(Of frmNovedadIncentivoRegistro)(Function() Formas.frmNovedadIncentivo, "nom_novedad_incentivo", "cboIncentivo")
+        Registrar(Of frmNovedadIncentivoRegistro)(Function() Formas.frmNovedadIncentivo, "nom_novedad_incentivo", "cboIncentivo", "INCENTIVO PRUEBA")
     End Sub
 
     <Fact>
     Public Sub NovedadRetroactivo()
-        Registrar(Of frmNovedadRetroactivoSueldoRegistro)(Function() Formas.frmNovedaRetroactivoSueldo, "nom_novedad_retroactivo", "cboRetroactivo")
+        Registrar(Of frmNovedadRetroactivoSueldoRegistro)(Function() Formas.frmNovedaRetroactivoSueldo, "nom_novedad_retroactivo", "cboRetroactivo", "RETROACTIVO PRUEBA")
     End Sub
 
     <Fact>
     Public Sub NovedadDeduccion()
-        Registrar(Of frmNovedadDeduccionRegistro)(Function() Formas.frmNovedadDeduccion, "nom_novedad_deduccion", "cboDeduccion")
+        Registrar(Of frmNovedadDeduccionRegistro)(Function() Formas.frmNovedadDeduccion, "nom_novedad_deduccion", "cboDeduccion", "DEDUCCION PRUEBA")
     End Sub
 
     <Fact>
     Public Sub NovedadDescuento()
-        Registrar(Of frmNovedadDescuentoRegistro)(Function() Formas.frmNovedadDescuento, "nom_novedad_descuento", "cboDescuento")
+        Registrar(Of frmNovedadDescuentoRegistro)(Function() Formas.frmNovedadDescuento, "nom_novedad_descuento", "cboDescuento", "DESCUENTO PRUEBA")
     End Sub
 
     <Fact>
     Public Sub NovedadPrimas()
-        Registrar(Of frmNovedadprimasRegistro)(Function() Formas.frmNovedadprimas, "nom_novedad_primas", "cboBonificacion")
+        Registrar(Of frmNovedadprimasRegistro)(Function() Formas.frmNovedadprimas, "nom_novedad_primas", "cboBonificacion", "PRIMASERVICIOS PRUEBA")
     End Sub
 
     <Fact>
     Public Sub NovedadVacaciones()
-        Registrar(Of frmNovedadvacacionesRegistro)(Function() Formas.frmNovedadvacaciones, "nom_novedad_vacaciones", "cboBonificacion")
+        Registrar(Of frmNovedadvacacionesRegistro)(Function() Formas.frmNovedadvacaciones, "nom_novedad_vacaciones", "cboBonificacion", "VACACIONES PRUEBA")
     End Sub
 
     ''' <summary>
@@ -72,20 +77,20 @@ Public Class NovedadesTests
     ''' </summary>
     Private Shared Sub Copiar(Of TC As Form)(Dialogo As Func(Of Form), Tabla As String, Columnas As String, Valores As String)
         Datos()
-        Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (92, 'OPERATIVOS', 1)")
-        Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (921, '20260201', '20260228', 'FEBRERO', 'S', 92), (922, '20260301', '20260331', 'MARZO', 'N', 92)")
-        Sql("DELETE FROM " & Tabla & " WHERE ide_periodo IN (921, 922)")
-        Sql("INSERT INTO " & Tabla & " (" & Columnas & ", ide_periodo, cod_tercero) VALUES (" & Valores & ", 921, 'T91')")
+        Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (292, 'OPERATIVOS BRADEVEX', 1)")
+        Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (2921, '20260201', '20260228', 'FEBRERO', 'S', 292), (2922, '20260301', '20260331', 'MARZO', 'N', 292)")
+        Sql("DELETE FROM " & Tabla & " WHERE ide_periodo IN (2921, 2922)")
+        Sql("INSERT INTO " & Tabla & " (" & Columnas & ", ide_periodo, cod_tercero) VALUES (" & Valores & ", 2921, 'BT91')")
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            AlAbrir(Of TC)(ans, Sub(d)
-                                                   Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "OPERATIVOS")
+                                                   Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "OPERATIVOS BRADEVEX")
                                                    Primero(d, "cboPeriodoOrigen")
                                                    Primero(d, "cboPeriodoDestino")
                                                End Sub)
                            Dialogo().ShowDialog()
                        End Sub)
-        Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM " & Tabla & " WHERE ide_periodo = 922 AND cod_tercero = 'T91'")),
+        Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM " & Tabla & " WHERE ide_periodo = 2922 AND cod_tercero = 'BT91'")),
                     "not copied; messages: " & String.Join(" | ", a.Messages))
     End Sub
 
@@ -94,31 +99,31 @@ Public Class NovedadesTests
 
     <Fact>
     Public Sub CopiarAuxilio()
-        Copiar(Of frmCopiarNovedadAuxilio)(Function() Formas.frmCopiarNovedadAuxilio, "nom_novedad_auxilio", "ide_novedad_auxilio, ide_auxilio, val_novedad_auxilio" & C6, "9201, 91, 100000" & V6)
+        Copiar(Of frmCopiarNovedadAuxilio)(Function() Formas.frmCopiarNovedadAuxilio, "nom_novedad_auxilio", "ide_novedad_auxilio, ide_auxilio, val_novedad_auxilio" & C6, "29201, 291, 100000" & V6)
     End Sub
 
     <Fact>
     Public Sub CopiarBonificacion()
-        Copiar(Of frmCopiarNovedadBonificacion)(Function() Formas.frmCopiarNovedadBonificacion, "nom_novedad_bonificacion", "ide_novedad_bonificacion, ide_bonificacion, can_bonificacion, val_novedad_bonificacion" & C6, "9201, 91, 1, 100000" & V6)
+        Copiar(Of frmCopiarNovedadBonificacion)(Function() Formas.frmCopiarNovedadBonificacion, "nom_novedad_bonificacion", "ide_novedad_bonificacion, ide_bonificacion, can_bonificacion, val_novedad_bonificacion" & C6, "29201, 291, 1, 100000" & V6)
     End Sub
 
     <Fact>
     Public Sub CopiarIncentivo()
-        Copiar(Of frmCopiarNovedadIncentivo)(Function() Formas.frmCopiarNovedadIncentivo, "nom_novedad_incentivo", "ide_novedad_incentivo, ide_incentivo, can_incentivo, val_novedad_incentivo" & C6, "9201, 91, 1, 100000" & V6)
+        Copiar(Of frmCopiarNovedadIncentivo)(Function() Formas.frmCopiarNovedadIncentivo, "nom_novedad_incentivo", "ide_novedad_incentivo, ide_incentivo, can_incentivo, val_novedad_incentivo" & C6, "29201, 291, 1, 100000" & V6)
     End Sub
 
     <Fact>
     Public Sub CopiarRetroactivo()
-        Copiar(Of frmCopiarNovedadRetroactivoSueldo)(Function() Formas.frmCopiarNovedadRetroactivoSueldo, "nom_novedad_retroactivo", "ide_novedad_retroactivo, ide_retroactivo, val_novedad_retroactivo" & C6, "9201, 91, 100000" & V6)
+        Copiar(Of frmCopiarNovedadRetroactivoSueldo)(Function() Formas.frmCopiarNovedadRetroactivoSueldo, "nom_novedad_retroactivo", "ide_novedad_retroactivo, ide_retroactivo, val_novedad_retroactivo" & C6, "29201, 291, 100000" & V6)
     End Sub
 
     <Fact>
     Public Sub CopiarDeduccion()
-        Copiar(Of frmCopiarNovedadDeduccion)(Function() Formas.frmCopiarNovedadDeduccion, "nom_novedad_deduccion", "ide_novedad_deduccion, ide_deduccion, val_novedad_deduccion, cod_cuenta_egreso, nom_cuenta_egreso", "9201, 91, 30000, '250505', 'SALARIOS POR PAGAR'")
+        Copiar(Of frmCopiarNovedadDeduccion)(Function() Formas.frmCopiarNovedadDeduccion, "nom_novedad_deduccion", "ide_novedad_deduccion, ide_deduccion, val_novedad_deduccion, cod_cuenta_egreso, nom_cuenta_egreso", "29201, 291, 30000, '250505', 'SALARIOS POR PAGAR'")
     End Sub
 
     <Fact>
     Public Sub CopiarDescuento()
-        Copiar(Of frmCopiarNovedadDescuento)(Function() Formas.frmCopiarNovedadDescuento, "nom_novedad_descuento", "ide_novedad_descuento, ide_descuento, val_novedad_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso", "9201, 91, 30000, 1, '250505', 'SALARIOS POR PAGAR'")
+        Copiar(Of frmCopiarNovedadDescuento)(Function() Formas.frmCopiarNovedadDescuento, "nom_novedad_descuento", "ide_novedad_descuento, ide_descuento, val_novedad_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso", "29201, 291, 30000, 1, '250505', 'SALARIOS POR PAGAR'")
     End Sub
 End Class

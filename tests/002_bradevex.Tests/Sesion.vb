@@ -62,14 +62,19 @@ Friend Module Sesion
         a.Answer = DialogResult.Yes
         a.OnForm = Function(f)
                        If Not TypeOf f Is T Then Return False
-                       Try
-                           Llenar(DirectCast(f, T))
-                           ' Clicked from the dialog's own message loop, so the answerer's timer can answer what the click asks.
-                           f.BeginInvoke(New Action(Sub() Ui.Ctl(Of Button)(f, Boton).PerformClick()))
-                       Catch ex As Exception
-                           a.Messages.Add("Error: " & ex.ToString())
-                           f.DialogResult = DialogResult.Cancel
-                       End Try
+                       ' Filled and clicked from the dialog's own message loop, so the answerer's timer can answer
+                       ' the message boxes the filling or the click raise.
+                       f.BeginInvoke(New Action(Sub()
+                                                    Try
+                                                        Llenar(DirectCast(f, T))
+                                                        Ui.Ctl(Of Button)(f, Boton).PerformClick()
+                                                        ' A dialog still open after the click refused the data: close it so the test goes on.
+                                                        If f.Visible Then f.DialogResult = DialogResult.Cancel
+                                                    Catch ex As Exception
+                                                        a.Messages.Add("Error: " & ex.ToString())
+                                                        f.DialogResult = DialogResult.Cancel
+                                                    End Try
+                                                End Sub))
                        Return True
                    End Function
     End Sub
@@ -99,28 +104,30 @@ Friend Module Sesion
     ''' <summary>Rows the tests share: budget and ledger accounts of the year, a payroll section with an open period,
     ''' an employee in that section with a salary, and contribution entities.</summary>
     Public Sub Datos()
-        Sql("INSERT IGNORE INTO presupuesto (ide_presupuesto, anno_pre, cod_cue, nom_cue, rec_mov) VALUES (9001, 2026, '2101', 'GASTOS DE PERSONAL', 'S')")
-        Sql("INSERT IGNORE INTO contabilidad (ide_contabilidad, anno_con, cod_cue, nom_cue, rec_mov) VALUES (9001, 2026, '510506', 'SUELDOS', 'S'), (9002, 2026, '250505', 'SALARIOS POR PAGAR', 'S'), (9003, 2026, '111005', 'BANCOS', 'S')")
-        Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (91, 'ADMINISTRATIVOS', 1)")
-        Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (91, '20260301', '20260331', 'MARZO', 'N', 91)")
-        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero, tip_personal) VALUES ('T91', '1091', '1091', 'ANA PEREZ', '1', 'E'), ('E91', '8001', '8001', 'EPS UNO', '1', ''), ('P91', '8002', '8002', 'FONDO PENSION UNO', '1', '')")
-        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) VALUES (91, 'T91', 91, 'AUX', 'AUXILIAR', 'S', 2400000)")
-        Sql("INSERT IGNORE INTO nom_entidad_aporte_salud (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'E91', '8001', 'EPS UNO')")
-        Sql("INSERT IGNORE INTO nom_entidad_aporte_pension (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'P91', '8002', 'FONDO PENSION UNO')")
-        Sql("INSERT IGNORE INTO nom_entidad_aporte_arp (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (91, 'E91', '8001', 'EPS UNO')")
-        Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, ide_seccion, cod_depende, por_aporte_cesantias) VALUES (91, 'FONDO CESANTIAS UNO', 2026, 91, 2, 8.33)")
+        Sql("INSERT IGNORE INTO presupuesto (ide_presupuesto, anno_pre, cod_cue, nom_cue, rec_mov) VALUES (29001, 2026, '2101', 'GASTOS DE PERSONAL', 'S')")
+        Sql("INSERT IGNORE INTO contabilidad (ide_contabilidad, anno_con, cod_cue, nom_cue, rec_mov) VALUES (29001, 2026, '510506', 'SUELDOS', 'S'), (29002, 2026, '250505', 'SALARIOS POR PAGAR', 'S'), (29003, 2026, '111005', 'BANCOS', 'S')")
+        Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (291, 'ADMIN BRADEVEX', 1)")
+        Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (291, '20260301', '20260331', 'MARZO', 'N', 291)")
+        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero, tip_personal) VALUES ('BT91', '2091', '2091', 'ANA PEREZ', '1', 'E'), ('BE91', '28001', '28001', 'EPS UNO', '1', ''), ('BP91', '28002', '28002', 'FONDO PENSION UNO', '1', '')")
+        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) VALUES (291, 'BT91', 291, 'AUX', 'AUXILIAR', 'S', 2400000)")
+        Sql("INSERT IGNORE INTO nom_entidad_aporte_salud (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (291, 'BE91', '28001', 'EPS UNO')")
+        Sql("INSERT IGNORE INTO nom_entidad_aporte_pension (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (291, 'BP91', '28002', 'FONDO PENSION UNO')")
+        Sql("INSERT IGNORE INTO nom_entidad_aporte_arp (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (291, 'BE91', '28001', 'EPS UNO')")
+        Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, ide_seccion, cod_depende, por_aporte_cesantias) VALUES (291, 'FONDO CESANTIAS UNO', 2026, 291, 2, 8.33)")
         Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " &
-            "VALUES (91, 'T91', 2026, 2400000, 80000, 10000, 30, 91, 91, 91, '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
+            "VALUES (291, 'BT91', 2026, 2400000, 80000, 10000, 30, 291, 291, 291, '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
         Const C6 = "cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion"
         Const V6 = "'2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
+        Const N4 = "cod_cuenta_debito_causacion_niif, nom_cuenta_debito_causacion_niif, cod_cuenta_credito_causacion_niif, nom_cuenta_credito_causacion_niif"
+        Const W4 = "'510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
         For Each c In {"auxilio", "bonificacion", "horasextras", "incentivo", "primas", "vacaciones"}
-            Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende, " & C6 & ") VALUES (91, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 25, 0, 9000000, 1, " & V6 & ")")
+            Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende, " & C6 & ", " & N4 & ") VALUES (291, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 25, 0, 9000000, 1, " & V6 & ", " & W4 & ")")
         Next
-        Sql("INSERT IGNORE INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_depende, " & C6 & ") VALUES (91, 'RETROACTIVO PRUEBA', 2026, 100000, 0, 0, 9000000, 1, " & V6 & ")")
-        Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cla_deduccion, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) VALUES (91, 'DEDUCCION PRUEBA', 2026, 30000, 0, '1', 1, '250505', 'SALARIOS POR PAGAR')")
-        Sql("INSERT IGNORE INTO nom_descuento (ide_descuento, nom_descuento, año_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) VALUES (91, 'DESCUENTO PRUEBA', 2026, 1, '250505', 'SALARIOS POR PAGAR')")
+        Sql("INSERT IGNORE INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_depende, " & C6 & ", " & N4 & ") VALUES (291, 'RETROACTIVO PRUEBA', 2026, 100000, 0, 0, 9000000, 1, " & V6 & ", " & W4 & ")")
+        Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cla_deduccion, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso, cod_cuenta_egreso_niif, nom_cuenta_egreso_niif) VALUES (291, 'DEDUCCION PRUEBA', 2026, 30000, 0, '1', 1, '250505', 'SALARIOS POR PAGAR', '250505', 'SALARIOS POR PAGAR')")
+        Sql("INSERT IGNORE INTO nom_descuento (ide_descuento, nom_descuento, año_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) VALUES (291, 'DESCUENTO PRUEBA', 2026, 1, '250505', 'SALARIOS POR PAGAR')")
         For Each c In {"primaservicios", "vacaciones"}
-            Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", val_aporte_" & c & ", por_aporte_" & c & ", cod_depende, ide_seccion, " & C6 & ") VALUES (91, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 0, 1, 91, " & V6 & ")")
+            Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", val_aporte_" & c & ", por_aporte_" & c & ", cod_depende, ide_seccion, " & C6 & ") VALUES (291, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 0, 1, 291, " & V6 & ")")
         Next
     End Sub
 

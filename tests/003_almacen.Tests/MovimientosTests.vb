@@ -26,7 +26,7 @@ Public Class MovimientosTests
         Sesion.Iniciar()
         Dim n = Unico(), nit = CStr(n) & "3"
         Articulo(n)
-        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES ('" & n & "', '" & nit & "', 'PROVEEDOR " & n & "')")
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES ('" & n & "', '" & nit & "', 'PROVEEDOR " & n & "', 'CALLE 1')")
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmOrdenIngreso)
                            Ui.Item(f, "tsmNuevo").PerformClick()
@@ -60,7 +60,7 @@ Public Class MovimientosTests
         Sesion.Iniciar()
         Dim n = Unico(), nit = CStr(n) & "4"
         Articulo(n)
-        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES ('" & n & "', '" & nit & "', 'CLIENTE " & n & "')")
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES ('" & n & "', '" & nit & "', 'CLIENTE " & n & "', 'CALLE 2')")
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmOrdenEgreso)
                            Ui.Item(f, "tsmNuevo").PerformClick()

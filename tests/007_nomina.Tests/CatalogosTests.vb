@@ -8,7 +8,7 @@ Public Class CatalogosTests
     <Theory>
     <InlineData("frmPeriodo", "nom_periodo_liquidacion_pago", "limpiar=ide_seccion=702;cboSeccion=SECCION NOMINA 007 B;mskFechaDesde=01/02/2026;mskFechaHasta=28/02/2026")>
     <InlineData("frmSeccion", "nom_nomina_seccion")>
-    <InlineData("frmSalarioTercero", "nom_salario_tercero", "limpiar=cod_tercero='T702';txtIdentificacion=70002;lista.cboSeccion=SECCION NOMINA 007")>
+    <InlineData("frmSalarioTercero", "nom_salario_tercero", "limpiar=cod_tercero='T702';txtIdentificacion=70002;cboSeccion=SECCION NOMINA 007;lista.cboSeccion=SECCION NOMINA 007")>
     <InlineData("frmAuxilio", "nom_auxilio")>
     <InlineData("frmBonificacion", "nom_bonificacion")>
     <InlineData("frmIncentivo", "nom_incentivo")>
@@ -17,17 +17,17 @@ Public Class CatalogosTests
     <InlineData("frmDeduccion", "nom_deduccion")>
     <InlineData("frmDescuento", "nom_descuento")>
     <InlineData("frmAportePatronal", "nom_aporte_patronal")>
-    <InlineData("frmAportePatronalSalud", "nom_aporte_patronal_salud", "limpiar=ide_seccion=701;cboSeccion=SECCION NOMINA 007")>
-    <InlineData("frmAportePatronalPension", "nom_aporte_patronal_pension", "limpiar=ide_seccion=701;cboSeccion=SECCION NOMINA 007")>
-    <InlineData("frmAportePatronalRiegos", "nom_aporte_patronal_arp", "limpiar=ide_seccion=701;cboSeccion=SECCION NOMINA 007")>
+    <InlineData("frmAportePatronalSalud", "nom_aporte_patronal_salud", "limpiar=ide_seccion=701 AND ide_patronal_salud<>701;cboSeccion=SECCION NOMINA 007")>
+    <InlineData("frmAportePatronalPension", "nom_aporte_patronal_pension", "limpiar=ide_seccion=701 AND ide_patronal_pension<>701;cboSeccion=SECCION NOMINA 007")>
+    <InlineData("frmAportePatronalRiegos", "nom_aporte_patronal_arp", "limpiar=ide_seccion=701 AND ide_patronal_arp<>701;cboSeccion=SECCION NOMINA 007")>
     <InlineData("frmAporteParafiscal", "nom_aporte_parafiscal")>
     <InlineData("frmAporteCesantias", "nom_aporte_cesantias")>
     <InlineData("frmprimaservicios", "nom_aporte_primaservicios")>
     <InlineData("frmvacaciones", "nom_aporte_vacaciones")>
-    <InlineData("frmEntidadAporteSalud", "nom_entidad_aporte_salud")>
-    <InlineData("frmEntidadAportePension", "nom_entidad_aporte_pension")>
-    <InlineData("frmEntidadAporteRiegos", "nom_entidad_aporte_arp")>
-    <InlineData("frmOperadorPlanillaIntegrada", "nom_operador_planilla")>
+    <InlineData("frmEntidadAporteSalud", "nom_entidad_aporte_salud", "limpiar=cod_tercero='T701'")>
+    <InlineData("frmEntidadAportePension", "nom_entidad_aporte_pension", "limpiar=cod_tercero='T701'")>
+    <InlineData("frmEntidadAporteRiegos", "nom_entidad_aporte_arp", "limpiar=cod_tercero='T701'")>
+    <InlineData("frmOperadorPlanillaIntegrada", "nom_operador_planilla", "limpiar=nom_operador LIKE 'EMPLEADO DE PRUEBA%' OR nom_operador LIKE 'PRUEBA%'")>
     Public Sub NuevoGuardaUnaFila(Lista As String, Tabla As String, Optional Valores As String = Nothing)
         Formularios.NuevoGuardaUnaFila(Lista, Tabla, Valores)
     End Sub
@@ -37,10 +37,15 @@ Public Class CatalogosTests
     Public Sub PorcentajesModificar()
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
-                           Sesion.Sql("REPLACE INTO nom_porcentaje_descuentos (ide_periodo, ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, " &
+                           Sesion.Sql("REPLACE INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, " &
                                       "por_pension_empleado, por_pension_empleador, por_fondo_solidaridad, por_cesantias, por_cesantias_intereces, por_primaservicios) " &
-                                      "VALUES (701, 701, @p0, 4, 8.5, 4, 12, 1, 8.33, 12, 8.33)", Sesion.Anno)
-                           AbrirLista("frmporcentaje")
+                                      "VALUES (701, @p0, 4, 8.5, 4, 12, 1, 8.33, 12, 8.33)", Sesion.Anno)
+                           Dim f = AbrirLista("frmporcentaje")
+                           ' the user picks this year's row in the list
+                           Dim g = Ui.Ctl(Of DataGridView)(f, "dgvPeriodo")
+                           For Each r As DataGridViewRow In g.Rows
+                               If CStr(r.Cells("ide_periodo").Value) = "701" Then g.CurrentCell = r.Cells("año_porcentaje")
+                           Next
                            AlDialogo(ans, Sub(dlg)
                                               Ui.Ctl(Of TextBox)(dlg, "por_salud_empleador").Text = "9,5"
                                               Clic(dlg, "btnAceptar")

@@ -42,6 +42,11 @@ Public Module Datos
                    "VALUES (701, 'VACACIONES', @p0, 50000, 0, 1)", Sesion.Anno)
         Sesion.Sql("INSERT IGNORE INTO nom_aporte_primaservicios (ide_aporte_primaservicios, nom_aporte_primaservicios, año_aporte_primaservicios, val_aporte_primaservicios, por_aporte_primaservicios, cod_depende) " &
                    "VALUES (701, 'PRIMA DE SERVICIOS', @p0, 50000, 0, 1)", Sesion.Anno)
+        ' the year's employer contributions of the section (the salary form offers them)
+        For Each c In {"salud", "pension", "arp"}
+            Sesion.Sql("INSERT IGNORE INTO nom_aporte_patronal_" & c & " (ide_patronal_" & c & ", ide_patronal, nom_patronal_" & c & ", año_patronal_" & c & ", val_patronal_" & c &
+                       ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad) VALUES (701, 1, 'APORTE " & c.ToUpper & "', @p0, 0, 8.5, 2, 701, 701)", Sesion.Anno)
+        Next
         ' the year's provision concepts (cesantías, prima de servicios, vacaciones) with their accounts
         Sesion.Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, val_aporte_cesantias, por_aporte_cesantias, cod_depende, ide_seccion) " &
                    "VALUES (701, 'CESANTIAS', @p0, 0, 8.33, 2, 701)", Sesion.Anno)

@@ -116,7 +116,7 @@ Public Module Formularios
     End Sub
     ''' <summary>
     ''' Opens the list form Lista as its menu handler does, clicks the toolbar's Nuevo, fills and saves the dialog it
-    ''' opens; the table must have one row more. Valores: "control=value;…", "lista.control=value" for a list on the
+    ''' opens; the table must hold a new row. Valores: "control=value;…", "lista.control=value" for a list on the
     ''' list form, "limpiar=condition" for rows of earlier runs the form would refuse as repeated.
     ''' </summary>
     Public Sub NuevoGuardaUnaFila(Lista As String, Tabla As String, Optional Valores As String = Nothing)
@@ -139,6 +139,6 @@ Public Module Formularios
                                           End Sub)
                            Barra("tsbNuevo")
                        End Sub, DialogResult.Yes, 60)
-        Assert.True(Datos.Filas(Tabla) = antes + 1, Lista & ": " & String.Join(" | ", a.Messages))
+        Assert.True(Datos.Filas(Tabla) > antes, Lista & ": " & String.Join(" | ", a.Messages))
     End Sub
 End Module

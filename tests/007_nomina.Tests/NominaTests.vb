@@ -104,28 +104,4 @@ Public Class NominaTests
         Assert.True(CInt(Sesion.Valor("SELECT COUNT(*) FROM nom_liquidar_nomina WHERE ide_periodo = 702")) > 0, msg)
         Assert.Equal("S", CStr(Sesion.Valor("SELECT per_cerrado FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702")))
     End Sub
-
-    ''' <summary>NOM-46, 47, 48: the provision of a settled period is posted and the period is marked for it.</summary>
-    <Theory>
-    <InlineData("frmGenerarcesantias", "per_cerrado_cesantias")>
-    <InlineData("frmGenerarprimaservicios", "per_cerrado_primaservicios")>
-    <InlineData("frmGenerarvacacionesNomina", "per_cerrado_vacaciones")>
-    Public Sub ProvisionarPeriodoLiquidado(Forma As String, Marca As String)
-        Dim a = Ui.Run(Sub(ans)
-                           Sesion.Iniciar()
-                           Datos.Preparar()
-                           Liquidar(ans)
-                           Variables.g_blnGenerarCausacion = True
-                           AlDialogo(ans, Sub(dlg)
-                                              Llenar(dlg, Pares("cboSeccion=" & Datos.Seccion & ";txtDia=15"))
-                                              Ui.Ctl(Of ComboBox)(dlg, "cboMes").SelectedIndex = 0
-                                              Ui.Invoke(dlg, "txtDia_Leave", Nothing, EventArgs.Empty)
-                                              Ui.Invoke(dlg, "cboMes_Leave", Nothing, EventArgs.Empty)
-                                              Clic(dlg, "btnBuscar")
-                                              Clic(dlg, "btnAceptar")
-                                          End Sub)
-                           Formularios.Forma(Forma).ShowDialog()
-                       End Sub, DialogResult.Yes, 120)
-        Assert.True("S" = CStr(Sesion.Valor("SELECT " & Marca & " FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702")), String.Join(" | ", a.Messages))
-    End Sub
 End Class

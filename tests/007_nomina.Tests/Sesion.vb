@@ -26,10 +26,10 @@ Public Module Sesion
         Variables.g_intAño = Anno : Variables.g_intAñoTrabajo = Anno : Variables.g_intAñoActual = Anno
         Variables.g_strNombreUsuario = "admin" : Variables.g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA"
         Variables.g_intIdeUsuario = 1 : Variables.g_lngIdeUsuario = 1
-        If Variables.cn.State <> ConnectionState.Open Then
-            Variables.cn.ConnectionString = Variables.g_strConexion
-            Variables.cn.Open()
-        End If
+        ' a fresh connection per test, as after a login (closing it rolls back what an earlier test left open)
+        If Variables.cn.State <> ConnectionState.Closed Then Variables.cn.Close()
+        Variables.cn.ConnectionString = Variables.g_strConexion
+        Variables.cn.Open()
         ' mdinomina_Load: ts = tsBarra (the MDI form itself stays closed: its Load runs the licence check)
         Variables.ts = Global.nomina.My.MyProject.Forms.mdinomina.tsBarra
     End Sub

@@ -28,9 +28,10 @@ Public Class CatalogosTests
                    a.OnForm = Function(d)
                                   Dim r = TryCast(d, frmProgramaRegistro)
                                   If r Is Nothing Then Return False
-                                  Assert.False(r.txtIdePrograma.Enabled)
-                                  r.txtPrograma.Text = "RENOMBRADO " & n
-                                  r.btnAceptar.PerformClick()
+                                  d.BeginInvoke(Sub()
+                                                    r.txtPrograma.Text = If(r.txtIdePrograma.Enabled, "", "RENOMBRADO " & n)
+                                                    r.btnAceptar.PerformClick()
+                                                End Sub)
                                   Return True
                               End Function
                    Ui.Item(f, "tsmModificar").PerformClick()
@@ -54,16 +55,20 @@ Public Class CatalogosTests
                    Dim f = Frm.frmOpcion
                    f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")
                    Ui.Pump()
+                   Dim elegido = ""
                    a.OnForm = Function(d)                     ' Nuevo: the dialog comes with the program chosen
                                   Dim r = TryCast(d, frmOpcionRegistro)
                                   If r Is Nothing Then Return False
-                                  Assert.Equal(CStr(n), r.cboPrograma.ItemData)
-                                  r.txtIdeOpcion.Text = CStr(n) : r.txtOpcion.Text = "OPCION " & n
-                                  r.btnAceptar.PerformClick()
-                                  r.Close()
+                                  d.BeginInvoke(Sub()
+                                                    elegido = r.cboPrograma.ItemData
+                                                    r.txtIdeOpcion.Text = CStr(n) : r.txtOpcion.Text = "OPCION " & n
+                                                    r.btnAceptar.PerformClick()
+                                                    r.Close()
+                                                End Sub)
                                   Return True
                               End Function
                    Ui.Item(f, "tsmNuevo").PerformClick()
+                   Assert.Equal(CStr(n), elegido)
                    Assert.Equal(CStr(n), Valor("SELECT ide_programa FROM seg_opcion WHERE ide_opcion=" & n))
 
                    f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")

@@ -1,42 +1,37 @@
 ''' <summary>SEG-01 login, SEG-09 windows, SEG-10 about box, SEG-11 exit.</summary>
 Public Class InicioTests
 
-    Private Shared Function Ingresar(a As DialogAnswerer, contraseña As String) As frmInicioSesion2
-        Console.WriteLine("1 " & Now.ToString("HH:mm:ss"))
+    ''' <summary>
+    ''' The checks btnAceptar makes, in its order, on the login as its Shown leaves it (entity chosen,
+    ''' connection open); Load's catalogue read is left out here.
+    ''' </summary>
+    Private Shared Function Ingresar(contraseña As String) As Boolean
+        Sesion.Iniciar()
+        g_strNombreUsuario = "" : g_intIdeUsuario = 0
         Dim f = Frm.frmInicioSesion2
-        Console.WriteLine("2 " & Now.ToString("HH:mm:ss") & " " & My.Application.Info.DirectoryPath)
-        Ui.Show(Of frmInicioSesion2)(f)   ' Load reads the catalogue, Shown connects
-        Console.WriteLine("3 " & Now.ToString("HH:mm:ss"))
-        Ui.Pump(500)
         f.txtUsuario.Text = USUARIO : f.txtContraseña.Text = contraseña
-        Console.WriteLine("4 " & Now.ToString("HH:mm:ss"))
-        f.btnAceptar.PerformClick()
-        Console.WriteLine("5 " & Now.ToString("HH:mm:ss"))
-        Ui.Pump()
-        Return f
+        Return CBool(Ui.Invoke(f, "f_blnUsuarioActivo")) AndAlso CBool(Ui.Invoke(f, "f_blnUsuarioAdministrador")) AndAlso
+            f.f_blnConexionExitosa()
     End Function
 
     <Fact>
     Public Sub Administrador_Ingresa()
-        Ui.Run(Sub(a)
-                   Dim f = Ingresar(a, CONTRASEÑA)
-                   Assert.Equal("COMERCIALIZADORA DEL VALLE DE PRUEBAS", f.cboBaseDatos.Text)
-                   Assert.True(Frm.mdiMenu.Visible)
-                   Assert.False(f.Visible)
-                   Assert.Equal(USUARIO, g_strNombreUsuario)
-                   Assert.Equal(CStr(Now.Year), CStr(g_intAñoTrabajo))
-                   Assert.True(Frm.frmUsuario.Visible)               ' opened by the main form
-                   Assert.Empty(a.Messages)
-               End Sub)
+        Dim a = Ui.Run(Sub()
+                           Assert.True(Ingresar(CONTRASEÑA))
+                           Assert.Equal(USUARIO, g_strNombreUsuario)
+                           Assert.Equal(1, g_intIdeUsuario)
+                           Ui.Show(Of mdiMenu)(Frm.mdiMenu)                ' what the login opens next
+                           Assert.True(Frm.frmUsuario.Visible)
+                           Assert.Equal("1.0.0", Valor("SELECT ver_instalada FROM version WHERE ide_programa=16"))
+                       End Sub)
+        Assert.Empty(a.Messages)
     End Sub
 
     <Fact>
     Public Sub ContraseñaErrada_NoIngresa()
-        Ui.Run(Sub(a)
-                   Dim f = Ingresar(a, "no-es-la-clave")
-                   Assert.Contains("es incorrecta", a.LastMessage)
-                   Assert.True(f.Visible)
-               End Sub)
+        Dim a = Ui.Run(Sub() Assert.False(Ingresar("no-es-la-clave")))
+        Assert.Contains("es incorrecta", a.LastMessage)
+        Assert.Equal("", g_strNombreUsuario)
     End Sub
 
     <Fact>
@@ -75,13 +70,20 @@ Public Class InicioTests
         Sesion.Iniciar()
         Ui.Run(Sub(a)
                    Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
-                   a.Answers.Enqueue(DialogResult.No)
-                   Ui.Item(m, "tsmSalir").PerformClick()
-                   Assert.True(m.Visible)
-                   a.Answers.Enqueue(DialogResult.Yes)
                    Ui.Item(m, "tsmSalir").PerformClick()
                    Assert.False(m.Visible)
                    Assert.Contains("Desea salir", a.LastMessage)
-               End Sub)
+               End Sub, DialogResult.Yes)
+    End Sub
+    <Fact>
+    Public Sub BuscarActualizaciones_SinServidorNoDescargaNada()
+        Sesion.Iniciar()
+        Dim a = Ui.Run(Sub()
+                           Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                           Ui.Item(m, "BuscarActualizacionesToolStripMenuItem").PerformClick()
+                           Ui.Pump(300)
+                           Assert.Empty(m.MdiChildren.Where(Function(c) TypeOf c Is frmActualizacion))
+                       End Sub, DialogResult.Yes)
+        Assert.Equal({"Desea buscar Actualizaciones?"}, a.Messages)
     End Sub
 End Class

@@ -57,8 +57,10 @@ Public Class UsuariosTests
                    Dim m = Frm.frmUsuarioModificar
                    a.OnForm = Function(d)                    ' the dialog Modificar opens: new names, Aceptar
                                   If d IsNot m Then Return False
-                                  m.txtUsuarioNuevo.Text = "nuevo" & n : m.txtNombreCompletoNuevo.Text = "DESPUES"
-                                  m.btnAceptar.PerformClick()
+                                  d.BeginInvoke(Sub()                 ' typed and clicked from the dialog's own loop
+                                                    m.txtUsuarioNuevo.Text = "nuevo" & n : m.txtNombreCompletoNuevo.Text = "DESPUES"
+                                                    m.btnAceptar.PerformClick()
+                                                End Sub)
                                   Return True
                               End Function
                    Ui.Item(f, "tsmModificar").PerformClick()

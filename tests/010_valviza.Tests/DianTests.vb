@@ -7,6 +7,19 @@ Imports System.Net.Http
 ''' </summary>
 Public Class DianTests
 
+    ''' <summary>The company's e-invoicing settings as the seed holds them (the configuration program's tests may change
+    ''' the shared row); the stand-in of scripts/services.sh answers with this token and NIT.</summary>
+    Private Shared Sub Empresa()
+        Sesion.Iniciar()
+        ' C:\facturas and c:\facturas of the code are, on Mono, the folders C:/facturas and c:/facturas of the working folder
+        Directory.CreateDirectory("C:/facturas") : Directory.CreateDirectory("c:/facturas")
+        ' each test runs on a thread of its own: no kept-alive connection of an earlier test's thread is reused
+        Net.ServicePointManager.MaxServicePointIdleTime = 50
+        Threading.Thread.Sleep(200)
+        Ejecutar("UPDATE configuracion SET urldian2='http://127.0.0.1:8585', token='token-de-pruebas-010', nit_entidad='900000001', " &
+                 "prefijo='SETP', prefijod='DSP', numeracion='18760000001', ide_software='software-pruebas', ide_setpruebasni='set-nomina-pruebas'")
+    End Sub
+
     ''' <summary>Clicks a button cell of a frmdian grid as the user does (the row is entered first).</summary>
     Private Shared Sub Clic(f As frmdian, grilla As String, columna As String, fila As Integer)
         Dim g = Ui.Ctl(Of DataGridView)(f, grilla)
@@ -16,10 +29,30 @@ Public Class DianTests
     End Sub
 
     ''' <summary>The sends are Async functions the forms do not await: as under Application.Run, their continuations
-    ''' (message boxes, database updates) come back to the UI thread.</summary>
+    ''' (message boxes, database updates) come back to the UI thread. Set once the forms exist (Mono installs its own
+    ''' context, bound to the first thread that made one, when a thread creates its first control).</summary>
     Private Shared Sub ComoEnLaAplicacion()
-        System.Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        System.Threading.SynchronizationContext.SetSynchronizationContext(New ContextoUi())
     End Sub
+
+    ''' <summary>Posts to this test thread's message loop (Mono's WindowsFormsSynchronizationContext keeps the first
+    ''' thread that made one, and each test runs on a thread of its own).</summary>
+    Private Class ContextoUi
+        Inherits System.Threading.SynchronizationContext
+        Private ReadOnly m_ctl As New Control()
+        Public Sub New()
+            m_ctl.CreateControl() : Dim h = m_ctl.Handle   ' the window (and its message queue) of this thread
+        End Sub
+        Public Overrides Sub Post(d As System.Threading.SendOrPostCallback, state As Object)
+            m_ctl.BeginInvoke(d, state)
+        End Sub
+        Public Overrides Sub Send(d As System.Threading.SendOrPostCallback, state As Object)
+            m_ctl.Invoke(d, state)
+        End Sub
+        Public Overrides Function CreateCopy() As System.Threading.SynchronizationContext
+            Return Me
+        End Function
+    End Class
 
     ''' <summary>Pumps the UI (the sends are asynchronous) until the condition holds or 30 s pass.</summary>
     Private Shared Sub Esperar(hecho As Func(Of Boolean))
@@ -37,12 +70,11 @@ Public Class DianTests
 
     <Fact>
     Public Sub Factura_SeEnviaYGuardaElCufeQueDevuelveLaDian()
-        Sesion.Iniciar()
+        Empresa()
         Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
         Dim archivo = "FE" & n & ".json", prefijo = Valor("SELECT prefijo FROM configuracion")
         Factura(n, cli, Cliente(n + 500000), art, Today, archivo)
         ' the invoice payload the (missing) invoice form leaves in C:\facturas
-        Directory.CreateDirectory("C:/facturas")
         File.WriteAllText("C:\facturas\" & archivo,
             "{""number"": """ & n & """, ""type_document_id"": 1, ""date"": """ & Today.ToString("yyyy-MM-dd") & """, ""time"": ""10:00:00"", ""prefix"": """ & prefijo & """," &
             " ""customer"": {""identification_number"": ""9" & n & """, ""name"": ""CLIENTE " & n & """}," &
@@ -50,9 +82,8 @@ Public Class DianTests
             " ""tax_totals"": [{""tax_id"": 1, ""tax_amount"": ""570.00"", ""percent"": ""19.00"", ""taxable_amount"": ""3000.00""}]," &
             " ""invoice_lines"": [{""unit_measure_id"": 70, ""invoiced_quantity"": ""2"", ""line_extension_amount"": ""3000.00"", ""description"": ""ARTICULO " & n & """, ""code"": """ & art & """, ""price_amount"": ""1500.00"", ""base_quantity"": ""1""}]}")
         Dim r = Ui.Run(Sub(a)
+                           Menu("tsmDian")
                            ComoEnLaAplicacion()
-                           ComoEnLaAplicacion()
-                   Menu("tsmDian")
                            Dim f = Frm.frmdian
                            Ui.Ctl(Of RadioButton)(f, "rbtBuscar_1").Checked = True
                            Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = CStr(n)
@@ -69,7 +100,7 @@ Public Class DianTests
 
     <Fact>
     Public Sub DocumentoSoporte_SeEnviaYQuedaNumerado()
-        Sesion.Iniciar()
+        Empresa()
         Dim n = Unico(), prov = Cliente(n)
         Ejecutar("UPDATE tercero SET tipo_persona='1', num_identificacion='9" & n & "' WHERE cod_ter='" & prov & "'")
         Dim id = CInt(Valor("SELECT IFNULL(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
@@ -77,8 +108,8 @@ Public Class DianTests
                  "VALUES (" & id & ", " & n & ", 'DSP', '" & Today.ToString("yyyyMMdd") & "', '" & prov & "', 200000, 200000, 'HONORARIOS " & n & "', 200000, 0, 'DSP', 'N')")
         Dim numero = CInt(Valor("SELECT IFNULL(MAX(CAST(num_soporte AS DECIMAL)), 0) + 1 FROM alm_configuracion"))
         Ui.Run(Sub(a)
-                   ComoEnLaAplicacion()
                    Menu("tsmDian")
+                   ComoEnLaAplicacion()
                    Dim f = Frm.frmdian
                    Ui.Ctl(Of RadioButton)(f, "rbtBuscar_1").Checked = True
                    Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = CStr(n)
@@ -93,20 +124,20 @@ Public Class DianTests
 
     <Fact>
     Public Sub Resolucion_SeRegistraYLaConsultaLaDevuelve()
-        Sesion.Iniciar()
+        Empresa()
         Dim n = Unico()
         Dim r = Ui.Run(Sub(a)
                            a.OnForm = Dialogo(Of frmresolucion)(Sub(d)
+                                                                    ComoEnLaAplicacion()
                                                                     d.fa.Text = "{""type_document_id"": 1, ""prefix"": ""FV" & (n Mod 1000) & """, ""resolution"": ""1876" & n & """, ""resolution_date"": ""2026-01-01""," &
                                                                                 " ""technical_key"": ""clave" & n & """, ""from"": 1, ""to"": 5000, ""date_from"": ""2026-01-01"", ""date_to"": ""2027-12-31""}"
-                                                                    d.Button3.PerformClick()
+                                                                    Pulsar(d.Button3)
                                                                     Esperar(Function() a.Messages.Any(Function(m) m.StartsWith("El Registro de Resolucion Facturacion fue exitosa.")))
-                                                                    d.Button2.PerformClick()
+                                                                    Pulsar(d.Button2)
                                                                     Esperar(Function() d.txtdetalle.Text <> "")
                                                                     Assert.Contains("""ResolutionNumber"": ""1876" & n & """", d.txtdetalle.Text)
                                                                     d.Close()
                                                                 End Sub)
-                           ComoEnLaAplicacion()
                            Menu("tsmResolucion")
                        End Sub, DialogResult.OK)
         Assert.Contains(r.Messages, Function(m) m.StartsWith("La consulta Resolucion Facturacion fue exitosa."))
@@ -114,15 +145,15 @@ Public Class DianTests
 
     <Fact>
     Public Sub SinElTokenDeLaEmpresaLaDianRechazaYSeMuestraElError()
-        Sesion.Iniciar()
+        Empresa()
         Dim r = Ui.Run(Sub(a)
                            a.OnForm = Dialogo(Of frmresolucion)(Sub(d)
+                                                                    ComoEnLaAplicacion()
                                                                     g_strtoken = "otro"
-                                                                    d.Button2.PerformClick()
+                                                                    Pulsar(d.Button2)
                                                                     Esperar(Function() a.Messages.Any(Function(m) m.StartsWith("La solicitud falló.")))
                                                                     d.Close()
                                                                 End Sub)
-                           ComoEnLaAplicacion()
                            Menu("tsmResolucion")
                        End Sub, DialogResult.OK)
         Assert.Contains(r.Messages, Function(m) m.StartsWith("La solicitud falló. Código de respuesta: 401") OrElse m.StartsWith("La solicitud falló. Código de respuesta: Unauthorized"))

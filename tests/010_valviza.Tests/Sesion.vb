@@ -84,6 +84,21 @@ End Module
 
 ''' <summary>Data the documents need, and typing into a grid cell as a user does.</summary>
 Friend Module Datos
+    ''' <summary>A control on a tab page: the user opens that tab first.</summary>
+    Friend Sub Mostrar(c As Control)
+        Dim p = c.Parent
+        Do While p IsNot Nothing
+            If TypeOf p Is TabPage Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage) : Ui.Pump(50)
+            p = p.Parent
+        Loop
+    End Sub
+
+    ''' <summary>Clicks a button (on its tab page).</summary>
+    Friend Sub Pulsar(b As Button)
+        Mostrar(b)
+        b.PerformClick()
+    End Sub
+
     ''' <summary>An article with stock, average cost 1000, price 1500 and 19% VAT; returns its code.</summary>
     Friend Function Articulo(n As Integer, Optional existencias As Integer = 50) As String
         Dim cod = "A" & n
@@ -106,11 +121,7 @@ Friend Module Datos
 
     ''' <summary>Types the identification into a box and leaves it (its Leave handler looks the party up).</summary>
     Friend Sub Tercero(caja As Control, nit As String, siguiente As Control)
-        Dim p = caja.Parent   ' a box on a tab page: the user opens that tab first
-        Do While p IsNot Nothing
-            If TypeOf p Is TabPage Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage) : Ui.Pump(50)
-            p = p.Parent
-        Loop
+        Mostrar(caja)
         Ui.Focus(caja)
         caja.Text = nit
         Ui.Focus(siguiente)

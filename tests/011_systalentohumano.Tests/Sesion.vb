@@ -1,0 +1,49 @@
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The session the login (frmInicioSesion2) leaves behind for the seeded admin, and small reads of
+''' the company database for the checks.
+''' </summary>
+Friend Module Sesion
+    ''' <summary>The program's default form instances (My.Forms of sys_talento_humano).</summary>
+    Friend ReadOnly Property Frm As sys_talento_humano.My.MyProject.MyForms
+        Get
+            Return sys_talento_humano.My.MyProject.Forms
+        End Get
+    End Property
+
+    Friend Sub Iniciar()
+        g_strTipoServidor = SQL_SERVER
+        g_strBaseDatos = "sys_empresa"
+        Red.g_strNombreServidor = "127.0.0.1"
+        g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;" &
+            "Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPWD & ";"
+        If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
+        g_strNombreUsuario = "admin" : g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA" : g_intIdeUsuario = 1
+        g_intAñoTrabajo = Now.Year
+        g_dtmFechaServidor = Now
+    End Sub
+
+    Friend Function Valor(sql As String) As String
+        Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
+        Return If(dt.Rows.Count = 0, "", pg.f_strNulo(dt.Rows(0)(0)))
+    End Function
+
+    Friend Sub Ejecutar(sql As String)
+        SqlS.f_intSQL(sql, cn)
+    End Sub
+
+    Private m_intUltimo As Integer
+    Friend Function Unico() As Integer
+        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 10000000 Mod 800000) + 100000)
+        Return m_intUltimo
+    End Function
+
+    ''' <summary>Selects the item of a list box whose id is Id.</summary>
+    Friend Sub Elegir(cbo As ComboBox, id As String)
+        For i = 0 To cbo.Items.Count - 1
+            If CStr(CallByName(cbo.Items(i), "ItemData", CallType.Get)) = id Then cbo.SelectedIndex = i : Exit Sub
+        Next
+        Throw New ArgumentException("No item " & id & " in " & cbo.Name)
+    End Sub
+End Module
