@@ -93,8 +93,15 @@ Friend Module Translator
                 While i < s.Length AndAlso (Char.IsLetterOrDigit(s(i)) OrElse s(i) = "_"c OrElse s(i) = "@"c OrElse s(i) = "#"c OrElse s(i) = "$"c) : i += 1 : End While
                 list.Add(Tok(TK.Var, s.Substring(start, i - start)))
             ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso i + 1 < s.Length AndAlso Char.IsDigit(s(i + 1))) Then
-                While i < s.Length AndAlso (Char.IsLetterOrDigit(s(i)) OrElse s(i) = "."c) : i += 1 : End While
+                If c = "0"c AndAlso i + 1 < s.Length AndAlso (s(i + 1) = "x"c OrElse s(i + 1) = "X"c) Then i += 2
+                While i < s.Length AndAlso (Char.IsDigit(s(i)) OrElse s(i) = "."c OrElse (i > start + 1 AndAlso (s(start + 1) = "x"c OrElse s(start + 1) = "X"c) AndAlso Uri.IsHexDigit(s(i)))) : i += 1 : End While
+                If i + 1 < s.Length AndAlso (s(i) = "e"c OrElse s(i) = "E"c) AndAlso (Char.IsDigit(s(i + 1)) OrElse s(i + 1) = "-"c OrElse s(i + 1) = "+"c) Then
+                    i += 2
+                    While i < s.Length AndAlso Char.IsDigit(s(i)) : i += 1 : End While
+                End If
                 list.Add(Tok(TK.Num, s.Substring(start, i - start)))
+                ' T-SQL reads "154751and" as a number and a keyword; MariaDB needs the space
+                If i < s.Length AndAlso (Char.IsLetter(s(i)) OrElse s(i) = "_"c) Then list.Add(Tok(TK.Space, " "))
             ElseIf Char.IsLetter(c) OrElse c = "_"c OrElse c = "#"c Then
                 While i < s.Length AndAlso (Char.IsLetterOrDigit(s(i)) OrElse s(i) = "_"c OrElse s(i) = "#"c OrElse s(i) = "$"c) : i += 1 : End While
                 list.Add(Tok(TK.Ident, s.Substring(start, i - start)))
