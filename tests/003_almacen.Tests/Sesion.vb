@@ -1,3 +1,5 @@
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The session frmInicioSesion leaves behind (the catalogue's company, the seeded user admin, the working year),
 ''' and the entity globals the main form's Load reads before its licence check; small reads of the database.

@@ -28,31 +28,17 @@ Public Class DianTests
         Ui.Invoke(f, grilla & "_CellClick", g, New DataGridViewCellEventArgs(g.Columns(columna).Index, fila))
     End Sub
 
-    ''' <summary>The sends are Async functions the forms do not await: as under Application.Run, their continuations
-    ''' (message boxes, database updates) come back to the UI thread. Set once the forms exist (Mono installs its own
-    ''' context, bound to the first thread that made one, when a thread creates its first control).</summary>
+    ''' <summary>The sends are Async functions the forms do not await: their continuations (message boxes, database
+    ''' updates) come back to the UI thread through WindowsFormsSynchronizationContext. Mono's posts to a control made on
+    ''' the first thread that used one; the program has one UI thread, but each test runs on a thread of its own, so the
+    ''' test points that control at its own thread.</summary>
     Private Shared Sub ComoEnLaAplicacion()
-        System.Threading.SynchronizationContext.SetSynchronizationContext(New ContextoUi())
+        Dim c As New Control()
+        c.CreateControl() : Dim h = c.Handle
+        Dim campo = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        If campo IsNot Nothing Then campo.SetValue(Nothing, c)
+        System.Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
     End Sub
-
-    ''' <summary>Posts to this test thread's message loop (Mono's WindowsFormsSynchronizationContext keeps the first
-    ''' thread that made one, and each test runs on a thread of its own).</summary>
-    Private Class ContextoUi
-        Inherits System.Threading.SynchronizationContext
-        Private ReadOnly m_ctl As New Control()
-        Public Sub New()
-            m_ctl.CreateControl() : Dim h = m_ctl.Handle   ' the window (and its message queue) of this thread
-        End Sub
-        Public Overrides Sub Post(d As System.Threading.SendOrPostCallback, state As Object)
-            m_ctl.BeginInvoke(d, state)
-        End Sub
-        Public Overrides Sub Send(d As System.Threading.SendOrPostCallback, state As Object)
-            m_ctl.Invoke(d, state)
-        End Sub
-        Public Overrides Function CreateCopy() As System.Threading.SynchronizationContext
-            Return Me
-        End Function
-    End Class
 
     ''' <summary>Pumps the UI (the sends are asynchronous) until the condition holds or 30 s pass.</summary>
     Private Shared Sub Esperar(hecho As Func(Of Boolean))

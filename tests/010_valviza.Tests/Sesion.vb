@@ -50,7 +50,7 @@ Friend Module Sesion
     ''' <summary>A number for codes and names that no earlier run used.</summary>
     Private m_intUltimo As Integer
     Friend Function Unico() As Integer
-        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 10000000 Mod 800000) + 100000)
+        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 100000 Mod 900000000) + 100000000)   ' 10 ms steps: no run repeats another's
         Return m_intUltimo
     End Function
 
