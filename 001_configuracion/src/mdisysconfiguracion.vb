@@ -64,7 +64,7 @@ Public Class mdisysconfiguracion
     ''' m_strVersion, so after load it holds the install path, not the version.
     ''' </summary>
     Private Sub mdiConfiguracion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        'TMPX EstablecerCulturaRegionalColombia()
+        EstablecerCulturaRegionalColombia()
         stsNombreCompleto.Text = g_strNombreCompleto
         stsUsuario.Text = g_strNombreUsuario
         Actualizar_Version()

@@ -387,6 +387,7 @@ Public Class frmGenerarcesantias
                 "id_enc, " & _
                 "num_enc, " & _
                 "cod_tmc, " & _
+                "id_tmc, " & _
                 "fec_enc, " & _
                 "cod_ter, " & _
                 "des_enc, " & _

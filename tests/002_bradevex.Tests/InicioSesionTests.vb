@@ -9,6 +9,11 @@ Public Class InicioSesionTests
         Do While Ui.Ctl(Of ComboBox)(f, "cboAño").Items.Count = 0 AndAlso Now < hasta
             Ui.Pump(200)
         Loop
+        ' The login opens the company database on its own thread: let it end before the test goes on.
+        Dim hilo = TryCast(Ui.Member(f, "Hilo"), System.Threading.Thread)
+        Do While hilo IsNot Nothing AndAlso hilo.IsAlive AndAlso Now < hasta
+            Ui.Pump(200)
+        Loop
         Return f
     End Function
 

@@ -53,4 +53,32 @@ Public Class CambiarCuentaTests
                        End Sub)
         Assert.Contains("La cuenta nueva no existe o no es una cuenta auxilair en el plan contable.", a.Messages)
     End Sub
+
+    ''' <summary>CON-12: the account of the selected line changes in that voucher only.</summary>
+    <Fact>
+    Public Sub CambiarCuentaEnComprobanteCambiaSoloLaLineaElegida()
+        Dim desc = "CAMBIO LINEA " & Now.Ticks
+        Dim a = Ui.Run(Sub()
+                           Iniciar()
+                           PlanContable()
+                           ReportesTests.Comprobante(desc, New Date(2026, 5, 4), 120)
+                           Dim num = CStr(Valor("SELECT num_enc FROM con_encabezado_movimiento WHERE des_enc = @p0", desc))
+                           ' CambiarCuentaAComprobanteToolStripMenuItem_Click
+                           Dim f = Global.contabilidad.My.MyProject.Forms.frmCambiarCuentaComprobante
+                           f.MdiParent = Global.contabilidad.My.MyProject.Forms.mdiContabilidad
+                           Ui.Show(f)
+                           Dim cbo = Ui.Ctl(Of ComboBox)(f, "cboComprobante")
+                           cbo.SelectedIndex = Enumerable.Range(0, cbo.Items.Count).First(Function(i) CStr(pg.ItemData(cbo, i)) = "CON")
+                           Ui.Ctl(Of TextBox)(f, "txtNumero").Text = num
+                           Ui.Invoke(f, "Buscar_Comprobante")
+                           Dim g = Ui.Ctl(Of DataGridView)(f, "dgvMovimientos")
+                           g.CurrentCell = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_cue").Value) = "914105").Cells("cod_cue")
+                           Ui.Ctl(Of TextBox)(f, "txtCuentaNueva").Text = "911005"
+                           Ui.Invoke(f, "Buscar_Cuenta")
+                           Ui.Invoke(f, "btnAceptar_Click", Nothing, EventArgs.Empty) ' its MDI parent is never shown (licence check), so the button cannot be clicked
+                       End Sub, DialogResult.Yes)
+        Assert.Equal({"Desea guardar los datos realizados?"}, a.Messages)
+        Dim cuentas = Tabla("SELECT d.cod_cue FROM con_detalle_movimiento d JOIN con_encabezado_movimiento e ON e.id_enc = d.id_enc WHERE e.des_enc = @p0 ORDER BY d.item", desc)
+        Assert.Equal({"910505", "911005"}, cuentas.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
 End Class

@@ -118,4 +118,38 @@ Public Class CatalogosTests
                        End Sub, DialogResult.Yes)
         Assert.Equal(60, CInt(Valor("SELECT dia_final FROM con_periodo_deterioro WHERE cod_periodo = @p0", codigo)))
     End Sub
+
+    ''' <summary>CON-27: the current-balance flag is saved per account as checked in the list.</summary>
+    <Fact>
+    Public Sub SaldoCorrienteGuardaLaMarcaDeCadaCuenta()
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Sql("UPDATE contabilidad SET sal_corriente = 'N', cod_ter = '' WHERE anno_con = @p0 AND cod_cue LIKE '9%'", Anno)
+                           ans.OnForm = Function(f)
+                                            If Not TypeOf f Is frmChipConfigiracionCuenta Then Return False
+                                            f.BeginInvoke(Sub()
+                                                              Try
+                                                                  Dim g = Ui.Ctl(Of DataGridView)(f, "dgvEstadoChip")
+                                                                  If g.RowCount = 0 Then DirectCast(f, frmChipConfigiracionCuenta).LlenarCuentaChip()
+                                                                  g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("COD_CUE").Value) = "91").Cells("chk").Value = True
+                                                                  Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                                                              Finally
+                                                                  If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                                                              End Try
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           ' tsmSaldoCorriente: the dialog as the menu handler opens it
+                           Try
+                               Global.contabilidad.My.MyProject.Forms.frmChipConfigiracionCuenta.ShowDialog()
+                           Catch ex As ObjectDisposedException ' the form disposes itself on FormClosed; Mono's modal loop then reads its handle
+                           End Try
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("Desea guardar los cambios realizados?.", a.Messages)
+        Dim estado = Tabla("SELECT cod_cue, sal_corriente FROM contabilidad WHERE anno_con = @p0 AND cod_cue LIKE '9%' ORDER BY cod_cue", Anno).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r(0)), Function(r) CStr(r(1)))
+        ' every listed account (levels 1 to 4) keeps the state of its own check box
+        Assert.Equal("S", estado("91"))
+        Assert.All({"9", "910505", "911005", "914105"}, Sub(c) Assert.Equal("N", estado(c)))
+    End Sub
 End Class

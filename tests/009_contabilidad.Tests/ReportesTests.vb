@@ -89,4 +89,46 @@ Public Class ReportesTests
                        End Sub)
         Assert.Empty(a.Messages)
     End Sub
+
+    <Fact>
+    Public Sub BalanceGeneralResumenSubeLosMovimientosHastaLaClase()
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           ' a balance-sheet class of its own (the summary lists classes 1 to 3): 3 > 39 > 390505
+                           Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue IN ('3', '39', '390505')", Anno)
+                           For Each c In {({"3", "-", "N", "1"}), ({"39", "3", "N", "2"}), ({"390505", "39", "S", "3"})}
+                               Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, cod_ter) " &
+                                   "VALUES (@p0, @p1, @p2, 'PATRIMONIO DE PRUEBA', @p3, @p4, 'C', 'N', 'N', @p1, 'PATRIMONIO DE PRUEBA', 'S', 'S', '')", Anno, c(0), c(1), c(2), CInt(c(3)))
+                           Next
+                           Dim id = CInt(Sesion.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
+                           Dim det = CInt(Sesion.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
+                           Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, 'CON', @p1, 'BALANCE', 400, 400, 400)", id, New Date(2026, 3, 12))
+                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, 1, '910505', 'CAJA DE PRUEBA', '910505', 'CAJA DE PRUEBA', 'BALANCE', 400, 0)", det + 1, id)
+                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, 2, '390505', 'PATRIMONIO DE PRUEBA', '390505', 'PATRIMONIO DE PRUEBA', 'BALANCE', 0, 400)", det + 2, id)
+                           ans.OnForm = Function(f)
+                                            If TypeOf f Is frmReporteNet Then f.BeginInvoke(Sub() f.Close()) : Return True
+                                            f.BeginInvoke(Sub()
+                                                              Dim s = DirectCast(f, frmSeleccionarAno)
+                                                              s.txtAno.Text = CStr(Anno)
+                                                              pg.f_intEncontrarCombo(s.cboMes, MonthName(3, False))
+                                                              Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
+                                                              If f.Visible Then f.Close()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           ' tsmBalanceGeneralResumen_Click
+                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
+                               .blnplancontable = False : .blnpresupuesto = False : .blnBalanceGeneralRes = True
+                           End With
+                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.blnImpBalanceGralRes = True
+                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
+                           Global.contabilidad.My.MyProject.Forms.mdiContabilidad.blnBalanceGeneralRes = False
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Dim cre = Function(c As String) CDbl(Sesion.Valor("SELECT SUM(cre_1 + cre_2) FROM contabilidad_aux WHERE cod_cue = @p0 AND cod_ter = ''", c))
+        Assert.True(cre("390505") >= 400)
+        ' The walk reaches the class without "There is no row at position 0" now that the class' parent is "-".
+        ' The parents' sums (deb_2 + ' 400') are not checked: the SQL Server stand-in turns that "+" into CONCAT.
+    End Sub
 End Class

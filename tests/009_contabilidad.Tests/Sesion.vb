@@ -75,7 +75,7 @@ Public Module Sesion
     ''' <summary>A small chart for the working year: cash and bank (auxiliary), revenue (auxiliary) and their parents.</summary>
     Public Sub PlanContable()
         Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue LIKE '9%'", Anno)
-        For Each c In {({"9", "", "CUENTAS DE PRUEBA", "N", "1"}), ({"91", "9", "DISPONIBLE DE PRUEBA", "N", "2"}),
+        For Each c In {({"9", "-", "CUENTAS DE PRUEBA", "N", "1"}), ({"91", "9", "DISPONIBLE DE PRUEBA", "N", "2"}),
                        ({"910505", "91", "CAJA DE PRUEBA", "S", "3"}), ({"911005", "91", "BANCO DE PRUEBA", "S", "3"}),
                        ({"914105", "91", "INGRESOS DE PRUEBA", "S", "3"})}
             Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_cue_niif, nom_cue_niif, tradicional, niif) " &

@@ -39,7 +39,7 @@ Public Class ReportesTests
     End Sub
 
     Private Shared Function Filas(r As ReportDocument, columna As String) As List(Of String)
-        Return r.Rows.Cast(Of DataRow).Select(Function(x) pg.f_strNulo(x(columna))).ToList()
+        Return r.Rows.Cast(Of DataRow).Select(Function(x) Convert.ToString(x(columna), Globalization.CultureInfo.InvariantCulture)).ToList()
     End Function
 
     <Fact>

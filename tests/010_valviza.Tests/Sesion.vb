@@ -40,7 +40,7 @@ Friend Module Sesion
     ''' <summary>First column of the first row of a query ("" when none).</summary>
     Friend Function Valor(sql As String) As String
         Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
-        Return If(dt.Rows.Count = 0, "", pg.f_strNulo(dt.Rows(0)(0)))
+        Return If(dt.Rows.Count = 0, "", Convert.ToString(dt.Rows(0)(0), Globalization.CultureInfo.InvariantCulture))
     End Function
 
     Friend Sub Ejecutar(sql As String)

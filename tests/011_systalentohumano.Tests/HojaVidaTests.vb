@@ -36,6 +36,7 @@ Public Class HojaVidaTests
                                                                 .Cells("instituto_idioma").Value = "CENTRO " & n
                                                             End With
                                                             f.picPersona.Image = New Bitmap(4, 4)
+                                                            f.tbc.SelectedTab = f.tbpReferenciasPersonalFamiliar
                                                             f.cboTipoReferencia.SelectedIndex = 0 : f.txtNombresApellidosReferencia.Text = "REF " & n
                                                             Elegir(f.cboPaisReferencia, "57") : Lugar(n, f.cboDepartamentoReferencia, f.cboCiudadReferencia)
                                                             f.txtTelefonoReferencia.Text = "3001234567" : f.txtCargoReferencia.Text = "JEFE"
@@ -47,7 +48,6 @@ Public Class HojaVidaTests
                                       End Function
                            l.tsmModificar.PerformClick()
                        End Sub, DialogResult.Yes)
-        Assert.True(False, String.Join(" | ", a.Messages) & " refs=" & Valor("SELECT COUNT(*) FROM thu_referencias_tercero WHERE cod_ter='H" & n & "'")) 'DIAG
         Assert.Contains("Información almacenada con éxito", a.Messages)
         Assert.Equal("HV" & n & " ANABEL ", Valor("SELECT nom_ter FROM tercero WHERE cod_ter='H" & n & "'"))
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM thu_hoja_vida_tercero WHERE cod_ter='H" & n & "' AND imagen_tercero IS NOT NULL"))
