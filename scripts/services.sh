@@ -76,11 +76,16 @@ make_catalogues() {
   done
   for arch in x64 x86; do ln -sf "$FBLIB" "$OUT/firebird/Firebird_$arch/fbembed.dll"; done
   cp "$ROOT/database/config.ini" "$OUT/firebird/config.ini"   # the logins of 001, 003, 010 read the architecture from it
+  # 010 writes its e-invoices under C:\facturas (c:\facturas too): under Mono, a folder "C:" in its working folder
+  mkdir -p "$OUT/facturacion/C:/facturas" && ln -sfn "C:" "$OUT/facturacion/c:"
   # <exe dir>\..\firebird\X is, on Linux, the file named "<folder>\..\firebird\X" in out/: point it at out/firebird/X.
   for f in $FOLDERS; do
     for x in gerencie.gdb sys_apolo.gdb config.ini 'Firebird_x64\fbembed.dll' 'Firebird_x86\fbembed.dll'; do
       ln -sfn "firebird/${x//\\//}" "$OUT/$f\\..\\firebird\\$x"
     done
+    # the connection dialogs of 002/007 name the catalogue and client beside the exe, in the older layout
+    ln -sfn firebird/sys_apolo.gdb "$OUT/$f\\SYS_APOLO.GDB"
+    ln -sfn firebird/Firebird_x64/fbembed.dll "$OUT/$f\\Firebird-2.5_x64\\fbembed.dll"
   done
 }
 

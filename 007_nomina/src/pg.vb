@@ -575,7 +575,7 @@ Module pg
     ''' padding is needed, the untrimmed original is returned.
     ''' </summary>
     Public Function f_strCompletarCeros(ByRef Cadena As String, ByRef Longitud As Byte) As String
-        Dim i As Byte
+        Dim i As Integer
         For i = 1 To Longitud - Len(Trim(Cadena))
             Cadena = Trim("0") & Trim(Cadena)
         Next

@@ -651,10 +651,21 @@ Friend Module Translator
                 k = NextAt(items, e + 1)
             End While
             If Not ok Then Exit While
+            ' SQL Server converts a quoted number to the number it is added to (deb_2 + ' 400'), so such a literal
+            ' makes the chain a concatenation only when every operand is a literal
             Dim isString As Boolean = False
+            Dim numericText As Boolean = False
+            Dim allLiterals As Boolean = True
             For Each s As Integer() In spans
-                If IsStringOperand(items, s(0), s(1)) Then isString = True : Exit For
+                Dim lit As Boolean = s(0) = s(1) AndAlso items(s(0)).Kind = TK.Str AndAlso Not items(s(0)).IsGroup
+                If Not lit Then allLiterals = False
+                If lit AndAlso Regex.IsMatch(items(s(0)).Text, "^'\s*-?\d+(\.\d+)?\s*'$") Then
+                    numericText = True
+                ElseIf IsStringOperand(items, s(0), s(1)) Then
+                    isString = True
+                End If
             Next
+            If numericText AndAlso allLiterals Then isString = True
             Dim chainEnd As Integer = spans(spans.Count - 1)(1)
             If isString Then
                 Dim parts As New List(Of String)

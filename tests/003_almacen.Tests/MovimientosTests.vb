@@ -21,7 +21,7 @@ Public Class MovimientosTests
                  "'1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA')")
     End Sub
 
-    <Fact(Skip:="view_tercero (011.sql) and view_alm_articulo_orden_ingreso/egreso_tipo_contabilidad (010.sql) replace 003.sql's wider views")>
+    <Fact>
     Public Sub OrdenIngreso_SumaAlKardexPromediaElCostoYContabiliza()
         Sesion.Iniciar()
         Dim n = Unico(), nit = CStr(n) & "3"
@@ -55,7 +55,7 @@ Public Class MovimientosTests
         Assert.Equal("1000", Valor("SELECT ROUND(SUM(cre_det)) FROM con_detalle_movimiento WHERE id_enc=" & enc & " AND cod_cue='2205'"))
     End Sub
 
-    <Fact(Skip:="view_tercero (011.sql) and view_alm_articulo_orden_ingreso/egreso_tipo_contabilidad (010.sql) replace 003.sql's wider views")>
+    <Fact>
     Public Sub OrdenEgreso_RestaDelKardexAlCostoPromedioYContabiliza()
         Sesion.Iniciar()
         Dim n = Unico(), nit = CStr(n) & "4"
