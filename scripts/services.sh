@@ -17,7 +17,7 @@ FBDIR=$(ls -d /usr/lib/*/firebird/3.0 2>/dev/null | head -n1)
 FBLIB=$(ls /usr/lib/*/libfbclient.so.2 2>/dev/null | head -n1)
 STUB=$OUT/stubs/sqlserver/SqlServerStub.exe
 FOLDERS="configuracion bradevex almacen nomina seguridad contabilidad facturacion talentohumano"
-SQL="mysql --protocol=socket -S $RUN/mysql.sock -uroot"
+SQL="mysql --protocol=socket -S $RUN/mysql.sock -uroot --default-character-set=utf8mb4"
 
 # The embedded engine's root: the system one, but in Classic mode, so that several processes (a program and a test,
 # or two programs) can open the same catalogue at once, as on the programs' Windows machines.
