@@ -1,3 +1,4 @@
+' Stand-in (not the real library): Excel's COM interop, which cannot be had here; used by 009's exogenous-information export.
 Namespace Global.Microsoft.Office.Interop.Excel
 
     ''' <summary>
