@@ -33,3 +33,10 @@ End Class
 Friend Enum enuClaseNomina
     Pensionado = 2
 End Enum
+
+Friend Module Principal
+    ''' <summary>The main window the login opens (the login is shared with 009, which opens its own).</summary>
+    Friend Function FormularioPrincipal() As Form
+        Return mdinomina
+    End Function
+End Module

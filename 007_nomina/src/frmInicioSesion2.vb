@@ -716,7 +716,7 @@ intError:
                 tmrAnimarTexto.Enabled = False
 
                 Me.Hide()
-                mdinomina.Show()
+                FormularioPrincipal().Show()
             End If
         Catch ex As Exception
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbNewLine &

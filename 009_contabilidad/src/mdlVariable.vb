@@ -176,6 +176,11 @@ Module mdlVariable
     'Mensajes de error
     Friend Const gc_strMensajeErrorGuardarNuevoCTO As String = "No se pudo guardar el registro."
     Friend Const gc_strMensajeErrorAbrirFormulario As String = "No se pudo abrir el formulario."
+
+    ''' <summary>The main window the login (linked from 007) opens.</summary>
+    Friend Function FormularioPrincipal() As Form
+        Return mdiContabilidad
+    End Function
 End Module
 
 ' Error trace: CatchError writes the pending error to the trace listeners and leaves it in Err for the
