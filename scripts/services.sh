@@ -54,7 +54,7 @@ start_mariadb() {
 load_databases() {
   # reload only when the files changed since the last load (several runs may share the running services)
   local extra=${SUITE_SCHEMA_EXTRA:-$([ -z "${CI:-}" ] && echo /work/schema-parts)} sum
-  sum=$(cat "$ROOT"/database/*.sql ${extra:+"$extra"/*.sql} 2>/dev/null | md5sum)
+  sum=$( (cat "$ROOT"/database/*.sql ${extra:+"$extra"/*.sql} 2>/dev/null || true) | md5sum)
   if [ "${1:-}" != force ] && [ "$sum" = "$(cat "$RUN/loaded.md5" 2>/dev/null)" ]; then return; fi
   $SQL -e "DROP DATABASE IF EXISTS sys_empresa; CREATE DATABASE sys_empresa; DROP DATABASE IF EXISTS gerencie;"
   $SQL sys_empresa < "$ROOT/database/schema.sql"
