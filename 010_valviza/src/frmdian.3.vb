@@ -288,7 +288,7 @@ L0:
                         Mainfacturae(ruta, documento)
                     End If
                 End If
-            ElseIf e.ColumnIndex = .Columns("PDF").Index Then
+            ElseIf e.ColumnIndex = .Columns("pdf").Index Then
                 'bajar PDF'
                 Dim ruta As String = .Rows(m_intRow).Cells("archivodian").Value
                 Dim documento As String = .Rows(m_intRow).Cells("num_factura").Value

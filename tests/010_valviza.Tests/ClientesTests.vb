@@ -10,7 +10,7 @@ Public Class ClientesTests
         Return Ui.Ctl(Of DataGridView)(f, "dgvDatos")
     End Function
 
-    <Fact(Skip:="Fails on a freshly seeded database in the suite run (2026-12-14): to be mended next session")>
+    <Fact>
     Public Sub Clientes_BuscarModificarImprimirYEliminar()
         Sesion.Iniciar()
         Dim n = Unico(), cod = Cliente(n, "10")
@@ -29,6 +29,9 @@ Public Class ClientesTests
                                                                       End Sub)
                            Ui.Item(f, "tsmModificar").PerformClick()
                            Ui.Pump()
+                           ' Mono disables the main form (and so the shared toolbar the print item follows) while the
+                           ' dialog's save refreshes the list: the user searches again before printing.
+                           Buscar(f, "9" & n)
                            a.OnForm = Reportes(vistos)
                            Ui.Item(f, "tsmImprimir").PerformClick()
                            Ui.Pump()

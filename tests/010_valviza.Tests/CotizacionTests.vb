@@ -1,6 +1,6 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
-''' <summary>VAL-04: a new quote is saved with its lines and the next number, found again and printed.</summary>
+''' <summary>VAL-04: a new quote is saved with its lines and the next number, printed, found again and modified.</summary>
 Public Class CotizacionTests
     <Fact>
     Public Sub Cotizacion_SeGuardaConSusLineasYSeImprime()
@@ -25,12 +25,21 @@ Public Class CotizacionTests
                    a.OnForm = Reportes(vistos)
                    Ui.Invoke(f, "Imprimir")
                    Ui.Pump()
+                   ' found again by its number (Buscar) and modified: 5 units
+                   a.OnForm = Entrada(numero)
+                   Ui.Item(f, "tsmBuscar").PerformClick()
+                   Ui.Pump()
+                   Assert.Equal("CLIENTE " & n, f.txtCliente.Text)
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Celda(f.dgvDatos, 0, "can_articulo", "5")
+                   Ui.Item(f, "tsmGuardar").PerformClick()
+                   Ui.Pump()
                End Sub, DialogResult.Yes)
         Assert.Equal(CStr(siguiente), numero)
         Assert.Equal(CStr(siguiente), Valor("SELECT num_cotizacion FROM alm_configuracion"))
         Assert.Equal(cli & "/" & vendedor & "/COTIZACION " & n & "/S",
                      Valor("SELECT CONCAT(cod_ter_cliente, '/', cod_ter_vendedor, '/', det_cotizacion, '/', est_cotizacion) FROM alm_cotizacion_encabezado WHERE num_cotizacion='" & numero & "'"))
-        Assert.Equal(art & "/3.0000/1500.0000/19.0000", Valor("SELECT CONCAT(cod_articulo, '/', can_articulo, '/', val_articulo, '/', iva_articulo) FROM alm_cotizacion_detalle WHERE num_cotizacion='" & numero & "'"))
+        Assert.Equal(art & "/5.0000/1500.0000/19.0000", Valor("SELECT CONCAT(cod_articulo, '/', can_articulo, '/', val_articulo, '/', iva_articulo) FROM alm_cotizacion_detalle WHERE num_cotizacion='" & numero & "'"))
         Assert.EndsWith("\Reportes\Cotizacion.rpt", vistos.Single().FileName)
         Assert.Equal("CLIENTE " & n, vistos.Single().Rows(0)("nom_cliente"))
     End Sub

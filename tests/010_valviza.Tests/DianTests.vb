@@ -2,8 +2,8 @@ Imports System.IO
 Imports System.Net.Http
 
 ''' <summary>
-''' VAL-10/11/14: electronic invoice, support document and numbering resolutions, sent from frmdian and frmresolucion
-''' to the e-invoicing API stand-in at the configured g_strurlapi (configuracion.urldian2, with its token).
+''' VAL-10..14: electronic invoice, support document, electronic payroll and its deletion note, and numbering
+''' resolutions, sent from frmdian and frmresolucion to the e-invoicing API stand-in at the configured g_strurlapi (configuracion.urldian2, with its token).
 ''' </summary>
 Public Class DianTests
 
@@ -54,6 +54,15 @@ Public Class DianTests
         End Using
     End Function
 
+    ''' <summary>The document's PDF, downloaded from the DIAN to the user's documents folder as name.pdf (opening it in
+    ''' the PDF viewer is the Windows shell's, so the code's error message follows here).</summary>
+    Private Shared Sub Descargado(r As DialogAnswerer, nombre As String)
+        Dim pdf = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), nombre & ".pdf")
+        Assert.Contains("PDF descargado en: " & pdf, r.Messages)
+        Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(pdf), 0, 4))
+        File.Delete(pdf)
+    End Sub
+
     <Fact>
     Public Sub Factura_SeEnviaYGuardaElCufeQueDevuelveLaDian()
         Empresa()
@@ -77,11 +86,41 @@ Public Class DianTests
                            Assert.Equal("N", CStr(f.dgvDatos.Rows(0).Cells("enviodian").Value))
                            Clic(f, "dgvDatos", "firmar", 0)
                            Esperar(Function() Valor("SELECT enviodian FROM alm_factura_encabezado WHERE num_factura='" & n & "'") = "S")
+                           Clic(f, "dgvDatos", "pdf", 0)
+                           Esperar(Function() a.Messages.Any(Function(m) m.StartsWith("PDF descargado en:")))
                        End Sub, DialogResult.Yes)
         Dim cufe = Valor("SELECT cufe FROM alm_factura_encabezado WHERE num_factura='" & n & "'")
         Assert.Matches("^[0-9a-f]{96}$", cufe)
         Assert.Contains(cufe, Servidor("/storage/" & g_strnit & "/FES-" & prefijo & n & ".xml"))
         Assert.Contains(r.Messages, Function(m) m.StartsWith("El envio a la Dian fue exitoso."))
+        Descargado(r, prefijo & n)
+    End Sub
+
+    <Fact>
+    Public Sub DocumentoPos_SeEnviaComoEquivalenteYGuardaSuCude()
+        Empresa()
+        Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
+        Dim archivo = "EPOS" & n & ".json"
+        Factura(n, cli, Cliente(n + 500000), art, Today, archivo)
+        File.WriteAllText("C:\facturas\" & archivo,
+            "{""number"": """ & n & """, ""type_document_id"": 15, ""date"": """ & Today.ToString("yyyy-MM-dd") & """, ""time"": ""10:00:00"", ""prefix"": ""EPOS""," &
+            " ""legal_monetary_totals"": {""line_extension_amount"": ""3000.00"", ""payable_amount"": ""3570.00""}," &
+            " ""tax_totals"": [{""tax_id"": 1, ""tax_amount"": ""570.00"", ""percent"": ""19.00"", ""taxable_amount"": ""3000.00""}]," &
+            " ""invoice_lines"": [{""invoiced_quantity"": ""2"", ""line_extension_amount"": ""3000.00"", ""description"": ""ARTICULO " & n & """}]}")
+        Ui.Run(Sub(a)
+                   Menu("tsmDian")
+                   ComoEnLaAplicacion()
+                   Dim f = Frm.frmdian
+                   Ui.Ctl(Of RadioButton)(f, "rbtBuscar_1").Checked = True
+                   Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = CStr(n)
+                   f.btnBuscar_Click(Nothing, EventArgs.Empty)
+                   Assert.Equal(0, f.dgvDatos.RowCount)
+                   Clic(f, "dgvpos", "firmarp", 0)
+                   Esperar(Function() Valor("SELECT enviodian FROM alm_factura_encabezado WHERE num_factura='" & n & "'") = "S")
+               End Sub, DialogResult.Yes)
+        Dim cude = Valor("SELECT cufe FROM alm_factura_encabezado WHERE num_factura='" & n & "'")
+        Assert.Matches("^[0-9a-f]{96}$", cude)
+        Assert.Contains(cude, Servidor("/storage/" & g_strnit & "/POSS-EPOS" & n & ".xml"))
     End Sub
 
     <Fact>
@@ -93,19 +132,23 @@ Public Class DianTests
         Ejecutar("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, cod_ter, deb_enc, cre_enc, des_enc, vlr_doc, ret_enc, num_orden_egreso, num_orden_ingreso) " &
                  "VALUES (" & id & ", " & n & ", 'DSP', '" & Today.ToString("yyyyMMdd") & "', '" & prov & "', 200000, 200000, 'HONORARIOS " & n & "', 200000, 0, 'DSP', 'N')")
         Dim numero = CInt(Valor("SELECT IFNULL(MAX(CAST(num_soporte AS DECIMAL)), 0) + 1 FROM alm_configuracion"))
-        Ui.Run(Sub(a)
-                   Menu("tsmDian")
-                   ComoEnLaAplicacion()
-                   Dim f = Frm.frmdian
-                   Ui.Ctl(Of RadioButton)(f, "rbtBuscar_1").Checked = True
-                   Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = CStr(n)
-                   f.btnBuscar_Click(Nothing, EventArgs.Empty)
-                   Clic(f, "dgvdocs", "firmars", 0)
-                   Esperar(Function() Valor("SELECT num_orden_ingreso FROM con_encabezado_movimiento WHERE id_enc=" & id) = "S")
-               End Sub, DialogResult.Yes)
+        Dim r = Ui.Run(Sub(a)
+                           Menu("tsmDian")
+                           ComoEnLaAplicacion()
+                           Dim f = Frm.frmdian
+                           Ui.Ctl(Of RadioButton)(f, "rbtBuscar_1").Checked = True
+                           Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = CStr(n)
+                           f.btnBuscar_Click(Nothing, EventArgs.Empty)
+                           Clic(f, "dgvdocs", "firmars", 0)
+                           Esperar(Function() Valor("SELECT num_orden_ingreso FROM con_encabezado_movimiento WHERE id_enc=" & id) = "S")
+                           f.btnBuscar_Click(Nothing, EventArgs.Empty)
+                           Clic(f, "dgvdocs", "PDFS", 0)
+                           Esperar(Function() a.Messages.Any(Function(m) m.StartsWith("PDF descargado en:")))
+                       End Sub, DialogResult.Yes)
         Assert.Equal("S/" & numero, Valor("SELECT CONCAT(num_orden_ingreso, '/', cargo_elabora) FROM con_encabezado_movimiento WHERE id_enc=" & id))
         Assert.Equal(CStr(numero), Valor("SELECT num_soporte FROM alm_configuracion"))
         Assert.Contains("<cbc:UUID", Servidor("/storage/" & g_strnit & "/DSS-" & g_strprefijodocs & numero & ".xml").Replace("<UUID", "<cbc:UUID"))
+        Descargado(r, g_strprefijodocs & numero)
     End Sub
 
     <Fact>
@@ -143,5 +186,76 @@ Public Class DianTests
                            Menu("tsmResolucion")
                        End Sub, DialogResult.OK)
         Assert.Contains(r.Messages, Function(m) m.StartsWith("La solicitud falló. Código de respuesta: 401") OrElse m.StartsWith("La solicitud falló. Código de respuesta: Unauthorized"))
+    End Sub
+
+    ''' <summary>Payroll n of a new employee in period n (November of the working year), as the payroll program
+    ''' liquidates it: salary 1,300,000 for 30 days, transport allowance 162,000, health and pension 52,000 each;
+    ''' numero/cune: the payroll number and CUNE of a payroll already sent ("" when not sent).</summary>
+    Private Shared Sub Nomina(n As Integer, Optional numero As String = "", Optional cune As String = "")
+        Dim emp = Cliente(n)
+        Ejecutar("UPDATE tercero SET tipo_persona='2', num_identificacion='9" & n & "' WHERE cod_ter='" & emp & "'")
+        Ejecutar("INSERT INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo) VALUES (" & n & ", '" & AÑO & "1101', '" & AÑO & "1130', 'NOVIEMBRE')")
+        Ejecutar("INSERT INTO nom_liquidar_nomina (ide_nomina, ide_periodo, cod_tercero, nit_tercero, nom_tercero, sal_basico, bas_devengado, dia_trabajados, cod_centro_utilidad, nom_centro_utilidad) " &
+                 "VALUES (" & n & ", " & n & ", '" & emp & "', '9" & n & "', 'CLIENTE " & n & "', 1300000, 1300000, 30, '" & numero & "', '" & cune & "')")
+        Ejecutar("INSERT INTO nom_auxilio (ide_auxilio, nom_auxilio) VALUES (" & n & ", 'AUXILIO DE TRANSPORTE')")
+        Ejecutar("INSERT INTO nom_novedad_auxilio (ide_novedad_auxilio, ide_auxilio, ide_periodo, cod_tercero, val_novedad_auxilio) VALUES (" & n & ", " & n & ", " & n & ", '" & emp & "', 162000)")
+        For i = 0 To 1
+            Ejecutar("INSERT INTO nom_deduccion (ide_deduccion, nom_deduccion) VALUES (" & n + i & ", '" & {"SALUD", "PENSION"}(i) & "')")
+            Ejecutar("INSERT INTO nom_novedad_deduccion (ide_novedad_deduccion, ide_deduccion, ide_periodo, cod_tercero, val_novedad_deduccion) VALUES (" & n + i & ", " & n + i & ", " & n & ", '" & emp & "', 52000)")
+        Next
+    End Sub
+
+    ''' <summary>Chooses payroll period n on the payroll tab and loads it (Buscar).</summary>
+    Private Shared Sub Periodo(f As frmdian, n As Integer)
+        Dim cbo = f.cboPeriodo
+        Mostrar(cbo)
+        cbo.SelectedIndex = Enumerable.Range(0, cbo.Items.Count).First(Function(i) CStr(cbo.Items(i).ItemData) = CStr(n))
+        Pulsar(f.Button1)
+    End Sub
+
+    <Fact>
+    Public Sub Nomina_SeEnviaYGuardaSuNumeroYElCune()
+        Empresa()
+        Dim n = Unico()
+        Nomina(n)
+        Dim numero = CInt(Valor("SELECT IFNULL(MAX(CAST(num_nomina AS DECIMAL)), 0) + 1 FROM alm_configuracion"))
+        Dim r = Ui.Run(Sub(a)
+                           Menu("tsmDian")
+                           ComoEnLaAplicacion()
+                           Dim f = Frm.frmdian
+                           Periodo(f, n)
+                           Assert.Equal(1358000.0, pg.f_Val(f.dgvNomina.Rows(0).Cells("net_pagado").Value))
+                           Clic(f, "dgvNomina", "enviodiann", 0)
+                           Esperar(Function() Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=" & n) <> "")
+                       End Sub, DialogResult.Yes)
+        Assert.Contains(r.Messages, Function(m) m.StartsWith("El envio Nomina a la Dian fue exitoso."))
+        Assert.Equal(CStr(numero), Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=" & n))
+        Assert.Equal(CStr(numero), Valor("SELECT num_nomina FROM alm_configuracion"))
+        Dim cune = Valor("SELECT nom_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=" & n)
+        Assert.Matches("^[0-9a-f]{96}$", cune)
+        Dim xml = Servidor("/api/download/" & g_strnit & "/NIS-NI" & numero & ".xml")
+        For Each dato In {"CUNE=""" & cune & """", "FechaLiquidacionInicio=""" & AÑO & "-11-01""", "FechaLiquidacionFin=""" & AÑO & "-11-30""",
+                          "SueldoTrabajado=""1300000.00""", "AuxilioTransporte=""162000.00""", "<Salud Deduccion=""52000.00""", "<FondoPension Deduccion=""52000.00"""}
+            Assert.Contains(dato, xml)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub NotaDeEliminacion_AnulaLaNominaEnviada()
+        Empresa()
+        Dim n = Unico(), cune = String.Concat(Enumerable.Repeat(n.ToString("x8"), 12))
+        Nomina(n, "7", cune)
+        Dim nota = CInt(Valor("SELECT IFNULL(MAX(CAST(num_nominanota AS DECIMAL)), 0) + 1 FROM alm_configuracion"))
+        Ui.Run(Sub(a)
+                   Menu("tsmDian")
+                   ComoEnLaAplicacion()
+                   Dim f = Frm.frmdian
+                   Periodo(f, n)
+                   Clic(f, "dgvNomina", "eliminar", 0)
+                   Esperar(Function() Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=" & n) = "")
+               End Sub, DialogResult.Yes)
+        Assert.Equal("/", Valor("SELECT CONCAT(cod_centro_utilidad, '/', nom_centro_utilidad) FROM nom_liquidar_nomina WHERE ide_nomina=" & n))
+        Assert.Equal(CStr(nota), Valor("SELECT num_nominanota FROM alm_configuracion"))
+        Assert.Contains("NumeroPred=""7"" CUNEPred=""" & cune & """", Servidor("/api/download/" & g_strnit & "/NAS-NA" & nota & ".xml"))
     End Sub
 End Class

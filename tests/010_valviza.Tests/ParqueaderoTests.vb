@@ -1,6 +1,7 @@
 Imports System.IO
 
-''' <summary>VAL-16/17: parking entry with its printed ticket, the exit charge with its ING voucher, and the rates.</summary>
+''' <summary>VAL-16/17: parking entry with its printed ticket, the exit charge with its ING voucher, the list's print and
+''' deletion (unpaid entries only), and the rates.</summary>
 Public Class ParqueaderoTests
 
     <Fact>
@@ -35,6 +36,32 @@ Public Class ParqueaderoTests
         Assert.Contains(placa, File.ReadAllText(impreso))
         Assert.Equal(tarifa & "/" & tarifa, Valor("SELECT CONCAT(ROUND(SUM(d.deb_det), 2), '/', ROUND(SUM(d.cre_det), 2)) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='ING' AND e.num_enc=" & ing + 1))
         Assert.Equal("417005", Valor("SELECT d.cod_cue FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='ING' AND e.num_enc=" & ing + 1 & " AND d.cre_det > 0"))
+    End Sub
+
+    <Fact>
+    Public Sub Parqueadero_SeImprimeYSoloLoNoPagadoSeElimina()
+        Sesion.Iniciar()
+        Dim n = Unico(), placa = "P" & n
+        Ejecutar("INSERT INTO alm_parqueadero (cod_ingreso, cod_placa, hora, fecha, valor) VALUES ('T" & n & "1', '" & placa & "', '08:00', '20261201', 3000), ('T" & n & "2', '" & placa & "', '09:00', '20261201', 0)")
+        Dim vistos As New List(Of CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Dim r = Ui.Run(Sub(a)
+                           Menu("tsmParqueadero")
+                           Dim f = Frm.frmparqueadero
+                           Ui.Ctl(Of RadioButton)(f, "rbtNumDoc").Checked = True
+                           Ui.Ctl(Of TextBox)(f, "txtingreso").Text = "T" & n
+                           f.btnBuscar.PerformClick()
+                           a.OnForm = Reportes(vistos)
+                           Ui.Item(f, "tsmImprimir").PerformClick()
+                           Ui.Pump()
+                           Ui.Item(f, "tsmEliminar").PerformClick()
+                           Dim dgv = Ui.Ctl(Of DataGridView)(f, "dgvDatos")
+                           dgv.CurrentCell = dgv.Rows(1).Cells("cod_ingreso")
+                           Ui.Item(f, "tsmEliminar").PerformClick()
+                       End Sub, DialogResult.Yes)
+        Assert.EndsWith("\Reportes\parqueadero.rpt", vistos.Single().FileName)
+        Assert.Equal(placa, vistos.Single().Rows(0)("cod_placa"))
+        Assert.Contains("el registro no puede ser eliminado por que ya fue pagado.", r.Messages)
+        Assert.Equal("T" & n & "1", Valor("SELECT GROUP_CONCAT(cod_ingreso) FROM alm_parqueadero WHERE cod_placa='" & placa & "'"))
     End Sub
 End Class
 

@@ -1,6 +1,6 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
-''' <summary>VAL-05: a sales order of a cash invoicing type is saved and posts its FVE voucher (debits = credits).</summary>
+''' <summary>VAL-05: a sales order of a cash invoicing type is saved, posts its FVE voucher (debits = credits) and is printed.</summary>
 Public Class PedidoTests
     <Fact>
     Public Sub Pedido_SeGuardaYAfectaLaContabilidadFVE()
@@ -13,6 +13,7 @@ Public Class PedidoTests
                  "VALUES ('" & art & "', 'FAC', '110505', 'CAJA GENERAL', '413505', 'VENTA DE MERCANCIAS', '2408', 'IVA POR PAGAR', '', '', '', '', '', '', '', '', '', '', '', '', '', '')")
         Dim fve = CInt(Valor("SELECT con_tmc FROM con_tipo_movimiento WHERE cod_tmc='FVE'"))
         Dim numero As String = ""
+        Dim vistos As New List(Of ReportDocument)
         Ui.Run(Sub(a)
                    Menu("tsmPedido")
                    Dim f = Frm.frmMovimientosCotizacionp
@@ -27,7 +28,11 @@ Public Class PedidoTests
                    Ui.Item(f, "tsmGuardar").PerformClick()
                    Ui.Pump()
                    numero = f.txtNumeroCotizacion.Text
+                   a.OnForm = Reportes(vistos)
+                   Ui.Item(f, "tsmImprimir").PerformClick()
+                   Ui.Pump()
                End Sub, DialogResult.Yes)
+        Assert.EndsWith("\Reportes\Cotizacionp.rpt", vistos.Single().FileName)
         Assert.Equal(cli & "/C/PEDIDO " & n, Valor("SELECT CONCAT(cod_ter_cliente, '/', for_pago, '/', det_cotizacion) FROM alm_cotizacion_encabezado WHERE num_cotizacion='" & numero & "'"))
         Assert.Equal(art & "/2.0000", Valor("SELECT CONCAT(cod_articulo, '/', can_articulo) FROM alm_cotizacion_detalle WHERE num_cotizacion='" & numero & "'"))
         Dim voucher = CStr(fve + 1)

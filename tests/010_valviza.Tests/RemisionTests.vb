@@ -1,6 +1,6 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
-''' <summary>VAL-06/07: a remission of a quote takes the stock out and closes the quote; voiding it marks it E.</summary>
+''' <summary>VAL-06/07: a remission of a quote takes the stock out and closes the quote, and is found again; voiding it marks it E.</summary>
 Public Class RemisionTests
 
     ''' <summary>Quote number q of customer cli by seller ven: 4 units of article art at 1500.</summary>
@@ -33,6 +33,12 @@ Public Class RemisionTests
                    a.OnForm = Reportes(vistos)
                    Ui.Item(f, "tsmImprimir").PerformClick()
                    Ui.Pump()
+                   ' Buscar asks for the number in an input box and loads the remission again
+                   a.OnForm = Entrada(numero)
+                   Ui.Item(f, "tsmBuscar").PerformClick()
+                   Ui.Pump()
+                   Assert.Equal("CLIENTE " & n, f.txtCliente.Text)
+                   Assert.Equal(art, f.dgvDatos.Rows(0).Cells("cod_articulo").Value)
                End Sub, DialogResult.Yes)
         Assert.Equal(cli & "/" & n & "/C", Valor("SELECT CONCAT(cod_ter_cliente, '/', num_cotizacion, '/', tip_remision) FROM alm_remision_encabezado WHERE num_remision='" & numero & "'"))
         Assert.Equal("4.0000", Valor("SELECT can_atendida FROM alm_remision_detalle WHERE num_remision='" & numero & "' AND cod_articulo='" & art & "'"))

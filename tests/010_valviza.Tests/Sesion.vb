@@ -119,6 +119,19 @@ Friend Module Datos
         Ui.Pump(50)
     End Sub
 
+    ''' <summary>Answers the next input box (InputBox) with the value, as the user types it and clicks OK.</summary>
+    Friend Function Entrada(valor As String) As Func(Of Form, Boolean)
+        Return Function(d)
+                   Todos(d).OfType(Of TextBox)().First().Text = valor
+                   d.BeginInvoke(New Action(Sub() DirectCast(d.AcceptButton, Button).PerformClick()))
+                   Return True
+               End Function
+    End Function
+
+    Private Function Todos(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Todos(x)))
+    End Function
+
     ''' <summary>Types the identification into a box and leaves it (its Leave handler looks the party up).</summary>
     Friend Sub Tercero(caja As Control, nit As String, siguiente As Control)
         Mostrar(caja)
