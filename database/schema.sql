@@ -1197,20 +1197,6 @@ ALTER TABLE thu_tercero_cargo ADD COLUMN IF NOT EXISTS cod_ter VARCHAR(20), ADD 
   ADD COLUMN IF NOT EXISTS cod_centro_costo VARCHAR(20), ADD COLUMN IF NOT EXISTS nom_centro_costo VARCHAR(100),
   ADD COLUMN IF NOT EXISTS cod_tercero_jefe_actual VARCHAR(20), ADD COLUMN IF NOT EXISTS nom_tercero_jefe_actual VARCHAR(200),
   ADD COLUMN IF NOT EXISTS fec_ingreso DATETIME, ADD COLUMN IF NOT EXISTS fec_egreso DATETIME;
-CREATE OR REPLACE VIEW view_thu_tercero_cargo AS
-  SELECT c.ide_tercero_cargo, c.cod_ter, c.ide_seccion, c.cod_cargo, COALESCE(ca.nom_cargo, c.nom_cargo) AS nom_cargo,
-         c.car_actual, c.sal_basico, c.cod_centro_utilidad, c.nom_centro_utilidad, c.cod_centro_costo,
-         COALESCE(cc.nom_centro_costo, c.nom_centro_costo) AS nom_centro_costo, c.cod_tercero_jefe_actual,
-         c.nom_tercero_jefe_actual, c.fec_ingreso, c.fec_egreso,
-         TIMESTAMPDIFF(MONTH, c.fec_ingreso, COALESCE(c.fec_egreso, NOW())) AS tiempo_cargo,
-         t.num_identificacion, t.nit_ter, t.nom_ter, t.est_tercero, t.tip_personal, t.sex_tercero, t.cod_tipo,
-         t.pri_apellido, t.seg_apellido, t.pri_nombre, t.otr_nombre, t.dir_ter,
-         s.nom_seccion, k.nom_clase_nomina
-  FROM thu_tercero_cargo c JOIN tercero t ON c.cod_ter = t.cod_ter
-       LEFT JOIN nom_nomina_seccion s ON c.ide_seccion = s.ide_seccion
-       LEFT JOIN nom_clase_nomina k ON s.ide_clase_nomina = k.ide_clase_nomina
-       LEFT JOIN cargo ca ON c.cod_cargo = ca.cod_cargo
-       LEFT JOIN centro_costo cc ON c.cod_centro_costo = cc.cod_centro_costo;
 -- CV (TH-03..06)
 CREATE TABLE IF NOT EXISTS thu_hoja_vida_tercero (ide_hoja_vida_tercero INT NOT NULL PRIMARY KEY, cod_ter VARCHAR(20),
   num_libreta_militar VARCHAR(30), dim_libreta_militar VARCHAR(30), clase_libreta_militar VARCHAR(20),
@@ -1225,6 +1211,24 @@ CREATE TABLE IF NOT EXISTS profesion_oficio (ide_profesion INT NOT NULL PRIMARY 
 CREATE TABLE IF NOT EXISTS tipo_identificacion (ide_tipo_identificacion INT NOT NULL PRIMARY KEY, cod_tipo_identificacion VARCHAR(5), nom_tipo_identificacion VARCHAR(100));
 ALTER TABLE tipo_identificacion ADD COLUMN IF NOT EXISTS cod_tipo_identificacion VARCHAR(5);
 CREATE TABLE IF NOT EXISTS pais (ide_pais INT NOT NULL PRIMARY KEY, cod_pais VARCHAR(5), nom_pais VARCHAR(100));
+-- The assignment list (TH-07, frmAsignacionLaboral.BuscarRegistro) also shows the person's CV labour type
+-- (administrativo, asistencial) and nationality (nom_pais).
+CREATE OR REPLACE VIEW view_thu_tercero_cargo AS
+  SELECT c.ide_tercero_cargo, c.cod_ter, c.ide_seccion, c.cod_cargo, COALESCE(ca.nom_cargo, c.nom_cargo) AS nom_cargo,
+         c.car_actual, c.sal_basico, c.cod_centro_utilidad, c.nom_centro_utilidad, c.cod_centro_costo,
+         COALESCE(cc.nom_centro_costo, c.nom_centro_costo) AS nom_centro_costo, c.cod_tercero_jefe_actual,
+         c.nom_tercero_jefe_actual, c.fec_ingreso, c.fec_egreso,
+         TIMESTAMPDIFF(MONTH, c.fec_ingreso, COALESCE(c.fec_egreso, NOW())) AS tiempo_cargo,
+         t.num_identificacion, t.nit_ter, t.nom_ter, t.est_tercero, t.tip_personal, t.sex_tercero, t.cod_tipo,
+         t.pri_apellido, t.seg_apellido, t.pri_nombre, t.otr_nombre, t.dir_ter,
+         s.nom_seccion, k.nom_clase_nomina, h.administrativo, h.asistencial, p.nom_pais
+  FROM thu_tercero_cargo c JOIN tercero t ON c.cod_ter = t.cod_ter
+       LEFT JOIN nom_nomina_seccion s ON c.ide_seccion = s.ide_seccion
+       LEFT JOIN nom_clase_nomina k ON s.ide_clase_nomina = k.ide_clase_nomina
+       LEFT JOIN cargo ca ON c.cod_cargo = ca.cod_cargo
+       LEFT JOIN centro_costo cc ON c.cod_centro_costo = cc.cod_centro_costo
+       LEFT JOIN thu_hoja_vida_tercero h ON h.cod_ter = c.cod_ter
+       LEFT JOIN pais p ON p.ide_pais = h.ide_pais_nacionalidad;
 CREATE TABLE IF NOT EXISTS departamento (cod_dep VARCHAR(10) NOT NULL PRIMARY KEY);
 ALTER TABLE departamento ADD COLUMN IF NOT EXISTS nom_dep VARCHAR(100), ADD COLUMN IF NOT EXISTS ide_pais INT;
 CREATE TABLE IF NOT EXISTS municipio (ide_mun VARCHAR(10) NOT NULL PRIMARY KEY);

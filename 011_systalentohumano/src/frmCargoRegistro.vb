@@ -63,7 +63,7 @@ Public Class frmCargoRegistro
         g_strEnviar = txtCodigo.Text
         ' g_strEnviar is set before this, so it already holds the saved code when the dialog
         ' closes.
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Each Exit Function returns the Boolean default False, so only complete data reaches Return

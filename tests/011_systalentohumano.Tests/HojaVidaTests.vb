@@ -1,16 +1,20 @@
-''' <summary>TH-03 CV edit (photo, languages, references), TH-04 delete, TH-05/06 printing.</summary>
+''' <summary>TH-03 CV create and edit (photo, studies, languages, experience, references), TH-04 delete, TH-05/06 printing.</summary>
 Public Class HojaVidaTests
 
     ''' <summary>A payroll person H n with a CV, born, documented and living in the test's own town n.</summary>
     Friend Shared Sub PersonaConHojaVida(n As Integer)
-        Ejecutar("INSERT INTO departamento(cod_dep, nom_dep, ide_pais) VALUES('D" & n & "', 'DEPTO " & n & "', 57)")
-        Ejecutar("INSERT INTO municipio(ide_mun, cod_mun, nom_mun, cod_dep) VALUES('" & n & "', '001', 'PUEBLO " & n & "', 'D" & n & "')")
+        Pueblo(n)
         Ejecutar("INSERT INTO tercero(cod_ter, nit_ter, num_identificacion, ide_tipo_identificacion, nom_ter, pri_nombre, pri_apellido, cod_tipo, est_tercero, " &
                  "sex_tercero, fec_nacimiento, dir_ter, ide_mun, dig_verificacion) VALUES('H" & n & "', '8" & n & "', '8" & n & "', 13, 'HV" & n & " ANA', 'ANA', 'HV" & n & "', 'T', '1', " &
                  "'F', '1990-03-15', 'CALLE " & n & "', '" & n & "', '')")
         Ejecutar("INSERT INTO thu_hoja_vida_tercero(ide_hoja_vida_tercero, cod_ter, ide_pais_nacionalidad, ide_mun_expedida, ide_mun_nacimiento, " &
                  "ide_mun_correspondencia, administrativo, asistencial, grupo_sanguineo, num_libreta_militar, dim_libreta_militar, clase_libreta_militar, categoria) " &
                  "VALUES(" & n & ", 'H" & n & "', 57, " & n & ", " & n & ", " & n & ", 'S', 'N', 'O+', '', '', '', '')")
+    End Sub
+
+    Private Shared Sub Pueblo(n As Integer)
+        Ejecutar("INSERT INTO departamento(cod_dep, nom_dep, ide_pais) VALUES('D" & n & "', 'DEPTO " & n & "', 57)")
+        Ejecutar("INSERT INTO municipio(ide_mun, cod_mun, nom_mun, cod_dep) VALUES('" & n & "', '001', 'PUEBLO " & n & "', 'D" & n & "')")
     End Sub
 
     Private Shared Sub Lugar(n As Integer, dep As ComboBox, mun As ComboBox)
@@ -90,7 +94,7 @@ Public Class HojaVidaTests
                                 "(SELECT COUNT(*) FROM thu_idioma_tercero WHERE cod_ter='H" & n & "')"))
     End Sub
 
-    ''' <summary>TH-06 list report of the search, then TH-05 the CV with its language subreport; a CV-only
+    ''' <summary>TH-06 the six list reports of the search, then TH-05 the CV with its language subreport; a CV-only
     ''' delete in between must leave the list report on the search (not on the DELETE statements).</summary>
     <Fact>
     Public Sub Imprimir_ListaYHojaDeVidaConSubreportes()
@@ -98,7 +102,7 @@ Public Class HojaVidaTests
         Dim n = Unico()
         PersonaConHojaVida(n)
         Ejecutar("INSERT INTO thu_idioma_tercero(ide_idioma_tercero, ide_idioma, cod_ter, habla) VALUES(" & n & ", 2, 'H" & n & "', 'B')")
-        Dim lista = -1, encabezado = "", idioma = "", personas = -1
+        Dim listas As New List(Of String), idioma = "", personas = -1
         Ui.Run(Sub(r)
                    Dim l = Buscar(n)
                    r.OnForm = Function(d)
@@ -108,7 +112,7 @@ Public Class HojaVidaTests
                                           personas = rep.Rows.Count
                                           idioma = CStr(rep.Subreports("Idioma").Rows(0)("nom_idioma"))
                                       Else
-                                          lista = rep.Rows.Count : encabezado = rep.DataDefinition.FormulaFields("encabezado").Text
+                                          listas.Add(rep.DataDefinition.FormulaFields("encabezado").Text & " " & rep.Rows.Count)
                                       End If
                                       Return False                                 ' closed
                                   End If
@@ -123,12 +127,121 @@ Public Class HojaVidaTests
                    Dim imprimir = DirectCast(Frm.mdiMenu.tsBarra.Items.Find("tsbImprimir", False).Last(), ToolStripSplitButton).DropDownItems
                    imprimir("tsmTerceroNomina").PerformClick()
                    l.tsmEliminar.PerformClick()                                     ' CV only
-                   imprimir("tsmListaTerceroNomina ").PerformClick()
+                   For Each lista In {"", "FechaNacimiento", "TiempoLaboral", "Nacionalidad", "PaisNacimiento", "GrupoSanguineo"}
+                       imprimir("tsmListaTerceroNomina" & lista & " ").PerformClick()
+                   Next
                End Sub, DialogResult.Yes)
         Assert.Equal(1, personas)
         Assert.Equal("INGLES", idioma)
-        Assert.Equal(1, lista)
-        Assert.Equal("'LISTADO DE HOJAS DE VIDA'", encabezado)
+        Assert.Equal({"'LISTADO DE HOJAS DE VIDA' 1", "'LISTADO HOJAS DE VIDA POR FECHA NACIMIENTO' 1", "'LISTADO HOJAS DE VIDA TIEMPO LABORAL' 1",
+                      "'LISTADO HOJAS DE VIDA NACIONALIDAD' 1", "'LISTADO HOJAS DE VIDA PAÍS NACIMIENTO' 1", "'LISTADO HOJAS DE VIDA GRUPO SANGUÍNEO' 1"}, listas)
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM tercero WHERE cod_ter='H" & n & "'"))
+    End Sub
+
+    ''' <summary>TH-03 Nuevo: a new person's CV with a photo chosen from a file, a study, a language, a past job and a reference.</summary>
+    <Fact>
+    Public Sub NuevaHojaVida_GuardaPersonaFotoEstudioIdiomaExperienciaYReferencia()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Pueblo(n)
+        Ejecutar("INSERT INTO tercero(cod_ter, nit_ter, num_identificacion, nom_ter, cod_tipo, est_tercero) VALUES('S" & n & "', '7" & n & "9', '7" & n & "9', 'OTRA " & n & "', 'T', '1')")
+        Ejecutar("INSERT INTO cargo(cod_cargo, nom_cargo) VALUES('K" & n & "', 'CONTADOR " & n & "')")
+        Ejecutar("INSERT INTO centro_costo(cod_centro_costo, nom_centro_costo) VALUES('C" & n & "', 'CENTRO " & n & "')")
+        Ejecutar("INSERT INTO profesion_oficio(ide_profesion, cod_profesion, nom_profesion) VALUES(" & n & ", 'P" & n & "', 'CONTADURIA " & n & "')")
+        Dim foto = IO.Path.Combine(IO.Path.GetTempPath(), "foto" & n & ".png")
+        Using b As New Bitmap(6, 8)
+            b.Save(foto, Imaging.ImageFormat.Png)
+        End Using
+        Dim a = Ui.Run(Sub(r)
+                           Ui.Item(Ui.Show(Of mdiMenu)(Frm.mdiMenu), "tsmPersonal").PerformClick()
+                           r.OnForm = Function(d)
+                                          Dim dlg = TryCast(Ui.Member(d, "owner"), OpenFileDialog)   ' the file dialog's form
+                                          If dlg IsNot Nothing Then
+                                              d.BeginInvoke(Sub()
+                                                                DirectCast(Ui.Member(dlg, "fileNameComboBox"), ComboBox).Text = foto
+                                                                DirectCast(Ui.Member(dlg, "openSaveButton"), Button).PerformClick()
+                                                            End Sub)
+                                              Return True
+                                          End If
+                                          Dim es = TryCast(d, frmespecialidadRegistro)          ' the "..." of the specialty tab
+                                          If es IsNot Nothing Then
+                                              d.BeginInvoke(Sub()
+                                                                es.txtCodigo.Text = "E" & n : es.txtNombre.Text = "ESPECIALIDAD " & n
+                                                                es.btnAceptar.PerformClick()
+                                                            End Sub)
+                                              Return True
+                                          End If
+                                          If TypeOf d Is frmCargoSeleccionar OrElse TypeOf d Is frmCentroCostoSeleccionar OrElse TypeOf d Is frmProfesionSeleccionar Then
+                                              d.BeginInvoke(Sub() Seleccionar(d, If(TypeOf d Is frmCargoSeleccionar, "CONTADOR ", If(TypeOf d Is frmProfesionSeleccionar, "CONTADURIA ", "CENTRO ")) & n))
+                                              Return True
+                                          End If
+                                          Dim f = TryCast(d, frmPersonalRegistro)
+                                          If f Is Nothing Then Return False
+                                          d.BeginInvoke(Sub()
+                                                            f.cboEstado.SelectedIndex = 0 : Elegir(f.cboTipoIdentificacion, "13")
+                                                            f.txtIdentificacion.Text = "7" & n
+                                                            Lugar(n, f.cboDepartamentoExpedida, f.cboCiudadExpedida)
+                                                            f.txtPrimerNombre.Text = "LUIS" : f.txtPrimerApellido.Text = "NUEVO" & n
+                                                            f.mskFechaNacimiento.Text = "15/03/1990"
+                                                            Lugar(n, f.cboDepartamentoNacimiento, f.cboCiudadNacimiento)
+                                                            Lugar(n, f.cboDepartamentoCorrespondenciaResidencia, f.cboCiudadCorrespondenciaResidencia)
+                                                            f.txtDireccionCorrespondecia.Text = "CALLE " & n
+                                                            f.chkTipoLaborDesempeñarAdministrativo.Checked = True
+                                                            f.btnBuscarImagen.PerformClick()
+                                                            f.tbc.SelectedTab = f.tbpInformacionAcademica
+                                                            With f.dgvEducacionSuperior.Rows(f.dgvEducacionSuperior.Rows.Add())
+                                                                .Cells("modalidad_academica").Value = "UN" : .Cells("semestre_aprobo").Value = "10"
+                                                                .Cells("intensidad_horas").Value = "4000" : .Cells("titulo_obtenido").Value = "CONTADOR PUBLICO"
+                                                                .Cells("mes_termina").Value = 6 : .Cells("anno_termina").Value = "2012"
+                                                                .Cells("instituto").Value = "UNIVERSIDAD " & n
+                                                            End With
+                                                            With f.dgvIdioma.Rows(f.dgvIdioma.Rows.Add())
+                                                                .Cells("nom_idioma").Value = 2 : .Cells("intensidad_horas_idioma").Value = "120"
+                                                                .Cells("habla").Value = "B" : .Cells("lee").Value = "B" : .Cells("escribe").Value = "R"
+                                                                .Cells("instituto_idioma").Value = "CENTRO " & n
+                                                            End With
+                                                            f.tbc.SelectedTab = f.tbpProfesionEspecializada
+                                                            f.btnCrearCargos.PerformClick() : f.btnAsignarEspecialidad.PerformClick()
+                                                            Ui.Ctl(Of Button)(f.txtCodigoProfesion, "Button").PerformClick() : f.btnAsignarProfesion.PerformClick()
+                                                            f.tbc.SelectedTab = f.tbpExperienciaLaboral
+                                                            f.txtEmpresaEntidad.Text = "EMPRESA " & n : f.cboCausaRetiro.SelectedIndex = 1
+                                                            Lugar(n, f.cboDepartamentoExperienciaLaboral, f.cboCiudadExperienciaLaboral)
+                                                            f.mskFechaIngresoEntidad.Text = "01/02/2015" : f.mskFechaRetiroEntidad.Text = "31/12/2019"
+                                                            Ui.Focus(f.txtCodigoCentroCostoExperienciaLaboral) : Ui.Ctl(Of Button)(f.txtCodigoCentroCostoExperienciaLaboral, "Button").PerformClick()
+                                                            Ui.Focus(f.txtCodigoCargoContrato) : Ui.Ctl(Of Button)(f.txtCodigoCargoContrato, "Button").PerformClick()
+                                                            Ui.Focus(f.txtDescripcionLaboresDesempeñadas)
+                                                            f.cboTipoContrato.SelectedIndex = 1 : f.cboModalidadContrato.SelectedIndex = 0
+                                                            f.txtDescripcionLaboresDesempeñadas.Text = "CONTABILIDAD"
+                                                            f.btnAsignarFilaExperiencia.PerformClick()
+                                                            f.tbc.SelectedTab = f.tbpReferenciasPersonalFamiliar
+                                                            f.cboTipoReferencia.SelectedIndex = 1 : f.txtNombresApellidosReferencia.Text = "REF " & n
+                                                            Lugar(n, f.cboDepartamentoReferencia, f.cboCiudadReferencia)
+                                                            f.txtCargoReferencia.Text = "HERMANA"
+                                                            f.btnAsignarFilaReferencia.PerformClick()
+                                                            f.btnAceptar.PerformClick()
+                                                            f.btnCancelar.PerformClick()
+                                                        End Sub)
+                                          Return True
+                                      End Function
+                           Dim l = Frm.frmPersonal
+                           l.tsmNuevo.PerformClick()
+                           Assert.Equal(2, l.dgvPersonal.RowCount)                                    ' searched again by the new identification
+                           For Each i In {1, 0}                                                       ' the user moves to the other row and back
+                               l.dgvPersonal.CurrentCell = l.dgvPersonal.Rows(i).Cells.Cast(Of DataGridViewCell).First(Function(x) x.Visible)
+                           Next
+                           Assert.NotNull(l.picPersona.Image)                                         ' and shown with the photo and details
+                           Assert.Equal({1, 1, 1, 1}, {l.dgvIdioma.RowCount, l.dgvEspecialidad.RowCount, l.dgvExperienciaLaboral.RowCount, l.dgvReferencias.RowCount})
+                       End Sub, DialogResult.Yes)
+        Assert.Equal("Información almacenada con éxito", a.LastMessage)
+        Assert.All(a.Messages, Sub(m) Assert.Contains(m, {"Desea guardar los cambios realizados?", "Información almacenada con éxito"}))
+        Dim c = Valor("SELECT cod_ter FROM tercero WHERE num_identificacion='7" & n & "'")
+        Assert.Equal("NUEVO" & n & " LUIS  T 1", Valor("SELECT CONCAT(nom_ter, ' ', cod_tipo, ' ', est_tercero) FROM tercero WHERE cod_ter='" & c & "'"))
+        Assert.NotEqual("0", Valor("SELECT COALESCE(LENGTH(imagen_tercero), 0) FROM thu_hoja_vida_tercero WHERE cod_ter='" & c & "'"))
+        Assert.Equal("CONTADOR PUBLICO 6", Valor("SELECT CONCAT(titulo_obtenido, ' ', mes_termina) FROM thu_educacion_superior_tercero WHERE cod_ter='" & c & "'"))
+        Assert.Equal("INGLES", Valor("SELECT nom_idioma FROM view_tercero_idioma WHERE cod_ter='" & c & "'"))
+        Assert.Equal(CStr(n), Valor("SELECT ide_profesion FROM thu_profesion_tercero WHERE cod_ter='" & c & "'"))
+        Assert.Equal("EMPRESA " & n & " K" & n & " C" & n & " 2019-12-31", Valor("SELECT CONCAT(nom_empresa, ' ', cod_cargo, ' ', cod_centro_costo, ' ', DATE_FORMAT(fec_retiro, '%Y-%m-%d')) FROM thu_experiencia_laboral_tercero WHERE cod_ter='" & c & "'"))
+        Assert.Equal("ESPECIALIDAD " & n, Valor("SELECT e.nom_especialidad FROM thu_especialidad_tercero t JOIN especialidad e ON e.ide_especialidad=t.ide_especialidad WHERE t.cod_ter='" & c & "'"))
+        Assert.Equal("FAM REF " & n, Valor("SELECT CONCAT(tipo_referencia, ' ', nombre_referencia) FROM view_tercero_referencias WHERE cod_ter='" & c & "'"))
     End Sub
 End Class

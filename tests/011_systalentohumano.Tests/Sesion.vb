@@ -39,6 +39,14 @@ Friend Module Sesion
         Return m_intUltimo
     End Function
 
+    ''' <summary>In a selector the "..." button opened (frmTerceroSeleccionar, frmCargoSeleccionar...): searches by name and picks the first row.</summary>
+    Friend Sub Seleccionar(d As Form, nombre As String)
+        Ui.Ctl(Of RadioButton)(d, "rbtNombre").Checked = True
+        Ui.Ctl(Of TextBox)(d, "txtNombre").Text = nombre
+        Ui.Ctl(Of Button)(d, "btnBuscar").PerformClick()
+        Ui.Ctl(Of Button)(d, "btnSeleccionar").PerformClick()
+    End Sub
+
     ''' <summary>Selects the item of a list box whose id is Id.</summary>
     Friend Sub Elegir(cbo As ComboBox, id As String)
         For i = 0 To cbo.Items.Count - 1

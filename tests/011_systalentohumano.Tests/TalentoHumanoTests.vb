@@ -1,4 +1,4 @@
-''' <summary>TH-07 job assignments, TH-02 payroll state, TH-01 sections, TH-08 user data, TH-12/13/15.</summary>
+''' <summary>The start (login), TH-07 job assignments, TH-02 payroll state, TH-01 sections, TH-08 user data, TH-09/10/12/14/15.</summary>
 Public Class TalentoHumanoTests
 
     ''' <summary>A payroll person with a current assignment, two positions, a section and a cost centre.</summary>
@@ -8,8 +8,8 @@ Public Class TalentoHumanoTests
         Ejecutar("INSERT INTO cargo(cod_cargo, nom_cargo) VALUES('A" & n & "', 'AUXILIAR " & n & "'), ('B" & n & "', 'JEFE " & n & "')")
         Ejecutar("INSERT INTO nom_nomina_seccion(ide_seccion, nom_seccion, ide_clase_nomina) VALUES(" & n & ", 'SECCION " & n & "', NULL)")
         Ejecutar("INSERT INTO centro_costo(cod_centro_costo, nom_centro_costo) VALUES('C" & n & "', 'CENTRO " & n & "')")
-        Ejecutar("INSERT INTO thu_tercero_cargo(ide_tercero_cargo, cod_ter, cod_cargo, ide_seccion, cod_centro_costo, fec_ingreso, car_actual, sal_basico) " &
-                 "VALUES(" & n & ", 'P" & n & "', 'A" & n & "', " & n & ", 'C" & n & "', '2020-01-01', 'S', 1000000)")
+        Ejecutar("INSERT INTO thu_tercero_cargo(ide_tercero_cargo, cod_ter, cod_cargo, ide_seccion, cod_centro_costo, cod_tercero_jefe_actual, nom_tercero_jefe_actual, fec_ingreso, car_actual, sal_basico) " &
+                 "VALUES(" & n & ", 'P" & n & "', 'A" & n & "', " & n & ", 'C" & n & "', 'P" & n & "', 'PERSONA " & n & "', '2020-01-01', 'S', 1000000)")
     End Sub
 
     <Fact>
@@ -17,22 +17,81 @@ Public Class TalentoHumanoTests
         Sesion.Iniciar()
         Dim n = Unico()
         Persona(n)
-        Ui.Run(Sub(a)
-                   pg.EstablecerCulturaRegionalColombia()             ' as mdiMenu's Load does
-                   g_blnEditando = False                               ' as frmAsignacionLaboral's Nuevo
-                   Dim f = Ui.Show(Of frmAsignacionLaboralRegistro)(Frm.frmAsignacionLaboralRegistro)
-                   f.txtNITTercero.Text = CStr(n) : Ui.Invoke(f, "BuscarTercero")
-                   f.txtCodigoCargo.Text = "B" & n : Ui.Invoke(f, "BuscarCargo")
-                   Elegir(f.cboSeccion, CStr(n)) : Elegir(f.cboCentroCosto, "C" & n) : Elegir(f.cboJefeActual, "P" & n)
-                   f.mskFechaIngreso.Text = "01/02/2025" : f.mskFechaEgreso.Text = "31/01/2025"
-                   f.txtValorSalario.Text = "2500000"
-                   f.rbtCargoActualSi.Checked = True
-                   f.btnAceptar.PerformClick()
-               End Sub, DialogResult.Yes)
+        Dim a = Ui.Run(Sub(r)
+                           Ui.Item(Ui.Show(Of mdiMenu)(Frm.mdiMenu), "tsmAsignacionLaboral").PerformClick()
+                           r.OnForm = Function(d)
+                                          Dim c = TryCast(d, frmCargoRegistro)                   ' the "..." button's new position
+                                          If c IsNot Nothing Then
+                                              d.BeginInvoke(Sub()
+                                                                c.txtCodigo.Text = "9" & n : c.txtCargo.Text = "DIRECTOR " & n : c.txtnivel.Text = "1"
+                                                                Ui.Ctl(Of Button)(c, "btnAceptar").PerformClick()
+                                                            End Sub)
+                                              Return True
+                                          End If
+                                          If TypeOf d Is frmTerceroSeleccionar Then
+                                              d.BeginInvoke(Sub() Seleccionar(d, "PERSONA " & n))
+                                              Return True
+                                          End If
+                                          Dim f = TryCast(d, frmAsignacionLaboralRegistro)
+                                          If f Is Nothing Then Return False
+                                          d.BeginInvoke(Sub()
+                                                            Ui.Ctl(Of Button)(f.txtNITTercero, "Button").PerformClick()      ' "..." to pick the person
+                                                            f.btnCrearCargos.PerformClick()
+                                                            Elegir(f.cboSeccion, CStr(n)) : Elegir(f.cboCentroCosto, "C" & n) : Elegir(f.cboJefeActual, "P" & n)
+                                                            f.mskFechaIngreso.Text = "01/02/2025" : f.mskFechaEgreso.Text = "31/01/2025"
+                                                            f.txtValorSalario.Text = "2500000"
+                                                            f.rbtCargoActualSi.Checked = True
+                                                            f.btnAceptar.PerformClick()
+                                                            f.btnCancelar.PerformClick()
+                                                        End Sub)
+                                          Return True
+                                      End Function
+                           Frm.frmAsignacionLaboral.tsmNuevo.PerformClick()
+                           Dim l = Frm.frmAsignacionLaboral.dgvPersonal.Rows.Cast(Of DataGridViewRow).Where(Function(f) CStr(f.Cells("cod_ter").Value) = "P" & n)   ' the list shows both, the new one current
+                           Assert.Equal({"AUXILIAR " & n & " N", "DIRECTOR " & n & " S"}, l.Select(Function(f) f.Cells("nom_cargo").Value & " " & f.Cells("car_actual").Value).OrderBy(Function(x) x))
+                       End Sub, DialogResult.Yes)
+        Assert.All(a.Messages, Sub(m) Assert.Equal("Desea guardar los cambios realizados?", m))          ' the position's and the assignment's
+        Assert.Equal("DIRECTOR " & n, Valor("SELECT nom_cargo FROM cargo WHERE cod_cargo='9" & n & "'"))
         Assert.Equal("N", Valor("SELECT car_actual FROM thu_tercero_cargo WHERE ide_tercero_cargo=" & n))
         Assert.Equal("2025-01-31", Valor("SELECT DATE_FORMAT(fec_egreso, '%Y-%m-%d') FROM thu_tercero_cargo WHERE ide_tercero_cargo=" & n))
-        Assert.Equal("S", Valor("SELECT car_actual FROM thu_tercero_cargo WHERE cod_ter='P" & n & "' AND cod_cargo='B" & n & "'"))
-        Assert.Equal("B" & n & " 2500000.00", Valor("SELECT CONCAT(cod_cargo, ' ', salario_mensual) FROM tercero WHERE cod_ter='P" & n & "'"))
+        Assert.Equal("S", Valor("SELECT car_actual FROM thu_tercero_cargo WHERE cod_ter='P" & n & "' AND cod_cargo='9" & n & "'"))
+        Assert.Equal("9" & n & " 2500000.00", Valor("SELECT CONCAT(cod_cargo, ' ', salario_mensual) FROM tercero WHERE cod_ter='P" & n & "'"))
+    End Sub
+
+    ''' <summary>TH-07 on the listed current assignment: Modificar its salary, Imprimir the list, Eliminar it.</summary>
+    <Fact>
+    Public Sub Asignacion_SeModificaImprimeYElimina()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Persona(n)
+        Dim filas = -1
+        Dim a = Ui.Run(Sub(r)
+                   Ui.Item(Ui.Show(Of mdiMenu)(Frm.mdiMenu), "tsmAsignacionLaboral").PerformClick()
+                   Dim l = Frm.frmAsignacionLaboral
+                   l.rbtNit.Checked = True : l.txtNit.Text = CStr(n)
+                   l.btnBuscar_Click(l.btnBuscar, EventArgs.Empty)
+                   r.OnForm = Function(d)
+                                  If TypeOf d Is frmReporteNet Then
+                                      filas = DirectCast(d, frmReporteNet).g_Reporte.Rows.Count
+                                      Return False
+                                  End If
+                                  Dim f = TryCast(d, frmAsignacionLaboralRegistro)
+                                  If f Is Nothing Then Return False
+                                  d.BeginInvoke(Sub()
+                                                    f.txtValorSalario.Text = "3000000"
+                                                    f.btnAceptar.PerformClick()
+                                                End Sub)
+                                  Return True
+                              End Function
+                   l.tsmModificar.PerformClick()
+                   Assert.Equal("3000000.00 3000000.00", Valor("SELECT CONCAT(c.sal_basico, ' ', t.salario_mensual) FROM thu_tercero_cargo c JOIN tercero t ON t.cod_ter=c.cod_ter WHERE c.ide_tercero_cargo=" & n))
+                   l.tsmImprimir.PerformClick()
+                   l.tsmEliminar.PerformClick()
+                   Assert.Equal(0, l.dgvPersonal.RowCount)
+               End Sub, DialogResult.Yes)
+        Assert.Equal(1, filas)
+        Assert.Equal({"Desea guardar los cambios realizados?", "Desea eliminar el registro seleccionado."}, a.Messages)
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM thu_tercero_cargo WHERE ide_tercero_cargo=" & n))
     End Sub
 
     <Fact>
@@ -41,34 +100,23 @@ Public Class TalentoHumanoTests
         Dim n = Unico()
         Persona(n)
         Ui.Run(Sub(a)
-                   Dim f = Ui.Show(Of frmActivaTerceroNominaRegistro)(Frm.frmActivaTerceroNominaRegistro)
-                   f.txtCodigo.Text = "P" & n : f.cboEstado.SelectedIndex = 2          ' Retirado
-                   f.btnAceptar.PerformClick()
-                   Assert.Equal(DialogResult.OK, f.DialogResult)
-               End Sub)
-        Assert.Equal("3", Valor("SELECT est_tercero FROM tercero WHERE cod_ter='P" & n & "'"))
-    End Sub
-
-    <Fact>
-    Public Sub Especialidad_SeCreaYDevuelveSuCodigo()
-        Sesion.Iniciar()
-        Dim n = Unico()
-        Dim codigo = ""
-        Ui.Run(Sub(a)
-                   g_blnEditando = False
+                   Ui.Item(Ui.Show(Of mdiMenu)(Frm.mdiMenu), "tsmActivarTerceroNomina").PerformClick()
+                   Dim l = Frm.frmActivaTerceroNomina
+                   l.rbtIdentificacion.Checked = True : l.txtIdentificacion.Text = CStr(n)
+                   l.btnBuscar_Click(l.btnBuscar, EventArgs.Empty)
                    a.OnForm = Function(d)
-                                  Dim r = TryCast(d, frmespecialidadRegistro)
-                                  If r Is Nothing Then Return False
+                                  Dim f = TryCast(d, frmActivaTerceroNominaRegistro)
+                                  If f Is Nothing Then Return False
                                   d.BeginInvoke(Sub()
-                                                    r.txtCodigo.Text = "E" & n : r.txtNombre.Text = "ESPECIALIDAD " & n
-                                                    r.btnAceptar.PerformClick()
+                                                    f.cboEstado.SelectedIndex = 2          ' Retirado
+                                                    f.btnAceptar.PerformClick()
                                                 End Sub)
                                   Return True
                               End Function
-                   Procedimientos.Crearespecialidad(codigo)
+                   l.tsmModificar.PerformClick()
+                   Assert.Equal("Retirado", l.dgvPersonal.Rows(0).Cells("estado_tercero").Value)
                End Sub)
-        Assert.Equal("E" & n, codigo)
-        Assert.Equal("ESPECIALIDAD " & n, Valor("SELECT nom_especialidad FROM especialidad WHERE cod_especialidad='E" & n & "'"))
+        Assert.Equal("3", Valor("SELECT est_tercero FROM tercero WHERE cod_ter='P" & n & "'"))
     End Sub
 
     <Fact>
@@ -86,6 +134,25 @@ Public Class TalentoHumanoTests
                    Assert.Equal("Talento Humano", texto)
                End Sub)
     End Sub
+    ''' <summary>The start: the login lists the catalogue's company, the seeded admin logs in and the main window opens.</summary>
+    <Fact>
+    Public Sub Inicio_ElAdministradorIngresaAlMenu()
+        If cn.State <> ConnectionState.Closed Then cn.Close()
+        g_strNombreUsuario = "" : g_strBaseDatos = ""
+        Dim empresas As String() = Nothing
+        Dim a = Ui.Run(Sub()
+                           Dim f = Ui.Show(Of frmInicioSesion2)(Frm.frmInicioSesion2)
+                           empresas = f.cboBaseDatos.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToArray()
+                           f.txtUsuario.Text = "admin" : f.txtContraseña.Text = "admin"
+                           f.btnAceptar.PerformClick()
+                           Ui.Pump(300)
+                           Assert.True(Frm.mdiMenu.Visible)
+                           Assert.Equal("admin sys_empresa", Frm.mdiMenu.sstGeneral.Items("tsbUsuario").Text & " " & g_strBaseDatos)
+                       End Sub)
+        Assert.Equal({"COMERCIALIZADORA DEL VALLE DE PRUEBAS"}, empresas)
+        Assert.Empty(a.Messages)
+    End Sub
+
     <Fact>
     Public Sub MenuPrincipal_AbreConLaEntidadYSinErrores()
         Sesion.Iniciar()
@@ -99,18 +166,39 @@ Public Class TalentoHumanoTests
     End Sub
 
     <Fact>
-    Public Sub Seccion_SeCreaConSuClaseDeNomina()
+    Public Sub Seccion_SeCreaRenombraYElimina()
         Sesion.Iniciar()
         Dim n = Unico()
         Ejecutar("INSERT INTO nom_clase_nomina(ide_clase_nomina, nom_clase_nomina) VALUES(" & n & ", 'CLASE " & n & "')")
-        Ui.Run(Sub(a)
-                   g_blnEditando = False                               ' as frmSeccion's Nuevo
-                   Dim f = Ui.Show(Of frmSeccionRegistro)(Frm.frmSeccionRegistro)
-                   Elegir(f.cboClaseNomina, CStr(n))
-                   f.txtNombreSeccion.Text = "SECCION NUEVA " & n
-                   f.btnAceptar.PerformClick()
-               End Sub, DialogResult.Yes)
-        Assert.Equal(CStr(n), Valor("SELECT ide_clase_nomina FROM nom_nomina_seccion WHERE nom_seccion='SECCION NUEVA " & n & "'"))
+        Dim a = Ui.Run(Sub(r)
+                           Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                           Ui.Item(m, "tsmSeccionPersonal").PerformClick()
+                           r.OnForm = Function(d)
+                                          Dim f = TryCast(d, frmSeccionRegistro)
+                                          If f Is Nothing Then Return False
+                                          d.BeginInvoke(Sub()
+                                                            If f.cboClaseNomina.Enabled Then                ' Nuevo
+                                                                Elegir(f.cboClaseNomina, CStr(n))
+                                                                f.txtNombreSeccion.Text = "SECCION NUEVA " & n
+                                                            Else                                            ' Modificar: the class stays
+                                                                f.txtNombreSeccion.Text = "SECCION CAMBIADA " & n
+                                                            End If
+                                                            f.btnAceptar.PerformClick()
+                                                        End Sub)
+                                          Return True
+                                      End Function
+                           Dim g = Frm.frmSeccion.dgvSeccion
+                           Dim Fila = Function(nombre As String) g.Rows.Cast(Of DataGridViewRow).SingleOrDefault(Function(x) CStr(x.Cells("nom_seccion").Value) = nombre)
+                           m.tsBarra.Items.Find("tsbNuevo", False).Last().PerformClick()
+                           g.CurrentCell = Fila("SECCION NUEVA " & n).Cells("nom_seccion")
+                           m.tsBarra.Items.Find("tsbModificar", False).Last().PerformClick()
+                           Assert.Equal(CStr(n), Valor("SELECT ide_clase_nomina FROM nom_nomina_seccion WHERE nom_seccion='SECCION CAMBIADA " & n & "'"))
+                           g.CurrentCell = Fila("SECCION CAMBIADA " & n).Cells("nom_seccion")
+                           m.tsBarra.Items.Find("tsbEliminar", False).Last().PerformClick()
+                           Assert.Null(Fila("SECCION CAMBIADA " & n))
+                       End Sub, DialogResult.Yes)
+        Assert.Equal("Desea eliminar el registro seleccionado.", a.LastMessage)
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM nom_nomina_seccion WHERE nom_seccion LIKE 'SECCION % " & n & "'"))
     End Sub
 
     <Fact>
@@ -121,16 +209,23 @@ Public Class TalentoHumanoTests
         g_strNombreUsuario = "usu" & n : g_strNombreCompleto = "ANTES" : g_intIdeUsuario = n
         Ui.Run(Sub(a)
                    Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
-                   Dim f = Ui.Show(Of frmUsuarioSistemaModificar)(Frm.frmUsuarioSistemaModificar)
-                   f.txtContraseñaAnterior.Text = "vieja" : f.txtUsuarioNombreCompletoNuevo.Text = "DESPUES"
-                   f.txtContraseña.Text = "nueva" : f.txtConfirmarContraseña.Text = "nueva"
-                   Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                   a.OnForm = Function(d)
+                                  Dim f = TryCast(d, frmUsuarioSistemaModificar)
+                                  If f Is Nothing Then Return False
+                                  d.BeginInvoke(Sub()
+                                                    f.txtContraseñaAnterior.Text = "vieja" : f.txtUsuarioNombreCompletoNuevo.Text = "DESPUES"
+                                                    f.txtContraseña.Text = "nueva" : f.txtConfirmarContraseña.Text = "nueva"
+                                                    Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                                                End Sub)
+                                  Return True
+                              End Function
+                   Ui.Item(m, "mnuModificarUsuario").PerformClick()
                    Assert.Equal("DESPUES", m.sstGeneral.Items("tsbNomCompleto").Text)
                End Sub, DialogResult.Yes)
         Assert.Equal("DESPUES " & pg.MD5("nueva"), Valor("SELECT CONCAT(nom_completo, ' ', con_usuario) FROM seg_usuario WHERE ide_usuario=" & n))
     End Sub
     <Fact>
-    Public Sub Herramientas_ReconectaRefrescaBuscaActualizacionYSale()
+    Public Sub Herramientas_ReconectaRefrescaYSale()
         Sesion.Iniciar()
         Dim a = Ui.Run(Sub(r)
                            Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
@@ -139,9 +234,6 @@ Public Class TalentoHumanoTests
                            g_strNombreEntidad = ""
                            Ui.Item(m, "tmsRefrescarDatosEntidad").PerformClick()
                            Assert.Equal("COMERCIALIZADORA DEL VALLE DE PRUEBAS", g_strNombreEntidad)
-                           Ui.Item(m, "BuscarActualizacionesToolStripMenuItem").PerformClick()   ' no update server: it just closes
-                           Ui.Pump(300)
-                           Assert.Empty(m.MdiChildren)
                            Ui.Item(m, "tsmSalir").PerformClick()
                            Assert.False(m.Visible)
                        End Sub, DialogResult.Yes)
@@ -163,5 +255,31 @@ Public Class TalentoHumanoTests
                            Assert.Equal(1, f.dgvPersonal.RowCount)
                        End Sub)
         Assert.Empty(a.Messages)
+    End Sub
+
+    ''' <summary>TH-14: the status-bar link hands its text to the system's shell-execute. Mono 6.8 runs that name from
+    ''' PATH and never reaches xdg-open (its runtime gives up once the name is not found), so a recorder under that
+    ''' name on PATH stands for the browser here.</summary>
+    <Fact>
+    Public Sub EnlaceDeLaBarra_AbreLaPaginaDelProveedor()
+        Sesion.Iniciar()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "web" & Unico()), abierto = IO.Path.Combine(dir, "abierto")
+        IO.Directory.CreateDirectory(dir)
+        IO.File.WriteAllText(IO.Path.Combine(dir, "www.proveedor.example"), "#!/bin/sh" & vbLf & "basename ""$0"" > '" & abierto & "'" & vbLf)
+        IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & abierto & "'" & vbLf)   ' for a runtime that does reach it
+        Process.Start(New ProcessStartInfo("chmod", "+x www.proveedor.example xdg-open") With {.UseShellExecute = False, .WorkingDirectory = dir}).WaitForExit()
+        Dim ruta = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & ruta)
+        Try
+            Dim a = Ui.Run(Sub() Ui.Show(Of mdiMenu)(Frm.mdiMenu).tsbLinkSyS.PerformClick())
+            Assert.Empty(a.Messages)
+            For i = 1 To 50
+                If IO.File.Exists(abierto) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal("www.proveedor.example", IO.File.ReadAllText(abierto).Trim())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", ruta)
+        End Try
     End Sub
 End Class
