@@ -47,7 +47,7 @@ Public Class frmActualizacion
         Else
             m_blnRutaCorrecta = True
         End If
-        Dim var_ruta As String = My.Application.Info.DirectoryPath.Substring(0, My.Application.Info.DirectoryPath.LastIndexOf("\"))
+        Dim var_ruta As String = IO.Path.GetDirectoryName(My.Application.Info.DirectoryPath)
         If (Not IO.File.Exists(var_ruta & "\sys_act_mod\sys_act_mod.exe")) Then
             m_blnRutaCorrecta = False
         Else

@@ -133,7 +133,7 @@ Public Class frmPropiedadesConexionRed
 
             If cnFb.State = ConnectionState.Open Then cnFb.Close()
 
-            g_strFb = "pooling=False;initial catalog=" & My.Application.Info.DirectoryPath & "\SYS_APOLO.GDB;character set=UNICODE_FSS;connection lifetime=30;server type=Embedded;user id=SYSDBA;password=MASTERKEY;client library=" & m_strRutaFb & "\fbembed.dll"
+            g_strFb = "pooling=False;initial catalog=" & My.Application.Info.DirectoryPath & "\..\firebird\sys_apolo.gdb;character set=UNICODE_FSS;connection lifetime=30;server type=Embedded;user id=SYSDBA;password=MASTERKEY;client library=" & m_strRutaFb & "\fbembed.dll"
 
             cnFb.ConnectionString = g_strFb
             cnFb.Open()
@@ -745,6 +745,7 @@ Public Class frmPropiedadesConexionRed
             Fb.f_intSQL(strSQl, cnFb, g_TranFb)
             g_TranFb.Commit()
 
+            DialogResult = Windows.Forms.DialogResult.OK
             Close()
         Catch ex As Exception
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbNewLine & "Origen: " & ex.Source & " " & vbNewLine & "Descripción: " & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -27,7 +27,7 @@ Public Class CatalogosTests
         Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM " & Tabla & " WHERE " & Campo & " = @p0", Texto)), "no row; messages: " & String.Join(" | ", a.Messages))
     End Sub
 
-    <Fact(Skip:="Fails on a freshly seeded database in the suite run (2026-12-14): to be mended next session")>
+    <Fact>
     Public Sub PeriodoNuevo()
         ' A section may hold one open period only, so the period goes to a section of its own.
         Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (294, 'PERIODOS BRADEVEX', 1)")
@@ -39,7 +39,7 @@ Public Class CatalogosTests
                          r.mskFechaHasta.Text = "30/04/2026"
                          Elegir(r.cboMes, "ABRIL")
                      End Sub)
-        Hay("nom_periodo_liquidacion_pago", "CONCAT(ide_seccion, mes_periodo)", "94ABRIL", a)
+        Hay("nom_periodo_liquidacion_pago", "CONCAT(ide_seccion, mes_periodo)", "294ABRIL", a)
     End Sub
 
     <Fact>
@@ -242,5 +242,59 @@ Public Class CatalogosTests
                          d.por_cesantias_intereces.Text = "12" : d.por_primaservicios.Text = "8,33"
                      End Sub)
         Hay("nom_porcentaje_descuentos", "año_porcentaje", "2031", a)
+    End Sub
+
+    ''' <summary>BRA-06: an employee of the section gets the year's salary, health, pension and severance funds, and accounts.</summary>
+    <Fact>
+    Public Sub SalarioPersonalNuevo()
+        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero, tip_personal) VALUES ('BT96', '2096', '2096', 'LUIS GOMEZ', '1', 'E')")
+        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) VALUES (296, 'BT96', 291, 'AUX', 'AUXILIAR', 'S', 1800000)")
+        AportesPatronales()
+        Sql("DELETE FROM nom_salario_tercero WHERE cod_tercero = 'BT96'")
+        Datos()
+        Dim listada As Boolean
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Iniciar(), Formas.frmSalarioTercero)
+                           Elegir(f.cboSeccion, "ADMIN BRADEVEX")
+                           AlAbrir(Of frmSalarioTerceroRegistro)(ans, Sub(d)
+                                                                          Elegir(d.cboSeccion, "ADMIN BRADEVEX")
+                                                                          Escribir(d, "txtIdentificacion", "2096")
+                                                                          d.txtDiasTrabajados.Text = "30"
+                                                                          Primero(d, "cboAporteSalud")
+                                                                          Primero(d, "cboAportePension")
+                                                                          Primero(d, "cboAporteCesantias")
+                                                                          Cuentas(d)
+                                                                          Escribir(d, "txtCodigoBanco", "111005")
+                                                                      End Sub)
+                           Barra(f, "tsbNuevo")
+                           listada = f.dgvSalarioPersonal.Rows.Cast(Of DataGridViewRow)().Any(Function(r) "BT96".Equals(r.Cells("cod_ter").Value))
+                       End Sub)
+        Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM nom_salario_tercero WHERE cod_tercero = 'BT96' AND año_salario = 2026 AND val_salario = 1800000 AND val_dia_salario = 60000 AND ide_aporte_cesantias = 291")),
+                    "no row; messages: " & String.Join(" | ", a.Messages))
+        Assert.True(listada, "the list does not show the new salary")
+    End Sub
+
+    ''' <summary>BRA-06's Imprimir hands the salaries the search lists and the company's data to the report window.</summary>
+    <Fact>
+    Public Sub SalarioPersonalSeImprime()
+        Datos()
+        Dim informe As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Iniciar(), Formas.frmSalarioTercero)
+                           Barra(f, "tsbBuscar")
+                           Elegir(f.cboSeccion, "ADMIN BRADEVEX")
+                           Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()
+                           ans.OnForm = Function(d)
+                                            If Not TypeOf d Is frmReporteNet Then Return False
+                                            informe = DirectCast(d, frmReporteNet).g_Reporte
+                                            d.BeginInvoke(New Action(AddressOf d.Close))
+                                            Return True
+                                        End Function
+                           Barra(f, "tsbImprimir")
+                       End Sub)
+        Assert.True(informe IsNot Nothing, String.Join(" | ", a.Messages))
+        Assert.EndsWith("SALARIO_PERSONAL.rpt", informe.FileName)
+        Assert.Contains(informe.Rows.Cast(Of DataRow)(), Function(r) CStr(r("cod_ter")) = "BT91")
+        Assert.Equal("'" & CStr(Valor("SELECT UPPER(dat_entidad) FROM configuracion")) & "'", informe.DataDefinition.FormulaFields("informacion").Text)
     End Sub
 End Class

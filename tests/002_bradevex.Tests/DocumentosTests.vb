@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The documents the payroll posts (BRA-44, 46, 47, 48): each dialog, opened as its menu handler opens it, finds the
+''' The documents the payroll posts (BRA-44 to 48). BRA-44, 46, 47, 48: each dialog, opened as its menu handler opens it, finds the
 ''' generated payroll, and its save is refused because the program's saves end on 2021-12-10.
 ''' </summary>
 Public Class DocumentosTests
@@ -45,5 +45,45 @@ Public Class DocumentosTests
     <Fact>
     Public Sub ProvisionarVacaciones()
         Rechazado(Of frmGenerarvacacionesNomina)(Function() Formas.frmGenerarvacacionesNomina, "PROVISIONES BRADEVEX")
+    End Sub
+
+    ''' <summary>
+    ''' BRA-45: the employer contributions and parafiscales of a settled month are computed per employee and posted as an
+    ''' accrual and a payment to the PILA operator; the month is then closed for them.
+    ''' </summary>
+    <Fact>
+    Public Sub GenerarDocumentosPatronalesCierraElMes()
+        Datos()
+        AportesPatronales()
+        Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion, per_cerrado_patronal_parafiscal) VALUES (2911, '20260201', '20260228', 'FEBRERO', 'S', 291, 'N')")
+        Sql("INSERT IGNORE INTO nom_liquidar_nomina (ide_nomina, ide_periodo, ide_seccion, nom_seccion, cod_tercero, nit_tercero, nom_tercero, sal_basico, bas_devengado, dia_trabajados, fec_nomina, fec_liquidacion, ide_usuario) " &
+            "VALUES (29111, 2911, 291, 'ADMIN BRADEVEX', 'BT91', '2091', 'ANA PEREZ', 2400000, 2400000, 30, '20260228', '20260228', 1)")
+        Sql("INSERT IGNORE INTO nom_aporte_parafiscal (ide_parafiscal, nom_parafiscal, año_parafiscal, por_parafiscal, cod_depende, ide_seccion, cod_tercero, nit_tercero, nom_tercero, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " &
+            "VALUES (291, 'CAJA DE COMPENSACION', 2026, 4, 2, 291, 'BE91', '28001', 'EPS UNO', '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
+        Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cla_deduccion, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) " &
+            "VALUES (2911, 'SALUD EMPLEADO', 2026, 0, 4, 'Salud', 2, '250505', 'SALARIOS POR PAGAR'), (2912, 'PENSION EMPLEADO', 2026, 0, 4, 'Pensión', 2, '250505', 'SALARIOS POR PAGAR')")
+        Sql("INSERT IGNORE INTO nom_operador_planilla (ide_operador, cod_operador, nit_operador, nom_operador, cod_cuenta_banco, nom_cuenta_banco) VALUES (291, 'BE91', '28001', 'OPERADOR BRADEVEX', '111005', 'BANCOS')")
+        Sql("INSERT IGNORE INTO nom_salario_minimo (ide_salario_minimo, año_salario_minimo, val_salario_minimo) VALUES (291, 2026, 1423500)")
+        Sql("INSERT IGNORE INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, por_pension_empleado, por_pension_empleador, por_fondo_solidaridad, por_cesantias, por_cesantias_intereces, por_primaservicios) VALUES (1, 2026, 4, 8.5, 4, 12, 1, 8.33, 1, 8.33)")
+        Sql("INSERT IGNORE INTO nom_configuracion (ide_configuracion, nom_entidad) VALUES (1, 'COMERCIALIZADORA DEL VALLE DE PRUEBAS')")
+        Dim antes = CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'EGR' AND cod_ter = 'BE91'"))
+        Dim filas As Integer
+        Dim a = Ui.Run(Sub(ans)
+                           Dim m = Iniciar()
+                           AlAbrir(Of frmGenerarDocumentosPatronalesParafiscales)(ans, Sub(d)
+                                                                                          Dim p = Ui.Ctl(Of ComboBox)(d, "cboPeriodo")
+                                                                                          For i = 0 To p.Items.Count - 1
+                                                                                              If p.Items(i).ToString().EndsWith("--> FEBRERO") Then p.SelectedIndex = i : Exit For
+                                                                                          Next
+                                                                                          Elegir(Ui.Ctl(Of ComboBox)(d, "cboOperadorPlanilla"), "OPERADOR BRADEVEX")
+                                                                                          Ui.Ctl(Of Button)(d, "btnGenerar").PerformClick()
+                                                                                          filas = Ui.Ctl(Of DataGridView)(d, "dgvLiquidarAportes").RowCount
+                                                                                      End Sub)
+                           Clic(m, "tsmGenerarDocumentos")
+                       End Sub)
+        Dim msg = String.Join(" | ", a.Messages)
+        Assert.True(filas > 0, "nothing computed; messages: " & msg)
+        Assert.True("S" = CStr(Valor("SELECT per_cerrado_patronal_parafiscal FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 2911")), msg)
+        Assert.True(antes + 1 = CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'EGR' AND cod_ter = 'BE91'")), msg)
     End Sub
 End Class

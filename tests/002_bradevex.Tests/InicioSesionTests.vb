@@ -47,4 +47,70 @@ Public Class InicioSesionTests
                        End Sub)
         Assert.NotEmpty(a.Messages)
     End Sub
+
+    ''' <summary>BRA-02: the login's "Conexión..." dialog points the catalogue entry at a database of the server; the login lists it.</summary>
+    <Fact>
+    Public Sub ConexionGuardadaSeListaEnElLogin()
+        Dim listada As String = ""
+        Try
+            Dim a = Ui.Run(Sub(ans)
+                               Dim f = Abrir()
+                               ans.OnForm = Function(d)
+                                                If Not TypeOf d Is frmPropiedadesConexionRed Then Return False
+                                                d.BeginInvoke(New Action(Sub()
+                                                                             Dim c = DirectCast(d, frmPropiedadesConexionRed)
+                                                                             Try
+                                                                                 c.rbtMetodoConexionManual.Checked = True
+                                                                                 c.txtNombreEquipoRemoto.Text = Servidor
+                                                                                 c.btnBuscarBdFireBird.PerformClick()     ' lists the server's databases
+                                                                                 Elegir(c.cboBaseDatos, BaseDatos)
+                                                                                 c.txtDescripcion.Text = "EMPRESA DE PRUEBA RENOMBRADA"
+                                                                                 c.btnGuardar.PerformClick()
+                                                                             Catch ex As Exception
+                                                                                 ans.Messages.Add("Error: " & ex.ToString())
+                                                                             End Try
+                                                                             If c.Visible Then ans.Messages.Add("the dialog kept the data") : c.Close()
+                                                                         End Sub))
+                                                Return True
+                                            End Function
+                               ' The login's Designer keeps the button hidden (Visible False): its click handler is run.
+                               Ui.Invoke(f, "btnOpcionesRed_Click", f, EventArgs.Empty)
+                               listada = Ui.Ctl(Of ComboBox)(f, "cboBaseDatos").Text
+                           End Sub)
+            Assert.True("EMPRESA DE PRUEBA RENOMBRADA" = listada, "listed: " & listada & "; messages: " & String.Join(" | ", a.Messages))
+        Finally
+            Using c As New FirebirdSql.Data.FirebirdClient.FbConnection(Variables.g_strFb),
+                  cmd As New FirebirdSql.Data.FirebirdClient.FbCommand("UPDATE servidor_db SET descripcion = 'COMERCIALIZADORA DEL VALLE DE PRUEBAS' WHERE base_datos = 'sys_empresa'", c)
+                c.Open()
+                cmd.ExecuteNonQuery()
+            End Using
+        End Try
+    End Sub
+
+    ''' <summary>BRA-03: a double click on the login's logo opens the network diagnostics: ping and trace to this machine.</summary>
+    <Fact>
+    Public Sub DiagnosticoDeRed()
+        Dim ping As String = "", traza As String = ""
+        Ui.Run(Sub(ans)
+                   Dim f = Abrir()
+                   ans.OnForm = Function(d)
+                                    If Not TypeOf d Is frmReconexion Then Return False
+                                    d.BeginInvoke(New Action(Sub()
+                                                                 Dim r = DirectCast(d, frmReconexion)
+                                                                 r.txtNombreIPRemotoPING.Text = "127.0.0.1"
+                                                                 r.btnPing.PerformClick()
+                                                                 ping = r.txtResumenPING.Text
+                                                                 DirectCast(r.tbpTraza.Parent, TabControl).SelectedTab = r.tbpTraza
+                                                                 r.txtNombreIPRemotoTRAZA.Text = "127.0.0.1"
+                                                                 r.btnTraza.PerformClick()
+                                                                 traza = r.txtResumenTRAZA.Text
+                                                                 r.Close()
+                                                             End Sub))
+                                    Return True
+                                End Function
+                   Ui.Invoke(f, "picLogin_DoubleClick", f, EventArgs.Empty)
+               End Sub, DialogResult.Yes)
+        Assert.Contains("Ping realizado con éxito", ping)
+        Assert.Contains("127.0.0.1", traza)
+    End Sub
 End Class

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>Generate (BRA-42) and liquidate (BRA-43) the payroll of ADMIN BRADEVEX for its open period.</summary>
+''' <summary>Generate (BRA-42, with its CSV export) and liquidate (BRA-43) the payroll of ADMIN BRADEVEX for its open period.</summary>
 Public Class NominaTests
     Private Shared Sub Llenar(d As Form)
         Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMIN BRADEVEX")
@@ -14,15 +14,29 @@ Public Class NominaTests
         Datos()
         Sql("DELETE FROM nom_generar_nomina WHERE ide_periodo = 291")
         Dim filas As Integer
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "nomina-" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".csv")
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Iniciar(), Formas.frmGenerarNomina)
                            AlAbrir(Of frmGenerarNominaRegistro)(ans, Sub(d)
                                                                         Llenar(d)
                                                                         filas = d.dgvNomina.RowCount
+                                                                        d.btnExportar.PerformClick()
                                                                     End Sub)
+                           ' The export asks where to save the grid: the file dialog's own form gets the name and Save.
+                           Dim Registro = ans.OnForm
+                           ans.OnForm = Function(d)
+                                            Dim dlg = TryCast(Ui.Member(d, "owner"), SaveFileDialog)
+                                            If dlg Is Nothing Then Return Registro(d)
+                                            d.BeginInvoke(Sub()
+                                                              DirectCast(Ui.Member(dlg, "fileNameComboBox"), ComboBox).Text = archivo
+                                                              DirectCast(Ui.Member(dlg, "openSaveButton"), Button).PerformClick()
+                                                          End Sub)
+                                            Return True
+                                        End Function
                            Barra(f, "tsbNuevo")
                        End Sub)
         Assert.True(filas >= 1, "nothing generated; messages: " & String.Join(" | ", a.Messages))
+        Assert.Contains("ANA PEREZ", IO.File.ReadAllText(archivo, Text.Encoding.Default))
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM nom_generar_nomina WHERE ide_periodo = 291 AND ide_tercero_cargo = 291")))
     End Sub
 

@@ -2,10 +2,11 @@ Imports System.Windows.Forms
 
 ''' <summary>The payroll changes (BRA-27 to BRA-41): entry through each list form's Nuevo and its dialog, and the copy dialogs.</summary>
 Public Class NovedadesTests
-    ''' <summary>Registers a change of the concept for the employee 2091 of ADMIN BRADEVEX in its open period.</summary>
+    ''' <summary>Registers a change of the concept for the employee 2091 of ADMIN BRADEVEX in its open period, and prints the list.</summary>
     Private Shared Sub Registrar(Of TR As Form)(Lista As Func(Of Form), Tabla As String, Combo As String, Concepto As String)
         Datos()
         Sql("DELETE FROM " & Tabla & " WHERE cod_tercero = 'BT91'")
+        Dim informe As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Iniciar(), Lista())
                            AlAbrir(Of TR)(ans, Sub(d)
@@ -21,9 +22,19 @@ Public Class NovedadesTests
                                                    End If
                                                End Sub)
                            Barra(f, "tsbNuevo")
+                           ' The list searches again after the entry; Imprimir hands that search to the report window.
+                           ans.OnForm = Function(d)
+                                            If Not TypeOf d Is frmReporteNet Then Return False
+                                            informe = DirectCast(d, frmReporteNet).g_Reporte
+                                            d.BeginInvoke(New Action(AddressOf d.Close))
+                                            Return True
+                                        End Function
+                           Barra(f, "tsbImprimir")
                        End Sub)
         Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM " & Tabla & " WHERE cod_tercero = 'BT91' AND ide_periodo = 291")),
                     "no row; messages: " & String.Join(" | ", a.Messages))
+        Assert.True(informe IsNot Nothing, "no report; messages: " & String.Join(" | ", a.Messages))
+        Assert.Matches("\\Reportes\\novedad_[a-z]+\.rpt$", informe.FileName)
     End Sub
 
     <Fact>
@@ -75,20 +86,23 @@ Public Class NovedadesTests
     ''' Copies the changes of a closed period of OPERATIVOS into its open one, through the copy dialog the menu opens
     ''' modally; Columnas and Valores make the source row.
     ''' </summary>
-    Private Shared Sub Copiar(Of TC As Form)(Dialogo As Func(Of Form), Tabla As String, Columnas As String, Valores As String)
+    Private Shared Sub Copiar(Of TC As Form)(Menu As String, Tabla As String, Columnas As String, Valores As String)
         Datos()
         Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (292, 'OPERATIVOS BRADEVEX', 1)")
         Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (2921, '20260201', '20260228', 'FEBRERO', 'S', 292), (2922, '20260301', '20260331', 'MARZO', 'N', 292)")
         Sql("DELETE FROM " & Tabla & " WHERE ide_periodo IN (2921, 2922)")
         Sql("INSERT INTO " & Tabla & " (" & Columnas & ", ide_periodo, cod_tercero) VALUES (" & Valores & ", 2921, 'BT91')")
         Dim a = Ui.Run(Sub(ans)
-                           Iniciar()
+                           Dim m = Iniciar()
+                           ' The menu shows the dialog's default instance, which lists the sections when it is built:
+                           ' drop any instance built before the rows above existed, so the menu builds it anew.
+                           GetType(Global.bradevex.My.MyProject.MyForms).GetProperty(GetType(TC).Name).SetValue(Formas, Nothing)
                            AlAbrir(Of TC)(ans, Sub(d)
                                                    Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "OPERATIVOS BRADEVEX")
                                                    Primero(d, "cboPeriodoOrigen")
                                                    Primero(d, "cboPeriodoDestino")
                                                End Sub)
-                           Dialogo().ShowDialog()
+                           Clic(m, Menu)
                        End Sub)
         Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM " & Tabla & " WHERE ide_periodo = 2922 AND cod_tercero = 'BT91'")),
                     "not copied; messages: " & String.Join(" | ", a.Messages))
@@ -97,33 +111,33 @@ Public Class NovedadesTests
     Private Const C6 = ", cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion"
     Private Const V6 = ", '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
 
-    <Fact(Skip:="Order-dependent in the full suite run (the dialog lists sections when it is built): to be mended next session")>
+    <Fact>
     Public Sub CopiarAuxilio()
-        Copiar(Of frmCopiarNovedadAuxilio)(Function() Formas.frmCopiarNovedadAuxilio, "nom_novedad_auxilio", "ide_novedad_auxilio, ide_auxilio, val_novedad_auxilio" & C6, "29201, 291, 100000" & V6)
+        Copiar(Of frmCopiarNovedadAuxilio)("tsmCopiarAuxilio", "nom_novedad_auxilio", "ide_novedad_auxilio, ide_auxilio, val_novedad_auxilio" & C6, "29201, 291, 100000" & V6)
     End Sub
 
-    <Fact(Skip:="Order-dependent in the full suite run (the dialog lists sections when it is built): to be mended next session")>
+    <Fact>
     Public Sub CopiarBonificacion()
-        Copiar(Of frmCopiarNovedadBonificacion)(Function() Formas.frmCopiarNovedadBonificacion, "nom_novedad_bonificacion", "ide_novedad_bonificacion, ide_bonificacion, can_bonificacion, val_novedad_bonificacion" & C6, "29201, 291, 1, 100000" & V6)
+        Copiar(Of frmCopiarNovedadBonificacion)("tsmCopiarBonificacion", "nom_novedad_bonificacion", "ide_novedad_bonificacion, ide_bonificacion, can_bonificacion, val_novedad_bonificacion" & C6, "29201, 291, 1, 100000" & V6)
     End Sub
 
-    <Fact(Skip:="Order-dependent in the full suite run (the dialog lists sections when it is built): to be mended next session")>
+    <Fact>
     Public Sub CopiarIncentivo()
-        Copiar(Of frmCopiarNovedadIncentivo)(Function() Formas.frmCopiarNovedadIncentivo, "nom_novedad_incentivo", "ide_novedad_incentivo, ide_incentivo, can_incentivo, val_novedad_incentivo" & C6, "29201, 291, 1, 100000" & V6)
+        Copiar(Of frmCopiarNovedadIncentivo)("CopiarIncentivoToolStripMenuItem", "nom_novedad_incentivo", "ide_novedad_incentivo, ide_incentivo, can_incentivo, val_novedad_incentivo" & C6, "29201, 291, 1, 100000" & V6)
     End Sub
 
-    <Fact(Skip:="Order-dependent in the full suite run (the dialog lists sections when it is built): to be mended next session")>
+    <Fact>
     Public Sub CopiarRetroactivo()
-        Copiar(Of frmCopiarNovedadRetroactivoSueldo)(Function() Formas.frmCopiarNovedadRetroactivoSueldo, "nom_novedad_retroactivo", "ide_novedad_retroactivo, ide_retroactivo, val_novedad_retroactivo" & C6, "29201, 291, 100000" & V6)
+        Copiar(Of frmCopiarNovedadRetroactivoSueldo)("tsmCopiarRetroactivo", "nom_novedad_retroactivo", "ide_novedad_retroactivo, ide_retroactivo, val_novedad_retroactivo" & C6, "29201, 291, 100000" & V6)
     End Sub
 
-    <Fact(Skip:="Order-dependent in the full suite run (the dialog lists sections when it is built): to be mended next session")>
+    <Fact>
     Public Sub CopiarDeduccion()
-        Copiar(Of frmCopiarNovedadDeduccion)(Function() Formas.frmCopiarNovedadDeduccion, "nom_novedad_deduccion", "ide_novedad_deduccion, ide_deduccion, val_novedad_deduccion, cod_cuenta_egreso, nom_cuenta_egreso", "29201, 291, 30000, '250505', 'SALARIOS POR PAGAR'")
+        Copiar(Of frmCopiarNovedadDeduccion)("tsmCopiarDeduccion", "nom_novedad_deduccion", "ide_novedad_deduccion, ide_deduccion, val_novedad_deduccion, cod_cuenta_egreso, nom_cuenta_egreso", "29201, 291, 30000, '250505', 'SALARIOS POR PAGAR'")
     End Sub
 
-    <Fact(Skip:="Order-dependent in the full suite run (the dialog lists sections when it is built): to be mended next session")>
+    <Fact>
     Public Sub CopiarDescuento()
-        Copiar(Of frmCopiarNovedadDescuento)(Function() Formas.frmCopiarNovedadDescuento, "nom_novedad_descuento", "ide_novedad_descuento, ide_descuento, val_novedad_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso", "29201, 291, 30000, 1, '250505', 'SALARIOS POR PAGAR'")
+        Copiar(Of frmCopiarNovedadDescuento)("tsmCopiarDescuento", "nom_novedad_descuento", "ide_novedad_descuento, ide_descuento, val_novedad_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso", "29201, 291, 30000, 1, '250505', 'SALARIOS POR PAGAR'")
     End Sub
 End Class

@@ -116,8 +116,6 @@ Friend Module Sesion
         Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, ide_seccion, cod_depende, por_aporte_cesantias) VALUES (291, 'FONDO CESANTIAS UNO', 2026, 291, 2, 8.33)")
         Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " &
             "VALUES (291, 'BT91', 2026, 2400000, 80000, 10000, 30, 291, 291, 291, '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
-        Const C6 = "cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion"
-        Const V6 = "'2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
         Const N4 = "cod_cuenta_debito_causacion_niif, nom_cuenta_debito_causacion_niif, cod_cuenta_credito_causacion_niif, nom_cuenta_credito_causacion_niif"
         Const W4 = "'510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
         For Each c In {"auxilio", "bonificacion", "horasextras", "incentivo", "primas", "vacaciones"}
@@ -128,6 +126,16 @@ Friend Module Sesion
         Sql("INSERT IGNORE INTO nom_descuento (ide_descuento, nom_descuento, año_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) VALUES (291, 'DESCUENTO PRUEBA', 2026, 1, '250505', 'SALARIOS POR PAGAR')")
         For Each c In {"primaservicios", "vacaciones"}
             Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", val_aporte_" & c & ", por_aporte_" & c & ", cod_depende, ide_seccion, " & C6 & ") VALUES (291, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 0, 1, 291, " & V6 & ")")
+        Next
+    End Sub
+
+    Private Const C6 = "cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion"
+    Private Const V6 = "'2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
+
+    ''' <summary>The year's employer health, pension and risk contributions of ADMIN BRADEVEX, with their accounts.</summary>
+    Public Sub AportesPatronales()
+        For Each c In {"salud", "pension", "arp"}
+            Sql("INSERT IGNORE INTO nom_aporte_patronal_" & c & " (ide_patronal_" & c & ", ide_patronal, nom_patronal_" & c & ", año_patronal_" & c & ", val_patronal_" & c & ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad, " & C6 & ") VALUES (291, 1, 'APORTE " & c.ToUpper() & "', 2026, 0, 8.5, 2, 291, 291, " & V6 & ")")
         Next
     End Sub
 
