@@ -3,6 +3,10 @@
 -- User admin, password "admin" (con_usuario is the programs' MD5: lower-case hex of the UTF-8 bytes).
 INSERT IGNORE INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo)
   VALUES (1, 'admin', 'ADMINISTRADOR DEL SISTEMA', MD5('admin'), 'S', 'S');
+-- User sys, password "sys": the security program (008) shows its Configuración menu (programs, options, update check)
+-- and its Ventana menu to this user alone (mdiMenu_Load); an administrator, like admin.
+INSERT IGNORE INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo)
+  VALUES (2, 'sys', 'ADMINISTRADOR DE SEGURIDAD', MD5('sys'), 'S', 'S');
 INSERT INTO configuracion (nom_entidad, nit_entidad, dat_entidad, codigo_departamento, nom_departamento,
                            codigo_municipio, nom_municipio, norma_niif)
   SELECT 'COMERCIALIZADORA DEL VALLE DE PRUEBAS', '900000001', 'CALLE 1 # 2-3 CALI', '76', 'VALLE DEL CAUCA',

@@ -158,7 +158,7 @@ L0:   f_blnError()
       ' This flag is a global that Modificar sets to True, so it is cleared before the dialog
       ' opens.
       Variables.g_blnEditando = False
-      frmniifregistro.ShowDialog()
+      frmcorreoregistro.ShowDialog()
       If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
          Me.Dispose()
       End If
@@ -174,13 +174,10 @@ L0:   f_blnError()
       If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, My.Application.Info.ProductName) = MsgBoxResult.No Then Exit Sub
       ' If an error occurs, execution jumps to L0, where the open transaction is undone.
       g_Tran = cn.BeginTransaction()
-      SqlS.f_intSQL("DELETE FROM nom_salario_minimo WHERE ide_salario_minimo ='" & Replace(Me.dgvsalario.Rows(Me.m_intRow).Cells("ide_salario_minimo").Value.ToString, "'", "''") & "'", cn, g_Tran)
+      SqlS.f_intSQL("UPDATE configuracion SET envia = 'N' WHERE cod_entidad <> '0'", cn, g_Tran)
       g_Tran.Commit()
       Me.dgvsalario.Rows.RemoveAt(Me.m_intRow)
-      With Me.dgvsalario
-         .DataSource = SqlS.f_dsDataSet("SELECT * FROM nom_salario_minimo ORDER BY ide_salario_minimo", "nom_salario_minimo", cn, Nothing)
-         .DataMember = "nom_salario_minimo"
-      End With
+      LLenarsalario()
       If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
          Me.Dispose()
       End If

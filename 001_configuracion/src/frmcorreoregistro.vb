@@ -4,26 +4,10 @@ Public Class frmcorreoregistro
         Dim blnEncontrado As Boolean      'Ejecuta la busqueda en la base de datos
         Dim lblnEditando As Boolean       'Variables para verificar si es un nuevo registro o si es una edicion
         lblnEditando = g_blnEditando
-        If Not lblnEditando Then
-            ' Quotes are doubled so the text stays inside the SQL literal.
-            blnEncontrado = SqlS.f_blnEncontrado("nom_salario_minimo", "año_salario_minimo='" & Replace(txtCargo.Text, "'", "''") & "' ", "año_salario_minimo", g_strConexion)
-            If blnEncontrado Then    'Si existe ya el codigo
-                MsgBox("El año ya se encuentra registrada.", _
-                MsgBoxStyle.Information + MsgBoxStyle.OkOnly, _
-                My.Application.Info.ProductName)
-                txtCargo.Focus()
-                Exit Sub
-            End If
-            g_Tran = cn.BeginTransaction
-        ElseIf lblnEditando = cblnEditando Then    'Si se trata de editar, actualiza la configuracion de envio
-
-            g_Tran = cn.BeginTransaction
-            ' Sets the flag on every row except cod_entidad '0': 'S' when SI is checked, otherwise
-            ' 'N'.
-            SqlS.f_intSQL("UPDATE Configuracion SET envia = '" & IIf(rbtsi.Checked, "S", "N") & "' " & "WHERE cod_entidad <> '0'", cn, g_Tran)
-        End If
-        ' Both branches begin a transaction first, because g_blnEditando is either False or True;
-        ' a new record commits an empty transaction.
+        ' The flag lives in the company's configuracion row: a new record and an edit both set it
+        ' on every row except cod_entidad '0': 'S' when SI is checked, otherwise 'N'.
+        g_Tran = cn.BeginTransaction
+        SqlS.f_intSQL("UPDATE Configuracion SET envia = '" & IIf(rbtsi.Checked, "S", "N") & "' " & "WHERE cod_entidad <> '0'", cn, g_Tran)
         g_Tran.Commit()
         MyBase.Close()
     End Sub

@@ -179,7 +179,7 @@ L0:
 
         g_blnEditando = False
 
-        frmniifregistro.ShowDialog()
+        frmfacturaregistro.ShowDialog()
 
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()
@@ -207,16 +207,13 @@ MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, My.Appl
         ' DeshacerTransaccion.
         g_Tran = cn.BeginTransaction
 
-        ' Single quotes are doubled so the value stays inside the SQL string literal.
-        strResultado = SqlS.f_intSQL("DELETE FROM nom_salario_minimo WHERE ide_salario_minimo ='" & Replace(dgvsalario.Rows(m_intRow).Cells("ide_salario_minimo").Value.ToString, "'", "''") & "'", cn, g_Tran)
+        ' The listed record is the company's digital-invoice flag in configuracion: deleting it clears it.
+        strResultado = SqlS.f_intSQL("UPDATE configuracion SET digital = 'N' WHERE cod_entidad <> '0'", cn, g_Tran)
         g_Tran.Commit()
 
         dgvsalario.Rows.RemoveAt(m_intRow)
 
-        With dgvsalario
-            .DataSource = SqlS.f_dsDataSet("SELECT * FROM nom_salario_minimo ORDER BY ide_salario_minimo", "nom_salario_minimo", cn, Nothing)
-            .DataMember = "nom_salario_minimo"
-        End With
+        LLenarsalario()
 
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()

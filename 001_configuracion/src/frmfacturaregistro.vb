@@ -4,20 +4,10 @@ Public Class frmfacturaregistro
 
     Private Sub Guardarsalario()
         Dim blnTransaccionActiva As Boolean = True
-        ' Adding checks the year for duplicates; editing sets the digital flag on every company
+        ' The flag lives in the company's configuracion row: adding and editing both set it on every company
         ' except entity '0'.
         Select Case Variables.g_blnEditando
-            Case False
-                ' Doubling quotes keeps the typed year from breaking the SQL literal. A duplicate
-                ' returns before any transaction starts, so nothing is committed.
-                If f_blnEncontrado("nom_salario_minimo", "año_salario_minimo='" & Replace(txtCargo.Text, "'", "''") & "' ", "año_salario_minimo", g_strConexion) Then
-                    MsgBox("El año ya se encuentra registrada.", MsgBoxStyle.Information, My.Application.Info.ProductName)
-                    txtCargo.Focus()
-                    Return
-                Else
-                    Variables.g_Tran = Variables.cn.BeginTransaction
-                End If
-            Case True
+            Case False, True
                 Variables.g_Tran = Variables.cn.BeginTransaction
                 ' Stores 'S' when SI is selected, otherwise 'N'.
                 f_intSQL("UPDATE Configuracion SET digital = '" & IIf(rbtsi.Checked = True, "S", "N") & "' " & _

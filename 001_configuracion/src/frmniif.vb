@@ -266,9 +266,8 @@ Err_SQL_LLenarMotivo:
         '   Inicia transaccion para eliminar el registro
         g_Tran = cn.BeginTransaction
 
-        '   Elimina el registro
-        f_intSQL("DELETE FROM nom_salario_minimo WHERE ide_salario_minimo ='" &
-                  Replace(dgvsalario.Rows(m_intRow).Cells("ide_salario_minimo").Value.ToString, "'", "''") & "'", Variables.cn, g_Tran)
+        '   Elimina la norma NIIF de la configuracion de la empresa
+        f_intSQL("UPDATE configuracion SET norma_niif = 'N' WHERE cod_entidad <> '0'", Variables.cn, g_Tran)
 
 
         ' Commit comes before the grid changes, so a failed delete jumps to the handler with the
@@ -279,10 +278,7 @@ Err_SQL_LLenarMotivo:
         dgvsalario.Rows.RemoveAt(m_intRow)
 
         '   Se refresca el grid 
-        With dgvsalario
-            .DataSource = f_dsDataSet("SELECT * FROM nom_salario_minimo ORDER BY ide_salario_minimo", "nom_salario_minimo", cn)
-            .DataMember = "nom_salario_minimo"
-        End With
+        LLenarsalario()
 
 
         '------------------------------------------------------------------------------

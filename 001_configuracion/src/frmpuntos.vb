@@ -184,16 +184,13 @@ L0:
         'se crea el nuevo objeto transaccion en el ámbito del objeto conexión
 
         Variables.g_Tran = Variables.cn.BeginTransaction
-        ' Single quotes are doubled so the value stays inside the SQL literal.
-        SqlS.f_intSQL("DELETE FROM nom_salario_minimo WHERE ide_salario_minimo ='" & Me.dgvsalario.Rows(m_intRow).Cells("ide_salario_minimo").Value.ToString.Replace("'", "''") & "'", Variables.cn, Variables.g_Tran)
+        ' The listed record is the company's points setting in configuracion: deleting it clears it.
+        SqlS.f_intSQL("UPDATE configuracion SET aplica_puntos = 'N', base_calculo = 0, puntos = 0 WHERE cod_entidad <> '0'", Variables.cn, Variables.g_Tran)
         ' The commit comes before the grid row is removed, so a failed delete leaves the grid
         ' unchanged. L0 then rolls the transaction back.
         Variables.g_Tran.Commit()
         Me.dgvsalario.Rows.RemoveAt(m_intRow)
-        With Me.dgvsalario
-            .DataSource = SqlS.f_dsDataSet("SELECT * FROM nom_salario_minimo ORDER BY ide_salario_minimo", "nom_salario_minimo", Variables.cn, Nothing)
-            .DataMember = "nom_salario_minimo"
-        End With
+        LLenarsalario()
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If

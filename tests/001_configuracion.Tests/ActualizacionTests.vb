@@ -3,6 +3,9 @@ Imports System.IO
 ''' <summary>
 ''' CFG-16: Ayuda › Buscar Actualizaciones… compares the version stamp on the FTP server named in the version
 ''' row with the local one and downloads the newer program. Served here by vsftpd on 127.0.0.1.
+''' With the newer program downloaded the form starts the updater (out/sys_act_mod, stubs/sysactmod) and ends the
+''' process (End), which would end the test runner: the updater is set aside during the test, so the form takes its
+''' own path for a missing updater and what can be followed in-process (the download) is checked.
 ''' </summary>
 Public Class ActualizacionTests
     Private Const Puerto As Integer = 2131
@@ -14,15 +17,15 @@ Public Class ActualizacionTests
         For Each d In {Raiz, Destino, Vacio}
             Directory.CreateDirectory(d)
         Next
-        ' The program starts the updater and ends when there is one; here only the download can be followed.
-        Dim HayActualizador = File.Exists(Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe"))
-        File.WriteAllText(Path.Combine(Raiz, "version.txt"), If(HayActualizador, "2001-01-01 10:00:00", "2030-01-01 10:00:00"))
+        Dim Actualizador = Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
+        File.WriteAllText(Path.Combine(Raiz, "version.txt"), "2030-01-01 10:00:00")
         File.WriteAllText(Path.Combine(Raiz, "configuracion.exe"), "version nueva")
         File.WriteAllText(Path.Combine(Dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & Puerto,
             "anonymous_enable=YES", "local_enable=NO", "anon_root=" & Raiz, "ftp_username=daemon", "nopriv_user=nobody",
             "secure_chroot_dir=" & Vacio, "background=NO", "seccomp_sandbox=NO", "pasv_min_port=40100", "pasv_max_port=40200"}) & vbLf)
         Dim Ftp = Process.Start(New ProcessStartInfo("vsftpd", Path.Combine(Dir, "vsftpd.conf")) With {.UseShellExecute = False})
         Try
+            If File.Exists(Actualizador) Then File.Move(Actualizador, Actualizador & ".aparte")
             Threading.Thread.Sleep(500)
             Dim a = Ui.Run(Sub(r)
                                Dim Mdi = Iniciar()
@@ -40,13 +43,10 @@ Public Class ActualizacionTests
                            End Sub, DialogResult.Yes)
             Assert.Contains("Desea buscar Actualizaciones?", a.Messages)
             Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "version.txt")))
-            If HayActualizador Then
-                Assert.False(File.Exists(Path.Combine(Destino, "configuracion.exe")))
-            Else
-                Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Destino, "configuracion.exe")))
-            End If
+            Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Destino, "configuracion.exe")))
         Finally
             Ftp.Kill()
+            If File.Exists(Actualizador & ".aparte") Then File.Move(Actualizador & ".aparte", Actualizador)
             Ejecutar("UPDATE version SET descargando = NULL, ruta_ftp = NULL WHERE ide_programa = 18")
         End Try
     End Sub

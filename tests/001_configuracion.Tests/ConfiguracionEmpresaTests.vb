@@ -7,8 +7,12 @@ Public Class ConfiguracionEmpresaTests
         Return Convert.ToString(Consulta("SELECT " & Columna & " FROM configuracion").Rows(0)(0))
     End Function
 
-    ''' <summary>Opens the flag's list, runs Modificar with SI chosen (Llenar adds the rest) and prints.</summary>
-    Private Shared Sub Activar(Menu As String, Forma As String, Llenar As Action(Of Form), Optional Nuevo As Boolean = False)
+    ''' <summary>
+    ''' Opens the flag's list, runs Modificar (or Nuevo) with SI chosen (Llenar adds the rest, Guardado checks it),
+    ''' prints, and deletes the listed setting with Eliminar, which clears the flag in Columna again.
+    ''' </summary>
+    Private Shared Sub Activar(Menu As String, Forma As String, Columna As String, Llenar As Action(Of Form),
+                               Optional Nuevo As Boolean = False, Optional Guardado As Action = Nothing)
         Ui.Run(Sub(a)
                    Dim f = Abrir(Iniciar(), Menu, Forma)
                    AlAbrir(a, Sub(d)
@@ -16,8 +20,13 @@ Public Class ConfiguracionEmpresaTests
                                   If Llenar IsNot Nothing Then Llenar(d)
                               End Sub)
                    If Nuevo Then Clic(f, "tsmNuevo") Else Clic(f, "tsmModificar")
+                   Assert.Equal("S", Valor(Columna))
+                   If Guardado IsNot Nothing Then Guardado()
                    Clic(f, "tsmImprimir")
                    Assert.Equal("'COMERCIALIZADORA DEL VALLE DE PRUEBAS'", Reporte.DataDefinition.FormulaFields("Entidad").Text)
+                   Clic(f, "tsmEliminar")
+                   Assert.Equal("N", Valor(Columna))
+                   Assert.Equal("N", Convert.ToString(Grilla(f, "dgvsalario").Rows(0).Cells("nit_gerente").Value))
                End Sub, DialogResult.Yes)
     End Sub
 
@@ -28,14 +37,16 @@ Public Class ConfiguracionEmpresaTests
     <Fact>
     Public Sub PuntosCliente()
         Restaurar("aplica_puntos", "N")
-        Activar("PuntosClienteToolStripMenuItem", "frmpuntos", Sub(d)
-                                                                  Texto(d, "txtCargo").Text = "10000"
-                                                                  Texto(d, "txtnivel").Text = "3"
-                                                              End Sub)
-        Assert.Equal("S", Valor("aplica_puntos"))
-        Assert.Equal(10000D, CDec(Valor("base_calculo")))
-        Assert.Equal(3D, CDec(Valor("puntos")))
-        Restaurar("aplica_puntos", "N")
+        Activar("PuntosClienteToolStripMenuItem", "frmpuntos", "aplica_puntos",
+                Sub(d)
+                    Texto(d, "txtCargo").Text = "10000"
+                    Texto(d, "txtnivel").Text = "3"
+                End Sub,
+                Guardado:=Sub()
+                              Assert.Equal(10000D, CDec(Valor("base_calculo")))
+                              Assert.Equal(3D, CDec(Valor("puntos")))
+                          End Sub)
+        Assert.Equal(0D, CDec(Valor("puntos")))
     End Sub
 
     <Fact>
@@ -43,30 +54,25 @@ Public Class ConfiguracionEmpresaTests
         Dim Antes = Valor("norma_niif")
         Try
             Restaurar("norma_niif", "N")
-            Activar("NormaInternacionalNIIFToolStripMenuItem", "frmniif", Nothing, Nuevo:=True)
-            Assert.Equal("S", Valor("norma_niif"))
-            Restaurar("norma_niif", "N")
-            Activar("NormaInternacionalNIIFToolStripMenuItem", "frmniif", Nothing)
-            Assert.Equal("S", Valor("norma_niif"))
+            Activar("NormaInternacionalNIIFToolStripMenuItem", "frmniif", "norma_niif", Nothing, Nuevo:=True)
+            Activar("NormaInternacionalNIIFToolStripMenuItem", "frmniif", "norma_niif", Nothing)
         Finally
             Restaurar("norma_niif", Antes)
         End Try
     End Sub
 
     <Fact>
-    Public Sub FacturaDigital()
+    Public Sub FacturaDigitalDesdeNuevoYModificar()
         Restaurar("digital", "N")
-        Activar("FacturaDigitalToolStripMenuItem", "frmfactura", Nothing)
-        Assert.Equal("S", Valor("digital"))
-        Restaurar("digital", "N")
+        Activar("FacturaDigitalToolStripMenuItem", "frmfactura", "digital", Nothing, Nuevo:=True)
+        Activar("FacturaDigitalToolStripMenuItem", "frmfactura", "digital", Nothing)
     End Sub
 
     <Fact>
-    Public Sub EnvioDeCorreo()
+    Public Sub EnvioDeCorreoDesdeNuevoYModificar()
         Restaurar("envia", "N")
-        Activar("EnvioDeCorreoToolStripMenuItem", "frmcorreo", Nothing)
-        Assert.Equal("S", Valor("envia"))
-        Restaurar("envia", "N")
+        Activar("EnvioDeCorreoToolStripMenuItem", "frmcorreo", "envia", Nothing, Nuevo:=True)
+        Activar("EnvioDeCorreoToolStripMenuItem", "frmcorreo", "envia", Nothing)
     End Sub
 
     <Fact>

@@ -7,21 +7,30 @@ Public Class CatalogosTests
 
     <Fact>
     Public Sub Programa_SeCreaSeModificaYSeElimina()
-        Sesion.Iniciar()
+        Sesion.Iniciar(SYS)
         Dim n = Unico()
         Ui.Run(Sub(a)
                    Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Assert.True(Ui.Item(m, "tsmConfiguracion").Visible)
                    Ui.Item(m, "tsmProgramas").PerformClick()
                    Dim f = Frm.frmPrograma
-                   g_blnEditando = False                      ' as tsmNuevo_Click, before its dialog
-                   Dim reg = Ui.Show(Of frmProgramaRegistro)(Frm.frmProgramaRegistro)
-                   reg.txtIdePrograma.Text = CStr(n) : reg.txtPrograma.Text = "PROGRAMA " & n
-                   reg.btnAceptar.PerformClick()
-                   Assert.Equal("PROGRAMA " & n, Valor("SELECT nom_programa FROM seg_programa WHERE ide_programa=" & n))
-                   reg.txtIdePrograma.Text = CStr(n) : reg.txtPrograma.Text = "OTRO"
-                   reg.btnAceptar.PerformClick()               ' the same code twice is refused
+                   Dim guardado = ""
+                   a.OnForm = Function(d)                     ' Nuevo: the dialog stays open for the next program
+                                  Dim r = TryCast(d, frmProgramaRegistro)
+                                  If r Is Nothing Then Return False
+                                  d.BeginInvoke(Sub()
+                                                    r.txtIdePrograma.Text = CStr(n) : r.txtPrograma.Text = "PROGRAMA " & n
+                                                    r.btnAceptar.PerformClick()
+                                                    guardado = Valor("SELECT nom_programa FROM seg_programa WHERE ide_programa=" & n)
+                                                    r.txtIdePrograma.Text = CStr(n) : r.txtPrograma.Text = "OTRO"
+                                                    r.btnAceptar.PerformClick()      ' the same code twice is refused
+                                                    r.Close()
+                                                End Sub)
+                                  Return True
+                              End Function
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Assert.Equal("PROGRAMA " & n, guardado)
                    Assert.Contains("ya se encuentra registrado", a.LastMessage)
-                   reg.Close()
                    Assert.NotNull(Fila(f.dgvPrograma, "ide_programa", n))
 
                    f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")
@@ -46,11 +55,12 @@ Public Class CatalogosTests
 
     <Fact>
     Public Sub Opcion_SeCreaEnSuProgramaYSeElimina()
-        Sesion.Iniciar()
+        Sesion.Iniciar(SYS)
         Dim n = Unico()
         Ejecutar("INSERT INTO seg_programa(ide_programa, nom_programa) VALUES(" & n & ", 'PROGRAMA " & n & "')")
         Ui.Run(Sub(a)
                    Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Assert.True(Ui.Item(m, "tsmConfiguracion").Visible)
                    Ui.Item(m, "tsmOpciones").PerformClick()
                    Dim f = Frm.frmOpcion
                    f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")

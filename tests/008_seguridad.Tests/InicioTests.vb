@@ -2,43 +2,57 @@
 Public Class InicioTests
 
     ''' <summary>
-    ''' The checks btnAceptar makes, in its order, on the login as its Shown leaves it (entity chosen,
-    ''' connection open); Load's catalogue read is left out here.
+    ''' Starts the program as My.Application does (the login form shown: its Load lists the catalogue's companies,
+    ''' its Shown picks the first and connects), types the user and password and clicks Aceptar; gives the login.
     ''' </summary>
-    Private Shared Function Ingresar(contraseña As String) As Boolean
-        Sesion.Iniciar()
-        g_strNombreUsuario = "" : g_intIdeUsuario = 0
-        Dim f = Frm.frmInicioSesion2
+    Private Shared Function Ingresar(contraseña As String, ByRef empresas As String()) As frmInicioSesion2
+        If cn.State <> ConnectionState.Closed Then cn.Close()
+        g_strNombreUsuario = "" : g_intIdeUsuario = 0 : g_strBaseDatos = ""
+        Dim f = Ui.Show(Of frmInicioSesion2)(Frm.frmInicioSesion2)
+        empresas = f.cboBaseDatos.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToArray()
         f.txtUsuario.Text = USUARIO : f.txtContraseña.Text = contraseña
-        Return CBool(Ui.Invoke(f, "f_blnUsuarioActivo")) AndAlso CBool(Ui.Invoke(f, "f_blnUsuarioAdministrador")) AndAlso
-            f.f_blnConexionExitosa()
+        f.btnAceptar.PerformClick()
+        Ui.Pump(300)
+        Return f
     End Function
 
     <Fact>
     Public Sub Administrador_Ingresa()
+        Dim empresas As String() = Nothing
         Dim a = Ui.Run(Sub()
-                           Assert.True(Ingresar(CONTRASEÑA))
+                           Dim f = Ingresar(CONTRASEÑA, empresas)
+                           Assert.Equal(ConnectionState.Open, cn.State)
+                           Assert.False(f.Visible)
+                           Assert.True(Frm.mdiMenu.Visible)                       ' what the login opens next
+                           Assert.True(Frm.frmUsuario.Visible)
+                           Assert.False(Ui.Item(Frm.mdiMenu, "tsmConfiguracion").Visible)     ' user sys's alone
                            Assert.Equal(USUARIO, g_strNombreUsuario)
                            Assert.Equal(1, g_intIdeUsuario)
-                           Ui.Show(Of mdiMenu)(Frm.mdiMenu)                ' what the login opens next
-                           Assert.True(Frm.frmUsuario.Visible)
+                           Assert.Equal("sys_empresa", g_strBaseDatos)
                            Assert.Equal("1.0.0", Valor("SELECT ver_instalada FROM version WHERE ide_programa=16"))
                        End Sub)
+        Assert.Equal({"COMERCIALIZADORA DEL VALLE DE PRUEBAS"}, empresas)
         Assert.Empty(a.Messages)
     End Sub
 
     <Fact>
     Public Sub ContraseñaErrada_NoIngresa()
-        Dim a = Ui.Run(Sub() Assert.False(Ingresar("no-es-la-clave")))
+        Dim empresas As String() = Nothing
+        Dim a = Ui.Run(Sub()
+                           Dim f = Ingresar("no-es-la-clave", empresas)
+                           Assert.True(f.Visible)
+                           Assert.False(Frm.mdiMenu.Visible)
+                       End Sub)
         Assert.Contains("es incorrecta", a.LastMessage)
         Assert.Equal("", g_strNombreUsuario)
     End Sub
 
     <Fact>
     Public Sub Ventanas_SeOrganizanYSeCierran()
-        Sesion.Iniciar()
+        Sesion.Iniciar(SYS)
         Ui.Run(Sub(a)
                    Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Assert.True(Ui.Item(m, "tsmVentana").Visible)
                    Ui.Item(m, "tsmProgramas").PerformClick()
                    Assert.Equal(2, m.MdiChildren.Length)
                    Ui.Item(m, "tsmCascada").PerformClick()
@@ -75,15 +89,55 @@ Public Class InicioTests
                    Assert.Contains("Desea salir", a.LastMessage)
                End Sub, DialogResult.Yes)
     End Sub
+    ''' <summary>
+    ''' SEG-08: Configuración › Buscar Actualizaciones compares the version stamp on the FTP server of the version row
+    ''' (vsftpd on 127.0.0.1 here) with the local one and downloads the newer program into version.ruta. The form then
+    ''' starts the updater (out/sys_act_mod) and ends the process, which would end the test runner: the updater is set
+    ''' aside during the test, so the form takes its own path for a missing updater and the download is checked.
+    ''' </summary>
     <Fact>
-    Public Sub BuscarActualizaciones_SinServidorNoDescargaNada()
-        Sesion.Iniciar()
-        Dim a = Ui.Run(Sub()
-                           Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
-                           Ui.Item(m, "BuscarActualizacionesToolStripMenuItem").PerformClick()
-                           Ui.Pump(300)
-                           Assert.Empty(m.MdiChildren.Where(Function(c) TypeOf c Is frmActualizacion))
-                       End Sub, DialogResult.Yes)
-        Assert.Equal({"Desea buscar Actualizaciones?"}, a.Messages)
+    Public Sub BuscarActualizaciones_DescargaLaVersionMasNueva()
+        Const PUERTO As Integer = 2132
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "seg08-" & Unico())
+        Dim raiz = IO.Path.Combine(dir, "ftp"), destino = IO.Path.Combine(dir, "destino"), vacio = IO.Path.Combine(dir, "vacio")
+        For Each d In {raiz, destino, vacio}
+            IO.Directory.CreateDirectory(d)
+        Next
+        IO.File.WriteAllText(IO.Path.Combine(raiz, "version.txt"), "2030-01-01 10:00:00")
+        IO.File.WriteAllText(IO.Path.Combine(raiz, "seguridad.exe"), "version nueva")
+        IO.File.WriteAllText(IO.Path.Combine(dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & PUERTO,
+            "anonymous_enable=YES", "local_enable=NO", "anon_root=" & raiz, "ftp_username=daemon", "nopriv_user=nobody",
+            "secure_chroot_dir=" & vacio, "background=NO", "seccomp_sandbox=NO", "pasv_min_port=40201", "pasv_max_port=40299"}) & vbLf)
+        Dim actualizador = IO.Path.Combine(IO.Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
+        Dim ftp = Process.Start(New ProcessStartInfo("vsftpd", IO.Path.Combine(dir, "vsftpd.conf")) With {.UseShellExecute = False})
+        Try
+            If IO.File.Exists(actualizador) Then IO.File.Move(actualizador, actualizador & ".aparte")
+            Threading.Thread.Sleep(500)
+            Sesion.Iniciar(SYS)
+            Dim a = Ui.Run(Sub()
+                               Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                               Assert.True(Ui.Item(m, "tsmConfiguracion").Visible)
+                               ' Started without arguments, as scripts/start.sh starts it (here the process is the test runner).
+                               Dim app = seguridad.My.MyProject.Application
+                               app.GetType().GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                   SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}), Nothing)
+                               Using cmd As New SqlClient.SqlCommand("UPDATE version SET descargando = 'N', ruta_ftp = @ftp, usuario_ftp = 'anonymous', password_ftp = 'x', ruta = @ruta, nom_exe = 'seguridad' WHERE ide_programa = 16", cn)
+                                   cmd.Parameters.AddWithValue("@ftp", "ftp://127.0.0.1:" & PUERTO & "/")
+                                   cmd.Parameters.AddWithValue("@ruta", destino)
+                                   cmd.ExecuteNonQuery()
+                               End Using
+                               Ui.Item(m, "BuscarActualizacionesToolStripMenuItem").PerformClick()
+                               For i = 1 To 100
+                                   If Not m.MdiChildren.Any() OrElse m.MdiChildren.All(Function(c) TypeOf c IsNot frmActualizacion) Then Exit For
+                                   Ui.Pump(100)
+                               Next
+                           End Sub, DialogResult.Yes)
+            Assert.Equal({"Desea buscar Actualizaciones?"}, a.Messages)
+            Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(destino, "seguridad.exe")))
+        Finally
+            ftp.Kill()
+            If IO.File.Exists(actualizador & ".aparte") Then IO.File.Move(actualizador & ".aparte", actualizador)
+            Ejecutar("UPDATE version SET descargando = NULL, ruta_ftp = NULL WHERE ide_programa = 16")
+        End Try
     End Sub
 End Class

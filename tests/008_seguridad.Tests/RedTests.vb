@@ -2,15 +2,25 @@
 Public Class RedTests
     <Fact>
     Public Sub Ping_AlServidorDeLaEntidad()
-        Sesion.Iniciar()
+        Dim resumen = "", reconectar = True
         Ui.Run(Sub(a)
-                   Dim f = Frm.frmReconexion
-                   f.btnReconectar.Visible = False                   ' as picLogin_DoubleClick, before ShowDialog
-                   Ui.Show(Of frmReconexion)(f)
-                   f.rbtPinSimple.Checked = True
-                   f.txtNombreIPRemotoPING.Text = "127.0.0.1"
-                   f.btnPing.PerformClick()
-                   Assert.Contains("Ping realizado con éxito", f.txtResumenPING.Text)
+                   Dim login = Ui.Show(Of frmInicioSesion2)(Frm.frmInicioSesion2)
+                   a.OnForm = Function(d)
+                                  Dim f = TryCast(d, frmReconexion)
+                                  If f Is Nothing Then Return False
+                                  d.BeginInvoke(Sub()
+                                                    reconectar = f.btnReconectar.Visible
+                                                    f.rbtPinSimple.Checked = True
+                                                    f.txtNombreIPRemotoPING.Text = "127.0.0.1"
+                                                    f.btnPing.PerformClick()
+                                                    resumen = f.txtResumenPING.Text
+                                                    f.Close()
+                                                End Sub)
+                                  Return True
+                              End Function
+                   Ui.Invoke(login, "picLogin_DoubleClick", login, EventArgs.Empty)
                End Sub, DialogResult.OK)
+        Assert.Contains("Ping realizado con éxito", resumen)
+        Assert.False(reconectar)                              ' hidden when opened from the login
     End Sub
 End Class

@@ -10,16 +10,18 @@ Friend Module Sesion
         End Get
     End Property
 
-    Friend Const USUARIO As String = "admin", CONTRASEÑA As String = "admin"
+    Friend Const USUARIO As String = "admin", CONTRASEÑA As String = "admin", SYS As String = "sys"
 
-    Friend Sub Iniciar()
+    ''' <summary>The globals as the login leaves them for the user: admin, or sys (Configuración and Ventana are his alone).</summary>
+    Friend Sub Iniciar(Optional usuario As String = USUARIO)
         g_strTipoServidor = SQL_SERVER
         g_strBaseDatos = "sys_empresa"
         Red.g_strNombreServidor = "127.0.0.1"
         g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;" &
             "Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
         If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
-        g_strNombreUsuario = USUARIO : g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA" : g_intIdeUsuario = 1
+        g_strNombreUsuario = usuario : g_strNombreCompleto = If(usuario = SYS, "ADMINISTRADOR DE SEGURIDAD", "ADMINISTRADOR DEL SISTEMA")
+        g_intIdeUsuario = If(usuario = SYS, 2, 1)
         g_intAñoTrabajo = Now.Year
     End Sub
 

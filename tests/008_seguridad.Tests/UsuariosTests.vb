@@ -24,10 +24,18 @@ Public Class UsuariosTests
         Dim opcion = ProgramaConOpcion(n)
         Ui.Run(Sub(a)
                    Ui.Show(Of mdiMenu)(Frm.mdiMenu)                          ' its Shown opens Frm.frmUsuario
-                   Dim reg = Ui.Show(Of frmUsuarioRegistro)(Frm.frmUsuarioRegistro)     ' Nuevo
-                   reg.txtUsuario.Text = nombre : reg.txtNombreCompleto.Text = "USUARIO DE PRUEBA"
-                   reg.txtContraseña.Text = "clave1" : reg.txtConfirmarContraseña.Text = "clave1"
-                   Ui.Ctl(Of Button)(reg, "btnAceptar").PerformClick()
+                   a.OnForm = Function(d)                    ' the dialog Nuevo opens: the new user, Aceptar, then closed
+                                  Dim reg = TryCast(d, frmUsuarioRegistro)
+                                  If reg Is Nothing Then Return False
+                                  d.BeginInvoke(Sub()
+                                                    reg.txtUsuario.Text = nombre : reg.txtNombreCompleto.Text = "USUARIO DE PRUEBA"
+                                                    reg.txtContraseña.Text = "clave1" : reg.txtConfirmarContraseña.Text = "clave1"
+                                                    Ui.Ctl(Of Button)(reg, "btnAceptar").PerformClick()
+                                                    reg.Close()
+                                                End Sub)
+                                  Return True
+                              End Function
+                   Ui.Item(Frm.frmUsuario, "tsmNuevo").PerformClick()
                    Dim ide = Valor("SELECT ide_usuario FROM seg_usuario WHERE nom_usuario='" & nombre & "'")
                    Assert.NotEqual("", ide)
                    Assert.Equal(pg.MD5("clave1"), Valor("SELECT con_usuario FROM seg_usuario WHERE ide_usuario=" & ide))
@@ -103,10 +111,18 @@ Public Class UsuariosTests
         Dim n = Unico()
         Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(" & n & ", 'ina" & n & "', 'INACTIVO', 'x', 'N', 'N')")
         Ui.Run(Sub(a)
-                   Ui.Show(Of mdiMenu)(Frm.mdiMenu)
-                   Dim f = Ui.Show(Of frmUsuarioInhabilitado)(Frm.frmUsuarioInhabilitado)   ' Seguridad > Usuarios Inhabilitados
-                   f.tvwUsuario.Nodes(CStr(n)).Checked = True
-                   Ui.Ctl(Of Button)(f, "btnCambiarEstado").PerformClick()
+                   Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   a.OnForm = Function(d)                    ' the dialog: the user ticked, Cambiar Estado
+                                  Dim f = TryCast(d, frmUsuarioInhabilitado)
+                                  If f Is Nothing Then Return False
+                                  d.BeginInvoke(Sub()
+                                                    f.tvwUsuario.Nodes(CStr(n)).Checked = True
+                                                    Ui.Ctl(Of Button)(f, "btnCambiarEstado").PerformClick()
+                                                    If f.Visible Then f.Close()
+                                                End Sub)
+                                  Return True
+                              End Function
+                   Ui.Item(m, "tsmUsuariosInhabilitados").PerformClick()
                    Assert.Equal("S", Valor("SELECT usuario_activo FROM seg_usuario WHERE ide_usuario=" & n))
                    Assert.True(Frm.frmUsuario.tvwUsuario.Nodes.ContainsKey(CStr(n)))
                End Sub, DialogResult.Yes)
