@@ -381,8 +381,7 @@ Public Class frmCalculo
 
 #Region "Eventos"
     Private Sub frmCalculo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-
-        Me.Dispose()
+        ' A modal form is not disposed while its own dialog loop still runs (it closes from Shown).
     End Sub
 
     Public Sub New()

@@ -715,9 +715,9 @@ Public Class frmRegistroCompra
         ' second quarter and nit 900123456-7 give MEDCO20200630NI900123456.TXT. A NIT with no "-"
         ' makes InStr return 0 and Left get -1, which raises an error handled at
         ' Error_btnBuscar_Click.
-        txtArchivoCompraMedicamento.Text = My.Application.Info.DirectoryPath & "\MEDCO" & Interaction.Switch(cboTrimestre.SelectedIndex = 0, txtAño.Text & "0331", cboTrimestre.SelectedIndex = 1, txtAño.Text & "0630", cboTrimestre.SelectedIndex = 2, txtAño.Text & "0930", cboTrimestre.SelectedIndex = 3, txtAño.Text & "1231") & "NI" & Trim(Microsoft.VisualBasic.Left(f_strCodigo("configuracion", "nit_entidad"), InStr(1, f_strCodigo("configuracion", "nit_entidad"), "-") - 1)) & ".TXT"
+        txtArchivoCompraMedicamento.Text = My.Application.Info.DirectoryPath & "\MEDCO" & Interaction.Switch(cboTrimestre.SelectedIndex = 0, txtAño.Text & "0331", cboTrimestre.SelectedIndex = 1, txtAño.Text & "0630", cboTrimestre.SelectedIndex = 2, txtAño.Text & "0930", cboTrimestre.SelectedIndex = 3, txtAño.Text & "1231") & "NI" & Trim(Microsoft.VisualBasic.Left(g_strnit, InStr(1, g_strnit, "-") - 1)) & ".TXT"
         ' Same pattern as the drug file, with the MEDEN prefix.
-        txtArchivoEntidad.Text = My.Application.Info.DirectoryPath & "\MEDEN" & Interaction.Switch(cboTrimestre.SelectedIndex = 0, txtAño.Text & "0331", cboTrimestre.SelectedIndex = 1, txtAño.Text & "0630", cboTrimestre.SelectedIndex = 2, txtAño.Text & "0930", cboTrimestre.SelectedIndex = 3, txtAño.Text & "1231") & "NI" & Trim(Microsoft.VisualBasic.Left(f_strCodigo("configuracion", "nit_entidad"), InStr(1, f_strCodigo("configuracion", "nit_entidad"), "-") - 1)) & ".TXT"
+        txtArchivoEntidad.Text = My.Application.Info.DirectoryPath & "\MEDEN" & Interaction.Switch(cboTrimestre.SelectedIndex = 0, txtAño.Text & "0331", cboTrimestre.SelectedIndex = 1, txtAño.Text & "0630", cboTrimestre.SelectedIndex = 2, txtAño.Text & "0930", cboTrimestre.SelectedIndex = 3, txtAño.Text & "1231") & "NI" & Trim(Microsoft.VisualBasic.Left(g_strnit, InStr(1, g_strnit, "-") - 1)) & ".TXT"
         'Traigo los articulos con solo entrada
         strSql = "SELECT cod_articulo FROM view_alm_articulo WHERE cod_subgrupo IN (" & f_strSubgrupo() & ") AND cod_articulo IN (SELECT cod_articulo FROM view_alm_orden_ingreso WHERE fec_ingreso BETWEEN " & Interaction.Switch(cboTrimestre.SelectedIndex = 0, "'" & f_strSQLTexto(txtAño.Text) & "0101' AND '" & f_strSQLTexto(txtAño.Text) & "0331'", cboTrimestre.SelectedIndex = 1, "'" & f_strSQLTexto(txtAño.Text) & "0401' AND '" & f_strSQLTexto(txtAño.Text) & "0630'", cboTrimestre.SelectedIndex = 2, "'" & f_strSQLTexto(txtAño.Text) & "0701' AND '" & f_strSQLTexto(txtAño.Text) & "0930'", cboTrimestre.SelectedIndex = 3, "'" & f_strSQLTexto(txtAño.Text) & "1001' AND '" & f_strSQLTexto(txtAño.Text) & "1231'") & ")"
         ' Each article in the chosen subgroups that has at least one entry in the quarter comes
@@ -769,8 +769,8 @@ Public Class frmRegistroCompra
             .Cells("tipo_archivo").Value = "2"
             .Cells("tipo_entidad").Value = "NI"
             ' The entity number is the NIT text before "-". The check digit is its last character.
-            .Cells("numero_entidad").Value = Trim(Microsoft.VisualBasic.Left(f_strCodigo("configuracion", "nit_entidad"), InStr(1, f_strCodigo("configuracion", "nit_entidad"), "-") - 1))
-            .Cells("digito_verificacion").Value = Microsoft.VisualBasic.Right(f_strCodigo("configuracion", "nit_entidad"), 1)
+            .Cells("numero_entidad").Value = Trim(Microsoft.VisualBasic.Left(g_strnit, InStr(1, g_strnit, "-") - 1))
+            .Cells("digito_verificacion").Value = Microsoft.VisualBasic.Right(g_strnit, 1)
             .Cells("sucursal_entidad").Value = ""
             .Cells("año").Value = txtAño.Text
             .Cells("mes_inicial").Value = Interaction.Switch(cboTrimestre.SelectedIndex = 0, "01", cboTrimestre.SelectedIndex = 1, "04", cboTrimestre.SelectedIndex = 2, "07", cboTrimestre.SelectedIndex = 3, "10")

@@ -76,6 +76,7 @@ Partial Class mdisysalmacen
         Me.tsmReporteOrdenIngreso = New System.Windows.Forms.ToolStripMenuItem()
         Me.sepReportesRadicacionDependencia = New System.Windows.Forms.ToolStripSeparator()
         Me.tsmReporteOrdenEgreso = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmReporteContratoSuministro = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator()
         Me.RegistroDetalladoCompras = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripSeparator()
@@ -436,7 +437,7 @@ Partial Class mdisysalmacen
         '
         'tsmReportes
         '
-        Me.tsmReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmReporteOrdenCompra, Me.sepReportesRadicacion, Me.tsmReporteOrdenIngreso, Me.sepReportesRadicacionDependencia, Me.tsmReporteOrdenEgreso, Me.ToolStripMenuItem2, Me.RegistroDetalladoCompras, Me.ToolStripMenuItem5, Me.ExisToolStripMenuItem})
+        Me.tsmReportes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmReporteOrdenCompra, Me.sepReportesRadicacion, Me.tsmReporteOrdenIngreso, Me.sepReportesRadicacionDependencia, Me.tsmReporteOrdenEgreso, Me.tsmReporteContratoSuministro, Me.ToolStripMenuItem2, Me.RegistroDetalladoCompras, Me.ToolStripMenuItem5, Me.ExisToolStripMenuItem})
         Me.tsmReportes.Name = "tsmReportes"
         Me.tsmReportes.Size = New System.Drawing.Size(65, 20)
         Me.tsmReportes.Text = "&Reportes"
@@ -468,6 +469,8 @@ Partial Class mdisysalmacen
         Me.tsmReporteOrdenEgreso.Name = "tsmReporteOrdenEgreso"
         Me.tsmReporteOrdenEgreso.Size = New System.Drawing.Size(248, 22)
         Me.tsmReporteOrdenEgreso.Text = "Ordenes de egreso..."
+        Me.tsmReporteContratoSuministro.Name = "tsmReporteContratoSuministro"
+        Me.tsmReporteContratoSuministro.Text = "Contratos de suministro..."
         '
         'ToolStripMenuItem2
         '
@@ -920,6 +923,7 @@ Partial Class mdisysalmacen
     Friend WithEvents tsmReporteOrdenIngreso As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents sepReportesRadicacionDependencia As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsmReporteOrdenEgreso As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmReporteContratoSuministro As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsmReconectar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsbOrdenCompra As System.Windows.Forms.ToolStripButton

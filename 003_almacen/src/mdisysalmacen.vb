@@ -276,7 +276,7 @@ Public Class mdisysalmacen
 
         frmOrdenEgresoImprimir.ShowDialog()
     End Sub
-    Private Sub tsmReporteContratoSuministro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmReporteContratoSuministro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmReporteContratoSuministro.Click
         If Not f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect Then Exit Sub
         frmOrdenIngresoContratoImprimir.ShowDialog()
     End Sub

@@ -18,4 +18,33 @@ Public Class MenuTests
         Assert.Equal("1", oculto)
         oculto = "0"
     End Sub
+
+    ''' <summary>ALM-43 Ventanas and Salir: two windows opened from the main form's menu are tiled, cascaded and
+    ''' closed together; Salir asks first and No keeps the program open.</summary>
+    <Fact>
+    Public Sub Ventanas_OrdenanYCierranLasHijas()
+        Sesion.Iniciar()
+        Dim a = Ui.Run(Sub(ans)
+                           pg.EstablecerCulturaRegionalColombia()
+                           Dim m = Frm.mdisysalmacen
+                           Assert.NotEqual(IntPtr.Zero, m.Handle)          ' its window exists (its Load, which ends at the licence check, does not run)
+                           Ui.Item(m, "Grupo").PerformClick()
+                           Ui.Item(m, "tsmModelo").PerformClick()
+                           Ui.Pump()
+                           Assert.Equal(2, m.MdiChildren.Length)
+                           For Each i In {"tsmCascada", "tsmMosaicoVertical", "tsmMosaicoHorizontal", "tsmOrganizarIconos"}
+                               Ui.Item(m, i).PerformClick()
+                           Next
+                           Ui.Item(m, "tsmCerrarTodo").PerformClick()
+                           Ui.Pump()
+                           Assert.Empty(m.MdiChildren)
+                           ans.Answers.Enqueue(DialogResult.No)
+                           Ui.Item(m, "tsmSalir").PerformClick()
+                           Assert.False(m.IsDisposed, "closed although the answer was No")
+                           ans.Answers.Enqueue(DialogResult.Yes)
+                           Ui.Item(m, "tsmSalir").PerformClick()
+                       End Sub)
+        Assert.Equal({"Desea salir de la aplicación?", "Desea salir de la aplicación?"}, a.Messages.ToArray())
+        Assert.Equal(ConnectionState.Closed, cn.State)
+    End Sub
 End Class

@@ -43,4 +43,76 @@ Public Class ReportesTests
         Assert.All(informe.Rows.Cast(Of DataRow)(), Sub(x) Assert.Equal(New Date(2026, 3, 1), CDate(x("fec_ingreso")).Date))
         Assert.Equal("'COMERCIALIZADORA DEL VALLE DE PRUEBAS'", informe.DataDefinition.FormulaFields("Entidad").Text)
     End Sub
+
+    ''' <summary>Opens the report dialog T as its menu item does (ShowDialog), lets Llenar fill it and click Aceptar,
+    ''' and returns the report handed to the report window.</summary>
+    Friend Shared Function Informe(Of T As Form)(Llenar As Action(Of T), Optional ByRef mensajes As String = "", Optional Abrir As Action = Nothing) As CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim rep As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim r = Ui.Run(Sub(a)
+                           pg.EstablecerCulturaRegionalColombia()
+                           a.OnForm = Function(d)
+                                          If TypeOf d Is frmReporteNet Then
+                                              rep = DirectCast(d, frmReporteNet).g_Reporte
+                                              d.BeginInvoke(New Action(AddressOf d.Close))
+                                          ElseIf TypeOf d Is T Then
+                                              d.BeginInvoke(New Action(Sub()
+                                                                           Llenar(DirectCast(d, T))
+                                                                           If Not d.IsDisposed Then d.Close()
+                                                                       End Sub))
+                                          Else
+                                              Return False
+                                          End If
+                                          Return True
+                                      End Function
+                           If Abrir IsNot Nothing Then Abrir() Else DirectCast(Activator.CreateInstance(GetType(T)), T).ShowDialog()
+                       End Sub)
+        mensajes = String.Join(" | ", r.Messages)
+        Assert.True(rep IsNot Nothing, mensajes & " / " & String.Join(",", r.Forms.Select(Function(x) x.Name)))
+        Return rep
+    End Function
+
+    ''' <summary>ALM-27: Reportes › Ordenes de pedido/compra, by date and article.</summary>
+    <Fact>
+    Public Sub ReporteOrdenCompra_LlevaLasOrdenesFiltradas()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        ArticulosTests.Catalogos(n)
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES ('P" & n & "', 'ARTICULO P" & n & "', 'A" & n & "01', 'C')")
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES ('" & n & "', '" & n & "7', 'PROVEEDOR " & n & "')")
+        Ejecutar("INSERT INTO alm_orden_compra_encabezado (num_orden_compra, fec_orden_compra, cod_ter, det_orden_compra) VALUES ('" & n & "', '20260302', '" & n & "', 'PEDIDO " & n & "')")
+        Ejecutar("INSERT INTO alm_orden_compra_detalle (num_orden_compra, cod_articulo, can_articulo, val_articulo) VALUES ('" & n & "', 'P" & n & "', 4, 300)")
+        Dim rep = Informe(Of frmOrdenCompraImprimir)(Sub(f)
+                                                         f.rbtOrdenCompra.Checked = True
+                                                         f.chkFechaOrden.Checked = True
+                                                         f.mskFechaDesde.Text = "02/03/2026" : f.mskFechaHasta.Text = "02/03/2026"
+                                                         f.chkArticulo.Checked = True : f.txtCodigoArticulo.Text = "P" & n
+                                                         f.rbtConsumo.Checked = True
+                                                         Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                                                     End Sub)
+        Assert.EndsWith("Orden_Compra.rpt", rep.FileName)
+        Dim fila = rep.Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("PROVEEDOR " & n & "/4/300", CStr(fila("nom_ter")) & "/" & CDbl(fila("can_articulo")) & "/" & CDbl(fila("val_articulo")))
+    End Sub
+
+    ''' <summary>ALM-29: Reportes › Ordenes de egreso, by date and article.</summary>
+    <Fact>
+    Public Sub ReporteOrdenEgreso_LlevaLasOrdenesFiltradas()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        ArticulosTests.Catalogos(n)
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES ('S" & n & "', 'ARTICULO S" & n & "', 'A" & n & "01', 'C')")
+        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'CONSUMO " & n & "', 'I', 'N')")
+        Ejecutar("INSERT INTO alm_orden_egreso_encabezado (num_egreso, fec_egreso, cod_tipo_egreso, det_egreso) VALUES ('" & n & "', '20260303', '" & n & "', 'SALIDA " & n & "')")
+        Ejecutar("INSERT INTO alm_orden_egreso_detalle (num_egreso, cod_articulo, can_articulo, val_articulo) VALUES ('" & n & "', 'S" & n & "', 2, 80)")
+        Dim rep = Informe(Of frmOrdenEgresoImprimir)(Sub(f)
+                                                         f.rbtOrdenEgreso.Checked = True
+                                                         f.chkFechaOrden.Checked = True
+                                                         f.mskFechaDesde.Text = "03/03/2026" : f.mskFechaHasta.Text = "03/03/2026"
+                                                         f.chkArticulo.Checked = True : f.txtCodigoArticulo.Text = "S" & n
+                                                         Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                                                     End Sub)
+        Assert.EndsWith("Orden_Egreso.rpt", rep.FileName)
+        Dim fila = rep.Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("CONSUMO " & n & "/2/80", CStr(fila("nom_tipo_egreso")) & "/" & CDbl(fila("can_articulo")) & "/" & CDbl(fila("val_articulo")))
+    End Sub
 End Class

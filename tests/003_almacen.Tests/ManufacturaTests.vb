@@ -1,0 +1,87 @@
+''' <summary>ALM-07 Lista de materiales (bill of materials) and ALM-06 Ordenes de producción.</summary>
+Public Class ManufacturaTests
+    ''' <summary>A product and two components (10 units each at an average cost of 100).</summary>
+    Friend Shared Sub Articulos(n As Integer)
+        ArticulosTests.Catalogos(n)
+        For Each c In {"P", "M", "N"}
+            Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, can_articulo, val_promedio, val_articulo, iva_articulo) VALUES ('" & c & n & "', 'ARTICULO " & c & n & "', 'A" & n & "01', 'C', 10, 100, 100, 0)")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ListaDeMateriales_GuardaLosComponentesDelProducto()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Articulos(n)
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Frm.frmlistamateriales)
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           f.txtcodigoproducto.Text = "P" & n
+                           Assert.Equal("ARTICULO P" & n, f.txtproducto.Text)
+                           f.mskFecha.Text = "01/01/2026" : f.mskfechahasta.Text = "31/12/2026"
+                           f.txtsecuencia.Text = "1" : f.txtredondeo.Text = "0" : f.txteficiencia.Text = "100"
+                           Dim g = f.dgvDetalle
+                           For Each c In {New With {.fila = 0, .cod = "M", .can = 2}, New With {.fila = 1, .cod = "N", .can = 3}}
+                               g.CurrentCell = g.Rows(c.fila).Cells("cod_articulo")
+                               g.CurrentCell.Value = c.cod & n
+                               Ui.Invoke(f, "dgvDetalle_CellEndEdit", g, New DataGridViewCellEventArgs(g.Columns("cod_articulo").Index, c.fila))
+                               Assert.Equal("ARTICULO " & c.cod & n, CStr(g.Rows(c.fila).Cells("nom_articulo").Value))
+                               For Each col In {"can_articulo", "val_articulo"}
+                                   g.CurrentCell = g.Rows(c.fila).Cells(col)
+                                   g.CurrentCell.Value = If(col = "can_articulo", c.can, 100)
+                                   Ui.Invoke(f, "dgvDetalle_CellEndEdit", g, New DataGridViewCellEventArgs(g.Columns(col).Index, c.fila))
+                               Next
+                               g.Rows(c.fila).Cells("fec_desde").Value = "01/01/2026" : g.Rows(c.fila).Cells("fec_hasta").Value = "31/12/2026"
+                           Next
+                           Ui.Item(f, "tsmGuardar").PerformClick()
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("La lista de manofactura se registro con éxito.", a.Messages)
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_lista_encabezado WHERE cod_producto='P" & n & "' AND fabrica IN ('S', 'N')"))
+        Assert.Equal("M" & n & ":2,N" & n & ":3", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo)) ORDER BY cod_articulo) FROM alm_lista_detalle WHERE cod_producto='P" & n & "'"))
+    End Sub
+
+    ''' <summary>An order for 2 products issues the components of its bill of materials (2 x 2 and 2 x 3 units at 100)
+    ''' to the kardex, takes the product in at their cost (1000 / 2 = 500 each) and posts the issue.</summary>
+    <Fact>
+    Public Sub OrdenDeProduccion_ConsumeLaListaYEntraElProducto()
+        Sesion.Iniciar()
+        Dim n = Unico(), nit = CStr(n) & "5"
+        Articulos(n)
+        Ejecutar("INSERT INTO alm_lista_encabezado (cod_producto, fec_desde, fec_hasta, año) VALUES ('P" & n & "', '20260101', '20261231', 2026)")
+        Ejecutar("INSERT INTO alm_lista_detalle (cod_producto, cod_articulo, des_articulo, can_articulo, val_articulo) VALUES ('P" & n & "', 'M" & n & "', 'ARTICULO M" & n & "', 2, 100), ('P" & n & "', 'N" & n & "', 'ARTICULO N" & n & "', 3, 100)")
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES ('" & n & "', '" & nit & "', 'PLANTA " & n & "', 'CALLE 3')")
+        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'Orden de Produccion', 'E', 'S')")        ' the type the form lists
+        Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_egreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, " &
+                 "debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES ('" & n & "', 'P" & n & "', '" & n & "', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', " &
+                 "'1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA')")
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Frm.frmOrdenfabricacion)
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           For i = 0 To f.cboTipoEgreso.Items.Count - 1
+                               If CStr(CObj(f.cboTipoEgreso.Items(i)).ItemData) = CStr(n) Then f.cboTipoEgreso.SelectedIndex = i
+                           Next
+                           f.txtIdentificacionTercero.Text = nit
+                           Assert.Equal("PLANTA " & n, f.txtTercero.Text)
+                           f.txtObservacion.Text = "PRODUCCION DE PRUEBA " & n
+                           f.txtCodigoArticulo.Text = "P" & n
+                           Assert.Equal("ARTICULO P" & n, f.txtArticulo.Text)
+                           f.txtcan_articulo.Text = "2"
+                           Dim pagina As Control = f.btnAsignar
+                           Do Until TypeOf pagina Is TabPage : pagina = pagina.Parent : Loop
+                           f.tabEgreso.SelectedTab = DirectCast(pagina, TabPage)     ' the articles' tab
+                           f.btnAsignar.PerformClick()
+                           Assert.True(2 = f.dgvDetalle.RowCount, "filas " & f.dgvDetalle.RowCount & ": " & String.Join(" | ", ans.Messages))
+                           Ui.Item(f, "tsmGuardar").PerformClick()
+                           Ui.Pump()
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("La orden de egreso se registro con éxito.", a.Messages)
+        Dim num = Valor("SELECT num_egreso FROM alm_orden_egreso_encabezado WHERE det_egreso='PRODUCCION DE PRUEBA " & n & "'")
+        Assert.True(num <> "", String.Join(" | ", a.Messages))
+        Assert.Equal("M" & n & ":4,N" & n & ":6", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo)) ORDER BY cod_articulo) FROM alm_orden_egreso_detalle WHERE num_egreso='" & num & "'"))
+        Assert.Equal("M" & n & ":6,N" & n & ":4,P" & n & ":12/500", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo), IF(cod_articulo LIKE 'P%', CONCAT('/', ROUND(val_promedio)), '')) ORDER BY cod_articulo) FROM alm_articulo WHERE cod_articulo IN ('M" & n & "', 'N" & n & "', 'P" & n & "')"))
+        Assert.Equal("M:4/6,N:6/4,I:2/12", Valor("SELECT GROUP_CONCAT(CONCAT(IF(interno_externo = 'I', 'I', LEFT(cod_articulo, 1)), ':', ROUND(can_entrada + can_salida), '/', ROUND(can_existencia)) ORDER BY cod_articulo) FROM alm_kardex WHERE num_ingreso_egreso='" & num & "' AND cod_articulo IN ('M" & n & "', 'N" & n & "', 'P" & n & "')"))
+        Dim enc = Valor("SELECT id_enc FROM con_encabezado_movimiento WHERE num_orden_egreso='" & num & "' AND cod_tmc='CDC'")
+        Assert.NotEqual("", enc)
+        Assert.Equal("1000/1000", Valor("SELECT CONCAT(ROUND(SUM(CASE WHEN cod_cue='6135' THEN deb_det END)), '/', ROUND(SUM(CASE WHEN cod_cue='1435' THEN cre_det END))) FROM con_detalle_movimiento WHERE id_enc=" & enc))
+    End Sub
+End Class

@@ -1,0 +1,54 @@
+''' <summary>ALM-30 Reportes › Registro detallado por compras: the subgroups chosen, the quarter's purchases per article
+''' and month (lowest and highest price, net purchase, units), written to the two files of the report.</summary>
+Public Class RegistroCompraTests
+    <Fact>
+    Public Sub RegistroDetallado_ExportaLasComprasDelTrimestre()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        ArticulosTests.Catalogos(n)
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES ('R" & n & "', 'ARTICULO R" & n & "', 'A" & n & "01', 'C')")
+        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'COMPRA R" & n & "', 'E', 'N')")
+        For Each c In {New With {.num = n * 10 + 1, .val = 100, .can = 2}, New With {.num = n * 10 + 2, .val = 120, .can = 3}}
+            Ejecutar("INSERT INTO alm_orden_ingreso_encabezado (num_ingreso, fec_ingreso, cod_tipo_ingreso, num_factura) VALUES ('" & c.num & "', '20260415', '" & n & "', 'F" & c.num & "')")
+            Ejecutar("INSERT INTO alm_orden_ingreso_detalle (num_ingreso, cod_articulo, can_articulo, val_articulo, iva_articulo) VALUES ('" & c.num & "', 'R" & n & "', " & c.can & ", " & c.val & ", 0)")
+        Next
+        Dim nit = Valor("SELECT nit_entidad FROM configuracion")
+        Ejecutar("UPDATE configuracion SET nit_entidad='900000001-7'")           ' the file names take the NIT before its check digit
+        Sesion.Iniciar()                                                          ' the session's company data, as the main form reads it
+        Dim archivos = {IO.Path.Combine(IO.Path.GetTempPath(), "MEDCO" & n & ".csv"), IO.Path.Combine(IO.Path.GetTempPath(), "MEDEN" & n & ".csv")}
+        Dim guardados As New List(Of String)
+        Try
+            Dim a = Ui.Run(Sub(r)
+                               r.OnForm = Function(d)
+                                              Dim dlg = TryCast(Ui.Member(d, "owner"), SaveFileDialog)
+                                              If dlg Is Nothing Then Return False
+                                              guardados.Add(dlg.FileName)
+                                              d.BeginInvoke(Sub()
+                                                                DirectCast(Ui.Member(dlg, "fileNameComboBox"), ComboBox).Text = archivos(guardados.Count - 1)
+                                                                DirectCast(Ui.Member(dlg, "openSaveButton"), Button).PerformClick()
+                                                            End Sub)
+                                              Return True
+                                          End Function
+                               Dim f = Abrir(Frm.frmRegistroCompra)
+                               Dim fila = f.dbgGrupo.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CStr(x.Cells("cod_grupo").Value) = "A" & n)
+                               f.dbgGrupo.CurrentCell = fila.Cells("nom_grupo")
+                               Ui.Invoke(f, "dgvGrupo_RowEnter", f.dbgGrupo, New DataGridViewCellEventArgs(1, fila.Index))   ' the click on the group
+                               Assert.True(1 = f.dbgSubGrupo.RowCount, "subgrupos " & f.dbgSubGrupo.RowCount)
+                               f.chkTodos.Checked = True
+                               f.btnAsignar.PerformClick()
+                               f.cboTrimestre.SelectedIndex = 1 : f.txtAño.Text = "2026"
+                               f.btnBuscar.PerformClick()
+                               Assert.True(1 = f.grdDetalle.RowCount, "detalle " & f.grdDetalle.RowCount & String.Join(" | ", r.Messages))
+                               Dim linea = f.grdDetalle.Rows(0)
+                               Assert.Equal("04/R" & n & "/100.00/120/560/5", String.Join("/", {"mes_reporte", "cum", "precio_minimo", "precio_maximo", "compra_neta", "total_unidades"}.Select(Function(c) CStr(linea.Cells(c).Value))))
+                               f.btnExportar.PerformClick()
+                           End Sub)
+            Assert.Equal(2, guardados.Count)
+            Assert.Contains("MEDCO20260630NI900000001", guardados(0))
+            Assert.Contains("MEDEN20260630NI900000001", guardados(1))
+            Assert.Contains("R" & n, IO.File.ReadAllText(archivos(0)))
+        Finally
+            Ejecutar("UPDATE configuracion SET nit_entidad='" & nit & "'")
+        End Try
+    End Sub
+End Class
