@@ -195,6 +195,8 @@ CREATE TABLE IF NOT EXISTS nom_retroactivo_sueldo (ide_retroactivo INT NOT NULL 
 CREATE TABLE IF NOT EXISTS nom_primas (ide_primas INT NOT NULL PRIMARY KEY, nom_primas VARCHAR(100), año_primas INT, val_primas DECIMAL(18,2), por_primas DECIMAL(9,4), sal_desde DECIMAL(18,2), sal_hasta DECIMAL(18,2), cod_depende INT, cod_cuenta_presupuesto VARCHAR(30), nom_cuenta_presupuesto VARCHAR(200), cod_cuenta_debito_causacion VARCHAR(30), nom_cuenta_debito_causacion VARCHAR(200), cod_cuenta_credito_causacion VARCHAR(30), nom_cuenta_credito_causacion VARCHAR(200), cod_cuenta_debito_causacion_niif VARCHAR(30), nom_cuenta_debito_causacion_niif VARCHAR(200), cod_cuenta_credito_causacion_niif VARCHAR(30), nom_cuenta_credito_causacion_niif VARCHAR(200));
 CREATE TABLE IF NOT EXISTS nom_vacaciones (ide_vacaciones INT NOT NULL PRIMARY KEY, nom_vacaciones VARCHAR(100), año_vacaciones INT, val_vacaciones DECIMAL(18,2), por_vacaciones DECIMAL(9,4), sal_desde DECIMAL(18,2), sal_hasta DECIMAL(18,2), cod_depende INT, cod_cuenta_presupuesto VARCHAR(30), nom_cuenta_presupuesto VARCHAR(200), cod_cuenta_debito_causacion VARCHAR(30), nom_cuenta_debito_causacion VARCHAR(200), cod_cuenta_credito_causacion VARCHAR(30), nom_cuenta_credito_causacion VARCHAR(200), cod_cuenta_debito_causacion_niif VARCHAR(30), nom_cuenta_debito_causacion_niif VARCHAR(200), cod_cuenta_credito_causacion_niif VARCHAR(30), nom_cuenta_credito_causacion_niif VARCHAR(200));
 CREATE TABLE IF NOT EXISTS nom_deduccion (ide_deduccion INT NOT NULL PRIMARY KEY, nom_deduccion VARCHAR(100), año_deduccion INT, val_deduccion DECIMAL(18,2), por_deduccion DECIMAL(9,4), cla_deduccion VARCHAR(2), cod_depende INT, cod_cuenta_egreso VARCHAR(30), nom_cuenta_egreso VARCHAR(200), cod_cuenta_egreso_niif VARCHAR(30), nom_cuenta_egreso_niif VARCHAR(200));
+-- The deduction's class holds the texts its form offers ('Salud', 'Pensión', 'Fondo de Solidaridad'); the patronal documents look them up.
+ALTER TABLE nom_deduccion MODIFY COLUMN cla_deduccion VARCHAR(30);
 CREATE TABLE IF NOT EXISTS nom_descuento (ide_descuento INT NOT NULL PRIMARY KEY, nom_descuento VARCHAR(100), año_descuento INT, cod_depende INT, cod_cuenta_egreso VARCHAR(30), nom_cuenta_egreso VARCHAR(200));
 CREATE TABLE IF NOT EXISTS nom_auxilio_deduccion_depende (cod_depende INT NOT NULL PRIMARY KEY, nom_depende VARCHAR(50));
 CREATE TABLE IF NOT EXISTS nom_novedad_auxilio (ide_novedad_auxilio INT NOT NULL PRIMARY KEY, ide_auxilio INT, ide_periodo INT, cod_tercero VARCHAR(20), val_novedad_auxilio DECIMAL(18,2), cod_cuenta_presupuesto VARCHAR(30), nom_cuenta_presupuesto VARCHAR(200), cod_cuenta_debito_causacion VARCHAR(30), nom_cuenta_debito_causacion VARCHAR(200), cod_cuenta_credito_causacion VARCHAR(30), nom_cuenta_credito_causacion VARCHAR(200));
@@ -243,8 +245,9 @@ CREATE OR REPLACE VIEW view_nom_tercero_salario AS
        LEFT JOIN nom_entidad_aporte_salud es ON st.ide_entidad_aporte_salud = es.ide_entidad
        LEFT JOIN nom_entidad_aporte_pension ep ON st.ide_entidad_aporte_pension = ep.ide_entidad
        LEFT JOIN nom_aporte_cesantias ac ON st.ide_aporte_cesantias = ac.ide_aporte_cesantias;
+-- The generated payroll's list (Nomina › Generar de nómina, also 002's) lists the employees in their current position (car_actual).
 CREATE OR REPLACE VIEW view_nom_generar_nomina_tercero AS
-  SELECT g.*, c.cod_ter, t.nit_ter, t.nom_ter, c.nom_cargo, p.per_desde, p.per_hasta, p.per_cerrado, p.mes_periodo,
+  SELECT g.*, c.cod_ter, t.nit_ter, t.nom_ter, c.nom_cargo, c.car_actual, p.per_desde, p.per_hasta, p.per_cerrado, p.mes_periodo,
          (SELECT MAX(st.val_salario) FROM nom_salario_tercero st WHERE st.cod_tercero = c.cod_ter AND st.año_salario = YEAR(g.fec_nomina)) AS sal_basico
   FROM nom_generar_nomina g LEFT JOIN thu_tercero_cargo c ON g.ide_tercero_cargo = c.ide_tercero_cargo
        LEFT JOIN tercero t ON c.cod_ter = t.cod_ter LEFT JOIN nom_periodo_liquidacion_pago p ON g.ide_periodo = p.ide_periodo;

@@ -79,6 +79,13 @@ INSERT INTO nom_auxilio_deduccion_depende (cod_depende, nom_depende)
 -- The payroll's voucher counters of the working year: causation and payments (NOM), payment vouchers (EGR), causation (COM).
 INSERT IGNORE INTO con_tipo_movimiento (cod_tmc, nom_tmc, con_tmc) VALUES ('COM', 'CAUSACION', 0);
 UPDATE con_tipo_movimiento SET anno = (SELECT MAX(anno_trabajo) FROM anno_trabajo) WHERE cod_tmc IN ('NOM', 'EGR', 'COM') AND anno IS NULL;
+-- The working year's payroll percentages (Configuración › Configuracion Porcentajes edits them, it adds none;
+-- the provisions read the year's first row: cesantías 8.33 %, their interest 1 % a month).
+INSERT IGNORE INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, por_pension_empleado,
+  por_pension_empleador, por_fondo_solidaridad, por_cesantias, por_cesantias_intereces, por_primaservicios)
+  VALUES (1, 2026, 4, 8.5, 4, 12, 1, 8.33, 1, 8.33);
+-- The payroll settings row: the patronal/parafiscal documents put the entity's name into their concepts.
+INSERT IGNORE INTO nom_configuracion (ide_configuracion, nom_entidad) VALUES (1, 'COMERCIALIZADORA DEL VALLE DE PRUEBAS');
 
 -- 009
 -- Seed: the traditional and NIIF voucher types of the working year

@@ -25,7 +25,7 @@ Public Class frmAportePatronalRegistro
                 ' The identifier comes from the current row of the list grid, so a row must be
                 ' selected while editing. Quotes are doubled so a name with an apostrophe stays
                 ' one SQL literal.
-                SqlS.f_intSQL("UPDATE nom_aporte_patronal SET nom_patronal ='" & Replace(txtNombreAporte.Text, "'", "''") & "' WHERE ide_patronal ='" & Replace(CStr(frmAportePatronal.dgvAportePatronal.Rows(frmAportePatronal.dgvAportePatronal.CurrentRow.Index).Cells("ide_aporte").Value), "'", "''") & "'", cn, g_Tran)
+                SqlS.f_intSQL("UPDATE nom_aporte_patronal SET nom_patronal ='" & Replace(txtNombreAporte.Text, "'", "''") & "' WHERE ide_patronal ='" & Replace(CStr(frmAportePatronal.dgvAportePatronal.Rows(frmAportePatronal.dgvAportePatronal.CurrentRow.Index).Cells("ide_patronal").Value), "'", "''") & "'", cn, g_Tran)
                 g_Tran.Commit()
 
             Case Else

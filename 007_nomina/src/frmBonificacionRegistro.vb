@@ -329,8 +329,7 @@ Err_CodCue:
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCodigoCreditoniif.Click
-        g_strEnviar = UCase("Codigo Credito Causacion Bonificacion")
-        ' This selector uses the same g_strEnviar text as the local credit selector.
+        g_strEnviar = UCase("Codigo Credito Causacion Bonificacion niif")
         frmSelCueContabilidad.rbtsi.Checked = True
         frmSelCueContabilidad.rbtno.Enabled = False
         frmSelCueContabilidad.m_strCodigo = txtCodigoCreditoCausacionniif.Text

@@ -135,7 +135,7 @@ Public Class frmPropiedadesConexionRed
 
             If cnFb.State = ConnectionState.Open Then cnFb.Close()
 
-            g_strFb = "pooling=False;initial catalog=" & My.Application.Info.DirectoryPath & "\SYS_APOLO.GDB" & _
+            g_strFb = "pooling=False;initial catalog=" & My.Application.Info.DirectoryPath & "\..\firebird\gerencie.gdb" & _
                   ";character set=UNICODE_FSS" & _
                   ";connection lifetime=30" & _
                   ";server type=Embedded" & _
@@ -738,6 +738,7 @@ Fin:
             Fb.f_intSQL(sqlUpdateBaseDatos, cnFb, g_TranFb)
 
             g_TranFb.Commit()
+            DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & ControlChars.CrLf & "Origen: " & ex.Source & " " & ControlChars.CrLf & "Descripción: " & ControlChars.CrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -504,6 +504,42 @@ L1:
             End If
         End With
     End Sub
+    Private Sub Enviar_Codigo_Cuenta_Debito_Causacion_Aporte_Patronal_Salud_niif()
+        With dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
+            If .Cells("rec_movimiento").Value = "S" Then
+                frmAportePatronalSaludRegistro.txtCodigoDebitoCausacionniif.Text = .Cells("cod_cuenta_niif").Value
+                frmAportePatronalSaludRegistro.txtCuentaDebitoCausacionniif.Text = .Cells("nom_cuenta_niif").Value
+                Me.Close()
+            Else
+                MsgBox("La cuenta no se puede asignar por que no tiene movimiento.", MsgBoxStyle.Information, g_strApp)
+                Exit Sub
+            End If
+        End With
+    End Sub
+    Private Sub Enviar_Codigo_Cuenta_Credito_Causacion_Aporte_Patronal_Salud_niif()
+        With dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
+            If .Cells("rec_movimiento").Value = "S" Then
+                frmAportePatronalSaludRegistro.txtCodigoCreditoCausacionniif.Text = .Cells("cod_cuenta_niif").Value
+                frmAportePatronalSaludRegistro.txtCuentaCreditoCausacionniif.Text = .Cells("nom_cuenta_niif").Value
+                Me.Close()
+            Else
+                MsgBox("La cuenta no se puede asignar por que no tiene movimiento.", MsgBoxStyle.Information, g_strApp)
+                Exit Sub
+            End If
+        End With
+    End Sub
+    Private Sub Enviar_Codigo_Cuenta_Banco_Pago_Aporte_Patronal_Salud_niif()
+        With dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
+            If .Cells("rec_movimiento").Value = "S" Then
+                frmAportePatronalSaludRegistro.txtCodigoBancoPagoniif.Text = .Cells("cod_cuenta_niif").Value
+                frmAportePatronalSaludRegistro.txtCuentaBancoPagoniif.Text = .Cells("nom_cuenta_niif").Value
+                Me.Close()
+            Else
+                MsgBox("La cuenta no se puede asignar por que no tiene movimiento.", MsgBoxStyle.Information, g_strApp)
+                Exit Sub
+            End If
+        End With
+    End Sub
     Private Sub Enviar_Codigo_Cuenta_Debito_Causacion_Aporte_Patronal_Pension()
         With dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
             If .Cells("rec_movimiento").Value = "S" Then
@@ -1363,6 +1399,9 @@ L1:
             Case UCase("Codigo Debito Causacion Aporte Patronal Salud") : Enviar_Codigo_Cuenta_Debito_Causacion_Aporte_Patronal_Salud()
             Case UCase("Codigo Credito Causacion Aporte Patronal Salud") : Enviar_Codigo_Cuenta_Credito_Causacion_Aporte_Patronal_Salud()
             Case UCase("Codigo Cuenta Banco Pago Aporte Patronal Salud") : Enviar_Codigo_Cuenta_Banco_Pago_Aporte_Patronal_Salud()
+            Case UCase("Codigo Debito Causacion Aporte Patronal Salud niif") : Enviar_Codigo_Cuenta_Debito_Causacion_Aporte_Patronal_Salud_niif()
+            Case UCase("Codigo Credito Causacion Aporte Patronal Salud niif") : Enviar_Codigo_Cuenta_Credito_Causacion_Aporte_Patronal_Salud_niif()
+            Case UCase("Codigo Cuenta Banco Pago Aporte Patronal Salud niif") : Enviar_Codigo_Cuenta_Banco_Pago_Aporte_Patronal_Salud_niif()
             Case UCase("Codigo Debito Causacion Aporte Patronal Pension") : Enviar_Codigo_Cuenta_Debito_Causacion_Aporte_Patronal_Pension()
 
             Case UCase("Codigo Credito Causacion Aporte Patronal Pension") : Enviar_Codigo_Cuenta_Credito_Causacion_Aporte_Patronal_Pension()

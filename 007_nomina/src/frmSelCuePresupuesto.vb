@@ -115,6 +115,19 @@ ERR_btnBuscar:
         End With
     End Sub
 
+    Private Sub Enviar_Codigo_Presupueto_horasextras()
+        With frmhorasextrasRegistro
+            If Me.dgvCuenta.Item("rec_movimiento", dgvCuenta.CurrentRow.Index).Value = "S" Then
+                .txtCodigoPresupuesto.Text = dgvCuenta.Item("cod_cuenta", dgvCuenta.CurrentRow.Index).Value
+                .txtCuentaPresupuesto.Text = dgvCuenta.Item("nom_cuenta", dgvCuenta.CurrentRow.Index).Value
+                Me.Close()
+            Else
+                MsgBox("La cuenta no se puede asignar por que no tiene movimiento.", MsgBoxStyle.Information, g_strApp)
+                Exit Sub
+            End If
+        End With
+    End Sub
+
     Private Sub Enviar_Codigo_Presupueto_Aporte_Patronal_Salud()
         With frmAportePatronalSaludRegistro
             If Me.dgvCuenta.Item("rec_movimiento", dgvCuenta.CurrentRow.Index).Value = "S" Then
@@ -248,6 +261,8 @@ ERR_btnBuscar:
                 Enviar_Codigo_Presupueto_Salario()
             Case UCase("Codigo Presupuesto Bonificacion")
                 Enviar_Codigo_Presupueto_Bonificacion()
+            Case UCase("Codigo Presupuesto horasextras")
+                Enviar_Codigo_Presupueto_horasextras()
             Case UCase("Codigo Presupuesto Aporte Patronal Salud")
                 Enviar_Codigo_Presupueto_Aporte_Patronal_Salud()
             Case UCase("Codigo Presupuesto Aporte Patronal Pension")

@@ -54,4 +54,24 @@ Public Class CatalogosTests
                        End Sub, DialogResult.Yes, 60)
         Assert.True(9.5D = CDec(Sesion.Valor("SELECT por_salud_empleador FROM nom_porcentaje_descuentos WHERE ide_porcentaje = 701")), String.Join(" | ", a.Messages))
     End Sub
+
+    ''' <summary>NOM-14: Modificar on the list of employer-contribution concepts renames the chosen one.</summary>
+    <Fact>
+    Public Sub AportePatronalModificar()
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Sesion.Sql("REPLACE INTO nom_aporte_patronal (ide_patronal, nom_patronal) VALUES (709, 'APORTE 007')")
+                           Dim f = AbrirLista("frmAportePatronal")
+                           Dim g = Ui.Ctl(Of DataGridView)(f, "dgvAportePatronal")
+                           For Each r As DataGridViewRow In g.Rows
+                               If CStr(r.Cells("ide_patronal").Value) = "709" Then g.CurrentCell = r.Cells("nom_patronal")
+                           Next
+                           AlDialogo(ans, Sub(dlg)
+                                              Ui.Ctl(Of Control)(dlg, "txtNombreAporte").Text = "APORTE 007 RENOMBRADO"
+                                              Clic(dlg, "btnAceptar")
+                                          End Sub)
+                           Barra("tsbModificar")
+                       End Sub, DialogResult.Yes, 60)
+        Assert.True("APORTE 007 RENOMBRADO" = CStr(Sesion.Valor("SELECT nom_patronal FROM nom_aporte_patronal WHERE ide_patronal = 709")), String.Join(" | ", a.Messages))
+    End Sub
 End Class

@@ -15,6 +15,9 @@ Public Module Datos
         Sesion.Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (701, 'SECCION NOMINA 007', 1), (702, 'SECCION NOMINA 007 B', 1)")
         Sesion.Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) " &
                    "VALUES (701, '20251201', '20251231', 'DICIEMBRE', 'S', 701), (702, '20260101', '20260131', 'ENERO', 'N', 701)")
+        ' the settlement and document tests close period 702: open again, as the changes and copies need it
+        Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = IF(ide_periodo = 701, 'S', 'N'), per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', " &
+                   "per_cerrado_vacaciones = 'N', per_cerrado_patronal_parafiscal = 'N' WHERE ide_periodo IN (701, 702)")
         Sesion.Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &
                    "VALUES (@p0, @p1, @p1, 'EMPLEADO DE PRUEBA', 'E', '1')", Tercero, Identificacion)
         Sesion.Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &

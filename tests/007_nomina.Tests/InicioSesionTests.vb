@@ -43,4 +43,65 @@ Public Class InicioSesionTests
                        End Sub)
         Assert.Contains("La contraseña de ADMIN es incorrecta.", a.Messages)
     End Sub
+
+    ''' <summary>NOM-02: the login's "Conexión..." dialog points the catalogue entry at a database of the server; the login lists it.</summary>
+    <Fact>
+    Public Sub ConexionGuardadaSeListaEnElLogin()
+        Dim listada As String = ""
+        Try
+            Dim a = Ui.Run(Sub(ans)
+                               Dim f = Abrir(ans)
+                               ans.OnForm = Function(d)
+                                                If Not TypeOf d Is frmPropiedadesConexionRed Then Return False
+                                                d.BeginInvoke(New Action(Sub()
+                                                                             Dim c = DirectCast(d, frmPropiedadesConexionRed)
+                                                                             c.rbtMetodoConexionManual.Checked = True
+                                                                             c.txtNombreEquipoRemoto.Text = Sesion.Servidor
+                                                                             c.btnBuscarBdFireBird.PerformClick()     ' lists the server's databases
+                                                                             c.cboBaseDatos.SelectedIndex = c.cboBaseDatos.FindStringExact(Sesion.BaseDatos)
+                                                                             c.txtDescripcion.Text = "EMPRESA DE PRUEBA RENOMBRADA"
+                                                                             c.btnGuardar.PerformClick()
+                                                                         End Sub))
+                                                Return True
+                                            End Function
+                               ' the login's designer keeps this button hidden: its handler is run as its click runs it
+                               Ui.Invoke(f, "btnOpcionesRed_Click", f, EventArgs.Empty)
+                               listada = Ui.Ctl(Of ComboBox)(f, "cboBaseDatos").Text
+                           End Sub)
+            Assert.True("EMPRESA DE PRUEBA RENOMBRADA" = listada, "listed: " & listada & "; messages: " & String.Join(" | ", a.Messages))
+        Finally
+            Using c As New FirebirdSql.Data.FirebirdClient.FbConnection(Variables.g_strFb),
+                  cmd As New FirebirdSql.Data.FirebirdClient.FbCommand("UPDATE servidor_db SET descripcion = 'COMERCIALIZADORA DEL VALLE DE PRUEBAS' WHERE base_datos = 'sys_empresa'", c)
+                c.Open()
+                cmd.ExecuteNonQuery()
+            End Using
+        End Try
+    End Sub
+
+    ''' <summary>NOM-03: a double click on the login's logo opens the network diagnostics: ping and trace to this machine.</summary>
+    <Fact>
+    Public Sub DiagnosticoDeRed()
+        Dim ping As String = "", traza As String = ""
+        Ui.Run(Sub(ans)
+                   Dim f = Abrir(ans)
+                   ans.OnForm = Function(d)
+                                    If Not TypeOf d Is frmReconexion Then Return False
+                                    d.BeginInvoke(New Action(Sub()
+                                                                 Dim r = DirectCast(d, frmReconexion)
+                                                                 r.txtNombreIPRemotoPING.Text = "127.0.0.1"
+                                                                 r.btnPing.PerformClick()
+                                                                 ping = r.txtResumenPING.Text
+                                                                 DirectCast(r.tbpTraza.Parent, TabControl).SelectedTab = r.tbpTraza
+                                                                 r.txtNombreIPRemotoTRAZA.Text = "127.0.0.1"
+                                                                 r.btnTraza.PerformClick()
+                                                                 traza = r.txtResumenTRAZA.Text
+                                                                 r.Close()
+                                                             End Sub))
+                                    Return True
+                                End Function
+                   Ui.Invoke(f, "picLogin_DoubleClick", f, EventArgs.Empty)
+               End Sub)
+        Assert.Contains("Ping realizado con éxito", ping)
+        Assert.Contains("127.0.0.1", traza)
+    End Sub
 End Class

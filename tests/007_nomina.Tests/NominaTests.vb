@@ -64,6 +64,38 @@ Public Class NominaTests
         Assert.True(CInt(Sesion.Valor("SELECT COUNT(*) FROM nom_generar_nomina WHERE ide_periodo = 702 AND ide_seccion = 701")) > 0, msg)
     End Sub
 
+    ''' <summary>NOM-42, NOM-43: the lists of the generated and the settled payroll print their sheet (Imprimir): a line per employee and the totals.</summary>
+    <Theory>
+    <InlineData("frmGenerarNomina")>
+    <InlineData("frmLiquidarNomina")>
+    Public Sub ImprimeLaPlanilla(Lista As String)
+        Dim filas As Integer = -1
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           If Lista = "frmGenerarNomina" Then Generar(ans) Else Liquidar(ans)
+                           Dim f = AbrirLista(Lista)
+                           Barra("tsbBuscar")
+                           Dim sec = Ui.Ctl(Of ComboBox)(f, "cboSeccion")
+                           sec.SelectedIndex = sec.FindStringExact(Datos.Seccion)
+                           Dim p = Ui.Ctl(Of ComboBox)(f, "cboPeriodo")
+                           For i = 0 To p.Items.Count - 1
+                               If CStr(Ui.Member(p.Items(i), "ItemData")) = "702" Then p.SelectedIndex = i
+                           Next
+                           Clic(f, "btnBuscar")
+                           ans.OnForm = Function(d)
+                                            ans.OnForm = Nothing
+                                            d.BeginInvoke(Sub()
+                                                              filas = Ui.Ctl(Of DataGridView)(d, "dgvNomina").RowCount
+                                                              d.Close()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           Barra("tsbImprimir")
+                       End Sub, DialogResult.Yes, 90)
+        Assert.True(filas >= 2, "sheet rows: " & filas & " | " & String.Join(" | ", a.Messages))
+    End Sub
+
     ''' <summary>NOM-43: the generated payroll of the open period is settled: rows in nom_liquidar_nomina, period closed.</summary>
     ''' <summary>Generates, causes and settles the payroll of the open period 2 (without changes); returns the settlement grid's rows.</summary>
     Public Shared Function Liquidar(ans As DialogAnswerer) As Integer

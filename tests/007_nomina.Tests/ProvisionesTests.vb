@@ -48,7 +48,7 @@ Public Class ProvisionesTests
         Next
     End Sub
 
-    <Fact(Skip:="Fails on a freshly seeded database in the suite run (2026-12-14): to be mended next session")>
+    <Fact>
     Public Sub ProvisionarCesantiasCierraElPeriodo()
         Provisionar("frmGenerarcesantias", "per_cerrado_cesantias")
     End Sub

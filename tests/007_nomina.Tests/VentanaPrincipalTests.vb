@@ -1,0 +1,99 @@
+Imports System.IO
+Imports System.Windows.Forms
+
+''' <summary>
+''' NOM-50, NOM-51: the main window's own menu items. Its Load runs the licence check, so the window is created (its
+''' handle) but never shown, and its menu handlers are run as their clicks run them.
+''' </summary>
+Public Class VentanaPrincipalTests
+    Private Shared Function Principal() As Form
+        Sesion.Iniciar()
+        Dim m = Global.nomina.My.MyProject.Forms.mdinomina
+        Ui.Invoke(m, "CreateHandle")
+        Return m
+    End Function
+
+    ''' <summary>NOM-51: Ventana › Cerrar closes every open window; Registro › Salir asks first and ends only on Yes.</summary>
+    <Fact>
+    Public Sub CerrarVentanasYSalir()
+        Dim abiertas = -1, tras = -1, sigue As Boolean, conexion As ConnectionState
+        Dim a = Ui.Run(Sub(ans)
+                           Dim m = Principal()
+                           For Each n In {"frmSeccion", "frmPeriodo"}
+                               Dim h = Formularios.Forma(n)
+                               h.MdiParent = m
+                               h.Show()
+                           Next
+                           Ui.Pump(200)
+                           abiertas = m.MdiChildren.Length
+                           Ui.Invoke(m, "CerrarVentana_Click", Nothing, EventArgs.Empty)
+                           Ui.Pump(200)
+                           tras = m.MdiChildren.Length
+                           ans.Answers.Enqueue(DialogResult.No)
+                           Ui.Invoke(m, "tsmSalir_Click", Nothing, EventArgs.Empty)
+                           Ui.Pump(200)
+                           sigue = Not m.IsDisposed AndAlso Variables.cn.State = ConnectionState.Open
+                           Ui.Invoke(m, "tsmSalir_Click", Nothing, EventArgs.Empty)
+                           Ui.Pump(200)
+                           conexion = Variables.cn.State
+                       End Sub, DialogResult.Yes, 60)
+        Assert.Equal(2, abiertas)
+        Assert.Equal(0, tras)
+        Assert.True(sigue, "answering No must keep the program open")
+        Assert.Equal(ConnectionState.Closed, conexion)
+        Assert.Equal(2, a.Messages.Where(Function(x) x = "Desea salir de la aplicación?").Count())
+    End Sub
+
+    ''' <summary>
+    ''' NOM-50: Ayuda › Buscar Actualizaciones compares the version stamp on the FTP server named in the version row with
+    ''' the local one; a newer program is downloaded. Served here by vsftpd on 127.0.0.1. With the updater in place the
+    ''' program would start it and end, so then the server holds an older stamp and only the check can be followed.
+    ''' </summary>
+    <Fact>
+    Public Sub BuscaActualizacionesEnElFtp()
+        Const Puerto As Integer = 2135
+        Dim Dir = Path.Combine(Path.GetTempPath(), "nom50-" & Datos.Marca)
+        Dim Raiz = Path.Combine(Dir, "ftp"), Destino = Path.Combine(Dir, "destino"), Vacio = Path.Combine(Dir, "vacio")
+        For Each d In {Raiz, Destino, Vacio}
+            Directory.CreateDirectory(d)
+        Next
+        Dim HayActualizador = File.Exists(Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe"))
+        File.WriteAllText(Path.Combine(Raiz, "version.txt"), If(HayActualizador, "2001-01-01 10:00:00", "2030-01-01 10:00:00"))
+        File.WriteAllText(Path.Combine(Raiz, "nomina.exe"), "version nueva")
+        File.WriteAllText(Path.Combine(Dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & Puerto,
+            "anonymous_enable=YES", "local_enable=NO", "anon_root=" & Raiz, "ftp_username=daemon", "nopriv_user=nobody",
+            "secure_chroot_dir=" & Vacio, "background=NO", "seccomp_sandbox=NO", "pasv_min_port=40300", "pasv_max_port=40400"}) & vbLf)
+        Dim Ftp = Process.Start(New ProcessStartInfo("vsftpd", Path.Combine(Dir, "vsftpd.conf")) With {.UseShellExecute = False})
+        Try
+            Threading.Thread.Sleep(500)
+            Dim abierta As Boolean = True
+            Dim a = Ui.Run(Sub(r)
+                               Dim m = Principal()
+                               Sesion.Sql("REPLACE INTO version (ide_programa, nom_programa, ver_instalada, descargando, ruta_ftp, usuario_ftp, password_ftp, ruta, nom_exe) " &
+                                          "VALUES (17, 'Nómina', '1.0.0', 'N', @p0, 'anonymous', 'x', @p1, 'nomina')", "ftp://127.0.0.1:" & Puerto & "/", Destino)
+                               ' started without arguments, as scripts/start.sh starts it (here the process is the test runner)
+                               Dim App = Global.nomina.My.Application
+                               App.GetType().GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                   SetValue(App, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}), Nothing)
+                               Ui.Invoke(m, "BuscarActualizacionesToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                               ' a child of the hidden main window is never shown on screen: raise what showing it raises
+                               Ui.Invoke(Formularios.Forma("frmActualizacion"), "OnShown", EventArgs.Empty)
+                               For i = 1 To 100
+                                   If Not m.MdiChildren.Any() Then Exit For
+                                   Ui.Pump(100)
+                               Next
+                               abierta = m.MdiChildren.Any()
+                           End Sub, DialogResult.Yes)
+            Assert.Contains("Desea buscar Actualizaciones?", a.Messages)
+            Assert.False(abierta, "the update window closes when the check is done: " & String.Join(" | ", a.Messages))
+            Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "version.txt")))
+            If HayActualizador Then
+                Assert.False(File.Exists(Path.Combine(Destino, "nomina.exe")))
+            Else
+                Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Destino, "nomina.exe")))
+            End If
+        Finally
+            Ftp.Kill()
+        End Try
+    End Sub
+End Class
