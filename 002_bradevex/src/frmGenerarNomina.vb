@@ -448,7 +448,7 @@ E_Err:
             dtTable = f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
 
             For i = 0 To dtTable.Rows.Count - 1
-                strField = "primas_" & dtTable.Rows.Item(i).Item("ide_novedad_primas")
+                strField = "primas_" & dtTable.Rows.Item(i).Item("ide_primas")
                 .Rows(dgv.RowCount - 1).Cells(strField).Value = f_dblCalcularTotal(dgv, 0, .Columns(strField).Index, .RowCount - 2, .Columns(strField).Index)
             Next
 
@@ -563,7 +563,7 @@ E_Err:
                                         "cod_tercero ='" & dtTerceros.Rows.Item(i).Item("cod_ter") & "'", g_strConexion)
 
                 For j = 0 To dtTable.Rows.Count - 1
-                    strColumn = "primas_" & dtTable.Rows.Item(j).Item("ide_novedad_primas")
+                    strColumn = "primas_" & dtTable.Rows.Item(j).Item("ide_primas")
                     .Cells(strColumn).Value = Format(f_Val(dtTable.Rows.Item(j).Item("val_novedad_primas")), "N0")
                     .Cells("val_devengado").Value = f_Val(.Cells("val_devengado").Value) + f_Val(.Cells(strColumn).Value)
                 Next

@@ -443,7 +443,7 @@ CtrlError:
 
             For intContador = 0 To m_intRegistros
 
-                strBuscar = "primas_" & dtPrimas.Rows(intContador)("ide_novedad_primas")
+                strBuscar = "primas_" & dtPrimas.Rows(intContador)("ide_primas")
                 .Cells(strBuscar).Value = f_dblCalcularTotal(dgv, 0, dgv.Columns(strBuscar).Index, dgv.RowCount - 2, dgv.Columns(strBuscar).Index)
             Next
 
@@ -633,7 +633,7 @@ CtrlError:
 
                 For intContador2 = 0 To intRegistros_novedad
 
-                    strBuscar = "primas_" & dtNovedad.Rows(intContador2)("ide_novedad_primas")
+                    strBuscar = "primas_" & dtNovedad.Rows(intContador2)("ide_primas")
                     .Cells(strBuscar).Value = Format(f_Val(dtNovedad.Rows(intContador2)("val_novedad_primas")), "N0")
 
                     .Cells("val_devengado").Value = f_Val(.Cells("val_devengado").Value) + f_Val(.Cells(strBuscar).Value)
