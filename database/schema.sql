@@ -139,7 +139,8 @@ CREATE TABLE IF NOT EXISTS contabilidad (ide_contabilidad INT NOT NULL PRIMARY K
 ALTER TABLE contabilidad ADD COLUMN IF NOT EXISTS anno_con INT, ADD COLUMN IF NOT EXISTS cod_cue VARCHAR(30),
   ADD COLUMN IF NOT EXISTS nom_cue VARCHAR(200), ADD COLUMN IF NOT EXISTS rec_mov VARCHAR(1), ADD COLUMN IF NOT EXISTS cod_ter VARCHAR(20),
   ADD COLUMN IF NOT EXISTS nom_ter VARCHAR(200), ADD COLUMN IF NOT EXISTS cod_equivalente VARCHAR(30);
-CREATE TABLE IF NOT EXISTS presupuesto (ide_presupuesto INT NOT NULL PRIMARY KEY);
+-- A budget account (frmNueCuentaPresupuesto) and a new budget year (frmCrearPresupuesto, 009) insert without ide_presupuesto.
+CREATE TABLE IF NOT EXISTS presupuesto (ide_presupuesto INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE presupuesto ADD COLUMN IF NOT EXISTS anno_pre INT, ADD COLUMN IF NOT EXISTS cod_cue VARCHAR(30),
   ADD COLUMN IF NOT EXISTS nom_cue VARCHAR(200), ADD COLUMN IF NOT EXISTS rec_mov VARCHAR(1), ADD COLUMN IF NOT EXISTS cod_equivalente VARCHAR(30),
   ADD COLUMN IF NOT EXISTS cod_ter VARCHAR(20);
@@ -390,7 +391,6 @@ CREATE TABLE IF NOT EXISTS seg_usuario (ide_usuario INT NOT NULL PRIMARY KEY);
 ALTER TABLE seg_usuario ADD COLUMN IF NOT EXISTS con_usuario VARCHAR(60), ADD COLUMN IF NOT EXISTS nom_completo VARCHAR(500);
 -- The chart of accounts gets rows from the receipts and issues: its key numbers itself
 ALTER TABLE contabilidad MODIFY COLUMN ide_contabilidad INT NOT NULL AUTO_INCREMENT;
--- Views
 CREATE OR REPLACE VIEW view_tercero AS
   SELECT t.*, IFNULL(m.nom_mun, '') AS nom_mun, IFNULL(d.nom_dep, '') AS nom_dep
   FROM tercero t LEFT JOIN municipio m ON t.ide_mun = m.ide_mun LEFT JOIN departamento d ON m.cod_dep = d.cod_dep;
@@ -800,19 +800,22 @@ CREATE TABLE IF NOT EXISTS con_acreedor_encabezado LIKE con_cartera_encabezado;
 ALTER TABLE con_acreedor_encabezado ADD COLUMN IF NOT EXISTS ide_encabezado INT, ADD COLUMN IF NOT EXISTS cod_tipo_movimiento VARCHAR(10), ADD COLUMN IF NOT EXISTS num_encabezado VARCHAR(20), ADD COLUMN IF NOT EXISTS fec_encabezado DATETIME, ADD COLUMN IF NOT EXISTS des_encabezado VARCHAR(500), ADD COLUMN IF NOT EXISTS for_pago VARCHAR(20), ADD COLUMN IF NOT EXISTS num_cuotas INT DEFAULT 0, ADD COLUMN IF NOT EXISTS vlr_por_pagar DECIMAL(18,2) DEFAULT 0, ADD COLUMN IF NOT EXISTS ide_vendedor VARCHAR(20), ADD COLUMN IF NOT EXISTS cod_ter VARCHAR(30);
 CREATE TABLE IF NOT EXISTS con_acreedor_detalle LIKE con_cartera_detalle;
 ALTER TABLE con_acreedor_detalle ADD COLUMN IF NOT EXISTS ide_detalle INT, ADD COLUMN IF NOT EXISTS ide_encabezado INT, ADD COLUMN IF NOT EXISTS num_movimiento VARCHAR(20), ADD COLUMN IF NOT EXISTS tip_movimiento VARCHAR(10), ADD COLUMN IF NOT EXISTS cod_cuenta VARCHAR(30), ADD COLUMN IF NOT EXISTS nom_cuenta VARCHAR(200), ADD COLUMN IF NOT EXISTS cod_tercero VARCHAR(30), ADD COLUMN IF NOT EXISTS num_cuota INT, ADD COLUMN IF NOT EXISTS fec_cuota DATETIME, ADD COLUMN IF NOT EXISTS vlr_cuota DECIMAL(18,2) DEFAULT 0, ADD COLUMN IF NOT EXISTS fec_abono DATETIME, ADD COLUMN IF NOT EXISTS vlr_abono DECIMAL(18,2) DEFAULT 0, ADD COLUMN IF NOT EXISTS des_detalle VARCHAR(500);
+-- CON-04/CON-18: in the receivables and payables views cod_tmc is the invoice's voucher type (the header's), as the invoice
+-- list's delete and the statements' ORDER BY cod_tmc, num_encabezado, num_cuota read it; tip_movimiento and num_movimiento
+-- of a line name the payment that made its abono (empty while unpaid).
 CREATE OR REPLACE VIEW view_con_cartera_encabezado_detalle AS
   SELECT e.cod_tipo_movimiento, e.num_encabezado, e.fec_encabezado, e.des_encabezado, e.for_pago, e.num_cuotas, e.vlr_por_pagar,
-         e.ide_vendedor, d.*, d.cod_tercero AS cod_ter, d.tip_movimiento AS cod_tmc, t.nit_ter, t.nom_ter
+         e.ide_vendedor, d.*, d.cod_tercero AS cod_ter, e.cod_tipo_movimiento AS cod_tmc, t.nit_ter, t.nom_ter
   FROM con_cartera_encabezado e INNER JOIN con_cartera_detalle d ON d.ide_encabezado = e.ide_encabezado
        LEFT JOIN tercero t ON t.cod_ter = d.cod_tercero;
 CREATE OR REPLACE VIEW view_con_cartera_encabezado_detalle1 AS
   SELECT e.cod_tipo_movimiento, e.num_encabezado, e.fec_encabezado, e.des_encabezado, e.for_pago, e.num_cuotas, e.vlr_por_pagar,
-         e.ide_vendedor, d.*, d.cod_tercero AS cod_ter, d.tip_movimiento AS cod_tmc, t.nit_ter, t.nom_ter
+         e.ide_vendedor, d.*, d.cod_tercero AS cod_ter, e.cod_tipo_movimiento AS cod_tmc, t.nit_ter, t.nom_ter
   FROM con_cartera_encabezado e INNER JOIN con_cartera_detalle1 d ON d.ide_encabezado = e.ide_encabezado
        LEFT JOIN tercero t ON t.cod_ter = d.cod_tercero;
 CREATE OR REPLACE VIEW view_con_acreedor_encabezado_detalle AS
   SELECT e.cod_tipo_movimiento, e.num_encabezado, e.fec_encabezado, e.des_encabezado, e.for_pago, e.num_cuotas, e.vlr_por_pagar,
-         d.*, d.cod_tercero AS cod_ter, d.tip_movimiento AS cod_tmc, t.nit_ter, t.nom_ter
+         d.*, d.cod_tercero AS cod_ter, e.cod_tipo_movimiento AS cod_tmc, t.nit_ter, t.nom_ter
   FROM con_acreedor_encabezado e INNER JOIN con_acreedor_detalle d ON d.ide_encabezado = e.ide_encabezado
        LEFT JOIN tercero t ON t.cod_ter = d.cod_tercero;
 -- Closing, reconciliation, printing
@@ -832,6 +835,11 @@ CREATE TABLE IF NOT EXISTS con_conciliacion_cheque_mano (
   ide_cheque INT NOT NULL AUTO_INCREMENT PRIMARY KEY, reg_cheque VARCHAR(30), año_conciliado INT, mes_conciliado INT
 );
 ALTER TABLE con_conciliacion_cheque_mano ADD COLUMN IF NOT EXISTS ide_cheque INT, ADD COLUMN IF NOT EXISTS reg_cheque VARCHAR(30), ADD COLUMN IF NOT EXISTS año_conciliado INT, ADD COLUMN IF NOT EXISTS mes_conciliado INT;
+-- CON-11: the cheques in hand the reconciliation lists with the ledger lines of the account (frmChequesConciliacion)
+ALTER TABLE con_conciliacion_cheque_mano ADD COLUMN IF NOT EXISTS num_cheque VARCHAR(60), ADD COLUMN IF NOT EXISTS fec_cheque DATETIME,
+  ADD COLUMN IF NOT EXISTS cod_cuenta VARCHAR(60), ADD COLUMN IF NOT EXISTS nom_tercero VARCHAR(500), ADD COLUMN IF NOT EXISTS num_comprobante VARCHAR(60),
+  ADD COLUMN IF NOT EXISTS cod_comprobante VARCHAR(60), ADD COLUMN IF NOT EXISTS deb_comprobante DECIMAL(18,4) DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS cre_comprobante DECIMAL(18,4) DEFAULT 0;
 CREATE TABLE IF NOT EXISTS con_conciliacion_saldo_estracto (
   ide_saldo INT NOT NULL AUTO_INCREMENT PRIMARY KEY, año_conciliacion INT, mes_conciliacion INT, cod_cuenta VARCHAR(30),
   nom_cuenta VARCHAR(200), fec_conciliacion DATETIME, sal_estracto DECIMAL(18,2) DEFAULT 0, mes_cerrado VARCHAR(1)
@@ -995,6 +1003,8 @@ ALTER TABLE con_auxiliar_tercero ADD COLUMN IF NOT EXISTS cre_cuenta DECIMAL(18,
   ADD COLUMN IF NOT EXISTS nat_cuenta VARCHAR(1);
 ALTER TABLE con_libdiamayorizado ADD COLUMN IF NOT EXISTS anno INT;
 ALTER TABLE graficas ADD COLUMN IF NOT EXISTS porcentaje DECIMAL(18,2) DEFAULT 0, ADD COLUMN IF NOT EXISTS responsable VARCHAR(150);
+-- CON-32: the indicator editor (frmgraficasRegistro1) reads graficas.tipo ('M' locks the monthly figures).
+ALTER TABLE graficas ADD COLUMN IF NOT EXISTS tipo VARCHAR(1) DEFAULT '';
 -- Work copies of the charts with the balances of the 14 periods (opening, 12 months, closing)
 
 CREATE TABLE IF NOT EXISTS bsc (
@@ -1009,6 +1019,17 @@ CREATE TABLE IF NOT EXISTS bsc (
 -- carry-forward, the balances): rows seeded without it get ''.
 ALTER TABLE contabilidad ALTER COLUMN cod_ter SET DEFAULT '';
 
+-- CON-22: the working table of the payments-and-withholdings listing (frmInformacionExogena, "Pagos o abonos en cuenta").
+CREATE TABLE IF NOT EXISTS con_informacion_exogena (
+  ide_informacion INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  cod_cuenta VARCHAR(30), nom_cuenta VARCHAR(200), cod_concepto VARCHAR(10) DEFAULT '', cod_tipo_identificacion VARCHAR(5) DEFAULT '',
+  num_identificacion VARCHAR(30) DEFAULT '', dig_verificacion VARCHAR(2) DEFAULT '', cod_tercero VARCHAR(30), nit_tercero VARCHAR(30),
+  nom_tercero VARCHAR(200), pri_apellido VARCHAR(60) DEFAULT '', seg_apellido VARCHAR(60) DEFAULT '', pri_nombre VARCHAR(60) DEFAULT '',
+  otr_nombre VARCHAR(60) DEFAULT '', razon_social VARCHAR(200) DEFAULT '', dir_tercero VARCHAR(200) DEFAULT '', cod_departamento VARCHAR(10) DEFAULT '',
+  cod_municipio VARCHAR(10) DEFAULT '', cod_pais VARCHAR(10) DEFAULT '', pago_abono_no_deducible DECIMAL(18,2) DEFAULT 0,
+  valor_retenido DECIMAL(18,2) DEFAULT 0, ret_practicada DECIMAL(18,2) DEFAULT 0, ret_regimen_comun DECIMAL(18,2) DEFAULT 0,
+  num_comprobante VARCHAR(20) DEFAULT ''
+);
 -- 010
 -- 010_valviza (invoicing): tables and views its jobs read and write. MariaDB dialect; loaded after schema.sql and
 -- the fragments of the parts before it. Shared tables another part may define get their columns by ADD COLUMN IF NOT EXISTS.
@@ -1172,6 +1193,8 @@ CREATE TABLE IF NOT EXISTS mesas (codigo VARCHAR(20) NOT NULL PRIMARY KEY, nombr
 ALTER TABLE con_encabezado_movimiento ADD COLUMN IF NOT EXISTS num_orden_egreso VARCHAR(20), ADD COLUMN IF NOT EXISTS num_orden_ingreso VARCHAR(20),
   ADD COLUMN IF NOT EXISTS cargo_elabora VARCHAR(100);
 ALTER TABLE con_detalle_movimiento ADD COLUMN IF NOT EXISTS num_factura VARCHAR(20), ADD COLUMN IF NOT EXISTS cod_tmc VARCHAR(5);
+-- CON-11: a movement line is unreconciled ('N') until the reconciliation marks it (rows the other parts post leave it out)
+ALTER TABLE con_detalle_movimiento ALTER COLUMN reg_det SET DEFAULT 'N';
 -- Payroll sent to the DIAN: number and CUNE of each sent payroll are kept in these two columns
 ALTER TABLE nom_liquidar_nomina ADD COLUMN IF NOT EXISTS cod_centro_utilidad VARCHAR(100), ADD COLUMN IF NOT EXISTS nom_centro_utilidad VARCHAR(250);
 -- The electronic documents read the party's person type and identification, and the support document's withholding
@@ -1225,6 +1248,13 @@ CREATE TABLE IF NOT EXISTS profesion_oficio (ide_profesion INT NOT NULL PRIMARY 
 -- Lookups of the CV
 CREATE TABLE IF NOT EXISTS tipo_identificacion (ide_tipo_identificacion INT NOT NULL PRIMARY KEY, cod_tipo_identificacion VARCHAR(5), nom_tipo_identificacion VARCHAR(100));
 ALTER TABLE tipo_identificacion ADD COLUMN IF NOT EXISTS cod_tipo_identificacion VARCHAR(5);
+-- The exogenous-information formats (frmInformacionExogena) read the DIAN document type of a third party
+-- (tipo_identificacion.cod_dian) and, through view_tercero, its department and municipality codes.
+ALTER TABLE tipo_identificacion ADD COLUMN IF NOT EXISTS cod_dian VARCHAR(5);
+CREATE OR REPLACE VIEW view_tercero AS
+  SELECT t.*, IFNULL(m.nom_mun, '') AS nom_mun, IFNULL(d.nom_dep, '') AS nom_dep, m.cod_dep, m.cod_mun, ti.cod_dian
+  FROM tercero t LEFT JOIN municipio m ON t.ide_mun = m.ide_mun LEFT JOIN departamento d ON m.cod_dep = d.cod_dep
+       LEFT JOIN tipo_identificacion ti ON ti.ide_tipo_identificacion = t.ide_tipo_identificacion;
 CREATE TABLE IF NOT EXISTS pais (ide_pais INT NOT NULL PRIMARY KEY, cod_pais VARCHAR(5), nom_pais VARCHAR(100));
 -- The assignment list (TH-07, frmAsignacionLaboral.BuscarRegistro) also shows the person's CV labour type
 -- (administrativo, asistencial) and nationality (nom_pais).

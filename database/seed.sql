@@ -53,19 +53,20 @@ INSERT INTO con_tipo_movimiento (cod_tmc, nom_tmc, con_tmc, anno)
   SELECT x.cod_tmc, x.nom_tmc, 0, 2026 FROM (SELECT 'FCO' AS cod_tmc, 'COMPRAS DE ALMACEN' AS nom_tmc UNION ALL SELECT 'CDC', 'CONSUMOS DE ALMACEN'
     UNION ALL SELECT 'VNR', 'AJUSTE VALOR NETO DE REALIZACION') x
   WHERE NOT EXISTS (SELECT 1 FROM con_tipo_movimiento c WHERE c.cod_tmc = x.cod_tmc AND c.anno = 2026);
+-- The seed's chart rows of the warehouse part, with the NIIF parent (cod_depende_niif) the NIIF balance walks climb.
 INSERT IGNORE INTO contabilidad (ide_contabilidad, anno_con, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, rec_mov, aux_ter, nat_cue, niv_cuenta,
-  cod_depende, tradicional, niif, tip_cuenta)
-  VALUES (300001, 2026, '1', 'ACTIVO', '1', 'ACTIVO', 'N', 'N', 'D', 1, '', 'S', 'S', 'M'),
-         (300002, 2026, '14', 'INVENTARIOS', '14', 'INVENTARIOS', 'N', 'N', 'D', 2, '1', 'S', 'S', 'M'),
-         (300003, 2026, '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', 'S', 'N', 'D', 3, '14', 'S', 'S', 'A'),
-         (300004, 2026, '2', 'PASIVO', '2', 'PASIVO', 'N', 'N', 'C', 1, '', 'S', 'S', 'M'),
-         (300005, 2026, '22', 'PROVEEDORES', '22', 'PROVEEDORES', 'N', 'N', 'C', 2, '2', 'S', 'S', 'M'),
-         (300006, 2026, '2205', 'PROVEEDORES NACIONALES', '2205', 'PROVEEDORES NACIONALES', 'S', 'S', 'C', 3, '22', 'S', 'S', 'A'),
-         (300007, 2026, '24', 'IMPUESTOS', '24', 'IMPUESTOS', 'N', 'N', 'C', 2, '2', 'S', 'S', 'M'),
-         (300008, 2026, '2408', 'IVA POR PAGAR', '2408', 'IVA POR PAGAR', 'S', 'N', 'C', 3, '24', 'S', 'S', 'A'),
-         (300009, 2026, '6', 'COSTOS DE VENTAS', '6', 'COSTOS DE VENTAS', 'N', 'N', 'D', 1, '', 'S', 'S', 'M'),
-         (300010, 2026, '61', 'COSTO DE VENTAS Y DE PRESTACION DE SERVICIOS', '61', 'COSTO DE VENTAS Y DE PRESTACION DE SERVICIOS', 'N', 'N', 'D', 2, '6', 'S', 'S', 'M'),
-         (300011, 2026, '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', 'S', 'N', 'D', 3, '61', 'S', 'S', 'A');
+  cod_depende, cod_depende_niif, tradicional, niif, tip_cuenta)
+  VALUES (300001, 2026, '1', 'ACTIVO', '1', 'ACTIVO', 'N', 'N', 'D', 1, '-', '-', 'S', 'S', 'M'),
+         (300002, 2026, '14', 'INVENTARIOS', '14', 'INVENTARIOS', 'N', 'N', 'D', 2, '1', '1', 'S', 'S', 'M'),
+         (300003, 2026, '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', 'S', 'N', 'D', 3, '14', '14', 'S', 'S', 'A'),
+         (300004, 2026, '2', 'PASIVO', '2', 'PASIVO', 'N', 'N', 'C', 1, '-', '-', 'S', 'S', 'M'),
+         (300005, 2026, '22', 'PROVEEDORES', '22', 'PROVEEDORES', 'N', 'N', 'C', 2, '2', '2', 'S', 'S', 'M'),
+         (300006, 2026, '2205', 'PROVEEDORES NACIONALES', '2205', 'PROVEEDORES NACIONALES', 'S', 'S', 'C', 3, '22', '22', 'S', 'S', 'A'),
+         (300007, 2026, '24', 'IMPUESTOS', '24', 'IMPUESTOS', 'N', 'N', 'C', 2, '2', '2', 'S', 'S', 'M'),
+         (300008, 2026, '2408', 'IVA POR PAGAR', '2408', 'IVA POR PAGAR', 'S', 'N', 'C', 3, '24', '24', 'S', 'S', 'A'),
+         (300009, 2026, '6', 'COSTOS DE VENTAS', '6', 'COSTOS DE VENTAS', 'N', 'N', 'D', 1, '-', '-', 'S', 'S', 'M'),
+         (300010, 2026, '61', 'COSTO DE VENTAS Y DE PRESTACION DE SERVICIOS', '61', 'COSTO DE VENTAS Y DE PRESTACION DE SERVICIOS', 'N', 'N', 'D', 2, '6', '6', 'S', 'S', 'M'),
+         (300011, 2026, '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', 'S', 'N', 'D', 3, '61', '61', 'S', 'S', 'A');
 
 -- 007
 -- The employer-contribution concepts the Salud/Pension/Riesgos registration forms look up by name.
@@ -132,11 +133,22 @@ INSERT IGNORE INTO con_tipo_movimiento (cod_tmc, nom_tmc, con_tmc, anno, des_tmc
   ('FVE', 'FACTURA DE VENTA', 0, 2026, 'FACTURA DE VENTA', 'S', 'N', 'N'),
   ('ING', 'INGRESO', 0, 2026, 'INGRESO', 'S', 'N', 'N');
 UPDATE con_tipo_movimiento SET anno = 2026 WHERE cod_tmc IN ('FVE', 'ING') AND anno IS NULL;
-INSERT IGNORE INTO contabilidad (ide_contabilidad, anno_con, cod_cue, nom_cue, nat_cue, rec_mov, aux_ter, tradicional, cod_cue_niif, nom_cue_niif, niif) VALUES
-  (301001, 2026, '110505', 'CAJA GENERAL', 'D', 'S', 'N', 'S', '110505', 'CAJA GENERAL', 'S'),
-  (301002, 2026, '417005', 'INGRESOS POR PARQUEADERO', 'C', 'S', 'N', 'S', '417005', 'INGRESOS POR PARQUEADERO', 'S'),
-  (301003, 2026, '413505', 'VENTA DE MERCANCIAS', 'C', 'S', 'N', 'S', '413505', 'VENTA DE MERCANCIAS', 'S'),
-  (301004, 2026, '130505', 'CLIENTES NACIONALES', 'D', 'S', 'S', 'S', '130505', 'CLIENTES NACIONALES', 'S');
+-- The chart rows of the sales part (110505, 130505, 413505, 417005) get their parents up to
+-- the class, whose parent is "-", as the balance and carry-forward walks climb cod_depende.
+INSERT IGNORE INTO contabilidad (ide_contabilidad, anno_con, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, rec_mov, aux_ter, nat_cue, niv_cuenta,
+  cod_depende, cod_depende_niif, tradicional, niif, tip_cuenta)
+  VALUES (301011, 2026, '11', 'DISPONIBLE', '11', 'DISPONIBLE', 'N', 'N', 'D', 2, '1', '1', 'S', 'S', 'M'),
+         (301012, 2026, '1105', 'CAJA', '1105', 'CAJA', 'N', 'N', 'D', 3, '11', '11', 'S', 'S', 'M'),
+         (301001, 2026, '110505', 'CAJA GENERAL', '110505', 'CAJA GENERAL', 'S', 'N', 'D', 4, '1105', '1105', 'S', 'S', 'A'),
+         (301013, 2026, '13', 'DEUDORES', '13', 'DEUDORES', 'N', 'N', 'D', 2, '1', '1', 'S', 'S', 'M'),
+         (301014, 2026, '1305', 'CLIENTES', '1305', 'CLIENTES', 'N', 'N', 'D', 3, '13', '13', 'S', 'S', 'M'),
+         (301004, 2026, '130505', 'CLIENTES NACIONALES', '130505', 'CLIENTES NACIONALES', 'S', 'S', 'D', 4, '1305', '1305', 'S', 'S', 'A'),
+         (301015, 2026, '4', 'INGRESOS', '4', 'INGRESOS', 'N', 'N', 'C', 1, '-', '-', 'S', 'S', 'M'),
+         (301016, 2026, '41', 'OPERACIONALES', '41', 'OPERACIONALES', 'N', 'N', 'C', 2, '4', '4', 'S', 'S', 'M'),
+         (301017, 2026, '4135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '4135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', 'N', 'N', 'C', 3, '41', '41', 'S', 'S', 'M'),
+         (301003, 2026, '413505', 'VENTA DE MERCANCIAS', '413505', 'VENTA DE MERCANCIAS', 'S', 'N', 'C', 4, '4135', '4135', 'S', 'S', 'A'),
+         (301018, 2026, '4170', 'OTRAS ACTIVIDADES DE SERVICIOS', '4170', 'OTRAS ACTIVIDADES DE SERVICIOS', 'N', 'N', 'C', 3, '41', '41', 'S', 'S', 'M'),
+         (301002, 2026, '417005', 'INGRESOS POR PARQUEADERO', '417005', 'INGRESOS POR PARQUEADERO', 'S', 'N', 'C', 4, '4170', '4170', 'S', 'S', 'A');
 INSERT IGNORE INTO alm_parqueadero_conf (codigo, horario, valor, valor_hora, observacion, cod_contable_debito, cod_contable_credito)
   VALUES ('1', '24 HORAS', 5000, 2000, 'GRACIAS POR SU VISITA', '301001', '301002');
 -- The invoicing types the order form offers

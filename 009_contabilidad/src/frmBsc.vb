@@ -11,8 +11,10 @@ Public Class frmgraficas
             Return dgvLista
         End Get
     End Property
+    ''' <summary>A new indicator is registered in frmgraficasRegistro; frmgraficasRegistro1 edits an existing one.</summary>
     Protected Overrides Function Registro() As Form
-        Return frmgraficasRegistro1
+        If g_blnEditando Then Return frmgraficasRegistro1
+        Return frmgraficasRegistro
     End Function
     Protected Overrides Sub LlenarRegistro(ByVal frm As Form, ByVal Fila As DataGridViewRow)
         With frmgraficasRegistro1

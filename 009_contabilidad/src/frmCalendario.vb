@@ -1,10 +1,10 @@
 ''' <summary>
-''' Date picker dialog. The opener must assign mskFecha before showing it, because every accept path
-''' writes into that field and it is never created here.
+''' Date picker dialog. Every accept path writes into mskFecha: an opener that wants the date assigns its own box
+''' before showing it; opened from the menu it writes into a box of its own.
 ''' </summary>
 Public Class frmCalendario
 
-    Friend mskFecha As System.Windows.Forms.MaskedTextBox
+    Friend mskFecha As New System.Windows.Forms.MaskedTextBox
 
     Private Sub frmCalendario_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Disposing on close means an instance cannot be shown again, so create a new one each

@@ -289,4 +289,14 @@ Public Class frmTercero
         m_strSQL = "SELECT * FROM tercero ORDER BY nom_ter"
         m_intOpcion = TERCERO
     End Sub
+    Protected Overrides Function Registro() As Form
+        Return frmTerceroRegistro
+    End Function
+    Protected Overrides Sub LlenarRegistro(ByVal frm As Form, ByVal Fila As DataGridViewRow)
+        With frmTerceroRegistro
+            .txtCodigo.Text = Celda(Fila, "cod_ter") : .txtIdentificacion.Text = Celda(Fila, "nit_ter")
+            .txtTercero.Text = Celda(Fila, "nom_ter") : .txtRepresentante.Text = Celda(Fila, "rep_legal")
+            .txtDireccion.Text = Celda(Fila, "dir_ter") : .txtTelefono.Text = Celda(Fila, "tel_ter") : .txtEmail.Text = Celda(Fila, "email")
+        End With
+    End Sub
 End Class

@@ -299,10 +299,14 @@ Public Class frmMovimientoContabilidadSaldoInicialRegistro
     Inherits frmMovimientoContabilidadRegistro
     Friend txtcuenta As New TextBox
     Public Sub New()
+        m_strSufijo = "_sal_ini"
         Campo(pnlLinea, "Cuenta", txtcuenta, 90)
     End Sub
 End Class
 
 Public Class frmMovimientopresupuestoSaldoInicialRegistro
     Inherits frmMovimientoContabilidadRegistro
+    Public Sub New()
+        m_strSufijo = "_sal_ini"
+    End Sub
 End Class

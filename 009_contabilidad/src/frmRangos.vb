@@ -26,8 +26,7 @@ Public Class frmRangos
     Friend blnImpEstadoCajBan As Boolean = False
 
     ''' <summary>
-    ''' FormClosed clears these, but btnAceptar_Click tests the mdiContabilidad flags of the same
-    ''' names.
+    ''' btnAceptar_Click tests the mdiContabilidad flags of the same names, which FormClosed clears.
     ''' </summary>
     Friend blnclienterepite As Boolean = False
     Friend blnventaproductos As Boolean = False
@@ -55,17 +54,20 @@ Public Class frmRangos
         blnImpCompDiario = False
         blnImpEstadoCajBan = False
 
-        blnclienterepite = False
-        blnventaproductos = False
-        blncantidadproductos = False
-        blnvendedorproductos = False
-        blnmarcasproductos = False
-        blnrotaciondeinventarios = False
-        blncarteraedades = False
-        blnproduccion = False
-        blnreduccioncostos = False
-        blncompetencias = False
-        blnrotacionpersonal = False
+        With mdiContabilidad
+            .blnclienterepite = False
+            .blnventaproductos = False
+            .blncantidadproductos = False
+            .blnvendedorproductos = False
+            .blnmarcasproductos = False
+            .blnrotaciondeinventarios = False
+            .blncarteraedades = False
+            .blnproduccion = False
+            .blnreduccioncostos = False
+            .blncompetencias = False
+            .blnrotacionpersonal = False
+            .blnrentabilidad = False : .blnrecuperacioncartera = False : .blnreduccioncxp = False
+        End With
 
         Me.Dispose()
     End Sub

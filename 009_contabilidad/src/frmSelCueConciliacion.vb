@@ -124,8 +124,8 @@ Public Class frmSelCueConciliacion
 
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAceptar.Click
         On Error GoTo Err_Renamed
-        Me.Close()
 
+        ' This dialog closes after the reconciliation, which reads the chosen account from its dgvCuenta.
         With dgvCuenta
             If mdiContabilidad.blnConciliacionCheque Then
                 ' Only accounts whose rec_mov is "S" open a reconciliation; the mdiContabilidad
@@ -139,6 +139,7 @@ Public Class frmSelCueConciliacion
                 End If
             End If
         End With
+        Me.Close()
 
         Err_Renamed:
         Dim msg As String = ""

@@ -405,11 +405,11 @@ Public Class frmSeleccionarAno
                     dsMovimiento = f_dsDataSet(strSQL, "t", cn, g_Tran)
 
 
-                    ' Unlike the first pass, Rows(0) is read here without a count check. Every
-                    ' account posted in the selected month must therefore have a row with
-                    ' tradicional = 'S'.
+                    ' As in the first pass, an account posted in the month with no row here (the
+                    ' consolidated balance leaves codes above 7999999999 out) adds nothing.
                     With dsMovimiento.Tables(0)
-                        If rbtno.Checked = True Then
+                        If .Rows.Count = 0 Then
+                        ElseIf rbtno.Checked = True Then
                             Sumar_Valor_Rango_Seleccionado(.Rows(0)("cod_depende"), .Rows(0)("deb_2"), .Rows(0)("cre_2"))
                         Else
                             Sumar_Valor_Rango_Seleccionado(.Rows(0)("cod_depende_niif"), .Rows(0)("deb_2"), .Rows(0)("cre_2"))
@@ -726,12 +726,12 @@ Public Class frmSeleccionarAno
 
         g_bytMes = ItemData(cboMes, cboMes.SelectedIndex)
 
-        ' This dialog closes and is disposed before frmTipoConciliacion is shown.
+        ' This dialog stays open under frmTipoConciliacion: the cheque reconciliation reads the year from its txtAno.
         If Resultado And mdiContabilidad.blnConciliacionCheque Then
-            Me.Close()
             With frmTipoConciliacion
                 .ShowDialog()
             End With
+            Me.Close()
         ElseIf Resultado And mdiContabilidad.blnLibroMayorBalances Then
             LibroMayorBalances()
             DescargarVar()

@@ -406,7 +406,7 @@ Public Class frmSeleccionarrevelacion
             .blnLibroDiarioF2 = False
             .blnLibroDiarioF1 = False
             .blnnotas = False
-
+            .blnestadosifinanciera = False
         End With
 
         frmTercero.g_blnMovimientoTercero = False

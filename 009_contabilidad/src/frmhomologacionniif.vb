@@ -154,9 +154,9 @@ llenar_lnx:
         For intFila = 0 To dgvEstadoChip.Rows.Count - 1
             If rbtno.Checked = True Then
                 'Actualizar tabla contabilidad
-                SqlS.f_intSQL("UPDATE CONTABILIDAD SET cod_cue_niif ='" & TextoSql(dgvEstadoChip("Cod_Cue_niif", intFila).Value) & "', " & "nom_cue_niif ='" & TextoSql(dgvEstadoChip("nom_Cue_niif", intFila).Value) & "', " & "cod_depende_niif ='" & TextoSql(dgvEstadoChip("cod_depende", intFila).Value) & "' " & "WHERE Cod_Cue ='" & TextoSql(dgvEstadoChip("Cod_Cue", intFila).Value) & "' AND " & "tradicional = 'S' and " & "Anno_Con ='" & g_intAñoActual & "'", cn, g_Tran)
+                SqlS.f_intSQL("UPDATE CONTABILIDAD SET cod_cue_niif ='" & TextoSql(dgvEstadoChip("cod_cue_niif", intFila).Value) & "', " & "nom_cue_niif ='" & TextoSql(dgvEstadoChip("nom_cue_niif", intFila).Value) & "', " & "cod_depende_niif ='" & TextoSql(dgvEstadoChip("cod_depende", intFila).Value) & "' " & "WHERE Cod_Cue ='" & TextoSql(dgvEstadoChip("Cod_Cue", intFila).Value) & "' AND " & "tradicional = 'S' and " & "Anno_Con ='" & g_intAñoActual & "'", cn, g_Tran)
 
-                SqlS.f_intSQL("UPDATE CONTABILIDAD SET cod_cue_niif ='" & TextoSql(dgvEstadoChip("Cod_Cue_niif", intFila).Value) & "', " & "nom_cue_niif ='" & TextoSql(dgvEstadoChip("nom_Cue_niif", intFila).Value) & "', " & "cod_depende_niif ='" & TextoSql(dgvEstadoChip("cod_depende", intFila).Value) & "' " & "WHERE Cod_Cue = '" & TextoSql(dgvEstadoChip("Cod_Cue", intFila).Value) & "' AND " & "tradicional = 'S' and " & "Anno_Con ='" & g_intAñoActual & "'", cn, g_Tran)
+                SqlS.f_intSQL("UPDATE CONTABILIDAD SET cod_cue_niif ='" & TextoSql(dgvEstadoChip("cod_cue_niif", intFila).Value) & "', " & "nom_cue_niif ='" & TextoSql(dgvEstadoChip("nom_cue_niif", intFila).Value) & "', " & "cod_depende_niif ='" & TextoSql(dgvEstadoChip("cod_depende", intFila).Value) & "' " & "WHERE Cod_Cue = '" & TextoSql(dgvEstadoChip("Cod_Cue", intFila).Value) & "' AND " & "tradicional = 'S' and " & "Anno_Con ='" & g_intAñoActual & "'", cn, g_Tran)
             Else
             End If
         Next

@@ -283,7 +283,7 @@ Err_tsbimprimir_Click:
         Me.Close()
     End Sub
 
-    Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.CheckedChanged
+    Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo Err_tsbEliminar_Click
         If dgvSubgrupo.RowCount = 0 Then
             Exit Sub

@@ -209,6 +209,7 @@ fin:
 
     Private Sub tsmBalanceGeneralResumen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmBalanceGeneralResumen.Click
         ' Both the global flag and the dialog's own flag are set for this report.
+        LimpiarSeleccionAno()
         blnBalanceGeneralRes = True
         frmSeleccionarAno.blnImpBalanceGralRes = True
         frmSeleccionarAno.ShowDialog()
@@ -217,6 +218,7 @@ fin:
     Private Sub tsmPlanContable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPlanContable.Click, tsmPlanContable.Click
         ' The other selector flags are cleared so frmSeleccionarAno opens in chart-of-accounts
         ' mode. A flag left True by an earlier menu would otherwise still be set.
+        LimpiarSeleccionAno()
         blnBalanceGeneralVeri = False
         blnBalanceCuadre = False
         blnEstadoPG = False
@@ -226,6 +228,7 @@ fin:
     End Sub
 
     Private Sub tsmConciliacionBancos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbConciliacionBancos.Click, tsmConciliacionBancos.Click
+        LimpiarSeleccionAno()
         blnConciliacionCheque = True
         frmSeleccionarAno.ShowDialog()
     End Sub

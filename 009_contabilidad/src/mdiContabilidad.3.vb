@@ -191,7 +191,8 @@ fallo:
     End Sub
 
     Private Sub BSCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BSCToolStripMenuItem.Click
-
+        ' Same window as the BSC item of Gráficos y Estadísticas.
+        BSCToolStripMenuItem1_Click(sender, e)
     End Sub
 
     Private Sub RotacionDeInventariosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RotacionDeInventariosToolStripMenuItem.Click
@@ -249,7 +250,8 @@ fallo:
     End Sub
 
     Private Sub tsbBSC_Click(sender As Object, e As EventArgs) Handles tsbBSC.Click
-
+        ' Same window as the BSC item of Gráficos y Estadísticas.
+        BSCToolStripMenuItem1_Click(sender, e)
     End Sub
 
     Private Sub BSCToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles BSCToolStripMenuItem1.Click

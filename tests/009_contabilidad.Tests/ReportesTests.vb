@@ -98,8 +98,8 @@ Public Class ReportesTests
                            ' a balance-sheet class of its own (the summary lists classes 1 to 3): 3 > 39 > 390505
                            Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue IN ('3', '39', '390505')", Anno)
                            For Each c In {({"3", "-", "N", "1"}), ({"39", "3", "N", "2"}), ({"390505", "39", "S", "3"})}
-                               Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, cod_ter) " &
-                                   "VALUES (@p0, @p1, @p2, 'PATRIMONIO DE PRUEBA', @p3, @p4, 'C', 'N', 'N', @p1, 'PATRIMONIO DE PRUEBA', 'S', 'S', '')", Anno, c(0), c(1), c(2), CInt(c(3)))
+                               Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_depende_niif, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, cod_ter) " &
+                                   "VALUES (@p0, @p1, @p2, @p2, 'PATRIMONIO DE PRUEBA', @p3, @p4, 'C', 'N', 'N', @p1, 'PATRIMONIO DE PRUEBA', 'S', 'S', '')", Anno, c(0), c(1), c(2), CInt(c(3)))
                            Next
                            Dim id = CInt(Sesion.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
                            Dim det = CInt(Sesion.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
@@ -128,7 +128,8 @@ Public Class ReportesTests
         Assert.Empty(a.Messages)
         Dim cre = Function(c As String) CDbl(Sesion.Valor("SELECT SUM(cre_1 + cre_2) FROM contabilidad_aux WHERE cod_cue = @p0 AND cod_ter = ''", c))
         Assert.True(cre("390505") >= 400)
-        ' The walk reaches the class without "There is no row at position 0" now that the class' parent is "-".
-        ' The parents' sums (deb_2 + ' 400') are not checked: the SQL Server stand-in turns that "+" into CONCAT.
+        ' the walk adds the movement up to the class, whose parent is "-"
+        Assert.Equal(cre("390505"), cre("39"))
+        Assert.Equal(cre("39"), cre("3"))
     End Sub
 End Class

@@ -1,0 +1,237 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' Reports opened from the main form's menu (CON-15, CON-16, CON-18, CON-19): the handler sets the flag its selector
+''' branches on, the selector takes the period, and the report viewer receives the rows the program computed.
+''' </summary>
+Public Class MenuInformesTests
+    ''' <summary>Rows and formula values each report viewer received, in order.</summary>
+    Friend Class Informes
+        Public ReadOnly Filas As New List(Of List(Of DataRow))
+        Public ReadOnly Titulos As New List(Of String)
+    End Class
+
+    ''' <summary>Answers the modal forms of a report: Llenar fills and accepts the selector; the viewer is read and closed.</summary>
+    Friend Shared Function Responder(Llenar As Action(Of Form), Vistos As Informes) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If TypeOf f Is frmReporteNet Then
+                       Dim rep = DirectCast(f, frmReporteNet)
+                       Vistos.Filas.Add(rep.g_Reporte.Rows.Cast(Of DataRow)().ToList())
+                       Vistos.Titulos.Add(rep.Text)
+                       f.BeginInvoke(Sub() f.Close())
+                       Return True
+                   End If
+                   f.BeginInvoke(Sub()
+                                     Llenar(f)
+                                     If f.Visible Then f.Close()
+                                 End Sub)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>A customer or supplier for the invoices of a test.</summary>
+    Friend Shared Function Tercero(Nombre As String) As String
+        Dim cod = "T" & (Now.Ticks Mod 99999999)
+        Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter, tel_ter, cod_tipo) VALUES (@p0, @p0, @p1, 'CALLE 1', '5550000', 'C')", cod, Nombre)
+        Return cod
+    End Function
+
+    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n In Todos(h)
+                Yield n
+            Next
+        Next
+    End Function
+
+    Private Shared Sub Aceptar(f As Form)
+        Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub FacturaDeVentaEntraEnElEstadoDeCarteraDeClientes()
+        Dim desc = "VENTA A CREDITO " & Now.Ticks
+        Dim cli As String = Nothing
+        Dim deudores As New List(Of String)
+        Dim vistos As New Informes
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           cli = Tercero("CLIENTE " & desc)
+                           MenuComprobantesTests.Clic("tsmFacturaVenta")
+                           Dim f = MenuComprobantesTests.Mdi.MdiChildren.OfType(Of frmMovContabilidadFactura)().Single()
+                           ans.OnForm = Function(r)
+                                            If Not TypeOf r Is frmMovimientoContabilidadFacturaRegistro Then Return False
+                                            Dim reg = DirectCast(r, frmMovimientoContabilidadFacturaRegistro)
+                                            reg.BeginInvoke(Sub()
+                                                                reg.txtDes.Text = desc : reg.txtFecha.Text = "10/03/2026"
+                                                                reg.txtCodC.Text = "910505" : reg.txtCodTer.Text = cli : reg.txtDeb.Text = "800" : reg.btnAgregar.PerformClick()
+                                                                reg.txtCodTer.Text = "" : reg.txtCodC.Text = "914105" : reg.txtCre.Text = "800" : reg.btnAgregar.PerformClick()
+                                                                reg.btnGuardar.PerformClick()
+                                                                If reg.Visible Then reg.DialogResult = DialogResult.Cancel
+                                                            End Sub)
+                                            Return True
+                                        End Function
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           Ui.Pump(200)
+                           f.Close()
+                           ans.OnForm = Responder(Sub(s)
+                                                      Dim d = DirectCast(s, frmCuentaCobrarCuentaPagarFecha)
+                                                      d.mskDesde.Text = "01/01/2026" : d.mskHasta.Text = "31/03/2026"
+                                                      Aceptar(d)
+                                                  End Sub, vistos)
+                           MenuComprobantesTests.Clic("tsmCxCEstadoGeneralCorriente")
+                           MenuComprobantesTests.Clic("tsmCxCDirectorioDeClientes")
+                           ans.OnForm = Function(e)
+                                            If TypeOf e Is frmCuentaCobrarCuentaPagarFecha Then
+                                                e.BeginInvoke(Sub()
+                                                                  Dim d = DirectCast(e, frmCuentaCobrarCuentaPagarFecha)
+                                                                  d.mskDesde.Text = "01/01/2026" : d.mskHasta.Text = "31/03/2026"
+                                                                  Aceptar(d)
+                                                              End Sub)
+                                                Return True
+                                            End If
+                                            If Not TypeOf e Is frmCuentaCobrarCuentaPagar Then Return False
+                                            ' read once the window is shown (its Load may still be pumping messages)
+                                            Dim leer As Action = Nothing
+                                            leer = Sub()
+                                                       If Not e.Visible Then e.BeginInvoke(leer) : Return
+                                                       Dim rejilla = If(e.Text.StartsWith("Estado de Cuenta"), "dbgEstadoCuenta", "dbgEstadoDetallado")
+                                                       deudores.Add(e.Text & ": " & String.Join(",", Ui.Ctl(Of DataGridView)(e, rejilla).Rows.Cast(Of DataGridViewRow)().
+                                                           Select(Function(r) CStr(r.Cells(If(rejilla = "dbgEstadoCuenta", "cod_ter_cuenta", "cod_ter_detallado")).Value))))
+                                                       e.Close()
+                                                   End Sub
+                                            e.BeginInvoke(leer)
+                                            Return True
+                                        End Function
+                           MenuComprobantesTests.Clic("tsmEstadodeCuentaporCliente")
+                           MenuComprobantesTests.Clic("tsmCxCEstadoDetalladoCarteraCliente")
+                       End Sub)
+        Assert.Empty(a.Messages)
+        ' both statements list the customer among the debtors
+        Assert.Equal(2, deudores.Count)
+        Assert.StartsWith("Estado de Cuenta por Cliente: ", deudores(0))
+        Assert.StartsWith("Estado Detallado de Cartera: ", deudores(1))
+        Assert.All(deudores, Sub(d) Assert.Contains(cli, d.Split(":"c)(1).Trim().Split(","c)))
+        Assert.Equal({"Estado General Corriente de Clientes", "Directorio de Clientes"}, vistos.Titulos.ToArray())
+        Dim mia = vistos.Filas(0).Single(Function(r) CStr(r("cod_ter")) = cli)
+        Assert.Equal("FVE", CStr(mia("cod_tipo_movimiento")))
+        Assert.Equal(800.0, CDbl(mia("vlr_cuota")))
+        Assert.Equal("CLIENTE " & desc, CStr(vistos.Filas(1).Single(Function(r) CStr(r("cod_ter")) = cli)("nom_ter")))
+    End Sub
+
+    <Fact>
+    Public Sub FacturaDeCompraEntraEnElEstadoDeAcreedores()
+        Dim desc = "COMPRA A CREDITO " & Now.Ticks
+        Dim prov As String = Nothing
+        Dim vistos As New Informes
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           prov = Tercero("PROVEEDOR " & desc)
+                           MenuComprobantesTests.Clic("tsbFacturaCompra")
+                           Dim f = MenuComprobantesTests.Mdi.MdiChildren.OfType(Of frmMovContabilidadFactura)().Single()
+                           ans.OnForm = Function(r)
+                                            If Not TypeOf r Is frmMovimientoContabilidadFacturaRegistro Then Return False
+                                            Dim reg = DirectCast(r, frmMovimientoContabilidadFacturaRegistro)
+                                            reg.BeginInvoke(Sub()
+                                                                reg.txtDes.Text = desc : reg.txtFecha.Text = "05/03/2026"
+                                                                reg.txtCodC.Text = "910505" : reg.txtDeb.Text = "640" : reg.btnAgregar.PerformClick()
+                                                                reg.txtCodC.Text = "911005" : reg.txtCodTer.Text = prov : reg.txtCre.Text = "640" : reg.btnAgregar.PerformClick()
+                                                                reg.btnGuardar.PerformClick()
+                                                                If reg.Visible Then reg.DialogResult = DialogResult.Cancel
+                                                            End Sub)
+                                            Return True
+                                        End Function
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           Ui.Pump(200)
+                           f.Close()
+                           ans.OnForm = Responder(Sub(s)
+                                                      Dim d = DirectCast(s, frmCuentaCobrarCuentaPagarFecha)
+                                                      d.mskDesde.Text = "01/01/2026" : d.mskHasta.Text = "31/03/2026"
+                                                      Aceptar(d)
+                                                  End Sub, vistos)
+                           MenuComprobantesTests.Clic("tsmEstadoGeneralCorriente_Click")
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Dim mia = vistos.Filas.Single().Single(Function(r) CStr(r("cod_ter")) = prov)
+        Assert.Equal("FCO", CStr(mia("cod_tipo_movimiento")))
+        Assert.Equal("911005", CStr(mia("cod_cuenta")))
+        Assert.Equal(640.0, CDbl(mia("vlr_cuota")))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM view_con_cartera_encabezado_detalle WHERE cod_ter = @p0", prov)))
+    End Sub
+
+    ''' <summary>Fills whichever period selector the report opened: March 2026 (from January where a range is asked).</summary>
+    Private Shared Sub Marzo(s As Form)
+        If TypeOf s Is frmSeleccionarAno Then
+            Dim y = DirectCast(s, frmSeleccionarAno)
+            y.txtAno.Text = "2026" : y.cboMes.SelectedIndex = 2
+        ElseIf TypeOf s Is frmSelAnoContraloria Then
+            Dim y = DirectCast(s, frmSelAnoContraloria)
+            y.txtAnno.Text = "2026" : y.cboMesInicio.SelectedIndex = 0 : y.cboMesFin.SelectedIndex = 2
+        ElseIf TypeOf s Is frmRangos Then
+            Dim y = DirectCast(s, frmRangos)
+            y.mskFecIni.Text = "01/03/2026" : y.mskFecFin.Text = "31/03/2026"
+        ElseIf TypeOf s Is frmRangosListado Then
+            Dim y = DirectCast(s, frmRangosListado)
+            y.mskFecIni.Text = "01/03/2026" : y.mskFecFin.Text = "31/03/2026" : y.cboCom.SelectedIndex = 0
+        ElseIf TypeOf s Is frmRangosMovCuenta Then
+            Dim y = DirectCast(s, frmRangosMovCuenta)
+            y.mskFecIni.Text = "01/03/2026" : y.mskFecFin.Text = "31/03/2026" : y.cboCom.SelectedIndex = 0
+            y.txtCIni.Text = "910505" : y.txtCFin.Text = "910505" : y.txtTIni.Text = "TLISTADO" : y.txtTFin.Text = "TLISTADO"
+        End If
+        Aceptar(s)
+    End Sub
+
+    Private Shared Function Informe(Items As String, Desc As String) As Informes
+        Dim vistos As New Informes
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Sql("UPDATE contabilidad SET cod_ter = '' WHERE cod_cue LIKE '9%' AND anno_con = @p0", Anno)
+                           ReportesTests.Comprobante(Desc, New Date(2026, 3, 10), 250)
+                           Sql("UPDATE con_detalle_movimiento SET cod_ter = 'TLISTADO' WHERE des_det = @p0", Desc)
+                           ans.OnForm = Responder(AddressOf Marzo, vistos)
+                           For Each it In Items.Split(","c)
+                               MenuComprobantesTests.Clic(it)
+                           Next
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Return vistos
+    End Function
+
+    <Fact>
+    Public Sub LibrosOficialesRecibenLosComprobantesDelMes()
+        Dim desc = "LIBRO DIARIO " & Now.Ticks
+        Dim v = Informe("tsmLibroDiarioF1,tsmLibroDiarioMayorizado,tsmLibroMayoryBalances,tsmBalanceVerificacionCuadre,tsmBalanceGeneralConsolidado", desc)
+        Assert.Equal(5, v.Filas.Count)
+        Assert.True(v.Filas(0).Any(Function(r) CStr(r("des_enc")) = desc), "Libro diario")
+        Assert.True(v.Filas(1).Any(Function(r) CStr(r("cod_cue")) = "910505" AndAlso CDbl(r("deb_lib")) >= 250), "Diario mayorizado")
+        Assert.True(v.Filas(2).Any(Function(r) CStr(r("cod_cuenta")) = "910505" AndAlso CDbl(r("deb_movimiento")) >= 250), "Mayor y balances")
+        Assert.True(v.Filas(3).Any(Function(r) CStr(r("cod_cue")) = "9"), "Verificacion de cuadre")
+        Assert.Equal("Balance General Consolidado", v.Titulos(4))
+    End Sub
+
+    <Fact>
+    Public Sub BalanceDePruebaSumaElMovimientoDelRangoDeMeses()
+        Dim v = Informe("tsmBalancePrueba", "BALANCE PRUEBA " & Now.Ticks)
+        Dim caja = v.Filas.Single().Single(Function(r) CStr(r("cod_cue")) = "910505")
+        Dim debitos = CDbl(Valor("SELECT SUM(deb_det) FROM view_con_encabezado_detalle WHERE cod_cue = '910505' AND fec_enc BETWEEN '2026-01-01' AND '2026-03-31'"))
+        Assert.True(debitos >= 250)
+        Assert.Equal(debitos, CDbl(caja("mov_deb")))
+        Assert.Equal(CDbl(caja("sal_ant")) + debitos - CDbl(caja("mov_cre")), CDbl(caja("sal_mes")))
+    End Sub
+
+    <Fact>
+    Public Sub ListadosDeComprobantesYDocumentosDelPeriodo()
+        Dim desc = "LISTADO " & Now.Ticks
+        Dim v = Informe("tsmComprabanteDiario,ListadoDeDocumentosToolStripMenuItem,tsmListadoMovimientosCuentaTerceros,tsmEstadoCajaBancos", desc)
+        Assert.Equal({"Comprobantes de Diario", "Listado de Documentos", "Listado de Terceros por Código", "Estado de Caja y Bancos"}, v.Titulos.ToArray())
+        Assert.Contains(v.Filas(0), Function(r) CStr(r("des_enc")) = desc)
+        Assert.Contains(v.Filas(1), Function(r) CStr(r("des_enc")) = desc)
+        Dim mov = v.Filas(2).Single(Function(r) CStr(r("des_enc")) = desc)
+        Assert.Equal("910505", CStr(mov("cod_cue")))
+        Assert.Equal(250.0, CDbl(mov("deb_det")))
+    End Sub
+End Class
