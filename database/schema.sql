@@ -756,12 +756,15 @@ CREATE OR REPLACE VIEW view_con_encabezado_tipo_movimiento AS
 CREATE OR REPLACE VIEW view_con_enc_tipo_movimiento AS SELECT * FROM view_con_encabezado_tipo_movimiento;
 CREATE OR REPLACE VIEW view_con_encabezado_tipo_movimiento1 AS
   SELECT e.*, t.nom_tmc, t.des_tmc FROM con_encabezado_movimiento1 e LEFT JOIN con_tipo_movimiento t ON t.cod_tmc = e.cod_tmc AND t.anno = YEAR(e.fec_enc);
+-- A bank line with no third party gives '' (not NULL) for the third party's nit/name/address, as the cheque
+-- window (frmChequesConciliacion) puts nom_ter into a text box; no reader of these columns tests them for NULL.
 CREATE OR REPLACE VIEW view_con_encabezado_detalle AS
   SELECT e.id_enc, e.num_enc, e.cod_tmc, e.id_tmc, e.fec_enc, e.des_enc, e.num_doc, e.fec_doc, e.vlr_doc, e.deb_enc, e.cre_enc,
          e.cod_ret, e.ret_enc, e.iva_enc, e.otr_des, e.obs_enc, e.num_orden_ingreso, e.num_orden_egreso,
          d.ide_det, d.item, d.cod_ter, d.cod_cue, d.nom_cue, d.cod_cue_niif, d.nom_cue_niif, d.niif, d.des_det, d.cod_centro_costo,
          d.deb_det, d.cre_det, d.bas_gra, d.cod_afe, d.num_afe, d.cod_pre, d.deb_pre, d.cre_pre, d.num_reg, d.reg_det, d.num_factura,
-         d.cod_tipo, d.cod_concepto, d.año_conciliado, d.mes_conciliado, t.nit_ter, t.nom_ter, t.dir_ter, tm.nom_tmc, tm.tradicional
+         d.cod_tipo, d.cod_concepto, d.año_conciliado, d.mes_conciliado, COALESCE(t.nit_ter, '') AS nit_ter, COALESCE(t.nom_ter, '') AS nom_ter,
+         COALESCE(t.dir_ter, '') AS dir_ter, tm.nom_tmc, tm.tradicional
   FROM con_encabezado_movimiento e INNER JOIN con_detalle_movimiento d ON d.id_enc = e.id_enc
        LEFT JOIN tercero t ON t.cod_ter = d.cod_ter LEFT JOIN con_tipo_movimiento tm ON tm.cod_tmc = e.cod_tmc AND tm.anno = YEAR(e.fec_enc);
 CREATE OR REPLACE VIEW view_con_encabezado_detalle1 AS

@@ -22,8 +22,10 @@ Public Class ConciliacionTests
         t.Start()
     End Sub
 
-    <Fact>
-    Public Sub ConciliarMarcaElMovimientoConElMesYAño()
+    <Theory>
+    <InlineData("800800")>
+    <InlineData("")>
+    Public Sub ConciliarMarcaElMovimientoConElMesYAño(Tercero As String)
         Dim desc = "CONCILIAR " & Now.Ticks
         Dim ideDet As Integer
         Dim titulo As String = ""
@@ -31,10 +33,10 @@ Public Class ConciliacionTests
                            Iniciar()
                            Dim id = CInt(Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
                            ideDet = CInt(Valor("SELECT COALESCE(MAX(ide_det), 0) + 1 FROM con_detalle_movimiento"))
-                           ' a customer's cheque (CH-id) consigned into cash
+                           ' a customer's cheque (CH-id) consigned into cash; a bank line may have no third party
                            Sql("INSERT IGNORE INTO tercero (cod_ter, nit_ter, nom_ter) VALUES ('800800', '800800', 'CLIENTE DE CONCILIACION')")
                            Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, num_doc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, 'CON', '2026-05-14', @p1, CONCAT('CH-', @p0), 120, 120, 120)", id, desc)
-                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, des_det, deb_det, cre_det, cod_ter, reg_det) VALUES (@p0, @p1, 1, '110505', 'CAJA GENERAL', '110505', @p2, 120, 0, '800800', 'N')", ideDet, id, desc)
+                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, des_det, deb_det, cre_det, cod_ter, reg_det) VALUES (@p0, @p1, 1, '110505', 'CAJA GENERAL', '110505', @p2, 120, 0, @p3, 'N')", ideDet, id, desc, Tercero)
                            Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, des_det, deb_det, cre_det, cod_ter, reg_det) VALUES (@p0, @p1, 2, '413505', 'VENTA DE MERCANCIAS', '413505', @p2, 0, 120, '', 'N')", ideDet + 1, id, desc)
                            ans.OnForm = Function(f)
                                             Select Case True
