@@ -51,7 +51,7 @@ Public Class frmActualizacion
         Else
             m_blnRutaCorrecta = True
         End If
-        strCarpetaActulizacion = My.Application.Info.DirectoryPath.Substring(0, (My.Application.Info.DirectoryPath.LastIndexOf("\")))
+        strCarpetaActulizacion = IO.Path.GetDirectoryName(My.Application.Info.DirectoryPath)
 
         If Not File.Exists(strCarpetaActulizacion & "\sys_act_mod\sys_act_mod.exe") Then
             m_blnRutaCorrecta = False

@@ -50,10 +50,10 @@ Public Class HerramientasTests
         For Each d In {Raiz, Destino, Vacio}
             IO.Directory.CreateDirectory(d)
         Next
-        ' After a download the program starts the updater and ends (here: the test run) when there is one; then only an
-        ' older stamp is served, and the check itself is followed.
-        Dim HayActualizador = IO.File.Exists(IO.Path.Combine(IO.Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe"))
-        IO.File.WriteAllText(IO.Path.Combine(Raiz, "version.txt"), If(HayActualizador, "2001-01-01 10:00:00", "2030-01-01 10:00:00"))
+        ' After a download the program starts the updater and ends (End), which would end the test run: the updater is set
+        ' aside during the test, so the program takes its own path for a missing updater and the download is followed.
+        Dim Actualizador = IO.Path.Combine(IO.Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
+        IO.File.WriteAllText(IO.Path.Combine(Raiz, "version.txt"), "2030-01-01 10:00:00")
         For Each x In {".exe", ".pdb", ".xml", ".vshost.exe"}
             IO.File.WriteAllText(IO.Path.Combine(Raiz, "bradevex" & x), "version nueva")
         Next
@@ -63,6 +63,7 @@ Public Class HerramientasTests
             "xferlog_enable=YES", "vsftpd_log_file=" & IO.Path.Combine(Dir, "vsftpd.log")}) & vbLf)
         Dim Ftp = Process.Start(New ProcessStartInfo("vsftpd", IO.Path.Combine(Dir, "vsftpd.conf")) With {.UseShellExecute = False})
         Try
+            If IO.File.Exists(Actualizador) Then IO.File.Move(Actualizador, Actualizador & ".aparte")
             Threading.Thread.Sleep(500)
             Sql("DELETE FROM version WHERE ide_programa = 17")
             Sql("INSERT INTO version (ide_programa, nom_programa, ver_instalada, ruta, ruta_ftp, usuario_ftp, password_ftp, descargando, nom_exe) VALUES (17, 'Nómina', '1.0.0', @p0, @p1, 'anonymous', 'x', 'N', 'bradevex')",
@@ -85,13 +86,10 @@ Public Class HerramientasTests
                            End Sub, DialogResult.Yes)
             Assert.Contains("Desea buscar Actualizaciones?", a.Messages)
             Assert.Contains("version.txt", IO.File.ReadAllText(IO.Path.Combine(Dir, "vsftpd.log")))
-            If HayActualizador Then
-                Assert.False(IO.File.Exists(IO.Path.Combine(Destino, "bradevex.exe")))
-            Else
-                Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(Destino, "bradevex.exe")))
-            End If
+            Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(Destino, "bradevex.exe")))
         Finally
             Ftp.Kill()
+            If IO.File.Exists(Actualizador & ".aparte") Then IO.File.Move(Actualizador & ".aparte", Actualizador)
             Sql("DELETE FROM version WHERE ide_programa = 17")
         End Try
     End Sub

@@ -46,8 +46,8 @@ Public Class VentanaPrincipalTests
 
     ''' <summary>
     ''' NOM-50: Ayuda › Buscar Actualizaciones compares the version stamp on the FTP server named in the version row with
-    ''' the local one; a newer program is downloaded. Served here by vsftpd on 127.0.0.1. With the updater in place the
-    ''' program would start it and end, so then the server holds an older stamp and only the check can be followed.
+    ''' the local one; a newer program is downloaded. Served here by vsftpd on 127.0.0.1. After a download the program
+    ''' starts the updater and ends (End), which would end the test run: the updater is set aside during the test.
     ''' </summary>
     <Fact>
     Public Sub BuscaActualizacionesEnElFtp()
@@ -57,14 +57,15 @@ Public Class VentanaPrincipalTests
         For Each d In {Raiz, Destino, Vacio}
             Directory.CreateDirectory(d)
         Next
-        Dim HayActualizador = File.Exists(Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe"))
-        File.WriteAllText(Path.Combine(Raiz, "version.txt"), If(HayActualizador, "2001-01-01 10:00:00", "2030-01-01 10:00:00"))
+        Dim Actualizador = Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
+        File.WriteAllText(Path.Combine(Raiz, "version.txt"), "2030-01-01 10:00:00")
         File.WriteAllText(Path.Combine(Raiz, "nomina.exe"), "version nueva")
         File.WriteAllText(Path.Combine(Dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & Puerto,
             "anonymous_enable=YES", "local_enable=NO", "anon_root=" & Raiz, "ftp_username=daemon", "nopriv_user=nobody",
             "secure_chroot_dir=" & Vacio, "background=NO", "seccomp_sandbox=NO", "pasv_min_port=40300", "pasv_max_port=40400"}) & vbLf)
         Dim Ftp = Process.Start(New ProcessStartInfo("vsftpd", Path.Combine(Dir, "vsftpd.conf")) With {.UseShellExecute = False})
         Try
+            If File.Exists(Actualizador) Then File.Move(Actualizador, Actualizador & ".aparte")
             Threading.Thread.Sleep(500)
             Dim abierta As Boolean = True
             Dim a = Ui.Run(Sub(r)
@@ -87,13 +88,10 @@ Public Class VentanaPrincipalTests
             Assert.Contains("Desea buscar Actualizaciones?", a.Messages)
             Assert.False(abierta, "the update window closes when the check is done: " & String.Join(" | ", a.Messages))
             Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "version.txt")))
-            If HayActualizador Then
-                Assert.False(File.Exists(Path.Combine(Destino, "nomina.exe")))
-            Else
-                Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Destino, "nomina.exe")))
-            End If
+            Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Destino, "nomina.exe")))
         Finally
             Ftp.Kill()
+            If File.Exists(Actualizador & ".aparte") Then File.Move(Actualizador & ".aparte", Actualizador)
         End Try
     End Sub
 End Class

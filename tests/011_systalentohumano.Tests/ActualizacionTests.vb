@@ -15,9 +15,10 @@ Public Class ActualizacionTests
         For Each d In {Raiz, Destino, Vacio}
             Directory.CreateDirectory(d)
         Next
-        ' With the updater in place the program starts it and ends, so then only the check can be followed.
-        Dim HayActualizador = File.Exists(Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe"))
-        File.WriteAllText(Path.Combine(Raiz, "version.txt"), If(HayActualizador, "2001-01-01 10:00:00", "2030-01-01 10:00:00"))
+        ' After a download the program starts the updater and ends (End), which would end the test run: the updater is set
+        ' aside during the test, so the program takes its own path for a missing updater and the download is followed.
+        Dim Actualizador = Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
+        File.WriteAllText(Path.Combine(Raiz, "version.txt"), "2030-01-01 10:00:00")
         File.WriteAllText(Path.Combine(Raiz, "systalentohumano.exe"), "version nueva")
         File.WriteAllText(Path.Combine(Dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & Puerto,
             "anonymous_enable=YES", "local_enable=NO", "anon_root=" & Raiz, "ftp_username=daemon", "nopriv_user=nobody",
@@ -25,6 +26,7 @@ Public Class ActualizacionTests
             "xferlog_enable=YES", "vsftpd_log_file=" & Path.Combine(Dir, "ftp.log")}) & vbLf)
         Dim Ftp = Process.Start(New ProcessStartInfo("vsftpd", Path.Combine(Dir, "vsftpd.conf")) With {.UseShellExecute = False})
         Try
+            If File.Exists(Actualizador) Then File.Move(Actualizador, Actualizador & ".aparte")
             Threading.Thread.Sleep(500)
             Dim a = Ui.Run(Sub(r)
                                Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
@@ -45,13 +47,10 @@ Public Class ActualizacionTests
                            End Sub, DialogResult.Yes)
             Assert.Equal({"Desea buscar Actualizaciones?"}, a.Messages)
             Assert.Contains("version.txt", File.ReadAllText(Path.Combine(Dir, "ftp.log")))      ' the stamp was read from the server
-            If HayActualizador Then
-                Assert.False(File.Exists(Path.Combine(Destino, "systalentohumano.exe")))
-            Else
-                Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Destino, "systalentohumano.exe")))
-            End If
+            Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Destino, "systalentohumano.exe")))
         Finally
             Ftp.Kill()
+            If File.Exists(Actualizador & ".aparte") Then File.Move(Actualizador & ".aparte", Actualizador)
             Ejecutar("UPDATE version SET descargando = NULL, ruta_ftp = NULL WHERE ide_programa = 22")
         End Try
     End Sub
