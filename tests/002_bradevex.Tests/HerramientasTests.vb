@@ -45,35 +45,15 @@ Public Class HerramientasTests
     <Fact>
     Public Sub BuscarActualizaciones()
         Const Puerto As Integer = 2133
-        Dim Dir = IO.Path.Combine(IO.Path.GetTempPath(), "bra51-" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Dim Raiz = IO.Path.Combine(Dir, "ftp"), Destino = IO.Path.Combine(Dir, "destino"), Vacio = IO.Path.Combine(Dir, "vacio")
-        For Each d In {Raiz, Destino, Vacio}
-            IO.Directory.CreateDirectory(d)
-        Next
-        ' After a download the program starts the updater and ends (End), which would end the test run: the updater is set
-        ' aside during the test, so the program takes its own path for a missing updater and the download is followed.
-        Dim Actualizador = IO.Path.Combine(IO.Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
-        IO.File.WriteAllText(IO.Path.Combine(Raiz, "version.txt"), "2030-01-01 10:00:00")
-        For Each x In {".exe", ".pdb", ".xml", ".vshost.exe"}
-            IO.File.WriteAllText(IO.Path.Combine(Raiz, "bradevex" & x), "version nueva")
-        Next
-        IO.File.WriteAllText(IO.Path.Combine(Dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & Puerto,
-            "anonymous_enable=YES", "local_enable=NO", "anon_root=" & Raiz, "ftp_username=daemon", "nopriv_user=nobody",
-            "secure_chroot_dir=" & Vacio, "background=NO", "seccomp_sandbox=NO", "pasv_min_port=40300", "pasv_max_port=40400",
-            "xferlog_enable=YES", "vsftpd_log_file=" & IO.Path.Combine(Dir, "vsftpd.log")}) & vbLf)
-        Dim Ftp = Process.Start(New ProcessStartInfo("vsftpd", IO.Path.Combine(Dir, "vsftpd.conf")) With {.UseShellExecute = False})
+        Dim Ftp As New ServidorFtp(Puerto, "bradevex.exe", "bradevex.pdb", "bradevex.xml", "bradevex.vshost.exe")
         Try
-            If IO.File.Exists(Actualizador) Then IO.File.Move(Actualizador, Actualizador & ".aparte")
-            Threading.Thread.Sleep(500)
             Sql("DELETE FROM version WHERE ide_programa = 17")
             Sql("INSERT INTO version (ide_programa, nom_programa, ver_instalada, ruta, ruta_ftp, usuario_ftp, password_ftp, descargando, nom_exe) VALUES (17, 'Nómina', '1.0.0', @p0, @p1, 'anonymous', 'x', 'N', 'bradevex')",
-                Destino, "ftp://127.0.0.1:" & Puerto & "/")
+                Ftp.Destino, Ftp.Url)
             Dim a = Ui.Run(Sub(ans)
                                Dim m = Iniciar()
                                ' Started without arguments, as a user starts it (here the process is the test runner).
-                               Dim App = Global.bradevex.My.MyProject.Application
-                               App.GetType().GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                                   SetValue(App, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}), Nothing)
+                               ServidorFtp.SinArgumentos(GetType(Global.bradevex.mdinomina))
                                Clic(m, "BuscarActualizacionesToolStripMenuItem")
                                ' The menu makes the window an MDI child of the main window, which stays hidden here (its Load
                                ' holds the licence check) and keeps it hidden: it is shown on its own, as Abrir does.
@@ -85,11 +65,10 @@ Public Class HerramientasTests
                                Next
                            End Sub, DialogResult.Yes)
             Assert.Contains("Desea buscar Actualizaciones?", a.Messages)
-            Assert.Contains("version.txt", IO.File.ReadAllText(IO.Path.Combine(Dir, "vsftpd.log")))
-            Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(Destino, "bradevex.exe")))
+            Assert.Contains("version.txt", IO.File.ReadAllText(Ftp.Registro))
+            Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(Ftp.Destino, "bradevex.exe")))
         Finally
-            Ftp.Kill()
-            If IO.File.Exists(Actualizador & ".aparte") Then IO.File.Move(Actualizador & ".aparte", Actualizador)
+            Ftp.Dispose()
             Sql("DELETE FROM version WHERE ide_programa = 17")
         End Try
     End Sub

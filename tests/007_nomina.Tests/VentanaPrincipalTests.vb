@@ -52,30 +52,15 @@ Public Class VentanaPrincipalTests
     <Fact>
     Public Sub BuscaActualizacionesEnElFtp()
         Const Puerto As Integer = 2135
-        Dim Dir = Path.Combine(Path.GetTempPath(), "nom50-" & Datos.Marca)
-        Dim Raiz = Path.Combine(Dir, "ftp"), Destino = Path.Combine(Dir, "destino"), Vacio = Path.Combine(Dir, "vacio")
-        For Each d In {Raiz, Destino, Vacio}
-            Directory.CreateDirectory(d)
-        Next
-        Dim Actualizador = Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
-        File.WriteAllText(Path.Combine(Raiz, "version.txt"), "2030-01-01 10:00:00")
-        File.WriteAllText(Path.Combine(Raiz, "nomina.exe"), "version nueva")
-        File.WriteAllText(Path.Combine(Dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & Puerto,
-            "anonymous_enable=YES", "local_enable=NO", "anon_root=" & Raiz, "ftp_username=daemon", "nopriv_user=nobody",
-            "secure_chroot_dir=" & Vacio, "background=NO", "seccomp_sandbox=NO", "pasv_min_port=40300", "pasv_max_port=40400"}) & vbLf)
-        Dim Ftp = Process.Start(New ProcessStartInfo("vsftpd", Path.Combine(Dir, "vsftpd.conf")) With {.UseShellExecute = False})
+        Dim Ftp As New ServidorFtp(Puerto, "nomina.exe")
         Try
-            If File.Exists(Actualizador) Then File.Move(Actualizador, Actualizador & ".aparte")
-            Threading.Thread.Sleep(500)
             Dim abierta As Boolean = True
             Dim a = Ui.Run(Sub(r)
                                Dim m = Principal()
                                Sesion.Sql("REPLACE INTO version (ide_programa, nom_programa, ver_instalada, descargando, ruta_ftp, usuario_ftp, password_ftp, ruta, nom_exe) " &
-                                          "VALUES (17, 'Nómina', '1.0.0', 'N', @p0, 'anonymous', 'x', @p1, 'nomina')", "ftp://127.0.0.1:" & Puerto & "/", Destino)
+                                          "VALUES (17, 'Nómina', '1.0.0', 'N', @p0, 'anonymous', 'x', @p1, 'nomina')", Ftp.Url, Ftp.Destino)
                                ' started without arguments, as scripts/start.sh starts it (here the process is the test runner)
-                               Dim App = Global.nomina.My.Application
-                               App.GetType().GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                                   SetValue(App, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}), Nothing)
+                               ServidorFtp.SinArgumentos(GetType(Global.nomina.mdinomina))
                                Ui.Invoke(m, "BuscarActualizacionesToolStripMenuItem_Click", Nothing, EventArgs.Empty)
                                ' a child of the hidden main window is never shown on screen: raise what showing it raises
                                Ui.Invoke(Formularios.Forma("frmActualizacion"), "OnShown", EventArgs.Empty)
@@ -88,10 +73,9 @@ Public Class VentanaPrincipalTests
             Assert.Contains("Desea buscar Actualizaciones?", a.Messages)
             Assert.False(abierta, "the update window closes when the check is done: " & String.Join(" | ", a.Messages))
             Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "version.txt")))
-            Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Destino, "nomina.exe")))
+            Assert.Equal("version nueva", File.ReadAllText(Path.Combine(Ftp.Destino, "nomina.exe")))
         Finally
-            Ftp.Kill()
-            If File.Exists(Actualizador & ".aparte") Then File.Move(Actualizador & ".aparte", Actualizador)
+            Ftp.Dispose()
         End Try
     End Sub
 End Class

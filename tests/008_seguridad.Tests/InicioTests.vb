@@ -98,32 +98,17 @@ Public Class InicioTests
     <Fact>
     Public Sub BuscarActualizaciones_DescargaLaVersionMasNueva()
         Const PUERTO As Integer = 2132
-        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "seg08-" & Unico())
-        Dim raiz = IO.Path.Combine(dir, "ftp"), destino = IO.Path.Combine(dir, "destino"), vacio = IO.Path.Combine(dir, "vacio")
-        For Each d In {raiz, destino, vacio}
-            IO.Directory.CreateDirectory(d)
-        Next
-        IO.File.WriteAllText(IO.Path.Combine(raiz, "version.txt"), "2030-01-01 10:00:00")
-        IO.File.WriteAllText(IO.Path.Combine(raiz, "seguridad.exe"), "version nueva")
-        IO.File.WriteAllText(IO.Path.Combine(dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & PUERTO,
-            "anonymous_enable=YES", "local_enable=NO", "anon_root=" & raiz, "ftp_username=daemon", "nopriv_user=nobody",
-            "secure_chroot_dir=" & vacio, "background=NO", "seccomp_sandbox=NO", "pasv_min_port=40201", "pasv_max_port=40299"}) & vbLf)
-        Dim actualizador = IO.Path.Combine(IO.Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
-        Dim ftp = Process.Start(New ProcessStartInfo("vsftpd", IO.Path.Combine(dir, "vsftpd.conf")) With {.UseShellExecute = False})
+        Dim ftp As New ServidorFtp(PUERTO, "seguridad.exe")
         Try
-            If IO.File.Exists(actualizador) Then IO.File.Move(actualizador, actualizador & ".aparte")
-            Threading.Thread.Sleep(500)
             Sesion.Iniciar(SYS)
             Dim a = Ui.Run(Sub()
                                Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
                                Assert.True(Ui.Item(m, "tsmConfiguracion").Visible)
                                ' Started without arguments, as scripts/start.sh starts it (here the process is the test runner).
-                               Dim app = seguridad.My.MyProject.Application
-                               app.GetType().GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                                   SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}), Nothing)
+                               ServidorFtp.SinArgumentos(GetType(mdiMenu))
                                Using cmd As New SqlClient.SqlCommand("UPDATE version SET descargando = 'N', ruta_ftp = @ftp, usuario_ftp = 'anonymous', password_ftp = 'x', ruta = @ruta, nom_exe = 'seguridad' WHERE ide_programa = 16", cn)
-                                   cmd.Parameters.AddWithValue("@ftp", "ftp://127.0.0.1:" & PUERTO & "/")
-                                   cmd.Parameters.AddWithValue("@ruta", destino)
+                                   cmd.Parameters.AddWithValue("@ftp", ftp.Url)
+                                   cmd.Parameters.AddWithValue("@ruta", ftp.Destino)
                                    cmd.ExecuteNonQuery()
                                End Using
                                Ui.Item(m, "BuscarActualizacionesToolStripMenuItem").PerformClick()
@@ -133,10 +118,9 @@ Public Class InicioTests
                                Next
                            End Sub, DialogResult.Yes)
             Assert.Equal({"Desea buscar Actualizaciones?"}, a.Messages)
-            Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(destino, "seguridad.exe")))
+            Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(ftp.Destino, "seguridad.exe")))
         Finally
-            ftp.Kill()
-            If IO.File.Exists(actualizador & ".aparte") Then IO.File.Move(actualizador & ".aparte", actualizador)
+            ftp.Dispose()
             Ejecutar("UPDATE version SET descargando = NULL, ruta_ftp = NULL WHERE ide_programa = 16")
         End Try
     End Sub

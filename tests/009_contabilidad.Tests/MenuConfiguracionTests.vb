@@ -137,30 +137,15 @@ Public Class MenuConfiguracionTests
     <Fact>
     Public Sub BuscarActualizacionDescargaLaVersionMasNueva()
         Const Puerto As Integer = 2137
-        Dim Dir = IO.Path.Combine(IO.Path.GetTempPath(), "con-act-" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Dim Raiz = IO.Path.Combine(Dir, "ftp"), Destino = IO.Path.Combine(Dir, "destino"), Vacio = IO.Path.Combine(Dir, "vacio")
-        For Each d In {Raiz, Destino, Vacio}
-            IO.Directory.CreateDirectory(d)
-        Next
-        Dim Actualizador = IO.Path.Combine(IO.Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
-        IO.File.WriteAllText(IO.Path.Combine(Raiz, "version.txt"), "2030-01-01 10:00:00")
-        IO.File.WriteAllText(IO.Path.Combine(Raiz, "contabilidad.exe"), "version nueva")
-        IO.File.WriteAllText(IO.Path.Combine(Dir, "vsftpd.conf"), String.Join(vbLf, {"listen=YES", "listen_address=127.0.0.1", "listen_port=" & Puerto,
-            "anonymous_enable=YES", "local_enable=NO", "anon_root=" & Raiz, "ftp_username=daemon", "nopriv_user=nobody",
-            "secure_chroot_dir=" & Vacio, "background=NO", "seccomp_sandbox=NO", "pasv_min_port=40500", "pasv_max_port=40600"}) & vbLf)
-        Dim Ftp = Process.Start(New ProcessStartInfo("vsftpd", IO.Path.Combine(Dir, "vsftpd.conf")) With {.UseShellExecute = False})
+        Dim Ftp As New ServidorFtp(Puerto, "contabilidad.exe")
         Try
-            If IO.File.Exists(Actualizador) Then IO.File.Move(Actualizador, Actualizador & ".aparte")
-            Threading.Thread.Sleep(500)
             Sql("DELETE FROM version WHERE ide_programa = 11")
             Sql("INSERT INTO version (ide_programa, nom_programa, ver_instalada, descargando, ruta_ftp, usuario_ftp, password_ftp, ruta, nom_exe) " &
-                "VALUES (11, 'Contabilidad', '1.0.0', 'N', @p0, 'anonymous', 'x', @p1, 'contabilidad')", "ftp://127.0.0.1:" & Puerto & "/", Destino)
+                "VALUES (11, 'Contabilidad', '1.0.0', 'N', @p0, 'anonymous', 'x', @p1, 'contabilidad')", Ftp.Url, Ftp.Destino)
             Dim a = Ui.Run(Sub(ans)
                                Iniciar()
                                ' Started without arguments, as scripts/start.sh starts it (here the process is the test runner).
-                               Dim App = Ui.Member(Ui.TypeOfProgram(GetType(mdiContabilidad), "MyProject"), "Application")
-                               App.GetType().GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                                   SetValue(App, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}), Nothing)
+                               ServidorFtp.SinArgumentos(GetType(mdiContabilidad))
                                ans.Answers.Enqueue(DialogResult.No)
                                MenuComprobantesTests.Clic("BuscarActualizacionToolStripMenuItem")
                                Assert.DoesNotContain(MenuComprobantesTests.Mdi.MdiChildren, Function(f) TypeOf f Is frmActualizacion)
@@ -176,10 +161,9 @@ Public Class MenuConfiguracionTests
                                Cerrar()
                            End Sub)
             Assert.Equal({"Desea buscar Actualizaciones?", "Desea buscar Actualizaciones?"}, a.Messages.Take(2).ToArray())
-            Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(Destino, "contabilidad.exe")))
+            Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(Ftp.Destino, "contabilidad.exe")))
         Finally
-            Ftp.Kill()
-            If IO.File.Exists(Actualizador & ".aparte") Then IO.File.Move(Actualizador & ".aparte", Actualizador)
+            Ftp.Dispose()
             Sql("DELETE FROM version WHERE ide_programa = 11")
         End Try
     End Sub
