@@ -2,27 +2,6 @@ Imports System.Windows.Forms
 
 ''' <summary>CON-02 / CON-06: vouchers through their list (frmMovContabilidad, frmMovContabilidadniif) and the editor it opens.</summary>
 Public Class ComprobanteTests
-    ''' <summary>Fills the voucher editor with lines (account, debit, credit) and saves it.</summary>
-    Private Shared Function Registrar(Descripcion As String, ParamArray Lineas As Object()()) As Func(Of Form, Boolean)
-        Return Function(f)
-                   Dim r = TryCast(f, frmMovimientoContabilidadRegistro)
-                   If r Is Nothing Then Return False
-                   ' Posted, so that the editor's own message boxes are answered outside this timer tick
-                   r.BeginInvoke(Sub()
-                                     r.txtDes.Text = Descripcion
-                                     For Each l In Lineas
-                                         r.txtCodC.Text = CStr(l(0))
-                                         r.txtDeb.Text = CStr(l(1))
-                                         r.txtCre.Text = CStr(l(2))
-                                         r.btnAgregar.PerformClick()
-                                     Next
-                                     r.btnGuardar.PerformClick()
-                                     If r.Visible Then r.DialogResult = DialogResult.Cancel
-                                 End Sub)
-                   Return True
-               End Function
-    End Function
-
     Private Shared Function Abrir(Tipo As String, Titulo As String) As frmMovContabilidad
         ' ComprobanteDeConsignacionToolStripMenuItem_Click: New frmMovContabilidad, Tag = type, shown, titled
         Dim f As New frmMovContabilidad With {.Tag = Tipo}
@@ -39,7 +18,7 @@ Public Class ComprobanteTests
                            Iniciar()
                            PlanContable()
                            Dim f = Abrir("CON", "Comprobante de Consignacion")
-                           ans.OnForm = Registrar(desc, {"910505", "1500,50", ""}, {"914105", "", "1500,50"})
+                           ans.OnForm = MenuComprobantesTests.Registrar(Of frmMovimientoContabilidadRegistro)(desc, Nothing, {"910505", "1500,50", ""}, {"914105", "", "1500,50"})
                            Ui.Item(f, "tsmNuevo").PerformClick()
                            Ui.Pump(300)
                            ' The list shows the new voucher after the editor returns OK
@@ -66,7 +45,7 @@ Public Class ComprobanteTests
                            Iniciar()
                            PlanContable()
                            Dim f = Abrir("CON", "Comprobante de Consignacion")
-                           ans.OnForm = Registrar(desc, {"910505", "100", ""}, {"914105", "", "90"})
+                           ans.OnForm = MenuComprobantesTests.Registrar(Of frmMovimientoContabilidadRegistro)(desc, Nothing, {"910505", "100", ""}, {"914105", "", "90"})
                            Ui.Item(f, "tsmNuevo").PerformClick()
                        End Sub)
         Assert.Contains(a.Messages, Function(m) m.Contains("no está cuadrado"))
@@ -80,7 +59,7 @@ Public Class ComprobanteTests
                            Iniciar()
                            PlanContable()
                            Dim f = Abrir("CON", "Comprobante de Consignacion")
-                           ans.OnForm = Registrar(desc, {"91", "100", ""})
+                           ans.OnForm = MenuComprobantesTests.Registrar(Of frmMovimientoContabilidadRegistro)(desc, Nothing, {"91", "100", ""})
                            Ui.Item(f, "tsmNuevo").PerformClick()
                        End Sub)
         Assert.Contains(a.Messages, Function(m) m.Contains("no es auxiliar"))
@@ -95,7 +74,7 @@ Public Class ComprobanteTests
                            Dim f As New frmMovContabilidadniif With {.Tag = "INC"}
                            Ui.Show(f)
                            f.Text = "Nota de Contabilidad NIIF"
-                           ans.OnForm = Registrar(desc, {"910505", "80", ""}, {"914105", "", "80"})
+                           ans.OnForm = MenuComprobantesTests.Registrar(Of frmMovimientoContabilidadRegistro)(desc, Nothing, {"910505", "80", ""}, {"914105", "", "80"})
                            Ui.Item(f, "tsmNuevo").PerformClick()
                        End Sub)
         Assert.Empty(a.Messages)
