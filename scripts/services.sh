@@ -53,13 +53,11 @@ start_mariadb() {
 
 load_databases() {
   # reload only when the files changed since the last load (several runs may share the running services)
-  local extra=${SUITE_SCHEMA_EXTRA:-$([ -z "${CI:-}" ] && echo /work/schema-parts)} sum
-  sum=$( (cat "$ROOT"/database/*.sql ${extra:+"$extra"/*.sql} 2>/dev/null || true) | md5sum)
+  local sum
+  sum=$(cat "$ROOT"/database/*.sql | md5sum)
   if [ "${1:-}" != force ] && [ "$sum" = "$(cat "$RUN/loaded.md5" 2>/dev/null)" ]; then return; fi
   $SQL -e "DROP DATABASE IF EXISTS sys_empresa; CREATE DATABASE sys_empresa; DROP DATABASE IF EXISTS gerencie;"
   $SQL sys_empresa < "$ROOT/database/schema.sql"
-  # work in progress of a session (never in CI): schema fragments not yet in schema.sql
-  if [ -n "$extra" ] && [ -d "$extra" ]; then cat "$extra"/*.sql 2>/dev/null | $SQL --force sys_empresa || true; fi
   $SQL sys_empresa < "$ROOT/database/seed.sql"
   $SQL < "$ROOT/database/licencias.sql"
   echo "$sum" >"$RUN/loaded.md5"
@@ -86,6 +84,9 @@ make_catalogues() {
     # the connection dialogs of 002/007 name the catalogue and client beside the exe, in the older layout
     ln -sfn firebird/sys_apolo.gdb "$OUT/$f\\SYS_APOLO.GDB"
     ln -sfn firebird/Firebird_x64/fbembed.dll "$OUT/$f\\Firebird-2.5_x64\\fbembed.dll"
+    # the update check downloads into <exe dir>\actualizacion and hands that path to the updater on its command line,
+    # where Mono's argument parsing drops the backslash: "<exe dir>actualizacion" names the same folder
+    mkdir -p "$OUT/$f/actualizacion" && ln -sfn "$f/actualizacion" "$OUT/${f}actualizacion"
   done
 }
 

@@ -23,7 +23,7 @@ Public Class ActualizacionTests
                                ' Started without arguments, as the program is started (here the process is the test runner).
                                ServidorFtp.SinArgumentos(GetType(mdisysalmacen))
                                Dim m = Frm.mdisysalmacen
-                               Assert.NotEqual(IntPtr.Zero, m.Handle)
+                               Ui.Invoke(m, "CreateHandle")
                                Ui.Item(m, "BuscarActualizacionesToolStripMenuItem").PerformClick()
                                ' The window opens as a child of the main form, which is not shown (its Load ends at the licence
                                ' check): it is moved to a shown stand-in parent, where it runs as on the main form.

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Answers the modal dialogs a form opens while a test runs, so that no test waits for a click. While it lives,
 ''' a timer on the creating (UI) thread looks every few milliseconds for open modal forms: a message box

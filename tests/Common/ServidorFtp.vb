@@ -1,10 +1,8 @@
-Imports System.Diagnostics
-Imports System.IO
-
 ''' <summary>
 ''' The FTP server of an update check (frmActualizacion), for one test: vsftpd on 127.0.0.1 at the given port serves a
-''' stamp newer than any local one (version.txt) and the given program files ("version nueva"); Destino is the folder
-''' for the version row's ruta, Registro the server's transfer log. After a download the programs start the updater
+''' stamp newer than any local one (version.txt) and the given program files ("version nueva"); Destino is the version
+''' row's ruta as the programs write it (their folder & "\actualizacion", which the install layout holds), Registro the
+''' server's transfer log. After a download the programs start the updater
 ''' and end (End), which would end the test run: while this lives the updater (out/sys_act_mod) is set aside, so the
 ''' program takes its own path for a missing updater and the download can be followed.
 ''' </summary>
@@ -15,14 +13,17 @@ Public NotInheritable Class ServidorFtp
     Public ReadOnly Property Destino As String
     Public ReadOnly Property Registro As String
     Private ReadOnly m_Ftp As Process
+    Private ReadOnly m_Archivos As String()
     Private ReadOnly m_Actualizador As String =
         Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)), "sys_act_mod", "sys_act_mod.exe")
 
     Public Sub New(Puerto As Integer, ParamArray Archivos As String())
         Dim Dir = Path.Combine(Path.GetTempPath(), "ftp" & Puerto & "-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Dim Raiz = Path.Combine(Dir, "ftp"), Vacio = Path.Combine(Dir, "vacio")
-        Url = "ftp://127.0.0.1:" & Puerto & "/" : Destino = Path.Combine(Dir, "destino") : Registro = Path.Combine(Dir, "vsftpd.log")
-        For Each d In {Raiz, Destino, Vacio}
+        Url = "ftp://127.0.0.1:" & Puerto & "/" : Registro = Path.Combine(Dir, "vsftpd.log")
+        Destino = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "\actualizacion"
+        m_Archivos = Archivos
+        For Each d In {Raiz, Vacio}
             Directory.CreateDirectory(d)
         Next
         File.WriteAllText(Path.Combine(Raiz, "version.txt"), "2030-01-01 10:00:00")
@@ -48,6 +49,9 @@ Public NotInheritable Class ServidorFtp
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_Ftp.Kill()
+        For Each a In m_Archivos
+            File.Delete(Path.Combine(Destino, a))
+        Next
         If File.Exists(m_Actualizador & ".aparte") Then File.Move(m_Actualizador & ".aparte", m_Actualizador)
     End Sub
 End Class

@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
-Imports System.Windows.Forms
-
 ''' <summary>Helpers to drive Windows Forms from a test.</summary>
 Public NotInheritable Class Ui
     Private Shared ReadOnly UnaALaVez As New Object
@@ -18,7 +14,7 @@ Public NotInheritable Class Ui
                                Optional TimeoutSeconds As Integer = 120) As DialogAnswerer
         Dim Answerer As DialogAnswerer = Nothing
         Dim Failure As Exception = Nothing
-        Dim t As New Thread(Sub()
+        Dim t As New Threading.Thread(Sub()
                                 Try
                                     Answerer = New DialogAnswerer(Answer)
                                     Action(Answerer)
@@ -35,7 +31,7 @@ Public NotInheritable Class Ui
                                     Next
                                 End Try
                             End Sub)
-        t.SetApartmentState(ApartmentState.STA)
+        t.SetApartmentState(Threading.ApartmentState.STA)
         t.IsBackground = True
         Dim Ended As Boolean
         SyncLock UnaALaVez
@@ -64,7 +60,7 @@ Public NotInheritable Class Ui
         Dim Until = DateTime.Now.AddMilliseconds(Milliseconds)
         Do
             Application.DoEvents()
-            Thread.Sleep(10)
+            Threading.Thread.Sleep(10)
         Loop While DateTime.Now < Until
     End Sub
 

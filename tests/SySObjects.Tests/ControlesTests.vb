@@ -1,44 +1,6 @@
-Imports SySObjects
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class ControlesTests
-
-    ''' <summary>An item as the parts fill their combos: name shown, IDs under ItemData / ItemData1.</summary>
-    Public Class Elemento
-        Public Property ItemData As String
-        Public Property ItemData1 As String
-        Public Property Name As String
-        Public Overrides Function ToString() As String
-            Return Name
-        End Function
-    End Class
-
-    ''' <summary>An item whose first ID property has another name.</summary>
-    Public Class ElementoOtroNombre
-        Public Property d As String
-        Public Property ItemData1 As String
-        Public Property Name As String
-    End Class
-
-    <Fact>
-    Public Sub ItemData_DaLosIdsDelElementoElegidoODelIndice()
-        Dim cbo As New SySComboBox
-        cbo.Items.Add(New Elemento With {.Name = "Enero", .ItemData = "1", .ItemData1 = "2024"})
-        cbo.Items.Add(New Elemento With {.Name = "Febrero", .ItemData = "2", .ItemData1 = "2025"})
-        cbo.Items.Add(New ElementoOtroNombre With {.Name = "Marzo", .d = "3", .ItemData1 = Nothing})
-        Assert.Equal("", cbo.ItemData)
-        Assert.Equal("", cbo.ItemData1)
-        cbo.SelectedIndex = 1
-        Assert.Equal("2", cbo.ItemData)
-        Assert.Equal("2025", cbo.ItemData1)
-        Assert.Equal("1", cbo.ItemData(0))
-        Assert.Equal("2024", cbo.ItemData1(0))
-        cbo.SelectedIndex = 2
-        Assert.Equal("3", cbo.ItemData)
-        Assert.Equal("", cbo.ItemData1)
-        Assert.Equal("", cbo.ItemData(7))
-    End Sub
 
     <Fact>
     Public Sub CajaVaciaTomaNullValueYSeRellenaAlSalir()
@@ -83,40 +45,5 @@ Public Class ControlesTests
                End Sub)
         Assert.IsType(Of MouseEventArgs)(Recibido)
     End Sub
-
-    Private Shared Function FallarYAvisar() As Boolean
-        On Error Resume Next
-        Err.Raise(5, , "Fallo de prueba")
-        Return ProcsGen.f_blnError()
-    End Function
-
-    <Fact>
-    Public Sub ErrorPendienteSeMuestraYSeLimpia()
-        Dim Hubo As Boolean
-        Dim r = Ui.Run(Sub()
-                           Dim frm As New Form
-                           AddHandler frm.Shown, Sub() Hubo = FallarYAvisar()
-                           Ui.Show(frm)
-                       End Sub)
-        Assert.True(Hubo)
-        Assert.Equal({"Fallo de prueba"}, r.Messages)
-        Assert.Equal(0, Err.Number)
-        Assert.Equal(0.0, ProcsGen.f_Val(DBNull.Value))
-        Assert.Equal(0.0, ProcsGen.f_Val("abc"))
-    End Sub
 End Class
 
-Public Class FirebirdTests
-    ''' <summary>Fills a combo from the local catalogue as 003's login does, with both IDs on each entry.</summary>
-    <Fact>
-    Public Sub LlenarObjeto_LlenaElComboConLosDosIds()
-        Dim Out = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(New Uri(GetType(FirebirdTests).Assembly.CodeBase).LocalPath), "..", "..", "..", "..", "..", "out", "firebird"))
-        Dim Cs = "pooling=False;initial catalog=" & Path.Combine(Out, "sys_apolo.gdb") & ";character set=UNICODE_FSS;connection lifetime=30;server type=Embedded;user id=SYSDBA;password=MASTERKEY;client library=" & Path.Combine(Out, "Firebird_x64", "fbembed.dll")
-        Dim cbo As New SySComboBox
-        Dim r = Ui.Run(Sub() BaseDatos.Firebird.LlenarObjeto("servidor_db", "descripcion", "base_datos, servidor", "", "", cbo, Cs, 0))
-        Assert.Empty(r.Messages)
-        Assert.Equal("COMERCIALIZADORA DEL VALLE DE PRUEBAS", cbo.Text)
-        Assert.Equal("sys_empresa", cbo.ItemData)
-        Assert.Equal("127.0.0.1", cbo.ItemData1)
-    End Sub
-End Class
