@@ -1,7 +1,3 @@
-Imports System.Configuration
-Imports System.Data.SqlClient
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' Globals and helpers of this program that the shared Variables module does not hold.
 ''' </summary>
@@ -23,13 +19,6 @@ Friend Enum enuClaseNomina
     Activa = 1
     Pensionado = 2
 End Enum
-
-Module Expresion_Regular
-    ''' <summary>True when the text is a dotted IPv4 address (four numbers from 0 to 255).</summary>
-    Friend Function EsIp(ByVal strTexto As String) As Boolean
-        Return Regex.IsMatch(strTexto & "", "^((25[0-5]|2[0-4]\d|1\d\d|[1-9]?\d)\.){3}(25[0-5]|2[0-4]\d|1\d\d|[1-9]?\d)$")
-    End Function
-End Module
 
 Friend NotInheritable Class ESys
     ''' <summary>

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>Generate (BRA-42, with its CSV export) and liquidate (BRA-43) the payroll of ADMIN BRADEVEX for its open period.</summary>
 Public Class NominaTests
     Private Shared Sub Llenar(d As Form)

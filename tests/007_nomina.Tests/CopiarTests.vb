@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' NOM-28, 31, 33, 35, 37, 39: the copy dialogs (opened modal from the Novedades menu) copy the changes of a closed period
 ''' of the section into its open period.

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>NOM-49: Herramientas › Modificar datos de usuario changes the name and the password of the session's user.</summary>
 Public Class HerramientasTests
     Private Shared Function Cambiar(Anterior As String, Nueva As String) As DialogAnswerer

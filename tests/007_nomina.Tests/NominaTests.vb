@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>NOM-42 …: generating and settling the payroll of the section's open period.</summary>
 Public Class NominaTests
     ''' <summary>Runs the generation dialog of frmGenerarNomina's Nuevo for the open period: one row per employee is saved.</summary>

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' The reports the list forms print (toolbar Imprimir) reach the report viewer with the rows the list found: the
 ''' salaries of the section (NOM-06, SALARIO_PERSONAL) and the changes of a period (NOM-27 … NOM-41, novedad_*).

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' The account pickers a registration dialog opens fill the boxes of the button that opened them (keys in g_strEnviar):
 ''' the NIIF credit of a bonificación, the NIIF accounts of the patronal salud contribution, the budget line of horas extras.

@@ -1,6 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
-
 ''' <summary>
 ''' The session the login leaves behind (frmInicioSesion2: company 127.0.0.1/sys_empresa, user admin, year 2026),
 ''' set up the same way for tests that start behind the licence check, plus small database helpers.
