@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>The configuration catalogues (BRA-04 to BRA-26), each through its list form's Nuevo and its Registro dialog.</summary>
 Public Class CatalogosTests
     Private Shared Function Unico(Prefijo As String) As String
@@ -53,8 +51,11 @@ Public Class CatalogosTests
         Hay("nom_nomina_seccion", "nom_seccion", n, a)
     End Sub
 
-    ''' <summary>The concept catalogues share one dialog layout: name, value, salary range, accounts, how it is computed.</summary>
-    Private Shared Sub Concepto(Of TR As Form)(Lista As Func(Of Form), Sufijo As String, Tabla As String, Campo As String)
+    ''' <summary>
+    ''' The concept catalogues share one dialog layout: name, value, salary range, accounts, how it is computed. Makes a
+    ''' concept of a fixed value of 50,000 through its Configuración screen and returns its name (the change tests use it).
+    ''' </summary>
+    Friend Shared Function Concepto(Of TR As Form)(Lista As Func(Of Form), Sufijo As String, Tabla As String, Campo As String) As String
         Dim n = Unico(Sufijo.ToUpper())
         Dim a = Nuevo(Of TR)(Lista, Sub(d)
                                         Ui.Ctl(Of Control)(d, "txtNombre" & Sufijo).Text = n
@@ -62,10 +63,11 @@ Public Class CatalogosTests
                                         Ui.Ctl(Of Control)(d, "txtSalarioDesde").Text = "1"
                                         Ui.Ctl(Of Control)(d, "txtSalarioHasta").Text = "5000000"
                                         Cuentas(d)
-                                        Primero(d, "cboDepende")
+                                        Elegir(Ui.Ctl(Of ComboBox)(d, "cboDepende"), "VALOR")
                                     End Sub)
         Hay(Tabla, Campo, n, a)
-    End Sub
+        Return n
+    End Function
 
     <Fact>
     Public Sub AuxilioNuevo()
@@ -94,17 +96,23 @@ Public Class CatalogosTests
 
     <Fact>
     Public Sub DeduccionNueva()
+        Deduccion()
+    End Sub
+
+    ''' <summary>Makes a deduction of a fixed value of 20,000 through its Configuración screen and returns its name.</summary>
+    Friend Shared Function Deduccion() As String
         Dim n = Unico("DEDUCCION")
         Dim a = Nuevo(Of frmDeduccionRegistro)(Function() Formas.frmDeduccion,
                      Sub(d)
                          d.txtNombreDeduccion.Text = n
-                         Primero(d, "cboDepende")
+                         Elegir(d.cboDepende, "VALOR")
                          Primero(d, "cboClaseDeduccion")
                          d.txtValorDeduccion.Text = "20000"
                          Escribir(d, "txtCodigoContable", "250505")
                      End Sub)
         Hay("nom_deduccion", "nom_deduccion", n, a)
-    End Sub
+        Return n
+    End Function
 
     <Fact>
     Public Sub DescuentoNuevo()

@@ -1,6 +1,8 @@
-Imports System.Windows.Forms
-
-''' <summary>The payroll changes (BRA-27 to BRA-41): entry through each list form's Nuevo and its dialog, and the copy dialogs.</summary>
+''' <summary>
+''' The payroll changes (BRA-27 to BRA-41): entry through each list form's Nuevo and its dialog, and the copy dialogs.
+''' Bonuses, overtime, incentives, retroactive pay and deductions are entered against a concept made through its
+''' Configuración screen, which leaves the concept's NIIF accounts out.
+''' </summary>
 Public Class NovedadesTests
     ''' <summary>Registers a change of the concept for the employee 2091 of ADMIN BRADEVEX in its open period, and prints the list.</summary>
     Private Shared Sub Registrar(Of TR As Form)(Lista As Func(Of Form), Tabla As String, Combo As String, Concepto As String)
@@ -44,27 +46,31 @@ Public Class NovedadesTests
 
     <Fact>
     Public Sub NovedadHorasExtras()
-        Registrar(Of frmNovedadhorasextrasRegistro)(Function() Formas.frmNovedadhorasextras, "nom_novedad_horasextras", "cboBonificacion", "HORASEXTRAS PRUEBA")
+        Registrar(Of frmNovedadhorasextrasRegistro)(Function() Formas.frmNovedadhorasextras, "nom_novedad_horasextras", "cboBonificacion",
+                                                    CatalogosTests.Concepto(Of frmhorasextrasRegistro)(Function() Formas.frmhorasextras, "Bonificacion", "nom_horasextras", "nom_horasextras"))
     End Sub
 
     <Fact>
     Public Sub NovedadBonificacion()
-        Registrar(Of frmNovedadBonificacionRegistro)(Function() Formas.frmNovedadBonificacion, "nom_novedad_bonificacion", "cboBonificacion", "BONIFICACION PRUEBA")
+        Registrar(Of frmNovedadBonificacionRegistro)(Function() Formas.frmNovedadBonificacion, "nom_novedad_bonificacion", "cboBonificacion",
+                                                     CatalogosTests.Concepto(Of frmBonificacionRegistro)(Function() Formas.frmBonificacion, "Bonificacion", "nom_bonificacion", "nom_bonificacion"))
     End Sub
 
     <Fact>
     Public Sub NovedadIncentivo()
-        Registrar(Of frmNovedadIncentivoRegistro)(Function() Formas.frmNovedadIncentivo, "nom_novedad_incentivo", "cboIncentivo", "INCENTIVO PRUEBA")
+        Registrar(Of frmNovedadIncentivoRegistro)(Function() Formas.frmNovedadIncentivo, "nom_novedad_incentivo", "cboIncentivo",
+                                                  CatalogosTests.Concepto(Of frmIncentivoRegistro)(Function() Formas.frmIncentivo, "Incentivo", "nom_incentivo", "nom_incentivo"))
     End Sub
 
     <Fact>
     Public Sub NovedadRetroactivo()
-        Registrar(Of frmNovedadRetroactivoSueldoRegistro)(Function() Formas.frmNovedaRetroactivoSueldo, "nom_novedad_retroactivo", "cboRetroactivo", "RETROACTIVO PRUEBA")
+        Registrar(Of frmNovedadRetroactivoSueldoRegistro)(Function() Formas.frmNovedaRetroactivoSueldo, "nom_novedad_retroactivo", "cboRetroactivo",
+                                                          CatalogosTests.Concepto(Of frmRetroactivoSueldoRegistro)(Function() Formas.frmRetroactivoSueldo, "Retroactivo", "nom_retroactivo_sueldo", "nom_retroactivo"))
     End Sub
 
     <Fact>
     Public Sub NovedadDeduccion()
-        Registrar(Of frmNovedadDeduccionRegistro)(Function() Formas.frmNovedadDeduccion, "nom_novedad_deduccion", "cboDeduccion", "DEDUCCION PRUEBA")
+        Registrar(Of frmNovedadDeduccionRegistro)(Function() Formas.frmNovedadDeduccion, "nom_novedad_deduccion", "cboDeduccion", CatalogosTests.Deduccion())
     End Sub
 
     <Fact>
@@ -86,12 +92,12 @@ Public Class NovedadesTests
     ''' Copies the changes of a closed period of OPERATIVOS into its open one, through the copy dialog the menu opens
     ''' modally; Columnas and Valores make the source row.
     ''' </summary>
-    Private Shared Sub Copiar(Of TC As Form)(Menu As String, Tabla As String, Columnas As String, Valores As String)
+    Private Shared Sub Copiar(Of TC As Form)(Menu As String, Tabla As String, Columnas As String, ParamArray Valores As Object())
         Datos()
         Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (292, 'OPERATIVOS BRADEVEX', 1)")
         Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (2921, '20260201', '20260228', 'FEBRERO', 'S', 292), (2922, '20260301', '20260331', 'MARZO', 'N', 292)")
         Sql("DELETE FROM " & Tabla & " WHERE ide_periodo IN (2921, 2922)")
-        Sql("INSERT INTO " & Tabla & " (" & Columnas & ", ide_periodo, cod_tercero) VALUES (" & Valores & ", 2921, 'BT91')")
+        Sql("INSERT INTO " & Tabla & " (" & Columnas & ", ide_periodo, cod_tercero) VALUES (" & String.Join(", ", Valores.Select(Function(v, i) "@p" & i)) & ", 2921, 'BT91')", Valores)
         Dim a = Ui.Run(Sub(ans)
                            Dim m = Iniciar()
                            ' The menu shows the dialog's default instance, which lists the sections when it is built:
@@ -109,35 +115,34 @@ Public Class NovedadesTests
     End Sub
 
     Private Const C6 = ", cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion"
-    Private Const V6 = ", '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
 
     <Fact>
     Public Sub CopiarAuxilio()
-        Copiar(Of frmCopiarNovedadAuxilio)("tsmCopiarAuxilio", "nom_novedad_auxilio", "ide_novedad_auxilio, ide_auxilio, val_novedad_auxilio" & C6, "29201, 291, 100000" & V6)
+        Copiar(Of frmCopiarNovedadAuxilio)("tsmCopiarAuxilio", "nom_novedad_auxilio", "ide_novedad_auxilio, ide_auxilio, val_novedad_auxilio" & C6, 29201, 291, 100000, "2101", "GASTOS DE PERSONAL", "510506", "SUELDOS", "250505", "SALARIOS POR PAGAR")
     End Sub
 
     <Fact>
     Public Sub CopiarBonificacion()
-        Copiar(Of frmCopiarNovedadBonificacion)("tsmCopiarBonificacion", "nom_novedad_bonificacion", "ide_novedad_bonificacion, ide_bonificacion, can_bonificacion, val_novedad_bonificacion" & C6, "29201, 291, 1, 100000" & V6)
+        Copiar(Of frmCopiarNovedadBonificacion)("tsmCopiarBonificacion", "nom_novedad_bonificacion", "ide_novedad_bonificacion, ide_bonificacion, can_bonificacion, val_novedad_bonificacion" & C6, 29201, 291, 1, 100000, "2101", "GASTOS DE PERSONAL", "510506", "SUELDOS", "250505", "SALARIOS POR PAGAR")
     End Sub
 
     <Fact>
     Public Sub CopiarIncentivo()
-        Copiar(Of frmCopiarNovedadIncentivo)("CopiarIncentivoToolStripMenuItem", "nom_novedad_incentivo", "ide_novedad_incentivo, ide_incentivo, can_incentivo, val_novedad_incentivo" & C6, "29201, 291, 1, 100000" & V6)
+        Copiar(Of frmCopiarNovedadIncentivo)("CopiarIncentivoToolStripMenuItem", "nom_novedad_incentivo", "ide_novedad_incentivo, ide_incentivo, can_incentivo, val_novedad_incentivo" & C6, 29201, 291, 1, 100000, "2101", "GASTOS DE PERSONAL", "510506", "SUELDOS", "250505", "SALARIOS POR PAGAR")
     End Sub
 
     <Fact>
     Public Sub CopiarRetroactivo()
-        Copiar(Of frmCopiarNovedadRetroactivoSueldo)("tsmCopiarRetroactivo", "nom_novedad_retroactivo", "ide_novedad_retroactivo, ide_retroactivo, val_novedad_retroactivo" & C6, "29201, 291, 100000" & V6)
+        Copiar(Of frmCopiarNovedadRetroactivoSueldo)("tsmCopiarRetroactivo", "nom_novedad_retroactivo", "ide_novedad_retroactivo, ide_retroactivo, val_novedad_retroactivo" & C6, 29201, 291, 100000, "2101", "GASTOS DE PERSONAL", "510506", "SUELDOS", "250505", "SALARIOS POR PAGAR")
     End Sub
 
     <Fact>
     Public Sub CopiarDeduccion()
-        Copiar(Of frmCopiarNovedadDeduccion)("tsmCopiarDeduccion", "nom_novedad_deduccion", "ide_novedad_deduccion, ide_deduccion, val_novedad_deduccion, cod_cuenta_egreso, nom_cuenta_egreso", "29201, 291, 30000, '250505', 'SALARIOS POR PAGAR'")
+        Copiar(Of frmCopiarNovedadDeduccion)("tsmCopiarDeduccion", "nom_novedad_deduccion", "ide_novedad_deduccion, ide_deduccion, val_novedad_deduccion, cod_cuenta_egreso, nom_cuenta_egreso", 29201, 291, 30000, "250505", "SALARIOS POR PAGAR")
     End Sub
 
     <Fact>
     Public Sub CopiarDescuento()
-        Copiar(Of frmCopiarNovedadDescuento)("tsmCopiarDescuento", "nom_novedad_descuento", "ide_novedad_descuento, ide_descuento, val_novedad_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso", "29201, 291, 30000, 1, '250505', 'SALARIOS POR PAGAR'")
+        Copiar(Of frmCopiarNovedadDescuento)("tsmCopiarDescuento", "nom_novedad_descuento", "ide_novedad_descuento, ide_descuento, val_novedad_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso", 29201, 291, 30000, 1, "250505", "SALARIOS POR PAGAR")
     End Sub
 End Class

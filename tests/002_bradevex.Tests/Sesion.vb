@@ -1,7 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' The session the login leaves behind (company 127.0.0.1/sys_empresa, user admin, year 2026), set up as
 ''' frmInicioSesion2 sets it, for tests that start behind the licence check; plus small helpers.
@@ -116,26 +112,28 @@ Friend Module Sesion
         Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, ide_seccion, cod_depende, por_aporte_cesantias) VALUES (291, 'FONDO CESANTIAS UNO', 2026, 291, 2, 8.33)")
         Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " &
             "VALUES (291, 'BT91', 2026, 2400000, 80000, 10000, 30, 291, 291, 291, '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
-        Const N4 = "cod_cuenta_debito_causacion_niif, nom_cuenta_debito_causacion_niif, cod_cuenta_credito_causacion_niif, nom_cuenta_credito_causacion_niif"
-        Const W4 = "'510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
-        For Each c In {"auxilio", "bonificacion", "horasextras", "incentivo", "primas", "vacaciones"}
-            Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende, " & C6 & ", " & N4 & ") VALUES (291, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 25, 0, 9000000, 1, " & V6 & ", " & W4 & ")")
+        For Each c In {"auxilio", "primas", "vacaciones"}
+            Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende, " & C6 & ") VALUES (291, @p0, 2026, 100000, 25, 0, 9000000, 1, " & V6 & ")", ConCuentas(c.ToUpper() & " PRUEBA"))
         Next
-        Sql("INSERT IGNORE INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_depende, " & C6 & ", " & N4 & ") VALUES (291, 'RETROACTIVO PRUEBA', 2026, 100000, 0, 0, 9000000, 1, " & V6 & ", " & W4 & ")")
-        Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cla_deduccion, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso, cod_cuenta_egreso_niif, nom_cuenta_egreso_niif) VALUES (291, 'DEDUCCION PRUEBA', 2026, 30000, 0, '1', 1, '250505', 'SALARIOS POR PAGAR', '250505', 'SALARIOS POR PAGAR')")
         Sql("INSERT IGNORE INTO nom_descuento (ide_descuento, nom_descuento, año_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) VALUES (291, 'DESCUENTO PRUEBA', 2026, 1, '250505', 'SALARIOS POR PAGAR')")
         For Each c In {"primaservicios", "vacaciones"}
-            Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", val_aporte_" & c & ", por_aporte_" & c & ", cod_depende, ide_seccion, " & C6 & ") VALUES (291, '" & c.ToUpper() & " PRUEBA', 2026, 100000, 0, 1, 291, " & V6 & ")")
+            Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", val_aporte_" & c & ", por_aporte_" & c & ", cod_depende, ide_seccion, " & C6 & ") VALUES (291, @p0, 2026, 100000, 0, 1, 291, " & V6 & ")", ConCuentas(c.ToUpper() & " PRUEBA"))
         Next
     End Sub
 
     Private Const C6 = "cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion"
-    Private Const V6 = "'2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR'"
+    ''' <summary>The parameters of the six account columns C6, after the name @p0 (ConCuentas gives their values).</summary>
+    Private Const V6 = "@p1, @p2, @p3, @p4, @p5, @p6"
+
+    ''' <summary>A concept's name, then the values of its six accounts (C6), for the parameters @p0 and V6.</summary>
+    Private Function ConCuentas(Nombre As String) As Object()
+        Return {Nombre, "2101", "GASTOS DE PERSONAL", "510506", "SUELDOS", "250505", "SALARIOS POR PAGAR"}
+    End Function
 
     ''' <summary>The year's employer health, pension and risk contributions of ADMIN BRADEVEX, with their accounts.</summary>
     Public Sub AportesPatronales()
         For Each c In {"salud", "pension", "arp"}
-            Sql("INSERT IGNORE INTO nom_aporte_patronal_" & c & " (ide_patronal_" & c & ", ide_patronal, nom_patronal_" & c & ", año_patronal_" & c & ", val_patronal_" & c & ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad, " & C6 & ") VALUES (291, 1, 'APORTE " & c.ToUpper() & "', 2026, 0, 8.5, 2, 291, 291, " & V6 & ")")
+            Sql("INSERT IGNORE INTO nom_aporte_patronal_" & c & " (ide_patronal_" & c & ", ide_patronal, nom_patronal_" & c & ", año_patronal_" & c & ", val_patronal_" & c & ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad, " & C6 & ") VALUES (291, 1, @p0, 2026, 0, 8.5, 2, 291, 291, " & V6 & ")", ConCuentas("APORTE " & c.ToUpper()))
         Next
     End Sub
 
