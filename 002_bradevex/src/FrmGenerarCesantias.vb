@@ -728,7 +728,7 @@ L0:
             Next intF
             dtblNovedad = f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(cboPeriodo, cboPeriodo.SelectedIndex) & "' AND " & "cod_tercero ='" & f_strTextoSQL(dtblTercero.Rows(intY)("cod_ter")) & "'", g_strConexion)
             For intE = 0 To dtblNovedad.Rows.Count - 1
-                strColumnaName = "primas_" & dtblNovedad.Rows(intE)("ide_novedad_primas")
+                strColumnaName = "primas_" & dtblNovedad.Rows(intE)("ide_primas")
                 dgvRow.Cells(strColumnaName).Value = Format(f_Val((dtblNovedad.Rows(intE)("val_novedad_primas") / m_intDiasPeriodo) * f_Val(dgvRow.Cells("dia_trabajados").Value())), "N0")
                 dgvRow.Cells("val_devengado").Value = f_Val(dgvRow.Cells("val_devengado").Value) + f_Val(dgvRow.Cells(strColumnaName).Value)
             Next intE
@@ -799,7 +799,7 @@ L0:
         Next intX
         dtbl = f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
         For intX = 0 To dtbl.Rows.Count - 1
-            strColumnaName = "primas_" & dtbl.Rows(intX)("ide_novedad_primas")
+            strColumnaName = "primas_" & dtbl.Rows(intX)("ide_primas")
             dgv.Rows(dgv.RowCount - 1).Cells(strColumnaName).Value = f_dblCalcularTotal(dgv, 0, dgv.Columns(strColumnaName).Index, dgv.RowCount - 2, dgv.Columns(strColumnaName).Index)
         Next intX
         dtbl = f_dtDataTable("SELECT * FROM nom_novedad_deduccion WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)

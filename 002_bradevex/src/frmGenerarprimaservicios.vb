@@ -765,7 +765,7 @@ ErrorHandler:
             'Buscando0 variables de pago para las primas
             dtVariablesPago = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(cboPeriodo, cboPeriodo.SelectedIndex) & "' AND cod_tercero ='" & f_strSql(dtEmpleados.Rows(I).Item("cod_ter")) & "'", g_strConexion)
             For Q = 0 To dtVariablesPago.Rows.Count - 1
-                strNombreColumna = "primas_" & dtVariablesPago.Rows(Q).Item("ide_novedad_primas")
+                strNombreColumna = "primas_" & dtVariablesPago.Rows(Q).Item("ide_primas")
                 drFila.Cells(strNombreColumna).Value = Format(f_Val((dtVariablesPago.Rows(Q).Item("val_novedad_primas") / m_intDiasPeriodo) * f_Val(drFila.Cells("dia_trabajados").Value)), "N0")
                 drFila.Cells("val_devengado").Value = f_Val(drFila.Cells("val_devengado").Value) + f_Val(drFila.Cells(strNombreColumna).Value)
             Next
@@ -839,7 +839,7 @@ ErrorHandler:
             'Totalizando0 variables de primas
             dt = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
             For I As Integer = 0 To dt.Rows.Count - 1
-                Dim strNombreColumna = "primas_" & dt.Rows(I).Item("ide_novedad_primas")
+                Dim strNombreColumna = "primas_" & dt.Rows(I).Item("ide_primas")
                 .Rows(dgv.RowCount - 1).Cells(strNombreColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strNombreColumna).Index, .RowCount - 2, .Columns(strNombreColumna).Index)
             Next
             'Totalizando0 variables de deducciones

@@ -1089,7 +1089,7 @@ ML:
                 dtNovedad = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & cboPeriodo.ItemData(cboPeriodo.SelectedIndex) & "' AND " & _
                                               "cod_tercero ='" & f_strComillas(dtPersonal.Rows(intX)("cod_ter")) & "'", g_strConexion)
                 For intY = 0 To dtNovedad.Rows.Count - 1
-                    strColumna = "primas_" & dtNovedad.Rows(intY)("ide_novedad_primas")
+                    strColumna = "primas_" & dtNovedad.Rows(intY)("ide_primas")
                     .Cells(strColumna).Value = Format(f_Val((dtNovedad.Rows(intY)("val_novedad_primas") / m_intDiasPeriodo) * f_Val(.Cells("dia_trabajados").Value)), "N0")
                     .Cells("val_devengado").Value = f_Val(.Cells("val_devengado").Value) + f_Val(.Cells(strColumna).Value)
                 Next
@@ -1175,7 +1175,7 @@ ML:
 
             dtNovedad = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & cboPeriodo.ItemData & "'", g_strConexion)
             For intX = 0 To dtNovedad.Rows.Count - 1
-                strColumna = "primas_" & dtNovedad.Rows(intX)("ide_novedad_primas")
+                strColumna = "primas_" & dtNovedad.Rows(intX)("ide_primas")
                 .Rows(dgv.RowCount - 1).Cells(strColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumna).Index, .RowCount - 2, .Columns(strColumna).Index)
             Next
 

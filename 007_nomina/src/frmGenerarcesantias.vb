@@ -1301,7 +1301,7 @@ NombreError:
                                                   " AND cod_tercero ='" & f_strSqlTexto(dtsTercero.Rows(i).Item("cod_ter")) & "'", g_strConexion)
 
             For j = 0 To dtsDatosTercero.Rows.Count - 1
-                strColumnName = "primas_" & dtsDatosTercero.Rows(j).Item("ide_novedad_primas")
+                strColumnName = "primas_" & dtsDatosTercero.Rows(j).Item("ide_primas")
                 dvRow.Cells(strColumnName).Value = Format(f_Val(dtsDatosTercero.Rows(j).Item("val_novedad_primas") / m_intDiasPeriodo * f_Val(dvRow.Cells("dia_trabajados").Value)), "N0")
                 dvRow.Cells("val_devengado").Value = f_Val(dvRow.Cells("val_devengado").Value) + f_Val(dvRow.Cells(strColumnName).Value)
             Next
@@ -1397,7 +1397,7 @@ NombreError:
             dtsDatos = f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
 
             For i = 0 To dtsDatos.Rows.Count - 1
-                strColumnName = "primas_" & dtsDatos.Rows(i).Item("ide_novedad_primas")
+                strColumnName = "primas_" & dtsDatos.Rows(i).Item("ide_primas")
                 .Rows.Item(dgv.RowCount - 1).Cells(strColumnName).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumnName).Index, .RowCount - 2, .Columns(strColumnName).Index)
             Next
 

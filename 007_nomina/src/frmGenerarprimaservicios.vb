@@ -782,7 +782,7 @@ Errores:
                 'primas
                 dtNovedad = f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(cboPeriodo, cboPeriodo.SelectedIndex) & "' AND cod_tercero ='" & dtTerceros.Rows(i).Item("cod_ter") & "'", g_strConexion)
                 For i1 = 0 To dtNovedad.Rows.Count - 1
-                    strNombreColumnaTmp = "primas_" & dtNovedad.Rows(i1).Item("ide_novedad_primas")
+                    strNombreColumnaTmp = "primas_" & dtNovedad.Rows(i1).Item("ide_primas")
                     .Cells.Item(strNombreColumnaTmp).Value = Format(f_Val((dtNovedad.Rows(i1).Item("val_novedad_primas") / m_intDiasPeriodo) * f_Val(.Cells("dia_trabajados").Value)), "N0")
 
                     .Cells.Item("val_devengado").Value = f_Val(.Cells("val_devengado").Value) + f_Val(.Cells(strNombreColumnaTmp).Value)
@@ -862,7 +862,7 @@ Errores:
 
             dtTmp = f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
             For i = 0 To dtTmp.Rows.Count - 1
-                strNombreColumnaTmp = "primas_" & dtTmp.Rows(i).Item("ide_novedad_primas")
+                strNombreColumnaTmp = "primas_" & dtTmp.Rows(i).Item("ide_primas")
                 .Rows.Item(dgv.RowCount - 1).Cells.Item(strNombreColumnaTmp).Value = f_dblCalcularTotal(dgv, 0, .Columns.Item(strNombreColumnaTmp).Index, .RowCount - 2, .Columns.Item(strNombreColumnaTmp).Index)
             Next i
 

@@ -835,7 +835,7 @@ Error_:
                 dtNovedad = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(Me.cboPeriodo, Me.cboPeriodo.SelectedIndex) & "' AND " _
                                                & "cod_tercero ='" & dt.Rows(i).Item("cod_ter") & "'", g_strConexion)
                 For j = 0 To dtNovedad.Rows.Count - 1
-                    nom_columna = "primas_" & dtNovedad.Rows(j).Item("ide_novedad_primas")
+                    nom_columna = "primas_" & dtNovedad.Rows(j).Item("ide_primas")
 
                     .Cells(nom_columna).Value = Format(f_Val(dtNovedad.Rows(j).Item("val_novedad_primas") / m_intDiasPeriodo * f_Val(.Cells("dia_trabajados").Value)), "N0")
                     .Cells("val_devengado").Value = f_Val(.Cells("val_devengado").Value) + f_Val(.Cells(nom_columna).Value)
@@ -911,7 +911,7 @@ Error_:
 
             dt = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_primas WHERE ide_periodo ='" & ItemData(Me.cboPeriodo) & "'", g_strConexion)
             For i = 0 To dt.Rows.Count - 1
-                nom_columna = "primas_" & dt.Rows(i).Item("ide_novedad_primas")
+                nom_columna = "primas_" & dt.Rows(i).Item("ide_primas")
                 dgv.Rows(.RowCount - 1).Cells(nom_columna).Value = f_dblCalcularTotal(dgv, 0, .Columns(nom_columna).Index, .RowCount - 2, .Columns(nom_columna).Index)
             Next
 

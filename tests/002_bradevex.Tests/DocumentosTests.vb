@@ -1,17 +1,24 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' The documents the payroll posts (BRA-44 to 48). BRA-44, 46, 47, 48: each dialog, opened as its menu handler opens it, finds the
-''' generated payroll, and its save is refused because the program's saves end on 2021-12-10.
+''' generated payroll, and its save is refused because the program's saves end on 2021-12-10. The provisions (BRA-46 to 48)
+''' list each employee's prima change of the period in the column of its prima concept.
 ''' </summary>
 Public Class DocumentosTests
-    Private Shared Sub Rechazado(Of T As Form)(Dialogo As Func(Of Form), Optional Seccion As String = "ADMIN BRADEVEX")
+    ''' <summary>Returns the search's cells of the column primas_291 (the prima concept of Datos), by employee.</summary>
+    Private Shared Function Rechazado(Of T As Form)(Dialogo As Func(Of Form), Optional Seccion As String = "ADMIN BRADEVEX") As Dictionary(Of String, Decimal)
         Datos()
         ' The provisions work on settled payroll periods (per_cerrado S) whose provision is still open.
         Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (293, 'PROVISIONES BRADEVEX', 1)")
         Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) VALUES (2931, '20260101', '20260131', 'ENERO', 'S', 293)")
         Sql("INSERT IGNORE INTO nom_generar_nomina (ide_nomina, ide_periodo, ide_seccion, ide_tercero_cargo, fec_nomina, fec_generacion, ide_usuario) VALUES (29101, 291, 291, 291, '20260331', '20260331', 1)")
+        ' Two employees of the provisions' section, each with a prima change in its settled January.
+        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero, tip_personal) VALUES ('BT931', '2931', '2931', 'LUZ ROJAS', '1', 'E'), ('BT932', '2932', '2932', 'PEDRO DIAZ', '1', 'E')")
+        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) VALUES (2931, 'BT931', 293, 'AUX', 'AUXILIAR', 'S', 2100000), (2932, 'BT932', 293, 'AUX', 'AUXILIAR', 'S', 2700000)")
+        Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias) " &
+            "VALUES (2931, 'BT931', 2026, 2100000, 70000, 8750, 30, 291, 291, 291), (2932, 'BT932', 2026, 2700000, 90000, 11250, 30, 291, 291, 291)")
+        Sql("REPLACE INTO nom_novedad_primas (ide_novedad_primas, ide_primas, ide_periodo, cod_tercero, can_primas, val_novedad_primas) VALUES (29311, 291, 2931, 'BT931', 1, 300000), (29312, 291, 2931, 'BT932', 1, 450000)")
         Dim antes = CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento"))
+        Dim primas As New Dictionary(Of String, Decimal)
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            Variables.g_blnGenerarCausacion = True
@@ -20,11 +27,24 @@ Public Class DocumentosTests
                                                   Primero(d, "cboPeriodo")
                                                   Ui.Ctl(Of Control)(d, "mskFechaNomina").Text = "31/03/2026"
                                                   Ui.Ctl(Of Button)(d, "btnBuscar").PerformClick()
+                                                  Dim g = Ui.Ctl(Of DataGridView)(d, "dgvNomina")
+                                                  For Each r As DataGridViewRow In g.Rows
+                                                      If g.Columns.Contains("primas_291") Then primas(r.Cells("cod_ter").Value & "") = CDec(r.Cells("primas_291").Value)
+                                                  Next
                                               End Sub)
                            Dialogo().ShowDialog()
                        End Sub)
         Assert.True(a.Messages.Exists(Function(m) m.Contains("Error crítico")), String.Join(" | ", a.Messages))
         Assert.Equal(antes, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento")))
+        Return primas
+    End Function
+
+    ''' <summary>A provision of the settled January of PROVISIONES BRADEVEX: each employee's prima change is in the prima concept's column.</summary>
+    Private Shared Sub Provisionar(Of T As Form)(Dialogo As Func(Of Form))
+        Dim primas = Rechazado(Of T)(Dialogo, "PROVISIONES BRADEVEX")
+        Dim celda = Function(Tercero As String) If(primas.ContainsKey(Tercero), primas(Tercero), 0D)
+        Assert.Equal(300000D, celda("BT931"))
+        Assert.Equal(450000D, celda("BT932"))
     End Sub
 
     <Fact>
@@ -34,17 +54,17 @@ Public Class DocumentosTests
 
     <Fact>
     Public Sub ProvisionarCesantias()
-        Rechazado(Of frmGenerarcesantias)(Function() Formas.frmGenerarcesantias, "PROVISIONES BRADEVEX")
+        Provisionar(Of frmGenerarcesantias)(Function() Formas.frmGenerarcesantias)
     End Sub
 
     <Fact>
     Public Sub ProvisionarPrimaServicios()
-        Rechazado(Of frmGenerarprimaservicios)(Function() Formas.frmGenerarprimaservicios, "PROVISIONES BRADEVEX")
+        Provisionar(Of frmGenerarprimaservicios)(Function() Formas.frmGenerarprimaservicios)
     End Sub
 
     <Fact>
     Public Sub ProvisionarVacaciones()
-        Rechazado(Of frmGenerarvacacionesNomina)(Function() Formas.frmGenerarvacacionesNomina, "PROVISIONES BRADEVEX")
+        Provisionar(Of frmGenerarvacacionesNomina)(Function() Formas.frmGenerarvacacionesNomina)
     End Sub
 
     ''' <summary>

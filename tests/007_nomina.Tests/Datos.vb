@@ -26,16 +26,17 @@ Public Module Datos
                    "VALUES (701, @p0, 701, 'C01', 'AUXILIAR', 'S', 2000000), (702, 'T702', 701, 'C01', 'AUXILIAR', 'S', 1500000)", Tercero)
         Sesion.Sql("REPLACE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, " &
                    "val_maximo_descuento, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, " & Cuentas("banco_pago") & ") " &
-                   "VALUES (701, @p0, @p1, 2000000, 66667, 8333, 30, 0, 701, 701, 701, " & Valores("banco_pago") & ")", Tercero, Sesion.Anno)
+                   "VALUES (701, @p0, @p1, 2000000, 66667, 8333, 30, 0, 701, 701, 701, " & Marcadores(2, Valores("banco_pago").Length) & ")",
+                   New Object() {Tercero, Sesion.Anno}.Concat(Valores("banco_pago")).ToArray())
         Sesion.Sql("UPDATE thu_tercero_cargo SET cod_centro_costo = '01', nom_centro_costo = 'ADMINISTRACION', cod_centro_utilidad = '01', nom_centro_utilidad = 'ADMINISTRACION' WHERE ide_tercero_cargo IN (701, 702)")
         For Each t In {"nom_entidad_aporte_salud", "nom_entidad_aporte_pension", "nom_entidad_aporte_arp"}
-            Sesion.Sql("INSERT IGNORE INTO " & t & " (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (701, 'E701', '800100', 'ENTIDAD " & t.Substring(19).ToUpper & "')")
+            Sesion.Sql("INSERT IGNORE INTO " & t & " (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (701, 'E701', '800100', @p0)", "ENTIDAD " & t.Substring(19).ToUpper)
         Next
         ' one concept of each kind for the year, a fixed value (cod_depende 1)
         For Each c In {"auxilio", "bonificacion", "horasextras", "incentivo", "primas"}
             Sesion.Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende) " &
-                       "VALUES (701, 'CONCEPTO " & c.ToUpper & "', @p0, 50000, 0, 0, 90000000, 1)", Sesion.Anno)
-            Sesion.Sql("UPDATE nom_" & c & " SET " & String.Join(", ", Cuentas().Split(","c).Zip(Valores().Split(","c), Function(k, x) k & " = " & x)) & " WHERE ide_" & c & " = 701")
+                       "VALUES (701, @p1, @p0, 50000, 0, 0, 90000000, 1)", Sesion.Anno, "CONCEPTO " & c.ToUpper)
+            Sesion.Sql("UPDATE nom_" & c & " SET " & Asignar() & " WHERE ide_" & c & " = 701", Valores())
         Next
         Sesion.Sql("INSERT IGNORE INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_depende) " &
                    "VALUES (701, 'RETROACTIVO', @p0, 50000, 0, 0, 90000000, 1)", Sesion.Anno)
@@ -48,14 +49,14 @@ Public Module Datos
         ' the year's employer contributions of the section (the salary form offers them)
         For Each c In {"salud", "pension", "arp"}
             Sesion.Sql("INSERT IGNORE INTO nom_aporte_patronal_" & c & " (ide_patronal_" & c & ", ide_patronal, nom_patronal_" & c & ", año_patronal_" & c & ", val_patronal_" & c &
-                       ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad) VALUES (701, 1, 'APORTE " & c.ToUpper & "', @p0, 0, 8.5, 2, 701, 701)", Sesion.Anno)
+                       ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad) VALUES (701, 1, @p1, @p0, 0, 8.5, 2, 701, 701)", Sesion.Anno, "APORTE " & c.ToUpper)
         Next
         ' the year's provision concepts (cesantías, prima de servicios, vacaciones) with their accounts
         Sesion.Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, val_aporte_cesantias, por_aporte_cesantias, cod_depende, ide_seccion) " &
                    "VALUES (701, 'CESANTIAS', @p0, 0, 8.33, 2, 701)", Sesion.Anno)
         For Each c In {"cesantias", "primaservicios", "vacaciones"}
-            Sesion.Sql("UPDATE nom_aporte_" & c & " SET " & String.Join(", ", Cuentas("banco_pago").Split(","c).Zip(Valores("banco_pago").Split(","c), Function(k, x) k & " = " & x)) &
-                       ", cod_tercero = 'E701', nit_tercero = '800100', nom_tercero = 'FONDO', ide_seccion = 701, por_aporte_" & c & " = 8.33 WHERE ide_aporte_" & c & " = 701")
+            Sesion.Sql("UPDATE nom_aporte_" & c & " SET " & Asignar("banco_pago") &
+                       ", cod_tercero = 'E701', nit_tercero = '800100', nom_tercero = 'FONDO', ide_seccion = 701, por_aporte_" & c & " = 8.33 WHERE ide_aporte_" & c & " = 701", Valores("banco_pago"))
         Next
     End Sub
 
@@ -68,10 +69,21 @@ Public Module Datos
         Return String.Join(", ", c)
     End Function
 
-    Public Function Valores(Optional Extra As String = Nothing) As String
-        Dim v As New List(Of String) From {"'2101'", "'SUELDOS'", "'510506'", "'SUELDOS'", "'250505'", "'SALARIOS POR PAGAR'", "'510506'", "'SUELDOS'", "'250505'", "'SALARIOS POR PAGAR'"}
-        If Extra IsNot Nothing Then v.AddRange({"'111005'", "'BANCOS'", "'111005'", "'BANCOS'"})
-        Return String.Join(", ", v)
+    ''' <summary>The values of the account columns of Cuentas(Extra), in their order, to be given as parameters.</summary>
+    Public Function Valores(Optional Extra As String = Nothing) As Object()
+        Dim v As New List(Of Object) From {"2101", "SUELDOS", "510506", "SUELDOS", "250505", "SALARIOS POR PAGAR", "510506", "SUELDOS", "250505", "SALARIOS POR PAGAR"}
+        If Extra IsNot Nothing Then v.AddRange({"111005", "BANCOS", "111005", "BANCOS"})
+        Return v.ToArray()
+    End Function
+
+    ''' <summary>"column = @p0, column = @p1, …": the account columns of Cuentas(Extra) set from the parameters Valores(Extra).</summary>
+    Public Function Asignar(Optional Extra As String = Nothing) As String
+        Return String.Join(", ", Cuentas(Extra).Split(","c).Select(Function(k, i) k.Trim & " = @p" & i))
+    End Function
+
+    ''' <summary>"@pDesde, …": the markers of Cuantos parameters from @pDesde on.</summary>
+    Public Function Marcadores(Desde As Integer, Cuantos As Integer) As String
+        Return String.Join(", ", Enumerable.Range(Desde, Cuantos).Select(Function(i) "@p" & i))
     End Function
 
     Public Function Filas(Tabla As String) As Integer

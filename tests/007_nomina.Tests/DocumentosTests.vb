@@ -1,21 +1,18 @@
-Imports System.Windows.Forms
-
 ''' <summary>NOM-45: Documentos › Generar documentos patronales y parafiscales of the settled month.</summary>
 Public Class DocumentosTests
     ''' <summary>The year's contribution concepts of the section with their accounts, the PILA operator, the budget line.</summary>
     Private Shared Sub Aportes()
-        Dim cuentas = String.Join(", ", Datos.Cuentas().Split(","c).Zip(Datos.Valores().Split(","c), Function(k, x) k & " = " & x))
         ' only this run's concepts and salaries of the year (the catalogue tests add others of their own)
         Sesion.Sql("DELETE FROM nom_salario_tercero WHERE año_salario = @p0 AND ide_salario <> 701", Sesion.Anno)
         Sesion.Sql("DELETE FROM nom_aporte_patronal_arp WHERE año_patronal_arp = @p0 AND ide_patronal_arp <> 701", Sesion.Anno)
         Sesion.Sql("DELETE FROM nom_aporte_parafiscal WHERE año_parafiscal = @p0", Sesion.Anno)
         For Each c In {"salud", "pension", "arp"}
             Sesion.Sql("DELETE FROM nom_aporte_patronal_" & c & " WHERE ide_seccion = 701 AND ide_patronal_" & c & " <> 701")
-            Sesion.Sql("UPDATE nom_aporte_patronal_" & c & " SET " & cuentas & " WHERE ide_patronal_" & c & " = 701")
+            Sesion.Sql("UPDATE nom_aporte_patronal_" & c & " SET " & Datos.Asignar() & " WHERE ide_patronal_" & c & " = 701", Datos.Valores())
         Next
         Sesion.Sql("INSERT INTO nom_aporte_parafiscal (ide_parafiscal, nom_parafiscal, año_parafiscal, por_parafiscal, cod_depende, ide_seccion, cod_tercero, nit_tercero, nom_tercero) " &
                    "VALUES (701, 'CAJA DE COMPENSACION', @p0, 4, 2, 701, 'E701', '800100', 'CAJA')", Sesion.Anno)
-        Sesion.Sql("UPDATE nom_aporte_parafiscal SET " & cuentas & " WHERE ide_parafiscal = 701")
+        Sesion.Sql("UPDATE nom_aporte_parafiscal SET " & Datos.Asignar() & " WHERE ide_parafiscal = 701", Datos.Valores())
         Sesion.Sql("REPLACE INTO nom_salario_minimo (ide_salario_minimo, año_salario_minimo, val_salario_minimo) VALUES (701, @p0, 1423500)", Sesion.Anno)
         Sesion.Sql("REPLACE INTO presupuesto (ide_presupuesto, anno_pre, cod_cue, nom_cue, rec_mov, cod_equivalente, apr_ini) VALUES (701, @p0, '2101', 'SUELDOS', 'S', '2101', 900000000)", Sesion.Anno)
         Sesion.Sql("DELETE FROM nom_deduccion WHERE año_deduccion = @p0 AND cla_deduccion IN ('Salud', 'Pensión')", Sesion.Anno)

@@ -1,21 +1,25 @@
-Imports System.Windows.Forms
-
-''' <summary>NOM-46…48: the provisions of the settled period (Documentos › Provisionar …).</summary>
+''' <summary>
+''' NOM-46…48: the provisions of the settled period (Documentos › Provisionar …), which list the employee's prima change
+''' of the period in the column of its prima concept.
+''' </summary>
 Public Class ProvisionesTests
     ''' <summary>Settles period 702, then runs the provision dialog Dialogo as the menu handler opens it (causation mode).</summary>
     Private Shared Sub Provisionar(Dialogo As String, Campo As String)
         Dim fallo As String = ""
+        Dim prima As Double = -1
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
                            Datos.Preparar()
                            NominaTests.Liquidar(ans)
+                           ' a prima change of the settled period, of the prima concept 701
+                           Sesion.Sql("INSERT INTO nom_novedad_primas (ide_novedad_primas, ide_primas, ide_periodo, cod_tercero, can_primas, val_novedad_primas) VALUES (7021, 701, 702, @p0, 1, 120000)", Datos.Tercero)
                            ' the earlier period (last year's December) was provisioned already
                            Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_cesantias = 'S', per_cerrado_primaservicios = 'S', per_cerrado_vacaciones = 'S' WHERE ide_periodo = 701")
                            ' the screens read the year's first concept row (by key): one with its accounts ahead of the others
                            For Each c In {"cesantias", "primaservicios", "vacaciones"}
-                               Sesion.Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", cod_depende) VALUES (70, 'PROVISION " & c.ToUpper & "', @p0, 2)", Sesion.Anno)
-                               Sesion.Sql("UPDATE nom_aporte_" & c & " SET " & String.Join(", ", Datos.Cuentas("banco_pago").Split(","c).Zip(Datos.Valores("banco_pago").Split(","c), Function(k, x) k & " = " & x)) &
-                                          ", cod_tercero = 'E701', nit_tercero = '800100', nom_tercero = 'FONDO', ide_seccion = 701, por_aporte_" & c & " = 8.33 WHERE ide_aporte_" & c & " = 70")
+                               Sesion.Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", cod_depende) VALUES (70, @p1, @p0, 2)", Sesion.Anno, "PROVISION " & c.ToUpper)
+                               Sesion.Sql("UPDATE nom_aporte_" & c & " SET " & Datos.Asignar("banco_pago") &
+                                          ", cod_tercero = 'E701', nit_tercero = '800100', nom_tercero = 'FONDO', ide_seccion = 701, por_aporte_" & c & " = 8.33 WHERE ide_aporte_" & c & " = 70", Datos.Valores("banco_pago"))
                            Next
                            Variables.g_blnGenerarCausacion = True
                            AlDialogo(ans, Sub(dlg)
@@ -25,6 +29,10 @@ Public Class ProvisionesTests
                                               Periodo(dlg)
                                               Ui.Invoke(dlg, "txtDia_Leave", Nothing, EventArgs.Empty)
                                               Clic(dlg, "btnBuscar")
+                                              Dim g = Ui.Ctl(Of DataGridView)(dlg, "dgvNomina")
+                                              For Each r As DataGridViewRow In g.Rows
+                                                  If Datos.Tercero.Equals(r.Cells("cod_ter").Value) AndAlso g.Columns.Contains("primas_701") Then prima = pg.f_Val(CStr(r.Cells("primas_701").Value))
+                                              Next
                                               Clic(dlg, "btnAceptar")
                                               Catch ex As Exception
                                               fallo = ex.ToString
@@ -38,6 +46,7 @@ Public Class ProvisionesTests
         ' the other tests enter changes in the open period
         Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N', per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', per_cerrado_vacaciones = 'N' WHERE ide_periodo = 702")
         Assert.True(cerrado = "S", msg)
+        Assert.True(prima = 120000, "prima: " & prima & " | " & msg)
     End Sub
 
     ''' <summary>Picks the settled period 702 in the dialog's period list (it lists those of every section).</summary>
