@@ -98,24 +98,42 @@ Err_Renamed:
             dblValor = f_Val(txtTotalPorcentajeBonificacion.Text)
         End If
 
+        Dim cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM nom_novedad_horasextras WHERE ide_horasextras = @concepto AND ide_periodo = @periodo AND cod_tercero = @tercero", cn)
+        cmd.Parameters.AddWithValue("@concepto", ItemData(cboBonificacion, cboBonificacion.SelectedIndex))
+        cmd.Parameters.AddWithValue("@periodo", txtPeriodo.Tag)
+        cmd.Parameters.AddWithValue("@tercero", txtCodigo.Text)
+        cmd.Parameters.AddWithValue("@cantidad", f_Val(txtCantidad.Text))
+        cmd.Parameters.AddWithValue("@valor", dblValor)
+
         Select Case g_blnEditando
 
             Case Is = True
                 g_Tran = cn.BeginTransaction()
+                cmd.Transaction = g_Tran
 
-                If SqlS.f_blnEncontrado("nom_novedad_horasextras", "ide_horasextras = '" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "'", "ide_horasextras, ide_periodo, cod_tercero", g_strConexion) Then
+                If CInt(cmd.ExecuteScalar()) > 0 Then
                     MsgBox("El horas extras ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
                     g_Tran.Rollback()
                     Exit Function
                 End If
-                SqlS.f_intSQL("UPDATE nom_novedad_horasextras SET " & "ide_periodo ='" & txtPeriodo.Tag & "', " & "ide_horasextras ='" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "', " & "cod_tercero ='" & txtCodigo.Text & "', " & "can_horasextras ='" & Str(txtCantidad.Text) & "', " & "val_novedad_horasextras ='" & Str(dblValor) & "' " & "WHERE ide_novedad_horasextras ='" & frmNovedadhorasextras.dgvNovedadBonificacion.Rows(frmNovedadhorasextras.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_horasextras").Value & "'", cn, g_Tran)
+                cmd.CommandText = "UPDATE nom_novedad_horasextras SET ide_periodo = @periodo, ide_horasextras = @concepto, cod_tercero = @tercero, can_horasextras = @cantidad, val_novedad_horasextras = @valor WHERE ide_novedad_horasextras = @novedad"
+                cmd.Parameters.AddWithValue("@novedad", frmNovedadhorasextras.dgvNovedadBonificacion.Rows(frmNovedadhorasextras.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_horasextras").Value)
+                cmd.ExecuteNonQuery()
             Case Else
-                If SqlS.f_blnEncontrado("nom_novedad_horasextras", "ide_horasextras = '" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "'", "ide_horasextras, ide_periodo, cod_tercero", g_strConexion) Then
+                If CInt(cmd.ExecuteScalar()) > 0 Then
                     MsgBox("El horas extras ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
                     Exit Function
                 End If
                 g_Tran = cn.BeginTransaction()
-                SqlS.f_intSQL("INSERT INTO nom_novedad_horasextras(ide_novedad_horasextras, ide_horasextras, ide_periodo, cod_tercero, can_horasextras, val_novedad_horasextras, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, cod_cuenta_debito_causacion_niif, nom_cuenta_debito_causacion_niif, cod_cuenta_credito_causacion_niif, nom_cuenta_credito_causacion_niif) " & "VALUES('" & SqlS.f_strMaximoMas1("nom_novedad_horasextras", "ide_novedad_horasextras", g_strConexion) & "','" & ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "','" & txtPeriodo.Tag & "','" & txtCodigo.Text & "','" & Str(txtCantidad.Text) & "','" & Str(dblValor) & "','" & m_strCodigoCuentaPresupuesto & "','" & m_strNombreCuentaPresupuesto & "','" & m_strCodigoCuentaDebitoCausacion & "','" & m_strNombreCuentaDebitoCausacion & "','" & m_strCodigoCuentaCreditoCausacion & "','" & m_strNombreCuentaCreditoCausacion & "','" & m_strCodigoCuentaDebitoCausacionniif & "','" & m_strNombreCuentaDebitoCausacionniif & "','" & m_strCodigoCuentaCreditoCausacionniif & "','" & m_strNombreCuentaCreditoCausacionniif & "')", cn, g_Tran)
+                cmd.Transaction = g_Tran
+                cmd.CommandText = "INSERT INTO nom_novedad_horasextras(ide_novedad_horasextras, ide_horasextras, ide_periodo, cod_tercero, can_horasextras, val_novedad_horasextras, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, cod_cuenta_debito_causacion_niif, nom_cuenta_debito_causacion_niif, cod_cuenta_credito_causacion_niif, nom_cuenta_credito_causacion_niif) " & "VALUES(@novedad, @concepto, @periodo, @tercero, @cantidad, @valor, @cod_cuenta_presupuesto, @nom_cuenta_presupuesto, @cod_cuenta_debito_causacion, @nom_cuenta_debito_causacion, @cod_cuenta_credito_causacion, @nom_cuenta_credito_causacion, @cod_cuenta_debito_causacion_niif, @nom_cuenta_debito_causacion_niif, @cod_cuenta_credito_causacion_niif, @nom_cuenta_credito_causacion_niif)"
+                cmd.Parameters.AddWithValue("@novedad", SqlS.f_strMaximoMas1("nom_novedad_horasextras", "ide_novedad_horasextras", g_strConexion))
+                cmd.Parameters.AddWithValue("@cod_cuenta_presupuesto", m_strCodigoCuentaPresupuesto) : cmd.Parameters.AddWithValue("@nom_cuenta_presupuesto", m_strNombreCuentaPresupuesto)
+                cmd.Parameters.AddWithValue("@cod_cuenta_debito_causacion", m_strCodigoCuentaDebitoCausacion) : cmd.Parameters.AddWithValue("@nom_cuenta_debito_causacion", m_strNombreCuentaDebitoCausacion)
+                cmd.Parameters.AddWithValue("@cod_cuenta_credito_causacion", m_strCodigoCuentaCreditoCausacion) : cmd.Parameters.AddWithValue("@nom_cuenta_credito_causacion", m_strNombreCuentaCreditoCausacion)
+                cmd.Parameters.AddWithValue("@cod_cuenta_debito_causacion_niif", m_strCodigoCuentaDebitoCausacionniif) : cmd.Parameters.AddWithValue("@nom_cuenta_debito_causacion_niif", m_strNombreCuentaDebitoCausacionniif)
+                cmd.Parameters.AddWithValue("@cod_cuenta_credito_causacion_niif", m_strCodigoCuentaCreditoCausacionniif) : cmd.Parameters.AddWithValue("@nom_cuenta_credito_causacion_niif", m_strNombreCuentaCreditoCausacionniif)
+                cmd.ExecuteNonQuery()
         End Select
         g_Tran.Commit()
         Me.Close()
@@ -129,7 +147,6 @@ Err_Renamed:
 
     Private Sub ActDesObjetos()
         ActDes(txtValorBonificacion, f_Val(txtPorcentajeBonificacion.Text) = 0, Nothing, "Vacio", "Vacio")
-        ActDes(txtCantidad, f_Val(txtPorcentajeBonificacion.Text) = 0, Nothing, "Vacio", "Vacio")
     End Sub
 
     Private Sub cboBonificacion_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBonificacion.SelectedIndexChanged
@@ -169,7 +186,7 @@ Err_Renamed:
                 ElseIf m_dtTipo.Rows(0).Item("cod_depende") = "2" Then
                     txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonificacion.Text) / 100) * f_Val(txtSalario.Text)) * f_Val(txtCantidad.Text), "N0")
                 ElseIf m_dtTipo.Rows(0).Item("cod_depende") = "3" Then
-                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonificacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text) * f_Val(txtCantidad.Text), "N0")
+                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonificacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text), "N0")
                 End If
 
             End If
@@ -250,6 +267,7 @@ Err_Renamed:
     Private Sub txtCantidad_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCantidad.Leave, txtValorBonificacion.Leave
         txtTotalValorBonificacion.Text = Format(f_dblCalcularTotal(), "N2")
         txtValorBonificacion.Text = Format(f_Val(txtValorBonificacion.Text), "N2")
+        If f_Val(txtPorcentajeBonificacion.Text) <> 0 Then Call cboBonificacion_SelectedIndexChanged(Nothing, Nothing)
     End Sub
 
     Private Function f_dblCalcularTotal() As Double

@@ -138,58 +138,58 @@ Err_Renamed:
             dblValor = f_Val(txtTotalPorcentajeBonificacion.Text)
         End If
 
+        ' The duplicate check, the insert and the update share one command on cn. The key is type,
+        ' period and employee code.
+        Dim cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM nom_novedad_primas WHERE ide_primas = @primas AND ide_periodo = @periodo AND cod_tercero = @tercero", cn)
+        cmd.Parameters.AddWithValue("@primas", pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex))
+        cmd.Parameters.AddWithValue("@periodo", txtPeriodo.Tag)
+        cmd.Parameters.AddWithValue("@tercero", txtCodigo.Text)
+        cmd.Parameters.AddWithValue("@cantidad", f_Val(txtCantidad.Text))
+        cmd.Parameters.AddWithValue("@valor", dblValor)
+
         Select Case g_blnEditando
             Case False
-                ' In insert mode the duplicate check runs on g_strConexion before any transaction
-                ' exists, so exiting here leaves nothing to roll back. The key is type, period and
-                ' employee code.
-                If SqlS.f_blnEncontrado("nom_novedad_primas", "ide_primas = '" & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "' AND " & _
-                                              "ide_periodo ='" & Replace(txtPeriodo.Tag & "", "'", "''") & "' AND " & _
-                                              "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "'", "ide_primas, ide_periodo, cod_tercero", g_strConexion) Then
+                ' In insert mode the duplicate check runs before any transaction exists, so exiting
+                ' here leaves nothing to roll back.
+                If CInt(cmd.ExecuteScalar()) > 0 Then
                     MsgBox("La prima ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strapp)
                     Exit Function
                 End If
 
                 g_Tran = cn.BeginTransaction
+                cmd.Transaction = g_Tran
 
-
-                Dim strSql As String = "INSERT INTO nom_novedad_primas(ide_novedad_primas, ide_primas, " & _
-                                                "ide_periodo, cod_tercero, can_primas, val_novedad_primas, cod_cuenta_presupuesto, " & _
-                                                "nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, " & _
-                                                "cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " & _
-                                         "VALUES('" & SqlS.f_strMaximoMas1("nom_novedad_primas", "ide_novedad_primas", g_strConexion) & "','"
-
-                SqlS.f_intSQL(strSql & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "','" & _
-                                       Replace(txtPeriodo.Tag & "", "'", "''") & "','" & _
-                                       Replace(txtCodigo.Text, "'", "''") & "','" & _
-                                       Str(txtCantidad.Text) & "','" & _
-                                       Str(dblValor) & "','" & _
-                                       Replace(m_strCodigoCuentaPresupuesto & "", "'", "''") & "','" & _
-                                       Replace(m_strNombreCuentaPresupuesto & "", "'", "''") & "','" & _
-                                       Replace(m_strCodigoCuentaDebitoCausacion & "", "'", "''") & "','" & _
-                                       Replace(m_strNombreCuentaDebitoCausacion & "", "'", "''") & "','" & _
-                                       Replace(m_strCodigoCuentaCreditoCausacion & "", "'", "''") & "','" & _
-                                       Replace(m_strNombreCuentaCreditoCausacion & "", "'", "''") & "')", _
-                              cn, g_Tran)
+                cmd.CommandText = "INSERT INTO nom_novedad_primas(ide_novedad_primas, ide_primas, " & _
+                                           "ide_periodo, cod_tercero, can_primas, val_novedad_primas, cod_cuenta_presupuesto, " & _
+                                           "nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, " & _
+                                           "cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " & _
+                                  "VALUES(@novedad, @primas, @periodo, @tercero, @cantidad, @valor, @cod_cuenta_presupuesto, " & _
+                                         "@nom_cuenta_presupuesto, @cod_cuenta_debito_causacion, @nom_cuenta_debito_causacion, " & _
+                                         "@cod_cuenta_credito_causacion, @nom_cuenta_credito_causacion)"
+                cmd.Parameters.AddWithValue("@novedad", SqlS.f_strMaximoMas1("nom_novedad_primas", "ide_novedad_primas", g_strConexion))
+                cmd.Parameters.AddWithValue("@cod_cuenta_presupuesto", m_strCodigoCuentaPresupuesto & "")
+                cmd.Parameters.AddWithValue("@nom_cuenta_presupuesto", m_strNombreCuentaPresupuesto & "")
+                cmd.Parameters.AddWithValue("@cod_cuenta_debito_causacion", m_strCodigoCuentaDebitoCausacion & "")
+                cmd.Parameters.AddWithValue("@nom_cuenta_debito_causacion", m_strNombreCuentaDebitoCausacion & "")
+                cmd.Parameters.AddWithValue("@cod_cuenta_credito_causacion", m_strCodigoCuentaCreditoCausacion & "")
+                cmd.Parameters.AddWithValue("@nom_cuenta_credito_causacion", m_strNombreCuentaCreditoCausacion & "")
+                cmd.ExecuteNonQuery()
             Case True
                 g_Tran = cn.BeginTransaction
+                cmd.Transaction = g_Tran
 
                 ' In edit mode the transaction is already open when this check runs, so the
                 ' duplicate branch must roll back before exiting.
-                If SqlS.f_blnEncontrado("nom_novedad_primas", "ide_primas = '" & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "' AND " & _
-                                              "ide_periodo ='" & Replace(txtPeriodo.Tag & "", "'", "''") & "' AND " & _
-                                              "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "'", "ide_primas, ide_periodo, cod_tercero", g_strConexion) Then
+                If CInt(cmd.ExecuteScalar()) > 0 Then
                     MsgBox("La prima ya se asignó a la persona seleccionada.", MsgBoxStyle.Information, g_strapp)
                     g_Tran.Rollback()
                     Exit Function
                 End If
 
-                SqlS.f_intSQL("UPDATE nom_novedad_primas SET ide_periodo ='" & Replace(txtPeriodo.Tag & "", "'", "''") & "', " & _
-                                                          "ide_primas ='" & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "', " & _
-                                                          "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "', " & _
-                                                          "can_primas ='" & Replace(txtCantidad.Text, "'", "''") & "', " & _
-                                                          "val_novedad_primas ='" & Str(dblValor) & "' " & _
-                                           "WHERE ide_novedad_primas ='" & frmNovedadprimas.dgvNovedadBonificacion.Rows(frmNovedadprimas.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_primas").Value & "'", cn, g_Tran)
+                cmd.CommandText = "UPDATE nom_novedad_primas SET ide_periodo = @periodo, ide_primas = @primas, cod_tercero = @tercero, " & _
+                                  "can_primas = @cantidad, val_novedad_primas = @valor WHERE ide_novedad_primas = @novedad"
+                cmd.Parameters.AddWithValue("@novedad", frmNovedadprimas.dgvNovedadBonificacion.Rows(frmNovedadprimas.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_primas").Value)
+                cmd.ExecuteNonQuery()
         End Select
 
         ' Both branches meet here, so each must leave g_Tran open and uncommitted.

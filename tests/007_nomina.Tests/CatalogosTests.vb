@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' NOM-04 … NOM-26: Configuración catalogues. Each list form is opened as its menu handler opens it; its toolbar's
 ''' Nuevo opens the registration dialog, which is filled and saved; the new row must be in the table.
@@ -24,9 +22,9 @@ Public Class CatalogosTests
     <InlineData("frmAporteCesantias", "nom_aporte_cesantias")>
     <InlineData("frmprimaservicios", "nom_aporte_primaservicios")>
     <InlineData("frmvacaciones", "nom_aporte_vacaciones")>
-    <InlineData("frmEntidadAporteSalud", "nom_entidad_aporte_salud", "limpiar=cod_tercero='T701'")>
-    <InlineData("frmEntidadAportePension", "nom_entidad_aporte_pension", "limpiar=cod_tercero='T701'")>
-    <InlineData("frmEntidadAporteRiegos", "nom_entidad_aporte_arp", "limpiar=cod_tercero='T701'")>
+    <InlineData("frmEntidadAporteSalud", "nom_entidad_aporte_salud", "limpiar=cod_tercero=@p0")>
+    <InlineData("frmEntidadAportePension", "nom_entidad_aporte_pension", "limpiar=cod_tercero=@p0")>
+    <InlineData("frmEntidadAporteRiegos", "nom_entidad_aporte_arp", "limpiar=cod_tercero=@p0")>
     <InlineData("frmOperadorPlanillaIntegrada", "nom_operador_planilla", "limpiar=nom_operador LIKE 'EMPLEADO DE PRUEBA%' OR nom_operador LIKE 'PRUEBA%'")>
     Public Sub NuevoGuardaUnaFila(Lista As String, Tabla As String, Optional Valores As String = Nothing)
         Formularios.NuevoGuardaUnaFila(Lista, Tabla, Valores)

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>Opens the program's forms as its menu handlers do, and fills dialogs as a user would.</summary>
 Public Module Formularios
     ''' <summary>The program's default instance of a form (what the menu handlers show), by name.</summary>
@@ -114,10 +112,19 @@ Public Module Formularios
     Public Sub Clic(f As Form, Boton As String)
         DirectCast(f.Controls.Find(Boton, True)(0), Button).PerformClick()
     End Sub
+
+    ''' <summary>Types a text into a box of a dialog and leaves it for its Cancelar button, so its Leave handler runs.</summary>
+    Public Sub Escribir(f As Form, Nombre As String, Texto As String)
+        Dim c = Ui.Ctl(Of Control)(f, Nombre)
+        Ui.Focus(c)
+        c.Text = Texto
+        Ui.Focus(Ui.Ctl(Of Control)(f, "btnCancelar"))
+    End Sub
     ''' <summary>
     ''' Opens the list form Lista as its menu handler does, clicks the toolbar's Nuevo, fills and saves the dialog it
     ''' opens; the table must hold a new row. Valores: "control=value;…", "lista.control=value" for a list on the
-    ''' list form, "limpiar=condition" for rows of earlier runs the form would refuse as repeated.
+    ''' list form, "limpiar=condition" for rows of earlier runs the form would refuse as repeated (@p0 in it is the
+    ''' employee Datos.Tercero).
     ''' </summary>
     Public Sub NuevoGuardaUnaFila(Lista As String, Tabla As String, Optional Valores As String = Nothing)
         Dim antes As Integer
@@ -125,7 +132,7 @@ Public Module Formularios
                            Sesion.Iniciar()
                            Datos.Preparar()
                            Dim v = Pares(Valores)
-                           If v.ContainsKey("limpiar") Then Sesion.Sql("DELETE FROM " & Tabla & " WHERE " & v("limpiar")) : v.Remove("limpiar")
+                           If v.ContainsKey("limpiar") Then Sesion.Sql("DELETE FROM " & Tabla & " WHERE " & v("limpiar"), Datos.Tercero) : v.Remove("limpiar")
                            antes = Datos.Filas(Tabla)
                            Dim f = AbrirLista(Lista)
                            For Each k In v.Keys.Where(Function(x) x.StartsWith("lista.")).ToList()

@@ -5,15 +5,61 @@
 Public Class NovedadesTests
     <Theory>
     <InlineData("frmNovedadAuxilio", "nom_novedad_auxilio")>
-    <InlineData("frmNovedadhorasextras", "nom_novedad_horasextras")>
-    <InlineData("frmNovedadBonificacion", "nom_novedad_bonificacion")>
     <InlineData("frmNovedadIncentivo", "nom_novedad_incentivo")>
-    <InlineData("frmNovedaRetroactivoSueldo", "nom_novedad_retroactivo")>
     <InlineData("frmNovedadDeduccion", "nom_novedad_deduccion")>
     <InlineData("frmNovedadDescuento", "nom_novedad_descuento")>
     <InlineData("frmNovedadprimas", "nom_novedad_primas")>
     <InlineData("frmNovedadvacaciones", "nom_novedad_vacaciones")>
     Public Sub NuevaNovedad(Lista As String, Tabla As String)
-        Formularios.NuevoGuardaUnaFila(Lista, Tabla, "limpiar=cod_tercero='" & Datos.Tercero & "';lista.cboSeccion=" & Datos.Seccion & ";cboSeccion=" & Datos.Seccion)
+        Formularios.NuevoGuardaUnaFila(Lista, Tabla, "limpiar=cod_tercero=@p0;lista.cboSeccion=" & Datos.Seccion & ";cboSeccion=" & Datos.Seccion)
+    End Sub
+
+    ''' <summary>
+    ''' Makes a concept through its Configuración screen (Lista's Nuevo), then enters a change of it for the employee
+    ''' through the change list's Nuevo as a user fills the dialog: section, identification, concept, then Despues; returns
+    ''' the amount saved for the employee in the open period.
+    ''' </summary>
+    Private Shared Function Registrar(Catalogo As String, Concepto As String, Campos As String, Lista As String, Novedad As String, Combo As String,
+                                      Optional Despues As Action(Of Form) = Nothing) As Decimal
+        Dim nombre = Concepto.ToUpper & " " & Datos.Marca
+        Formularios.NuevoGuardaUnaFila(Catalogo, If(Concepto = "retroactivo", "nom_retroactivo_sueldo", "nom_" & Concepto), Campos.Replace("{nombre}", nombre))
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Sesion.Sql("DELETE FROM nom_novedad_" & Novedad & " WHERE cod_tercero = @p0", Datos.Tercero)
+                           AbrirLista(Lista)
+                           AlDialogo(ans, Sub(dlg)
+                                              Dim sec = Ui.Ctl(Of ComboBox)(dlg, "cboSeccion")
+                                              sec.SelectedIndex = sec.FindStringExact(Datos.Seccion)
+                                              Escribir(dlg, "txtIdentificacion", Datos.Identificacion)
+                                              Dim c = Ui.Ctl(Of ComboBox)(dlg, Combo)
+                                              c.SelectedIndex = c.FindStringExact(nombre)
+                                              If Despues IsNot Nothing Then Despues(dlg)
+                                              Clic(dlg, "btnAceptar")
+                                          End Sub)
+                           Barra("tsbNuevo")
+                       End Sub, DialogResult.Yes, 60)
+        Dim valor = Sesion.Valor("SELECT val_novedad_" & Novedad & " FROM nom_novedad_" & Novedad & " WHERE cod_tercero = @p0 AND ide_periodo = 702", Datos.Tercero)
+        Assert.True(valor IsNot Nothing, Lista & ": no row; " & String.Join(" | ", a.Messages))
+        Return CDec(valor)
+    End Function
+
+    ''' <summary>NOM-37: a retroactive pay of a fixed value, its concept made through its Configuración screen (which gives no NIIF accounts).</summary>
+    <Fact>
+    Public Sub RetroactivoDeUnConceptoDeLaConfiguracion()
+        Assert.Equal(50000D, Registrar("frmRetroactivoSueldo", "retroactivo", "txtNombreRetroactivo={nombre};cboDepende=VALOR;txtValorRetroactivo=50000;txtPorcentajeRetroactivo=0",
+                                       "frmNovedaRetroactivoSueldo", "retroactivo", "cboRetroactivo"))
+    End Sub
+
+    ''' <summary>
+    ''' NOM-29, NOM-30: overtime and bonuses valued at 125 % of the hour (the employee's hour is 8,333): the hours typed
+    ''' after the concept is picked give 1.25 × 8,333 × 4 = 41,665.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmhorasextras", "horasextras", "frmNovedadhorasextras")>
+    <InlineData("frmBonificacion", "bonificacion", "frmNovedadBonificacion")>
+    Public Sub PorcentajeDelValorHora(Catalogo As String, Concepto As String, Lista As String)
+        Assert.Equal(41665D, Registrar(Catalogo, Concepto, "txtNombreBonificacion={nombre};cboDepende=VALOR HORA;txtValorBonificacion=0;txtPorcentajeBonificacion=125",
+                                       Lista, Concepto, "cboBonificacion", Sub(dlg) Escribir(dlg, "txtCantidad", "4")))
     End Sub
 End Class
