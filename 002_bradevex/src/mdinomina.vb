@@ -116,13 +116,11 @@ L0:
         '  	      | Observacion | Llama las variables creadas para informar la  |   |
         'labores realizadas por el usuario; además carga una plantilla predefinida | 
         Me.stb.Items.Item("Entidad").Text = g_strNombreEntidad
-        ' Status items are looked up by key, and ToolStripItemCollection matches keys without
-        ' regard to case, so "Año", "Usuario" and "Nom_Completo" find the labels named año,
-        ' usuario and nom_completo. If a label is renamed in the designer, the lookup returns
-        ' Nothing and this line throws.
-        Me.stb.Items.Item("Año").Text = "Año: " & g_intAño
-        Me.stb.Items.Item("Usuario").Text = "Usuario: " & g_strNombreUsuario
-        Me.stb.Items.Item("Nom_Completo").Text = g_strNombreCompleto
+        ' Status items are looked up by the names the designer gives them. If a label is renamed
+        ' in the designer, the lookup returns Nothing and this line throws.
+        Me.stb.Items.Item("año").Text = "Año: " & g_intAño
+        Me.stb.Items.Item("usuario").Text = "Usuario: " & g_strNombreUsuario
+        Me.stb.Items.Item("nom_completo").Text = g_strNombreCompleto
         Me.stb.Items.Item("Version").Text = "Versión " & Me.m_strVersion
     End Sub
 

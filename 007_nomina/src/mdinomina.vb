@@ -88,15 +88,15 @@ L0:
         Actualizar_Version()
     End Sub
     ''' <summary>
-    ''' Runs after Load, so m_strVersion already holds the version number. Key lookup on Items
-    ''' ignores case, so "Año" and "Usuario" find the labels named año and usuario.
+    ''' Runs after Load, so m_strVersion already holds the version number. Items are looked up
+    ''' by the names the designer gives them.
     ''' </summary>
     Private Sub mdibradevex_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         With stb
             .Items.Item("Entidad").Text = g_strNombreEntidad
-            .Items.Item("Año").Text = "Año: " & g_intAño
-            .Items.Item("Usuario").Text = "Usuario: " & g_strNombreUsuario
-            .Items.Item("Nom_Completo").Text = g_strNombreCompleto
+            .Items.Item("año").Text = "Año: " & g_intAño
+            .Items.Item("usuario").Text = "Usuario: " & g_strNombreUsuario
+            .Items.Item("nom_completo").Text = g_strNombreCompleto
             .Items.Item("Version").Text = "Versión " & m_strVersion
         End With
     End Sub

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>Tools and help (BRA-49, BRA-50, BRA-51).</summary>
 Public Class HerramientasTests
     <Fact>
@@ -21,6 +19,18 @@ Public Class HerramientasTests
                        End Sub)
         Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM seg_usuario WHERE ide_usuario = 292 AND nom_completo = 'USUARIO PRUEBA NUEVO' AND con_usuario = MD5('clave2')")),
                     String.Join(" | ", a.Messages))
+    End Sub
+
+    ''' <summary>The main window's status bar shows the session's year, user and full name when the window is shown.</summary>
+    <Fact>
+    Public Sub BarraDeEstadoMuestraLaSesion()
+        Dim textos As String() = Nothing
+        Ui.Run(Sub(ans)
+                   Dim m = Iniciar()
+                   Ui.Invoke(m, "OnShown", EventArgs.Empty)
+                   textos = {"año", "usuario", "nom_completo"}.Select(Function(n) m.stb.Items(n).Text).ToArray()
+               End Sub)
+        Assert.Equal({"Año: 2026", "Usuario: admin", "ADMINISTRADOR DEL SISTEMA"}, textos)
     End Sub
 
     <Fact>

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' NOM-50, NOM-51: the main window's own menu items. Its Load runs the licence check, so the window is created (its
 ''' handle) but never shown, and its menu handlers are run as their clicks run them.
@@ -12,6 +9,19 @@ Public Class VentanaPrincipalTests
         Ui.Invoke(m, "CreateHandle")
         Return m
     End Function
+
+    ''' <summary>The status bar shows the session's year, user and full name when the window is shown.</summary>
+    <Fact>
+    Public Sub BarraDeEstadoMuestraLaSesion()
+        Dim textos As String() = Nothing
+        Ui.Run(Sub(ans)
+                   Dim m = Principal()
+                   Ui.Invoke(m, "OnShown", EventArgs.Empty)
+                   Dim stb = Ui.Ctl(Of StatusStrip)(m, "stb")
+                   textos = {"año", "usuario", "nom_completo"}.Select(Function(n) stb.Items(n).Text).ToArray()
+               End Sub, DialogResult.OK, 60)
+        Assert.Equal({"Año: 2026", "Usuario: admin", "ADMINISTRADOR DEL SISTEMA"}, textos)
+    End Sub
 
     ''' <summary>NOM-51: Ventana › Cerrar closes every open window; Registro › Salir asks first and ends only on Yes.</summary>
     <Fact>
