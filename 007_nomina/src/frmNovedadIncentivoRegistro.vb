@@ -128,7 +128,6 @@ Err_Renamed:
 
     Private Sub ActDesObjetos()
         ActDes(txtValorIncentivo, f_Val(txtPorcentajeIncentivo.Text) = 0, Nothing, "Vacio", "Vacio")
-        ActDes(txtCantidad, f_Val(txtPorcentajeIncentivo.Text) = 0, Nothing, "Vacio", "Vacio")
     End Sub
 
     Private Sub cboIncentivo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboIncentivo.SelectedIndexChanged
@@ -168,7 +167,7 @@ Err_Renamed:
                 ElseIf m_dtIncentivo.Rows(0).Item("cod_depende") = "2" Then
                     txtTotalPorcentajeIncentivo.Text = Format(((f_Val(txtPorcentajeIncentivo.Text) / 100) * f_Val(txtSalario.Text)) * f_Val(txtCantidad.Text), "N0")
                 ElseIf m_dtIncentivo.Rows(0).Item("cod_depende") = "3" Then
-                    txtTotalPorcentajeIncentivo.Text = Format(((f_Val(txtPorcentajeIncentivo.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text) * f_Val(txtCantidad.Text), "N0")
+                    txtTotalPorcentajeIncentivo.Text = Format(((f_Val(txtPorcentajeIncentivo.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text), "N0")
                 End If
 
             End If
@@ -249,6 +248,7 @@ Err_Renamed:
     Private Sub txtCantidad_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCantidad.Leave, txtValorIncentivo.Leave
         txtTotalValorIncentivo.Text = Format(f_dblCalcularTotal(), "N2")
         txtValorIncentivo.Text = Format(f_Val(txtValorIncentivo.Text), "N2")
+        If f_Val(txtPorcentajeIncentivo.Text) <> 0 Then Call cboIncentivo_SelectedIndexChanged(Nothing, Nothing)
     End Sub
 
     Private Function f_dblCalcularTotal() As Double

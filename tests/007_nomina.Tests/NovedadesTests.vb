@@ -52,14 +52,15 @@ Public Class NovedadesTests
     End Sub
 
     ''' <summary>
-    ''' NOM-29, NOM-30: overtime and bonuses valued at 125 % of the hour (the employee's hour is 8,333): the hours typed
+    ''' NOM-29, NOM-30, NOM-32: overtime, bonuses and incentives valued at 125 % of the hour (the employee's hour is 8,333): the hours typed
     ''' after the concept is picked give 1.25 × 8,333 × 4 = 41,665.
     ''' </summary>
     <Theory>
-    <InlineData("frmhorasextras", "horasextras", "frmNovedadhorasextras")>
-    <InlineData("frmBonificacion", "bonificacion", "frmNovedadBonificacion")>
-    Public Sub PorcentajeDelValorHora(Catalogo As String, Concepto As String, Lista As String)
-        Assert.Equal(41665D, Registrar(Catalogo, Concepto, "txtNombreBonificacion={nombre};cboDepende=VALOR HORA;txtValorBonificacion=0;txtPorcentajeBonificacion=125",
-                                       Lista, Concepto, "cboBonificacion", Sub(dlg) Escribir(dlg, "txtCantidad", "4")))
+    <InlineData("frmhorasextras", "horasextras", "frmNovedadhorasextras", "Bonificacion")>
+    <InlineData("frmBonificacion", "bonificacion", "frmNovedadBonificacion", "Bonificacion")>
+    <InlineData("frmIncentivo", "incentivo", "frmNovedadIncentivo", "Incentivo")>
+    Public Sub PorcentajeDelValorHora(Catalogo As String, Concepto As String, Lista As String, Campo As String)
+        Assert.Equal(41665D, Registrar(Catalogo, Concepto, "txtNombre" & Campo & "={nombre};cboDepende=VALOR HORA;txtValor" & Campo & "=0;txtPorcentaje" & Campo & "=125",
+                                       Lista, Concepto, "cbo" & Campo, Sub(dlg) Escribir(dlg, "txtCantidad", "4")))
     End Sub
 End Class
