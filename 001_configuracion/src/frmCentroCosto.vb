@@ -236,7 +236,7 @@ L0:
             f_intSQL("DELETE FROM centro_costo WHERE cod_centro_costo ='" & Replace(.Rows(m_intRow).Cells("cod_centro_costo").Value.ToString, "'", "''") & "'", cn, g_Tran)
             g_Tran.Commit()
             .Rows.RemoveAt(m_intRow)
-            .DataSource = f_dsDataSet("SELECT * FROM centro_costo WHERE cod_centro_costo <> 0 ORDER BY nom_centro_costo", "centro_costo", cn)
+            .DataSource = f_dsDataSet("SELECT * FROM centro_costo WHERE cod_centro_costo <> '0' ORDER BY nom_centro_costo", "centro_costo", cn)
             .DataMember = "centro_costo"
             With f_ActBarraGeneral(f_Permiso("Seleccionar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
                 If Not .PermisoSelect Then

@@ -216,12 +216,12 @@ L0:     If pg.f_blnError() Then
             Cursor.Current = Cursors.WaitCursor
             .Text = "Cargos"
             With .g_Reporte
-                .Load(My.Application.Info.DirectoryPath & "\Reportes\cargo.rpt")
+                .Load(My.Application.Info.DirectoryPath & "\Reportes\año_trabajo.rpt")
                 ' The text is wrapped in single quotes so the formula reads it as a string
                 ' literal.
                 .DataDefinition.FormulaFields("Entidad").Text = "'" & UCase(g_strNombreEntidad) & "'"
                 .DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
-                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  cargo ", g_strConexion))
+                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  con_año_contabilidad ", g_strConexion))
             End With
             ' The cursor is set back before the modal preview opens.
             Cursor.Current = Cursors.Arrow

@@ -195,11 +195,11 @@ L0:   If f_blnError() Then
          System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
          .Text = "Cargos"
          With .g_Reporte
-            .Load(My.Application.Info.DirectoryPath & "\Reportes\" & "cargo.rpt")
+            .Load(My.Application.Info.DirectoryPath & "\Reportes\" & "envio_correo.rpt")
             ' Wrapped in single quotes so the report formula reads the text as a string literal.
             .DataDefinition.FormulaFields("Entidad").Text = "'" & UCase(g_strNombreEntidad) & "'"
             .DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
-            .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  cargo ", g_strConexion))
+            .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  configuracion ", g_strConexion))
          End With ' .g_Reporte
          System.Windows.Forms.Cursor.Current = Cursors.Arrow
          .ShowDialog()

@@ -238,14 +238,14 @@ L0:
             .Text = "Cargos"
 
             With .g_Reporte
-                .Load(My.Application.Info.DirectoryPath & "\Reportes\cargo.rpt",
+                .Load(My.Application.Info.DirectoryPath & "\Reportes\factura_digital.rpt",
                     CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
 
                 ' The value is wrapped in single quotes to form a Crystal formula string literal.
                 .DataDefinition.FormulaFields("Entidad").Text = "'" & UCase(g_strNombreEntidad) & "'"
                 .DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
 
-                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  cargo ", g_strConexion))
+                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  configuracion ", g_strConexion))
 
             End With
             System.Windows.Forms.Cursor.Current = Cursors.Arrow

@@ -15,7 +15,9 @@ Public Class frmmonedaRegistro
 
         ElseIf Variables.g_blnEditando = g_blnGrabar = True Then
             g_Tran = cn.BeginTransaction
-            f_intSQL("UPDATE moneda SET nom_moneda ='" & cbomoneda.Text & "', nom_moneda1 ='" & cbomonedas.Text & "'", cn, g_Tran)
+            Dim cmd As New SqlClient.SqlCommand("UPDATE moneda SET nom_moneda ='" & cbomoneda.Text & "', nom_moneda1 ='" & cbomonedas.Text & "' WHERE ide_moneda = @ide_moneda", cn, g_Tran)
+            cmd.Parameters.AddWithValue("@ide_moneda", frmmoneda.dgvmoneda.CurrentRow.Cells("cod_cargo").Value)
+            cmd.ExecuteNonQuery()
         End If
 
         ' Both branches start g_Tran, so a transaction is always open here.

@@ -309,14 +309,14 @@ Err_eliminar_motivo:
             .Text = "Cargos"  ' Titulo del formulario
             With .g_Reporte
                 ' The report file is looked up in the Reportes folder beside the executable.
-                .Load(My.Application.Info.DirectoryPath & "\Reportes\cargo.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
+                .Load(My.Application.Info.DirectoryPath & "\Reportes\norma_niif.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
 
                 ' The formula text is a Crystal string literal, so the value is wrapped in single
                 ' quotes, e.g. Norte becomes 'NORTE'.
                 .DataDefinition.FormulaFields("Entidad").Text = "'" & UCase(g_strNombreEntidad) & "'"
                 .DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
 
-                .SetDataSource(f_dtDataTable("SELECT * FROM  cargo ", g_strConexion))
+                .SetDataSource(f_dtDataTable("SELECT * FROM  configuracion ", g_strConexion))
             End With
             ' The cursor is restored before the modal viewer opens; otherwise the wait cursor
             ' would stay during viewing.

@@ -211,12 +211,12 @@ L0:
             .Text = "Cargos"
             With .g_Reporte
                 ' The report file is resolved under the application directory in Reportes.
-                .Load(My.Application.Info.DirectoryPath & "\Reportes\cargo.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
+                .Load(My.Application.Info.DirectoryPath & "\Reportes\puntos_cliente.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 ' Crystal formula text is formula syntax, so the value is wrapped in quotes to
                 ' become a string literal.
                 .DataDefinition.FormulaFields("Entidad").Text = ("'" & UCase(Variables.g_strNombreEntidad) & "'")
                 .DataDefinition.FormulaFields("Informacion").Text = ("'" & UCase(Variables.g_strInformacion) & "'")
-                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  cargo ", Variables.g_strConexion))
+                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  configuracion ", Variables.g_strConexion))
 
             End With
             Cursor.Current = Cursors.Arrow

@@ -264,12 +264,12 @@ l0:
             Cursor.Current = Cursors.WaitCursor
             .Text = "Cargos"
             With .g_Reporte
-                .Load(My.Application.Info.DirectoryPath & "\Reportes\cargo.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
+                .Load(My.Application.Info.DirectoryPath & "\Reportes\salario_minimo.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 ' Formula field text is a report expression, so the value is wrapped in single
                 ' quotes to make it a string literal.
                 .DataDefinition.FormulaFields.Item("Entidad").Text = "'" & UCase(g_strNombreEntidad) & "'"
                 .DataDefinition.FormulaFields.Item("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
-                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  cargo ", g_strConexion))
+                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM  nom_salario_minimo ", g_strConexion))
             End With
             Cursor.Current = Cursors.Arrow
             .ShowDialog()

@@ -307,10 +307,10 @@ L0:
 
             With .g_Reporte
 
-                .Load(My.Application.Info.DirectoryPath & "\Reportes\cargo.rpt")
+                .Load(My.Application.Info.DirectoryPath & "\Reportes\vendedor.rpt")
                 .DataDefinition.FormulaFields("Entidad").Text = "'" & UCase(g_strNombreEntidad) & "'"
                 .DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
-                .SetDataSource(f_dtDataTable("SELECT * FROM  cargo ", g_strConexion))
+                .SetDataSource(f_dtDataTable("SELECT * FROM  vendedor ", g_strConexion))
 
             End With
 

@@ -9,9 +9,10 @@ Public Class ConfiguracionEmpresaTests
 
     ''' <summary>
     ''' Opens the flag's list, runs Modificar (or Nuevo) with SI chosen (Llenar adds the rest, Guardado checks it),
-    ''' prints, and deletes the listed setting with Eliminar, which clears the flag in Columna again.
+    ''' prints the setting as the report Informe, and deletes the listed setting with Eliminar, which clears the flag
+    ''' in Columna again.
     ''' </summary>
-    Private Shared Sub Activar(Menu As String, Forma As String, Columna As String, Llenar As Action(Of Form),
+    Private Shared Sub Activar(Menu As String, Forma As String, Columna As String, Informe As String, Llenar As Action(Of Form),
                                Optional Nuevo As Boolean = False, Optional Guardado As Action = Nothing)
         Ui.Run(Sub(a)
                    Dim f = Abrir(Iniciar(), Menu, Forma)
@@ -24,6 +25,8 @@ Public Class ConfiguracionEmpresaTests
                    If Guardado IsNot Nothing Then Guardado()
                    Clic(f, "tsmImprimir")
                    Assert.Equal("'COMERCIALIZADORA DEL VALLE DE PRUEBAS'", Reporte.DataDefinition.FormulaFields("Entidad").Text)
+                   Assert.EndsWith(Informe, Reporte.FileName)
+                   Assert.Equal("S", Convert.ToString(Reporte.Table.Rows(0)(Columna)))
                    Clic(f, "tsmEliminar")
                    Assert.Equal("N", Valor(Columna))
                    Assert.Equal("N", Convert.ToString(Grilla(f, "dgvsalario").Rows(0).Cells("nit_gerente").Value))
@@ -37,7 +40,7 @@ Public Class ConfiguracionEmpresaTests
     <Fact>
     Public Sub PuntosCliente()
         Restaurar("aplica_puntos", "N")
-        Activar("PuntosClienteToolStripMenuItem", "frmpuntos", "aplica_puntos",
+        Activar("PuntosClienteToolStripMenuItem", "frmpuntos", "aplica_puntos", "puntos_cliente.rpt",
                 Sub(d)
                     Texto(d, "txtCargo").Text = "10000"
                     Texto(d, "txtnivel").Text = "3"
@@ -54,8 +57,8 @@ Public Class ConfiguracionEmpresaTests
         Dim Antes = Valor("norma_niif")
         Try
             Restaurar("norma_niif", "N")
-            Activar("NormaInternacionalNIIFToolStripMenuItem", "frmniif", "norma_niif", Nothing, Nuevo:=True)
-            Activar("NormaInternacionalNIIFToolStripMenuItem", "frmniif", "norma_niif", Nothing)
+            Activar("NormaInternacionalNIIFToolStripMenuItem", "frmniif", "norma_niif", "norma_niif.rpt", Nothing, Nuevo:=True)
+            Activar("NormaInternacionalNIIFToolStripMenuItem", "frmniif", "norma_niif", "norma_niif.rpt", Nothing)
         Finally
             Restaurar("norma_niif", Antes)
         End Try
@@ -64,15 +67,15 @@ Public Class ConfiguracionEmpresaTests
     <Fact>
     Public Sub FacturaDigitalDesdeNuevoYModificar()
         Restaurar("digital", "N")
-        Activar("FacturaDigitalToolStripMenuItem", "frmfactura", "digital", Nothing, Nuevo:=True)
-        Activar("FacturaDigitalToolStripMenuItem", "frmfactura", "digital", Nothing)
+        Activar("FacturaDigitalToolStripMenuItem", "frmfactura", "digital", "factura_digital.rpt", Nothing, Nuevo:=True)
+        Activar("FacturaDigitalToolStripMenuItem", "frmfactura", "digital", "factura_digital.rpt", Nothing)
     End Sub
 
     <Fact>
     Public Sub EnvioDeCorreoDesdeNuevoYModificar()
         Restaurar("envia", "N")
-        Activar("EnvioDeCorreoToolStripMenuItem", "frmcorreo", "envia", Nothing, Nuevo:=True)
-        Activar("EnvioDeCorreoToolStripMenuItem", "frmcorreo", "envia", Nothing)
+        Activar("EnvioDeCorreoToolStripMenuItem", "frmcorreo", "envia", "envio_correo.rpt", Nothing, Nuevo:=True)
+        Activar("EnvioDeCorreoToolStripMenuItem", "frmcorreo", "envia", "envio_correo.rpt", Nothing)
     End Sub
 
     <Fact>

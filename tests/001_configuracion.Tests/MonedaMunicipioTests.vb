@@ -5,36 +5,32 @@ Public Class MonedaMunicipioTests
         Dim Antes = Consulta("SELECT COUNT(*) FROM cargo").Rows(0)(0)
         Dim Previas = Consulta("SELECT ide_moneda FROM moneda").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
         Dim Nueva As String = Nothing
-        Try
-            Ui.Run(Sub(a)
-                       Dim f = Abrir(Iniciar(), "MonedaToolStripMenuItem", "frmmoneda")
-                       AlAbrir(a, Sub(d)
-                                      Ui.Ctl(Of ComboBox)(d, "cbomoneda").SelectedItem = "EURO"
-                                      Ui.Ctl(Of ComboBox)(d, "cbomonedas").SelectedItem = "EUROS"
-                                  End Sub)
-                       Clic(f, "tsmNuevo")
-                       Dim Fila = Consulta("SELECT ide_moneda, nom_moneda, nom_moneda1 FROM moneda WHERE nom_moneda = 'EURO'").Rows(0)
-                       Nueva = CStr(Fila(0))
-                       Assert.Equal("EUROS", Fila(2))
-                       Seleccionar(Grilla(f, "dgvmoneda"), "cod_cargo", Nueva)
-                       AlAbrir(a, Sub(d)
-                                      Ui.Ctl(Of ComboBox)(d, "cbomoneda").SelectedItem = "LIBRA"
-                                      Ui.Ctl(Of ComboBox)(d, "cbomonedas").SelectedItem = "LIBRAS"
-                                  End Sub)
-                       Clic(f, "tsmModificar")
-                       Assert.Equal("LIBRAS", Consulta("SELECT nom_moneda1 FROM moneda WHERE ide_moneda = @p0", Nueva).Rows(0)(0))
-                       Clic(f, "tsmImprimir")
-                       Assert.Contains(Reporte.Table.Rows.Cast(Of DataRow)(), Function(r) CStr(r("ide_moneda")) = Nueva)
-                       Seleccionar(Grilla(f, "dgvmoneda"), "cod_cargo", Nueva)
-                       Clic(f, "tsmEliminar")
-                   End Sub, DialogResult.Yes)
-            Assert.DoesNotContain(Nueva, Previas)
-            Assert.Empty(Consulta("SELECT * FROM moneda WHERE ide_moneda = @p0", Nueva).Rows)
-            Assert.Equal(Antes, Consulta("SELECT COUNT(*) FROM cargo").Rows(0)(0))
-        Finally
-            ' The currency dialog's Modificar sets every row (one currency per company): put the seeded names back.
-            Ejecutar("UPDATE moneda SET nom_moneda = 'PESOS', nom_moneda1 = 'PESO'")
-        End Try
+        Ui.Run(Sub(a)
+                   Dim f = Abrir(Iniciar(), "MonedaToolStripMenuItem", "frmmoneda")
+                   AlAbrir(a, Sub(d)
+                                  Ui.Ctl(Of ComboBox)(d, "cbomoneda").SelectedItem = "EURO"
+                                  Ui.Ctl(Of ComboBox)(d, "cbomonedas").SelectedItem = "EUROS"
+                              End Sub)
+                   Clic(f, "tsmNuevo")
+                   Dim Fila = Consulta("SELECT ide_moneda, nom_moneda, nom_moneda1 FROM moneda WHERE nom_moneda = 'EURO'").Rows(0)
+                   Nueva = CStr(Fila(0))
+                   Assert.Equal("EUROS", Fila(2))
+                   Seleccionar(Grilla(f, "dgvmoneda"), "cod_cargo", Nueva)
+                   AlAbrir(a, Sub(d)
+                                  Ui.Ctl(Of ComboBox)(d, "cbomoneda").SelectedItem = "LIBRA"
+                                  Ui.Ctl(Of ComboBox)(d, "cbomonedas").SelectedItem = "LIBRAS"
+                              End Sub)
+                   Clic(f, "tsmModificar")
+                   Assert.Equal("LIBRAS", Consulta("SELECT nom_moneda1 FROM moneda WHERE ide_moneda = @p0", Nueva).Rows(0)(0))
+                   Assert.Equal("PESOS", Consulta("SELECT nom_moneda FROM moneda WHERE ide_moneda = @p0", "COP").Rows(0)(0))
+                   Clic(f, "tsmImprimir")
+                   Assert.Contains(Reporte.Table.Rows.Cast(Of DataRow)(), Function(r) CStr(r("ide_moneda")) = Nueva)
+                   Seleccionar(Grilla(f, "dgvmoneda"), "cod_cargo", Nueva)
+                   Clic(f, "tsmEliminar")
+               End Sub, DialogResult.Yes)
+        Assert.DoesNotContain(Nueva, Previas)
+        Assert.Empty(Consulta("SELECT * FROM moneda WHERE ide_moneda = @p0", Nueva).Rows)
+        Assert.Equal(Antes, Consulta("SELECT COUNT(*) FROM cargo").Rows(0)(0))
     End Sub
 
     <Fact>
