@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Sets the company's NIIF flag (configuracion.norma_niif) to 'S' or 'N' from the SI/NO choice.
 ''' Opened by frmniif (Nuevo and Modificar); the single configuracion row is updated either way.

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Sets the customer-points settings of the company (configuracion.aplica_puntos 'S'/'N',
 ''' base_calculo and puntos). Opened by frmpuntos (Nuevo and Modificar); the single configuracion

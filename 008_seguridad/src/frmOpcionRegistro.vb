@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' New or edited row of seg_opcion; g_blnEditando (set by frmOpcion) tells which. The program
 ''' list is filled when the form is made, because frmOpcion picks the program before showing it.

@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' New or edited row of seg_programa; g_blnEditando (set by frmPrograma) tells which.
 ''' </summary>

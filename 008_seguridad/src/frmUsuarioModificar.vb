@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' Changes the user name and full name of the user frmUsuario selected (m_strIde_Usuario).
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The login shows the file description, product name, copyright and file version read back from these.
 <Assembly: AssemblyTitle("Configuración")>
 <Assembly: AssemblyDescription("Configuración")>
