@@ -21,7 +21,7 @@ Public Class CatalogosTests
                                   d.BeginInvoke(Sub()
                                                     r.txtIdePrograma.Text = CStr(n) : r.txtPrograma.Text = "PROGRAMA " & n
                                                     r.btnAceptar.PerformClick()
-                                                    guardado = Valor("SELECT nom_programa FROM seg_programa WHERE ide_programa=" & n)
+                                                    guardado = Valor("SELECT nom_programa FROM seg_programa WHERE ide_programa=@p0", n)
                                                     r.txtIdePrograma.Text = CStr(n) : r.txtPrograma.Text = "OTRO"
                                                     r.btnAceptar.PerformClick()      ' the same code twice is refused
                                                     r.Close()
@@ -44,11 +44,11 @@ Public Class CatalogosTests
                                   Return True
                               End Function
                    Ui.Item(f, "tsmModificar").PerformClick()
-                   Assert.Equal("RENOMBRADO " & n, Valor("SELECT nom_programa FROM seg_programa WHERE ide_programa=" & n))
+                   Assert.Equal("RENOMBRADO " & n, Valor("SELECT nom_programa FROM seg_programa WHERE ide_programa=@p0", n))
 
                    f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")
                    Ui.Item(f, "tsmEliminar").PerformClick()
-                   Assert.Equal("", Valor("SELECT ide_programa FROM seg_programa WHERE ide_programa=" & n))
+                   Assert.Equal("", Valor("SELECT ide_programa FROM seg_programa WHERE ide_programa=@p0", n))
                    Assert.Null(Fila(f.dgvPrograma, "ide_programa", n))
                End Sub, DialogResult.Yes)
     End Sub
@@ -57,7 +57,7 @@ Public Class CatalogosTests
     Public Sub Opcion_SeCreaEnSuProgramaYSeElimina()
         Sesion.Iniciar(SYS)
         Dim n = Unico()
-        Ejecutar("INSERT INTO seg_programa(ide_programa, nom_programa) VALUES(" & n & ", 'PROGRAMA " & n & "')")
+        Ejecutar("INSERT INTO seg_programa(ide_programa, nom_programa) VALUES(@p0, @p1)", n, "PROGRAMA " & n)
         Ui.Run(Sub(a)
                    Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
                    Assert.True(Ui.Item(m, "tsmConfiguracion").Visible)
@@ -79,14 +79,14 @@ Public Class CatalogosTests
                               End Function
                    Ui.Item(f, "tsmNuevo").PerformClick()
                    Assert.Equal(CStr(n), elegido)
-                   Assert.Equal(CStr(n), Valor("SELECT ide_programa FROM seg_opcion WHERE ide_opcion=" & n))
+                   Assert.Equal(CStr(n), Valor("SELECT ide_programa FROM seg_opcion WHERE ide_opcion=@p0", n))
 
                    f.dgvPrograma.CurrentCell = Fila(f.dgvPrograma, "ide_programa", n).Cells("nom_programa")
                    Ui.Pump()
                    Assert.Equal(1, f.dgvOpcion.RowCount)
                    f.dgvOpcion.CurrentCell = f.dgvOpcion.Rows(0).Cells("nom_opcion")
                    Ui.Item(f, "tsmEliminar").PerformClick()
-                   Assert.Equal("", Valor("SELECT ide_opcion FROM seg_opcion WHERE ide_opcion=" & n))
+                   Assert.Equal("", Valor("SELECT ide_opcion FROM seg_opcion WHERE ide_opcion=@p0", n))
                End Sub, DialogResult.Yes)
     End Sub
 End Class

@@ -23,7 +23,9 @@ Public Class ConexionTests
             Assert.Contains("sys_empresa", listadas)
         Finally
             If cnFb.State <> ConnectionState.Open Then cnFb.Open()
-            Fb.f_intSQL("DELETE FROM servidor_db WHERE base_datos='" & base & "'", cnFb)
+            Dim cmd As New FirebirdSql.Data.FirebirdClient.FbCommand("DELETE FROM servidor_db WHERE base_datos=@p0", cnFb)
+            cmd.Parameters.AddWithValue("@p0", base)
+            cmd.ExecuteNonQuery()
         End Try
     End Sub
 End Class

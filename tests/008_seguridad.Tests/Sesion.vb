@@ -25,15 +25,27 @@ Friend Module Sesion
         g_intAñoTrabajo = Now.Year
     End Sub
 
-    ''' <summary>First column of the first row of a query ("" when none).</summary>
-    Friend Function Valor(sql As String) As String
-        Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
+    ''' <summary>First column of the first row of a query ("" when none); valores are its @p0, @p1...</summary>
+    Friend Function Valor(sql As String, ParamArray valores() As Object) As String
+        Dim dt As New DataTable
+        Using c As New SqlClient.SqlConnection(g_strConexion)
+            c.Open()
+            dt.Load(Comando(sql, c, valores).ExecuteReader())
+        End Using
         Return If(dt.Rows.Count = 0, "", pg.f_strNulo(dt.Rows(0)(0)))
     End Function
 
-    Friend Sub Ejecutar(sql As String)
-        SqlS.f_intSQL(sql, cn)
+    Friend Sub Ejecutar(sql As String, ParamArray valores() As Object)
+        Comando(sql, cn, valores).ExecuteNonQuery()
     End Sub
+
+    Private Function Comando(sql As String, conexion As SqlClient.SqlConnection, valores() As Object) As SqlClient.SqlCommand
+        Dim cmd As New SqlClient.SqlCommand(sql, conexion)
+        For i = 0 To valores.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, valores(i))
+        Next
+        Return cmd
+    End Function
 
     ''' <summary>A number for names and ids that no earlier run used.</summary>
     Private m_intUltimo As Integer

@@ -3,8 +3,8 @@ Public Class UsuariosTests
 
     ''' <summary>A program with one option, for permissions; returns the option id.</summary>
     Private Shared Function ProgramaConOpcion(ide As Integer) As Integer
-        Ejecutar("INSERT INTO seg_programa(ide_programa, nom_programa) VALUES(" & ide & ", 'PRUEBA " & ide & "')")
-        Ejecutar("INSERT INTO seg_opcion(ide_opcion, ide_programa, nom_opcion) VALUES(" & ide & ", " & ide & ", 'OPCION " & ide & "')")
+        Ejecutar("INSERT INTO seg_programa(ide_programa, nom_programa) VALUES(@p0, @p1)", ide, "PRUEBA " & ide)
+        Ejecutar("INSERT INTO seg_opcion(ide_opcion, ide_programa, nom_opcion) VALUES(@p0, @p0, @p1)", ide, "OPCION " & ide)
         Return ide
     End Function
 
@@ -36,20 +36,20 @@ Public Class UsuariosTests
                                   Return True
                               End Function
                    Ui.Item(Frm.frmUsuario, "tsmNuevo").PerformClick()
-                   Dim ide = Valor("SELECT ide_usuario FROM seg_usuario WHERE nom_usuario='" & nombre & "'")
+                   Dim ide = Valor("SELECT ide_usuario FROM seg_usuario WHERE nom_usuario=@p0", nombre)
                    Assert.NotEqual("", ide)
-                   Assert.Equal(pg.MD5("clave1"), Valor("SELECT con_usuario FROM seg_usuario WHERE ide_usuario=" & ide))
-                   Assert.Equal("NS", Valor("SELECT CONCAT(adm_usuario, usuario_activo) FROM seg_usuario WHERE ide_usuario=" & ide))
-                   Assert.Equal("NNNN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=" & ide & " AND ide_opcion=" & opcion))
+                   Assert.Equal(pg.MD5("clave1"), Valor("SELECT con_usuario FROM seg_usuario WHERE ide_usuario=@p0", ide))
+                   Assert.Equal("NS", Valor("SELECT CONCAT(adm_usuario, usuario_activo) FROM seg_usuario WHERE ide_usuario=@p0", ide))
+                   Assert.Equal("NNNN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=@p0 AND ide_opcion=@p1", ide, opcion))
 
                    Dim f = Frm.frmUsuario
                    f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(ide).Nodes(CStr(n))
                    Ui.Pump()
                    Assert.Equal(1, f.dgvPermiso.RowCount)
                    Pulsar(f, "per_update")             ' update needs select: both granted
-                   Assert.Equal("SNSN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=" & ide & " AND ide_opcion=" & opcion))
+                   Assert.Equal("SNSN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=@p0 AND ide_opcion=@p1", ide, opcion))
                    Pulsar(f, "per_select")            ' without select nothing stays
-                   Assert.Equal("NNNN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=" & ide & " AND ide_opcion=" & opcion))
+                   Assert.Equal("NNNN", Valor("SELECT CONCAT(per_select, per_insert, per_update, per_delete) FROM seg_permiso WHERE ide_usuario=@p0 AND ide_opcion=@p1", ide, opcion))
                End Sub, DialogResult.Yes)
     End Sub
 
@@ -57,7 +57,7 @@ Public Class UsuariosTests
     Public Sub Usuario_SeModificaSeDesactivaYSeElimina()
         Sesion.Iniciar()
         Dim n = Unico()
-        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(" & n & ", 'mod" & n & "', 'ANTES', 'x', 'N', 'S')")
+        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(@p0, @p1, 'ANTES', 'x', 'N', 'S')", n, "mod" & n)
         Ui.Run(Sub(a)
                    Ui.Show(Of mdiMenu)(Frm.mdiMenu)
                    Dim f = Frm.frmUsuario
@@ -72,20 +72,20 @@ Public Class UsuariosTests
                                   Return True
                               End Function
                    Ui.Item(f, "tsmModificar").PerformClick()
-                   Assert.Equal("nuevo" & n & "/DESPUES", Valor("SELECT CONCAT(nom_usuario, '/', nom_completo) FROM seg_usuario WHERE ide_usuario=" & n))
+                   Assert.Equal("nuevo" & n & "/DESPUES", Valor("SELECT CONCAT(nom_usuario, '/', nom_completo) FROM seg_usuario WHERE ide_usuario=@p0", n))
 
                    f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n))
                    Ui.Item(f, "tsmDesactivarUsuario").PerformClick()
-                   Assert.Equal("N", Valor("SELECT usuario_activo FROM seg_usuario WHERE ide_usuario=" & n))
+                   Assert.Equal("N", Valor("SELECT usuario_activo FROM seg_usuario WHERE ide_usuario=@p0", n))
                    Assert.False(f.tvwUsuario.Nodes.ContainsKey(CStr(n)))
                End Sub, DialogResult.Yes)
-        Ejecutar("UPDATE seg_usuario SET usuario_activo='S' WHERE ide_usuario=" & n)
+        Ejecutar("UPDATE seg_usuario SET usuario_activo='S' WHERE ide_usuario=@p0", n)
         Ui.Run(Sub(a)
                    Ui.Show(Of mdiMenu)(Frm.mdiMenu)
                    Dim f = Frm.frmUsuario
                    f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n))
                    Ui.Item(f, "tsmEliminar").PerformClick()
-                   Assert.Equal("", Valor("SELECT ide_usuario FROM seg_usuario WHERE ide_usuario=" & n))
+                   Assert.Equal("", Valor("SELECT ide_usuario FROM seg_usuario WHERE ide_usuario=@p0", n))
                End Sub, DialogResult.Yes)
     End Sub
 
@@ -94,14 +94,14 @@ Public Class UsuariosTests
         Sesion.Iniciar()
         Dim n = Unico()
         ProgramaConOpcion(n)
-        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(" & n & ", 'adm" & n & "', 'ADMIN PRUEBA', 'x', 'S', 'S')")
+        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(@p0, @p1, 'ADMIN PRUEBA', 'x', 'S', 'S')", n, "adm" & n)
         Ui.Run(Sub(a)
                    Ui.Show(Of mdiMenu)(Frm.mdiMenu)
                    Dim f = Frm.frmUsuario
                    f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n)).Nodes(CStr(n))
                    Ui.Pump()
                    Assert.True(f.chkAdministrador.Checked)
-                   Assert.Equal("S", Valor("SELECT adm_usuario FROM seg_usuario WHERE ide_usuario=" & n))
+                   Assert.Equal("S", Valor("SELECT adm_usuario FROM seg_usuario WHERE ide_usuario=@p0", n))
                End Sub, DialogResult.Yes)
     End Sub
 
@@ -109,7 +109,7 @@ Public Class UsuariosTests
     Public Sub UsuarioInhabilitado_SeReactiva()
         Sesion.Iniciar()
         Dim n = Unico()
-        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(" & n & ", 'ina" & n & "', 'INACTIVO', 'x', 'N', 'N')")
+        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(@p0, @p1, 'INACTIVO', 'x', 'N', 'N')", n, "ina" & n)
         Ui.Run(Sub(a)
                    Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
                    a.OnForm = Function(d)                    ' the dialog: the user ticked, Cambiar Estado
@@ -123,7 +123,7 @@ Public Class UsuariosTests
                                   Return True
                               End Function
                    Ui.Item(m, "tsmUsuariosInhabilitados").PerformClick()
-                   Assert.Equal("S", Valor("SELECT usuario_activo FROM seg_usuario WHERE ide_usuario=" & n))
+                   Assert.Equal("S", Valor("SELECT usuario_activo FROM seg_usuario WHERE ide_usuario=@p0", n))
                    Assert.True(Frm.frmUsuario.tvwUsuario.Nodes.ContainsKey(CStr(n)))
                End Sub, DialogResult.Yes)
     End Sub
