@@ -214,7 +214,7 @@ L0:     If pg.f_blnError() Then
         On Error GoTo L0
         With frmReporteNet
             Cursor.Current = Cursors.WaitCursor
-            .Text = "Cargos"
+            .Text = "Año de Trabajo"
             With .g_Reporte
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\año_trabajo.rpt")
                 ' The text is wrapped in single quotes so the formula reads it as a string

@@ -193,7 +193,7 @@ L0:   If f_blnError() Then
       On Error GoTo L0
       With frmReporteNet
          System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-         .Text = "Cargos"
+         .Text = "Configuracion envio correos"
          With .g_Reporte
             .Load(My.Application.Info.DirectoryPath & "\Reportes\" & "envio_correo.rpt")
             ' Wrapped in single quotes so the report formula reads the text as a string literal.

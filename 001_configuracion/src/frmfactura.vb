@@ -235,7 +235,7 @@ L0:
 
             ' The cursor is restored before ShowDialog so the viewer opens with the normal cursor.
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-            .Text = "Cargos"
+            .Text = "Configuracion factura digital"
 
             With .g_Reporte
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\factura_digital.rpt",

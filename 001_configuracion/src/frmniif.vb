@@ -306,7 +306,7 @@ Err_eliminar_motivo:
         On Error GoTo Err_tsmImprimirRetiro
         With frmReporteNet
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
-            .Text = "Cargos"  ' Titulo del formulario
+            .Text = "Configuracion NIIF"  ' Titulo del formulario
             With .g_Reporte
                 ' The report file is looked up in the Reportes folder beside the executable.
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\norma_niif.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)

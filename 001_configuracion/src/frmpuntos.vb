@@ -208,7 +208,7 @@ L0:
         On Error GoTo L0
         With frmReporteNet
             Cursor.Current = Cursors.WaitCursor
-            .Text = "Cargos"
+            .Text = "Configuracion Puntos"
             With .g_Reporte
                 ' The report file is resolved under the application directory in Reportes.
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\puntos_cliente.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)

@@ -262,7 +262,7 @@ l0:
             ' The wait cursor covers loading the report file and its data, and is reset before
             ' ShowDialog so it does not stay on during the preview.
             Cursor.Current = Cursors.WaitCursor
-            .Text = "Cargos"
+            .Text = "Salario Minimo"
             With .g_Reporte
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\salario_minimo.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 ' Formula field text is a report expression, so the value is wrapped in single

@@ -303,7 +303,7 @@ L0:
 
             Cursor.Current = Cursors.WaitCursor
 
-            .Text = "Cargos"
+            .Text = "Vendedor"
 
             With .g_Reporte
 
