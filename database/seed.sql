@@ -103,6 +103,10 @@ INSERT INTO con_tipo_movimiento (anno, cod_tmc, nom_tmc, des_tmc, con_tmc, tradi
     SELECT 'INC', 'NOTA DE CONTABILIDAD NIIF', 'N', 'S' UNION ALL
     SELECT 'IRC', 'RECLASIFICACION DE CUENTAS', 'N', 'S') v
   WHERE NOT EXISTS (SELECT 1 FROM con_tipo_movimiento x WHERE x.cod_tmc = v.cod AND x.anno = 2026);
+-- The working year's balanced-scorecard rows (bsc) of the statistics items (Reportes › Gráficos y Estadísticas), by their
+-- report code (datos_sys): Aceptar writes each item's month value and next month's base into its row; no window makes them.
+INSERT IGNORE INTO bsc (datos_sys, ano) VALUES ('01', 2026), ('02', 2026), ('03', 2026), ('04', 2026), ('05', 2026), ('10', 2026), ('11', 2026),
+  ('12', 2026), ('15', 2026), ('16', 2026), ('17', 2026), ('18', 2026), ('20', 2026), ('22', 2026);
 -- Chart rows that other parts seed leave these text columns empty (NULL); the accounting code reads them as text
 UPDATE contabilidad SET cod_ter = COALESCE(cod_ter, ''), cod_depende = COALESCE(cod_depende, ''), nat_cue = COALESCE(nat_cue, 'D'),
   tip_cuenta = COALESCE(tip_cuenta, IF(rec_mov = 'S', 'A', 'M')), niv_cuenta = COALESCE(niv_cuenta, 0), aux_ter = COALESCE(aux_ter, 'N'),

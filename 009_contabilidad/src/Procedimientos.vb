@@ -163,7 +163,7 @@ Module Procedimientos
         ElseIf mesfecha = 11 Then
             f_intSQL("UPDATE BSC SET  valor_noviembre = '" & txtvalor & "', base_diciembre = '" & txtvalor1 & "'WHERE datos_sys = '" & codinforme & "' AND ano =" & g_intAñoActual, cn, g_Tran)
         ElseIf mesfecha = 12 Then
-            f_intSQL("UPDATE BSC SET  valor_diciembre = '" & txtvalor1 & "'WHERE datos_sys = '" & codinforme & "' AND ano =" & g_intAñoActual, cn, g_Tran)
+            f_intSQL("UPDATE BSC SET  valor_diciembre = '" & txtvalor & "'WHERE datos_sys = '" & codinforme & "' AND ano =" & g_intAñoActual, cn, g_Tran)
 
         End If
 

@@ -922,47 +922,92 @@ salir:
 
         g_Tran.Commit()
     End Sub
+    ''' <summary>
+    ''' The invoice lines (010) of the range, of invoices not voided (est_factura 'E'), with their article.
+    ''' </summary>
+    Private Const m_strVentas As String = "FROM alm_factura_detalle d INNER JOIN alm_factura_encabezado e ON e.num_factura = d.num_factura " &
+        "LEFT JOIN alm_articulo a ON a.cod_articulo = d.cod_articulo WHERE e.fec_factura BETWEEN @p0 AND @p1 AND COALESCE(e.est_factura, '') <> 'E'"
+
+    ''' <summary>
+    ''' Runs the indicator's query (one value; @p0 and @p1 are the dates given) and stores it through actualizar_graficas
+    ''' in the BSC row of codinforme, as the value of the end date's month and the base of the month after.
+    ''' </summary>
+    Private Sub GuardarIndicador(ByVal strSQL As String)
+        On Error GoTo salir
+        Dim cmd As New SqlClient.SqlCommand(strSQL, cn)
+        cmd.Parameters.AddWithValue("@p0", dFechaIni)
+        cmd.Parameters.AddWithValue("@p1", dFechaFin)
+        Dim strValor As String = CStr(Math.Round(f_dblNulo(cmd.ExecuteScalar()), 2))
+        g_Tran = cn.BeginTransaction
+        actualizar_graficas(g_bytMes, strValor, strValor)
+        g_Tran.Commit()
+        Exit Sub
+salir:
+        If f_blnError() = True Then SqlS.DeshacerTransaccion(g_Tran)
+    End Sub
+
+    ''' <summary>Clientes que Repiten (01): the customers with more than one invoice in the range.</summary>
     Sub enviarfechas()
-
+        GuardarIndicador("SELECT COUNT(*) FROM (SELECT e.cod_ter_cliente " & m_strVentas & " GROUP BY e.cod_ter_cliente HAVING COUNT(DISTINCT e.num_factura) > 1) t")
     End Sub
+    ''' <summary>Ingresos por Producto (03): what the products invoiced in the range bring in (quantity by unit price).</summary>
     Sub enviarfechas1()
-
+        GuardarIndicador("SELECT SUM(d.can_articulo * d.val_articulo) " & m_strVentas)
     End Sub
+    ''' <summary>Producto más Vendido (02): the units sold in the range of the product sold most.</summary>
     Sub enviarfechas2()
-
+        GuardarIndicador("SELECT MAX(cantidad) FROM (SELECT SUM(d.can_articulo) AS cantidad " & m_strVentas & " GROUP BY d.cod_articulo) t")
     End Sub
+    ''' <summary>Ventas por Colaborador (04): the sales of the range divided among the salespeople who made them.</summary>
     Sub enviarfechas3()
-
+        GuardarIndicador("SELECT SUM(d.can_articulo * d.val_articulo) / NULLIF(COUNT(DISTINCT e.cod_ter_vendedor), 0) " & m_strVentas)
     End Sub
+    ''' <summary>Marcas más Vendidas (05): the units sold in the range of the brand sold most.</summary>
     Sub enviarfechas5()
-
+        GuardarIndicador("SELECT MAX(cantidad) FROM (SELECT SUM(d.can_articulo) AS cantidad " & m_strVentas & " AND a.cod_marca <> '' GROUP BY a.cod_marca) t")
     End Sub
+    ''' <summary>Rentabilidad de la Empresa (11): the profit of the range (classes 4 to 7) as a percentage of its income (class 4).</summary>
     Sub enviarfechas11()
-
+        GuardarIndicador("SELECT 100.0 * SUM(cre_det - deb_det) / NULLIF(SUM(CASE WHEN cod_cue LIKE '4%' THEN cre_det - deb_det ELSE 0 END), 0) " &
+                         "FROM view_con_encabezado_detalle WHERE fec_enc BETWEEN @p0 AND @p1 AND LEFT(cod_cue, 1) IN ('4', '5', '6', '7')")
     End Sub
+    ''' <summary>Recuperación de Cartera (12): what was collected on the receivables (credits of class 13) in the range.</summary>
     Sub enviarfechas12()
-
+        GuardarIndicador("SELECT SUM(cre_det) FROM view_con_encabezado_detalle WHERE fec_enc BETWEEN @p0 AND @p1 AND cod_cue LIKE '13%'")
     End Sub
+    ''' <summary>Reducción de Cuentas x Pagar (10): how much the payables (groups 22 and 23) went down in the range.</summary>
     Sub enviarfechas10()
-
+        GuardarIndicador("SELECT SUM(deb_det - cre_det) FROM view_con_encabezado_detalle WHERE fec_enc BETWEEN @p0 AND @p1 AND LEFT(cod_cue, 2) IN ('22', '23')")
     End Sub
+    ''' <summary>Rotación de Inventarios (18): the cost of sales of the range (group 61) over the inventory (group 14) at its end.</summary>
     Sub enviarfechas18()
-
+        GuardarIndicador("SELECT SUM(CASE WHEN cod_cue LIKE '61%' AND fec_enc >= @p0 THEN deb_det - cre_det ELSE 0 END) / " &
+                         "NULLIF(SUM(CASE WHEN cod_cue LIKE '14%' THEN deb_det - cre_det ELSE 0 END), 0) FROM view_con_encabezado_detalle WHERE fec_enc <= @p1")
     End Sub
+    ''' <summary>Producción (17): the units the production orders (003) brought into stock in the range.</summary>
     Sub enviarfechas17()
-
+        GuardarIndicador("SELECT SUM(k.can_entrada) FROM alm_kardex k INNER JOIN alm_orden_egreso_encabezado o ON o.num_egreso = k.num_ingreso_egreso " &
+                         "AND o.num_movimiento = k.num_movimiento WHERE k.interno_externo = 'I' AND k.fec_movimiento BETWEEN @p0 AND @p1")
     End Sub
+    ''' <summary>Rotación de Cartera (16): the operating income of the range (group 41) over the receivables (group 13) at its end.</summary>
     Sub enviarfechas16()
-
+        GuardarIndicador("SELECT SUM(CASE WHEN cod_cue LIKE '41%' AND fec_enc >= @p0 THEN cre_det - deb_det ELSE 0 END) / " &
+                         "NULLIF(SUM(CASE WHEN cod_cue LIKE '13%' THEN deb_det - cre_det ELSE 0 END), 0) FROM view_con_encabezado_detalle WHERE fec_enc <= @p1")
     End Sub
+    ''' <summary>Costos de Producción (15): the production costs (class 7) of the range.</summary>
     Sub enviarfechas15()
-
+        GuardarIndicador("SELECT SUM(deb_det - cre_det) FROM view_con_encabezado_detalle WHERE fec_enc BETWEEN @p0 AND @p1 AND cod_cue LIKE '7%'")
     End Sub
+    ''' <summary>Competencias del personal (20): the percentage of the skills in the CVs (011) of the staff employed in the range rated good (B) or very good (MB).</summary>
     Sub enviarfechas20()
-
+        GuardarIndicador("SELECT 100.0 * SUM(CASE WHEN habilidad IN ('B', 'MB') THEN 1 ELSE 0 END) / NULLIF(COUNT(*), 0) FROM thu_conocimiento_tercero " &
+                         "WHERE cod_ter IN (SELECT cod_ter FROM thu_tercero_cargo WHERE fec_ingreso <= @p1 AND (fec_egreso IS NULL OR fec_egreso >= @p0))")
     End Sub
+    ''' <summary>Rotación del Personal (22): the percentage of the staff employed in the range who left in it (a post closed, none current).</summary>
     Sub enviarfechas22()
-
+        GuardarIndicador("SELECT 100.0 * COUNT(DISTINCT CASE WHEN c.fec_egreso BETWEEN @p0 AND @p1 AND a.cod_ter IS NULL THEN c.cod_ter END) / NULLIF(COUNT(DISTINCT c.cod_ter), 0) " &
+                         "FROM thu_tercero_cargo c LEFT JOIN thu_tercero_cargo a ON a.cod_ter = c.cod_ter AND a.car_actual = 'S' " &
+                         "WHERE c.fec_ingreso <= @p1 AND (c.fec_egreso IS NULL OR c.fec_egreso >= @p0)")
     End Sub
 
     ''' <summary>
