@@ -163,4 +163,6 @@ INSERT IGNORE INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, a
 INSERT IGNORE INTO especialidad (ide_especialidad, cod_especialidad, nom_especialidad) VALUES (-1, '', '');
 INSERT IGNORE INTO idioma (ide_idioma, cod_idioma, nom_idioma) VALUES (1, 'ES', 'ESPAÑOL'), (2, 'EN', 'INGLES');
 INSERT IGNORE INTO pais (ide_pais, cod_pais, nom_pais) VALUES (57, 'CO', 'COLOMBIA');
+-- The CV lists a country's departments: the seeded department is Colombia's
+UPDATE departamento SET ide_pais = '57' WHERE cod_dep = '76';
 INSERT IGNORE INTO tipo_identificacion (ide_tipo_identificacion, nom_tipo_identificacion) VALUES (13, 'CEDULA DE CIUDADANIA');

@@ -57,6 +57,9 @@ Partial Public Class frmPersonalRegistro
         txtAñoGradoEducacionBasica.Text = ""
         dgvEducacionSuperior.RowCount = 1
         dgvIdioma.RowCount = 1
+        dgvConocimientosAdicionales.RowCount = 1
+        dgvProfesion.RowCount = 0
+        dgvEspecialidad.RowCount = 0
         pg.f_intEncontrarObjetoLista(cboPaisExpedida, "colombia")
         pg.f_intEncontrarObjetoLista(cboPaisNacionalidad, "colombia")
         pg.f_intEncontrarObjetoLista(cboPaisNacimiento, "colombia")

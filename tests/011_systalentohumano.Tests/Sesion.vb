@@ -24,14 +24,26 @@ Friend Module Sesion
         g_dtmFechaServidor = Now
     End Sub
 
-    Friend Function Valor(sql As String) As String
-        Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
+    ''' <summary>The first column of the first row ("" for none or NULL); Valores are @p0, @p1...</summary>
+    Friend Function Valor(sql As String, ParamArray Valores As Object()) As String
+        Dim dt As New DataTable
+        Using c As New SqlClient.SqlConnection(g_strConexion), a As New SqlClient.SqlDataAdapter(Comando(sql, c, Valores))
+            a.Fill(dt)
+        End Using
         Return If(dt.Rows.Count = 0, "", pg.f_strNulo(dt.Rows(0)(0)))
     End Function
 
-    Friend Sub Ejecutar(sql As String)
-        SqlS.f_intSQL(sql, cn)
+    ''' <summary>Runs the statement on the program's connection; Valores are @p0, @p1...</summary>
+    Friend Sub Ejecutar(sql As String, ParamArray Valores As Object())
+        Comando(sql, cn, Valores).ExecuteNonQuery()
     End Sub
+
+    Private Function Comando(sql As String, c As SqlClient.SqlConnection, Valores As Object()) As SqlClient.SqlCommand
+        Comando = New SqlClient.SqlCommand(sql, c)
+        For i = 0 To Valores.Length - 1
+            Comando.Parameters.AddWithValue("@p" & i, Valores(i))
+        Next
+    End Function
 
     Private m_intUltimo As Integer
     Friend Function Unico() As Integer
