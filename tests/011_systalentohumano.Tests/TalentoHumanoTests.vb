@@ -4,12 +4,12 @@ Public Class TalentoHumanoTests
     ''' <summary>A payroll person with a current assignment, two positions, a section and a cost centre.</summary>
     Private Shared Sub Persona(n As Integer)
         Ejecutar("INSERT INTO tercero(cod_ter, nit_ter, num_identificacion, nom_ter, pri_nombre, pri_apellido, cod_tipo, est_tercero, cod_cargo, salario_mensual) " &
-                 "VALUES('P" & n & "', '" & n & "', '" & n & "', 'PERSONA " & n & "', 'PERSONA', '" & n & "', 'T', '1', 'A" & n & "', 1000000)")
-        Ejecutar("INSERT INTO cargo(cod_cargo, nom_cargo) VALUES('A" & n & "', 'AUXILIAR " & n & "'), ('B" & n & "', 'JEFE " & n & "')")
-        Ejecutar("INSERT INTO nom_nomina_seccion(ide_seccion, nom_seccion, ide_clase_nomina) VALUES(" & n & ", 'SECCION " & n & "', NULL)")
-        Ejecutar("INSERT INTO centro_costo(cod_centro_costo, nom_centro_costo) VALUES('C" & n & "', 'CENTRO " & n & "')")
+                 "VALUES(@p0, @p1, @p1, @p2, 'PERSONA', @p1, 'T', '1', @p3, 1000000)", "P" & n, CStr(n), "PERSONA " & n, "A" & n)
+        Ejecutar("INSERT INTO cargo(cod_cargo, nom_cargo) VALUES(@p0, @p1), (@p2, @p3)", "A" & n, "AUXILIAR " & n, "B" & n, "JEFE " & n)
+        Ejecutar("INSERT INTO nom_nomina_seccion(ide_seccion, nom_seccion, ide_clase_nomina) VALUES(@p0, @p1, NULL)", n, "SECCION " & n)
+        Ejecutar("INSERT INTO centro_costo(cod_centro_costo, nom_centro_costo) VALUES(@p0, @p1)", "C" & n, "CENTRO " & n)
         Ejecutar("INSERT INTO thu_tercero_cargo(ide_tercero_cargo, cod_ter, cod_cargo, ide_seccion, cod_centro_costo, cod_tercero_jefe_actual, nom_tercero_jefe_actual, fec_ingreso, car_actual, sal_basico) " &
-                 "VALUES(" & n & ", 'P" & n & "', 'A" & n & "', " & n & ", 'C" & n & "', 'P" & n & "', 'PERSONA " & n & "', '2020-01-01', 'S', 1000000)")
+                 "VALUES(@p0, @p1, @p2, @p0, @p3, @p1, @p4, '2020-01-01', 'S', 1000000)", n, "P" & n, "A" & n, "C" & n, "PERSONA " & n)
     End Sub
 
     <Fact>
@@ -51,11 +51,11 @@ Public Class TalentoHumanoTests
                            Assert.Equal({"AUXILIAR " & n & " N", "DIRECTOR " & n & " S"}, l.Select(Function(f) f.Cells("nom_cargo").Value & " " & f.Cells("car_actual").Value).OrderBy(Function(x) x))
                        End Sub, DialogResult.Yes)
         Assert.All(a.Messages, Sub(m) Assert.Equal("Desea guardar los cambios realizados?", m))          ' the position's and the assignment's
-        Assert.Equal("DIRECTOR " & n, Valor("SELECT nom_cargo FROM cargo WHERE cod_cargo='9" & n & "'"))
-        Assert.Equal("N", Valor("SELECT car_actual FROM thu_tercero_cargo WHERE ide_tercero_cargo=" & n))
-        Assert.Equal("2025-01-31", Valor("SELECT DATE_FORMAT(fec_egreso, '%Y-%m-%d') FROM thu_tercero_cargo WHERE ide_tercero_cargo=" & n))
-        Assert.Equal("S", Valor("SELECT car_actual FROM thu_tercero_cargo WHERE cod_ter='P" & n & "' AND cod_cargo='9" & n & "'"))
-        Assert.Equal("9" & n & " 2500000.00", Valor("SELECT CONCAT(cod_cargo, ' ', salario_mensual) FROM tercero WHERE cod_ter='P" & n & "'"))
+        Assert.Equal("DIRECTOR " & n, Valor("SELECT nom_cargo FROM cargo WHERE cod_cargo=@p0", "9" & n))
+        Assert.Equal("N", Valor("SELECT car_actual FROM thu_tercero_cargo WHERE ide_tercero_cargo=@p0", n))
+        Assert.Equal("2025-01-31", Valor("SELECT DATE_FORMAT(fec_egreso, '%Y-%m-%d') FROM thu_tercero_cargo WHERE ide_tercero_cargo=@p0", n))
+        Assert.Equal("S", Valor("SELECT car_actual FROM thu_tercero_cargo WHERE cod_ter=@p0 AND cod_cargo=@p1", "P" & n, "9" & n))
+        Assert.Equal("9" & n & " 2500000.00", Valor("SELECT CONCAT(cod_cargo, ' ', salario_mensual) FROM tercero WHERE cod_ter=@p0", "P" & n))
     End Sub
 
     ''' <summary>TH-07 on the listed current assignment: Modificar its salary, Imprimir the list, Eliminar it.</summary>
@@ -84,14 +84,14 @@ Public Class TalentoHumanoTests
                                   Return True
                               End Function
                    l.tsmModificar.PerformClick()
-                   Assert.Equal("3000000.00 3000000.00", Valor("SELECT CONCAT(c.sal_basico, ' ', t.salario_mensual) FROM thu_tercero_cargo c JOIN tercero t ON t.cod_ter=c.cod_ter WHERE c.ide_tercero_cargo=" & n))
+                   Assert.Equal("3000000.00 3000000.00", Valor("SELECT CONCAT(c.sal_basico, ' ', t.salario_mensual) FROM thu_tercero_cargo c JOIN tercero t ON t.cod_ter=c.cod_ter WHERE c.ide_tercero_cargo=@p0", n))
                    l.tsmImprimir.PerformClick()
                    l.tsmEliminar.PerformClick()
                    Assert.Equal(0, l.dgvPersonal.RowCount)
                End Sub, DialogResult.Yes)
         Assert.Equal(1, filas)
         Assert.Equal({"Desea guardar los cambios realizados?", "Desea eliminar el registro seleccionado."}, a.Messages)
-        Assert.Equal("0", Valor("SELECT COUNT(*) FROM thu_tercero_cargo WHERE ide_tercero_cargo=" & n))
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM thu_tercero_cargo WHERE ide_tercero_cargo=@p0", n))
     End Sub
 
     <Fact>
@@ -116,7 +116,7 @@ Public Class TalentoHumanoTests
                    l.tsmModificar.PerformClick()
                    Assert.Equal("Retirado", l.dgvPersonal.Rows(0).Cells("estado_tercero").Value)
                End Sub)
-        Assert.Equal("3", Valor("SELECT est_tercero FROM tercero WHERE cod_ter='P" & n & "'"))
+        Assert.Equal("3", Valor("SELECT est_tercero FROM tercero WHERE cod_ter=@p0", "P" & n))
     End Sub
 
     <Fact>
@@ -169,7 +169,7 @@ Public Class TalentoHumanoTests
     Public Sub Seccion_SeCreaRenombraYElimina()
         Sesion.Iniciar()
         Dim n = Unico()
-        Ejecutar("INSERT INTO nom_clase_nomina(ide_clase_nomina, nom_clase_nomina) VALUES(" & n & ", 'CLASE " & n & "')")
+        Ejecutar("INSERT INTO nom_clase_nomina(ide_clase_nomina, nom_clase_nomina) VALUES(@p0, @p1)", n, "CLASE " & n)
         Dim a = Ui.Run(Sub(r)
                            Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
                            Ui.Item(m, "tsmSeccionPersonal").PerformClick()
@@ -192,20 +192,20 @@ Public Class TalentoHumanoTests
                            m.tsBarra.Items.Find("tsbNuevo", False).Last().PerformClick()
                            g.CurrentCell = Fila("SECCION NUEVA " & n).Cells("nom_seccion")
                            m.tsBarra.Items.Find("tsbModificar", False).Last().PerformClick()
-                           Assert.Equal(CStr(n), Valor("SELECT ide_clase_nomina FROM nom_nomina_seccion WHERE nom_seccion='SECCION CAMBIADA " & n & "'"))
+                           Assert.Equal(CStr(n), Valor("SELECT ide_clase_nomina FROM nom_nomina_seccion WHERE nom_seccion=@p0", "SECCION CAMBIADA " & n))
                            g.CurrentCell = Fila("SECCION CAMBIADA " & n).Cells("nom_seccion")
                            m.tsBarra.Items.Find("tsbEliminar", False).Last().PerformClick()
                            Assert.Null(Fila("SECCION CAMBIADA " & n))
                        End Sub, DialogResult.Yes)
         Assert.Equal("Desea eliminar el registro seleccionado.", a.LastMessage)
-        Assert.Equal("0", Valor("SELECT COUNT(*) FROM nom_nomina_seccion WHERE nom_seccion LIKE 'SECCION % " & n & "'"))
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM nom_nomina_seccion WHERE nom_seccion LIKE @p0", "SECCION % " & n))
     End Sub
 
     <Fact>
     Public Sub DatosDeUsuario_CambiaNombreYContraseñaDelQueIngreso()
         Sesion.Iniciar()
         Dim n = Unico()
-        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(" & n & ", 'usu" & n & "', 'ANTES', '" & pg.MD5("vieja") & "', 'N', 'S')")
+        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(@p0, @p1, 'ANTES', @p2, 'N', 'S')", n, "usu" & n, pg.MD5("vieja"))
         g_strNombreUsuario = "usu" & n : g_strNombreCompleto = "ANTES" : g_intIdeUsuario = n
         Ui.Run(Sub(a)
                    Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
@@ -222,7 +222,7 @@ Public Class TalentoHumanoTests
                    Ui.Item(m, "mnuModificarUsuario").PerformClick()
                    Assert.Equal("DESPUES", m.sstGeneral.Items("tsbNomCompleto").Text)
                End Sub, DialogResult.Yes)
-        Assert.Equal("DESPUES " & pg.MD5("nueva"), Valor("SELECT CONCAT(nom_completo, ' ', con_usuario) FROM seg_usuario WHERE ide_usuario=" & n))
+        Assert.Equal("DESPUES " & pg.MD5("nueva"), Valor("SELECT CONCAT(nom_completo, ' ', con_usuario) FROM seg_usuario WHERE ide_usuario=@p0", n))
     End Sub
     <Fact>
     Public Sub Herramientas_ReconectaRefrescaYSale()
