@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' Sets the state (est_tercero) of the person frmActivaTerceroNomina selected: Activo '1',
 ''' Pensionado '2', Retirado '3', Otro none. Answers OK once saved.

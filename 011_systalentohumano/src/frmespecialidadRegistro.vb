@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' Adds a specialty (especialidad). g_strEnviar brings the code typed on the CV and takes back the
 ''' code saved; it is left as it came when the dialog is cancelled.
