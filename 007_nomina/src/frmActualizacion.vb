@@ -85,7 +85,7 @@ Public Class frmActualizacion
         FechaUltimaModificacion = Version.f_dtmFechaArchivoVersion(My.Application.Info.DirectoryPath, "version.txt")
 
         If My.Application.CommandLineArgs.Count = 0 Then
-            dt = SqlS.f_dtDataTable("SELECT * FROM version WHERE ide_programa = " & 17, Variables.g_strConexion)
+            dt = SqlS.f_dtDataTable("SELECT * FROM version WHERE ide_programa = " & PROGRAMA, Variables.g_strConexion)
             If dt.Rows.Count = 0 Then
                 Exit Sub
             End If
