@@ -197,10 +197,11 @@ Err_Handler:
         VisibleMenu()
 
         ' m_strVersion is reassigned at the start of both following methods, so neither reads the
-        ' other's value: the first stores the install folder, the second the version number.
+        ' other's value. Actualizar_Version runs first: it creates the version row of the program when missing,
+        ' so that Actualizalugarinstalacion stores the install folder in that row.
         Version.eliminarArchivoVersion()
-        Actualizalugarinstalacion()
         Actualizar_Version()
+        Actualizalugarinstalacion()
 
     End Sub
 
