@@ -20,7 +20,7 @@ Partial Class mdisysfacturacion
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(mdisysfacturacion))
         Me.mnu = New System.Windows.Forms.MenuStrip()
-        Me.tsmArchivo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmRegistro = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmSalir = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmClientesMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmClientes = New System.Windows.Forms.ToolStripMenuItem()
@@ -111,18 +111,18 @@ Partial Class mdisysfacturacion
         '
         'mnu
         '
-        Me.mnu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmArchivo, Me.tsmClientesMenu, Me.tsmMovimientos, Me.tsmElectronica, Me.tsmParqueaderoMenu, Me.tsmServicios, Me.tsmReportes, Me.tsmVentana})
+        Me.mnu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmRegistro, Me.tsmClientesMenu, Me.tsmMovimientos, Me.tsmElectronica, Me.tsmParqueaderoMenu, Me.tsmServicios, Me.tsmReportes, Me.tsmVentana})
         Me.mnu.Location = New System.Drawing.Point(0, 0)
         Me.mnu.MdiWindowListItem = Me.tsmVentana
         Me.mnu.Name = "mnu"
         Me.mnu.Size = New System.Drawing.Size(935, 24)
         Me.mnu.TabIndex = 0
         '
-        'tsmArchivo
+        'tsmRegistro
         '
-        Me.tsmArchivo.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmSalir})
-        Me.tsmArchivo.Name = "tsmArchivo"
-        Me.tsmArchivo.Text = "&Archivo"
+        Me.tsmRegistro.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmSalir})
+        Me.tsmRegistro.Name = "tsmRegistro"
+        Me.tsmRegistro.Text = "&Registro"
         '
         'tsmSalir
         '
@@ -354,7 +354,6 @@ Partial Class mdisysfacturacion
         Me.dgvfactura.AllowUserToAddRows = False
         Me.dgvfactura.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvfactura.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.col0, Me.col1, Me.col2, Me.col3, Me.col4, Me.col5, Me.col6, Me.col7, Me.col8, Me.col9, Me.col10, Me.col11, Me.col12, Me.col13, Me.col14, Me.col15, Me.col16, Me.col17, Me.col18, Me.col19, Me.col20, Me.col21, Me.col22, Me.col23, Me.col24, Me.col25, Me.col26, Me.col27, Me.col28, Me.col29, Me.col30, Me.col31, Me.col32, Me.col33, Me.col34, Me.col35, Me.col36, Me.col37, Me.col38, Me.col39, Me.col40, Me.col41, Me.col42})
-        Me.dgvfactura.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.col0, Me.col1, Me.col2, Me.col3, Me.col4, Me.col5, Me.col6, Me.col7, Me.col8, Me.col9, Me.col10, Me.col11, Me.col12, Me.col13, Me.col14, Me.col15, Me.col16, Me.col17, Me.col18, Me.col19, Me.col20, Me.col21, Me.col22, Me.col23, Me.col24, Me.col25, Me.col26, Me.col27, Me.col28, Me.col29, Me.col30, Me.col31, Me.col32, Me.col33, Me.col34, Me.col35, Me.col36, Me.col37, Me.col38, Me.col39, Me.col40, Me.col41, Me.col42})
         Me.dgvfactura.Location = New System.Drawing.Point(0, 60)
         Me.dgvfactura.Name = "dgvfactura"
         Me.dgvfactura.Size = New System.Drawing.Size(240, 150)
@@ -577,7 +576,7 @@ Partial Class mdisysfacturacion
     End Sub
 
     Friend WithEvents mnu As System.Windows.Forms.MenuStrip
-    Friend WithEvents tsmArchivo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmRegistro As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmSalir As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmClientesMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmClientes As System.Windows.Forms.ToolStripMenuItem

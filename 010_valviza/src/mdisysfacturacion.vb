@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 Public Class mdisysfacturacion
 
     ''' <summary>
@@ -182,6 +180,16 @@ Public Class mdisysfacturacion
 
     Private Sub tsmReporteExistencias_Click(sender As Object, e As EventArgs) Handles tsmReporteExistencias.Click
         frmReporteExistencias.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Reportes > Facturación > Exportar csv (Procedimientos.ImprimirReporte) fills dgvfactura and, last, removes its
+    ''' first column (the invoice number it groups an invoice's lines by): the rows left are then written out, and
+    ''' the column goes back for the next export.
+    ''' </summary>
+    Private Sub dgvfactura_ColumnRemoved(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles dgvfactura.ColumnRemoved
+        If dgvfactura.RowCount > 0 Then f_blnExportarXMLExcel2003(dgvfactura, "Facturacion")
+        dgvfactura.Columns.Insert(0, e.Column)
     End Sub
 
     Private Sub tsmCascada_Click(sender As Object, e As EventArgs) Handles tsmCascada.Click
