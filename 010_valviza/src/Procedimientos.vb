@@ -371,17 +371,17 @@ Module Procedimientos
                 If i > 0 Then
                     If mdisysfacturacion.dgvfactura.Rows(i - 1).Cells(0).Value = mdisysfacturacion.dgvfactura.Rows(i).Cells(0).Value Then
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(1).Value = ""
-                        mdisysfacturacion.dgvfactura.Rows(i).Cells(2).Value = ""
+                        mdisysfacturacion.dgvfactura.Rows(i).Cells(2).Value = DBNull.Value
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(4).Value = ""
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(5).Value = ""
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(6).Value = ""
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(7).Value = ""
-                        mdisysfacturacion.dgvfactura.Rows(i).Cells(12).Value = ""
+                        mdisysfacturacion.dgvfactura.Rows(i).Cells(12).Value = DBNull.Value
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(14).Value = ""
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(15).Value = ""
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(16).Value = ""
                         mdisysfacturacion.dgvfactura.Rows(i).Cells(17).Value = ""
-                        mdisysfacturacion.dgvfactura.Rows(i).Cells(18).Value = ""
+                        mdisysfacturacion.dgvfactura.Rows(i).Cells(18).Value = DBNull.Value
                     Else
                     End If
                 End If
