@@ -1072,6 +1072,11 @@ ALTER TABLE alm_configuracion ADD COLUMN IF NOT EXISTS num_cotizacion VARCHAR(60
 ALTER TABLE alm_articulo ADD COLUMN IF NOT EXISTS cod_ter_cliente VARCHAR(20), ADD COLUMN IF NOT EXISTS nit_cliente VARCHAR(200),
   ADD COLUMN IF NOT EXISTS nom_cliente VARCHAR(200), ADD COLUMN IF NOT EXISTS rep_legal VARCHAR(200);
 CREATE TABLE IF NOT EXISTS tra_marca (cod_marca VARCHAR(60) NOT NULL PRIMARY KEY, nom_marca VARCHAR(200));
+-- A service's links (frmServicioRegistro) name no NIIF accounts; the sales order compares them as text
+ALTER TABLE alm_articulo_orden_egreso_tipo_contabilidad ALTER COLUMN debito_codigo_niif SET DEFAULT '', ALTER COLUMN debito_cuenta_niif SET DEFAULT '',
+  ALTER COLUMN credito_codigo_niif SET DEFAULT '', ALTER COLUMN credito_cuenta_niif SET DEFAULT '', ALTER COLUMN codigo_cuenta_iva_niif SET DEFAULT '',
+  ALTER COLUMN nombre_cuenta_iva_niif SET DEFAULT '', ALTER COLUMN codigo_cuenta_costo_niif SET DEFAULT '', ALTER COLUMN nombre_cuenta_costo_niif SET DEFAULT '',
+  ALTER COLUMN codigo_cuenta_desc_niif SET DEFAULT '', ALTER COLUMN nombre_cuenta_desc_niif SET DEFAULT '';
 -- Quotes and sales orders
 CREATE TABLE IF NOT EXISTS alm_cotizacion_encabezado (num_cotizacion VARCHAR(20) NOT NULL PRIMARY KEY);
 ALTER TABLE alm_cotizacion_encabezado ADD COLUMN IF NOT EXISTS fec_cotizacion DATETIME, ADD COLUMN IF NOT EXISTS vig_cotizacion VARCHAR(20),
