@@ -45,6 +45,9 @@ Partial Public Class frmdian
 
         dgvDatos.AutoGenerateColumns = False
         dgvDatos.AutoGenerateColumns = False
+        ' A new search starts from the designer's columns (the last is bas_devengado) and no rows.
+        dgvNomina.Rows.Clear()
+        For i = dgvNomina.ColumnCount - 1 To bas_devengado.Index + 1 Step -1 : dgvNomina.Columns.RemoveAt(i) : Next
         ' Builds the grid's columns before filling it, so the cell names used below exist.
         Crear_Estructura_Grilla(dgvNomina)
         '=======================================================================
