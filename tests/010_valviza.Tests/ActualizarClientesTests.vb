@@ -14,6 +14,6 @@ Public Class ActualizarClientesTests
                                                                       End Sub)
                    Menu("tsmActualizarClientes")
                End Sub, DialogResult.Yes)
-        Assert.Equal(cli & "/CLIENTE " & n, Valor("SELECT CONCAT(cod_ter_cliente, '/', nom_cliente) FROM alm_articulo WHERE cod_articulo='" & art & "'"))
+        Assert.Equal(cli & "/CLIENTE " & n, Valor("SELECT CONCAT(cod_ter_cliente, '/', nom_cliente) FROM alm_articulo WHERE cod_articulo=@p0", art))
     End Sub
 End Class

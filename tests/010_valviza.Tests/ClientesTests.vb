@@ -1,5 +1,3 @@
-Imports CrystalDecisions.CrystalReports.Engine
-
 ''' <summary>VAL-01..03: customers (search, modify, delete, print), redeeming points into a bonus, and the bonuses.</summary>
 Public Class ClientesTests
 
@@ -27,18 +25,16 @@ Public Class ClientesTests
                                                                           d.txtTelefonos.Text = "777"
                                                                           d.btnGuardar.PerformClick()
                                                                       End Sub)
-                           Ui.Item(f, "tsmModificar").PerformClick()
-                           Ui.Pump()
+                           Registro("tsmModificar")
                            ' Mono disables the main form (and so the shared toolbar the print item follows) while the
                            ' dialog's save refreshes the list: the user searches again before printing.
                            Buscar(f, "9" & n)
                            a.OnForm = Reportes(vistos)
-                           Ui.Item(f, "tsmImprimir").PerformClick()
-                           Ui.Pump()
-                           Ui.Item(f, "tsmEliminar").PerformClick()
-                           Ui.Pump()
+                           Registro("tsmImprimir")
+                           ' the window's Registro items (Eliminar among them) are the main form's Registro menu
+                           Registro("tsmEliminar")
                        End Sub, DialogResult.Yes)
-        Assert.Equal("", Valor("SELECT nom_ter FROM tercero WHERE cod_ter='" & cod & "'"))
+        Assert.Equal("", Valor("SELECT nom_ter FROM tercero WHERE cod_ter=@p0", cod))
         Assert.Contains("Información almacenadas con éxito.", r.Messages)
         Assert.Equal(1, vistos.Count)
         Assert.EndsWith("\Reportes\Cliente.rpt", vistos(0).FileName)
@@ -56,16 +52,17 @@ Public Class ClientesTests
                    Buscar(f, "9" & n)
                    a.OnForm = Dialogo(Of frmbonoregistro)(Sub(d)
                                                               bono = d.txtcodigobono.Text
-                                                              d.txtpuntospagados.Text = "30"
+                                                              ' the user enters the box, then types the points
                                                               Ui.Focus(d.txtpuntospagados)
+                                                              d.txtpuntospagados.Text = "30"
+                                                              Ui.Focus(d.mskFecfin1)
                                                               d.mskFecfin1.Text = "31/12/2026"
                                                               d.btnGuardar.PerformClick()
                                                           End Sub)
-                   Ui.Item(f, "tsmNuevo").PerformClick()
-                   Ui.Pump()
+                   Registro("tsmNuevo")   ' Pagar Puntos
                End Sub, DialogResult.Yes)
-        Assert.Equal("70", Valor("SELECT cod_dependencia FROM tercero WHERE cod_ter='" & cod & "'"))
-        Assert.Equal("120.00/30.00/E", Valor("SELECT CONCAT(valor, '/', valor_puntos, '/', est_bono) FROM alm_bonos WHERE cod_bono='" & bono & "' AND cod_ter='" & cod & "'"))
+        Assert.Equal("70", Valor("SELECT cod_dependencia FROM tercero WHERE cod_ter=@p0", cod))
+        Assert.Equal("120.00/30.00/E", Valor("SELECT CONCAT(valor, '/', valor_puntos, '/', est_bono) FROM alm_bonos WHERE cod_bono=@p0 AND cod_ter=@p1", bono, cod))
     End Sub
 
     <Fact>
@@ -87,7 +84,7 @@ Public Class ClientesTests
     ''' <summary>Bonus n of customer cod (E = issued), worth 4 x points.</summary>
     Private Shared Sub Bono(n As Integer, cod As String, puntos As Integer)
         Ejecutar("INSERT INTO alm_bonos (cod_bono, cod_ter, nit_ter, nom_ter, est_bono, fec_vencimiento, valor_puntos, valor, tipo_bono) " &
-                 "VALUES ('" & n & "', '" & cod & "', '9" & n & "', 'CLIENTE " & n & "', 'E', '20261231', " & puntos & ", " & puntos * 4 & ", 'EFECTIVO')")
+                 "VALUES (@p0, @p1, @p2, @p3, 'E', '20261231', @p4, @p5, 'EFECTIVO')", CStr(n), cod, "9" & n, "CLIENTE " & n, puntos, puntos * 4)
     End Sub
 
     Private Shared Function Fila(f As frmbono, bono As String) As DataGridView
@@ -119,9 +116,9 @@ Public Class ClientesTests
                    Ui.Item(f, "tsmEliminar").PerformClick()
                    Ui.Pump()
                End Sub, DialogResult.Yes)
-        Assert.Equal("P", Valor("SELECT est_bono FROM alm_bonos WHERE cod_bono='" & n & "'"))
-        Assert.Equal("", Valor("SELECT est_bono FROM alm_bonos WHERE cod_bono='" & n + 500000 & "'"))
-        Assert.Equal("15", Valor("SELECT cod_dependencia FROM tercero WHERE cod_ter='" & cod & "'"))
+        Assert.Equal("P", Valor("SELECT est_bono FROM alm_bonos WHERE cod_bono=@p0", CStr(n)))
+        Assert.Equal("", Valor("SELECT est_bono FROM alm_bonos WHERE cod_bono=@p0", CStr(n + 500000)))
+        Assert.Equal("15", Valor("SELECT cod_dependencia FROM tercero WHERE cod_ter=@p0", cod))
         Assert.EndsWith("\Reportes\bono.rpt", vistos.Single().FileName)
     End Sub
 End Class

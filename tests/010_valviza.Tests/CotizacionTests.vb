@@ -1,5 +1,3 @@
-Imports CrystalDecisions.CrystalReports.Engine
-
 ''' <summary>VAL-04: a new quote is saved with its lines and the next number, printed, found again and modified.</summary>
 Public Class CotizacionTests
     <Fact>
@@ -38,8 +36,8 @@ Public Class CotizacionTests
         Assert.Equal(CStr(siguiente), numero)
         Assert.Equal(CStr(siguiente), Valor("SELECT num_cotizacion FROM alm_configuracion"))
         Assert.Equal(cli & "/" & vendedor & "/COTIZACION " & n & "/S",
-                     Valor("SELECT CONCAT(cod_ter_cliente, '/', cod_ter_vendedor, '/', det_cotizacion, '/', est_cotizacion) FROM alm_cotizacion_encabezado WHERE num_cotizacion='" & numero & "'"))
-        Assert.Equal(art & "/5.0000/1500.0000/19.0000", Valor("SELECT CONCAT(cod_articulo, '/', can_articulo, '/', val_articulo, '/', iva_articulo) FROM alm_cotizacion_detalle WHERE num_cotizacion='" & numero & "'"))
+                     Valor("SELECT CONCAT(cod_ter_cliente, '/', cod_ter_vendedor, '/', det_cotizacion, '/', est_cotizacion) FROM alm_cotizacion_encabezado WHERE num_cotizacion=@p0", numero))
+        Assert.Equal(art & "/5.0000/1500.0000/19.0000", Valor("SELECT CONCAT(cod_articulo, '/', can_articulo, '/', val_articulo, '/', iva_articulo) FROM alm_cotizacion_detalle WHERE num_cotizacion=@p0", numero))
         Assert.EndsWith("\Reportes\Cotizacion.rpt", vistos.Single().FileName)
         Assert.Equal("CLIENTE " & n, vistos.Single().Rows(0)("nom_cliente"))
     End Sub

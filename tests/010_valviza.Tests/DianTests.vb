@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Net.Http
-
 ''' <summary>
 ''' VAL-10..14: electronic invoice, support document, electronic payroll and its deletion note, and numbering
 ''' resolutions, sent from frmdian and frmresolucion to the e-invoicing API stand-in at the configured g_strurlapi (configuracion.urldian2, with its token).
@@ -16,8 +13,8 @@ Public Class DianTests
         ' each test runs on a thread of its own: no kept-alive connection of an earlier test's thread is reused
         Net.ServicePointManager.MaxServicePointIdleTime = 50
         Threading.Thread.Sleep(200)
-        Ejecutar("UPDATE configuracion SET urldian2='http://127.0.0.1:8585', token='token-de-pruebas-010', nit_entidad='900000001', " &
-                 "prefijo='SETP', prefijod='DSP', numeracion='18760000001', ide_software='software-pruebas', ide_setpruebasni='set-nomina-pruebas'")
+        Ejecutar("UPDATE configuracion SET urldian2=@p0, token=@p1, nit_entidad=@p2, prefijo=@p3, prefijod=@p4, numeracion=@p5, ide_software=@p6, ide_setpruebasni=@p7",
+                 "http://127.0.0.1:8585", "token-de-pruebas-010", "900000001", "SETP", "DSP", "18760000001", "software-pruebas", "set-nomina-pruebas")
     End Sub
 
     ''' <summary>Clicks a button cell of a frmdian grid as the user does (the row is entered first).</summary>
@@ -54,12 +51,14 @@ Public Class DianTests
         End Using
     End Function
 
-    ''' <summary>The document's PDF, downloaded from the DIAN to the user's documents folder as name.pdf (opening it in
-    ''' the PDF viewer is the Windows shell's, so the code's error message follows here).</summary>
-    Private Shared Sub Descargado(r As DialogAnswerer, nombre As String)
+    ''' <summary>The document's PDF (ruta on the DIAN's API), downloaded to the user's documents folder as nombre.pdf, as
+    ''' the program said (opening it in the PDF viewer is the Windows shell's, so the code's error message follows here).</summary>
+    Private Shared Sub Descargado(r As DialogAnswerer, nombre As String, ruta As String)
         Dim pdf = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), nombre & ".pdf")
         Assert.Contains("PDF descargado en: " & pdf, r.Messages)
-        Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(pdf), 0, 4))
+        Using c As New HttpClient()
+            Assert.Equal(c.GetByteArrayAsync(g_strurlapi & ruta).Result, File.ReadAllBytes(pdf))
+        End Using
         File.Delete(pdf)
     End Sub
 
@@ -85,15 +84,15 @@ Public Class DianTests
                            f.btnBuscar_Click(Nothing, EventArgs.Empty)
                            Assert.Equal("N", CStr(f.dgvDatos.Rows(0).Cells("enviodian").Value))
                            Clic(f, "dgvDatos", "firmar", 0)
-                           Esperar(Function() Valor("SELECT enviodian FROM alm_factura_encabezado WHERE num_factura='" & n & "'") = "S")
+                           Esperar(Function() Valor("SELECT enviodian FROM alm_factura_encabezado WHERE num_factura=@p0", CStr(n)) = "S")
                            Clic(f, "dgvDatos", "pdf", 0)
                            Esperar(Function() a.Messages.Any(Function(m) m.StartsWith("PDF descargado en:")))
                        End Sub, DialogResult.Yes)
-        Dim cufe = Valor("SELECT cufe FROM alm_factura_encabezado WHERE num_factura='" & n & "'")
+        Dim cufe = Valor("SELECT cufe FROM alm_factura_encabezado WHERE num_factura=@p0", CStr(n))
         Assert.Matches("^[0-9a-f]{96}$", cufe)
         Assert.Contains(cufe, Servidor("/storage/" & g_strnit & "/FES-" & prefijo & n & ".xml"))
         Assert.Contains(r.Messages, Function(m) m.StartsWith("El envio a la Dian fue exitoso."))
-        Descargado(r, prefijo & n)
+        Descargado(r, prefijo & n, "/storage/" & g_strnit & "/FES-" & prefijo & n & ".pdf")
     End Sub
 
     <Fact>
@@ -116,9 +115,9 @@ Public Class DianTests
                    f.btnBuscar_Click(Nothing, EventArgs.Empty)
                    Assert.Equal(0, f.dgvDatos.RowCount)
                    Clic(f, "dgvpos", "firmarp", 0)
-                   Esperar(Function() Valor("SELECT enviodian FROM alm_factura_encabezado WHERE num_factura='" & n & "'") = "S")
+                   Esperar(Function() Valor("SELECT enviodian FROM alm_factura_encabezado WHERE num_factura=@p0", CStr(n)) = "S")
                End Sub, DialogResult.Yes)
-        Dim cude = Valor("SELECT cufe FROM alm_factura_encabezado WHERE num_factura='" & n & "'")
+        Dim cude = Valor("SELECT cufe FROM alm_factura_encabezado WHERE num_factura=@p0", CStr(n))
         Assert.Matches("^[0-9a-f]{96}$", cude)
         Assert.Contains(cude, Servidor("/storage/" & g_strnit & "/POSS-EPOS" & n & ".xml"))
     End Sub
@@ -127,10 +126,10 @@ Public Class DianTests
     Public Sub DocumentoSoporte_SeEnviaYQuedaNumerado()
         Empresa()
         Dim n = Unico(), prov = Cliente(n)
-        Ejecutar("UPDATE tercero SET tipo_persona='1', num_identificacion='9" & n & "' WHERE cod_ter='" & prov & "'")
+        Ejecutar("UPDATE tercero SET tipo_persona='1', num_identificacion=@p0 WHERE cod_ter=@p1", "9" & n, prov)
         Dim id = CInt(Valor("SELECT IFNULL(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
         Ejecutar("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, cod_ter, deb_enc, cre_enc, des_enc, vlr_doc, ret_enc, num_orden_egreso, num_orden_ingreso) " &
-                 "VALUES (" & id & ", " & n & ", 'DSP', '" & Today.ToString("yyyyMMdd") & "', '" & prov & "', 200000, 200000, 'HONORARIOS " & n & "', 200000, 0, 'DSP', 'N')")
+                 "VALUES (@p0, @p1, 'DSP', @p2, @p3, 200000, 200000, @p4, 200000, 0, 'DSP', 'N')", id, n, Today.ToString("yyyyMMdd"), prov, "HONORARIOS " & n)
         Dim numero = CInt(Valor("SELECT IFNULL(MAX(CAST(num_soporte AS DECIMAL)), 0) + 1 FROM alm_configuracion"))
         Dim r = Ui.Run(Sub(a)
                            Menu("tsmDian")
@@ -140,15 +139,19 @@ Public Class DianTests
                            Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = CStr(n)
                            f.btnBuscar_Click(Nothing, EventArgs.Empty)
                            Clic(f, "dgvdocs", "firmars", 0)
-                           Esperar(Function() Valor("SELECT num_orden_ingreso FROM con_encabezado_movimiento WHERE id_enc=" & id) = "S")
+                           Esperar(Function() Valor("SELECT num_orden_ingreso FROM con_encabezado_movimiento WHERE id_enc=@p0", id) = "S")
                            f.btnBuscar_Click(Nothing, EventArgs.Empty)
                            Clic(f, "dgvdocs", "PDFS", 0)
                            Esperar(Function() a.Messages.Any(Function(m) m.StartsWith("PDF descargado en:")))
                        End Sub, DialogResult.Yes)
-        Assert.Equal("S/" & numero, Valor("SELECT CONCAT(num_orden_ingreso, '/', cargo_elabora) FROM con_encabezado_movimiento WHERE id_enc=" & id))
+        Assert.Equal("S/" & numero, Valor("SELECT CONCAT(num_orden_ingreso, '/', cargo_elabora) FROM con_encabezado_movimiento WHERE id_enc=@p0", id))
         Assert.Equal(CStr(numero), Valor("SELECT num_soporte FROM alm_configuracion"))
-        Assert.Contains("<cbc:UUID", Servidor("/storage/" & g_strnit & "/DSS-" & g_strprefijodocs & numero & ".xml").Replace("<UUID", "<cbc:UUID"))
-        Descargado(r, g_strprefijodocs & numero)
+        ' the document as the program sent it, kept in c:\facturas
+        Dim enviado = File.ReadAllText("c:\facturas\" & g_strprefijodocs & numero & ".json")
+        For Each dato In {"""number"": """ & numero & """", """identification_number"": ""9" & n & """", """description"": ""HONORARIOS " & n & """"}
+            Assert.Contains(dato, enviado)
+        Next
+        Descargado(r, g_strprefijodocs & numero, "/storage/" & g_strnit & "/DSS-" & g_strprefijodocs & numero & ".pdf")
     End Sub
 
     <Fact>
@@ -193,15 +196,15 @@ Public Class DianTests
     ''' numero/cune: the payroll number and CUNE of a payroll already sent ("" when not sent).</summary>
     Private Shared Sub Nomina(n As Integer, Optional numero As String = "", Optional cune As String = "")
         Dim emp = Cliente(n)
-        Ejecutar("UPDATE tercero SET tipo_persona='2', num_identificacion='9" & n & "' WHERE cod_ter='" & emp & "'")
-        Ejecutar("INSERT INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo) VALUES (" & n & ", '" & AÑO & "1101', '" & AÑO & "1130', 'NOVIEMBRE')")
+        Ejecutar("UPDATE tercero SET tipo_persona='2', num_identificacion=@p0 WHERE cod_ter=@p1", "9" & n, emp)
+        Ejecutar("INSERT INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo) VALUES (@p0, @p1, @p2, 'NOVIEMBRE')", n, AÑO & "1101", AÑO & "1130")
         Ejecutar("INSERT INTO nom_liquidar_nomina (ide_nomina, ide_periodo, cod_tercero, nit_tercero, nom_tercero, sal_basico, bas_devengado, dia_trabajados, cod_centro_utilidad, nom_centro_utilidad) " &
-                 "VALUES (" & n & ", " & n & ", '" & emp & "', '9" & n & "', 'CLIENTE " & n & "', 1300000, 1300000, 30, '" & numero & "', '" & cune & "')")
-        Ejecutar("INSERT INTO nom_auxilio (ide_auxilio, nom_auxilio) VALUES (" & n & ", 'AUXILIO DE TRANSPORTE')")
-        Ejecutar("INSERT INTO nom_novedad_auxilio (ide_novedad_auxilio, ide_auxilio, ide_periodo, cod_tercero, val_novedad_auxilio) VALUES (" & n & ", " & n & ", " & n & ", '" & emp & "', 162000)")
+                 "VALUES (@p0, @p0, @p1, @p2, @p3, 1300000, 1300000, 30, @p4, @p5)", n, emp, "9" & n, "CLIENTE " & n, numero, cune)
+        Ejecutar("INSERT INTO nom_auxilio (ide_auxilio, nom_auxilio) VALUES (@p0, 'AUXILIO DE TRANSPORTE')", n)
+        Ejecutar("INSERT INTO nom_novedad_auxilio (ide_novedad_auxilio, ide_auxilio, ide_periodo, cod_tercero, val_novedad_auxilio) VALUES (@p0, @p0, @p0, @p1, 162000)", n, emp)
         For i = 0 To 1
-            Ejecutar("INSERT INTO nom_deduccion (ide_deduccion, nom_deduccion) VALUES (" & n + i & ", '" & {"SALUD", "PENSION"}(i) & "')")
-            Ejecutar("INSERT INTO nom_novedad_deduccion (ide_novedad_deduccion, ide_deduccion, ide_periodo, cod_tercero, val_novedad_deduccion) VALUES (" & n + i & ", " & n + i & ", " & n & ", '" & emp & "', 52000)")
+            Ejecutar("INSERT INTO nom_deduccion (ide_deduccion, nom_deduccion) VALUES (@p0, @p1)", n + i, {"SALUD", "PENSION"}(i))
+            Ejecutar("INSERT INTO nom_novedad_deduccion (ide_novedad_deduccion, ide_deduccion, ide_periodo, cod_tercero, val_novedad_deduccion) VALUES (@p0, @p0, @p1, @p2, 52000)", n + i, n, emp)
         Next
     End Sub
 
@@ -223,15 +226,18 @@ Public Class DianTests
                            Menu("tsmDian")
                            ComoEnLaAplicacion()
                            Dim f = Frm.frmdian
+                           ' the user searches the period again (Buscar): the grid shows it once (the employee and the totals)
                            Periodo(f, n)
+                           Periodo(f, n)
+                           Assert.Equal(2, f.dgvNomina.RowCount)
                            Assert.Equal(1358000.0, pg.f_Val(f.dgvNomina.Rows(0).Cells("net_pagado").Value))
                            Clic(f, "dgvNomina", "enviodiann", 0)
-                           Esperar(Function() Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=" & n) <> "")
+                           Esperar(Function() Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n) <> "")
                        End Sub, DialogResult.Yes)
         Assert.Contains(r.Messages, Function(m) m.StartsWith("El envio Nomina a la Dian fue exitoso."))
-        Assert.Equal(CStr(numero), Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=" & n))
+        Assert.Equal(CStr(numero), Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n))
         Assert.Equal(CStr(numero), Valor("SELECT num_nomina FROM alm_configuracion"))
-        Dim cune = Valor("SELECT nom_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=" & n)
+        Dim cune = Valor("SELECT nom_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n)
         Assert.Matches("^[0-9a-f]{96}$", cune)
         Dim xml = Servidor("/api/download/" & g_strnit & "/NIS-NI" & numero & ".xml")
         For Each dato In {"CUNE=""" & cune & """", "FechaLiquidacionInicio=""" & AÑO & "-11-01""", "FechaLiquidacionFin=""" & AÑO & "-11-30""",
@@ -252,9 +258,9 @@ Public Class DianTests
                    Dim f = Frm.frmdian
                    Periodo(f, n)
                    Clic(f, "dgvNomina", "eliminar", 0)
-                   Esperar(Function() Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=" & n) = "")
+                   Esperar(Function() Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n) = "")
                End Sub, DialogResult.Yes)
-        Assert.Equal("/", Valor("SELECT CONCAT(cod_centro_utilidad, '/', nom_centro_utilidad) FROM nom_liquidar_nomina WHERE ide_nomina=" & n))
+        Assert.Equal("/", Valor("SELECT CONCAT(cod_centro_utilidad, '/', nom_centro_utilidad) FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n))
         Assert.Equal(CStr(nota), Valor("SELECT num_nominanota FROM alm_configuracion"))
         Assert.Contains("NumeroPred=""7"" CUNEPred=""" & cune & """", Servidor("/api/download/" & g_strnit & "/NAS-NA" & nota & ".xml"))
     End Sub

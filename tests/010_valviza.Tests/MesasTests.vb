@@ -15,6 +15,6 @@ Public Class MesasTests
                    Ui.Item(f, "tsmNuevo").PerformClick()
                    Ui.Pump()
                End Sub, DialogResult.Yes)
-        Assert.Equal("MESA TERRAZA " & n, Valor("SELECT nombre FROM mesas WHERE codigo='M" & n & "'"))
+        Assert.Equal("MESA TERRAZA " & n, Valor("SELECT nombre FROM mesas WHERE codigo=@p0", "M" & n))
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>VAL-16/17: parking entry with its printed ticket, the exit charge with its ING voucher, the list's print and
 ''' deletion (unpaid entries only), and the rates.</summary>
 Public Class ParqueaderoTests
@@ -31,18 +29,18 @@ Public Class ParqueaderoTests
                    Ui.Item(f, "tsmModificar").PerformClick()
                    Ui.Pump()
                End Sub, DialogResult.Yes)
-        Assert.Equal(placa & "/" & tarifa, Valor("SELECT CONCAT(cod_placa, '/', valor) FROM alm_parqueadero WHERE cod_ingreso='" & ticket & "'"))
+        Assert.Equal(placa & "/" & tarifa, Valor("SELECT CONCAT(cod_placa, '/', valor) FROM alm_parqueadero WHERE cod_ingreso=@p0", ticket))
         Dim impreso = Directory.GetFiles(impresora, "parqueadero_*.txt").Single()
         Assert.Contains(placa, File.ReadAllText(impreso))
-        Assert.Equal(tarifa & "/" & tarifa, Valor("SELECT CONCAT(ROUND(SUM(d.deb_det), 2), '/', ROUND(SUM(d.cre_det), 2)) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='ING' AND e.num_enc=" & ing + 1))
-        Assert.Equal("417005", Valor("SELECT d.cod_cue FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='ING' AND e.num_enc=" & ing + 1 & " AND d.cre_det > 0"))
+        Assert.Equal(tarifa & "/" & tarifa, Valor("SELECT CONCAT(ROUND(SUM(d.deb_det), 2), '/', ROUND(SUM(d.cre_det), 2)) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='ING' AND e.num_enc=@p0", ing + 1))
+        Assert.Equal("417005", Valor("SELECT d.cod_cue FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='ING' AND e.num_enc=@p0 AND d.cre_det > 0", ing + 1))
     End Sub
 
     <Fact>
     Public Sub Parqueadero_SeImprimeYSoloLoNoPagadoSeElimina()
         Sesion.Iniciar()
         Dim n = Unico(), placa = "P" & n
-        Ejecutar("INSERT INTO alm_parqueadero (cod_ingreso, cod_placa, hora, fecha, valor) VALUES ('T" & n & "1', '" & placa & "', '08:00', '20261201', 3000), ('T" & n & "2', '" & placa & "', '09:00', '20261201', 0)")
+        Ejecutar("INSERT INTO alm_parqueadero (cod_ingreso, cod_placa, hora, fecha, valor) VALUES (@p0, @p2, '08:00', '20261201', 3000), (@p1, @p2, '09:00', '20261201', 0)", "T" & n & "1", "T" & n & "2", placa)
         Dim vistos As New List(Of CrystalDecisions.CrystalReports.Engine.ReportDocument)
         Dim r = Ui.Run(Sub(a)
                            Menu("tsmParqueadero")
@@ -61,7 +59,7 @@ Public Class ParqueaderoTests
         Assert.EndsWith("\Reportes\parqueadero.rpt", vistos.Single().FileName)
         Assert.Equal(placa, vistos.Single().Rows(0)("cod_placa"))
         Assert.Contains("el registro no puede ser eliminado por que ya fue pagado.", r.Messages)
-        Assert.Equal("T" & n & "1", Valor("SELECT GROUP_CONCAT(cod_ingreso) FROM alm_parqueadero WHERE cod_placa='" & placa & "'"))
+        Assert.Equal("T" & n & "1", Valor("SELECT GROUP_CONCAT(cod_ingreso) FROM alm_parqueadero WHERE cod_placa=@p0", placa))
     End Sub
 End Class
 

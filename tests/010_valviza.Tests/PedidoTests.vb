@@ -1,16 +1,13 @@
-Imports CrystalDecisions.CrystalReports.Engine
-
 ''' <summary>VAL-05: a sales order of a cash invoicing type is saved, posts its FVE voucher (debits = credits) and is printed.</summary>
 Public Class PedidoTests
     <Fact>
     Public Sub Pedido_SeGuardaYAfectaLaContabilidadFVE()
         Sesion.Iniciar()
         Dim n = Unico(), cli = Cliente(n), vendedor = Cliente(n + 500000), art = Articulo(n)
-        ' the link as the service/article link forms leave it: accounts not used are empty
+        ' the link as the link forms leave it: no NIIF accounts named, the discount and cost accounts empty
         Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (cod_articulo, cod_tipo_egreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, codigo_cuenta_iva, nombre_cuenta_iva, " &
-                 "debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif, codigo_cuenta_iva_niif, nombre_cuenta_iva_niif, codigo_cuenta_desc, nombre_cuenta_desc, " &
-                 "codigo_cuenta_desc_niif, nombre_cuenta_desc_niif, codigo_cuenta_costo, nombre_cuenta_costo, codigo_cuenta_costo_niif, nombre_cuenta_costo_niif) " &
-                 "VALUES ('" & art & "', 'FAC', '110505', 'CAJA GENERAL', '413505', 'VENTA DE MERCANCIAS', '2408', 'IVA POR PAGAR', '', '', '', '', '', '', '', '', '', '', '', '', '', '')")
+                 "codigo_cuenta_desc, nombre_cuenta_desc, codigo_cuenta_costo, nombre_cuenta_costo) " &
+                 "VALUES (@p0, 'FAC', '110505', 'CAJA GENERAL', '413505', 'VENTA DE MERCANCIAS', '2408', 'IVA POR PAGAR', '', '', '', '')", art)
         Dim fve = CInt(Valor("SELECT con_tmc FROM con_tipo_movimiento WHERE cod_tmc='FVE'"))
         Dim numero As String = ""
         Dim vistos As New List(Of ReportDocument)
@@ -33,12 +30,12 @@ Public Class PedidoTests
                    Ui.Pump()
                End Sub, DialogResult.Yes)
         Assert.EndsWith("\Reportes\Cotizacionp.rpt", vistos.Single().FileName)
-        Assert.Equal(cli & "/C/PEDIDO " & n, Valor("SELECT CONCAT(cod_ter_cliente, '/', for_pago, '/', det_cotizacion) FROM alm_cotizacion_encabezado WHERE num_cotizacion='" & numero & "'"))
-        Assert.Equal(art & "/2.0000", Valor("SELECT CONCAT(cod_articulo, '/', can_articulo) FROM alm_cotizacion_detalle WHERE num_cotizacion='" & numero & "'"))
+        Assert.Equal(cli & "/C/PEDIDO " & n, Valor("SELECT CONCAT(cod_ter_cliente, '/', for_pago, '/', det_cotizacion) FROM alm_cotizacion_encabezado WHERE num_cotizacion=@p0", numero))
+        Assert.Equal(art & "/2.0000", Valor("SELECT CONCAT(cod_articulo, '/', can_articulo) FROM alm_cotizacion_detalle WHERE num_cotizacion=@p0", numero))
         Dim voucher = CStr(fve + 1)
-        Assert.Equal(cli, Valor("SELECT cod_ter FROM con_encabezado_movimiento WHERE cod_tmc='FVE' AND num_enc=" & voucher & " AND num_orden_egreso='" & numero & "'"))
+        Assert.Equal(cli, Valor("SELECT cod_ter FROM con_encabezado_movimiento WHERE cod_tmc='FVE' AND num_enc=@p0 AND num_orden_egreso=@p1", voucher, numero))
         ' 2 x 1500 = 3000 to sales, 570 VAT, 3570 to cash
-        Assert.Equal("3570.00/3570.00", Valor("SELECT CONCAT(ROUND(SUM(d.deb_det), 2), '/', ROUND(SUM(d.cre_det), 2)) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='FVE' AND e.num_enc=" & voucher & ""))
-        Assert.Equal("3000.00", Valor("SELECT ROUND(cre_det, 2) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='FVE' AND e.num_enc=" & voucher & " AND d.cod_cue='413505'"))
+        Assert.Equal("3570.00/3570.00", Valor("SELECT CONCAT(ROUND(SUM(d.deb_det), 2), '/', ROUND(SUM(d.cre_det), 2)) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='FVE' AND e.num_enc=@p0", voucher))
+        Assert.Equal("3000.00", Valor("SELECT ROUND(cre_det, 2) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='FVE' AND e.num_enc=@p0 AND d.cod_cue='413505'", voucher))
     End Sub
 End Class

@@ -1,14 +1,14 @@
-Imports CrystalDecisions.CrystalReports.Engine
-
 ''' <summary>VAL-21..26: the report dialogs of the Reportes menu send their view's rows to the report viewer; invoicing also exports.</summary>
 Public Class ReportesTests
 
-    ''' <summary>Opens the report dialog from the menu, fills it, clicks the button and keeps every report shown.</summary>
-    Private Shared Function Imprimir(Of T As Form)(menu As String, llenar As Action(Of T), Optional boton As String = "btnImprimir", Optional despues As Action = Nothing) As List(Of ReportDocument)
+    ''' <summary>Opens the report dialog from the menu, fills it, clicks the button and keeps every report shown; a file the
+    ''' job asks to save is saved under the name it proposes and its path handed to guardado.</summary>
+    Private Shared Function Imprimir(Of T As Form)(menu As String, llenar As Action(Of T), Optional boton As String = "btnImprimir", Optional guardado As Action(Of String) = Nothing) As List(Of ReportDocument)
         Dim vistos As New List(Of ReportDocument)
         Ui.Run(Sub(a)
                    a.OnForm = Function(d)
                                   If TypeOf d Is frmReporteNet Then Return Reportes(vistos)(d)
+                                  If guardado IsNot Nothing AndAlso d.Text.StartsWith("Guardar archivo") Then Return Guardar(d, guardado)
                                   If Not TypeOf d Is T Then Return False
                                   d.BeginInvoke(New Action(Sub()
                                                                Try
@@ -21,9 +21,25 @@ Public Class ReportesTests
                                   Return True
                               End Function
                    Sesion.Menu(menu)
-                   If despues IsNot Nothing Then despues()
                End Sub, DialogResult.Yes)
         Return vistos
+    End Function
+
+    ''' <summary>The save dialog (Mono's file dialog): once it has listed its folder, the user clicks Save on the proposed name
+    ''' in the program's folder.</summary>
+    Private Shared Function Guardar(d As Form, guardado As Action(Of String)) As Boolean
+        d.BeginInvoke(New Action(Sub()
+                                     Dim lista = d.Controls.OfType(Of ListView)().Single()
+                                     Dim hasta = Now.AddSeconds(10)
+                                     Do Until lista.Items.Count > 0 OrElse Now > hasta
+                                         Ui.Pump(100)
+                                     Loop
+                                     Ui.Pump(300)
+                                     Dim nombre = d.Controls.OfType(Of ComboBox)().Single(Function(c) c.Text.EndsWith(".xml")).Text
+                                     guardado(Path.Combine(Path.GetDirectoryName(GetType(mdisysfacturacion).Assembly.Location), nombre))
+                                     d.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Save").PerformClick()
+                                 End Sub))
+        Return True
     End Function
 
     Private Shared Sub PorCliente(f As Form, nit As String)
@@ -73,8 +89,8 @@ Public Class ReportesTests
     Public Sub Remisiones_Listado()
         Sesion.Iniciar()
         Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
-        Ejecutar("INSERT INTO alm_remision_encabezado (num_remision, fec_remision, cod_ter_cliente, cod_ter_vendedor, det_remision, tip_remision, ide_usuario) VALUES ('" & n & "', '20261201', '" & cli & "', '" & cli & "', 'R', 'R', 1)")
-        Ejecutar("INSERT INTO alm_remision_detalle (num_remision, cod_articulo, can_solicitada, can_atendida, val_articulo) VALUES ('" & n & "', '" & art & "', 3, 3, 1500)")
+        Ejecutar("INSERT INTO alm_remision_encabezado (num_remision, fec_remision, cod_ter_cliente, cod_ter_vendedor, det_remision, tip_remision, ide_usuario) VALUES (@p0, '20261201', @p1, @p1, 'R', 'R', 1)", CStr(n), cli)
+        Ejecutar("INSERT INTO alm_remision_detalle (num_remision, cod_articulo, can_solicitada, can_atendida, val_articulo) VALUES (@p0, @p1, 3, 3, 1500)", CStr(n), art)
         Dim r = Imprimir(Of frmReporteRemision)("tsmReporteRemision", Sub(f)
                                                                             Ui.Ctl(Of RadioButton)(f, "rbtRemisiones").Checked = True
                                                                             PorNumero(f, "Remision", n)
@@ -88,23 +104,29 @@ Public Class ReportesTests
         Sesion.Iniciar()
         Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
         Factura(n, cli, Cliente(n + 500000), art)
+        Linea(n, art, 3, "LINEA 2")
         Dim r = Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
                                                                                   Ui.Ctl(Of RadioButton)(f, "rbtFacturacion").Checked = True
                                                                                   PorNumero(f, "Factura", n)
                                                                               End Sub).Single()
         Assert.EndsWith("\Reportes\factura.rpt", r.FileName)
-        Assert.Equal({CStr(n)}, Filas(r, "num_factura"))
-        ' Exportar csv: the same rows land in the main form's export grid, one line per invoice line
-        Dim lineas As Integer, total As String = ""
+        Assert.Equal({CStr(n), CStr(n)}, Filas(r, "num_factura"))
+        ' Exportar csv, twice in a session: the file the user saves holds a row per invoice line (42 cells); the
+        ' invoice's own fields (number, date, payment) only on its first line, "-" on the next
+        Dim archivos As New List(Of String)
         Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
                                                                           Ui.Ctl(Of RadioButton)(f, "rbtFacturacion").Checked = True
                                                                           PorNumero(f, "Factura", n)
-                                                                      End Sub, "btnplano", Sub()
-                                                                                               Dim g = Principal().dgvfactura
-                                                                                               lineas = g.RowCount : total = g.Rows(0).Cells("col1").Value & "/" & g.Rows(0).Cells("col16").Value & "/" & g.Rows(0).Cells("col19").Value
-                                                                                           End Sub)
-        Assert.Equal(1, lineas)
-        Assert.Equal(n & "/Contado/2", CStr(total).Replace(",0000", ""))
+                                                                          Ui.Ctl(Of Button)(f, "btnplano").PerformClick()
+                                                                      End Sub, "btnplano", AddressOf archivos.Add)
+        Assert.Equal(2, archivos.Count)
+        Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+        Dim lineas = XDocument.Parse(File.ReadAllText(archivos(1))).Descendants(ss + "Row").Skip(2).
+            Select(Function(x) x.Elements(ss + "Cell").Select(Function(c) c.Value.Replace(",0000", "")).ToList()).ToList()
+        archivos.ForEach(AddressOf File.Delete)
+        Assert.Equal({42, 42}, lineas.Select(Function(x) x.Count))
+        Assert.Equal({CStr(n), "Contado", "2", "LINEA"}, {lineas(0)(0), lineas(0)(15), lineas(0)(18), lineas(0)(21)})
+        Assert.Equal({"-", "-", "-", "3", "LINEA 2"}, {lineas(1)(0), lineas(1)(1), lineas(1)(15), lineas(1)(18), lineas(1)(21)})
     End Sub
 
     <Fact>
@@ -124,7 +146,7 @@ Public Class ReportesTests
         Sesion.Iniciar()
         Dim n = Unico(), art = Articulo(n)
         Ejecutar("INSERT INTO alm_kardex (cod_articulo, num_ingreso_egreso, num_movimiento, interno_externo, fec_movimiento, can_entrada, can_salida, val_unitario, can_existencia, val_promedio, det_movimiento) " &
-                 "VALUES ('" & art & "', '1', " & n & ", 'E', '20261201', 0, 2, 1000, 48, 1000, 'REMISION')")
+                 "VALUES (@p0, '1', @p1, 'E', '20261201', 0, 2, 1000, 48, 1000, 'REMISION')", art, n)
         Dim r = Imprimir(Of frmReporteExistencias)("tsmReporteExistencias", Sub(f)
                                                                                   Ui.Ctl(Of RadioButton)(f, "rbtTarjetaKardex").Checked = True
                                                                                   Ui.Ctl(Of CheckBox)(f, "chkArticulo").Checked = True

@@ -37,14 +37,34 @@ Friend Module Sesion
         Ui.Pump(300)
     End Sub
 
-    ''' <summary>First column of the first row of a query ("" when none).</summary>
-    Friend Function Valor(sql As String) As String
-        Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
-        Return If(dt.Rows.Count = 0, "", Convert.ToString(dt.Rows(0)(0), Globalization.CultureInfo.InvariantCulture))
+    ''' <summary>A command of the test's own, on a connection of its own; the values are @p0, @p1...</summary>
+    Private Function Comando(sql As String, valores As Object()) As SqlCommand
+        Dim cmd As New SqlCommand(sql, New SqlConnection(g_strConexion))
+        For i = 0 To valores.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, valores(i))
+        Next
+        cmd.Connection.Open()
+        Return cmd
     End Function
 
-    Friend Sub Ejecutar(sql As String)
-        SqlS.f_intSQL(sql, cn)
+    ''' <summary>Clicks an item of the main form's Registro menu, where the active window's own Registro items merge.</summary>
+    Friend Sub Registro(nombre As String)
+        Dim menu = Principal().mnu.Items.OfType(Of ToolStripMenuItem)().Single(Function(x) x.Text = "&Registro")
+        menu.DropDownItems.Find(nombre, False).Single().PerformClick()
+        Ui.Pump()
+    End Sub
+
+    ''' <summary>First column of the first row of a query ("" when none).</summary>
+    Friend Function Valor(sql As String, ParamArray valores As Object()) As String
+        Using cmd = Comando(sql, valores), c = cmd.Connection
+            Return Convert.ToString(cmd.ExecuteScalar(), Globalization.CultureInfo.InvariantCulture)
+        End Using
+    End Function
+
+    Friend Sub Ejecutar(sql As String, ParamArray valores As Object())
+        Using cmd = Comando(sql, valores), c = cmd.Connection
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     ''' <summary>A number for codes and names that no earlier run used.</summary>
@@ -58,7 +78,8 @@ Friend Module Sesion
     Friend Function Cliente(n As Integer, Optional puntos As String = "0") As String
         Dim cod = "C" & n
         Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, rep_legal, dir_ter, tel_ter, email, ide_mun, cod_tipo, cla_ter, cod_dependencia) " &
-                 "VALUES ('" & cod & "', '9" & n & "', 'CLIENTE " & n & "', 'REP " & n & "', 'CALLE " & n & "', '555" & n & "', 'c" & n & "@pruebas.example', '76001', 'C', 'C', '" & puntos & "')")
+                 "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, '76001', 'C', 'C', @p7)",
+                 cod, "9" & n, "CLIENTE " & n, "REP " & n, "CALLE " & n, "555" & n, "c" & n & "@pruebas.example", puntos)
         Return cod
     End Function
 
@@ -103,7 +124,7 @@ Friend Module Datos
     Friend Function Articulo(n As Integer, Optional existencias As Integer = 50) As String
         Dim cod = "A" & n
         Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, can_articulo, val_promedio, pre_articulo, iva_articulo, con_devolutivo, maneja_serie, val_articulo) " &
-                 "VALUES ('" & cod & "', 'ARTICULO " & n & "', " & existencias & ", 1000, 1500, 19, 'S', 'N', 1000)")
+                 "VALUES (@p0, @p1, @p2, 1000, 1500, 19, 'S', 'N', 1000)", cod, "ARTICULO " & n, existencias)
         Return cod
     End Function
 
@@ -148,10 +169,15 @@ Friend Module Facturas
         If fecha = Nothing Then fecha = Today
         Dim f = fecha.ToString("yyyyMMdd")
         Ejecutar("INSERT INTO alm_factura_encabezado (num_factura, fec_factura, fec_vencimiento, cod_ter, cod_ter_cliente, cod_ter_vendedor, for_pago, dia_credito, tie_entrega, det_factura, resolucion_facturacion, num_cotizacion, est_factura, ide_usuario, valor_letras, archivodian, enviodian) " &
-                 "VALUES ('" & n & "', '" & f & "', '" & f & "', '" & cli & "', '" & cli & "', '" & ven & "', 'C', 0, 0, 'FACTURA " & n & "', '', '', 'S', 1, '', '" & archivo & "', 'N')")
-        Ejecutar("INSERT INTO alm_factura_detalle (num_factura, cod_articulo, can_articulo, val_articulo, iva_articulo, des_articulo, descripcion, costo_articulo, cant_entregado) VALUES ('" & n & "', '" & art & "', 2, 1500, 19, 0, 'LINEA', 1000, 0)")
+                 "VALUES (@p0, @p1, @p1, @p2, @p2, @p3, 'C', 0, 0, @p4, '', '', 'S', 1, '', @p5, 'N')", CStr(n), f, cli, ven, "FACTURA " & n, archivo)
+        Linea(n, art, 2, "LINEA")
         Dim id = CInt(Valor("SELECT IFNULL(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
-        Ejecutar("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, cod_ter, deb_enc, cre_enc, num_orden_egreso) VALUES (" & id & ", " & n & ", 'FVE', '" & f & "', '" & cli & "', 3570, 3570, '" & n & "')")
-        Ejecutar("INSERT INTO con_detalle_movimiento (ide_det, id_enc, cod_ter, item, cod_cue, deb_det, cre_det, num_factura, cod_tmc) VALUES (" & id * 10 & ", " & id & ", '" & cli & "', 1, '110505', 3570, 0, '" & n & "', 'FVE')")
+        Ejecutar("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, cod_ter, deb_enc, cre_enc, num_orden_egreso) VALUES (@p0, @p1, 'FVE', @p2, @p3, 3570, 3570, @p4)", id, n, f, cli, CStr(n))
+        Ejecutar("INSERT INTO con_detalle_movimiento (ide_det, id_enc, cod_ter, item, cod_cue, deb_det, cre_det, num_factura, cod_tmc) VALUES (@p0, @p1, @p2, 1, '110505', 3570, 0, @p3, 'FVE')", id * 10, id, cli, CStr(n))
+    End Sub
+
+    ''' <summary>A line of invoice n: the given units of art at 1500 + 19% VAT.</summary>
+    Friend Sub Linea(n As Integer, art As String, unidades As Integer, descripcion As String)
+        Ejecutar("INSERT INTO alm_factura_detalle (num_factura, cod_articulo, can_articulo, val_articulo, iva_articulo, des_articulo, descripcion, costo_articulo, cant_entregado) VALUES (@p0, @p1, @p2, 1500, 19, 0, @p3, 1000, 0)", CStr(n), art, unidades, descripcion)
     End Sub
 End Module
