@@ -1166,7 +1166,7 @@ CREATE OR REPLACE VIEW view_alm_factura AS
          sg.cod_grupo, g.nom_grupo, a.cod_modelo, a.car_articulo, a.acc_articulo, a.cod_unidad_medida, um.nom_unidad_medida, a.pre_articulo,
          a.cod_referencia, NULL AS nom_referencia, a.cod_marca, mc.nom_marca, a.cod_linea, NULL AS nom_linea, NULL AS nom_modelo, e.valor_letras,
          e.cancelada, c.cod_dependencia, c.cod_dependencia AS puntos, d.ica_articulo, e.cufe, e.enviodian, e.archivodian,
-         e.cod_ter, c.nit_ter, c.nom_ter, d.cant_entregado
+         e.cod_ter, c.nit_ter, c.nom_ter, d.cant_entregado, e.num_factura AS num_factura_clave
   FROM alm_factura_encabezado e INNER JOIN alm_factura_detalle d ON e.num_factura = d.num_factura
        LEFT JOIN tercero c ON c.cod_ter = IFNULL(e.cod_ter_cliente, e.cod_ter) LEFT JOIN tercero v ON e.cod_ter_vendedor = v.cod_ter
        LEFT JOIN seg_usuario u ON e.ide_usuario = u.ide_usuario LEFT JOIN municipio m ON c.ide_mun = m.ide_mun

@@ -362,7 +362,7 @@ Partial Class mdisysfacturacion
         '
         'col0
         '
-        Me.col0.DataPropertyName = "num_factura"
+        Me.col0.DataPropertyName = "num_factura_clave"
         Me.col0.Name = "col0"
         '
         'col1

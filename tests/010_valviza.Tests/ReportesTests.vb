@@ -105,14 +105,15 @@ Public Class ReportesTests
         Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
         Factura(n, cli, Cliente(n + 500000), art)
         Linea(n, art, 3, "LINEA 2")
+        Linea(n, art, 4, "LINEA 3")
         Dim r = Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
                                                                                   Ui.Ctl(Of RadioButton)(f, "rbtFacturacion").Checked = True
                                                                                   PorNumero(f, "Factura", n)
                                                                               End Sub).Single()
         Assert.EndsWith("\Reportes\factura.rpt", r.FileName)
-        Assert.Equal({CStr(n), CStr(n)}, Filas(r, "num_factura"))
+        Assert.Equal({CStr(n), CStr(n), CStr(n)}, Filas(r, "num_factura"))
         ' Exportar csv, twice in a session: the file the user saves holds a row per invoice line (42 cells); the
-        ' invoice's own fields (number, date, payment) only on its first line, "-" on the next
+        ' invoice's own fields (number, date, payment) only on its first line, "-" on the next ones
         Dim archivos As New List(Of String)
         Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
                                                                           Ui.Ctl(Of RadioButton)(f, "rbtFacturacion").Checked = True
@@ -124,9 +125,10 @@ Public Class ReportesTests
         Dim lineas = XDocument.Parse(File.ReadAllText(archivos(1))).Descendants(ss + "Row").Skip(2).
             Select(Function(x) x.Elements(ss + "Cell").Select(Function(c) c.Value.Replace(",0000", "")).ToList()).ToList()
         archivos.ForEach(AddressOf File.Delete)
-        Assert.Equal({42, 42}, lineas.Select(Function(x) x.Count))
+        Assert.Equal({42, 42, 42}, lineas.Select(Function(x) x.Count))
         Assert.Equal({CStr(n), "Contado", "2", "LINEA"}, {lineas(0)(0), lineas(0)(15), lineas(0)(18), lineas(0)(21)})
         Assert.Equal({"-", "-", "-", "3", "LINEA 2"}, {lineas(1)(0), lineas(1)(1), lineas(1)(15), lineas(1)(18), lineas(1)(21)})
+        Assert.Equal({"-", "-", "-", "4", "LINEA 3"}, {lineas(2)(0), lineas(2)(1), lineas(2)(15), lineas(2)(18), lineas(2)(21)})
     End Sub
 
     <Fact>
