@@ -761,8 +761,8 @@ CREATE OR REPLACE VIEW view_con_encabezado_tipo_movimiento1 AS
 CREATE OR REPLACE VIEW view_con_encabezado_detalle AS
   SELECT e.id_enc, e.num_enc, e.cod_tmc, e.id_tmc, e.fec_enc, e.des_enc, e.num_doc, e.fec_doc, e.vlr_doc, e.deb_enc, e.cre_enc,
          e.cod_ret, e.ret_enc, e.iva_enc, e.otr_des, e.obs_enc, e.num_orden_ingreso, e.num_orden_egreso,
-         d.ide_det, d.item, d.cod_ter, d.cod_cue, d.nom_cue, d.cod_cue_niif, d.nom_cue_niif, d.niif, d.des_det, d.cod_centro_costo,
-         d.deb_det, d.cre_det, d.bas_gra, d.cod_afe, d.num_afe, d.cod_pre, d.deb_pre, d.cre_pre, d.num_reg, d.reg_det, d.num_factura,
+         d.ide_det, d.item, d.cod_ter, d.cod_cue, d.nom_cue, d.cod_cue_niif, d.nom_cue_niif, d.niif, d.des_det, d.des_det AS descripcion_detalle,
+         d.cod_centro_costo, d.deb_det, d.cre_det, d.bas_gra, d.cod_afe, d.num_afe, d.cod_pre, d.deb_pre, d.cre_pre, d.num_reg, d.reg_det, d.num_factura,
          d.cod_tipo, d.cod_concepto, d.año_conciliado, d.mes_conciliado, COALESCE(t.nit_ter, '') AS nit_ter, COALESCE(t.nom_ter, '') AS nom_ter,
          COALESCE(t.dir_ter, '') AS dir_ter, tm.nom_tmc, tm.tradicional
   FROM con_encabezado_movimiento e INNER JOIN con_detalle_movimiento d ON d.id_enc = e.id_enc
@@ -818,7 +818,7 @@ CREATE OR REPLACE VIEW view_con_cartera_encabezado_detalle1 AS
        LEFT JOIN tercero t ON t.cod_ter = d.cod_tercero;
 CREATE OR REPLACE VIEW view_con_acreedor_encabezado_detalle AS
   SELECT e.cod_tipo_movimiento, e.num_encabezado, e.fec_encabezado, e.des_encabezado, e.for_pago, e.num_cuotas, e.vlr_por_pagar,
-         d.*, d.cod_tercero AS cod_ter, e.cod_tipo_movimiento AS cod_tmc, t.nit_ter, t.nom_ter
+         d.*, d.cod_tercero AS cod_ter, e.cod_tipo_movimiento AS cod_tmc, t.nit_ter, t.nom_ter, YEAR(e.fec_encabezado) AS anno
   FROM con_acreedor_encabezado e INNER JOIN con_acreedor_detalle d ON d.ide_encabezado = e.ide_encabezado
        LEFT JOIN tercero t ON t.cod_ter = d.cod_tercero;
 -- Closing, reconciliation, printing

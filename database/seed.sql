@@ -89,18 +89,33 @@ INSERT IGNORE INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, p
 INSERT IGNORE INTO nom_configuracion (ide_configuracion, nom_entidad) VALUES (1, 'COMERCIALIZADORA DEL VALLE DE PRUEBAS');
 
 -- 009
--- Seed: the traditional and NIIF voucher types of the working year
+-- Seed: the traditional and NIIF voucher types of the working year, one row per type and year for every type the
+-- menus open (the ledger views join them on type and year: a second row counts each line twice, a missing one leaves
+-- tradicional NULL and the balances drop the type). Receipts (ING) and sales invoices (FVE) are the 010 section's rows.
 UPDATE con_tipo_movimiento SET anno = 2026 WHERE anno IS NULL;
 INSERT INTO con_tipo_movimiento (anno, cod_tmc, nom_tmc, des_tmc, con_tmc, tradicional, niif)
   SELECT 2026, v.cod, v.nom, v.nom, 0, v.tra, v.nii FROM (
     SELECT 'CON' cod, 'COMPROBANTE DE CONSIGNACION' nom, 'S' tra, 'N' nii UNION ALL
     SELECT 'CDC', 'COMPROBANTE DE CONTABILIDAD', 'S', 'N' UNION ALL
+    SELECT 'CCD', 'COMPROBANTE DIARIO DE CONTABILIDAD', 'S', 'N' UNION ALL
     SELECT 'EGR', 'COMPROBANTE DE EGRESO', 'S', 'N' UNION ALL
-    SELECT 'ING', 'RECIBO DE CAJA', 'S', 'N' UNION ALL
+    SELECT 'NCR', 'NOTA CREDITO', 'S', 'N' UNION ALL
+    SELECT 'NDB', 'NOTA DEBITO', 'S', 'N' UNION ALL
+    SELECT 'AJU', 'AJUSTE CONTABLE', 'S', 'N' UNION ALL
+    SELECT 'API', 'AJUSTE POR INFLACION', 'S', 'N' UNION ALL
+    SELECT 'NDC', 'NOTA DE CONTABILIDAD', 'S', 'N' UNION ALL
     SELECT 'CCA', 'COMPROBANTE DE CIERRE', 'S', 'N' UNION ALL
     SELECT 'SIN', 'SALDOS INICIALES', 'S', 'N' UNION ALL
+    SELECT 'SIP', 'SALDOS INICIALES DE PRESUPUESTO', 'S', 'N' UNION ALL
     SELECT 'NIF', 'SALDOS INICIALES NIIF', 'N', 'S' UNION ALL
+    SELECT 'ICC', 'CANCELACION DE CUENTAS', 'N', 'S' UNION ALL
+    SELECT 'ICV', 'COSTO DE VENTA', 'N', 'S' UNION ALL
+    SELECT 'IDA', 'DEPRECIACION DE ACTIVOS FIJOS', 'N', 'S' UNION ALL
+    SELECT 'IDF', 'DETERIORO DE ACTIVOS FIJOS', 'N', 'S' UNION ALL
+    SELECT 'IDT', 'DETERIORO DE CARTERA', 'N', 'S' UNION ALL
     SELECT 'INC', 'NOTA DE CONTABILIDAD NIIF', 'N', 'S' UNION ALL
+    SELECT 'ICF', 'NOTAS CREDITO COSTO', 'N', 'S' UNION ALL
+    SELECT 'IND', 'NOTAS DEBITO COSTO', 'N', 'S' UNION ALL
     SELECT 'IRC', 'RECLASIFICACION DE CUENTAS', 'N', 'S') v
   WHERE NOT EXISTS (SELECT 1 FROM con_tipo_movimiento x WHERE x.cod_tmc = v.cod AND x.anno = 2026);
 -- Chart rows that other parts seed leave these text columns empty (NULL); the accounting code reads them as text

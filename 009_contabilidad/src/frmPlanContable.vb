@@ -54,7 +54,7 @@ Public Class frmPlanContable
         End With
     End Sub
 
-    Private Sub ImprimirPlanCuentas()
+    Friend Sub ImprimirPlanCuentas()
         Dim strSQL As String
         Dim pr As clsPermiso
 

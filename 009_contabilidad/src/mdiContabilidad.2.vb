@@ -89,9 +89,9 @@ fin:
 
     Private Sub mdiFarmacia_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         With Me.stb
-            .Items("Usuario").Text = g_strNombreUsuario
-            .Items("Nom_Completo").Text = g_strNombreCompleto
-            .Items("Año").Text = "Año: " & g_intAñoActual
+            .Items("usuario").Text = g_strNombreUsuario
+            .Items("nom_completo").Text = g_strNombreCompleto
+            .Items("año").Text = "Año: " & g_intAñoActual
             .Items("entidad").Text = g_strNombreEntidad
             .Items("nom_caja").Text = "Versión " & m_strVersion
         End With

@@ -56,6 +56,36 @@ Partial Public Class mdiContabilidad
         frmSeleccionarAno.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' The numbered sheets for the legal books (Libros Cámara de Comercio): one sheet a number, from the first to the
+    ''' last number the user gives, with the entity's name and NIT, in the report window as the books print.
+    ''' </summary>
+    Private Sub tsmNumerarHojas_Click(sender As Object, e As EventArgs) Handles tsmNumerarHojas.Click
+        Dim strDesde As String = InputBox("Digite el número de la primera hoja.", "Numerar Hojas", "1")
+        If strDesde = "" Then Exit Sub
+        Dim strHasta As String = InputBox("Digite el número de la última hoja.", "Numerar Hojas", strDesde)
+        If strHasta = "" Then Exit Sub
+        If Not IsNumeric(strDesde) OrElse Not IsNumeric(strHasta) OrElse CInt(strDesde) < 1 OrElse CInt(strHasta) < CInt(strDesde) Then
+            MsgBox("Digite los números de la primera y la última hoja: la última no puede ser menor que la primera.", MsgBoxStyle.Information, g_strApp)
+            Exit Sub
+        End If
+        Dim dtHojas As New DataTable("t")
+        dtHojas.Columns.Add("num_hoja", GetType(Integer))
+        For intHoja As Integer = CInt(strDesde) To CInt(strHasta)
+            dtHojas.Rows.Add(intHoja)
+        Next
+        With frmReporteNet
+            .Text = "Numerar Hojas"
+            With .g_Reporte
+                .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Numerar_Hojas.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
+                .DataDefinition.FormulaFields("Entidad").Text = "'" & UCase(g_strNombreEntidad) & "'"
+                .DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
+                .SetDataSource(dtHojas)
+            End With
+            .ShowDialog()
+        End With
+    End Sub
+
     ' ---- Balances over a month range (frmSelAnoContraloria) ----
 
     ''' <summary>The trial balance's flag is set before the selector is created: its New enables the level and third-party choices.</summary>
@@ -97,6 +127,13 @@ Partial Public Class mdiContabilidad
     Private Sub tsmListadoMovimientosCuentaTerceros_Click(sender As Object, e As EventArgs) Handles tsmListadoMovimientosCuentaTerceros.Click
         frmRangosMovCuenta.blnImpListadoMovCuenta = True
         frmRangosMovCuenta.ShowDialog()
+    End Sub
+
+    ''' <summary>The chart of accounts of the working year, printed as the chart window's own print does it.</summary>
+    Private Sub tsmPlanCuentas_Click(sender As Object, e As EventArgs) Handles tsmPlanCuentas.Click
+        Using frmPlan As New frmPlanContable
+            frmPlan.ImprimirPlanCuentas()
+        End Using
     End Sub
 
     Private Sub InformaciònExogenaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InformaciònExogenaToolStripMenuItem.Click
