@@ -224,4 +224,25 @@ L0:
         End With
     End Sub
 
+    ''' <summary>The rows of a query on cn (inside g_Tran while one is open), with its values as @p0, @p1...</summary>
+    Friend Function f_dtConsulta(ByVal SQL As String, ByVal ParamArray Valores() As Object) As DataTable
+        Dim cmd As New SqlCommand(SQL, cn, g_Tran)
+        For i As Integer = 0 To Valores.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, Valores(i))
+        Next
+        Dim dt As New DataTable
+        Dim da As New SqlDataAdapter(cmd)
+        da.Fill(dt)
+        Return dt
+    End Function
+
+    ''' <summary>Runs a statement on cn inside g_Tran, with its values as @p0, @p1...</summary>
+    Friend Sub EjecutarSQL(ByVal SQL As String, ByVal ParamArray Valores() As Object)
+        Dim cmd As New SqlCommand(SQL, cn, g_Tran)
+        For i As Integer = 0 To Valores.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, Valores(i))
+        Next
+        cmd.ExecuteNonQuery()
+    End Sub
+
 End Module

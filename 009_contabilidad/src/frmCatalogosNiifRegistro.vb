@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Ventana de registro de un catálogo: campos apilados con su título y los botones Guardar/Cancelar. Guardar
 ''' valida con f_blnDatosCorrectos y escribe con Guardar dentro de una transacción sobre cn; g_blnEditando
@@ -34,23 +32,8 @@ Public Class frmRegistroBase
         pnlCampos.Controls.Add(ctl)
     End Sub
 
-    Protected Sub EjecutarSQL(ByVal SQL As String, ByVal ParamArray Valores() As Object)
-        Dim cmd As New SqlCommand(SQL, cn, g_Tran)
-        For i As Integer = 0 To Valores.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-        Next
-        cmd.ExecuteNonQuery()
-    End Sub
-
     Protected Function f_blnExiste(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Boolean
-        Dim cmd As New SqlCommand(SQL, cn, g_Tran)
-        For i As Integer = 0 To Valores.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-        Next
-        Dim dt As New DataTable
-        Dim da As New SqlDataAdapter(cmd)
-        da.Fill(dt)
-        Return dt.Rows.Count > 0
+        Return f_dtConsulta(SQL, Valores).Rows.Count > 0
     End Function
 
     Protected Function f_blnRequerido(ByVal ParamArray Cajas() As TextBox) As Boolean

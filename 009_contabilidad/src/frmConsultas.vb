@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Ventana de consulta: una rejilla de sólo lectura llenada con una consulta con parámetros, y un botón Cerrar.
 ''' </summary>
@@ -23,17 +21,6 @@ Public Class frmConsultaBase
         StartPosition = FormStartPosition.CenterScreen
         CancelButton = btnCerrar
     End Sub
-
-    Protected Function f_dtConsulta(ByVal SQL As String, ByVal ParamArray Valores() As Object) As DataTable
-        Dim cmd As New SqlCommand(SQL, cn)
-        For i As Integer = 0 To Valores.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-        Next
-        Dim dt As New DataTable("t")
-        Dim da As New SqlDataAdapter(cmd)
-        da.Fill(dt)
-        Return dt
-    End Function
 
     Private Sub btnCerrar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCerrar.Click
         Me.Close()

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' An invoice, once saved, is also the receivable (FVE: con_cartera_*) or the payable (FCO: con_acreedor_*) of its
 ''' third parties: one header for the invoice number (a single fixed instalment) and one instalment a line that carries a

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Registro de un comprobante contable: encabezado (número, fecha, descripción, documento) y sus líneas
 ''' (cuenta, cuenta NIIF, tercero, centro de costo, débito, crédito). El tipo de comprobante llega en Tag y el
@@ -102,25 +100,6 @@ Public Class frmMovimientoContabilidadRegistro
 
     Private Sub frm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
-    End Sub
-
-    Private Function f_dtConsulta(ByVal SQL As String, ByVal ParamArray Valores() As Object) As DataTable
-        Dim cmd As New SqlCommand(SQL, cn, g_Tran)
-        For i As Integer = 0 To Valores.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-        Next
-        Dim dt As New DataTable
-        Dim da As New SqlDataAdapter(cmd)
-        da.Fill(dt)
-        Return dt
-    End Function
-
-    Private Sub EjecutarSQL(ByVal SQL As String, ByVal ParamArray Valores() As Object)
-        Dim cmd As New SqlCommand(SQL, cn, g_Tran)
-        For i As Integer = 0 To Valores.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-        Next
-        cmd.ExecuteNonQuery()
     End Sub
 
     ''' <summary>Consecutivo siguiente del tipo de comprobante en el año de trabajo.</summary>
