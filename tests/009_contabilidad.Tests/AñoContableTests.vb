@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>CON-09: a new accounting year copies the chart and the voucher types of the previous one.</summary>
 Public Class AñoContableTests
     <Fact>

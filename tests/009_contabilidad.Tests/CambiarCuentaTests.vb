@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>CON-13: replacing an account in every movement of a year.</summary>
 Public Class CambiarCuentaTests
     <Fact>

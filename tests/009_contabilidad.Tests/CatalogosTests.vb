@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Catalogues opened from the menu as list windows with their record dialogs: voucher types (CON-24), closed periods
 ''' (CON-26), impairment periods (CON-29), NIIF types (CON-30).

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>CON-02 / CON-06: vouchers through their list (frmMovContabilidad, frmMovContabilidadniif) and the editor it opens.</summary>
 Public Class ComprobanteTests
     Private Shared Function Abrir(Tipo As String, Titulo As String) As frmMovContabilidad

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>CON-11: bank reconciliation by cheques: year and month, kind, cash/bank account, then mark a movement.</summary>
 Public Class ConciliacionTests
     ''' <summary>

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Reports over a month range and the NIIF statements: balance by CGN CHIP and NIIF balance (CON-16), NIIF financial
 ''' statements and disclosures (CON-17), withholding certificate (CON-21). Each opened from its menu item.

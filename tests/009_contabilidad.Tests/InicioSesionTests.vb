@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>Start: the login lists the catalogue's company, opens its database and accepts the admin user.</summary>
 Public Class InicioSesionTests
     Private Shared Function Abrir() As frmInicioSesion2

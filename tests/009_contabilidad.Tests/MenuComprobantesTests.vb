@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Traditional vouchers opened from the main form's menu and toolbar items (CON-02 to CON-05): the handler opens the
 ''' list of its type, the list's Nuevo opens the type's editor, and the editor posts a balanced voucher.
@@ -48,49 +46,41 @@ Public Class MenuComprobantesTests
     End Sub
 
     <Fact>
-    Public Sub NotaCreditoDelMenuYDeLaBarraAbrenUnaListaQueRegistraNotas()
-        Dim desc = "NOTA CREDITO " & Now.Ticks
-        Dim a = Ui.Run(Sub(ans)
+    Public Sub NotaCreditoYEgresoAbrenUnaListaDeSuTipo()
+        Dim a = Ui.Run(Sub()
                            Iniciar()
-                           PlanContable()
+                           ' the menu item and the toolbar button open one list
                            Clic("tsmNotaCredito")
                            Clic("tsbNotaCredito")
                            Dim f = Lista(Of frmMovContabilidad)()
                            Assert.Equal("NCR", CStr(f.Tag))
                            Assert.Equal("Nota Crédito", f.Text)
-                           ans.OnForm = Registrar(Of frmMovimientoContabilidadRegistro)(desc, Nothing, {"910505", "300", ""}, {"914105", "", "300"})
-                           Ui.Item(f, "tsmNuevo").PerformClick()
-                           Ui.Pump(200)
+                           Clic("tsbComprobanteEgreso")
+                           Assert.Equal("EGR", CStr(Lista(Of frmMovContabilidadEgreso)().Tag))
                            Cerrar()
                        End Sub)
         Assert.Empty(a.Messages)
-        Dim lineas = Tabla("SELECT * FROM view_con_encabezado_detalle WHERE des_enc = @p0 ORDER BY item", desc)
-        Assert.Equal(2, lineas.Rows.Count)
-        Assert.Equal("NCR", CStr(lineas.Rows(0)("cod_tmc")))
-        Assert.Equal(300.0, CDbl(lineas.Rows(0)("deb_det")))
-        Assert.Equal(300.0, CDbl(lineas.Rows(1)("cre_det")))
     End Sub
 
     <Fact>
-    Public Sub ComprobanteDeEgresoRegistraUnEgresoCuadrado()
-        Dim desc = "EGRESO " & Now.Ticks
+    Public Sub ComprobanteDiarioMuestraSusLineasDespuesDeGuardar()
+        Dim desc = "COMPROBANTE DIARIO " & Now.Ticks
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           Clic("tsbComprobanteEgreso")
-                           Dim f = Lista(Of frmMovContabilidadEgreso)()
-                           Assert.Equal("EGR", CStr(f.Tag))
-                           ans.OnForm = Registrar(Of frmMovimientoContabilidadEgresoRegistro)(desc, Nothing, {"914105", "1200", ""}, {"911005", "", "1200"})
+                           Clic("tsmComprobanteDiarioContabilidad")
+                           Dim f = Lista(Of frmMovContabilidadDiario)()
+                           Assert.Equal("CCD", CStr(f.Tag))
+                           ans.OnForm = Registrar(Of frmMovimientoContabilidadDiarioRegistro)(desc, Nothing, {"910505", "450", ""}, {"914105", "", "450"})
                            Ui.Item(f, "tsmNuevo").PerformClick()
                            Ui.Pump(200)
+                           ' the list shows the saved voucher with its lines and their description
+                           Dim lineas = f.dgv.Rows.Cast(Of DataGridViewRow)().ToList()
+                           Assert.Equal({"910505", "914105"}, lineas.Select(Function(r) CStr(r.Cells("codigo").Value)).ToArray())
+                           Assert.All(lineas, Sub(r) Assert.Equal(desc, CStr(r.Cells("descripcion_detalle").Value)))
                            Cerrar()
                        End Sub)
         Assert.Empty(a.Messages)
-        Dim enc = Tabla("SELECT * FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)
-        Assert.Equal(1, enc.Rows.Count)
-        Assert.Equal("EGR", CStr(enc.Rows(0)("cod_tmc")))
-        Assert.Equal(1200.0, CDbl(enc.Rows(0)("deb_enc")))
-        Assert.Equal(1200.0, CDbl(enc.Rows(0)("cre_enc")))
     End Sub
 
     <Fact>

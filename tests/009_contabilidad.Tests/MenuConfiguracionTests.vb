@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Configuration and tools items of the main form's menu (CON-25, user data, update check): each opens its window as
 ''' the handler does, and the window saves what the user types.
@@ -118,8 +116,15 @@ Public Class MenuConfiguracionTests
                                                                                        r.txtUsuarioNombreCompletoNuevo.Text = "ADMINISTRADOR CONTABLE"
                                                                                        Ui.Ctl(Of Button)(r, "btnAceptar").PerformClick()
                                                                                    End Sub)
-                               MenuComprobantesTests.Clic("nom_completo")
-                               Assert.Equal("ADMINISTRADOR CONTABLE", MenuComprobantesTests.Mdi.stb.Items("nom_completo").Text)
+                               ' a mouse click on the name in the status bar, as Mono's ToolStrip.OnMouseUp runs it over the item (the hidden main
+                               ' window tracks no pointer): the bar's ItemClicked shows the session again, the name's Click opens the dialog
+                               Dim barra = MenuComprobantesTests.Mdi.stb
+                               GetType(ToolStrip).GetField("mouse_currently_over", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(barra, MenuComprobantesTests.Mdi.nom_completo)
+                               Ui.Invoke(barra, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                               Ui.Pump(200)
+                               With MenuComprobantesTests.Mdi
+                                   Assert.Equal({"admin", "Año: 2026", "ADMINISTRADOR CONTABLE"}, {.usuario.Text, .año.Text, .nom_completo.Text})
+                               End With
                            End Sub)
             Assert.Equal({"Los datos anteriores no coiciden, verifíquelos e intente nuevamente."}, a.Messages.ToArray())
             Assert.Equal("ADMINISTRADOR CONTABLE", CStr(Valor("SELECT nom_completo FROM seg_usuario WHERE ide_usuario = 1")))

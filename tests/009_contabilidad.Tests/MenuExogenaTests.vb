@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Exogenous information (CON-22), format 1001 "Pagos o abonos en cuenta y retenciones practicadas", from the main
 ''' form's menu: the withholdings of the year's payment vouchers reach the report per third party and DIAN concept.

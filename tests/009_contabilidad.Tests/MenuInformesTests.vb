@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Reports opened from the main form's menu (CON-15, CON-16, CON-18, CON-19): the handler sets the flag its selector
 ''' branches on, the selector takes the period, and the report viewer receives the rows the program computed.
@@ -29,10 +27,10 @@ Public Class MenuInformesTests
                End Function
     End Function
 
-    ''' <summary>A customer or supplier for the invoices of a test.</summary>
-    Friend Shared Function Tercero(Nombre As String) As String
+    ''' <summary>A customer (Tipo C) or supplier (Tipo P) for the invoices of a test.</summary>
+    Friend Shared Function Tercero(Nombre As String, Optional Tipo As String = "C") As String
         Dim cod = "T" & (Now.Ticks Mod 99999999)
-        Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter, tel_ter, cod_tipo) VALUES (@p0, @p0, @p1, 'CALLE 1', '5550000', 'C')", cod, Nombre)
+        Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter, tel_ter, cod_tipo) VALUES (@p0, @p0, @p1, 'CALLE 1', '5550000', @p2)", cod, Nombre, Tipo)
         Return cod
     End Function
 
@@ -126,10 +124,11 @@ Public Class MenuInformesTests
         Dim desc = "COMPRA A CREDITO " & Now.Ticks
         Dim prov As String = Nothing
         Dim vistos As New Informes
+        Dim meses As String() = Nothing
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           prov = Tercero("PROVEEDOR " & desc)
+                           prov = Tercero("PROVEEDOR " & desc, "P")
                            MenuComprobantesTests.Clic("tsbFacturaCompra")
                            Dim f = MenuComprobantesTests.Mdi.MdiChildren.OfType(Of frmMovContabilidadFactura)().Single()
                            ans.OnForm = Function(r)
@@ -153,8 +152,26 @@ Public Class MenuInformesTests
                                                       Aceptar(d)
                                                   End Sub, vistos)
                            MenuComprobantesTests.Clic("tsmEstadoGeneralCorriente_Click")
+                           ' the detailed statement: the supplier found by name, the invoice in its month
+                           ans.OnForm = Function(e)
+                                            If Not TypeOf e Is frmCuentaCobrarCuentaPagar Then Return False
+                                            Dim leer As Action = Nothing
+                                            leer = Sub()
+                                                       If Not e.Visible Then e.BeginInvoke(leer) : Return
+                                                       Dim d = DirectCast(e, frmCuentaCobrarCuentaPagar)
+                                                       d.txtEstadoDetallado.Text = "PROVEEDOR " & desc
+                                                       d.btnBuscarEstadoDetallado.PerformClick()
+                                                       meses = d.grdEstadoDetallado.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+                                                       e.Close()
+                                                   End Sub
+                                            e.BeginInvoke(leer)
+                                            Return True
+                                        End Function
+                           MenuComprobantesTests.Clic("tsmEstadoDetalladodeAcreedores")
                        End Sub)
         Assert.Empty(a.Messages)
+        Assert.Equal(640.0, CDbl(meses(2)))
+        Assert.Equal(640.0, meses.Take(12).Sum(Function(m) CDbl(m)))
         Dim mia = vistos.Filas.Single().Single(Function(r) CStr(r("cod_ter")) = prov)
         Assert.Equal("FCO", CStr(mia("cod_tipo_movimiento")))
         Assert.Equal("911005", CStr(mia("cod_cuenta")))
@@ -213,14 +230,68 @@ Public Class MenuInformesTests
         Assert.Equal("Balance General Consolidado", v.Titulos(4))
     End Sub
 
+    ''' <summary>
+    ''' The trial balance of a month holding one voucher of each of these types (receipts among them) counts each line once:
+    ''' its movement is the hand count of the vouchers.
+    ''' </summary>
     <Fact>
-    Public Sub BalanceDePruebaSumaElMovimientoDelRangoDeMeses()
-        Dim v = Informe("tsmBalancePrueba", "BALANCE PRUEBA " & Now.Ticks)
-        Dim caja = v.Filas.Single().Single(Function(r) CStr(r("cod_cue")) = "910505")
-        Dim debitos = CDbl(Valor("SELECT SUM(deb_det) FROM view_con_encabezado_detalle WHERE cod_cue = '910505' AND fec_enc BETWEEN '2026-01-01' AND '2026-03-31'"))
-        Assert.True(debitos >= 250)
-        Assert.Equal(debitos, CDbl(caja("mov_deb")))
-        Assert.Equal(CDbl(caja("sal_ant")) + debitos - CDbl(caja("mov_cre")), CDbl(caja("sal_mes")))
+    Public Sub BalanceDePruebaCuentaCadaComprobanteUnaVez()
+        Dim desc = "BALANCE DE PRUEBA " & Now.Ticks
+        Dim vistos As New Informes
+        Sql("DELETE FROM con_detalle_movimiento WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento WHERE des_enc LIKE @p0)", "BALANCE DE PRUEBA %")
+        Sql("DELETE FROM con_encabezado_movimiento WHERE des_enc LIKE @p0", "BALANCE DE PRUEBA %")
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Sql("UPDATE contabilidad SET cod_ter = '' WHERE cod_cue LIKE '9%' AND anno_con = @p0", Anno)
+                           ' 100 CDC, 200 ING, 300 EGR, 400 FVE, 500 FCO, 600 CCD: cash debited, revenue credited, 2,100 each
+                           For i = 0 To 5
+                               ReportesTests.Comprobante(desc, New Date(2026, 9, 15), 100 * (i + 1), {"CDC", "ING", "EGR", "FVE", "FCO", "CCD"}(i))
+                           Next
+                           ans.OnForm = Responder(Sub(s)
+                                                      Dim y = DirectCast(s, frmSelAnoContraloria)
+                                                      y.txtAnno.Text = "2026" : y.cboMesInicio.SelectedIndex = 8 : y.cboMesFin.SelectedIndex = 8
+                                                      Aceptar(y)
+                                                  End Sub, vistos)
+                           MenuComprobantesTests.Clic("tsmBalancePrueba")
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Dim cuenta = Function(c As String) vistos.Filas.Single().Single(Function(r) CStr(r("cod_cue")) = c)
+        Assert.Equal({2100.0, 0.0}, {CDbl(cuenta("910505")("mov_deb")), CDbl(cuenta("910505")("mov_cre"))})
+        Assert.Equal({0.0, 2100.0}, {CDbl(cuenta("914105")("mov_deb")), CDbl(cuenta("914105")("mov_cre"))})
+        Assert.Equal(CDbl(cuenta("910505")("sal_ant")) + 2100, CDbl(cuenta("910505")("sal_mes")))
+    End Sub
+
+    ''' <summary>
+    ''' Numerar Hojas prints one sheet a number, from the first to the last the user gives; Plan de Cuentas prints the chart
+    ''' of the working year; both with the entity's name.
+    ''' </summary>
+    <Fact>
+    Public Sub NumerarHojasYPlanDeCuentasSeImprimenDelMenu()
+        Dim vistos As New Informes
+        Dim entidades As New List(Of String)
+        Dim numeros As New Queue(Of String)({"5", "8"})
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           ' the input boxes: the first and the last sheet, then OK
+                           Dim respuesta = Responder(Sub(f)
+                                                         Todos(f).OfType(Of TextBox)().First().Text = numeros.Dequeue()
+                                                         DirectCast(f.AcceptButton, Button).PerformClick()
+                                                     End Sub, vistos)
+                           ans.OnForm = Function(f)
+                                            If TypeOf f Is frmReporteNet Then entidades.Add(DirectCast(f, frmReporteNet).g_Reporte.DataDefinition.FormulaFields("Entidad").Text)
+                                            Return respuesta(f)
+                                        End Function
+                           MenuComprobantesTests.Clic("tsmNumerarHojas")
+                           MenuComprobantesTests.Clic("tsmPlanCuentas")
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Assert.Equal({"Numerar Hojas", "Plan Contable"}, vistos.Titulos.ToArray())
+        Assert.Equal({5, 6, 7, 8}, vistos.Filas(0).Select(Function(r) CInt(r("num_hoja"))).ToArray())
+        Assert.Contains(vistos.Filas(1), Function(r) CStr(r("cod_cue")) = "910505")
+        Assert.All(vistos.Filas(1), Sub(r) Assert.Equal(Anno, CInt(r("anno_con"))))
+        Assert.All(entidades, Sub(e) Assert.Equal("'COMERCIALIZADORA DEL VALLE DE PRUEBAS'", e))
     End Sub
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Impairment and reclassification (CON-31) and the balanced scorecard (CON-32), opened from the main form's menu.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Budget (CON-23), exogenous information (CON-22) and withholdings by month (CON-20) from the main form's menu.
 ''' </summary>

@@ -1,16 +1,14 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Reports and windows reached through the shared selectors (frmRangos, frmSeleccionarAno): the ledger between dates
 ''' (CON-14) and the chart of accounts (CON-01). The report viewer (frmReporteNet) receives the rows the program computed.
 ''' </summary>
 Public Class ReportesTests
-    ''' <summary>A balanced voucher of type CON on the given day, written straight to the tables.</summary>
-    Friend Shared Sub Comprobante(Descripcion As String, Fecha As Date, Valor As Double)
+    ''' <summary>A balanced voucher (of type CON unless Tipo says) on the given day, written straight to the tables.</summary>
+    Friend Shared Sub Comprobante(Descripcion As String, Fecha As Date, Valor As Double, Optional Tipo As String = "CON")
         Dim id = CInt(Sesion.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
         Dim det = CInt(Sesion.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
-        Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, 'CON', @p1, @p2, @p3, @p3, @p3)",
-            id, Fecha, Descripcion, Valor)
+        Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p4, @p1, @p2, @p3, @p3, @p3)",
+            id, Fecha, Descripcion, Valor, Tipo)
         Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &
             "VALUES (@p0, @p1, 1, '910505', 'CAJA DE PRUEBA', '910505', 'CAJA DE PRUEBA', @p2, @p3, 0)", det + 1, id, Descripcion, Valor)
         Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &

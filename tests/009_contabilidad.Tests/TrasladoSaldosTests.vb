@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>CON-10: the year-end balances of classes 1 to 3 become the next year's opening balances, up the account tree.</summary>
 Public Class TrasladoSaldosTests
     <Fact>

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' NIIF mapping (CON-28), graphs and statistics (CON-33), third parties (CON-34) and the utilities of the main window
 ''' (CON-35), each from its menu item or toolbar button.
