@@ -26,9 +26,9 @@ Public Class AñoContableTests
             Assert.Contains("El proceso terminó satisfactoriamente.", a.Messages)
             Assert.Equal(CInt(Valor("SELECT COUNT(*) FROM contabilidad WHERE anno_con = @p0", Anno)),
                          CInt(Valor("SELECT COUNT(*) FROM contabilidad WHERE anno_con = @p0", Nuevo)))
-            Assert.Equal("CAJA DE PRUEBA", CStr(Valor("SELECT nom_cue FROM contabilidad WHERE anno_con = @p0 AND cod_cue = '910505'", Nuevo)))
-            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_tipo_movimiento WHERE anno = @p0 AND cod_tmc IN ('SIN', 'NIF')", Nuevo)))
-            Assert.Equal(Nuevo & "0000", CStr(Valor("SELECT con_tmc FROM con_tipo_movimiento WHERE anno = @p0 AND cod_tmc = 'CON'", Nuevo)))
+            Assert.Equal("CAJA DE PRUEBA", CStr(Valor("SELECT nom_cue FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1", Nuevo, "910505")))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_tipo_movimiento WHERE anno = @p0 AND cod_tmc IN (@p1, @p2)", Nuevo, "SIN", "NIF")))
+            Assert.Equal(Nuevo & "0000", CStr(Valor("SELECT con_tmc FROM con_tipo_movimiento WHERE anno = @p0 AND cod_tmc = @p1", Nuevo, "CON")))
         Finally
             Sql("DELETE FROM contabilidad WHERE anno_con = @p0", Nuevo)
             Sql("DELETE FROM con_tipo_movimiento WHERE anno = @p0", Nuevo)

@@ -6,9 +6,9 @@ Public Class CambiarCuentaTests
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           Sql("DELETE FROM con_detalle_movimiento WHERE cod_cue = '911005'")
+                           Sql("DELETE FROM con_detalle_movimiento WHERE cod_cue = @p0", "911005")
                            ReportesTests.Comprobante(desc, New Date(2026, 5, 5), 40)
-                           Sql("UPDATE con_detalle_movimiento SET cod_cue = '911005', nom_cue = 'BANCO DE PRUEBA' WHERE des_det = @p0 AND cod_cue = '910505'", desc)
+                           Sql("UPDATE con_detalle_movimiento SET cod_cue = @p1, nom_cue = @p2 WHERE des_det = @p0 AND cod_cue = @p3", desc, "911005", "BANCO DE PRUEBA", "910505")
                            ans.OnForm = Function(f)
                                             If Not TypeOf f Is frmCambiarCuentaContable Then Return False
                                             f.BeginInvoke(Sub()
@@ -25,9 +25,9 @@ Public Class CambiarCuentaTests
                            Global.contabilidad.My.MyProject.Forms.frmCambiarCuentaContable.ShowDialog()
                        End Sub)
         Assert.Contains("Cambio realizado con éxito...", a.Messages)
-        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_detalle_movimiento WHERE cod_cue = '911005'")))
-        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM view_con_encabezado_detalle WHERE des_enc = @p0 AND cod_cue IN ('910505', '914105')", desc)))
-        Assert.Equal("CAJA DE PRUEBA", CStr(Valor("SELECT nom_cue FROM con_detalle_movimiento WHERE des_det = @p0 AND item = 1", desc)))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_detalle_movimiento WHERE cod_cue = @p0", "911005")))
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM view_con_encabezado_detalle WHERE des_enc = @p0 AND cod_cue IN (@p1, @p2)", desc, "910505", "914105")))
+        Assert.Equal("CAJA DE PRUEBA", CStr(Valor("SELECT nom_cue FROM con_detalle_movimiento WHERE des_det = @p0 AND item = @p1", desc, 1)))
     End Sub
 
     <Fact>

@@ -39,7 +39,7 @@ Public Class CatalogosTests
 
     <Fact>
     Public Sub PeriodoCerradoRechazaComprobantesConFechaEnEl()
-        Sql("DELETE FROM con_periodo_cierre WHERE fecha_inicial = '2026-02-01'")
+        Sql("DELETE FROM con_periodo_cierre WHERE fecha_inicial = @p0", New Date(2026, 2, 1))
         Dim desc = "EN PERIODO CERRADO " & Now.Ticks
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
@@ -69,7 +69,7 @@ Public Class CatalogosTests
                        End Sub, DialogResult.Yes)
         Assert.Contains("No se puede realizar esta operación porque el período se encuentra cerrado.", a.Messages)
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)))
-        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM con_periodo_cierre WHERE fecha_inicial = '2026-02-01' AND ide_usuario = 1")))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM con_periodo_cierre WHERE fecha_inicial = @p0 AND ide_usuario = @p1", New Date(2026, 2, 1), 1)))
     End Sub
 
     <Fact>
@@ -123,7 +123,7 @@ Public Class CatalogosTests
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           Sql("UPDATE contabilidad SET sal_corriente = 'N', cod_ter = '' WHERE anno_con = @p0 AND cod_cue LIKE '9%'", Anno)
+                           Sql("UPDATE contabilidad SET sal_corriente = @p1, cod_ter = @p2 WHERE anno_con = @p0 AND cod_cue LIKE @p3", Anno, "N", "", "9%")
                            ans.OnForm = Function(f)
                                             If Not TypeOf f Is frmChipConfigiracionCuenta Then Return False
                                             f.BeginInvoke(Sub()
@@ -145,7 +145,7 @@ Public Class CatalogosTests
                            End Try
                        End Sub, DialogResult.Yes)
         Assert.Contains("Desea guardar los cambios realizados?.", a.Messages)
-        Dim estado = Tabla("SELECT cod_cue, sal_corriente FROM contabilidad WHERE anno_con = @p0 AND cod_cue LIKE '9%' ORDER BY cod_cue", Anno).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r(0)), Function(r) CStr(r(1)))
+        Dim estado = Tabla("SELECT cod_cue, sal_corriente FROM contabilidad WHERE anno_con = @p0 AND cod_cue LIKE @p1 ORDER BY cod_cue", Anno, "9%").Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r(0)), Function(r) CStr(r(1)))
         ' every listed account (levels 1 to 4) keeps the state of its own check box
         Assert.Equal("S", estado("91"))
         Assert.All({"9", "910505", "911005", "914105"}, Sub(c) Assert.Equal("N", estado(c)))

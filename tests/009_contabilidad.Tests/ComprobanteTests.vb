@@ -11,7 +11,7 @@ Public Class ComprobanteTests
     <Fact>
     Public Sub ComprobanteCuadradoMueveLosSaldosDeSusCuentas()
         Dim desc = "CONSIGNACION PRUEBA " & Now.Ticks
-        Dim antes = CDbl(Valor("SELECT COALESCE(SUM(deb_det - cre_det), 0) FROM view_con_encabezado_detalle WHERE cod_cue = '910505' AND YEAR(fec_enc) = @p0", Anno))
+        Dim antes = CDbl(Valor("SELECT COALESCE(SUM(deb_det - cre_det), 0) FROM view_con_encabezado_detalle WHERE cod_cue = @p1 AND YEAR(fec_enc) = @p0", Anno, "910505"))
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
@@ -31,9 +31,9 @@ Public Class ComprobanteTests
         Assert.Equal("CON", CStr(enc.Rows(0)("cod_tmc")))
         Assert.Equal(1500.5, CDbl(enc.Rows(0)("deb_enc")))
         Assert.Equal(1500.5, CDbl(enc.Rows(0)("cre_enc")))
-        Dim despues = CDbl(Valor("SELECT SUM(deb_det - cre_det) FROM view_con_encabezado_detalle WHERE cod_cue = '910505' AND YEAR(fec_enc) = @p0", Anno))
+        Dim despues = CDbl(Valor("SELECT SUM(deb_det - cre_det) FROM view_con_encabezado_detalle WHERE cod_cue = @p1 AND YEAR(fec_enc) = @p0", Anno, "910505"))
         Assert.Equal(antes + 1500.5, despues)
-        Assert.Equal(-1500.5, CDbl(Valor("SELECT SUM(deb_det - cre_det) FROM view_con_encabezado_detalle WHERE cod_cue = '914105' AND des_enc = @p0", desc)))
+        Assert.Equal(-1500.5, CDbl(Valor("SELECT SUM(deb_det - cre_det) FROM view_con_encabezado_detalle WHERE cod_cue = @p1 AND des_enc = @p0", desc, "914105")))
     End Sub
 
     <Fact>

@@ -32,10 +32,10 @@ Public Class ConciliacionTests
                            Dim id = CInt(Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
                            ideDet = CInt(Valor("SELECT COALESCE(MAX(ide_det), 0) + 1 FROM con_detalle_movimiento"))
                            ' a customer's cheque (CH-id) consigned into cash; a bank line may have no third party
-                           Sql("INSERT IGNORE INTO tercero (cod_ter, nit_ter, nom_ter) VALUES ('800800', '800800', 'CLIENTE DE CONCILIACION')")
-                           Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, num_doc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, 'CON', '2026-05-14', @p1, CONCAT('CH-', @p0), 120, 120, 120)", id, desc)
-                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, des_det, deb_det, cre_det, cod_ter, reg_det) VALUES (@p0, @p1, 1, '110505', 'CAJA GENERAL', '110505', @p2, 120, 0, @p3, 'N')", ideDet, id, desc, Tercero)
-                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, des_det, deb_det, cre_det, cod_ter, reg_det) VALUES (@p0, @p1, 2, '413505', 'VENTA DE MERCANCIAS', '413505', @p2, 0, 120, '', 'N')", ideDet + 1, id, desc)
+                           Sql("INSERT IGNORE INTO tercero (cod_ter, nit_ter, nom_ter) VALUES (@p0, @p0, @p1)", "800800", "CLIENTE DE CONCILIACION")
+                           Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, num_doc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p2, @p3, @p1, @p4, @p5, @p5, @p5)", id, desc, "CON", New Date(2026, 5, 14), "CH-" & id, 120)
+                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, des_det, deb_det, cre_det, cod_ter, reg_det) VALUES (@p0, @p1, @p4, @p5, @p6, @p5, @p2, @p7, @p8, @p3, @p9)", ideDet, id, desc, Tercero, 1, "110505", "CAJA GENERAL", 120, 0, "N")
+                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, des_det, deb_det, cre_det, cod_ter, reg_det) VALUES (@p0, @p1, @p3, @p4, @p5, @p4, @p2, @p6, @p7, @p8, @p9)", ideDet + 1, id, desc, 2, "413505", "VENTA DE MERCANCIAS", 0, 120, "", "N")
                            ans.OnForm = Function(f)
                                             Select Case True
                                                 Case TypeOf f Is frmSeleccionarAno

@@ -18,7 +18,7 @@ Public Class InformesNiifTests
         For Each l In Lineas
             det += 1
             Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, cod_ter, niif, reg_det, cod_concepto) " &
-                "VALUES (@p0, @p1, @p0, @p2, @p2, @p2, @p2, @p3, @p4, @p5, @p6, 'S', 'N', @p7)", det, id, CStr(l(0)), Descripcion, CDbl(l(1)), CDbl(l(2)), Tercero, If(l.Length > 3, l(3), ""))
+                "VALUES (@p0, @p1, @p0, @p2, @p2, @p2, @p2, @p3, @p4, @p5, @p6, @p8, @p9, @p7)", det, id, CStr(l(0)), Descripcion, CDbl(l(1)), CDbl(l(2)), Tercero, If(l.Length > 3, l(3), ""), "S", "N")
         Next
     End Sub
 
@@ -60,12 +60,12 @@ Public Class InformesNiifTests
                            Iniciar()
                            PlanContable()
                            Sql("INSERT INTO con_tipo_niif (cod_tipo, nom_tipo) VALUES (@p0, @p1)", tipo, "ESTADO " & tipo)
-                           Sql("INSERT INTO con_concepto_niif (cod_concepto, cod_tipo, nom_concepto, orden, formula, suma, cod_nota, val_enero) VALUES (@p0, @p1, 'CAJA DE PRUEBA', '1', 'N', 'S', @p2, 0)", concepto, tipo, nota)
+                           Sql("INSERT INTO con_concepto_niif (cod_concepto, cod_tipo, nom_concepto, orden, formula, suma, cod_nota, val_enero) VALUES (@p0, @p1, @p3, @p4, @p5, @p6, @p2, @p7)", concepto, tipo, nota, "CAJA DE PRUEBA", "1", "N", "S", 0)
                            ' an account of its own (class 8, parent "-"), mapped to the concept
                            Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_depende_niif, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, sal_0_niif) " &
-                               "VALUES (@p0, @p1, '-', '-', 'BANCO NIIF DE PRUEBA', 'S', 4, 'D', 'N', 'N', '', @p1, 'BANCO NIIF DE PRUEBA', 'S', 'S', 0)", Anno, cuenta)
-                           Sql("INSERT INTO con_concepto_cuenta_niif (cod_concepto, cod_tipo, cod_cue, nom_cue) VALUES (@p0, @p1, @p2, 'BANCO NIIF DE PRUEBA')", concepto, tipo, cuenta)
-                           Sql("INSERT INTO con_revelaciones_niif (cod_nota, nota, cod_concepto, cod_tipo, anno, principal, mostrar) VALUES (@p0, 'NOTA DE PRUEBA', @p1, @p2, @p3, 'S', 'S')", nota, concepto, tipo, Anno)
+                               "VALUES (@p0, @p1, @p2, @p2, @p3, @p4, @p5, @p6, @p7, @p7, @p8, @p1, @p3, @p4, @p4, @p9)", Anno, cuenta, "-", "BANCO NIIF DE PRUEBA", "S", 4, "D", "N", "", 0)
+                           Sql("INSERT INTO con_concepto_cuenta_niif (cod_concepto, cod_tipo, cod_cue, nom_cue) VALUES (@p0, @p1, @p2, @p3)", concepto, tipo, cuenta, "BANCO NIIF DE PRUEBA")
+                           Sql("INSERT INTO con_revelaciones_niif (cod_nota, nota, cod_concepto, cod_tipo, anno, principal, mostrar) VALUES (@p0, @p4, @p1, @p2, @p3, @p5, @p5)", nota, concepto, tipo, Anno, "NOTA DE PRUEBA", "S")
                            Movimiento("CON", New Date(2026, 3, 3), desc, "", {cuenta, 640, 0, concepto}, {"914105", 0, 640})
                            Movimiento("CON", New Date(2026, 4, 3), desc, "", {cuenta, 99, 0, concepto}, {"914105", 0, 99})
                            ans.OnForm = ReportesTests.Informe(Sub(f)
@@ -93,7 +93,7 @@ Public Class InformesNiifTests
         Dim filas As New List(Of DataRow)
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
-                           Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES (@p0, @p0, 'PROVEEDOR DE PRUEBA')", cod)
+                           Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES (@p0, @p0, @p1)", cod, "PROVEEDOR DE PRUEBA")
                            Movimiento("EGR", New Date(2026, 4, 20), "PAGO " & cod, cod, {"511005", 1000, 0}, {"236540", 0, 40}, {"110505", 0, 960})
                            Movimiento("EGR", New Date(2025, 4, 20), "PAGO ANTERIOR " & cod, cod, {"511005", 500, 0}, {"236540", 0, 20}, {"110505", 0, 480})
                            ans.OnForm = ReportesTests.Informe(Sub(f)

@@ -74,7 +74,8 @@ Public Class MenuComprobantesTests
                            ans.OnForm = Registrar(Of frmMovimientoContabilidadDiarioRegistro)(desc, Nothing, {"910505", "450", ""}, {"914105", "", "450"})
                            Ui.Item(f, "tsmNuevo").PerformClick()
                            Ui.Pump(200)
-                           ' the list shows the saved voucher with its lines and their description
+                           ' the list shows the saved voucher; chosen, its lines with their description
+                           f.dgvMovimiento.CurrentCell = f.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
                            Dim lineas = f.dgv.Rows.Cast(Of DataGridViewRow)().ToList()
                            Assert.Equal({"910505", "914105"}, lineas.Select(Function(r) CStr(r.Cells("codigo").Value)).ToArray())
                            Assert.All(lineas, Sub(r) Assert.Equal(desc, CStr(r.Cells("descripcion_detalle").Value)))
@@ -106,8 +107,8 @@ Public Class MenuComprobantesTests
     <Fact>
     Public Sub SaldosInicialesSeGuardanEnSusTablasYSonUnoSolo()
         Dim desc = "SALDO INICIAL " & Now.Ticks
-        Sql("DELETE FROM con_detalle_movimiento_sal_ini WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = 'SIN')")
-        Sql("DELETE FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = 'SIN'")
+        Sql("DELETE FROM con_detalle_movimiento_sal_ini WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = @p0)", "SIN")
+        Sql("DELETE FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = @p0", "SIN")
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
@@ -123,7 +124,7 @@ Public Class MenuComprobantesTests
                            Cerrar()
                        End Sub)
         Assert.Contains(a.Messages, Function(m) m.StartsWith("Ya existe el movimiento de saldo inicial"))
-        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM view_con_encabezado_detalle_sal_ini WHERE des_enc = @p0 AND cod_tmc = 'SIN'", desc)))
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM view_con_encabezado_detalle_sal_ini WHERE des_enc = @p0 AND cod_tmc = @p1", desc, "SIN")))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)))
     End Sub
 End Class

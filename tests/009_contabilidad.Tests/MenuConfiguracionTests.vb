@@ -96,7 +96,7 @@ Public Class MenuConfiguracionTests
 
     <Fact>
     Public Sub DatosDelUsuarioCambianSuNombreConLaClaveAnterior()
-        Dim antes = CStr(Valor("SELECT nom_completo FROM seg_usuario WHERE ide_usuario = 1"))
+        Dim antes = CStr(Valor("SELECT nom_completo FROM seg_usuario WHERE ide_usuario = @p0", 1))
         Try
             Dim a = Ui.Run(Sub(ans)
                                Iniciar()
@@ -127,9 +127,9 @@ Public Class MenuConfiguracionTests
                                End With
                            End Sub)
             Assert.Equal({"Los datos anteriores no coiciden, verifíquelos e intente nuevamente."}, a.Messages.ToArray())
-            Assert.Equal("ADMINISTRADOR CONTABLE", CStr(Valor("SELECT nom_completo FROM seg_usuario WHERE ide_usuario = 1")))
+            Assert.Equal("ADMINISTRADOR CONTABLE", CStr(Valor("SELECT nom_completo FROM seg_usuario WHERE ide_usuario = @p0", 1)))
         Finally
-            Sql("UPDATE seg_usuario SET nom_completo = @p0 WHERE ide_usuario = 1", antes)
+            Sql("UPDATE seg_usuario SET nom_completo = @p0 WHERE ide_usuario = @p1", antes, 1)
             g_strNombreCompleto = antes
         End Try
     End Sub
@@ -144,9 +144,9 @@ Public Class MenuConfiguracionTests
         Const Puerto As Integer = 2137
         Dim Ftp As New ServidorFtp(Puerto, "contabilidad.exe")
         Try
-            Sql("DELETE FROM version WHERE ide_programa = 11")
+            Sql("DELETE FROM version WHERE ide_programa = @p0", 11)
             Sql("INSERT INTO version (ide_programa, nom_programa, ver_instalada, descargando, ruta_ftp, usuario_ftp, password_ftp, ruta, nom_exe) " &
-                "VALUES (11, 'Contabilidad', '1.0.0', 'N', @p0, 'anonymous', 'x', @p1, 'contabilidad')", Ftp.Url, Ftp.Destino)
+                "VALUES (@p2, @p3, @p4, @p5, @p0, @p6, @p7, @p1, @p8)", Ftp.Url, Ftp.Destino, 11, "Contabilidad", "1.0.0", "N", "anonymous", "x", "contabilidad")
             Dim a = Ui.Run(Sub(ans)
                                Iniciar()
                                ' Started without arguments, as scripts/start.sh starts it (here the process is the test runner).
@@ -169,7 +169,7 @@ Public Class MenuConfiguracionTests
             Assert.Equal("version nueva", IO.File.ReadAllText(IO.Path.Combine(Ftp.Destino, "contabilidad.exe")))
         Finally
             Ftp.Dispose()
-            Sql("DELETE FROM version WHERE ide_programa = 11")
+            Sql("DELETE FROM version WHERE ide_programa = @p0", 11)
         End Try
     End Sub
 End Class

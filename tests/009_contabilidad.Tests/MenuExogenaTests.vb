@@ -11,12 +11,12 @@ Public Class MenuExogenaTests
                            Iniciar()
                            ' The format reads each third party's DIAN identification type and municipality: the user completes
                            ' the third parties of the vouchers first, as the personnel form sets both.
-                           Sql("INSERT IGNORE INTO tipo_identificacion (ide_tipo_identificacion, nom_tipo_identificacion, cod_dian) VALUES ('31', 'NIT', '31')")
-                           Sql("UPDATE tercero SET ide_tipo_identificacion = '31' WHERE cod_ter IN (SELECT cod_ter FROM con_detalle_movimiento) " &
-                               "AND (ide_tipo_identificacion IS NULL OR ide_tipo_identificacion NOT IN (SELECT ide_tipo_identificacion FROM tipo_identificacion))")
-                           Sql("UPDATE tercero SET ide_mun = '05001' WHERE ide_mun IS NULL AND cod_ter IN (SELECT cod_ter FROM con_detalle_movimiento)")
+                           Sql("INSERT IGNORE INTO tipo_identificacion (ide_tipo_identificacion, nom_tipo_identificacion, cod_dian) VALUES (@p0, @p1, @p0)", "31", "NIT")
+                           Sql("UPDATE tercero SET ide_tipo_identificacion = @p0 WHERE cod_ter IN (SELECT cod_ter FROM con_detalle_movimiento) " &
+                               "AND (ide_tipo_identificacion IS NULL OR ide_tipo_identificacion NOT IN (SELECT ide_tipo_identificacion FROM tipo_identificacion))", "31")
+                           Sql("UPDATE tercero SET ide_mun = @p0 WHERE ide_mun IS NULL AND cod_ter IN (SELECT cod_ter FROM con_detalle_movimiento)", "05001")
                            Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter, ide_tipo_identificacion, num_identificacion, dig_verificacion, ide_mun) " &
-                               "VALUES (@p0, @p0, 'PROVEEDOR EXOGENA', 'CALLE 2', '31', @p0, '7', '05001')", cod)
+                               "VALUES (@p0, @p0, @p1, @p2, @p3, @p0, @p4, @p5)", cod, "PROVEEDOR EXOGENA", "CALLE 2", "31", "7", "05001")
                            InformesNiifTests.Movimiento("EGR", New Date(2026, 5, 20), "PAGO EXOGENA " & cod, cod, {"511005", 1000, 0}, {"236515", 0, 40}, {"110505", 0, 960})
                            ans.OnForm = MenuInformesTests.Responder(Sub(f)
                                                                         DirectCast(f, frmInformacionExogena).rbt_0.Checked = True

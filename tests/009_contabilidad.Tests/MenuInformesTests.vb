@@ -30,7 +30,7 @@ Public Class MenuInformesTests
     ''' <summary>A customer (Tipo C) or supplier (Tipo P) for the invoices of a test.</summary>
     Friend Shared Function Tercero(Nombre As String, Optional Tipo As String = "C") As String
         Dim cod = "T" & (Now.Ticks Mod 99999999)
-        Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter, tel_ter, cod_tipo) VALUES (@p0, @p0, @p1, 'CALLE 1', '5550000', @p2)", cod, Nombre, Tipo)
+        Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter, tel_ter, cod_tipo) VALUES (@p0, @p0, @p1, @p3, @p4, @p2)", cod, Nombre, Tipo, "CALLE 1", "5550000")
         Return cod
     End Function
 
@@ -206,9 +206,9 @@ Public Class MenuInformesTests
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           Sql("UPDATE contabilidad SET cod_ter = '' WHERE cod_cue LIKE '9%' AND anno_con = @p0", Anno)
+                           Sql("UPDATE contabilidad SET cod_ter = @p1 WHERE cod_cue LIKE @p2 AND anno_con = @p0", Anno, "", "9%")
                            ReportesTests.Comprobante(Desc, New Date(2026, 3, 10), 250)
-                           Sql("UPDATE con_detalle_movimiento SET cod_ter = 'TLISTADO' WHERE des_det = @p0", Desc)
+                           Sql("UPDATE con_detalle_movimiento SET cod_ter = @p1 WHERE des_det = @p0", Desc, "TLISTADO")
                            ans.OnForm = Responder(AddressOf Marzo, vistos)
                            For Each it In Items.Split(","c)
                                MenuComprobantesTests.Clic(it)
@@ -243,14 +243,15 @@ Public Class MenuInformesTests
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           Sql("UPDATE contabilidad SET cod_ter = '' WHERE cod_cue LIKE '9%' AND anno_con = @p0", Anno)
-                           ' 100 CDC, 200 ING, 300 EGR, 400 FVE, 500 FCO, 600 CCD: cash debited, revenue credited, 2,100 each
+                           Sql("UPDATE contabilidad SET cod_ter = @p1 WHERE cod_cue LIKE @p2 AND anno_con = @p0", Anno, "", "9%")
+                           ' in January, which holds no other test's vouchers: 100 CDC, 200 ING, 300 EGR, 400 FVE, 500 FCO, 600 CCD, cash debited and
+                           ' revenue credited, 2,100 each
                            For i = 0 To 5
-                               ReportesTests.Comprobante(desc, New Date(2026, 9, 15), 100 * (i + 1), {"CDC", "ING", "EGR", "FVE", "FCO", "CCD"}(i))
+                               ReportesTests.Comprobante(desc, New Date(2026, 1, 15), 100 * (i + 1), {"CDC", "ING", "EGR", "FVE", "FCO", "CCD"}(i))
                            Next
                            ans.OnForm = Responder(Sub(s)
                                                       Dim y = DirectCast(s, frmSelAnoContraloria)
-                                                      y.txtAnno.Text = "2026" : y.cboMesInicio.SelectedIndex = 8 : y.cboMesFin.SelectedIndex = 8
+                                                      y.txtAnno.Text = "2026" : y.cboMesInicio.SelectedIndex = 0 : y.cboMesFin.SelectedIndex = 0
                                                       Aceptar(y)
                                                   End Sub, vistos)
                            MenuComprobantesTests.Clic("tsmBalancePrueba")

@@ -21,8 +21,8 @@ Public Class MenuNiifBscTests
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           Sql("DELETE FROM contabilidad_niif WHERE anno_con = @p0 AND cod_cue = '911005'", Anno)
-                           Sql("INSERT INTO contabilidad_niif (anno_con, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, rec_mov) VALUES (@p0, '911005', 'BANCO DE PRUEBA', '911005', 'BANCO DE PRUEBA', 'S')", Anno)
+                           Sql("DELETE FROM contabilidad_niif WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "911005")
+                           Sql("INSERT INTO contabilidad_niif (anno_con, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, rec_mov) VALUES (@p0, @p1, @p2, @p1, @p2, @p3)", Anno, "911005", "BANCO DE PRUEBA", "S")
                            Dim f As New frmMovContabilidadniif With {.Tag = "INC"}
                            Ui.Show(f)
                            ans.OnForm = MenuComprobantesTests.Registrar(Of frmMovimientoContabilidadRegistroniif)(desc, Nothing, {"910505", "70", ""}, {"914105", "", "70"})
@@ -49,7 +49,7 @@ Public Class MenuNiifBscTests
             ' the NIIF balances of other tests walk contabilidad_niif: this test's voucher and account go away
             Sql("DELETE FROM con_detalle_movimiento1 WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento1 WHERE des_enc = @p0)", desc)
             Sql("DELETE FROM con_encabezado_movimiento1 WHERE des_enc = @p0", desc)
-            Sql("DELETE FROM contabilidad_niif WHERE anno_con = @p0 AND cod_cue = '911005'", Anno)
+            Sql("DELETE FROM contabilidad_niif WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "911005")
         End Try
     End Sub
 

@@ -5,7 +5,7 @@ Public Class MenuPresupuestoTests
     Private Shared Sub PresupuestoDePrueba(Anno As Integer, Codigo As String)
         Sql("DELETE FROM presupuesto WHERE cod_cue = @p0", Codigo)
         Sql("INSERT INTO presupuesto (anno_pre, cod_cue, cod_depende, nom_cue, rec_mov, tip_presupuesto, cla_presupuesto, nat_cue, tip_cuenta, niv_cuenta) " &
-            "VALUES (@p0, @p1, '-', 'GASTOS DE PRUEBA', 'S', 'Gastos', 'Gastos', 'D', 'A', 1)", Anno, Codigo)
+            "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p5, @p6, @p7, @p8)", Anno, Codigo, "-", "GASTOS DE PRUEBA", "S", "Gastos", "D", "A", 1)
     End Sub
 
     <Fact>
@@ -40,8 +40,8 @@ Public Class MenuPresupuestoTests
     <Fact>
     Public Sub SaldosInicialesDePresupuestoSeRegistranUnaVezPorAño()
         Dim desc = "SALDO PRESUPUESTO " & Now.Ticks
-        Sql("DELETE FROM con_detalle_movimiento_sal_ini WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = 'SIP')")
-        Sql("DELETE FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = 'SIP'")
+        Sql("DELETE FROM con_detalle_movimiento_sal_ini WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = @p0)", "SIP")
+        Sql("DELETE FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = @p0", "SIP")
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
@@ -65,7 +65,7 @@ Public Class MenuPresupuestoTests
         Dim desc = "VENTA EXOGENA " & Now.Ticks
         Dim cli = MenuInformesTests.Tercero("CLIENTE EXOGENA")
         Dim nit = "8" & (Now.Ticks Mod 99999999)
-        Sql("UPDATE tercero SET num_identificacion = @p1, ide_tipo_identificacion = '13', pri_nombre = 'ANA' WHERE cod_ter = @p0", cli, nit)
+        Sql("UPDATE tercero SET num_identificacion = @p1, ide_tipo_identificacion = @p2, pri_nombre = @p3 WHERE cod_ter = @p0", cli, nit, "13", "ANA")
         Dim desde = Now
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
@@ -109,10 +109,10 @@ Public Class MenuPresupuestoTests
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           Sql("DELETE FROM con_retencion WHERE cod_cue = '911005'")
-                           Sql("INSERT INTO con_retencion (anno_ret, cod_ret, cod_cue, nom_cue, por_bas, lim_inf, por_apl) VALUES (@p0, @p1, '911005', 'BANCO DE PRUEBA', 100, 0, 1)", Anno, cod)
+                           Sql("DELETE FROM con_retencion WHERE cod_cue = @p0", "911005")
+                           Sql("INSERT INTO con_retencion (anno_ret, cod_ret, cod_cue, nom_cue, por_bas, lim_inf, por_apl) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6)", Anno, cod, "911005", "BANCO DE PRUEBA", 100, 0, 1)
                            ReportesTests.Comprobante(desc, New Date(2026, 4, 20), 40)
-                           Sql("UPDATE con_detalle_movimiento SET cod_cue = '911005', nom_cue = 'BANCO DE PRUEBA' WHERE des_det = @p0 AND cod_cue = '910505'", desc)
+                           Sql("UPDATE con_detalle_movimiento SET cod_cue = @p1, nom_cue = @p2 WHERE des_det = @p0 AND cod_cue = @p3", desc, "911005", "BANCO DE PRUEBA", "910505")
                            ans.OnForm = Function(f)
                                             If Not TypeOf f Is frmRetencionesPorMes Then Return False
                                             f.BeginInvoke(Sub()
@@ -126,6 +126,6 @@ Public Class MenuPresupuestoTests
         Assert.Empty(a.Messages)
         Dim abril = filas.Where(Function(r) CInt(r("mes")) = 4 AndAlso CStr(r("cod_cue")) = "911005").Sum(Function(r) CDbl(r("debito")))
         Assert.True(abril >= 40)
-        Assert.Equal(CDbl(Valor("SELECT SUM(deb_det) FROM view_con_encabezado_detalle WHERE cod_cue = '911005' AND MONTH(fec_enc) = 4 AND YEAR(fec_enc) = @p0", Anno)), abril)
+        Assert.Equal(CDbl(Valor("SELECT SUM(deb_det) FROM view_con_encabezado_detalle WHERE cod_cue = @p1 AND MONTH(fec_enc) = @p2 AND YEAR(fec_enc) = @p0", Anno, "911005", 4)), abril)
     End Sub
 End Class

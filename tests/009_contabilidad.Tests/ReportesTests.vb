@@ -10,9 +10,9 @@ Public Class ReportesTests
         Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p4, @p1, @p2, @p3, @p3, @p3)",
             id, Fecha, Descripcion, Valor, Tipo)
         Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &
-            "VALUES (@p0, @p1, 1, '910505', 'CAJA DE PRUEBA', '910505', 'CAJA DE PRUEBA', @p2, @p3, 0)", det + 1, id, Descripcion, Valor)
+            "VALUES (@p0, @p1, @p4, @p5, @p6, @p5, @p6, @p2, @p3, @p7)", det + 1, id, Descripcion, Valor, 1, "910505", "CAJA DE PRUEBA", 0)
         Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &
-            "VALUES (@p0, @p1, 2, '914105', 'INGRESOS DE PRUEBA', '914105', 'INGRESOS DE PRUEBA', @p2, 0, @p3)", det + 2, id, Descripcion, Valor)
+            "VALUES (@p0, @p1, @p4, @p5, @p6, @p5, @p6, @p2, @p7, @p3)", det + 2, id, Descripcion, Valor, 2, "914105", "INGRESOS DE PRUEBA", 0)
     End Sub
 
     ''' <summary>Handles the modal forms of a report: fills the selector, keeps the report's rows, closes the viewer.</summary>
@@ -94,16 +94,16 @@ Public Class ReportesTests
                            Iniciar()
                            PlanContable()
                            ' a balance-sheet class of its own (the summary lists classes 1 to 3): 3 > 39 > 390505
-                           Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue IN ('3', '39', '390505')", Anno)
+                           Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue IN (@p1, @p2, @p3)", Anno, "3", "39", "390505")
                            For Each c In {({"3", "-", "N", "1"}), ({"39", "3", "N", "2"}), ({"390505", "39", "S", "3"})}
                                Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_depende_niif, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, cod_ter) " &
-                                   "VALUES (@p0, @p1, @p2, @p2, 'PATRIMONIO DE PRUEBA', @p3, @p4, 'C', 'N', 'N', @p1, 'PATRIMONIO DE PRUEBA', 'S', 'S', '')", Anno, c(0), c(1), c(2), CInt(c(3)))
+                                   "VALUES (@p0, @p1, @p2, @p2, @p5, @p3, @p4, @p6, @p7, @p7, @p1, @p5, @p8, @p8, @p9)", Anno, c(0), c(1), c(2), CInt(c(3)), "PATRIMONIO DE PRUEBA", "C", "N", "S", "")
                            Next
                            Dim id = CInt(Sesion.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
                            Dim det = CInt(Sesion.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
-                           Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, 'CON', @p1, 'BALANCE', 400, 400, 400)", id, New Date(2026, 3, 12))
-                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, 1, '910505', 'CAJA DE PRUEBA', '910505', 'CAJA DE PRUEBA', 'BALANCE', 400, 0)", det + 1, id)
-                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, 2, '390505', 'PATRIMONIO DE PRUEBA', '390505', 'PATRIMONIO DE PRUEBA', 'BALANCE', 0, 400)", det + 2, id)
+                           Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p2, @p1, @p3, @p4, @p4, @p4)", id, New Date(2026, 3, 12), "CON", "BALANCE", 400)
+                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p5, @p6, @p7)", det + 1, id, 1, "910505", "CAJA DE PRUEBA", "BALANCE", 400, 0)
+                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p5, @p6, @p7)", det + 2, id, 2, "390505", "PATRIMONIO DE PRUEBA", "BALANCE", 0, 400)
                            ans.OnForm = Function(f)
                                             If TypeOf f Is frmReporteNet Then f.BeginInvoke(Sub() f.Close()) : Return True
                                             f.BeginInvoke(Sub()
@@ -124,7 +124,7 @@ Public Class ReportesTests
                            Global.contabilidad.My.MyProject.Forms.mdiContabilidad.blnBalanceGeneralRes = False
                        End Sub)
         Assert.Empty(a.Messages)
-        Dim cre = Function(c As String) CDbl(Sesion.Valor("SELECT SUM(cre_1 + cre_2) FROM contabilidad_aux WHERE cod_cue = @p0 AND cod_ter = ''", c))
+        Dim cre = Function(c As String) CDbl(Sesion.Valor("SELECT SUM(cre_1 + cre_2) FROM contabilidad_aux WHERE cod_cue = @p0 AND cod_ter = @p1", c, ""))
         Assert.True(cre("390505") >= 400)
         ' the walk adds the movement up to the class, whose parent is "-"
         Assert.Equal(cre("390505"), cre("39"))

@@ -74,12 +74,12 @@ Public Module Sesion
 
     ''' <summary>A small chart for the working year: cash and bank (auxiliary), revenue (auxiliary) and their parents.</summary>
     Public Sub PlanContable()
-        Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue LIKE '9%'", Anno)
+        Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue LIKE @p1", Anno, "9%")
         For Each c In {({"9", "-", "CUENTAS DE PRUEBA", "N", "1"}), ({"91", "9", "DISPONIBLE DE PRUEBA", "N", "2"}),
                        ({"910505", "91", "CAJA DE PRUEBA", "S", "3"}), ({"911005", "91", "BANCO DE PRUEBA", "S", "3"}),
                        ({"914105", "91", "INGRESOS DE PRUEBA", "S", "3"})}
             Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_depende_niif, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_cue_niif, nom_cue_niif, tradicional, niif) " &
-                "VALUES (@p0, @p1, @p2, @p2, @p3, @p4, @p5, 'D', 'N', 'N', @p1, @p3, 'S', 'S')", Anno, c(0), c(1), c(2), c(3), CInt(c(4)))
+                "VALUES (@p0, @p1, @p2, @p2, @p3, @p4, @p5, @p6, @p7, @p7, @p1, @p3, @p8, @p8)", Anno, c(0), c(1), c(2), c(3), CInt(c(4)), "D", "N", "S")
         Next
     End Sub
 End Module

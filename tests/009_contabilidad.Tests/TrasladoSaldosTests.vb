@@ -13,11 +13,11 @@ Public Class TrasladoSaldosTests
                                    "SELECT @p2 + ROW_NUMBER() OVER (ORDER BY ide_contabilidad), @p0, cod_cue, cod_depende, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, 0 FROM contabilidad WHERE anno_con = @p1", Nuevo, Anno, CInt(Valor("SELECT MAX(ide_contabilidad) FROM contabilidad")))
                                Dim id = CInt(Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
                                Dim det = CInt(Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
-                               Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, 'CON', '2026-06-30', @p1, 350, 350, 350)", id, desc)
+                               Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p2, @p3, @p1, @p4, @p4, @p4)", id, desc, "CON", New Date(2026, 6, 30), 350)
                                For Each l In {({"1435", "300", "0"}), ({"110505", "50", "0"}), ({"2205", "0", "350"})}
                                    det += 1
                                    Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, cod_ter, tradicional, niif) " &
-                                       "SELECT @p0, @p1, @p0, cod_cue, nom_cue, cod_cue, nom_cue, @p2, @p3, @p4, '', 'S', 'S' FROM contabilidad WHERE anno_con = @p5 AND cod_cue = @p6", det, id, desc, CDbl(l(1)), CDbl(l(2)), Anno, l(0))
+                                       "SELECT @p0, @p1, @p0, cod_cue, nom_cue, cod_cue, nom_cue, @p2, @p3, @p4, @p7, @p8, @p8 FROM contabilidad WHERE anno_con = @p5 AND cod_cue = @p6", det, id, desc, CDbl(l(1)), CDbl(l(2)), Anno, l(0), "", "S")
                                Next
                                ans.OnForm = Function(f)
                                                 If Not TypeOf f Is frmCrearPlanContable Then Return False

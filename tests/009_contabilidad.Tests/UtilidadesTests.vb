@@ -13,9 +13,9 @@ Public Class UtilidadesTests
     Public Sub HomologacionNiifGuardaLaCuentaNiifDeCadaCuenta()
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
-                           Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue = '779905'", Anno)
+                           Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "779905")
                            Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_depende_niif, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, sal_corriente) " &
-                               "VALUES (@p0, '779905', '-', '-', 'COSTO DE PRUEBA', 'S', 4, 'D', 'N', 'N', '', '779905', 'COSTO DE PRUEBA', 'S', 'S', 'N')", Anno)
+                               "VALUES (@p0, @p1, @p2, @p2, @p3, @p4, @p5, @p6, @p7, @p7, @p8, @p1, @p3, @p4, @p4, @p7)", Anno, "779905", "-", "COSTO DE PRUEBA", "S", 4, "D", "N", "")
                            ans.OnForm = Function(f)
                                             If Not TypeOf f Is frmhomologacionniif Then Return False
                                             ' the accounts are listed when the window is shown
@@ -31,11 +31,11 @@ Public Class UtilidadesTests
                            Ui.Invoke(Mdi, "HomologacionNIIFToolStripMenuItem_Click", Nothing, EventArgs.Empty)
                        End Sub, DialogResult.Yes)
         Assert.Equal({"Desea guardar los cambios realizados?."}, a.Messages)
-        Dim r0 = Tabla("SELECT cod_cue_niif, nom_cue_niif FROM contabilidad WHERE anno_con = @p0 AND cod_cue = '779905'", Anno).Rows(0)
+        Dim r0 = Tabla("SELECT cod_cue_niif, nom_cue_niif FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "779905").Rows(0)
         Assert.Equal("779999", CStr(r0(0)))
         Assert.Equal("CAJA NIIF DE PRUEBA", CStr(r0(1)))
-        Assert.Equal("1435", CStr(Valor("SELECT cod_cue_niif FROM contabilidad WHERE anno_con = @p0 AND cod_cue = '1435'", Anno)))
-        Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue = '779905'", Anno)
+        Assert.Equal("1435", CStr(Valor("SELECT cod_cue_niif FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "1435")))
+        Sql("DELETE FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "779905")
     End Sub
 
     <Fact>
