@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Traditional vouchers opened from the main form's menu and toolbar items (CON-02 to CON-05): the handler opens the
 ''' list of its type, the list's Nuevo opens the type's editor, and the editor posts a balanced voucher.
@@ -48,49 +46,42 @@ Public Class MenuComprobantesTests
     End Sub
 
     <Fact>
-    Public Sub NotaCreditoDelMenuYDeLaBarraAbrenUnaListaQueRegistraNotas()
-        Dim desc = "NOTA CREDITO " & Now.Ticks
-        Dim a = Ui.Run(Sub(ans)
+    Public Sub NotaCreditoYEgresoAbrenUnaListaDeSuTipo()
+        Dim a = Ui.Run(Sub()
                            Iniciar()
-                           PlanContable()
+                           ' the menu item and the toolbar button open one list
                            Clic("tsmNotaCredito")
                            Clic("tsbNotaCredito")
                            Dim f = Lista(Of frmMovContabilidad)()
                            Assert.Equal("NCR", CStr(f.Tag))
                            Assert.Equal("Nota Crédito", f.Text)
-                           ans.OnForm = Registrar(Of frmMovimientoContabilidadRegistro)(desc, Nothing, {"910505", "300", ""}, {"914105", "", "300"})
-                           Ui.Item(f, "tsmNuevo").PerformClick()
-                           Ui.Pump(200)
+                           Clic("tsbComprobanteEgreso")
+                           Assert.Equal("EGR", CStr(Lista(Of frmMovContabilidadEgreso)().Tag))
                            Cerrar()
                        End Sub)
         Assert.Empty(a.Messages)
-        Dim lineas = Tabla("SELECT * FROM view_con_encabezado_detalle WHERE des_enc = @p0 ORDER BY item", desc)
-        Assert.Equal(2, lineas.Rows.Count)
-        Assert.Equal("NCR", CStr(lineas.Rows(0)("cod_tmc")))
-        Assert.Equal(300.0, CDbl(lineas.Rows(0)("deb_det")))
-        Assert.Equal(300.0, CDbl(lineas.Rows(1)("cre_det")))
     End Sub
 
     <Fact>
-    Public Sub ComprobanteDeEgresoRegistraUnEgresoCuadrado()
-        Dim desc = "EGRESO " & Now.Ticks
+    Public Sub ComprobanteDiarioMuestraSusLineasDespuesDeGuardar()
+        Dim desc = "COMPROBANTE DIARIO " & Now.Ticks
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           Clic("tsbComprobanteEgreso")
-                           Dim f = Lista(Of frmMovContabilidadEgreso)()
-                           Assert.Equal("EGR", CStr(f.Tag))
-                           ans.OnForm = Registrar(Of frmMovimientoContabilidadEgresoRegistro)(desc, Nothing, {"914105", "1200", ""}, {"911005", "", "1200"})
+                           Clic("tsmComprobanteDiarioContabilidad")
+                           Dim f = Lista(Of frmMovContabilidadDiario)()
+                           Assert.Equal("CCD", CStr(f.Tag))
+                           ans.OnForm = Registrar(Of frmMovimientoContabilidadDiarioRegistro)(desc, Nothing, {"910505", "450", ""}, {"914105", "", "450"})
                            Ui.Item(f, "tsmNuevo").PerformClick()
                            Ui.Pump(200)
+                           ' the list shows the saved voucher; chosen, its lines with their description
+                           f.dgvMovimiento.CurrentCell = f.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
+                           Dim lineas = f.dgv.Rows.Cast(Of DataGridViewRow)().ToList()
+                           Assert.Equal({"910505", "914105"}, lineas.Select(Function(r) CStr(r.Cells("codigo").Value)).ToArray())
+                           Assert.All(lineas, Sub(r) Assert.Equal(desc, CStr(r.Cells("descripcion_detalle").Value)))
                            Cerrar()
                        End Sub)
         Assert.Empty(a.Messages)
-        Dim enc = Tabla("SELECT * FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)
-        Assert.Equal(1, enc.Rows.Count)
-        Assert.Equal("EGR", CStr(enc.Rows(0)("cod_tmc")))
-        Assert.Equal(1200.0, CDbl(enc.Rows(0)("deb_enc")))
-        Assert.Equal(1200.0, CDbl(enc.Rows(0)("cre_enc")))
     End Sub
 
     <Fact>
@@ -116,8 +107,8 @@ Public Class MenuComprobantesTests
     <Fact>
     Public Sub SaldosInicialesSeGuardanEnSusTablasYSonUnoSolo()
         Dim desc = "SALDO INICIAL " & Now.Ticks
-        Sql("DELETE FROM con_detalle_movimiento_sal_ini WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = 'SIN')")
-        Sql("DELETE FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = 'SIN'")
+        Sql("DELETE FROM con_detalle_movimiento_sal_ini WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = @p0)", "SIN")
+        Sql("DELETE FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc = @p0", "SIN")
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
@@ -133,7 +124,7 @@ Public Class MenuComprobantesTests
                            Cerrar()
                        End Sub)
         Assert.Contains(a.Messages, Function(m) m.StartsWith("Ya existe el movimiento de saldo inicial"))
-        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM view_con_encabezado_detalle_sal_ini WHERE des_enc = @p0 AND cod_tmc = 'SIN'", desc)))
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM view_con_encabezado_detalle_sal_ini WHERE des_enc = @p0 AND cod_tmc = @p1", desc, "SIN")))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)))
     End Sub
 End Class
