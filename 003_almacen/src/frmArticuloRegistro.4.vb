@@ -95,7 +95,7 @@ Salir:
     End Sub
 
     ''' <summary>
-    ''' The button column opens the third-party picker, which writes the supplier into the grid's last row
+    ''' The button column opens the third-party picker, which adds the supplier as a new row of the grid
     ''' (frmTerceroSeleccionar case "produccion").
     ''' </summary>
     Private Sub dgvprovedor_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvprovedor.CellContentClick
@@ -104,6 +104,26 @@ Salir:
             .m_strEnviar = "produccion"
             .ShowDialog()
         End With
+    End Sub
+
+    ''' <summary>
+    ''' The name of the NIT typed into the supplier grid, from tercero (blank when no third party has it). It is looked
+    ''' up once the edit is over: a NIT typed into the row for new records reaches its row only after this event (Mono).
+    ''' </summary>
+    Private Sub dgvprovedor_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvprovedor.CellEndEdit
+        If dgvprovedor.Columns(e.ColumnIndex).Name <> "nit" Then Exit Sub
+        BeginInvoke(New Action(Sub()
+                                   With dgvprovedor.Rows(e.RowIndex)
+                                       Using cmd As New SqlClient.SqlCommand("SELECT nom_ter FROM tercero WHERE nit_ter = @nit", cn)
+                                           cmd.Parameters.AddWithValue("@nit", .Cells("nit").Value & "")
+                                           .Cells("nom_ter").Value = cmd.ExecuteScalar() & ""
+                                       End Using
+                                   End With
+                               End Sub))
+    End Sub
+
+    Private Sub txtPrecio_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtPrecio.LostFocus
+        If Not IsNumeric(txtPrecio.Text) Then txtPrecio.Text = 0
     End Sub
 
     Private Sub txtCodigoArticuloServicio_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtCodigoArticuloServicio.KeyPress, txtArticuloServicio.KeyPress

@@ -45,7 +45,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
             Else
                 Dim i As Integer
                 For i = 0 To .RowCount - 1
-                    If .Rows(i).Cells("debito_codigo").Value = Nothing Then
+                    If .Rows(i).Cells("debito_codigo").Value & "" = "" Then
                         MsgBox("Debe asignar el código debito a cada artículo seleccionado.", _
                         MsgBoxStyle.Information, My.Application.Info.ProductName)
 
@@ -58,7 +58,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
                 ' rows without it pass.
                 If g_strNormaniif = "S" Then
                     For i = 0 To .RowCount - 1
-                        If .Rows(i).Cells("debito_cuenta_niif").Value = Nothing Then
+                        If .Rows(i).Cells("debito_cuenta_niif").Value & "" = "" Then
                             MsgBox("Debe asignar la cuanta NIIF debito a cada artículo seleccionado.", _
                             MsgBoxStyle.Information, My.Application.Info.ProductName)
 
@@ -69,7 +69,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
                 End If
 
                 For i = 0 To .RowCount - 1
-                    If .Rows(i).Cells("debito_cuenta").Value = Nothing Then
+                    If .Rows(i).Cells("debito_cuenta").Value & "" = "" Then
                         MsgBox("Debe asignar el código debito a cada artículo seleccionado.", _
                         MsgBoxStyle.Information, My.Application.Info.ProductName)
 
@@ -78,7 +78,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
                     End If
                 Next
                 For i = 0 To .RowCount - 1
-                    If .Rows(i).Cells("credito_codigo").Value = Nothing Then
+                    If .Rows(i).Cells("credito_codigo").Value & "" = "" Then
                         MsgBox("Debe asignar el código crédito a cada artículo seleccionado.", _
                         MsgBoxStyle.Information, My.Application.Info.ProductName)
 
@@ -88,7 +88,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
                 Next
 
                 For i = 0 To .RowCount - 1
-                    If .Rows(i).Cells("debito_cuenta").Value = Nothing Then
+                    If .Rows(i).Cells("debito_cuenta").Value & "" = "" Then
                         MsgBox("Debe asignar el código debito a cada artículo seleccionado.", _
                         MsgBoxStyle.Information, My.Application.Info.ProductName)
 
@@ -99,7 +99,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
 
                 If g_strNormaniif = "S" Then
                     For i = 0 To .RowCount - 1
-                        If .Rows(i).Cells("credito_cuenta").Value = Nothing Then
+                        If .Rows(i).Cells("credito_cuenta").Value & "" = "" Then
                             MsgBox("Debe asignar el la cuanta credito NIIF a cada artículo seleccionado.", _
                             MsgBoxStyle.Information, My.Application.Info.ProductName)
 

@@ -6,7 +6,8 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
     Inherits System.Windows.Forms.Form
 
     Private Sub llenarcodigoscontables()
-
+        ' The accounts follow the subgroup chosen; with none chosen the codes are left as typed.
+        If cboSubgrupo.SelectedIndex = -1 Then Exit Sub
         If CStr(pg.ItemData(cboSubgrupo)) = "1504" Or CStr(pg.ItemData(cboSubgrupo)) = "1503" Or CStr(pg.ItemData(cboSubgrupo)) = "1502" Or CStr(pg.ItemData(cboSubgrupo)) = "1501" Then
             txtCodigoDebito.Text = "145525"
             txtCodigoCredito.Text = "220598"

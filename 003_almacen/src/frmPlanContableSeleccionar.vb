@@ -10,8 +10,8 @@ Public Class frmPlanContableSeleccionar
     ''' </summary>
     Friend g_strEnviar As String = ""
     ''' <summary>
-    ''' Every query requires nat_cue to equal this value exactly, so it limits the list to one
-    ''' account nature.
+    ''' The nature the accounts listed have: "D", "C", or from the calling form a filter fragment that
+    ''' lists both ("C' Or nat_cue='D"), so it goes into the query as given.
     ''' </summary>
     Friend g_strNaturalezaCuenta As String = ""
     ''' <summary>
@@ -40,18 +40,18 @@ L0:
             If rbtno.Checked = True Then
                 ' Single quotes in user text are doubled so they stay inside the SQL literal. The
                 ' local chart only lists rows with tradicional = 'S'.
-                strsql = strsql + "WHERE cod_cue LIKE '" & Replace(txtCodigo.Text, "'", "''") & "%' And  anno_con = " & g_intAñoProcesar & " And tradicional = 'S' And (nat_cue= '" & Replace(g_strNaturalezaCuenta, "'", "''") & "')"
+                strsql = strsql + "WHERE cod_cue LIKE '" & Replace(txtCodigo.Text, "'", "''") & "%' And  anno_con = " & g_intAñoProcesar & " And tradicional = 'S' And (nat_cue= '" & g_strNaturalezaCuenta & "')"
             Else
                 ' cod_cue_niif > '0' is a string comparison, so rows with a NULL or empty NIIF
                 ' code never appear in the NIIF search.
-                strsql = strsql + "WHERE cod_cue_niif LIKE '" & Replace(txtCodigo.Text, "'", "''") & "%' And  anno_con = " & g_intAñoProcesar & " And cod_cue_niif > '0' and (nat_cue= '" & Replace(g_strNaturalezaCuenta, "'", "''") & "')"
+                strsql = strsql + "WHERE cod_cue_niif LIKE '" & Replace(txtCodigo.Text, "'", "''") & "%' And  anno_con = " & g_intAñoProcesar & " And cod_cue_niif > '0' and (nat_cue= '" & g_strNaturalezaCuenta & "')"
 
             End If
         ElseIf rbtCuenta.Checked = True Then
             If rbtno.Checked = True Then
-                strsql = strsql + "WHERE nom_cue LIKE '" & Replace(txtCuenta.Text, "'", "''") & "%' And  anno_con = " & g_intAñoProcesar & " and tradicional = 'S' And (nat_cue= '" & Replace(g_strNaturalezaCuenta, "'", "''") & "')"
+                strsql = strsql + "WHERE nom_cue LIKE '" & Replace(txtCuenta.Text, "'", "''") & "%' And  anno_con = " & g_intAñoProcesar & " and tradicional = 'S' And (nat_cue= '" & g_strNaturalezaCuenta & "')"
             Else
-                strsql = strsql + "WHERE nom_cue_niif LIKE '" & Replace(txtCuenta.Text, "'", "''") & "%' And  anno_con = " & g_intAñoProcesar & " and cod_cue_niif > '0' and (nat_cue= '" & Replace(g_strNaturalezaCuenta, "'", "''") & "')"
+                strsql = strsql + "WHERE nom_cue_niif LIKE '" & Replace(txtCuenta.Text, "'", "''") & "%' And  anno_con = " & g_intAñoProcesar & " and cod_cue_niif > '0' and (nat_cue= '" & g_strNaturalezaCuenta & "')"
             End If
         End If
 
@@ -185,7 +185,7 @@ L0:
                         ' Only rows of the local chart carry their NIIF counterpart, and that
                         ' counterpart is copied along with the local code.
                         If .Item("tradicional", .CurrentRow.Index).Value = "S" Then
-                            frmArticuloTipoIngresoContabilidad.txtCodigoDebitoniif.Text = .Item("Cod_Cue_niif", .CurrentRow.Index).Value
+                            frmArticuloTipoIngresoContabilidad.txtCodigoDebitoniif.Text = .Item("cod_cue_niif", .CurrentRow.Index).Value
                             frmArticuloTipoIngresoContabilidad.txtCuentaDebitoniif.Text = .Item("nom_cue_niif", .CurrentRow.Index).Value
                         End If
                     End With
@@ -207,7 +207,7 @@ L0:
 
                     With dgvPlanContable
                         If .Item("tradicional", .CurrentRow.Index).Value = "S" Then
-                            frmArticuloTipoIngresoContabilidad.txtCodigoCreditoniif.Text = .Item("Cod_Cue_niif", .CurrentRow.Index).Value
+                            frmArticuloTipoIngresoContabilidad.txtCodigoCreditoniif.Text = .Item("cod_cue_niif", .CurrentRow.Index).Value
                             frmArticuloTipoIngresoContabilidad.txtCuentaCreditoniif.Text = .Item("nom_cue_niif", .CurrentRow.Index).Value
                         End If
                     End With
@@ -255,7 +255,7 @@ L0:
                     .txtCodigoIVA.Text = dgvPlanContable.Item("cod_cue", dgvPlanContable.CurrentRow.Index).Value
                     With dgvPlanContable
                         If .Item("tradicional", .CurrentRow.Index).Value = "S" Then
-                            frmArticuloTipoIngresoContabilidad.txtCodigoIVAniif.Text = .Item("Cod_Cue_niif", .CurrentRow.Index).Value
+                            frmArticuloTipoIngresoContabilidad.txtCodigoIVAniif.Text = .Item("cod_cue_niif", .CurrentRow.Index).Value
                             frmArticuloTipoIngresoContabilidad.txtCuentaIVAniif.Text = .Item("nom_cue_niif", .CurrentRow.Index).Value
                         End If
                     End With

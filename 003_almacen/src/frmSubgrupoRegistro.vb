@@ -44,7 +44,7 @@ Public Class frmSubgrupoRegistro
 
         End Select
 
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 

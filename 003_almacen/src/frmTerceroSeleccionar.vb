@@ -89,9 +89,8 @@ L0:
                 End With
             Case "produccion"
                 With frmArticuloRegistro
-                    ' Writes into the last row of dgvprovedor, so the caller must add that row
-                    ' before opening this dialog.
-                    With .dgvprovedor.Rows(.dgvprovedor.RowCount - 1)
+                    ' A new row of dgvprovedor: its last row is the row for new records, which keeps no value set here.
+                    With .dgvprovedor.Rows(.dgvprovedor.Rows.Add())
                         .Cells("nit").Value = dgvTercero("nit_ter", dgvTercero.CurrentRow.Index).Value
                         .Cells("nom_ter").Value = Replace(dgvTercero("nom_ter", dgvTercero.CurrentRow.Index).Value, "*", "")
                     End With

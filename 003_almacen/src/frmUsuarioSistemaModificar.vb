@@ -40,7 +40,7 @@ Public Class frmUsuarioSistemaModificar
                       "' WHERE Ide_Usuario =" & g_lngIdeUsuario, cn, g_Transaccion)
         g_Transaccion.Commit()
         g_strNombreCompleto = txtUsuarioNombreCompletoNuevo.Text
-        mdisysalmacen.stb.Items.Item("Nom_Completo").Text = txtUsuarioNombreCompletoNuevo.Text
+        mdisysalmacen.stb.Items.Item("nom_completo").Text = txtUsuarioNombreCompletoNuevo.Text
         Close()
         Exit Sub
 Err_btnAceptar:

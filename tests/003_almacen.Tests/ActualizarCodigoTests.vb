@@ -23,12 +23,12 @@ Public Class ActualizarCodigoTests
         Sesion.Iniciar()
         Dim n = Unico()
         ArticulosTests.Catalogos(n)
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES ('V" & n & "', 'VIEJO " & n & "', 'A" & n & "01', 'C')")
-        Ejecutar("INSERT INTO alm_kardex (cod_articulo, num_ingreso_egreso, can_entrada, can_existencia) VALUES ('V" & n & "', '1', 1, 1)")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES (@p0, @p1, @p2, 'C')", "V" & n, "VIEJO " & n, "A" & n & "01")
+        Ejecutar("INSERT INTO alm_kardex (cod_articulo, num_ingreso_egreso, can_entrada, can_existencia) VALUES (@p0, '1', 1, 1)", "V" & n)
         Renombrar(Function() Frm.frmArticuloActualizarCodigo, "V" & n, "N" & n, "NUEVO " & n)
-        Assert.Equal("NUEVO " & n, Valor("SELECT nom_articulo FROM alm_articulo WHERE cod_articulo='N" & n & "'"))
-        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_kardex WHERE cod_articulo='N" & n & "'"))
-        Assert.Equal("0", Valor("SELECT COUNT(*) FROM alm_articulo WHERE cod_articulo='V" & n & "'"))
+        Assert.Equal("NUEVO " & n, Valor("SELECT nom_articulo FROM alm_articulo WHERE cod_articulo=@p0", "N" & n))
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_kardex WHERE cod_articulo=@p0", "N" & n))
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM alm_articulo WHERE cod_articulo=@p0", "V" & n))
     End Sub
 
     <Fact>
@@ -37,7 +37,7 @@ Public Class ActualizarCodigoTests
         Dim n = Unico()
         ArticulosTests.Catalogos(n)
         Renombrar(Function() Frm.frmSubgrupoActualizarCodigo, "A" & n & "01", "A" & n & "02", "SUBGRUPO NUEVO " & n)
-        Assert.Equal("SUBGRUPO NUEVO " & n, Valor("SELECT nom_subgrupo FROM alm_subgrupo WHERE cod_subgrupo='A" & n & "02'"))
+        Assert.Equal("SUBGRUPO NUEVO " & n, Valor("SELECT nom_subgrupo FROM alm_subgrupo WHERE cod_subgrupo=@p0", "A" & n & "02"))
     End Sub
 
     <Fact>
@@ -46,6 +46,6 @@ Public Class ActualizarCodigoTests
         Dim n = Unico()
         ArticulosTests.Catalogos(n)
         Renombrar(Function() Frm.frmGrupoActualizarCodigo, "A" & n, "B" & n, "GRUPO NUEVO " & n)
-        Assert.Equal("GRUPO NUEVO " & n, Valor("SELECT nom_grupo FROM alm_grupo WHERE cod_grupo='B" & n & "'"))
+        Assert.Equal("GRUPO NUEVO " & n, Valor("SELECT nom_grupo FROM alm_grupo WHERE cod_grupo=@p0", "B" & n))
     End Sub
 End Class

@@ -6,10 +6,10 @@ Public Class BodegaTests
         Sesion.Iniciar()
         Dim n = Unico()
         ArticulosTests.Catalogos(n)
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, can_articulo) VALUES ('B" & n & "', 'ARTICULO B" & n & "', 'A" & n & "01', 20)")
-        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES ('" & n & "', '" & n & "8', 'CLIENTE " & n & "')")
-        Ejecutar("INSERT INTO alm_factura_encabezado (num_factura, fec_factura, cod_ter_cliente, cod_ter_vendedor) VALUES ('F" & n & "', '20260301', '" & n & "', '" & n & "')")
-        Ejecutar("INSERT INTO alm_factura_detalle (num_factura, cod_articulo, can_articulo, val_articulo, cant_entregado) VALUES ('F" & n & "', 'B" & n & "', 5, 100, 1)")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, can_articulo) VALUES (@p0, @p1, @p2, 20)", "B" & n, "ARTICULO B" & n, "A" & n & "01")
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES (@p0, @p1, @p2)", CStr(n), n & "8", "CLIENTE " & n)
+        Ejecutar("INSERT INTO alm_factura_encabezado (num_factura, fec_factura, cod_ter_cliente, cod_ter_vendedor) VALUES (@p0, '20260301', @p1, @p2)", "F" & n, CStr(n), CStr(n))
+        Ejecutar("INSERT INTO alm_factura_detalle (num_factura, cod_articulo, can_articulo, val_articulo, cant_entregado) VALUES (@p0, @p1, 5, 100, 1)", "F" & n, "B" & n)
         For Each entrega In {"6", "3"}
             Dim a = Ui.Run(Sub(ans)
                                Dim f = Abrir(Frm.frmbodega)
@@ -24,9 +24,9 @@ Public Class BodegaTests
                            End Sub, DialogResult.Yes)
             If entrega = "6" Then
                 Assert.Contains("La cantidad a Entregar es mayor que la Pendiente.", a.Messages)
-                Assert.Equal("1", Valor("SELECT ROUND(cant_entregado) FROM alm_factura_detalle WHERE num_factura='F" & n & "'"))
+                Assert.Equal("1", Valor("SELECT ROUND(cant_entregado) FROM alm_factura_detalle WHERE num_factura=@p0", "F" & n))
             End If
         Next
-        Assert.Equal("4", Valor("SELECT ROUND(cant_entregado) FROM alm_factura_detalle WHERE num_factura='F" & n & "'"))
+        Assert.Equal("4", Valor("SELECT ROUND(cant_entregado) FROM alm_factura_detalle WHERE num_factura=@p0", "F" & n))
     End Sub
 End Class

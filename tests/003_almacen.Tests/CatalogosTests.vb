@@ -24,15 +24,15 @@ Public Class CatalogosTests
         Nuevo(Of frmGrupo, frmGrupoRegistro)(Function() Frm.frmGrupo, Sub(r)
                                                               r.txtCodigo.Text = "G" & n : r.txtGrupo.Text = "GRUPO " & n : r.txtdeterioro.Text = "5"
                                                           End Sub)
-        Assert.Equal("GRUPO " & n, Valor("SELECT nom_grupo FROM alm_grupo WHERE cod_grupo='G" & n & "'"))
-        Assert.Equal(5.0, CDbl(Valor("SELECT por_deterioro FROM alm_grupo WHERE cod_grupo='G" & n & "'")))
+        Assert.Equal("GRUPO " & n, Valor("SELECT nom_grupo FROM alm_grupo WHERE cod_grupo=@p0", "G" & n))
+        Assert.Equal(5.0, CDbl(Valor("SELECT por_deterioro FROM alm_grupo WHERE cod_grupo=@p0", "G" & n)))
     End Sub
 
     <Fact>
     Public Sub Subgrupo_SeRegistraEnElGrupoElegido()
         Sesion.Iniciar()
         Dim n = Unico()
-        Ejecutar("INSERT INTO alm_grupo (cod_grupo, nom_grupo, por_deterioro) VALUES ('S" & n & "', 'GRUPO S" & n & "', 0)")
+        Ejecutar("INSERT INTO alm_grupo (cod_grupo, nom_grupo, por_deterioro) VALUES (@p0, @p1, 0)", "S" & n, "GRUPO S" & n)
         Ui.Run(Sub(a)
                    Dim f = Abrir(Frm.frmSubgrupo)
                    Dim g = f.dgvGrupo.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_grupo").Value) = "S" & n)
@@ -43,8 +43,9 @@ Public Class CatalogosTests
                                                               End Sub)
                    Ui.Item(f, "tsmNuevo").PerformClick()
                    Ui.Pump()
+                   Assert.True(f.MdiParent.Enabled, "the main window stays disabled")
                End Sub, DialogResult.Yes)
-        Assert.Equal("S" & n & "/SUBGRUPO " & n, Valor("SELECT CONCAT(cod_grupo, '/', nom_subgrupo) FROM alm_subgrupo WHERE cod_subgrupo='S" & n & "01'"))
+        Assert.Equal("S" & n & "/SUBGRUPO " & n, Valor("SELECT CONCAT(cod_grupo, '/', nom_subgrupo) FROM alm_subgrupo WHERE cod_subgrupo=@p0", "S" & n & "01"))
     End Sub
 
     <Fact>
@@ -54,7 +55,7 @@ Public Class CatalogosTests
         Nuevo(Of frmPresentacion, frmPresentacionRegistro)(Function() Frm.frmPresentacion, Sub(r)
                                                                                     r.txtCodigo.Text = "P" & n : r.txtPresentacion.Text = "CAJA " & n
                                                                                 End Sub)
-        Assert.Equal("CAJA " & n, Valor("SELECT nom_presentacion FROM presentacion WHERE cod_presentacion='P" & n & "'"))
+        Assert.Equal("CAJA " & n, Valor("SELECT nom_presentacion FROM presentacion WHERE cod_presentacion=@p0", "P" & n))
     End Sub
 
     <Fact>
@@ -64,7 +65,7 @@ Public Class CatalogosTests
         Nuevo(Of frmUnidadMedida, frmUnidadMedidaRegistro)(Function() Frm.frmUnidadMedida, Sub(r)
                                                                                     r.txtCodigo.Text = "U" & n : r.txtUnidadMedida.Text = "UNIDAD " & n : r.txtdian.Text = "94"
                                                                                 End Sub)
-        Assert.Equal("UNIDAD " & n & "/94", Valor("SELECT CONCAT(nom_unidad_medida, '/', cod_dian) FROM unidad_medida WHERE cod_unidad_medida='U" & n & "'"))
+        Assert.Equal("UNIDAD " & n & "/94", Valor("SELECT CONCAT(nom_unidad_medida, '/', cod_dian) FROM unidad_medida WHERE cod_unidad_medida=@p0", "U" & n))
     End Sub
 
     <Fact>
@@ -73,7 +74,7 @@ Public Class CatalogosTests
         Dim n = Unico()
         Dim siguiente = SqlS.f_strMaximoMas1("alm_marca", "cod_marca", g_strConexion)
         Nuevo(Of frmMarca, frmMarcaRegistro)(Function() Frm.frmMarca, Sub(r) r.txtMarca.Text = "MARCA " & n)
-        Assert.Equal(siguiente, Valor("SELECT cod_marca FROM alm_marca WHERE nom_marca='MARCA " & n & "'"))
+        Assert.Equal(siguiente, Valor("SELECT cod_marca FROM alm_marca WHERE nom_marca=@p0", "MARCA " & n))
     End Sub
 
     <Fact>
@@ -81,7 +82,7 @@ Public Class CatalogosTests
         Sesion.Iniciar()
         Dim n = Unico()
         Nuevo(Of frmModelo, frmModeloRegistro)(Function() Frm.frmModelo, Sub(r) r.txtModelo.Text = "MODELO " & n)
-        Assert.NotEqual("", Valor("SELECT cod_modelo FROM alm_modelo WHERE nom_modelo='MODELO " & n & "'"))
+        Assert.NotEqual("", Valor("SELECT cod_modelo FROM alm_modelo WHERE nom_modelo=@p0", "MODELO " & n))
     End Sub
 
     <Fact>
@@ -89,7 +90,7 @@ Public Class CatalogosTests
         Sesion.Iniciar()
         Dim n = Unico()
         Nuevo(Of frmLinea, frmLineaRegistro)(Function() Frm.frmLinea, Sub(r) r.txtUnidadMedida.Text = "LINEA " & n)
-        Assert.NotEqual("", Valor("SELECT cod_linea FROM alm_linea WHERE nom_linea='LINEA " & n & "'"))
+        Assert.NotEqual("", Valor("SELECT cod_linea FROM alm_linea WHERE nom_linea=@p0", "LINEA " & n))
     End Sub
 
     <Fact>
@@ -97,7 +98,7 @@ Public Class CatalogosTests
         Sesion.Iniciar()
         Dim n = Unico()
         Nuevo(Of frmReferencia, frmReferenciaRegistro)(Function() Frm.frmReferencia, Sub(r) r.txtReferencia.Text = "REF " & n)
-        Assert.NotEqual("", Valor("SELECT cod_referencia FROM alm_referencia WHERE nom_referencia='REF " & n & "'"))
+        Assert.NotEqual("", Valor("SELECT cod_referencia FROM alm_referencia WHERE nom_referencia=@p0", "REF " & n))
     End Sub
 
     <Fact>
@@ -107,7 +108,7 @@ Public Class CatalogosTests
         Nuevo(Of frmTipoIngreso, frmTipoIngresoRegistro)(Function() Frm.frmTipoIngreso, Sub(r)
                                                                                   r.txtTipoIngreso.Text = "COMPRA " & n : r.rbtInterno.Checked = True : r.rbtSi.Checked = True
                                                                               End Sub)
-        Assert.Equal("IS", Valor("SELECT CONCAT(interno_externo, afecta_contabilidad) FROM alm_orden_ingreso_tipo WHERE nom_tipo_ingreso='COMPRA " & n & "'"))
+        Assert.Equal("IS", Valor("SELECT CONCAT(interno_externo, afecta_contabilidad) FROM alm_orden_ingreso_tipo WHERE nom_tipo_ingreso=@p0", "COMPRA " & n))
     End Sub
 
     <Fact>
@@ -117,6 +118,6 @@ Public Class CatalogosTests
         Nuevo(Of frmTipoEgreso, frmTipoEgresoRegistro)(Function() Frm.frmTipoEgreso, Sub(r)
                                                                                 r.txtTipoEgreso.Text = "CONSUMO " & n : r.rbtExterno.Checked = True : r.rbtNo.Checked = True
                                                                             End Sub)
-        Assert.Equal("EN", Valor("SELECT CONCAT(interno_externo, afecta_contabilidad) FROM alm_orden_egreso_tipo WHERE nom_tipo_egreso='CONSUMO " & n & "'"))
+        Assert.Equal("EN", Valor("SELECT CONCAT(interno_externo, afecta_contabilidad) FROM alm_orden_egreso_tipo WHERE nom_tipo_egreso=@p0", "CONSUMO " & n))
     End Sub
 End Class

@@ -4,7 +4,7 @@
 Public Class EnlacesContablesTests
     Private Shared Sub Articulo(n As Integer)
         ArticulosTests.Catalogos(n)
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, pre_articulo, val_promedio) VALUES ('C" & n & "', 'ARTICULO C" & n & "', 'A" & n & "01', 'C', 1500, 1000)")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, pre_articulo, val_promedio) VALUES (@p0, @p1, @p2, 'C', 1500, 1000)", "C" & n, "ARTICULO C" & n, "A" & n & "01")
     End Sub
 
     <Fact>
@@ -12,25 +12,29 @@ Public Class EnlacesContablesTests
         Sesion.Iniciar()
         Dim n = Unico()
         Articulo(n)
-        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'COMPRA C" & n & "', 'E', 'S')")
-        Ejecutar("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_ingreso) VALUES ('" & n & "', 'C" & n & "', '" & n & "')")
+        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'S')", CStr(n), "COMPRA C" & n)
+        Ejecutar("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_ingreso) VALUES (@p0, @p1, @p2)", CStr(n), "C" & n, CStr(n))
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmArticuloTipoIngresoContabilidad)
                            Dim tipo = Ui.Ctl(Of ComboBox)(f, "cboTipoIngreso")
                            tipo.SelectedIndex = tipo.FindStringExact("COMPRA C" & n)
                            Ui.Ctl(Of RadioButton)(f, "rbtCodigo").Checked = True
                            Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = "C" & n
-                           Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()
+                           Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()                    ' every subgroup
                            Assert.Equal(1, Ui.Ctl(Of DataGridView)(f, "dgvArticulo").RowCount)
+                           Ui.Item(f, "tsmGuardar").PerformClick()                              ' before Asignar: the accounts are missing
+                           Assert.Equal({"Debe asignar el código debito a cada artículo seleccionado."}, ans.Messages.ToArray())
                            Ui.Ctl(Of TextBox)(f, "txtCodigoDebito").Text = "1435"
                            Ui.Ctl(Of TextBox)(f, "txtCodigoCredito").Text = "2205"
                            Assert.Equal("PROVEEDORES NACIONALES", Ui.Ctl(Of TextBox)(f, "txtCuentaCredito").Text)
-                           Ui.Ctl(Of TextBox)(f, "txtCodigoIVA").Text = "2408" : Ui.Ctl(Of TextBox)(f, "txtCodigoICA").Text = "2408"
+                           ans.OnForm = DatosGeneralesTests.ElegirCuentas("2408")
+                           Ui.Ctl(Of Button)(f, "btnSeleccionarCodigoIVA").PerformClick()
+                           Ui.Ctl(Of TextBox)(f, "txtCodigoICA").Text = "2408"
                            Ui.Ctl(Of Button)(f, "btnAsignar").PerformClick()
                            Ui.Item(f, "tsmGuardar").PerformClick()
                        End Sub, DialogResult.Yes)
-        Assert.Empty(a.Messages.Where(Function(m) m.StartsWith("Debe")))
-        Assert.Equal("1435/MERCANCIAS NO FABRICADAS POR LA EMPRESA/2205/2205", Valor("SELECT CONCAT(debito_codigo, '/', debito_cuenta, '/', credito_codigo, '/', credito_codigo_niif) FROM alm_articulo_orden_ingreso_tipo_contabilidad WHERE ide_registro='" & n & "'"))
+        Assert.Empty(a.Messages.Skip(1).Where(Function(m) m.StartsWith("Debe")))
+        Assert.Equal("1435/MERCANCIAS NO FABRICADAS POR LA EMPRESA/2205/2205/2408", Valor("SELECT CONCAT(debito_codigo, '/', debito_cuenta, '/', credito_codigo, '/', credito_codigo_niif, '/', codigo_cuenta_iva) FROM alm_articulo_orden_ingreso_tipo_contabilidad WHERE ide_registro=@p0", CStr(n)))
     End Sub
 
     <Fact>
@@ -38,8 +42,8 @@ Public Class EnlacesContablesTests
         Sesion.Iniciar()
         Dim n = Unico()
         Articulo(n)
-        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'CONSUMO C" & n & "', 'E', 'S')")
-        Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_egreso) VALUES ('" & n & "', 'C" & n & "', '" & n & "')")
+        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'S')", CStr(n), "CONSUMO C" & n)
+        Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_egreso) VALUES (@p0, @p1, @p2)", CStr(n), "C" & n, CStr(n))
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmArticuloTipoEgresoContabilidad)
                            Dim tipo = Ui.Ctl(Of ComboBox)(f, "cboTipoEgreso")
@@ -53,7 +57,7 @@ Public Class EnlacesContablesTests
                            Ui.Ctl(Of Button)(f, "btnAsignar").PerformClick()
                            Ui.Item(f, "tsmGuardar").PerformClick()
                        End Sub, DialogResult.Yes)
-        Assert.Equal("6135/1435/MERCANCIAS NO FABRICADAS POR LA EMPRESA", Valor("SELECT CONCAT(debito_codigo, '/', credito_codigo, '/', credito_cuenta) FROM alm_articulo_orden_egreso_tipo_contabilidad WHERE ide_registro='" & n & "'"))
+        Assert.Equal("6135/1435/MERCANCIAS NO FABRICADAS POR LA EMPRESA", Valor("SELECT CONCAT(debito_codigo, '/', credito_codigo, '/', credito_cuenta) FROM alm_articulo_orden_egreso_tipo_contabilidad WHERE ide_registro=@p0", CStr(n)))
     End Sub
 
     <Fact>
@@ -62,8 +66,8 @@ Public Class EnlacesContablesTests
         Dim n = Unico()
         Articulo(n)
         Ejecutar("INSERT IGNORE INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES ('1', 'COMPRAS', 'E', 'S')")
-        Ejecutar("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_ingreso, debito_codigo, debito_cuenta, debito_codigo_niif, debito_cuenta_niif) VALUES ('" & n & "', 'C" & n & "', '1', '1435', 'MERCANCIAS', '1435', 'MERCANCIAS NIIF')")
-        Ejecutar("INSERT INTO alm_articulo_vna_contabilidad (ide_registro, cod_articulo) VALUES ('" & n & "', 'C" & n & "')")
+        Ejecutar("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_ingreso, debito_codigo, debito_cuenta, debito_codigo_niif, debito_cuenta_niif) VALUES (@p0, @p1, '1', '1435', 'MERCANCIAS', '1435', 'MERCANCIAS NIIF')", CStr(n), "C" & n)
+        Ejecutar("INSERT INTO alm_articulo_vna_contabilidad (ide_registro, cod_articulo) VALUES (@p0, @p1)", CStr(n), "C" & n)
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmArticulovnrContabilidad)
                            Ui.Ctl(Of RadioButton)(f, "rbtCodigo").Checked = True
@@ -78,7 +82,7 @@ Public Class EnlacesContablesTests
                            Ui.Ctl(Of Button)(f, "Button1").PerformClick()                    ' expense 1000 x 0.1 = 100, VNR 1500 - 100
                            Ui.Item(f, "tsmGuardar").PerformClick()
                        End Sub, DialogResult.Yes)
-        Assert.Equal("6135/1435/1500/100/1400", Valor("SELECT CONCAT(debito_codigo, '/', credito_codigo, '/', ROUND(valor_estimado), '/', ROUND(valor_gasto), '/', ROUND(vna)) FROM alm_articulo_vna_contabilidad WHERE ide_registro='" & n & "'"))
+        Assert.Equal("6135/1435/1500/100/1400", Valor("SELECT CONCAT(debito_codigo, '/', credito_codigo, '/', ROUND(valor_estimado), '/', ROUND(valor_gasto), '/', ROUND(vna)) FROM alm_articulo_vna_contabilidad WHERE ide_registro=@p0", CStr(n)))
     End Sub
 
     ''' <summary>Calcular: the adjustment is (valor estimado - VNR) x stock; Guardar posts it as a VNR voucher, the
@@ -88,9 +92,8 @@ Public Class EnlacesContablesTests
         Sesion.Iniciar()
         Dim n = Unico()
         Articulo(n)
-        Ejecutar("UPDATE alm_articulo SET can_articulo=5 WHERE cod_articulo='C" & n & "'")
-        Ejecutar("INSERT INTO alm_articulo_vna_contabilidad (ide_registro, cod_articulo, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, valor_estimado, vna) " &
-                 "VALUES ('" & n & "', 'C" & n & "', '6135', 'COMERCIO', '1435', 'MERCANCIAS', 1500, 1400)")
+        Ejecutar("UPDATE alm_articulo SET can_articulo=5 WHERE cod_articulo=@p0", "C" & n)
+        Ejecutar("INSERT INTO alm_articulo_vna_contabilidad (ide_registro, cod_articulo, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, valor_estimado, vna) VALUES (@p0, @p1, '6135', 'COMERCIO', '1435', 'MERCANCIAS', 1500, 1400)", CStr(n), "C" & n)
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmArticulovnraplicar)
                            Ui.Ctl(Of RadioButton)(f, "rbtCodigo").Checked = True
@@ -107,7 +110,7 @@ Public Class EnlacesContablesTests
                            Ui.Ctl(Of Button)(f, "btnguardar").PerformClick()
                        End Sub, DialogResult.Yes)
         Assert.Contains("Comprobante contable realizado con exito", a.Messages)
-        Dim enc = Valor("SELECT d.id_enc FROM con_detalle_movimiento d JOIN con_encabezado_movimiento e ON e.id_enc = d.id_enc WHERE e.cod_tmc='VNR' AND d.des_det='C" & n & "'")
-        Assert.Equal("500/500", Valor("SELECT CONCAT(ROUND(SUM(CASE WHEN cod_cue='6135' THEN deb_det END)), '/', ROUND(SUM(CASE WHEN cod_cue='1435' THEN cre_det END))) FROM con_detalle_movimiento WHERE id_enc=" & enc))
+        Dim enc = Valor("SELECT d.id_enc FROM con_detalle_movimiento d JOIN con_encabezado_movimiento e ON e.id_enc = d.id_enc WHERE e.cod_tmc='VNR' AND d.des_det=@p0", "C" & n)
+        Assert.Equal("500/500", Valor("SELECT CONCAT(ROUND(SUM(CASE WHEN cod_cue='6135' THEN deb_det END)), '/', ROUND(SUM(CASE WHEN cod_cue='1435' THEN cre_det END))) FROM con_detalle_movimiento WHERE id_enc=@p0", enc))
     End Sub
 End Class

@@ -6,8 +6,8 @@ Public Class EnlacesEgresoVnrTests
         Sesion.Iniciar()
         Dim n = Unico()
         ArticulosTests.Catalogos(n)
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES ('E" & n & "', 'ARTICULO E" & n & "', 'A" & n & "01', 'C')")
-        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'BAJA " & n & "', 'E', 'N')")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES (@p0, @p1, @p2, 'C')", "E" & n, "ARTICULO E" & n, "A" & n & "01")
+        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'N')", CStr(n), "BAJA " & n)
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmArticuloMigrarTipoEgreso)
                            f.rbtCodigo.Checked = True : f.txtCodigo.Text = "E" & n
@@ -18,7 +18,7 @@ Public Class EnlacesEgresoVnrTests
                            f.btnAsignar.PerformClick()
                            Ui.Item(f, "tsmGuardar").PerformClick()
                        End Sub, DialogResult.Yes)
-        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_articulo_orden_egreso_tipo_contabilidad WHERE cod_articulo='E" & n & "' AND cod_tipo_egreso='" & n & "'"))
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_articulo_orden_egreso_tipo_contabilidad WHERE cod_articulo=@p0 AND cod_tipo_egreso=@p1", "E" & n, CStr(n)))
     End Sub
 
     <Fact>
@@ -26,7 +26,7 @@ Public Class EnlacesEgresoVnrTests
         Sesion.Iniciar()
         Dim n = Unico()
         ArticulosTests.Catalogos(n)
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES ('V" & n & "', 'ARTICULO V" & n & "', 'A" & n & "01', 'C')")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES (@p0, @p1, @p2, 'C')", "V" & n, "ARTICULO V" & n, "A" & n & "01")
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmArticuloMigrarvnr)
                            f.rbtCodigoAsignar.Checked = True
@@ -38,7 +38,7 @@ Public Class EnlacesEgresoVnrTests
                            f.btnAsignar.PerformClick()
                            Ui.Item(f, "tsmGuardar").PerformClick()
                        End Sub, DialogResult.Yes)
-        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_articulo_vna_contabilidad WHERE cod_articulo='V" & n & "'"))
-        Assert.Equal("ARTICULO V" & n, Valor("SELECT nom_articulo FROM view_alm_articulo_vnr_contabilidad WHERE cod_articulo='V" & n & "'"))
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_articulo_vna_contabilidad WHERE cod_articulo=@p0", "V" & n))
+        Assert.Equal("ARTICULO V" & n, Valor("SELECT nom_articulo FROM view_alm_articulo_vnr_contabilidad WHERE cod_articulo=@p0", "V" & n))
     End Sub
 End Class

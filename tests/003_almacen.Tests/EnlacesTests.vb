@@ -6,8 +6,8 @@ Public Class EnlacesTests
         Sesion.Iniciar()
         Dim n = Unico()
         ArticulosTests.Catalogos(n)
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES ('E" & n & "', 'ARTICULO E" & n & "', 'A" & n & "01', 'C')")
-        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'DONACION " & n & "', 'E', 'N')")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES (@p0, @p1, @p2, 'C')", "E" & n, "ARTICULO E" & n, "A" & n & "01")
+        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'N')", CStr(n), "DONACION " & n)
         For vez = 1 To 2
             Dim a = Ui.Run(Sub(ans)
                                Dim f = Abrir(Frm.frmArticuloMigrarTipoIngreso)
@@ -20,7 +20,7 @@ Public Class EnlacesTests
                                Ui.Item(f, "tsmGuardar").PerformClick()
                            End Sub, DialogResult.Yes)
             Assert.DoesNotContain(a.Messages, Function(m) m.Contains("Conversion") OrElse m.Contains("ItemData"))
-            Assert.Equal("1/", Valor("SELECT CONCAT(COUNT(*), '/', MAX(IFNULL(debito_codigo, ''))) FROM alm_articulo_orden_ingreso_tipo_contabilidad WHERE cod_articulo='E" & n & "' AND cod_tipo_ingreso='" & n & "'"))
+            Assert.Equal("1/", Valor("SELECT CONCAT(COUNT(*), '/', MAX(IFNULL(debito_codigo, ''))) FROM alm_articulo_orden_ingreso_tipo_contabilidad WHERE cod_articulo=@p0 AND cod_tipo_ingreso=@p1", "E" & n, CStr(n)))
         Next
     End Sub
 End Class

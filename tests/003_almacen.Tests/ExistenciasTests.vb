@@ -3,19 +3,17 @@
 Public Class ExistenciasTests
     Private Shared Sub Movimientos(n As Integer)
         ArticulosTests.Catalogos(n)
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, can_articulo, val_promedio) VALUES ('K" & n & "', 'ARTICULO K" & n & "', 'A" & n & "01', 'C', 99, 1)")
-        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'COMPRA K" & n & "', 'I', 'N')")
-        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'CONSUMO K" & n & "', 'E', 'N')")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, can_articulo, val_promedio) VALUES (@p0, @p1, @p2, 'C', 99, 1)", "K" & n, "ARTICULO K" & n, "A" & n & "01")
+        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'I', 'N')", CStr(n), "COMPRA K" & n)
+        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'N')", CStr(n), "CONSUMO K" & n)
         For Each m In {New With {.num = n * 10 + 1, .can = 10, .val = 100, .fec = "20260401"}, New With {.num = n * 10 + 3, .can = 6, .val = 200, .fec = "20260403"}}
-            Ejecutar("INSERT INTO alm_orden_ingreso_encabezado (num_ingreso, fec_ingreso, cod_tipo_ingreso, det_ingreso) VALUES ('" & m.num & "', '" & m.fec & "', '" & n & "', 'INGRESO')")
-            Ejecutar("INSERT INTO alm_orden_ingreso_detalle (num_ingreso, cod_articulo, can_articulo, val_articulo, iva_articulo) VALUES ('" & m.num & "', 'K" & n & "', " & m.can & ", " & m.val & ", 0)")
+            Ejecutar("INSERT INTO alm_orden_ingreso_encabezado (num_ingreso, fec_ingreso, cod_tipo_ingreso, det_ingreso) VALUES (@p0, @p1, @p2, 'INGRESO')", CStr(m.num), m.fec, CStr(n))
+            Ejecutar("INSERT INTO alm_orden_ingreso_detalle (num_ingreso, cod_articulo, can_articulo, val_articulo, iva_articulo) VALUES (@p0, @p1, @p2, @p3, 0)", CStr(m.num), "K" & n, m.can, m.val)
         Next
-        Ejecutar("INSERT INTO alm_orden_egreso_encabezado (num_egreso, fec_egreso, cod_tipo_egreso, det_egreso) VALUES ('" & n * 10 + 2 & "', '20260402', '" & n & "', 'SALIDA')")
-        Ejecutar("INSERT INTO alm_orden_egreso_detalle (num_egreso, cod_articulo, can_articulo, val_articulo) VALUES ('" & n * 10 + 2 & "', 'K" & n & "', 4, 100)")
+        Ejecutar("INSERT INTO alm_orden_egreso_encabezado (num_egreso, fec_egreso, cod_tipo_egreso, det_egreso) VALUES (@p0, '20260402', @p1, 'SALIDA')", CStr(n * 10 + 2), CStr(n))
+        Ejecutar("INSERT INTO alm_orden_egreso_detalle (num_egreso, cod_articulo, can_articulo, val_articulo) VALUES (@p0, @p1, 4, 100)", CStr(n * 10 + 2), "K" & n)
         ' The kardex as the orders wrote it, its balances spoiled (as Recalcular kardex finds them after a correction).
-        Ejecutar("INSERT INTO alm_kardex (cod_articulo, num_ingreso_egreso, num_movimiento, interno_externo, fec_movimiento, can_entrada, can_salida, can_existencia, val_promedio) VALUES " &
-                 "('K" & n & "', '" & n * 10 + 1 & "', 1, 'I', '20260401', 10, 0, 10, 100), ('K" & n & "', '" & n * 10 + 2 & "', 2, 'E', '20260402', 0, 4, 7, 90), " &
-                 "('K" & n & "', '" & n * 10 + 3 & "', 3, 'I', '20260403', 6, 0, 13, 95)")
+        Ejecutar("INSERT INTO alm_kardex (cod_articulo, num_ingreso_egreso, num_movimiento, interno_externo, fec_movimiento, can_entrada, can_salida, can_existencia, val_promedio) VALUES (@p0, @p1, 1, 'I', '20260401', 10, 0, 10, 100), (@p2, @p3, 2, 'E', '20260402', 0, 4, 7, 90), (@p4, @p5, 3, 'I', '20260403', 6, 0, 13, 95)", "K" & n, CStr(n * 10 + 1), "K" & n, CStr(n * 10 + 2), "K" & n, CStr(n * 10 + 3))
     End Sub
 
     <Fact>
@@ -47,14 +45,14 @@ Public Class ExistenciasTests
         Assert.EndsWith("existencia_consumo_grupo_subgrupo.rpt", rep.FileName)
         Dim fila = rep.Rows.Cast(Of DataRow)().Single(Function(x) CStr(x("cod_articulo")) = "K" & n)
         Assert.Equal("GRUPO A" & n & "/7/90", CStr(fila("nom_grupo")) & "/" & CDbl(fila("can_articulo")) & "/" & CDbl(fila("valor_promedio")))
-        Assert.Equal("0", Valor("SELECT COUNT(*) FROM alm_existencia_grupo_subgrupo WHERE cod_articulo='K" & n & "'"))     ' the staging rows go once shown
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM alm_existencia_grupo_subgrupo WHERE cod_articulo=@p0", "K" & n))     ' the staging rows go once shown
     End Sub
 
     <Fact>
     Public Sub ContratosDeSuministro_FiltraPorFechaYContratista()
         Sesion.Iniciar()
         Dim n = Unico()
-        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES ('" & n & "', '" & n & "9', 'CONTRATISTA " & n & "')")
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES (@p0, @p1, @p2)", CStr(n), n & "9", "CONTRATISTA " & n)
         Dim rep = ReportesTests.Informe(Of frmOrdenIngresoContratoImprimir)(Sub(f)
                                                                                 f.rbtContratoSuministro.Checked = True
                                                                                 f.chkFechaOrden.Checked = True
@@ -83,7 +81,7 @@ Public Class ExistenciasTests
                            Frm.frmCalculo.Dispose()         ' closed from its own Shown; left to a finalizer, Mono's X11 driver fails
                        End Sub, DialogResult.Yes)
         Assert.Contains("El kárdex se recalculo con éxito.", a.Messages)
-        Assert.Equal("10/100;6/100;12/150", Valor("SELECT GROUP_CONCAT(CONCAT(ROUND(can_existencia), '/', ROUND(val_promedio)) ORDER BY num_movimiento SEPARATOR ';') FROM alm_kardex WHERE cod_articulo='K" & n & "'"))
-        Assert.Equal("12/150", Valor("SELECT CONCAT(ROUND(can_articulo), '/', ROUND(val_promedio)) FROM alm_articulo WHERE cod_articulo='K" & n & "'"))
+        Assert.Equal("10/100;6/100;12/150", Valor("SELECT GROUP_CONCAT(CONCAT(ROUND(can_existencia), '/', ROUND(val_promedio)) ORDER BY num_movimiento SEPARATOR ';') FROM alm_kardex WHERE cod_articulo=@p0", "K" & n))
+        Assert.Equal("12/150", Valor("SELECT CONCAT(ROUND(can_articulo), '/', ROUND(val_promedio)) FROM alm_articulo WHERE cod_articulo=@p0", "K" & n))
     End Sub
 End Class

@@ -4,7 +4,7 @@ Public Class ManufacturaTests
     Friend Shared Sub Articulos(n As Integer)
         ArticulosTests.Catalogos(n)
         For Each c In {"P", "M", "N"}
-            Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, can_articulo, val_promedio, val_articulo, iva_articulo) VALUES ('" & c & n & "', 'ARTICULO " & c & n & "', 'A" & n & "01', 'C', 10, 100, 100, 0)")
+            Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, can_articulo, val_promedio, val_articulo, iva_articulo) VALUES (@p0, @p1, @p2, 'C', 10, 100, 100, 0)", c & n, "ARTICULO " & c & n, "A" & n & "01")
         Next
     End Sub
 
@@ -36,8 +36,8 @@ Public Class ManufacturaTests
                            Ui.Item(f, "tsmGuardar").PerformClick()
                        End Sub, DialogResult.Yes)
         Assert.Contains("La lista de manofactura se registro con éxito.", a.Messages)
-        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_lista_encabezado WHERE cod_producto='P" & n & "' AND fabrica IN ('S', 'N')"))
-        Assert.Equal("M" & n & ":2,N" & n & ":3", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo)) ORDER BY cod_articulo) FROM alm_lista_detalle WHERE cod_producto='P" & n & "'"))
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_lista_encabezado WHERE cod_producto=@p0 AND fabrica IN ('S', 'N')", "P" & n))
+        Assert.Equal("M" & n & ":2,N" & n & ":3", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo)) ORDER BY cod_articulo) FROM alm_lista_detalle WHERE cod_producto=@p0", "P" & n))
     End Sub
 
     ''' <summary>An order for 2 products issues the components of its bill of materials (2 x 2 and 2 x 3 units at 100)
@@ -47,13 +47,11 @@ Public Class ManufacturaTests
         Sesion.Iniciar()
         Dim n = Unico(), nit = CStr(n) & "5"
         Articulos(n)
-        Ejecutar("INSERT INTO alm_lista_encabezado (cod_producto, fec_desde, fec_hasta, año) VALUES ('P" & n & "', '20260101', '20261231', 2026)")
-        Ejecutar("INSERT INTO alm_lista_detalle (cod_producto, cod_articulo, des_articulo, can_articulo, val_articulo) VALUES ('P" & n & "', 'M" & n & "', 'ARTICULO M" & n & "', 2, 100), ('P" & n & "', 'N" & n & "', 'ARTICULO N" & n & "', 3, 100)")
-        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES ('" & n & "', '" & nit & "', 'PLANTA " & n & "', 'CALLE 3')")
-        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'Orden de Produccion', 'E', 'S')")        ' the type the form lists
-        Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_egreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, " &
-                 "debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES ('" & n & "', 'P" & n & "', '" & n & "', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', " &
-                 "'1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA')")
+        Ejecutar("INSERT INTO alm_lista_encabezado (cod_producto, fec_desde, fec_hasta, año) VALUES (@p0, '20260101', '20261231', 2026)", "P" & n)
+        Ejecutar("INSERT INTO alm_lista_detalle (cod_producto, cod_articulo, des_articulo, can_articulo, val_articulo) VALUES (@p0, @p1, @p2, 2, 100), (@p3, @p4, @p5, 3, 100)", "P" & n, "M" & n, "ARTICULO M" & n, "P" & n, "N" & n, "ARTICULO N" & n)
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES (@p0, @p1, @p2, 'CALLE 3')", CStr(n), nit, "PLANTA " & n)
+        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES (@p0, 'Orden de Produccion', 'E', 'S')", CStr(n))        ' the type the form lists
+        Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_egreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES (@p0, @p1, @p2, '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA')", CStr(n), "P" & n, CStr(n))
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmOrdenfabricacion)
                            Ui.Item(f, "tsmNuevo").PerformClick()
@@ -75,13 +73,13 @@ Public Class ManufacturaTests
                            Ui.Pump()
                        End Sub, DialogResult.Yes)
         Assert.Contains("La orden de egreso se registro con éxito.", a.Messages)
-        Dim num = Valor("SELECT num_egreso FROM alm_orden_egreso_encabezado WHERE det_egreso='PRODUCCION DE PRUEBA " & n & "'")
+        Dim num = Valor("SELECT num_egreso FROM alm_orden_egreso_encabezado WHERE det_egreso=@p0", "PRODUCCION DE PRUEBA " & n)
         Assert.True(num <> "", String.Join(" | ", a.Messages))
-        Assert.Equal("M" & n & ":4,N" & n & ":6", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo)) ORDER BY cod_articulo) FROM alm_orden_egreso_detalle WHERE num_egreso='" & num & "'"))
-        Assert.Equal("M" & n & ":6,N" & n & ":4,P" & n & ":12/500", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo), IF(cod_articulo LIKE 'P%', CONCAT('/', ROUND(val_promedio)), '')) ORDER BY cod_articulo) FROM alm_articulo WHERE cod_articulo IN ('M" & n & "', 'N" & n & "', 'P" & n & "')"))
-        Assert.Equal("M:4/6,N:6/4,I:2/12", Valor("SELECT GROUP_CONCAT(CONCAT(IF(interno_externo = 'I', 'I', LEFT(cod_articulo, 1)), ':', ROUND(can_entrada + can_salida), '/', ROUND(can_existencia)) ORDER BY cod_articulo) FROM alm_kardex WHERE num_ingreso_egreso='" & num & "' AND cod_articulo IN ('M" & n & "', 'N" & n & "', 'P" & n & "')"))
-        Dim enc = Valor("SELECT id_enc FROM con_encabezado_movimiento WHERE num_orden_egreso='" & num & "' AND cod_tmc='CDC'")
+        Assert.Equal("M" & n & ":4,N" & n & ":6", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo)) ORDER BY cod_articulo) FROM alm_orden_egreso_detalle WHERE num_egreso=@p0", num))
+        Assert.Equal("M" & n & ":6,N" & n & ":4,P" & n & ":12/500", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo), IF(cod_articulo LIKE 'P%', CONCAT('/', ROUND(val_promedio)), '')) ORDER BY cod_articulo) FROM alm_articulo WHERE cod_articulo IN (@p0, @p1, @p2)", "M" & n, "N" & n, "P" & n))
+        Assert.Equal("M:4/6,N:6/4,I:2/12", Valor("SELECT GROUP_CONCAT(CONCAT(IF(interno_externo = 'I', 'I', LEFT(cod_articulo, 1)), ':', ROUND(can_entrada + can_salida), '/', ROUND(can_existencia)) ORDER BY cod_articulo) FROM alm_kardex WHERE num_ingreso_egreso=@p0 AND cod_articulo IN (@p1, @p2, @p3)", num, "M" & n, "N" & n, "P" & n))
+        Dim enc = Valor("SELECT id_enc FROM con_encabezado_movimiento WHERE num_orden_egreso=@p0 AND cod_tmc='CDC'", num)
         Assert.NotEqual("", enc)
-        Assert.Equal("1000/1000", Valor("SELECT CONCAT(ROUND(SUM(CASE WHEN cod_cue='6135' THEN deb_det END)), '/', ROUND(SUM(CASE WHEN cod_cue='1435' THEN cre_det END))) FROM con_detalle_movimiento WHERE id_enc=" & enc))
+        Assert.Equal("1000/1000", Valor("SELECT CONCAT(ROUND(SUM(CASE WHEN cod_cue='6135' THEN deb_det END)), '/', ROUND(SUM(CASE WHEN cod_cue='1435' THEN cre_det END))) FROM con_detalle_movimiento WHERE id_enc=@p0", enc))
     End Sub
 End Class

@@ -8,17 +8,11 @@ Public Class MovimientosTests
     ''' type that affect accounting (1435 against 2205 for receipts, 6135 against 1435 for issues).</summary>
     Private Shared Sub Articulo(n As Integer)
         ArticulosTests.Catalogos(n)
-        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, cod_unidad_medida, cod_presentacion, iva_articulo, ica_articulo, " &
-                 "can_articulo, val_promedio, val_articulo, pre_articulo, top_minimo, top_maximo, maneja_serie, con_devolutivo, fec_vencimiento) " &
-                 "VALUES ('A" & n & "', 'ARTICULO A" & n & "', 'A" & n & "01', 'A" & n & "', 'A" & n & "', 0, 0, 10, 100, 100, 150, 0, 0, 'N', 'C', '20271231')")
-        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'COMPRA " & n & "', 'E', 'S')")
-        Ejecutar("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_ingreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, " &
-                 "debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES ('" & n & "', 'A" & n & "', '" & n & "', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', " &
-                 "'2205', 'PROVEEDORES NACIONALES', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '2205', 'PROVEEDORES NACIONALES')")
-        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES ('" & n & "', 'CONSUMO " & n & "', 'E', 'S')")
-        Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_egreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, " &
-                 "debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES ('" & n & "', 'A" & n & "', '" & n & "', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', " &
-                 "'1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA')")
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, cod_unidad_medida, cod_presentacion, iva_articulo, ica_articulo, can_articulo, val_promedio, val_articulo, pre_articulo, top_minimo, top_maximo, maneja_serie, con_devolutivo, fec_vencimiento) VALUES (@p0, @p1, @p2, @p3, @p4, 0, 0, 10, 100, 100, 150, 0, 0, 'N', 'C', '20271231')", "A" & n, "ARTICULO A" & n, "A" & n & "01", "A" & n, "A" & n)
+        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'S')", CStr(n), "COMPRA " & n)
+        Ejecutar("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_ingreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES (@p0, @p1, @p2, '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '2205', 'PROVEEDORES NACIONALES', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '2205', 'PROVEEDORES NACIONALES')", CStr(n), "A" & n, CStr(n))
+        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'S')", CStr(n), "CONSUMO " & n)
+        Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_egreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES (@p0, @p1, @p2, '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA')", CStr(n), "A" & n, CStr(n))
     End Sub
 
     <Fact>
@@ -26,7 +20,7 @@ Public Class MovimientosTests
         Sesion.Iniciar()
         Dim n = Unico(), nit = CStr(n) & "3"
         Articulo(n)
-        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES ('" & n & "', '" & nit & "', 'PROVEEDOR " & n & "', 'CALLE 1')")
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES (@p0, @p1, @p2, 'CALLE 1')", CStr(n), nit, "PROVEEDOR " & n)
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmOrdenIngreso)
                            Ui.Item(f, "tsmNuevo").PerformClick()
@@ -44,15 +38,15 @@ Public Class MovimientosTests
                            Ui.Pump()
                        End Sub, DialogResult.Yes)
         Assert.Contains("La orden de ingreso se registro con éxito.", a.Messages)
-        Dim num = Valor("SELECT num_ingreso FROM alm_orden_ingreso_encabezado WHERE det_ingreso='COMPRA DE PRUEBA " & n & "'")
+        Dim num = Valor("SELECT num_ingreso FROM alm_orden_ingreso_encabezado WHERE det_ingreso=@p0", "COMPRA DE PRUEBA " & n)
         Assert.NotEqual("", num)
         ' 10 units at 100 and 5 at 200: 15 units at (1000 + 1000) / 15 = 133
-        Assert.Equal("5/15/133", Valor("SELECT CONCAT(ROUND(can_entrada), '/', ROUND(can_existencia), '/', ROUND(val_promedio)) FROM alm_kardex WHERE cod_articulo='A" & n & "' AND num_ingreso_egreso='" & num & "'"))
-        Assert.Equal("15/133", Valor("SELECT CONCAT(ROUND(can_articulo), '/', ROUND(val_promedio)) FROM alm_articulo WHERE cod_articulo='A" & n & "'"))
-        Dim enc = Valor("SELECT id_enc FROM con_encabezado_movimiento WHERE num_orden_ingreso='" & num & "' AND cod_tmc='FCO'")
+        Assert.Equal("5/15/133", Valor("SELECT CONCAT(ROUND(can_entrada), '/', ROUND(can_existencia), '/', ROUND(val_promedio)) FROM alm_kardex WHERE cod_articulo=@p0 AND num_ingreso_egreso=@p1", "A" & n, num))
+        Assert.Equal("15/133", Valor("SELECT CONCAT(ROUND(can_articulo), '/', ROUND(val_promedio)) FROM alm_articulo WHERE cod_articulo=@p0", "A" & n))
+        Dim enc = Valor("SELECT id_enc FROM con_encabezado_movimiento WHERE num_orden_ingreso=@p0 AND cod_tmc='FCO'", num)
         Assert.NotEqual("", enc)
-        Assert.Equal("1000", Valor("SELECT ROUND(SUM(deb_det)) FROM con_detalle_movimiento WHERE id_enc=" & enc & " AND cod_cue='1435'"))
-        Assert.Equal("1000", Valor("SELECT ROUND(SUM(cre_det)) FROM con_detalle_movimiento WHERE id_enc=" & enc & " AND cod_cue='2205'"))
+        Assert.Equal("1000", Valor("SELECT ROUND(SUM(deb_det)) FROM con_detalle_movimiento WHERE id_enc=@p0 AND cod_cue='1435'", enc))
+        Assert.Equal("1000", Valor("SELECT ROUND(SUM(cre_det)) FROM con_detalle_movimiento WHERE id_enc=@p0 AND cod_cue='2205'", enc))
     End Sub
 
     <Fact>
@@ -60,7 +54,7 @@ Public Class MovimientosTests
         Sesion.Iniciar()
         Dim n = Unico(), nit = CStr(n) & "4"
         Articulo(n)
-        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES ('" & n & "', '" & nit & "', 'CLIENTE " & n & "', 'CALLE 2')")
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES (@p0, @p1, @p2, 'CALLE 2')", CStr(n), nit, "CLIENTE " & n)
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(Frm.frmOrdenEgreso)
                            Ui.Item(f, "tsmNuevo").PerformClick()
@@ -83,14 +77,14 @@ Public Class MovimientosTests
                            Ui.Item(f, "tsmGuardar").PerformClick()
                            Ui.Pump()
                        End Sub, DialogResult.Yes)
-        Dim num = Valor("SELECT num_egreso FROM alm_orden_egreso_encabezado WHERE det_egreso='CONSUMO DE PRUEBA " & n & "'")
+        Dim num = Valor("SELECT num_egreso FROM alm_orden_egreso_encabezado WHERE det_egreso=@p0", "CONSUMO DE PRUEBA " & n)
         Assert.True(num <> "", String.Join(" | ", a.Messages))
         ' 4 of the 10 units leave at the average cost of 100; the average stays
-        Assert.Equal("4/6/100", Valor("SELECT CONCAT(ROUND(can_salida), '/', ROUND(can_existencia), '/', ROUND(val_unitario)) FROM alm_kardex WHERE cod_articulo='A" & n & "' AND num_ingreso_egreso='" & num & "'"))
-        Assert.Equal("6/100", Valor("SELECT CONCAT(ROUND(can_articulo), '/', ROUND(val_promedio)) FROM alm_articulo WHERE cod_articulo='A" & n & "'"))
-        Dim enc = Valor("SELECT id_enc FROM con_encabezado_movimiento WHERE num_orden_egreso='" & num & "' AND cod_tmc='CDC'")
+        Assert.Equal("4/6/100", Valor("SELECT CONCAT(ROUND(can_salida), '/', ROUND(can_existencia), '/', ROUND(val_unitario)) FROM alm_kardex WHERE cod_articulo=@p0 AND num_ingreso_egreso=@p1", "A" & n, num))
+        Assert.Equal("6/100", Valor("SELECT CONCAT(ROUND(can_articulo), '/', ROUND(val_promedio)) FROM alm_articulo WHERE cod_articulo=@p0", "A" & n))
+        Dim enc = Valor("SELECT id_enc FROM con_encabezado_movimiento WHERE num_orden_egreso=@p0 AND cod_tmc='CDC'", num)
         Assert.NotEqual("", enc)
-        Assert.Equal("400", Valor("SELECT ROUND(SUM(deb_det)) FROM con_detalle_movimiento WHERE id_enc=" & enc & " AND cod_cue='6135'"))
-        Assert.Equal("400", Valor("SELECT ROUND(SUM(cre_det)) FROM con_detalle_movimiento WHERE id_enc=" & enc & " AND cod_cue='1435'"))
+        Assert.Equal("400", Valor("SELECT ROUND(SUM(deb_det)) FROM con_detalle_movimiento WHERE id_enc=@p0 AND cod_cue='6135'", enc))
+        Assert.Equal("400", Valor("SELECT ROUND(SUM(cre_det)) FROM con_detalle_movimiento WHERE id_enc=@p0 AND cod_cue='1435'", enc))
     End Sub
 End Class

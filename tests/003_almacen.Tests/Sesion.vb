@@ -42,14 +42,27 @@ Friend Module Sesion
         Return f
     End Function
 
-    ''' <summary>First column of the first row of a query ("" when none).</summary>
-    Friend Function Valor(sql As String) As String
-        Dim dt = SqlS.f_dtDataTable(sql, g_strConexion)
-        Return If(dt.Rows.Count = 0, "", pg.f_strNulo(dt.Rows(0)(0)))
+    ''' <summary>A statement on a connection, its values given as @p0, @p1...</summary>
+    Private Function Comando(sql As String, conexion As SqlClient.SqlConnection, valores As Object()) As SqlClient.SqlCommand
+        Dim cmd As New SqlClient.SqlCommand(sql, conexion)
+        For i = 0 To valores.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, valores(i))
+        Next
+        Return cmd
     End Function
 
-    Friend Sub Ejecutar(sql As String)
-        SqlS.f_intSQL(sql, cn)
+    ''' <summary>First column of the first row of a query ("" when none); its values are @p0, @p1...</summary>
+    Friend Function Valor(sql As String, ParamArray valores As Object()) As String
+        Using c As New SqlClient.SqlConnection(g_strConexion), cmd = Comando(sql, c, valores)
+            c.Open()
+            Return pg.f_strNulo(cmd.ExecuteScalar()) & ""
+        End Using
+    End Function
+
+    Friend Sub Ejecutar(sql As String, ParamArray valores As Object())
+        Using cmd = Comando(sql, cn, valores)
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     ''' <summary>A number for codes and names that no earlier run used.</summary>

@@ -13,7 +13,7 @@ Public Class TercerosTests
                                                              End Sub)
                    Ui.Item(f, "tsmNuevo").PerformClick()
                    Ui.Pump()
-                   Assert.Equal("PROVEEDOR " & nit & "/CALLE 5", Valor("SELECT CONCAT(nom_ter, '/', dir_ter) FROM tercero WHERE nit_ter='" & nit & "'"))
+                   Assert.Equal("PROVEEDOR " & nit & "/CALLE 5", Valor("SELECT CONCAT(nom_ter, '/', dir_ter) FROM tercero WHERE nit_ter=@p0", nit))
 
                    f.rbtNit.Checked = True : f.txtNit.Text = nit
                    Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()
@@ -26,12 +26,12 @@ Public Class TercerosTests
                                                              End Sub)
                    Ui.Item(f, "tsmModificar").PerformClick()
                    Ui.Pump()
-                   Assert.Equal("PROVEEDOR MODIFICADO " & nit, Valor("SELECT nom_ter FROM tercero WHERE nit_ter='" & nit & "'"))
-                   Assert.Equal("1", Valor("SELECT COUNT(*) FROM tercero WHERE nit_ter='" & nit & "'"))
+                   Assert.Equal("PROVEEDOR MODIFICADO " & nit, Valor("SELECT nom_ter FROM tercero WHERE nit_ter=@p0", nit))
+                   Assert.Equal("1", Valor("SELECT COUNT(*) FROM tercero WHERE nit_ter=@p0", nit))
 
                    Ui.Item(f, "tsmEliminar").PerformClick()
                    Ui.Pump()
-                   Assert.Equal("0", Valor("SELECT COUNT(*) FROM tercero WHERE nit_ter='" & nit & "'"))
+                   Assert.Equal("0", Valor("SELECT COUNT(*) FROM tercero WHERE nit_ter=@p0", nit))
                End Sub, DialogResult.Yes)
     End Sub
 End Class
