@@ -62,8 +62,9 @@ Partial Public Class frmOrdenEgreso
     Private Sub btnSeleccionar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionar.Click
         If m_strInternoExterno = "I" Then
             With frmCentroCostoSeleccionar
-                .m_strEnviar = "Orden de Egreso"
+                .g_strEnviar = txtIdentificacionTercero.Text
                 .ShowDialog()
+                txtIdentificacionTercero.Text = .g_strEnviar
             End With
         ElseIf m_strInternoExterno = "E" Then
             With frmTerceroSeleccionar

@@ -156,8 +156,9 @@ L0:
         ' the type is not found, opens nothing.
         If m_strInternoExterno = "I" Then
             With frmCentroCostoSeleccionar
-                .m_strEnviar = "Orden de Egreso Actualizar"
+                .g_strEnviar = txtIdentificacionTercero.Text
                 .ShowDialog()
+                txtIdentificacionTercero.Text = .g_strEnviar
             End With
             Exit Sub
         End If

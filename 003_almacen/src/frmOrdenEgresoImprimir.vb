@@ -630,8 +630,9 @@ L0:
 
   Private Sub btnSeleccionarCentroUtilidad_Click(sender As Object, e As EventArgs) Handles btnSeleccionarCentroUtilidad.Click
     With frmCentroCostoSeleccionar
-      .m_strEnviar = "Imprimir Orden Egreso"
+      .g_strEnviar = txtIdentificacionTercero.Text
       .ShowDialog()
+      txtIdentificacionTercero.Text = .g_strEnviar
     End With
   End Sub
 

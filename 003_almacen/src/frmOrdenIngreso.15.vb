@@ -82,8 +82,9 @@ Partial Public Class frmOrdenIngreso
         ' typed identification. Any other value opens nothing.
         If m_strInternoExterno = "I" Then
             Dim g As frmCentroCostoSeleccionar = My.Forms.frmCentroCostoSeleccionar
-            g.m_strEnviar = "Orden de Ingreso"
+            g.g_strEnviar = txtIdentificacionTercero.Text
             g.ShowDialog()
+            txtIdentificacionTercero.Text = g.g_strEnviar
         ElseIf m_strInternoExterno = "E" Then
             Dim g As frmTerceroSeleccionar = My.Forms.frmTerceroSeleccionar
             g.m_strCodigo = txtIdentificacionTercero.Text

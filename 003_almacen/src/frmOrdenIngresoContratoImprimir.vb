@@ -231,8 +231,9 @@ L0:
     Private Sub btnSeleccionarCentroUtilidad_Click(sender As Object, e As EventArgs)
         'cuando se va seleccionar un CU
         With frmCentroCostoSeleccionar
-            .m_strEnviar = "Imprimir Orden Ingreso Contrato Suministro"
+            .g_strEnviar = txtIdentificacionTercero.Text
             .ShowDialog()
+            txtIdentificacionTercero.Text = .g_strEnviar
         End With
     End Sub
 

@@ -818,8 +818,9 @@ L0:
 
     Private Sub btnSeleccionarCentroUtilidad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeleccionarCentroCosto.Click
         Dim f As frmCentroCostoSeleccionar = My.Forms.frmCentroCostoSeleccionar
-        f.m_strEnviar = "Imprimir Orden Ingreso"
+        f.g_strEnviar = txtIdentificacionTercero.Text
         f.ShowDialog()
+        txtIdentificacionTercero.Text = f.g_strEnviar
         f = Nothing
     End Sub
 

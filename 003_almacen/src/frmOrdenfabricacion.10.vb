@@ -30,8 +30,9 @@ Partial Public Class frmOrdenfabricacion
     Private Sub btnSeleccionar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionar.Click
         If m_strInternoExterno = "I" Then
             With frmCentroCostoSeleccionar
-                .m_strEnviar = "Orden de Produccion"
+                .g_strEnviar = txtIdentificacionTercero.Text
                 .ShowDialog()
+                txtIdentificacionTercero.Text = .g_strEnviar
             End With
         ElseIf m_strInternoExterno = "E" Then
             With frmTerceroSeleccionar
