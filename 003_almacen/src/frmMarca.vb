@@ -244,8 +244,11 @@ L0:     Dim strError As String = ""
         If dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value = 0 Then
             Exit Sub
         Else
-            ' Single quotes in the code are doubled for the SQL literal, so O'K becomes 'O''K'.
-            dtTable = SqlS.f_dtDataTable("SELECT * FROM alm_marca WHERE cod_marca ='" & Replace(CStr(dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value), "'", "''") & "'", g_strConexion)
+            dtTable = New DataTable
+            Using da As New SqlClient.SqlDataAdapter("SELECT * FROM alm_marca WHERE cod_marca = @cod", g_strConexion)
+                da.SelectCommand.Parameters.AddWithValue("@cod", CStr(dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value))
+                da.Fill(dtTable)
+            End Using
 
             With frmMarcaRegistro
                 If dtTable.Rows.Count > 0 Then
@@ -292,7 +295,10 @@ L0:     Dim strError As String = ""
         ' The delete runs inside a transaction. If the error check at L0 reports a failure, the
         ' transaction is rolled back there.
         g_Transaccion = cn.BeginTransaction()
-        SqlS.f_intSQL("DELETE FROM alm_marca WHERE cod_marca = '" & Replace(CStr(dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value), "'", "''") & "'", cn, g_Transaccion)
+        Using cmd As New SqlClient.SqlCommand("DELETE FROM alm_marca WHERE cod_marca = @cod", cn, g_Transaccion)
+            cmd.Parameters.AddWithValue("@cod", CStr(dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value))
+            cmd.ExecuteNonQuery()
+        End Using
         g_Transaccion.Commit()
 
         ' The row leaves the grid only after the commit succeeds, so a failed delete keeps it

@@ -69,12 +69,26 @@ Public Class CatalogosTests
     End Sub
 
     <Fact>
-    Public Sub Marca_SeRegistraConElCodigoSiguiente()
+    Public Sub Marca_SeRegistraConElCodigoSiguienteSeModificaYSeElimina()
         Sesion.Iniciar()
         Dim n = Unico()
         Dim siguiente = SqlS.f_strMaximoMas1("alm_marca", "cod_marca", g_strConexion)
         Nuevo(Of frmMarca, frmMarcaRegistro)(Function() Frm.frmMarca, Sub(r) r.txtMarca.Text = "MARCA " & n)
         Assert.Equal(siguiente, Valor("SELECT cod_marca FROM alm_marca WHERE nom_marca=@p0", "MARCA " & n))
+        Ui.Run(Sub(a)
+                   Dim f = Abrir(Frm.frmMarca)
+                   f.dgvMarca.CurrentCell = f.dgvMarca.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_marca").Value) = siguiente).Cells("cod_marca")
+                   a.OnForm = Dialogo(Of frmMarcaRegistro)(Sub(r)
+                                                               r.txtMarca.Text = r.txtMarca.Text & " MODIFICADA"
+                                                               r.btnAceptar.PerformClick()
+                                                           End Sub)
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Ui.Pump()
+                   Assert.Equal("MARCA " & n & " MODIFICADA", Valor("SELECT nom_marca FROM alm_marca WHERE cod_marca=@p0", siguiente))
+                   f.dgvMarca.CurrentCell = f.dgvMarca.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_marca").Value) = siguiente).Cells("cod_marca")
+                   Ui.Item(f, "tsmEliminar").PerformClick()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM alm_marca WHERE cod_marca=@p0", siguiente))
     End Sub
 
     <Fact>
