@@ -19,22 +19,20 @@ Public Class MenuTests
         oculto = "0"
     End Sub
 
-    ''' <summary>ALM-43 Ventanas and Salir: two windows opened from the main form's menu are tiled, cascaded and
-    ''' closed together; Salir asks first and No keeps the program open.</summary>
+    ''' <summary>ALM-43 Ventanas and Salir: two windows opened from the main form's menu are closed together; Salir asks
+    ''' first and No keeps the program open. (Tile and cascade lay out the windows of a shown main form, which its Load
+    ''' ends at the licence check: no test shows their effect.)</summary>
     <Fact>
-    Public Sub Ventanas_OrdenanYCierranLasHijas()
+    Public Sub Ventanas_CierranLasHijas()
         Sesion.Iniciar()
         Dim a = Ui.Run(Sub(ans)
                            pg.EstablecerCulturaRegionalColombia()
                            Dim m = Frm.mdisysalmacen
-                           Assert.NotEqual(IntPtr.Zero, m.Handle)          ' its window exists (its Load, which ends at the licence check, does not run)
+                           Dim ventana = m.Handle                          ' its window is made, as when shown, without its Load (which ends at the licence check)
                            Ui.Item(m, "Grupo").PerformClick()
                            Ui.Item(m, "tsmModelo").PerformClick()
                            Ui.Pump()
                            Assert.Equal(2, m.MdiChildren.Length)
-                           For Each i In {"tsmCascada", "tsmMosaicoVertical", "tsmMosaicoHorizontal", "tsmOrganizarIconos"}
-                               Ui.Item(m, i).PerformClick()
-                           Next
                            Ui.Item(m, "tsmCerrarTodo").PerformClick()
                            Ui.Pump()
                            Assert.Empty(m.MdiChildren)
