@@ -7,9 +7,10 @@ INSERT IGNORE INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usua
 -- and its Ventana menu to this user alone (mdiMenu_Load); an administrator, like admin.
 INSERT IGNORE INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo)
   VALUES (2, 'sys', 'ADMINISTRADOR DE SEGURIDAD', MD5('sys'), 'S', 'S');
+-- The company, its NIT with the check digit after a hyphen (as the purchase register, frmRegistroCompra, reads it)
 INSERT INTO configuracion (nom_entidad, nit_entidad, dat_entidad, codigo_departamento, nom_departamento,
                            codigo_municipio, nom_municipio, norma_niif)
-  SELECT 'COMERCIALIZADORA DEL VALLE DE PRUEBAS', '900000001', 'CALLE 1 # 2-3 CALI', '76', 'VALLE DEL CAUCA',
+  SELECT 'COMERCIALIZADORA DEL VALLE DE PRUEBAS', '900000001-2', 'CALLE 1 # 2-3 CALI', '76', 'VALLE DEL CAUCA',
          '76001', 'CALI', 'S'
   FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM configuracion);
 INSERT IGNORE INTO anno_trabajo (anno_trabajo, rango_regalias) VALUES (2026, '2026');
@@ -44,8 +45,6 @@ INSERT IGNORE INTO nom_aporte_patronal (ide_patronal, nom_patronal) VALUES (1, '
 UPDATE configuracion SET afectar_contabilidad_almacen = IFNULL(afectar_contabilidad_almacen, 'S'), cod_entidad = IFNULL(cod_entidad, ''),
   eslogan_entidad = IFNULL(eslogan_entidad, ''), costo = IFNULL(costo, 'S'), fax_entidad = IFNULL(fax_entidad, ''),
   resolucion_facturaciond = IFNULL(resolucion_facturaciond, ''), prefijod = IFNULL(prefijod, '');
--- The company's NIT with its check digit after a hyphen, as the purchase register (frmRegistroCompra) reads it.
-UPDATE configuracion SET nit_entidad = '900000001-2' WHERE nit_entidad = '900000001';
 -- Seed: the warehouse settings row (counters and signers; Datos generales edits it), the accounting document types
 -- the receipts (FCO), issues (CDC) and VNR entries number from, and a small chart of accounts for the working year
 -- (the login lists the years found in contabilidad).

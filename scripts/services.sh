@@ -104,7 +104,7 @@ start_einvoice() {  # the e-invoicing web API stand-in on 127.0.0.1:8585 (010); 
   local exe=$OUT/stubs/einvoice/EInvoiceStub.exe
   if [ -f "$RUN/einvoice.pid" ] && kill -0 "$(cat "$RUN/einvoice.pid")" 2>/dev/null; then return; fi
   [ -f "$exe" ] || return 0
-  nohup mono "$exe" --token token-de-pruebas-010 --nit 900000001 --port 8585 --dir "$RUN/einvoice" >"$RUN/einvoice.log" 2>&1 &
+  nohup mono "$exe" --token token-de-pruebas-010 --nit 900000001-2 --port 8585 --dir "$RUN/einvoice" >"$RUN/einvoice.log" 2>&1 &
   echo $! >"$RUN/einvoice.pid"
 }
 

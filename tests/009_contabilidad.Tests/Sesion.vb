@@ -28,7 +28,7 @@ Public Module Sesion
         mdlVariable.g_intAño = Anno : mdlVariable.g_intAñoTrabajo = Anno : mdlVariable.g_intAñoActual = Anno
         mdlVariable.g_strNombreUsuario = "admin" : mdlVariable.g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA"
         mdlVariable.g_intIdeUsuario = 1 : mdlVariable.g_lngIdeUsuario = "1"
-        mdlVariable.g_strNombreEntidad = "COMERCIALIZADORA DEL VALLE DE PRUEBAS" : mdlVariable.g_strInformacion = "900000001"
+        mdlVariable.g_strNombreEntidad = "COMERCIALIZADORA DEL VALLE DE PRUEBAS" : mdlVariable.g_strInformacion = "900000001-2"
         mdlVariable.g_strnormaniif = "S"
         mdlVariable.monedapais = "PESOS" : mdlVariable.monedapais1 = "PESO"
         mdlVariable.oculto = ""

@@ -13,8 +13,8 @@ Public Class DianTests
         ' each test runs on a thread of its own: no kept-alive connection of an earlier test's thread is reused
         Net.ServicePointManager.MaxServicePointIdleTime = 50
         Threading.Thread.Sleep(200)
-        Ejecutar("UPDATE configuracion SET urldian2=@p0, token=@p1, nit_entidad=@p2, prefijo=@p3, prefijod=@p4, numeracion=@p5, ide_software=@p6, ide_setpruebasni=@p7",
-                 "http://127.0.0.1:8585", "token-de-pruebas-010", "900000001", "SETP", "DSP", "18760000001", "software-pruebas", "set-nomina-pruebas")
+        Ejecutar("UPDATE configuracion SET urldian2=@p0, token=@p1, prefijo=@p2, prefijod=@p3, numeracion=@p4, ide_software=@p5, ide_setpruebasni=@p6",
+                 "http://127.0.0.1:8585", "token-de-pruebas-010", "SETP", "DSP", "18760000001", "software-pruebas", "set-nomina-pruebas")
     End Sub
 
     ''' <summary>Clicks a button cell of a frmdian grid as the user does (the row is entered first).</summary>
