@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports System.Windows.Forms
-
 Namespace SySObjects
 
     Public Class SySRadioButton

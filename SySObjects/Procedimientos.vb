@@ -1,7 +1,3 @@
-Imports System.Drawing
-Imports System.Windows.Forms
-Imports FirebirdSql.Data.FirebirdClient
-
 Namespace SySObjects
 
     ''' <summary>Key handlers for entry controls.</summary>

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Lists the current year's occupational-risk contributions for the selected payroll section and
 ''' edits them through frmAportePatronalRiegosRegistro. Every action checks permission object 1707

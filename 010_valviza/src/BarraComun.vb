@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The shared tool bar the main form hands to the children (ts). The children look its buttons up by
 ''' name in any letter case ("tsbNuevo", "tsbnuevo"), as Windows Forms on .NET allows; Mono's item

@@ -1,10 +1,6 @@
 ' Stand-in for Crystal Reports' report engine (CrystalDecisions.CrystalReports.Engine); the real run time and the
 ' .rpt layouts are not available here. A ReportDocument keeps what the code gives it (report path, data, formula
 ' texts, selection formula, sort fields); the viewer shows that and PrintToPrinter/ExportToDisk write it to a file.
-Imports System.ComponentModel
-Imports System.IO
-Imports System.Text
-Imports CrystalDecisions.Shared
 
 Namespace CrystalDecisions.CrystalReports.Engine
 

@@ -1,6 +1,5 @@
 ' Stand-in for Crystal Reports' Windows Forms viewer (CrystalDecisions.Windows.Forms); no layout: it shows the
 ' formula values and selection formula of its ReportDocument above a grid of the rows given to SetDataSource.
-Imports CrystalDecisions.CrystalReports.Engine
 
 Namespace CrystalDecisions.Windows.Forms
 

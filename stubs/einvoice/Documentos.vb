@@ -3,9 +3,6 @@
 ' the document's XML carrying that key and a PDF of it as <dir>/<nit>/<file>.json/.xml/.pdf. Where the scheme takes the
 ' resolution's technical key or the software PIN, the technical key registered for the document's prefix is used
 ' ("" when none is); the environment is 2 (tests).
-Imports System.Globalization
-Imports System.Security.Cryptography
-Imports System.Xml.Linq
 
 Friend Module Documentos
     Private ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture

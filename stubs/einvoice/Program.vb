@@ -5,8 +5,6 @@
 ' Settings: --port N / EINVOICE_PORT (default 8585), --token T / EINVOICE_TOKEN and --nit N / EINVOICE_NIT (the
 ' company's API token and NIT, configuracion.token and nit_entidad; both required), --dir D / EINVOICE_DIR (default
 ' /tmp/einvoice-stub; documents go to <dir>/<nit>/).
-Imports System.Net
-Imports System.Threading
 
 Module Program
     Friend Token As String = ""

@@ -1,7 +1,5 @@
 ' Stand-in for the Windows Script Host object model's shortcut objects (IWshRuntimeLibrary, a Windows COM library):
 ' WshShell.CreateShortcut gives a shortcut whose Save writes a small desktop-entry text file at the shortcut's path.
-Imports System.IO
-Imports System.Text
 
 Namespace IWshRuntimeLibrary
 

@@ -4,9 +4,6 @@
 ' Settings: --port N / SQLSTUB_PORT (default 1433), --mysql "conn string" / SQLSTUB_MYSQL
 ' (default Server=127.0.0.1;Port=3306;User ID=suite;Password=suite), --quiet / SQLSTUB_QUIET=1 (no statement log);
 ' --translate "T-SQL" prints what MariaDB would be sent.
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Threading
 
 Module Program
     Friend MySqlBase As String = "Server=127.0.0.1;Port=3306;User ID=suite;Password=suite"

@@ -1,7 +1,5 @@
 ' Stand-in for SQL Server: one client session. Reads TDS requests (PRELOGIN, LOGIN7, SQL batch, RPC sp_executesql,
 ' transaction manager, attention) and answers with TDS 7.4 tokens; the statements run on MariaDB (MySqlConnector).
-Imports System.Net.Sockets
-Imports MySqlConnector
 
 Friend Class TdsSession
     ' packet types

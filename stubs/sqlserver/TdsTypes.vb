@@ -1,6 +1,5 @@
 ' Stand-in for SQL Server: TDS data types. Result columns from MariaDB are sent as int/smallint/tinyint/bigint, bit,
 ' decimal, float/real, datetime, time, nvarchar and varbinary; RPC parameters are read from the types SqlClient sends.
-Imports MySqlConnector
 
 Friend Enum TdsKind
     Int1

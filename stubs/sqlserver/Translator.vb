@@ -2,7 +2,6 @@
 ' MariaDB rejects: [brackets], dbo. prefixes, TOP n, ISNULL/LEN/GETDATE/CHARINDEX/IIF/ISDATE/DATEADD/DATEDIFF/DATEPART,
 ' CAST/CONVERT types (NUMERIC, VARCHAR, INT...), '+' on strings, @@IDENTITY/SCOPE_IDENTITY(), ALTER COLUMN, SELECT INTO,
 ' IF EXISTS (...) DROP TABLE, DELETE without FROM, WITH (NOLOCK), sysdatabases.
-Imports System.Text.RegularExpressions
 
 Friend Module Translator
 

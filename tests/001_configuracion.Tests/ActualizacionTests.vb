@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' CFG-16: Ayuda › Buscar Actualizaciones… compares the version stamp on the FTP server named in the version
 ''' row with the local one and downloads the newer program. Served here by vsftpd on 127.0.0.1.

@@ -20,7 +20,7 @@ Public Class InicioSesionTests
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir()
                            Assert.Equal("COMERCIALIZADORA DEL VALLE DE PRUEBAS", Ui.Ctl(Of ComboBox)(f, "cboBaseDatos").Text)
-                           Assert.Equal(CStr(Sesion.Anno), Ui.Ctl(Of ComboBox)(f, "cboAño").Text)
+                           Assert.Equal(CStr(Anno), Ui.Ctl(Of ComboBox)(f, "cboAño").Text)
                            Ui.Ctl(Of TextBox)(f, "txtUsuario").Text = "ADMIN"
                            Ui.Ctl(Of TextBox)(f, "txtContraseña").Text = "admin"
                            ' btnAceptar's checks in its order; the click itself opens mdinomina, whose licence check ends the program.
@@ -30,7 +30,7 @@ Public Class InicioSesionTests
                            Assert.Equal("admin", Variables.g_strNombreUsuario)
                            Assert.Equal(ConnectionState.Open, Variables.cn.State)
                            Assert.Contains("Data Source=127.0.0.1;", Variables.g_strConexion)
-                           Assert.Equal(Sesion.Anno, Variables.g_intAño)
+                           Assert.Equal(Anno, Variables.g_intAño)
                        End Sub)
         Assert.Empty(a.Messages)
     End Sub

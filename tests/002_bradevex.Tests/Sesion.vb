@@ -3,10 +3,6 @@
 ''' frmInicioSesion2 sets it, for tests that start behind the licence check; plus small helpers.
 ''' </summary>
 Friend Module Sesion
-    Public Const Servidor As String = "127.0.0.1"
-    Public Const BaseDatos As String = "sys_empresa"
-    Public Const Anno As Integer = 2026
-
     ''' <summary>The program's default form instances (My.Forms), as its code uses them.</summary>
     Public ReadOnly Property Formas As Global.bradevex.My.MyProject.MyForms
         Get
@@ -15,8 +11,7 @@ Friend Module Sesion
     End Property
 
     Public Function Conexion() As String
-        Return "Data Source=" & Servidor & ";Initial Catalog=" & BaseDatos & ";Persist Security Info=False;Integrated Security=false;" &
-               "User ID=" & Variables.g_strInicioSesion & ";Password=" & Variables.g_strPWD & ";Connect Timeout=60;"
+        Return Empresa.Conexion(Variables.g_strInicioSesion, Variables.g_strPWD)
     End Function
 
     ''' <summary>Sets the globals as the login does, opens cn and returns the main form (never shown: its Load holds the licence check).</summary>
@@ -150,24 +145,4 @@ Friend Module Sesion
         Next
         Throw New ArgumentException(Texto & " not in " & Cbo.Name)
     End Sub
-
-    Public Function Sql(Texto As String, ParamArray Valores As Object()) As Integer
-        Using c As New SqlConnection(Conexion()), cmd As New SqlCommand(Texto, c)
-            For i = 0 To Valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-            Next
-            c.Open()
-            Return cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
-    Public Function Valor(Texto As String, ParamArray Valores As Object()) As Object
-        Using c As New SqlConnection(Conexion()), cmd As New SqlCommand(Texto, c)
-            For i = 0 To Valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-            Next
-            c.Open()
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
 End Module

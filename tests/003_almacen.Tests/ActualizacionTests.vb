@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' ALM-42: Ayuda › Buscar Actualizaciones compares the version stamp on the FTP server named in the program's version
 ''' row (14) with the local one and downloads the newer program; served by vsftpd on 127.0.0.1. With the program

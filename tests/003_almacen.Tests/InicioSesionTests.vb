@@ -14,7 +14,7 @@ Public Class InicioSesionTests
         Dim a = Ui.Run(Sub()
                            Dim f = Abrir()
                            Assert.Equal("COMERCIALIZADORA DEL VALLE DE PRUEBAS", f.cboBaseDatos.Text)
-                           Assert.Equal(CStr(AÑO), f.cboAño.Text)
+                           Assert.Equal(CStr(Anno), f.cboAño.Text)
                            f.txtUsuario.Text = USUARIO : f.txtContraseña.Text = CONTRASEÑA
                            ' btnAceptar's checks, in its order (the click then opens mdisysalmacen, whose licence check ends the program)
                            Assert.True(CBool(Ui.Invoke(f, "f_blnDatosCorrectos")))
@@ -22,7 +22,7 @@ Public Class InicioSesionTests
                            Assert.Equal(1, g_lngIdeUsuario)
                            Assert.Equal(ConnectionState.Open, cn.State)
                            Assert.Contains("Data Source=127.0.0.1;Initial Catalog=gerencie;", g_strConexion1)
-                           Assert.Equal(AÑO, g_intAñoTrabajo)
+                           Assert.Equal(Anno, g_intAñoTrabajo)
                        End Sub)
         Assert.Empty(a.Messages)
     End Sub

@@ -12,12 +12,10 @@ Friend Module Sesion
         End Get
     End Property
 
-    Friend Const USUARIO As String = "admin", CONTRASEÑA As String = "admin", AÑO As Integer = 2026
-
     Friend Sub Iniciar()
-        g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
+        g_strConexion = Conexion(g_strInicioSesion, g_strPwd)
         If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
-        g_intAñoProcesar = AÑO : g_intAñoTrabajo = AÑO
+        g_intAñoProcesar = Anno : g_intAñoTrabajo = Anno
         g_strNombreUsuario = USUARIO : g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA" : g_lngIdeUsuario = 1 : g_intIdeUsuario = 1
         Dim dt = SqlS.f_dtDataTable("SELECT * FROM configuracion", g_strConexion)
         g_strNombreEntidad = dt.Rows(0)("nom_entidad") : g_strnit = dt.Rows(0)("nit_entidad") : g_strInformacion = dt.Rows(0)("dat_entidad")
@@ -42,15 +40,6 @@ Friend Module Sesion
         Return f
     End Function
 
-    ''' <summary>A statement on a connection, its values given as @p0, @p1...</summary>
-    Private Function Comando(sql As String, conexion As SqlClient.SqlConnection, valores As Object()) As SqlClient.SqlCommand
-        Dim cmd As New SqlClient.SqlCommand(sql, conexion)
-        For i = 0 To valores.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, valores(i))
-        Next
-        Return cmd
-    End Function
-
     ''' <summary>First column of the first row of a query ("" when none); its values are @p0, @p1...</summary>
     Friend Function Valor(sql As String, ParamArray valores As Object()) As String
         Using c As New SqlClient.SqlConnection(g_strConexion), cmd = Comando(sql, c, valores)
@@ -64,20 +53,4 @@ Friend Module Sesion
             cmd.ExecuteNonQuery()
         End Using
     End Sub
-
-    ''' <summary>A number for codes and names that no earlier run used.</summary>
-    Private m_intUltimo As Integer
-    Friend Function Unico() As Integer
-        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 10000000 Mod 800000) + 100000)
-        Return m_intUltimo
-    End Function
-
-    ''' <summary>Answers the next modal dialog of type T with Fill (which clicks its button), after the answerer's tick.</summary>
-    Friend Function Dialogo(Of T As Form)(Fill As Action(Of T)) As Func(Of Form, Boolean)
-        Return Function(d)
-                   If Not TypeOf d Is T Then Return False
-                   d.BeginInvoke(New Action(Sub() Fill(DirectCast(d, T))))
-                   Return True
-               End Function
-    End Function
 End Module

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports Microsoft.VisualBasic.ApplicationServices
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class AccesosDirectosTests

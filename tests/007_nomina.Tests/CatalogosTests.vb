@@ -35,9 +35,9 @@ Public Class CatalogosTests
     Public Sub PorcentajesModificar()
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
-                           Sesion.Sql("REPLACE INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, " &
+                           Sql("REPLACE INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, " &
                                       "por_pension_empleado, por_pension_empleador, por_fondo_solidaridad, por_cesantias, por_cesantias_intereces, por_primaservicios) " &
-                                      "VALUES (701, @p0, 4, 8.5, 4, 12, 1, 8.33, 12, 8.33)", Sesion.Anno)
+                                      "VALUES (701, @p0, 4, 8.5, 4, 12, 1, 8.33, 12, 8.33)", Anno)
                            Dim f = AbrirLista("frmporcentaje")
                            ' the user picks this year's row in the list
                            Dim g = Ui.Ctl(Of DataGridView)(f, "dgvPeriodo")
@@ -50,7 +50,7 @@ Public Class CatalogosTests
                                           End Sub)
                            Barra("tsbModificar")
                        End Sub, DialogResult.Yes, 60)
-        Assert.True(9.5D = CDec(Sesion.Valor("SELECT por_salud_empleador FROM nom_porcentaje_descuentos WHERE ide_porcentaje = 701")), String.Join(" | ", a.Messages))
+        Assert.True(9.5D = CDec(Valor("SELECT por_salud_empleador FROM nom_porcentaje_descuentos WHERE ide_porcentaje = 701")), String.Join(" | ", a.Messages))
     End Sub
 
     ''' <summary>NOM-14: Modificar on the list of employer-contribution concepts renames the chosen one.</summary>
@@ -58,7 +58,7 @@ Public Class CatalogosTests
     Public Sub AportePatronalModificar()
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
-                           Sesion.Sql("REPLACE INTO nom_aporte_patronal (ide_patronal, nom_patronal) VALUES (709, 'APORTE 007')")
+                           Sql("REPLACE INTO nom_aporte_patronal (ide_patronal, nom_patronal) VALUES (709, 'APORTE 007')")
                            Dim f = AbrirLista("frmAportePatronal")
                            Dim g = Ui.Ctl(Of DataGridView)(f, "dgvAportePatronal")
                            For Each r As DataGridViewRow In g.Rows
@@ -70,6 +70,6 @@ Public Class CatalogosTests
                                           End Sub)
                            Barra("tsbModificar")
                        End Sub, DialogResult.Yes, 60)
-        Assert.True("APORTE 007 RENOMBRADO" = CStr(Sesion.Valor("SELECT nom_patronal FROM nom_aporte_patronal WHERE ide_patronal = 709")), String.Join(" | ", a.Messages))
+        Assert.True("APORTE 007 RENOMBRADO" = CStr(Valor("SELECT nom_patronal FROM nom_aporte_patronal WHERE ide_patronal = 709")), String.Join(" | ", a.Messages))
     End Sub
 End Class

@@ -15,8 +15,8 @@ Public Class CopiarTests
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
                            Datos.Preparar()
-                           Sesion.Sql("DELETE FROM " & t & " WHERE ide_periodo IN (701, 702)")
-                           Sesion.Sql("INSERT INTO " & t & " (ide_novedad_" & Novedad & ", ide_" & Concepto & ", ide_periodo, cod_tercero, val_novedad_" & Novedad & ") " &
+                           Sql("DELETE FROM " & t & " WHERE ide_periodo IN (701, 702)")
+                           Sql("INSERT INTO " & t & " (ide_novedad_" & Novedad & ", ide_" & Concepto & ", ide_periodo, cod_tercero, val_novedad_" & Novedad & ") " &
                                       "VALUES (900, 701, 701, @p0, 50000)", Datos.Tercero)
                            AlDialogo(ans, Sub(dlg)
                                               Llenar(dlg, Pares("cboSeccion=" & Datos.Seccion))
@@ -24,7 +24,7 @@ Public Class CopiarTests
                                           End Sub)
                            Formularios.Forma(Forma).ShowDialog()
                        End Sub, DialogResult.Yes, 60)
-        Assert.True(1 = CInt(Sesion.Valor("SELECT COUNT(*) FROM " & t & " WHERE ide_periodo = 702 AND cod_tercero = @p0", Datos.Tercero)),
+        Assert.True(1 = CInt(Valor("SELECT COUNT(*) FROM " & t & " WHERE ide_periodo = 702 AND cod_tercero = @p0", Datos.Tercero)),
                     Forma & ": " & String.Join(" | ", a.Messages))
     End Sub
 End Class

@@ -12,50 +12,50 @@ Public Module Datos
 
     Public Sub Preparar()
         ' every time: the shared database may have been loaded again meanwhile (scripts/services.sh start)
-        Sesion.Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (701, 'SECCION NOMINA 007', 1), (702, 'SECCION NOMINA 007 B', 1)")
-        Sesion.Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) " &
+        Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (701, 'SECCION NOMINA 007', 1), (702, 'SECCION NOMINA 007 B', 1)")
+        Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion) " &
                    "VALUES (701, '20251201', '20251231', 'DICIEMBRE', 'S', 701), (702, '20260101', '20260131', 'ENERO', 'N', 701)")
         ' the settlement and document tests close period 702: open again, as the changes and copies need it
-        Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = IF(ide_periodo = 701, 'S', 'N'), per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', " &
+        Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = IF(ide_periodo = 701, 'S', 'N'), per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', " &
                    "per_cerrado_vacaciones = 'N', per_cerrado_patronal_parafiscal = 'N' WHERE ide_periodo IN (701, 702)")
-        Sesion.Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &
+        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &
                    "VALUES (@p0, @p1, @p1, 'EMPLEADO DE PRUEBA', 'E', '1')", Tercero, Identificacion)
-        Sesion.Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &
+        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, tip_personal, est_tercero) " &
                    "VALUES ('T702', '70002', '70002', 'EMPLEADO SIN SALARIO', 'E', '1')")
-        Sesion.Sql("REPLACE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) " &
+        Sql("REPLACE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) " &
                    "VALUES (701, @p0, 701, 'C01', 'AUXILIAR', 'S', 2000000), (702, 'T702', 701, 'C01', 'AUXILIAR', 'S', 1500000)", Tercero)
-        Sesion.Sql("REPLACE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, " &
+        Sql("REPLACE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, " &
                    "val_maximo_descuento, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, " & Cuentas("banco_pago") & ") " &
                    "VALUES (701, @p0, @p1, 2000000, 66667, 8333, 30, 0, 701, 701, 701, " & Marcadores(2, Valores("banco_pago").Length) & ")",
-                   New Object() {Tercero, Sesion.Anno}.Concat(Valores("banco_pago")).ToArray())
-        Sesion.Sql("UPDATE thu_tercero_cargo SET cod_centro_costo = '01', nom_centro_costo = 'ADMINISTRACION', cod_centro_utilidad = '01', nom_centro_utilidad = 'ADMINISTRACION' WHERE ide_tercero_cargo IN (701, 702)")
+                   New Object() {Tercero, Anno}.Concat(Valores("banco_pago")).ToArray())
+        Sql("UPDATE thu_tercero_cargo SET cod_centro_costo = '01', nom_centro_costo = 'ADMINISTRACION', cod_centro_utilidad = '01', nom_centro_utilidad = 'ADMINISTRACION' WHERE ide_tercero_cargo IN (701, 702)")
         For Each t In {"nom_entidad_aporte_salud", "nom_entidad_aporte_pension", "nom_entidad_aporte_arp"}
-            Sesion.Sql("INSERT IGNORE INTO " & t & " (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (701, 'E701', '800100', @p0)", "ENTIDAD " & t.Substring(19).ToUpper)
+            Sql("INSERT IGNORE INTO " & t & " (ide_entidad, cod_tercero, nit_tercero, nom_tercero) VALUES (701, 'E701', '800100', @p0)", "ENTIDAD " & t.Substring(19).ToUpper)
         Next
         ' one concept of each kind for the year, a fixed value (cod_depende 1)
         For Each c In {"auxilio", "bonificacion", "horasextras", "incentivo", "primas"}
-            Sesion.Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende) " &
-                       "VALUES (701, @p1, @p0, 50000, 0, 0, 90000000, 1)", Sesion.Anno, "CONCEPTO " & c.ToUpper)
-            Sesion.Sql("UPDATE nom_" & c & " SET " & Asignar() & " WHERE ide_" & c & " = 701", Valores())
+            Sql("INSERT IGNORE INTO nom_" & c & " (ide_" & c & ", nom_" & c & ", año_" & c & ", val_" & c & ", por_" & c & ", sal_desde, sal_hasta, cod_depende) " &
+                       "VALUES (701, @p1, @p0, 50000, 0, 0, 90000000, 1)", Anno, "CONCEPTO " & c.ToUpper)
+            Sql("UPDATE nom_" & c & " SET " & Asignar() & " WHERE ide_" & c & " = 701", Valores())
         Next
-        Sesion.Sql("INSERT IGNORE INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_depende) " &
-                   "VALUES (701, 'RETROACTIVO', @p0, 50000, 0, 0, 90000000, 1)", Sesion.Anno)
-        Sesion.Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cod_depende) VALUES (701, 'DEDUCCION', @p0, 50000, 0, 1)", Sesion.Anno)
-        Sesion.Sql("INSERT IGNORE INTO nom_descuento (ide_descuento, nom_descuento, año_descuento, cod_depende) VALUES (701, 'DESCUENTO', @p0, 1)", Sesion.Anno)
-        Sesion.Sql("INSERT IGNORE INTO nom_aporte_vacaciones (ide_aporte_vacaciones, nom_aporte_vacaciones, año_aporte_vacaciones, val_aporte_vacaciones, por_aporte_vacaciones, cod_depende) " &
-                   "VALUES (701, 'VACACIONES', @p0, 50000, 0, 1)", Sesion.Anno)
-        Sesion.Sql("INSERT IGNORE INTO nom_aporte_primaservicios (ide_aporte_primaservicios, nom_aporte_primaservicios, año_aporte_primaservicios, val_aporte_primaservicios, por_aporte_primaservicios, cod_depende) " &
-                   "VALUES (701, 'PRIMA DE SERVICIOS', @p0, 50000, 0, 1)", Sesion.Anno)
+        Sql("INSERT IGNORE INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_depende) " &
+                   "VALUES (701, 'RETROACTIVO', @p0, 50000, 0, 0, 90000000, 1)", Anno)
+        Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cod_depende) VALUES (701, 'DEDUCCION', @p0, 50000, 0, 1)", Anno)
+        Sql("INSERT IGNORE INTO nom_descuento (ide_descuento, nom_descuento, año_descuento, cod_depende) VALUES (701, 'DESCUENTO', @p0, 1)", Anno)
+        Sql("INSERT IGNORE INTO nom_aporte_vacaciones (ide_aporte_vacaciones, nom_aporte_vacaciones, año_aporte_vacaciones, val_aporte_vacaciones, por_aporte_vacaciones, cod_depende) " &
+                   "VALUES (701, 'VACACIONES', @p0, 50000, 0, 1)", Anno)
+        Sql("INSERT IGNORE INTO nom_aporte_primaservicios (ide_aporte_primaservicios, nom_aporte_primaservicios, año_aporte_primaservicios, val_aporte_primaservicios, por_aporte_primaservicios, cod_depende) " &
+                   "VALUES (701, 'PRIMA DE SERVICIOS', @p0, 50000, 0, 1)", Anno)
         ' the year's employer contributions of the section (the salary form offers them)
         For Each c In {"salud", "pension", "arp"}
-            Sesion.Sql("INSERT IGNORE INTO nom_aporte_patronal_" & c & " (ide_patronal_" & c & ", ide_patronal, nom_patronal_" & c & ", año_patronal_" & c & ", val_patronal_" & c &
-                       ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad) VALUES (701, 1, @p1, @p0, 0, 8.5, 2, 701, 701)", Sesion.Anno, "APORTE " & c.ToUpper)
+            Sql("INSERT IGNORE INTO nom_aporte_patronal_" & c & " (ide_patronal_" & c & ", ide_patronal, nom_patronal_" & c & ", año_patronal_" & c & ", val_patronal_" & c &
+                       ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad) VALUES (701, 1, @p1, @p0, 0, 8.5, 2, 701, 701)", Anno, "APORTE " & c.ToUpper)
         Next
         ' the year's provision concepts (cesantías, prima de servicios, vacaciones) with their accounts
-        Sesion.Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, val_aporte_cesantias, por_aporte_cesantias, cod_depende, ide_seccion) " &
-                   "VALUES (701, 'CESANTIAS', @p0, 0, 8.33, 2, 701)", Sesion.Anno)
+        Sql("INSERT IGNORE INTO nom_aporte_cesantias (ide_aporte_cesantias, nom_aporte_cesantias, año_aporte_cesantias, val_aporte_cesantias, por_aporte_cesantias, cod_depende, ide_seccion) " &
+                   "VALUES (701, 'CESANTIAS', @p0, 0, 8.33, 2, 701)", Anno)
         For Each c In {"cesantias", "primaservicios", "vacaciones"}
-            Sesion.Sql("UPDATE nom_aporte_" & c & " SET " & Asignar("banco_pago") &
+            Sql("UPDATE nom_aporte_" & c & " SET " & Asignar("banco_pago") &
                        ", cod_tercero = 'E701', nit_tercero = '800100', nom_tercero = 'FONDO', ide_seccion = 701, por_aporte_" & c & " = 8.33 WHERE ide_aporte_" & c & " = 701", Valores("banco_pago"))
         Next
     End Sub
@@ -87,6 +87,6 @@ Public Module Datos
     End Function
 
     Public Function Filas(Tabla As String) As Integer
-        Return CInt(Sesion.Valor("SELECT COUNT(*) FROM " & Tabla))
+        Return CInt(Valor("SELECT COUNT(*) FROM " & Tabla))
     End Function
 End Module

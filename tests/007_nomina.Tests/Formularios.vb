@@ -70,7 +70,7 @@ Public Module Formularios
             If c.Text.Trim <> "" AndAlso c.Text.Trim <> "0" AndAlso Not (TypeOf c Is MaskedTextBox AndAlso Not IsDate(c.Text)) Then Continue For
             Dim l = n.ToLower
             If TypeOf c Is MaskedTextBox Then
-                c.Text = "01/02/" & Sesion.Anno
+                c.Text = "01/02/" & Anno
             ElseIf l.Contains("porcentaje") Then
                 If c.Text = "" Then c.Text = "0"
             ElseIf l.Contains("salariodesde") Then
@@ -132,7 +132,7 @@ Public Module Formularios
                            Sesion.Iniciar()
                            Datos.Preparar()
                            Dim v = Pares(Valores)
-                           If v.ContainsKey("limpiar") Then Sesion.Sql("DELETE FROM " & Tabla & " WHERE " & v("limpiar"), Datos.Tercero) : v.Remove("limpiar")
+                           If v.ContainsKey("limpiar") Then Sql("DELETE FROM " & Tabla & " WHERE " & v("limpiar"), Datos.Tercero) : v.Remove("limpiar")
                            antes = Datos.Filas(Tabla)
                            Dim f = AbrirLista(Lista)
                            For Each k In v.Keys.Where(Function(x) x.StartsWith("lista.")).ToList()

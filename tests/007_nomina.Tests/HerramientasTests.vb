@@ -3,7 +3,7 @@ Public Class HerramientasTests
     Private Shared Function Cambiar(Anterior As String, Nueva As String) As DialogAnswerer
         Return Ui.Run(Sub(ans)
                           Sesion.Iniciar()
-                          Sesion.Sql("REPLACE INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) " &
+                          Sql("REPLACE INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) " &
                                      "VALUES (77, 'prueba007', 'USUARIO DE PRUEBA', MD5('clave1'), 'N', 'S')")
                           Variables.g_strNombreUsuario = "prueba007" : Variables.g_strNombreCompleto = "USUARIO DE PRUEBA"
                           Variables.g_intIdeUsuario = 77 : Variables.g_lngIdeUsuario = 77
@@ -21,7 +21,7 @@ Public Class HerramientasTests
     <Fact>
     Public Sub CambiaNombreYContraseña()
         Dim a = Cambiar("clave1", "clave2")
-        Assert.Equal(1, CInt(Sesion.Valor("SELECT COUNT(*) FROM seg_usuario WHERE ide_usuario = 77 AND con_usuario = MD5('clave2') AND nom_completo = 'USUARIO RENOMBRADO'")))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM seg_usuario WHERE ide_usuario = 77 AND con_usuario = MD5('clave2') AND nom_completo = 'USUARIO RENOMBRADO'")))
         Assert.Empty(a.Messages)
     End Sub
 
@@ -29,6 +29,6 @@ Public Class HerramientasTests
     Public Sub RechazaContraseñaAnteriorErrada()
         Dim a = Cambiar("otra", "clave2")
         Assert.Contains("Los datos anteriores no coiciden, verifíquelos e intente nuevamente.", a.Messages)
-        Assert.Equal(1, CInt(Sesion.Valor("SELECT COUNT(*) FROM seg_usuario WHERE ide_usuario = 77 AND con_usuario = MD5('clave1')")))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM seg_usuario WHERE ide_usuario = 77 AND con_usuario = MD5('clave1')")))
     End Sub
 End Class

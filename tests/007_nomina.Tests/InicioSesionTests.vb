@@ -15,7 +15,7 @@ Public Class InicioSesionTests
         Dim a = Ui.Run(Sub(ans)
                            Dim f = Abrir(ans)
                            Assert.Equal("COMERCIALIZADORA DEL VALLE DE PRUEBAS", Ui.Ctl(Of ComboBox)(f, "cboBaseDatos").Text)
-                           Assert.Equal(CStr(Sesion.Anno), Ui.Ctl(Of ComboBox)(f, "cboAño").Text)
+                           Assert.Equal(CStr(Anno), Ui.Ctl(Of ComboBox)(f, "cboAño").Text)
                            Ui.Ctl(Of TextBox)(f, "txtUsuario").Text = "ADMIN"
                            Ui.Ctl(Of TextBox)(f, "txtContraseña").Text = "admin"
                            ' btnAceptar's checks, in its order (the click then opens mdinomina, whose licence check ends the program)
@@ -26,7 +26,7 @@ Public Class InicioSesionTests
                            Assert.Equal(1, Variables.g_intIdeUsuario)
                            Assert.Equal(ConnectionState.Open, Variables.cn.State)
                            Assert.Contains("Data Source=127.0.0.1;", Variables.g_strConexion1)
-                           Assert.Equal(Sesion.Anno, Variables.g_intAño)
+                           Assert.Equal(Anno, Variables.g_intAño)
                        End Sub)
         Assert.Empty(a.Messages)
     End Sub
@@ -54,9 +54,9 @@ Public Class InicioSesionTests
                                                 d.BeginInvoke(New Action(Sub()
                                                                              Dim c = DirectCast(d, frmPropiedadesConexionRed)
                                                                              c.rbtMetodoConexionManual.Checked = True
-                                                                             c.txtNombreEquipoRemoto.Text = Sesion.Servidor
+                                                                             c.txtNombreEquipoRemoto.Text = Servidor
                                                                              c.btnBuscarBdFireBird.PerformClick()     ' lists the server's databases
-                                                                             c.cboBaseDatos.SelectedIndex = c.cboBaseDatos.FindStringExact(Sesion.BaseDatos)
+                                                                             c.cboBaseDatos.SelectedIndex = c.cboBaseDatos.FindStringExact(BaseDatos)
                                                                              c.txtDescripcion.Text = "EMPRESA DE PRUEBA RENOMBRADA"
                                                                              c.btnGuardar.PerformClick()
                                                                          End Sub))

@@ -2,7 +2,7 @@
 Public Class NominaTests
     ''' <summary>Runs the generation dialog of frmGenerarNomina's Nuevo for the open period: one row per employee is saved.</summary>
     Public Shared Function Generar(ans As DialogAnswerer) As Integer
-        Sesion.Sql("DELETE FROM nom_generar_nomina WHERE ide_periodo = 702")
+        Sql("DELETE FROM nom_generar_nomina WHERE ide_periodo = 702")
         AbrirLista("frmGenerarNomina")
         Dim filas As Integer = -1
         AlDialogo(ans, Sub(dlg)
@@ -39,14 +39,14 @@ Public Class NominaTests
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
                            Datos.Preparar()
-                           Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N' WHERE ide_periodo = 702")
+                           Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N' WHERE ide_periodo = 702")
                            Generar(ans)
                            Causar(ans)
                        End Sub, DialogResult.Yes, 120)
         Dim msg = String.Join(" | ", a.Messages)
-        Dim num = Sesion.Valor("SELECT MAX(num_causacion) FROM nom_generar_nomina WHERE ide_periodo = 702 AND gen_causacion = 'S'")
+        Dim num = Valor("SELECT MAX(num_causacion) FROM nom_generar_nomina WHERE ide_periodo = 702 AND gen_causacion = 'S'")
         Assert.True(Not IsDBNull(num) AndAlso CStr(num) <> "", msg)
-        Assert.True(CInt(Sesion.Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND num_enc = @p0", num)) = 1, msg)
+        Assert.True(CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND num_enc = @p0", num)) = 1, msg)
     End Sub
 
     <Fact>
@@ -59,7 +59,7 @@ Public Class NominaTests
                        End Sub, DialogResult.Yes, 90)
         Dim msg = String.Join(" | ", a.Messages)
         Assert.True(filas > 0, "grid empty: " & msg)
-        Assert.True(CInt(Sesion.Valor("SELECT COUNT(*) FROM nom_generar_nomina WHERE ide_periodo = 702 AND ide_seccion = 701")) > 0, msg)
+        Assert.True(CInt(Valor("SELECT COUNT(*) FROM nom_generar_nomina WHERE ide_periodo = 702 AND ide_seccion = 701")) > 0, msg)
     End Sub
 
     ''' <summary>NOM-42, NOM-43: the lists of the generated and the settled payroll print their sheet (Imprimir): a line per employee and the totals.</summary>
@@ -98,11 +98,11 @@ Public Class NominaTests
     ''' <summary>Generates, causes and settles the payroll of the open period 2 (without changes); returns the settlement grid's rows.</summary>
     Public Shared Function Liquidar(ans As DialogAnswerer) As Integer
         Dim filas As Integer = -1
-        Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N', per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', per_cerrado_vacaciones = 'N' WHERE ide_periodo = 702")
-        Sesion.Sql("DELETE FROM nom_liquidar_nomina WHERE ide_periodo = 702")
+        Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N', per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', per_cerrado_vacaciones = 'N' WHERE ide_periodo = 702")
+        Sql("DELETE FROM nom_liquidar_nomina WHERE ide_periodo = 702")
         ' the settlement of a period without changes (the other tests enter changes in it in any order)
         For Each n In {"auxilio", "bonificacion", "horasextras", "incentivo", "retroactivo", "deduccion", "descuento", "primas", "vacaciones"}
-            Sesion.Sql("DELETE FROM nom_novedad_" & n & " WHERE ide_periodo = 702")
+            Sql("DELETE FROM nom_novedad_" & n & " WHERE ide_periodo = 702")
         Next
         Generar(ans)
         Causar(ans)
@@ -131,7 +131,7 @@ Public Class NominaTests
                        End Sub, DialogResult.Yes, 120)
         Dim msg = String.Join(" | ", a.Messages)
         Assert.True(filas > 0, "grid empty: " & msg)
-        Assert.True(CInt(Sesion.Valor("SELECT COUNT(*) FROM nom_liquidar_nomina WHERE ide_periodo = 702")) > 0, msg)
-        Assert.Equal("S", CStr(Sesion.Valor("SELECT per_cerrado FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702")))
+        Assert.True(CInt(Valor("SELECT COUNT(*) FROM nom_liquidar_nomina WHERE ide_periodo = 702")) > 0, msg)
+        Assert.Equal("S", CStr(Valor("SELECT per_cerrado FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702")))
     End Sub
 End Class

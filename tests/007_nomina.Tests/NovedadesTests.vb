@@ -26,7 +26,7 @@ Public Class NovedadesTests
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
                            Datos.Preparar()
-                           Sesion.Sql("DELETE FROM nom_novedad_" & Novedad & " WHERE cod_tercero = @p0", Datos.Tercero)
+                           Sql("DELETE FROM nom_novedad_" & Novedad & " WHERE cod_tercero = @p0", Datos.Tercero)
                            AbrirLista(Lista)
                            AlDialogo(ans, Sub(dlg)
                                               Dim sec = Ui.Ctl(Of ComboBox)(dlg, "cboSeccion")
@@ -39,7 +39,7 @@ Public Class NovedadesTests
                                           End Sub)
                            Barra("tsbNuevo")
                        End Sub, DialogResult.Yes, 60)
-        Dim valor = Sesion.Valor("SELECT val_novedad_" & Novedad & " FROM nom_novedad_" & Novedad & " WHERE cod_tercero = @p0 AND ide_periodo = 702", Datos.Tercero)
+        Dim valor = Empresa.Valor("SELECT val_novedad_" & Novedad & " FROM nom_novedad_" & Novedad & " WHERE cod_tercero = @p0 AND ide_periodo = 702", Datos.Tercero)
         Assert.True(valor IsNot Nothing, Lista & ": no row; " & String.Join(" | ", a.Messages))
         Return CDec(valor)
     End Function

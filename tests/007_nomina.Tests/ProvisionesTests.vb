@@ -12,13 +12,13 @@ Public Class ProvisionesTests
                            Datos.Preparar()
                            NominaTests.Liquidar(ans)
                            ' a prima change of the settled period, of the prima concept 701
-                           Sesion.Sql("INSERT INTO nom_novedad_primas (ide_novedad_primas, ide_primas, ide_periodo, cod_tercero, can_primas, val_novedad_primas) VALUES (7021, 701, 702, @p0, 1, 120000)", Datos.Tercero)
+                           Sql("INSERT INTO nom_novedad_primas (ide_novedad_primas, ide_primas, ide_periodo, cod_tercero, can_primas, val_novedad_primas) VALUES (7021, 701, 702, @p0, 1, 120000)", Datos.Tercero)
                            ' the earlier period (last year's December) was provisioned already
-                           Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_cesantias = 'S', per_cerrado_primaservicios = 'S', per_cerrado_vacaciones = 'S' WHERE ide_periodo = 701")
+                           Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_cesantias = 'S', per_cerrado_primaservicios = 'S', per_cerrado_vacaciones = 'S' WHERE ide_periodo = 701")
                            ' the screens read the year's first concept row (by key): one with its accounts ahead of the others
                            For Each c In {"cesantias", "primaservicios", "vacaciones"}
-                               Sesion.Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", cod_depende) VALUES (70, @p1, @p0, 2)", Sesion.Anno, "PROVISION " & c.ToUpper)
-                               Sesion.Sql("UPDATE nom_aporte_" & c & " SET " & Datos.Asignar("banco_pago") &
+                               Sql("INSERT IGNORE INTO nom_aporte_" & c & " (ide_aporte_" & c & ", nom_aporte_" & c & ", año_aporte_" & c & ", cod_depende) VALUES (70, @p1, @p0, 2)", Anno, "PROVISION " & c.ToUpper)
+                               Sql("UPDATE nom_aporte_" & c & " SET " & Datos.Asignar("banco_pago") &
                                           ", cod_tercero = 'E701', nit_tercero = '800100', nom_tercero = 'FONDO', ide_seccion = 701, por_aporte_" & c & " = 8.33 WHERE ide_aporte_" & c & " = 70", Datos.Valores("banco_pago"))
                            Next
                            Variables.g_blnGenerarCausacion = True
@@ -42,9 +42,9 @@ Public Class ProvisionesTests
                            Formularios.Forma(Dialogo).ShowDialog()
                        End Sub, DialogResult.Yes, 150)
         Dim msg = String.Join(" | ", a.Messages) & fallo
-        Dim cerrado = CStr(Sesion.Valor("SELECT " & Campo & " FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702"))
+        Dim cerrado = CStr(Valor("SELECT " & Campo & " FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702"))
         ' the other tests enter changes in the open period
-        Sesion.Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N', per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', per_cerrado_vacaciones = 'N' WHERE ide_periodo = 702")
+        Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N', per_cerrado_cesantias = 'N', per_cerrado_primaservicios = 'N', per_cerrado_vacaciones = 'N' WHERE ide_periodo = 702")
         Assert.True(cerrado = "S", msg)
         Assert.True(prima = 120000, "prima: " & prima & " | " & msg)
     End Sub

@@ -19,7 +19,7 @@ Public Class ReportesTests
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
                            Datos.Preparar()
-                           Sesion.Sql("REPLACE INTO nom_novedad_" & Novedad & " (ide_novedad_" & Novedad & ", ide_" & Novedad & ", ide_periodo, cod_tercero, val_novedad_" & Novedad & ") " &
+                           Sql("REPLACE INTO nom_novedad_" & Novedad & " (ide_novedad_" & Novedad & ", ide_" & Novedad & ", ide_periodo, cod_tercero, val_novedad_" & Novedad & ") " &
                                       "VALUES (901, 701, 702, @p0, 50000)", Datos.Tercero)
                            Dim f = AbrirLista(Lista)
                            Barra("tsbBuscar")

@@ -13,7 +13,7 @@ Public Class SelectoresTests
         Dim elegido = "", valor = "", otro = ""
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
-                           Sesion.Sql("REPLACE INTO presupuesto (ide_presupuesto, anno_pre, cod_cue, nom_cue, rec_mov, cod_equivalente, apr_ini) VALUES (701, @p0, '2101', 'SUELDOS', 'S', '2101', 900000000)", Sesion.Anno)
+                           Sql("REPLACE INTO presupuesto (ide_presupuesto, anno_pre, cod_cue, nom_cue, rec_mov, cod_equivalente, apr_ini) VALUES (701, @p0, '2101', 'SUELDOS', 'S', '2101', 900000000)", Anno)
                            Variables.g_blnEditando = False
                            AlDialogo(ans, Sub(dlg)
                                               ans.OnForm = Function(sel)

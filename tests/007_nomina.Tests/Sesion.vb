@@ -3,13 +3,8 @@
 ''' set up the same way for tests that start behind the licence check, plus small database helpers.
 ''' </summary>
 Public Module Sesion
-    Public Const Servidor As String = "127.0.0.1"
-    Public Const BaseDatos As String = "sys_empresa"
-    Public Const Anno As Integer = 2026
-
     Public Function Conexion(Optional Catalogo As String = BaseDatos) As String
-        Return "Data Source=" & Servidor & ";Initial Catalog=" & Catalogo & ";Persist Security Info=False;Integrated Security=false;" &
-               "User ID=" & Variables.g_strInicioSesion & ";Password=" & Variables.g_strPWD & ";Connect Timeout=60;"
+        Return Empresa.Conexion(Variables.g_strInicioSesion, Variables.g_strPWD, Catalogo)
     End Function
 
     ''' <summary>Sets the globals as the login does and opens cn; runs on the test's UI thread.</summary>
@@ -30,24 +25,4 @@ Public Module Sesion
         ' mdinomina_Load: ts = tsBarra (the MDI form itself stays closed: its Load runs the licence check)
         Variables.ts = Global.nomina.My.MyProject.Forms.mdinomina.tsBarra
     End Sub
-
-    Public Function Sql(Texto As String, ParamArray Valores As Object()) As Integer
-        Using c As New SqlConnection(Conexion()), cmd As New SqlCommand(Texto, c)
-            For i = 0 To Valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-            Next
-            c.Open()
-            Return cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
-    Public Function Valor(Texto As String, ParamArray Valores As Object()) As Object
-        Using c As New SqlConnection(Conexion()), cmd As New SqlCommand(Texto, c)
-            For i = 0 To Valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-            Next
-            c.Open()
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
 End Module

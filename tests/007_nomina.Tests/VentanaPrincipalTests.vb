@@ -67,7 +67,7 @@ Public Class VentanaPrincipalTests
             Dim abierta As Boolean = True
             Dim a = Ui.Run(Sub(r)
                                Dim m = Principal()
-                               Sesion.Sql("REPLACE INTO version (ide_programa, nom_programa, ver_instalada, descargando, ruta_ftp, usuario_ftp, password_ftp, ruta, nom_exe) " &
+                               Sql("REPLACE INTO version (ide_programa, nom_programa, ver_instalada, descargando, ruta_ftp, usuario_ftp, password_ftp, ruta, nom_exe) " &
                                           "VALUES (17, 'Nómina', '1.0.0', 'N', @p0, 'anonymous', 'x', @p1, 'nomina')", Ftp.Url, Ftp.Destino)
                                ' started without arguments, as scripts/start.sh starts it (here the process is the test runner)
                                ServidorFtp.SinArgumentos(GetType(Global.nomina.mdinomina))

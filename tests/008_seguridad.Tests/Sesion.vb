@@ -10,15 +10,14 @@ Friend Module Sesion
         End Get
     End Property
 
-    Friend Const USUARIO As String = "admin", CONTRASEÑA As String = "admin", SYS As String = "sys"
+    Friend Const SYS As String = "sys"
 
     ''' <summary>The globals as the login leaves them for the user: admin, or sys (Configuración and Ventana are his alone).</summary>
     Friend Sub Iniciar(Optional usuario As String = USUARIO)
         g_strTipoServidor = SQL_SERVER
-        g_strBaseDatos = "sys_empresa"
-        Red.g_strNombreServidor = "127.0.0.1"
-        g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;" &
-            "Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
+        g_strBaseDatos = BaseDatos
+        Red.g_strNombreServidor = Servidor
+        g_strConexion = Empresa.Conexion(g_strInicioSesion, g_strPwd)
         If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
         g_strNombreUsuario = usuario : g_strNombreCompleto = If(usuario = SYS, "ADMINISTRADOR DE SEGURIDAD", "ADMINISTRADOR DEL SISTEMA")
         g_intIdeUsuario = If(usuario = SYS, 2, 1)
@@ -38,19 +37,4 @@ Friend Module Sesion
     Friend Sub Ejecutar(sql As String, ParamArray valores() As Object)
         Comando(sql, cn, valores).ExecuteNonQuery()
     End Sub
-
-    Private Function Comando(sql As String, conexion As SqlClient.SqlConnection, valores() As Object) As SqlClient.SqlCommand
-        Dim cmd As New SqlClient.SqlCommand(sql, conexion)
-        For i = 0 To valores.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, valores(i))
-        Next
-        Return cmd
-    End Function
-
-    ''' <summary>A number for names and ids that no earlier run used.</summary>
-    Private m_intUltimo As Integer
-    Friend Function Unico() As Integer
-        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 10000000 Mod 800000) + 100000)
-        Return m_intUltimo
-    End Function
 End Module

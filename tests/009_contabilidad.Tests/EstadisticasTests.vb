@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Graphs and statistics (CON-33): each item of Reportes › Gráficos y Estadísticas asks for a range in frmRangos and, on
 ''' Aceptar, stores its indicator in the working year's BSC row of its report code.

@@ -15,7 +15,7 @@ Public Class InicioSesionTests
         Dim a = Ui.Run(Sub()
                            Dim f = Abrir()
                            Assert.Equal("COMERCIALIZADORA DEL VALLE DE PRUEBAS", Ui.Ctl(Of ComboBox)(f, "cboBaseDatos").Text)
-                           Assert.Equal(CStr(Sesion.Anno), Ui.Ctl(Of ComboBox)(f, "cboAño").Text)
+                           Assert.Equal(CStr(Anno), Ui.Ctl(Of ComboBox)(f, "cboAño").Text)
                            Ui.Ctl(Of TextBox)(f, "txtUsuario").Text = "admin"
                            Ui.Ctl(Of TextBox)(f, "txtContraseña").Text = "admin"
                            ' btnAceptar's checks, in its order (the click then opens mdiContabilidad, whose licence check ends the program)
@@ -24,7 +24,7 @@ Public Class InicioSesionTests
                            Assert.True(f.f_blnConexionExitosa())
                            Assert.Equal("admin", mdlVariable.g_strNombreUsuario)
                            Assert.Equal(ConnectionState.Open, mdlVariable.cn.State)
-                           Assert.Equal(Sesion.Anno, mdlVariable.g_intAñoActual)
+                           Assert.Equal(Anno, mdlVariable.g_intAñoActual)
                            Assert.DoesNotContain("203.0.113", mdlVariable.g_strConexion1)
                        End Sub)
         Assert.Empty(a.Messages)

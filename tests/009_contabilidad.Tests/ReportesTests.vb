@@ -5,8 +5,8 @@
 Public Class ReportesTests
     ''' <summary>A balanced voucher (of type CON unless Tipo says) on the given day, written straight to the tables.</summary>
     Friend Shared Sub Comprobante(Descripcion As String, Fecha As Date, Valor As Double, Optional Tipo As String = "CON")
-        Dim id = CInt(Sesion.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
-        Dim det = CInt(Sesion.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
+        Dim id = CInt(Empresa.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
+        Dim det = CInt(Empresa.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
         Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p4, @p1, @p2, @p3, @p3, @p3)",
             id, Fecha, Descripcion, Valor, Tipo)
         Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &
@@ -99,8 +99,8 @@ Public Class ReportesTests
                                Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_depende_niif, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, cod_ter) " &
                                    "VALUES (@p0, @p1, @p2, @p2, @p5, @p3, @p4, @p6, @p7, @p7, @p1, @p5, @p8, @p8, @p9)", Anno, c(0), c(1), c(2), CInt(c(3)), "PATRIMONIO DE PRUEBA", "C", "N", "S", "")
                            Next
-                           Dim id = CInt(Sesion.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
-                           Dim det = CInt(Sesion.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
+                           Dim id = CInt(Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
+                           Dim det = CInt(Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
                            Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p2, @p1, @p3, @p4, @p4, @p4)", id, New Date(2026, 3, 12), "CON", "BALANCE", 400)
                            Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p5, @p6, @p7)", det + 1, id, 1, "910505", "CAJA DE PRUEBA", "BALANCE", 400, 0)
                            Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p5, @p6, @p7)", det + 2, id, 2, "390505", "PATRIMONIO DE PRUEBA", "BALANCE", 0, 400)
@@ -124,7 +124,7 @@ Public Class ReportesTests
                            Global.contabilidad.My.MyProject.Forms.mdiContabilidad.blnBalanceGeneralRes = False
                        End Sub)
         Assert.Empty(a.Messages)
-        Dim cre = Function(c As String) CDbl(Sesion.Valor("SELECT SUM(cre_1 + cre_2) FROM contabilidad_aux WHERE cod_cue = @p0 AND cod_ter = @p1", c, ""))
+        Dim cre = Function(c As String) CDbl(Valor("SELECT SUM(cre_1 + cre_2) FROM contabilidad_aux WHERE cod_cue = @p0 AND cod_ter = @p1", c, ""))
         Assert.True(cre("390505") >= 400)
         ' the walk adds the movement up to the class, whose parent is "-"
         Assert.Equal(cre("390505"), cre("39"))

@@ -1,6 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
-
 <Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -9,13 +6,8 @@ Imports System.Threading
 ''' that start behind that check; plus small database helpers.
 ''' </summary>
 Public Module Sesion
-    Public Const Servidor As String = "127.0.0.1"
-    Public Const BaseDatos As String = "sys_empresa"
-    Public Const Anno As Integer = 2026
-
     Public Function Conexion(Optional Catalogo As String = BaseDatos) As String
-        Return "Data Source=" & Servidor & ";Initial Catalog=" & Catalogo & ";Persist Security Info=False;Integrated Security=false;" &
-               "User ID=" & mdlVariable.g_strInicioSesion & ";Password=" & mdlVariable.g_strPwd & ";Connect Timeout=60;"
+        Return Empresa.Conexion(mdlVariable.g_strInicioSesion, mdlVariable.g_strPwd, Catalogo)
     End Function
 
     ''' <summary>Sets the globals as the login and mdiContabilidad_Load do; runs on the test's UI thread.</summary>
@@ -40,37 +32,6 @@ Public Module Sesion
         mdlVariable.ts = Global.contabilidad.My.MyProject.Forms.mdiContabilidad.tsBarra
     End Sub
 
-    Public Function Sql(Texto As String, ParamArray Valores As Object()) As Integer
-        Using c As New SqlConnection(Conexion()), cmd As New SqlCommand(Texto, c)
-            For i = 0 To Valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-            Next
-            c.Open()
-            Return cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
-    Public Function Valor(Texto As String, ParamArray Valores As Object()) As Object
-        Using c As New SqlConnection(Conexion()), cmd As New SqlCommand(Texto, c)
-            For i = 0 To Valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-            Next
-            c.Open()
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Public Function Tabla(Texto As String, ParamArray Valores As Object()) As DataTable
-        Using c As New SqlConnection(Conexion()), cmd As New SqlCommand(Texto, c)
-            For i = 0 To Valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-            Next
-            Dim dt As New DataTable
-            Dim da As New SqlDataAdapter(cmd)
-            da.Fill(dt)
-            Return dt
-        End Using
-    End Function
 
     ''' <summary>A small chart for the working year: cash and bank (auxiliary), revenue (auxiliary) and their parents.</summary>
     Public Sub PlanContable()

@@ -197,7 +197,7 @@ Public Class DianTests
     Private Shared Sub Nomina(n As Integer, Optional numero As String = "", Optional cune As String = "")
         Dim emp = Cliente(n)
         Ejecutar("UPDATE tercero SET tipo_persona='2', num_identificacion=@p0 WHERE cod_ter=@p1", "9" & n, emp)
-        Ejecutar("INSERT INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo) VALUES (@p0, @p1, @p2, 'NOVIEMBRE')", n, AÑO & "1101", AÑO & "1130")
+        Ejecutar("INSERT INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo) VALUES (@p0, @p1, @p2, 'NOVIEMBRE')", n, Anno & "1101", Anno & "1130")
         Ejecutar("INSERT INTO nom_liquidar_nomina (ide_nomina, ide_periodo, cod_tercero, nit_tercero, nom_tercero, sal_basico, bas_devengado, dia_trabajados, cod_centro_utilidad, nom_centro_utilidad) " &
                  "VALUES (@p0, @p0, @p1, @p2, @p3, 1300000, 1300000, 30, @p4, @p5)", n, emp, "9" & n, "CLIENTE " & n, numero, cune)
         Ejecutar("INSERT INTO nom_auxilio (ide_auxilio, nom_auxilio) VALUES (@p0, 'AUXILIO DE TRANSPORTE')", n)
@@ -240,7 +240,7 @@ Public Class DianTests
         Dim cune = Valor("SELECT nom_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n)
         Assert.Matches("^[0-9a-f]{96}$", cune)
         Dim xml = Servidor("/api/download/" & g_strnit & "/NIS-NI" & numero & ".xml")
-        For Each dato In {"CUNE=""" & cune & """", "FechaLiquidacionInicio=""" & AÑO & "-11-01""", "FechaLiquidacionFin=""" & AÑO & "-11-30""",
+        For Each dato In {"CUNE=""" & cune & """", "FechaLiquidacionInicio=""" & Anno & "-11-01""", "FechaLiquidacionFin=""" & Anno & "-11-30""",
                           "SueldoTrabajado=""1300000.00""", "AuxilioTransporte=""162000.00""", "<Salud Deduccion=""52000.00""", "<FondoPension Deduccion=""52000.00"""}
             Assert.Contains(dato, xml)
         Next

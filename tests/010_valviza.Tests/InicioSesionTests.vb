@@ -14,7 +14,7 @@ Public Class InicioSesionTests
     Public Sub LoginAbreElMenuPrincipalConLaSesion()
         Dim a = Ui.Run(Sub()
                            Dim f = Abrir()
-                           Assert.Equal(CStr(AÑO), Ui.Ctl(Of ComboBox)(f, "cboAño").Text)
+                           Assert.Equal(CStr(Anno), Ui.Ctl(Of ComboBox)(f, "cboAño").Text)
                            Ui.Ctl(Of TextBox)(f, "txtUsuario").Text = "admin"
                            Ui.Ctl(Of TextBox)(f, "txtContraseña").Text = "admin"
                            Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
@@ -22,7 +22,7 @@ Public Class InicioSesionTests
                            Dim m = Frm.mdisysfacturacion
                            Assert.True(m.Visible)
                            Assert.Same(m.tsBarra, ts)
-                           Assert.Equal(AÑO, g_intAñoTrabajo)
+                           Assert.Equal(Anno, g_intAñoTrabajo)
                            Assert.Equal("COMERCIALIZADORA DEL VALLE DE PRUEBAS", g_strNombreEntidad)
                            Assert.Equal("admin", m.stb.Items("usuario").Text)
                        End Sub)

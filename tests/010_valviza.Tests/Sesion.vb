@@ -11,13 +11,11 @@ Friend Module Sesion
         End Get
     End Property
 
-    Friend Const USUARIO As String = "admin", CONTRASEÑA As String = "admin", AÑO As Integer = 2026
-
     ''' <summary>What the login sets (frmInicioSesion: connection, user, year).</summary>
     Friend Sub Iniciar()
-        g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
+        g_strConexion = Conexion(g_strInicioSesion, g_strPwd)
         If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
-        g_intAñoProcesar = AÑO
+        g_intAñoProcesar = Anno
         g_strNombreUsuario = USUARIO : g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA" : g_intIdeUsuario = 1
     End Sub
 
@@ -37,16 +35,6 @@ Friend Module Sesion
         Ui.Pump(300)
     End Sub
 
-    ''' <summary>A command of the test's own, on a connection of its own; the values are @p0, @p1...</summary>
-    Private Function Comando(sql As String, valores As Object()) As SqlCommand
-        Dim cmd As New SqlCommand(sql, New SqlConnection(g_strConexion))
-        For i = 0 To valores.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, valores(i))
-        Next
-        cmd.Connection.Open()
-        Return cmd
-    End Function
-
     ''' <summary>Clicks an item of the main form's Registro menu, where the active window's own Registro items merge.</summary>
     Friend Sub Registro(nombre As String)
         Dim menu = Principal().mnu.Items.OfType(Of ToolStripMenuItem)().Single(Function(x) x.Text = "&Registro")
@@ -56,15 +44,11 @@ Friend Module Sesion
 
     ''' <summary>First column of the first row of a query ("" when none).</summary>
     Friend Function Valor(sql As String, ParamArray valores As Object()) As String
-        Using cmd = Comando(sql, valores), c = cmd.Connection
-            Return Convert.ToString(cmd.ExecuteScalar(), Globalization.CultureInfo.InvariantCulture)
-        End Using
+        Return Convert.ToString(Empresa.Valor(sql, valores), Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Friend Sub Ejecutar(sql As String, ParamArray valores As Object())
-        Using cmd = Comando(sql, valores), c = cmd.Connection
-            cmd.ExecuteNonQuery()
-        End Using
+        Empresa.Sql(sql, valores)
     End Sub
 
     ''' <summary>A number for codes and names that no earlier run used.</summary>
@@ -93,14 +77,6 @@ Friend Module Sesion
                End Function
     End Function
 
-    ''' <summary>Answers the next modal dialog of type T with Fill (which clicks its button), after the answerer's tick.</summary>
-    Friend Function Dialogo(Of T As Form)(Fill As Action(Of T)) As Func(Of Form, Boolean)
-        Return Function(d)
-                   If Not TypeOf d Is T Then Return False
-                   d.BeginInvoke(New Action(Sub() Fill(DirectCast(d, T))))
-                   Return True
-               End Function
-    End Function
 End Module
 
 ''' <summary>Data the documents need, and typing into a grid cell as a user does.</summary>

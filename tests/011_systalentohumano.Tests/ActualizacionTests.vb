@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' TH-11: Ayuda › Buscar Actualizaciones… reads the version row of the program, compares the stamp on the FTP server
 ''' with the local one and downloads the newer program. Served here by vsftpd on 127.0.0.1.

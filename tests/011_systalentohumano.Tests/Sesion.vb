@@ -14,10 +14,9 @@ Friend Module Sesion
 
     Friend Sub Iniciar()
         g_strTipoServidor = SQL_SERVER
-        g_strBaseDatos = "sys_empresa"
-        Red.g_strNombreServidor = "127.0.0.1"
-        g_strConexion = "Data Source=127.0.0.1;Initial Catalog=sys_empresa;Persist Security Info=False;" &
-            "Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPWD & ";"
+        g_strBaseDatos = BaseDatos
+        Red.g_strNombreServidor = Servidor
+        g_strConexion = Conexion(g_strInicioSesion, g_strPWD)
         If cn.State <> ConnectionState.Open Then cn.ConnectionString = g_strConexion : cn.Open()
         g_strNombreUsuario = "admin" : g_strNombreCompleto = "ADMINISTRADOR DEL SISTEMA" : g_intIdeUsuario = 1
         g_intAñoTrabajo = Now.Year
@@ -37,19 +36,6 @@ Friend Module Sesion
     Friend Sub Ejecutar(sql As String, ParamArray Valores As Object())
         Comando(sql, cn, Valores).ExecuteNonQuery()
     End Sub
-
-    Private Function Comando(sql As String, c As SqlClient.SqlConnection, Valores As Object()) As SqlClient.SqlCommand
-        Comando = New SqlClient.SqlCommand(sql, c)
-        For i = 0 To Valores.Length - 1
-            Comando.Parameters.AddWithValue("@p" & i, Valores(i))
-        Next
-    End Function
-
-    Private m_intUltimo As Integer
-    Friend Function Unico() As Integer
-        m_intUltimo = Math.Max(m_intUltimo + 1, CInt(Now.Ticks \ 10000000 Mod 800000) + 100000)
-        Return m_intUltimo
-    End Function
 
     ''' <summary>In a selector the "..." button opened (frmTerceroSeleccionar, frmCargoSeleccionar...): searches by name and picks the first row.</summary>
     Friend Sub Seleccionar(d As Form, nombre As String)
