@@ -15,10 +15,10 @@ Public Class CatalogosTests
     End Function
 
     Private Shared Sub Cuentas(d As Form, Optional Banco As Boolean = False)
-        Escribir(d, "txtCodigoPresupuesto", "2101")
-        Escribir(d, "txtCodigoDebitoCausacion", "510506")
-        Escribir(d, "txtCodigoCreditoCausacion", "250505")
-        If Banco Then Escribir(d, "txtCodigoBancoPago", "111005")
+        Ui.Escribir(d, "txtCodigoPresupuesto", "2101")
+        Ui.Escribir(d, "txtCodigoDebitoCausacion", "510506")
+        Ui.Escribir(d, "txtCodigoCreditoCausacion", "250505")
+        If Banco Then Ui.Escribir(d, "txtCodigoBancoPago", "111005")
     End Sub
 
     Private Shared Sub Hay(Tabla As String, Campo As String, Texto As String, a As DialogAnswerer)
@@ -108,7 +108,7 @@ Public Class CatalogosTests
                          Elegir(d.cboDepende, "VALOR")
                          Primero(d, "cboClaseDeduccion")
                          d.txtValorDeduccion.Text = "20000"
-                         Escribir(d, "txtCodigoContable", "250505")
+                         Ui.Escribir(d, "txtCodigoContable", "250505")
                      End Sub)
         Hay("nom_deduccion", "nom_deduccion", n, a)
         Return n
@@ -120,7 +120,7 @@ Public Class CatalogosTests
         Dim a = Nuevo(Of frmDescuentoRegistro)(Function() Formas.frmDescuento,
                      Sub(d)
                          d.txtNombreDescuento.Text = n
-                         Escribir(d, "txtCodigoContable", "250505")
+                         Ui.Escribir(d, "txtCodigoContable", "250505")
                      End Sub)
         Hay("nom_descuento", "nom_descuento", n, a)
     End Sub
@@ -169,7 +169,7 @@ Public Class CatalogosTests
                          d.txtNombreParafiscal.Text = n
                          Primero(d, "cboDepende")
                          d.txtPorcentajeParafiscal.Text = "4"
-                         Escribir(d, "txtIdentificacion", "28001")
+                         Ui.Escribir(d, "txtIdentificacion", "28001")
                          Cuentas(d, True)
                      End Sub)
         Hay("nom_aporte_parafiscal", "nom_parafiscal", n, a)
@@ -184,7 +184,7 @@ Public Class CatalogosTests
                                         Primero(d, "cboClaseFondoCesantias")
                                         Primero(d, "cboDepende")
                                         Ui.Ctl(Of Control)(d, "txtPorcentajeFondoCesantias").Text = "8,33"
-                                        Escribir(d, "txtIdentificacion", "28002")
+                                        Ui.Escribir(d, "txtIdentificacion", "28002")
                                         Cuentas(d, True)
                                     End Sub)
         Hay(Tabla, Campo, n, a)
@@ -209,7 +209,7 @@ Public Class CatalogosTests
     Private Shared Sub Entidad(Of TR As Form)(Lista As Func(Of Form), Tabla As String)
         Dim nit = CStr(9000 + New Random().Next(999))
         Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero) VALUES (@p0, @p0, @p0, @p1, '1')", "N" & nit, "ENTIDAD " & nit)
-        Dim a = Nuevo(Of TR)(Lista, Sub(d) Escribir(d, "txtIdentificacion", "N" & nit))
+        Dim a = Nuevo(Of TR)(Lista, Sub(d) Ui.Escribir(d, "txtIdentificacion", "N" & nit))
         Hay(Tabla, "nom_tercero", "ENTIDAD " & nit, a)
     End Sub
 
@@ -232,8 +232,8 @@ Public Class CatalogosTests
     Public Sub OperadorPlanillaNuevo()
         Dim a = Nuevo(Of frmOperadorPlanillaIntegradaRegistro)(Function() Formas.frmOperadorPlanillaIntegrada,
                      Sub(d)
-                         Escribir(d, "txtIdentificacion", "28001")
-                         Escribir(d, "txtCodigoBanco", "111005")
+                         Ui.Escribir(d, "txtIdentificacion", "28001")
+                         Ui.Escribir(d, "txtCodigoBanco", "111005")
                      End Sub)
         Hay("nom_operador_planilla", "nom_operador", "EPS UNO", a)
     End Sub
@@ -266,13 +266,13 @@ Public Class CatalogosTests
                            Elegir(f.cboSeccion, "ADMIN BRADEVEX")
                            AlAbrir(Of frmSalarioTerceroRegistro)(ans, Sub(d)
                                                                           Elegir(d.cboSeccion, "ADMIN BRADEVEX")
-                                                                          Escribir(d, "txtIdentificacion", "2096")
+                                                                          Ui.Escribir(d, "txtIdentificacion", "2096")
                                                                           d.txtDiasTrabajados.Text = "30"
                                                                           Primero(d, "cboAporteSalud")
                                                                           Primero(d, "cboAportePension")
                                                                           Primero(d, "cboAporteCesantias")
                                                                           Cuentas(d)
-                                                                          Escribir(d, "txtCodigoBanco", "111005")
+                                                                          Ui.Escribir(d, "txtCodigoBanco", "111005")
                                                                       End Sub)
                            Barra(f, "tsbNuevo")
                            listada = f.dgvSalarioPersonal.Rows.Cast(Of DataGridViewRow)().Any(Function(r) "BT96".Equals(r.Cells("cod_ter").Value))

@@ -13,14 +13,14 @@ Public Class NovedadesTests
                            Dim f = Abrir(Iniciar(), Lista())
                            AlAbrir(Of TR)(ans, Sub(d)
                                                    Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMIN BRADEVEX")
-                                                   Escribir(d, "txtIdentificacion", "2091")
+                                                   Ui.Escribir(d, "txtIdentificacion", "2091")
                                                    For Each cantidad In d.Controls.Find("txtCantidad", True)
                                                        cantidad.Text = "1"
                                                    Next
                                                    Elegir(Ui.Ctl(Of ComboBox)(d, Combo), Concepto)
                                                    If d.Controls.Find("txtValorDescuento", True).Length > 0 Then
                                                        Elegir(Ui.Ctl(Of ComboBox)(d, "cboDepende"), "VALOR")
-                                                       Escribir(d, "txtValorDescuento", "30000")
+                                                       Ui.Escribir(d, "txtValorDescuento", "30000")
                                                    End If
                                                End Sub)
                            Barra(f, "tsbNuevo")

@@ -77,14 +77,6 @@ Friend Module Sesion
         Ui.Pump(200)
     End Sub
 
-    ''' <summary>Types a text into a box of a form and leaves it, so its TextChanged and Leave handlers run.</summary>
-    Public Sub Escribir(Frm As Form, Nombre As String, Texto As String)
-        Dim c = Ui.Ctl(Of Control)(Frm, Nombre)
-        Ui.Focus(c)
-        c.Text = Texto
-        Ui.Focus(Ui.Ctl(Of Control)(Frm, "btnCancelar"))
-    End Sub
-
     ''' <summary>Chooses the first item of a list box of a form.</summary>
     Public Sub Primero(Frm As Form, Nombre As String)
         Dim c = Ui.Ctl(Of ComboBox)(Frm, Nombre)

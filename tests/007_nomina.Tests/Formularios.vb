@@ -113,13 +113,6 @@ Public Module Formularios
         DirectCast(f.Controls.Find(Boton, True)(0), Button).PerformClick()
     End Sub
 
-    ''' <summary>Types a text into a box of a dialog and leaves it for its Cancelar button, so its Leave handler runs.</summary>
-    Public Sub Escribir(f As Form, Nombre As String, Texto As String)
-        Dim c = Ui.Ctl(Of Control)(f, Nombre)
-        Ui.Focus(c)
-        c.Text = Texto
-        Ui.Focus(Ui.Ctl(Of Control)(f, "btnCancelar"))
-    End Sub
     ''' <summary>
     ''' Opens the list form Lista as its menu handler does, clicks the toolbar's Nuevo, fills and saves the dialog it
     ''' opens; the table must hold a new row. Valores: "control=value;…", "lista.control=value" for a list on the

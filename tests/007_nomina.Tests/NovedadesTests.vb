@@ -31,7 +31,7 @@ Public Class NovedadesTests
                            AlDialogo(ans, Sub(dlg)
                                               Dim sec = Ui.Ctl(Of ComboBox)(dlg, "cboSeccion")
                                               sec.SelectedIndex = sec.FindStringExact(Datos.Seccion)
-                                              Escribir(dlg, "txtIdentificacion", Datos.Identificacion)
+                                              Ui.Escribir(dlg, "txtIdentificacion", Datos.Identificacion)
                                               Dim c = Ui.Ctl(Of ComboBox)(dlg, Combo)
                                               c.SelectedIndex = c.FindStringExact(nombre)
                                               If Despues IsNot Nothing Then Despues(dlg)
@@ -61,6 +61,6 @@ Public Class NovedadesTests
     <InlineData("frmIncentivo", "incentivo", "frmNovedadIncentivo", "Incentivo")>
     Public Sub PorcentajeDelValorHora(Catalogo As String, Concepto As String, Lista As String, Campo As String)
         Assert.Equal(41665D, Registrar(Catalogo, Concepto, "txtNombre" & Campo & "={nombre};cboDepende=VALOR HORA;txtValor" & Campo & "=0;txtPorcentaje" & Campo & "=125",
-                                       Lista, Concepto, "cbo" & Campo, Sub(dlg) Escribir(dlg, "txtCantidad", "4")))
+                                       Lista, Concepto, "cbo" & Campo, Sub(dlg) Ui.Escribir(dlg, "txtCantidad", "4")))
     End Sub
 End Class

@@ -77,6 +77,14 @@ Public NotInheritable Class Ui
         Pump(50)
     End Sub
 
+    ''' <summary>Types a text into a box of a dialog and leaves it for its Cancelar button, so its TextChanged and Leave handlers run.</summary>
+    Public Shared Sub Escribir(Form As Form, Nombre As String, Texto As String)
+        Dim c = Ctl(Of Control)(Form, Nombre)
+        Focus(c)
+        c.Text = Texto
+        Focus(Ctl(Of Control)(Form, "btnCancelar"))
+    End Sub
+
     ''' <summary>A control of the form (or any container) by name, at any depth.</summary>
     Public Shared Function Ctl(Of T As Control)(Parent As Control, Name As String) As T
         Dim Found = Parent.Controls.Find(Name, True)
