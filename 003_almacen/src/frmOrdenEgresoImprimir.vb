@@ -630,9 +630,9 @@ L0:
 
   Private Sub btnSeleccionarCentroUtilidad_Click(sender As Object, e As EventArgs) Handles btnSeleccionarCentroUtilidad.Click
     With frmCentroCostoSeleccionar
-      .g_strEnviar = txtIdentificacionTercero.Text
+      .g_strEnviar = txtCodigoCentroCosto.Text
       .ShowDialog()
-      txtIdentificacionTercero.Text = .g_strEnviar
+      txtCodigoCentroCosto.Text = .g_strEnviar
     End With
   End Sub
 

@@ -818,9 +818,9 @@ L0:
 
     Private Sub btnSeleccionarCentroUtilidad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeleccionarCentroCosto.Click
         Dim f As frmCentroCostoSeleccionar = My.Forms.frmCentroCostoSeleccionar
-        f.g_strEnviar = txtIdentificacionTercero.Text
+        f.g_strEnviar = txtCodigoCentroCosto.Text
         f.ShowDialog()
-        txtIdentificacionTercero.Text = f.g_strEnviar
+        txtCodigoCentroCosto.Text = f.g_strEnviar
         f = Nothing
     End Sub
 

@@ -44,6 +44,34 @@ Public Class ReportesTests
         Assert.Equal("'COMERCIALIZADORA DEL VALLE DE PRUEBAS'", informe.DataDefinition.FormulaFields("Entidad").Text)
     End Sub
 
+    ''' <summary>The receipts report's cost-centre button: the picker (011's, linked) hands the centre chosen back to the
+    ''' report's cost-centre box, which shows its name.</summary>
+    <Fact>
+    Public Sub SelectorDeCentroDeCosto_DevuelveElCentroElegido()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO centro_costo (cod_centro_costo, nom_centro_costo) VALUES (@p0, @p1)", "CC" & n, "CENTRO " & n)
+        Dim texto As String = Nothing
+        Dim r = Ui.Run(Sub(a)
+                   pg.EstablecerCulturaRegionalColombia()
+                   a.OnForm = Dialogo(Of frmCentroCostoSeleccionar)(Sub(d)
+                                                                       Ui.Ctl(Of RadioButton)(d, "rbtCodigo").Checked = True
+                                                                       Ui.Ctl(Of TextBox)(d, "txtCodigo").Text = "CC" & n
+                                                                       Ui.Ctl(Of Button)(d, "btnBuscar").PerformClick()
+                                                                       Ui.Ctl(Of Button)(d, "btnSeleccionar").PerformClick()
+                                                                   End Sub)
+                   Dim f = Frm.frmOrdenIngresoImprimir
+                   Ui.Show(f)
+                   f.rbtOrdenIngreso.Checked = True
+                   f.tbcIngreso.SelectedTab = f.tbpCentroCosto
+                   Ui.Pump()
+                   f.chkIncluirCentroCosto.Checked = True : f.chkTodosCentroUtilidad.Checked = True : f.chkTodosCentroUtilidad.Checked = False
+                   Ui.Ctl(Of Button)(f, "btnSeleccionarCentroCosto").PerformClick()
+                   texto = f.txtCodigoCentroCosto.Text & "/" & f.txtCentroCosto.Text
+               End Sub)
+        Assert.True("CC" & n & "/CENTRO " & n = texto, texto & " / " & String.Join(" | ", r.Messages))
+    End Sub
+
     ''' <summary>Opens the report dialog T as its menu item does (ShowDialog), lets Llenar fill it and click Aceptar,
     ''' and returns the report handed to the report window.</summary>
     Friend Shared Function Informe(Of T As Form)(Llenar As Action(Of T), Optional ByRef mensajes As String = "", Optional Abrir As Action = Nothing) As CrystalDecisions.CrystalReports.Engine.ReportDocument
