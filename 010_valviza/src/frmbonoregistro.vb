@@ -142,7 +142,7 @@ Public Class frmbonoregistro
     End Sub
 
     Private Sub txtpuntospagados_TextChanged(sender As Object, e As EventArgs) Handles txtpuntospagados.TextChanged
-        txtvalorbono.Text = f_Val(txtpuntospagados.Text) * 4
+        txtpuntospagados_Enter(sender, e)
     End Sub
 
     Private Sub cbotipobono_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbotipobono.SelectedIndexChanged
