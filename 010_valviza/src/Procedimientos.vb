@@ -329,6 +329,7 @@ Module Procedimientos
             .ShowDialog()
         End With
         If exporta = 1 Then
+            exporta = 0
             With mdisysfacturacion.dgvfactura
                 .AutoGenerateColumns = False
             End With
