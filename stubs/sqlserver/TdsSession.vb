@@ -365,7 +365,7 @@ Friend Class TdsSession
                 End If
                 If _my.State <> ConnectionState.Open Then OpenDatabase(_database) ' MariaDB was restarted
                 Dim tran As Integer = Translator.TransactionStatement(lower)
-                Dim mysql As String = Translator.Translate(stmt)
+                Dim mysql As String = Translator.Translate(stmt, AddressOf IsDateColumn)
                 Log(_spid & " " & If(mysql = stmt.Trim(), mysql, stmt.Trim() & "  =>  " & mysql))
                 Using cmd As New MySqlCommand(mysql, _my)
                     If prms IsNot Nothing Then
@@ -400,6 +400,16 @@ Friend Class TdsSession
             End Try
         Next
         Return True
+    End Function
+
+    ''' <summary>Whether a table of the current database has a date or time column of that name.</summary>
+    Private Function IsDateColumn(table As String, column As String) As Boolean
+        Using cmd As New MySqlCommand("SELECT COUNT(*) FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t AND COLUMN_NAME = @c " &
+                                      "AND DATA_TYPE IN ('date', 'datetime', 'timestamp')", _my)
+            cmd.Parameters.AddWithValue("@t", table.ToLowerInvariant())
+            cmd.Parameters.AddWithValue("@c", column)
+            Return Convert.ToInt32(cmd.ExecuteScalar()) > 0
+        End Using
     End Function
 
     Private Shared Function MapError(mysqlNumber As Integer) As Integer

@@ -1,7 +1,8 @@
 ' Stand-in for SQL Server: turns the T-SQL the programs send into MariaDB SQL. Only what the programs' own SQL uses and
 ' MariaDB rejects: [brackets], dbo. prefixes, TOP n, ISNULL/LEN/GETDATE/CHARINDEX/IIF/ISDATE/DATEADD/DATEDIFF/DATEPART,
 ' CAST/CONVERT types (NUMERIC, VARCHAR, INT...), '+' on strings, @@IDENTITY/SCOPE_IDENTITY(), ALTER COLUMN, SELECT INTO,
-' IF EXISTS (...) DROP TABLE, DELETE without FROM, WITH (NOLOCK), sysdatabases.
+' IF EXISTS (...) DROP TABLE, DELETE without FROM, WITH (NOLOCK), sysdatabases, 'dd/MM/yyyy' dates compared or written into
+' date columns.
 
 Friend Module Translator
 
@@ -232,8 +233,8 @@ Friend Module Translator
         Return 0
     End Function
 
-    ''' <summary>One T-SQL statement as MariaDB SQL.</summary>
-    Public Function Translate(stmt As String) As String
+    ''' <summary>One T-SQL statement as MariaDB SQL; isDateColumn(table, column) tells which columns hold dates.</summary>
+    Public Function Translate(stmt As String, Optional isDateColumn As Func(Of String, String, Boolean) = Nothing) As String
         Dim lower As String = stmt.Trim().ToLowerInvariant()
         Select Case TransactionStatement(lower)
             Case 1 : Return "START TRANSACTION"
@@ -245,6 +246,7 @@ Friend Module Translator
             If items Is Nothing Then Return stmt
             items = Statement(items)
             Rewrite(items)
+            If isDateColumn IsNot Nothing Then WrittenDates(items, isDateColumn)
             Return Render(items).Trim()
         Catch ex As Exception
             Log("translation failed (" & ex.Message & "), statement sent as it is")
@@ -439,6 +441,41 @@ Friend Module Translator
         End If
         Return False
     End Function
+
+    ''' <summary>INSERT [INTO] t (c, ...) VALUES (v, ...) and UPDATE t SET c = v: a 'dd/MM/yyyy [time]' literal written into a
+    ''' date column is the date it names, day first, as the programs' Spanish-language logins read it.</summary>
+    Private Sub WrittenDates(items As List(Of Node), isDateColumn As Func(Of String, String, Boolean))
+        Dim i0 As Integer = NextAt(items, 0)
+        If i0 >= items.Count OrElse Not items(i0).IsWord("INSERT", "UPDATE") Then Return
+        Dim t As Integer = NextAt(items, i0 + 1)
+        If t < items.Count AndAlso items(t).IsWord("INTO") Then t = NextAt(items, t + 1)
+        If t >= items.Count OrElse (items(t).Kind <> TK.Ident AndAlso items(t).Kind <> TK.QIdent) OrElse items(t).IsGroup Then Return
+        Dim written As New List(Of KeyValuePair(Of String, Node))
+        Dim c As Integer = NextAt(items, t + 1)
+        If items(i0).IsWord("INSERT") Then
+            Dim v As Integer = NextAt(items, c + 1)
+            Dim g As Integer = NextAt(items, v + 1)
+            If g >= items.Count OrElse Not items(c).IsGroup OrElse Not items(v).IsWord("VALUES") OrElse Not items(g).IsGroup Then Return
+            Dim names As List(Of List(Of Node)) = Args(items(c).Items), values As List(Of List(Of Node)) = Args(items(g).Items)
+            For k As Integer = 0 To Math.Min(names.Count, values.Count) - 1
+                Dim value As List(Of Node) = values(k).FindAll(Function(x) x.Kind <> TK.Space)
+                If value.Count = 1 Then written.Add(New KeyValuePair(Of String, Node)(Trimmed(names(k)).Trim("`"c), value(0)))
+            Next
+        ElseIf c < items.Count AndAlso items(c).IsWord("SET") Then
+            For k As Integer = c + 1 To items.Count - 1
+                If items(k).IsWord("WHERE", "FROM") Then Exit For
+                Dim eq As Integer = PrevAt(items, k - 1)
+                If eq > 0 AndAlso items(eq).IsOp("=") AndAlso PrevAt(items, eq - 1) >= 0 Then written.Add(New KeyValuePair(Of String, Node)(items(PrevAt(items, eq - 1)).Text, items(k)))
+            Next
+        End If
+        Dim d As Date
+        For Each w As KeyValuePair(Of String, Node) In written
+            If w.Value.Kind = TK.Str AndAlso Not w.Value.IsGroup AndAlso Date.TryParseExact(w.Value.Text.Trim("'"c), WrittenDateFormats, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.AllowWhiteSpaces, d) AndAlso
+               isDateColumn(items(t).Text, w.Key) Then w.Value.Text = "'" & d.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
+        Next
+    End Sub
+
+    Private ReadOnly WrittenDateFormats As String() = {"d/M/yyyy", "d/M/yyyy H:mm", "d/M/yyyy H:mm:ss", "d/M/yyyy h:mm tt", "d/M/yyyy h:mm:ss tt"}
 
     Private ReadOnly SpecialBuiltins As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "ADDDATE", "BIT_AND", "BIT_OR", "BIT_XOR", "CAST", "COUNT", "CURDATE", "CURTIME", "DATE_ADD", "DATE_SUB", "EXTRACT",

@@ -3,16 +3,17 @@
 ''' (CON-14) and the chart of accounts (CON-01). The report viewer (frmReporteNet) receives the rows the program computed.
 ''' </summary>
 Public Class ReportesTests
-    ''' <summary>A balanced voucher (of type CON unless Tipo says) on the given day, written straight to the tables.</summary>
-    Friend Shared Sub Comprobante(Descripcion As String, Fecha As Date, Valor As Double, Optional Tipo As String = "CON")
+    ''' <summary>A balanced voucher (of type CON unless Tipo says) on the given day, written straight to the tables; its revenue
+    ''' line carries Tercero when given.</summary>
+    Friend Shared Sub Comprobante(Descripcion As String, Fecha As Date, Valor As Double, Optional Tipo As String = "CON", Optional Tercero As String = Nothing)
         Dim id = CInt(Empresa.Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
         Dim det = CInt(Empresa.Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
         Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p4, @p1, @p2, @p3, @p3, @p3)",
             id, Fecha, Descripcion, Valor, Tipo)
         Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &
             "VALUES (@p0, @p1, @p4, @p5, @p6, @p5, @p6, @p2, @p3, @p7)", det + 1, id, Descripcion, Valor, 1, "910505", "CAJA DE PRUEBA", 0)
-        Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) " &
-            "VALUES (@p0, @p1, @p4, @p5, @p6, @p5, @p6, @p2, @p7, @p3)", det + 2, id, Descripcion, Valor, 2, "914105", "INGRESOS DE PRUEBA", 0)
+        Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, cod_ter) " &
+            "VALUES (@p0, @p1, @p4, @p5, @p6, @p5, @p6, @p2, @p7, @p3, @p8)", det + 2, id, Descripcion, Valor, 2, "914105", "INGRESOS DE PRUEBA", 0, If(Tercero, CObj(DBNull.Value)))
     End Sub
 
     ''' <summary>Handles the modal forms of a report: fills the selector, keeps the report's rows, closes the viewer.</summary>
@@ -129,5 +130,40 @@ Public Class ReportesTests
         ' the walk adds the movement up to the class, whose parent is "-"
         Assert.Equal(cre("390505"), cre("39"))
         Assert.Equal(cre("39"), cre("3"))
+    End Sub
+
+    <Fact>
+    Public Sub AuxiliarDeTercerosTotalizaPorMesCuentaYTercero()
+        Dim n = Now.Ticks Mod 100000000
+        Dim cliente = "ZC" & n, proveedor = "ZP" & n
+        Dim filas As New List(Of DataRow)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           ' 914105 kept by third party, with a chart row per third party as 003 and 010 add them
+                           Sql("UPDATE contabilidad SET aux_ter = @p2 WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "914105", "S")
+                           For Each t In {cliente, proveedor}
+                               Sql("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES (@p0, @p0, @p1)", t, "TERCERO " & t)
+                               Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_cue_niif, cod_depende, nom_cue, nom_cue_niif, rec_mov, aux_ter, pid_ter, nat_cue, cod_ter, niv_cuenta, niif, tradicional) " &
+                                   "VALUES (@p0, @p1, @p1, @p1, @p2, @p2, @p3, @p4, @p4, @p5, @p6, 4, @p3, @p3)", Anno, "914105", "TERCERO " & t, "S", "N", "C", t)
+                           Next
+                           Comprobante("AUX TERCERO", New Date(2026, 4, 10), 40, Tercero:=cliente)
+                           Comprobante("AUX TERCERO", New Date(2026, 5, 15), 100, Tercero:=cliente)
+                           Comprobante("AUX TERCERO", New Date(2026, 5, 20), 30, Tercero:=cliente)
+                           Comprobante("AUX TERCERO", New Date(2026, 5, 15), 70, Tercero:=proveedor)
+                           ans.OnForm = Informe(Sub(f)
+                                                    Dim r = DirectCast(f, frmAuxiliarTercero)
+                                                    r.txtAño.Text = CStr(Anno) : r.txtTerceroInicial.Text = cliente : r.txtTerceroFinal.Text = proveedor
+                                                    r.cboMesInicio.SelectedIndex = 0 : r.cboMesFin.SelectedIndex = 4
+                                                    r.btnAceptar.PerformClick()
+                                                End Sub, filas)
+                           ' tsmAuxiliaresDeTerceros_Click
+                           Global.contabilidad.My.MyProject.Forms.frmAuxiliarTercero.ShowDialog()
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Dim linea = Function(r As DataRow) String.Join(" ", CStr(r("cod_tercero")), CDate(r("fec_encabezado")).ToString("yyyy-MM-dd"), CDbl(r("credito")),
+                                                       CDbl(r("deb_mes")), CDbl(r("cre_mes")), CDbl(r("cre_cuenta")), CDbl(r("cre_tercero")))
+        Assert.Equal({cliente & " 2026-04-10 40 0 40 170 170", cliente & " 2026-05-15 100 0 130 170 170", cliente & " 2026-05-20 30 0 130 170 170",
+                      proveedor & " 2026-05-15 70 0 70 70 70"}, filas.OrderBy(Function(r) CStr(r("cod_tercero"))).ThenBy(Function(r) CDate(r("fec_encabezado"))).Select(linea))
     End Sub
 End Class
