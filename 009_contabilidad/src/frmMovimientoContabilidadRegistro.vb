@@ -3,12 +3,15 @@
 ''' (cuenta, cuenta NIIF, tercero, centro de costo, débito, crédito). El tipo de comprobante llega en Tag y el
 ''' título en g_strText. Al editar, el listado llena los campos y las líneas, y dIdEncabezado trae el encabezado.
 ''' Sólo guarda un comprobante cuadrado, con fecha del año de trabajo y fuera de un período cerrado.
+''' Un recibo de caja (cartera) o un egreso (acreedores) abona a las cuotas pendientes del tercero que el usuario
+''' digita en dgvPago; al editarlo, primero deshace sus propios abonos, como lo hace Eliminar en su listado.
 ''' </summary>
 Public Class frmMovimientoContabilidadRegistro
     Inherits System.Windows.Forms.Form
 
     Friend g_strText As String
     Protected m_strSufijo As String = ""
+    Protected m_strCartera As String = ""
     Protected pnlEncabezado As New FlowLayoutPanel
     Protected pnlLinea As New FlowLayoutPanel
     Friend txtNro As New TextBox, txtFecha As New TextBox, txtDia As New TextBox, txtAño As New TextBox
@@ -21,6 +24,7 @@ Public Class frmMovimientoContabilidadRegistro
     Friend txtNomTer As New TextBox, txtDeb As New TextBox, txtCre As New TextBox
     Friend WithEvents btnAgregar As New Button, btnQuitar As New Button, btnGuardar As New Button, btnCancelar As New Button
     Friend WithEvents dgv As New DataGridView
+    Friend dgvPago As New DataGridView
     Friend lblDeb As New Label, lblCre As New Label, lblDif As New Label
 
     Public Sub New()
@@ -68,7 +72,16 @@ Public Class frmMovimientoContabilidadRegistro
                 .Columns.Add(c, c)
             Next
         End With
+        With dgvPago
+            .Dock = DockStyle.Bottom : .Height = 110 : .Visible = False
+            .AllowUserToAddRows = False
+            For Each c As String In New String() {"descuento", "numero", "cuota_pago", "valor_actual", "abono_pago", "ide_cxc", "codigo_tercero_pago", "cuenta_pago"}
+                .Columns.Add(c, c)
+                .Columns(c).ReadOnly = c <> "abono_pago"
+            Next
+        End With
         Controls.Add(dgv)
+        Controls.Add(dgvPago)
         Controls.Add(pnlLinea)
         Controls.Add(pnlEncabezado)
         Controls.Add(pnlPie)
@@ -88,7 +101,13 @@ Public Class frmMovimientoContabilidadRegistro
 
     Private Sub frm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Text = g_strText
-        If g_blnEditando Then Exit Sub
+        If Convert.ToString(Tag) = RECIBO_CAJA Then m_strCartera = "con_cartera"
+        If g_blnEditando Then
+            For Each r As DataGridViewRow In dgv.Rows
+                BuscarCuotas(r)
+            Next
+            Exit Sub
+        End If
         txtNro.Text = f_strSiguienteNumero(Convert.ToString(Tag))
         Dim dtmFecha As Date = IIf(Today.Year = g_intAñoActual, Today, New Date(g_intAñoActual, 1, 1))
         txtFecha.Text = Format(dtmFecha, "dd/MM/yyyy")
@@ -148,12 +167,30 @@ Public Class frmMovimientoContabilidadRegistro
         Else
             dgv.Rows.Add(dgv.RowCount + 1, txtCodC.Text.Trim, txtnomcue.Text, txtcodniif.Text.Trim, txtnomcueniif.Text, txtCodTer.Text.Trim, txtCodTer.Text.Trim,
                          txtNomTer.Text, txtcodcosto.Text.Trim, dblDeb, dblCre, "", "", "")
+            BuscarCuotas(dgv.Rows(dgv.RowCount - 1))
             CalcularTotales()
             For Each t As TextBox In New TextBox() {txtCodC, txtnomcue, txtcodniif, txtnomcueniif, txtDeb, txtCre}
                 t.Text = ""
             Next
             txtCodC.Focus()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Cuotas pendientes del tercero de una línea crédito de un recibo (cartera) o débito de un egreso (acreedores), en la
+    ''' cuenta de la línea, una vez por tercero y cuenta, para digitar en abono_pago lo que se paga de cada una. Al editar,
+    ''' las cuotas que este comprobante pagó se listan con su saldo antes del pago y con lo abonado.
+    ''' </summary>
+    Private Sub BuscarCuotas(ByVal r As DataGridViewRow)
+        Dim strTer As String = pg.f_strNulo(r.Cells("codigo_tercero").Value), strCue As String = pg.f_strNulo(r.Cells("Codigo").Value)
+        If m_strCartera = "" Or strTer = "" Or pg.f_Val(r.Cells(IIf(m_strCartera = "con_cartera", "credito", "debito")).Value) = 0 Then Exit Sub
+        If dgvPago.Rows.Cast(Of DataGridViewRow)().Any(Function(p) p.Cells("codigo_tercero_pago").Value = strTer And p.Cells("cuenta_pago").Value = strCue) Then Exit Sub
+        For Each c As DataRow In f_dtConsulta("SELECT * FROM view_" & m_strCartera & "_encabezado_detalle WHERE cod_cuenta = @p0 AND cod_ter = @p1 ORDER BY num_encabezado, num_cuota", strCue, strTer).Rows
+            Dim dblPropio As Double = IIf(g_blnEditando And pg.f_strNulo(c("tip_movimiento")) = Convert.ToString(Tag) And pg.f_strNulo(c("num_movimiento")) = txtNro.Text, pg.f_Val(c("vlr_abono")), 0)
+            Dim dblSaldo As Double = pg.f_Val(c("vlr_cuota")) - pg.f_Val(c("vlr_abono")) + dblPropio
+            If dblSaldo <> 0 Then dgvPago.Rows.Add(c("cod_tmc"), c("num_encabezado"), c("num_cuota"), dblSaldo, IIf(dblPropio = 0, "", dblPropio), c("ide_encabezado"), strTer, strCue)
+        Next
+        dgvPago.Visible = dgvPago.RowCount > 0
     End Sub
 
     Private Sub btnQuitar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnQuitar.Click
@@ -210,6 +247,8 @@ Public Class frmMovimientoContabilidadRegistro
                             "deb_enc = @p4, cre_enc = @p5 WHERE id_enc = @p6", dtmFecha, txtDes.Text, txtObs.Text, pg.f_Val(txtVlrDoc.Text),
                             pg.f_Val(lblDeb.Text), pg.f_Val(lblCre.Text), lngId)
                 EjecutarSQL("DELETE FROM con_detalle_movimiento" & m_strSufijo & " WHERE id_enc = @p0", lngId)
+                If m_strCartera <> "" Then EjecutarSQL("UPDATE " & m_strCartera & "_detalle SET vlr_abono = 0, tip_movimiento = '', num_movimiento = '', des_detalle = '' " &
+                                                       "WHERE num_movimiento = @p0 AND tip_movimiento = @p1", txtNro.Text, Convert.ToString(Tag))
             Else
                 lngId = pg.f_Val(f_dtConsulta("SELECT MAX(id_enc) AS id FROM con_encabezado_movimiento" & m_strSufijo).Rows(0)("id")) + 1
                 txtNro.Text = f_strSiguienteNumero(Convert.ToString(Tag))
@@ -228,6 +267,12 @@ Public Class frmMovimientoContabilidadRegistro
                             pg.f_strNulo(r.Cells("cuenta").Value), pg.f_strNulo(r.Cells("Codigoniif").Value), pg.f_strNulo(r.Cells("cuentaniif").Value),
                             txtDes.Text, pg.f_strNulo(r.Cells("cod_costo").Value), pg.f_Val(r.Cells("debito").Value), pg.f_Val(r.Cells("credito").Value),
                             Convert.ToString(Tag))
+            Next
+            For Each r As DataGridViewRow In dgvPago.Rows
+                If pg.f_Val(r.Cells("abono_pago").Value) > 0 Then EjecutarSQL("UPDATE " & m_strCartera & "_detalle SET fec_abono = @p0, vlr_abono = vlr_abono + @p1, tip_movimiento = @p2, num_movimiento = @p3, " &
+                            "des_detalle = @p4 WHERE ide_encabezado = @p5 AND num_cuota = @p6 AND cod_tercero = @p7 AND cod_cuenta = @p8", dtmFecha, pg.f_Val(r.Cells("abono_pago").Value),
+                            Convert.ToString(Tag), txtNro.Text, txtDes.Text, r.Cells("ide_cxc").Value, r.Cells("cuota_pago").Value, r.Cells("codigo_tercero_pago").Value,
+                            r.Cells("cuenta_pago").Value)
             Next
             g_Tran.Commit()
             dIdEncabezado = lngId
@@ -252,6 +297,7 @@ Public Class frmMovimientoContabilidadEgresoRegistro
     Inherits frmMovimientoContabilidadRegistro
     Friend txtNroDoc As New TextBox, txtCodigoPresupuesto As New TextBox
     Public Sub New()
+        m_strCartera = "con_acreedor"
         Campo(pnlEncabezado, "Nro. Documento", txtNroDoc, 90)
         Campo(pnlEncabezado, "Presupuesto", txtCodigoPresupuesto, 90)
     End Sub
