@@ -1,0 +1,81 @@
+''' <summary>
+''' CON-02 with CON-15/16: a receipt (ING) pays the customer's sale-invoice instalments and a payment (EGR) the supplier's
+''' purchase-invoice ones, as the user types the amounts in the editor's instalment grid; the receivables and payables
+''' reports show them, and Eliminar of the receipt brings the balance back.
+''' </summary>
+Public Class AbonosTests
+    ''' <summary>Fills editor T with lines (account, third party, debit, credit), types Abono on each instalment listed, saves.</summary>
+    Private Shared Function Registrar(Of T As frmMovimientoContabilidadRegistro)(Desc As String, Fecha As String, Abono As String, ParamArray Lineas As String()()) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   Dim r = DirectCast(f, frmMovimientoContabilidadRegistro)
+                   r.BeginInvoke(Sub()
+                                     r.txtDes.Text = Desc : r.txtFecha.Text = Fecha
+                                     For Each l In Lineas
+                                         r.txtCodC.Text = l(0) : r.txtCodTer.Text = l(1) : r.txtDeb.Text = l(2) : r.txtCre.Text = l(3)
+                                         r.btnAgregar.PerformClick()
+                                     Next
+                                     For Each p As DataGridViewRow In r.dgvPago.Rows
+                                         p.Cells("abono_pago").Value = Abono
+                                     Next
+                                     r.btnGuardar.PerformClick()
+                                     If r.Visible Then r.DialogResult = DialogResult.Cancel
+                                 End Sub)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Opens the voucher list of a menu item and saves a new voucher through its Nuevo; returns the list.</summary>
+    Private Shared Function Nuevo(Item As String, Tipo As String, ans As DialogAnswerer, Editor As Func(Of Form, Boolean)) As Form
+        MenuComprobantesTests.Clic(Item)
+        Dim f = MenuComprobantesTests.Mdi.MdiChildren.Single(Function(m) CStr(m.Tag) = Tipo)
+        ans.OnForm = Editor
+        Ui.Item(f, "tsmNuevo").PerformClick()
+        Ui.Pump(200)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ReciboYEgresoAbonanALasFacturasYEliminarDevuelveElSaldo()
+        Dim desc = "ABONO " & Now.Ticks
+        Dim cli As String = Nothing, prov As String = Nothing
+        Dim vistos As New MenuInformesTests.Informes
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           cli = MenuInformesTests.Tercero("CLIENTE " & desc)
+                           prov = MenuInformesTests.Tercero("PROVEEDOR " & desc, "P")
+                           Nuevo("tsmFacturaVenta", "FVE", ans, Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "05/05/2026", "", {"910505", cli, "450", ""}, {"914105", "", "", "450"}))
+                           Nuevo("tsmFacturaCompra", "FCO", ans, Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "06/05/2026", "", {"910505", "", "600", ""}, {"911005", prov, "", "600"}))
+                           Dim recibo = DirectCast(Nuevo("tsmReciboCaja", "ING", ans, Registrar(Of frmMovimientoContabilidadRegistro)(desc, "20/05/2026", "200", {"911005", "", "200", ""}, {"910505", cli, "", "200"})), frmMovContabilidad)
+                           Nuevo("tsmComprobanteEgreso", "EGR", ans, Registrar(Of frmMovimientoContabilidadEgresoRegistro)(desc, "25/05/2026", "300", {"911005", prov, "300", ""}, {"910505", "", "", "300"}))
+                           ans.OnForm = MenuInformesTests.Responder(Sub(s)
+                                                                        Dim d = DirectCast(s, frmCuentaCobrarCuentaPagarFecha)
+                                                                        d.mskDesde.Text = "01/05/2026" : d.mskHasta.Text = "31/05/2026"
+                                                                        Ui.Ctl(Of Button)(d, "btnAceptar").PerformClick()
+                                                                    End Sub, vistos)
+                           For Each i In {"tsmCxCEstadoGeneralCorriente", "tsmEstadoGeneralCorriente_Click", "tsmCxCMovimientoporCliente", "tsmCxCMovimientoporClientes",
+                                          "tsmMovimientodeAcreedoresMovimientodiariodeAcreedr", "tsmCxPMovimientoporAcreedor", "tsmMovimientoporAcreedor", "tsmMovimientoDiariodeAcredor"}
+                               MenuComprobantesTests.Clic(i)
+                           Next
+                           ' Eliminar of the receipt, from its list
+                           recibo.dgvMovimiento.CurrentCell = recibo.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
+                           recibo.dgv.CurrentCell = recibo.dgv.Rows(0).Cells("codigo")   ' a line of it, as the user clicks one
+                           ans.Answers.Enqueue(DialogResult.Yes)
+                           Ui.Item(recibo, "tsmEliminar").PerformClick()
+                           MenuComprobantesTests.Clic("tsmCxCEstadoGeneralCorriente")
+                       End Sub)
+        Assert.Equal({"Desea eliminar el registro seleccionado?"}, a.Messages.ToArray())
+        Dim Fila = Function(i As Integer, ter As String) vistos.Filas(i).Single(Function(r) CStr(r("cod_ter")) = ter)
+        Dim Saldo = Function(r As DataRow) CDbl(r("vlr_cuota")) - CDbl(r("vlr_abono"))
+        Assert.Equal(250.0, Saldo(Fila(0, cli)))
+        Assert.Equal(300.0, Saldo(Fila(1, prov)))
+        For i = 2 To 7
+            Dim r = Fila(i, If(i < 4, cli, prov))
+            Assert.Equal(If(i < 4, New Date(2026, 5, 20), New Date(2026, 5, 25)), CDate(r("fec_abono")))
+            Assert.Equal(If(i < 4, 200.0, 300.0), CDbl(r("vlr_abono")))
+            Assert.Equal(If(i < 4, "ING", "EGR"), CStr(r("tip_movimiento")))
+        Next
+        Assert.Equal(450.0, Saldo(Fila(8, cli)))
+    End Sub
+End Class
