@@ -78,4 +78,32 @@ Public Class AbonosTests
         Next
         Assert.Equal(450.0, Saldo(Fila(8, cli)))
     End Sub
+
+    <Fact>
+    Public Sub ModificarUnReciboDeshaceSusAbonosAntesDeAbonarDeNuevo()
+        Dim desc = "ABONO MODIFICADO " & Now.Ticks
+        Dim cli As String = Nothing
+        Dim cuota As Object() = Nothing
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           cli = MenuInformesTests.Tercero("CLIENTE " & desc)
+                           Nuevo("tsmFacturaVenta", "FVE", ans, Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "05/05/2026", "", {"910505", cli, "450", ""}, {"914105", "", "", "450"}))
+                           Dim recibo = DirectCast(Nuevo("tsmReciboCaja", "ING", ans, Registrar(Of frmMovimientoContabilidadRegistro)(desc, "20/05/2026", "200", {"911005", "", "200", ""}, {"910505", cli, "", "200"})), frmMovContabilidad)
+                           recibo.dgvMovimiento.CurrentCell = recibo.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
+                           ' Modificar: the editor lists the instalment as it was before this receipt, with what it paid; saved as it is
+                           ans.OnForm = Function(f)
+                                            Dim r = DirectCast(f, frmMovimientoContabilidadRegistro)
+                                            r.BeginInvoke(Sub()
+                                                              cuota = {r.dgvPago.Rows(0).Cells("valor_actual").Value, r.dgvPago.Rows(0).Cells("abono_pago").Value, r.dgvPago.RowCount}
+                                                              r.btnGuardar.PerformClick()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           Ui.Item(recibo, "tsmModificar").PerformClick()
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Assert.Equal({450.0, 200.0, 1.0}, cuota.Select(Function(v) CDbl(v)).ToArray())
+        Assert.Equal(200.0, CDbl(Valor("SELECT vlr_abono FROM con_cartera_detalle WHERE cod_tercero = @p0", cli)))
+    End Sub
 End Class
