@@ -4,27 +4,6 @@
 ''' reports show them, and Eliminar of the receipt brings the balance back.
 ''' </summary>
 Public Class AbonosTests
-    ''' <summary>Fills editor T with lines (account, third party, debit, credit), types Abono on each instalment listed, saves.</summary>
-    Private Shared Function Registrar(Of T As frmMovimientoContabilidadRegistro)(Desc As String, Fecha As String, Abono As String, ParamArray Lineas As String()()) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If Not TypeOf f Is T Then Return False
-                   Dim r = DirectCast(f, frmMovimientoContabilidadRegistro)
-                   r.BeginInvoke(Sub()
-                                     r.txtDes.Text = Desc : r.txtFecha.Text = Fecha
-                                     For Each l In Lineas
-                                         r.txtCodC.Text = l(0) : r.txtCodTer.Text = l(1) : r.txtDeb.Text = l(2) : r.txtCre.Text = l(3)
-                                         r.btnAgregar.PerformClick()
-                                     Next
-                                     For Each p As DataGridViewRow In r.dgvPago.Rows
-                                         p.Cells("abono_pago").Value = Abono
-                                     Next
-                                     r.btnGuardar.PerformClick()
-                                     If r.Visible Then r.DialogResult = DialogResult.Cancel
-                                 End Sub)
-                   Return True
-               End Function
-    End Function
-
     ''' <summary>Opens the voucher list of a menu item and saves a new voucher through its Nuevo; returns the list.</summary>
     Private Shared Function Nuevo(Item As String, Tipo As String, ans As DialogAnswerer, Editor As Func(Of Form, Boolean)) As Form
         MenuComprobantesTests.Clic(Item)
@@ -45,10 +24,10 @@ Public Class AbonosTests
                            PlanContable()
                            cli = MenuInformesTests.Tercero("CLIENTE " & desc)
                            prov = MenuInformesTests.Tercero("PROVEEDOR " & desc, "P")
-                           Nuevo("tsmFacturaVenta", "FVE", ans, Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "05/05/2026", "", {"910505", cli, "450", ""}, {"914105", "", "", "450"}))
-                           Nuevo("tsmFacturaCompra", "FCO", ans, Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "06/05/2026", "", {"910505", "", "600", ""}, {"911005", prov, "", "600"}))
-                           Dim recibo = DirectCast(Nuevo("tsmReciboCaja", "ING", ans, Registrar(Of frmMovimientoContabilidadRegistro)(desc, "20/05/2026", "200", {"911005", "", "200", ""}, {"910505", cli, "", "200"})), frmMovContabilidad)
-                           Nuevo("tsmComprobanteEgreso", "EGR", ans, Registrar(Of frmMovimientoContabilidadEgresoRegistro)(desc, "25/05/2026", "300", {"911005", prov, "300", ""}, {"910505", "", "", "300"}))
+                           Nuevo("tsmFacturaVenta", "FVE", ans, MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "05/05/2026", Nothing, {"910505", "450", "", cli}, {"914105", "", "450", ""}))
+                           Nuevo("tsmFacturaCompra", "FCO", ans, MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "06/05/2026", Nothing, {"910505", "600", "", ""}, {"911005", "", "600", prov}))
+                           Dim recibo = DirectCast(Nuevo("tsmReciboCaja", "ING", ans, MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadRegistro)(desc, "20/05/2026", "200", {"911005", "200", "", ""}, {"910505", "", "200", cli})), frmMovContabilidad)
+                           Nuevo("tsmComprobanteEgreso", "EGR", ans, MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadEgresoRegistro)(desc, "25/05/2026", "300", {"911005", "300", "", prov}, {"910505", "", "300", ""}))
                            ans.OnForm = MenuInformesTests.Responder(Sub(s)
                                                                         Dim d = DirectCast(s, frmCuentaCobrarCuentaPagarFecha)
                                                                         d.mskDesde.Text = "01/05/2026" : d.mskHasta.Text = "31/05/2026"
@@ -88,8 +67,8 @@ Public Class AbonosTests
                            Iniciar()
                            PlanContable()
                            cli = MenuInformesTests.Tercero("CLIENTE " & desc)
-                           Nuevo("tsmFacturaVenta", "FVE", ans, Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "05/05/2026", "", {"910505", cli, "450", ""}, {"914105", "", "", "450"}))
-                           Dim recibo = DirectCast(Nuevo("tsmReciboCaja", "ING", ans, Registrar(Of frmMovimientoContabilidadRegistro)(desc, "20/05/2026", "200", {"911005", "", "200", ""}, {"910505", cli, "", "200"})), frmMovContabilidad)
+                           Nuevo("tsmFacturaVenta", "FVE", ans, MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "05/05/2026", Nothing, {"910505", "450", "", cli}, {"914105", "", "450", ""}))
+                           Dim recibo = DirectCast(Nuevo("tsmReciboCaja", "ING", ans, MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadRegistro)(desc, "20/05/2026", "200", {"911005", "200", "", ""}, {"910505", "", "200", cli})), frmMovContabilidad)
                            recibo.dgvMovimiento.CurrentCell = recibo.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
                            ' Modificar: the editor lists the instalment as it was before this receipt, with what it paid; saved as it is
                            ans.OnForm = Function(f)

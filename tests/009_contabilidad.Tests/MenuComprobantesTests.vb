@@ -18,6 +18,12 @@ Public Class MenuComprobantesTests
 
     ''' <summary>Fills the voucher editor of type T with lines (account, debit, credit) and saves it.</summary>
     Friend Shared Function Registrar(Of T As frmMovimientoContabilidadRegistro)(Descripcion As String, Fecha As String, ParamArray Lineas As String()()) As Func(Of Form, Boolean)
+        Return Abonar(Of T)(Descripcion, Fecha, Nothing, Lineas)
+    End Function
+
+    ''' <summary>Fills the voucher editor of type T with lines (account, debit, credit[, third party]), types Abono on each
+    ''' instalment it lists (unless Nothing) and saves it.</summary>
+    Friend Shared Function Abonar(Of T As frmMovimientoContabilidadRegistro)(Descripcion As String, Fecha As String, Abono As String, ParamArray Lineas As String()()) As Func(Of Form, Boolean)
         Return Function(f)
                    If Not TypeOf f Is T Then Return False
                    Dim r = DirectCast(f, frmMovimientoContabilidadRegistro)
@@ -26,8 +32,14 @@ Public Class MenuComprobantesTests
                                      If Fecha IsNot Nothing Then r.txtFecha.Text = Fecha
                                      For Each l In Lineas
                                          r.txtCodC.Text = l(0) : r.txtDeb.Text = l(1) : r.txtCre.Text = l(2)
+                                         If l.Length > 3 Then r.txtCodTer.Text = l(3)
                                          r.btnAgregar.PerformClick()
                                      Next
+                                     If Abono IsNot Nothing Then
+                                         For Each p As DataGridViewRow In r.dgvPago.Rows
+                                             p.Cells("abono_pago").Value = Abono
+                                         Next
+                                     End If
                                      r.btnGuardar.PerformClick()
                                      If r.Visible Then r.DialogResult = DialogResult.Cancel
                                  End Sub)
