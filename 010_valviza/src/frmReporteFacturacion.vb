@@ -556,6 +556,7 @@ Public Class frmReporteFacturacion
          ElseIf rbtFacturacionMarca.Checked Then
             Call ImprimirReporte("view_alm_factura", "Factura_Marca.rpt", 1305, "Facturación por Marca", strNumeroReporte, strFechaReporte, f_strDonde(), True)
         End If
+        exporta = 0
 
     End Sub
 #End Region

@@ -120,11 +120,17 @@ Public Class ReportesTests
                                                                           PorNumero(f, "Factura", n)
                                                                           Ui.Ctl(Of Button)(f, "btnplano").PerformClick()
                                                                       End Sub, "btnplano", AddressOf archivos.Add)
-        ' a later print in the session exports nothing
-        Imprimir(Of frmReporteListaPrecio)("tsmReporteListaPrecio", Sub(f)
-                                                                          Ui.Ctl(Of CheckBox)(f, "chkArticulo").Checked = True
-                                                                          Tercero(Ui.Ctl(Of TextBox)(f, "txtCodigoArticulo"), art, Ui.Ctl(Of CheckBox)(f, "chkArticulo"))
-                                                                      End Sub, guardado:=AddressOf archivos.Add)
+        ' a later print in the session exports nothing, nor after Exportar csv with the by-customer choice (no file of its own)
+        Dim listaDePrecios = Sub() Imprimir(Of frmReporteListaPrecio)("tsmReporteListaPrecio", Sub(f)
+                                                                                                   Ui.Ctl(Of CheckBox)(f, "chkArticulo").Checked = True
+                                                                                                   Tercero(Ui.Ctl(Of TextBox)(f, "txtCodigoArticulo"), art, Ui.Ctl(Of CheckBox)(f, "chkArticulo"))
+                                                                                               End Sub, guardado:=AddressOf archivos.Add)
+        listaDePrecios()
+        Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
+                                                                          Ui.Ctl(Of RadioButton)(f, "rbtFacturacionCliente").Checked = True
+                                                                          PorNumero(f, "Factura", n)
+                                                                      End Sub, "btnplano", AddressOf archivos.Add)
+        listaDePrecios()
         Assert.Equal(2, archivos.Count)
         Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
         Dim lineas = XDocument.Parse(File.ReadAllText(archivos(1))).Descendants(ss + "Row").Skip(2).
