@@ -17,6 +17,8 @@ Public Class frmMovimientoContabilidadRegistro
     Friend txtNro As New TextBox, txtFecha As New TextBox, txtDia As New TextBox, txtAño As New TextBox
     Friend cboMes As New ComboBox
     Friend txtDes As New TextBox, txtObs As New TextBox, txtVlrDoc As New TextBox
+    ''' <summary>Caja de la que se escribe num_doc (Documento, salvo en los tipos con número propio) y la del código de presupuesto de las líneas, si la hay.</summary>
+    Protected m_txtNumDoc As TextBox = txtObs, m_txtPresupuesto As TextBox
     Friend WithEvents txtCodC As New TextBox
     Friend txtnomcue As New TextBox, txtcodniif As New TextBox, txtnomcueniif As New TextBox
     Friend txtcodcosto As New TextBox, txtnomcosto As New TextBox
@@ -244,8 +246,8 @@ Public Class frmMovimientoContabilidadRegistro
             Dim lngId As Long = dIdEncabezado
             If g_blnEditando Then
                 EjecutarSQL("UPDATE con_encabezado_movimiento" & m_strSufijo & " SET fec_enc = @p0, des_enc = @p1, num_doc = @p2, vlr_doc = @p3, " &
-                            "deb_enc = @p4, cre_enc = @p5 WHERE id_enc = @p6", dtmFecha, txtDes.Text, txtObs.Text, pg.f_Val(txtVlrDoc.Text),
-                            pg.f_Val(lblDeb.Text), pg.f_Val(lblCre.Text), lngId)
+                            "deb_enc = @p4, cre_enc = @p5, obs_enc = @p7 WHERE id_enc = @p6", dtmFecha, txtDes.Text, m_txtNumDoc.Text, pg.f_Val(txtVlrDoc.Text),
+                            pg.f_Val(lblDeb.Text), pg.f_Val(lblCre.Text), lngId, txtObs.Text)
                 EjecutarSQL("DELETE FROM con_detalle_movimiento" & m_strSufijo & " WHERE id_enc = @p0", lngId)
                 If m_strCartera <> "" Then EjecutarSQL("UPDATE " & m_strCartera & "_detalle SET vlr_abono = 0, tip_movimiento = '', num_movimiento = '', des_detalle = '' " &
                                                        "WHERE num_movimiento = @p0 AND tip_movimiento = @p1", txtNro.Text, Convert.ToString(Tag))
@@ -254,7 +256,7 @@ Public Class frmMovimientoContabilidadRegistro
                 txtNro.Text = f_strSiguienteNumero(Convert.ToString(Tag))
                 EjecutarSQL("INSERT INTO con_encabezado_movimiento" & m_strSufijo & " (id_enc, num_enc, cod_tmc, fec_enc, des_enc, num_doc, vlr_doc, " &
                             "deb_enc, cre_enc, obs_enc) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)", lngId, txtNro.Text,
-                            Convert.ToString(Tag), dtmFecha, txtDes.Text, txtObs.Text, pg.f_Val(txtVlrDoc.Text), pg.f_Val(lblDeb.Text),
+                            Convert.ToString(Tag), dtmFecha, txtDes.Text, m_txtNumDoc.Text, pg.f_Val(txtVlrDoc.Text), pg.f_Val(lblDeb.Text),
                             pg.f_Val(lblCre.Text), txtObs.Text)
                 EjecutarSQL("UPDATE con_tipo_movimiento SET con_tmc = @p0 WHERE cod_tmc = @p1 AND anno = @p2", txtNro.Text, Convert.ToString(Tag), g_intAñoActual)
             End If
@@ -262,15 +264,16 @@ Public Class frmMovimientoContabilidadRegistro
             For Each r As DataGridViewRow In dgv.Rows
                 lngDet += 1
                 EjecutarSQL("INSERT INTO con_detalle_movimiento" & m_strSufijo & " (ide_det, id_enc, cod_ter, item, cod_cue, nom_cue, cod_cue_niif, " &
-                            "nom_cue_niif, des_det, cod_centro_costo, deb_det, cre_det, cod_tmc) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)",
+                            "nom_cue_niif, des_det, cod_centro_costo, deb_det, cre_det, cod_tmc, bas_gra, cod_pre) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14)",
                             lngDet, lngId, pg.f_strNulo(r.Cells("codigo_tercero").Value), r.Cells("item").Value, pg.f_strNulo(r.Cells("Codigo").Value),
                             pg.f_strNulo(r.Cells("cuenta").Value), pg.f_strNulo(r.Cells("Codigoniif").Value), pg.f_strNulo(r.Cells("cuentaniif").Value),
                             txtDes.Text, pg.f_strNulo(r.Cells("cod_costo").Value), pg.f_Val(r.Cells("debito").Value), pg.f_Val(r.Cells("credito").Value),
-                            Convert.ToString(Tag))
+                            Convert.ToString(Tag), If(dgv.Columns.Contains("base"), pg.f_Val(r.Cells("base").Value), 0),
+                            If(m_txtPresupuesto Is Nothing, CObj(DBNull.Value), m_txtPresupuesto.Text))
             Next
             For Each r As DataGridViewRow In dgvPago.Rows
-                If pg.f_Val(r.Cells("abono_pago").Value) > 0 Then EjecutarSQL("UPDATE " & m_strCartera & "_detalle SET fec_abono = @p0, vlr_abono = vlr_abono + @p1, tip_movimiento = @p2, num_movimiento = @p3, " &
-                            "des_detalle = @p4 WHERE ide_encabezado = @p5 AND num_cuota = @p6 AND cod_tercero = @p7 AND cod_cuenta = @p8", dtmFecha, pg.f_Val(r.Cells("abono_pago").Value),
+                If pg.f_Val(Convert.ToString(r.Cells("abono_pago").Value)) > 0 Then EjecutarSQL("UPDATE " & m_strCartera & "_detalle SET fec_abono = @p0, vlr_abono = vlr_abono + @p1, tip_movimiento = @p2, num_movimiento = @p3, " &
+                            "des_detalle = @p4 WHERE ide_encabezado = @p5 AND num_cuota = @p6 AND cod_tercero = @p7 AND cod_cuenta = @p8", dtmFecha, pg.f_Val(Convert.ToString(r.Cells("abono_pago").Value)),
                             Convert.ToString(Tag), txtNro.Text, txtDes.Text, r.Cells("ide_cxc").Value, r.Cells("cuota_pago").Value, r.Cells("codigo_tercero_pago").Value,
                             r.Cells("cuenta_pago").Value)
             Next
@@ -298,8 +301,10 @@ Public Class frmMovimientoContabilidadEgresoRegistro
     Friend txtNroDoc As New TextBox, txtCodigoPresupuesto As New TextBox
     Public Sub New()
         m_strCartera = "con_acreedor"
+        m_txtNumDoc = txtNroDoc : m_txtPresupuesto = txtCodigoPresupuesto
         Campo(pnlEncabezado, "Nro. Documento", txtNroDoc, 90)
         Campo(pnlEncabezado, "Presupuesto", txtCodigoPresupuesto, 90)
+        dgv.Columns.Add("base", "base")
     End Sub
 End Class
 
@@ -307,15 +312,16 @@ Public Class frmMovimientoContabilidadFacturaRegistro
     Inherits frmMovimientoContabilidadRegistro
     Friend txtNumDocumento As New TextBox
     Public Sub New()
+        m_txtNumDoc = txtNumDocumento
         Campo(pnlEncabezado, "Factura", txtNumDocumento, 90)
     End Sub
 End Class
 
 Public Class frmMovimientoContabilidadDiarioRegistro
     Inherits frmMovimientoContabilidadRegistro
-    Friend txtDetalle As New TextBox, txtCodigoContable As New TextBox
+    Friend txtDetalle As TextBox = txtDes, txtCodigoContable As New TextBox
     Public Sub New()
-        Campo(pnlEncabezado, "Detalle", txtDetalle, 200)
+        dgv.Columns.Add("descripcion_detalle", "descripcion_detalle")
         Campo(pnlLinea, "Código contable", txtCodigoContable, 90)
     End Sub
 End Class
