@@ -85,4 +85,53 @@ Public Class AbonosTests
         Assert.Equal({450.0, 200.0, 1.0}, cuota.Select(Function(v) CDbl(v)).ToArray())
         Assert.Equal(200.0, CDbl(Valor("SELECT vlr_abono FROM con_cartera_detalle WHERE cod_tercero = @p0", cli)))
     End Sub
+
+    <Fact>
+    Public Sub ReciboQueDejaEnBlancoLaCuotaListadaSeGuardaSinAbonarla()
+        Dim desc = "SIN ABONO " & Now.Ticks
+        Dim cli As String = Nothing
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           cli = MenuInformesTests.Tercero("CLIENTE " & desc)
+                           Nuevo("tsmFacturaVenta", "FVE", ans, MenuComprobantesTests.Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "05/05/2026", {"910505", "450", "", cli}, {"914105", "", "450", ""}))
+                           Nuevo("tsmReciboCaja", "ING", ans, MenuComprobantesTests.Registrar(Of frmMovimientoContabilidadRegistro)(desc, "20/05/2026", {"911005", "50", "", ""}, {"910505", "", "50", cli}))
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE des_enc = @p0 AND cod_tmc = @p1", desc, "ING")))
+        Assert.Equal(0.0, CDbl(Valor("SELECT vlr_abono FROM con_cartera_detalle WHERE cod_tercero = @p0", cli)))
+    End Sub
+
+    <Fact>
+    Public Sub ModificarUnEgresoLoAbreConSuDocumentoSuPresupuestoYSusLineas()
+        Dim desc = "EGRESO MODIFICADO " & Now.Ticks
+        Dim prov As String = Nothing
+        Dim visto As Object() = Nothing
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           prov = MenuInformesTests.Tercero("PROVEEDOR " & desc, "P")
+                           Nuevo("tsmFacturaCompra", "FCO", ans, MenuComprobantesTests.Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "06/05/2026", {"910505", "600", "", ""}, {"911005", "", "600", prov}))
+                           Dim llenar = MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadEgresoRegistro)(desc, "25/05/2026", "300", {"911005", "300", "", prov}, {"910505", "", "300", ""})
+                           Dim egreso = DirectCast(Nuevo("tsmComprobanteEgreso", "EGR", ans, Function(f)
+                                                                                                 Dim r = TryCast(f, frmMovimientoContabilidadEgresoRegistro)
+                                                                                                 If r IsNot Nothing Then r.txtNroDoc.Text = "CE-77" : r.txtCodigoPresupuesto.Text = "2101"
+                                                                                                 Return llenar(f)
+                                                                                             End Function), frmMovContabilidadEgreso)
+                           egreso.dgvMovimiento.CurrentCell = egreso.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
+                           ' Modificar: the editor shows the document number, the budget code and the lines; saved as it is
+                           ans.OnForm = Function(f)
+                                            Dim r = DirectCast(f, frmMovimientoContabilidadEgresoRegistro)
+                                            r.BeginInvoke(Sub()
+                                                              visto = {r.txtNroDoc.Text, r.txtCodigoPresupuesto.Text, r.dgv.RowCount}
+                                                              r.btnGuardar.PerformClick()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           Ui.Item(egreso, "tsmModificar").PerformClick()
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Assert.Equal(New Object() {"CE-77", "2101", 2}, visto)
+        Assert.Equal(300.0, CDbl(Valor("SELECT vlr_abono FROM con_acreedor_detalle WHERE cod_tercero = @p0", prov)))
+    End Sub
 End Class

@@ -139,4 +139,67 @@ Public Class MenuComprobantesTests
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM view_con_encabezado_detalle_sal_ini WHERE des_enc = @p0 AND cod_tmc = @p1", desc, "SIN")))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)))
     End Sub
+
+    <Fact>
+    Public Sub ComprobanteDiarioModificadoAbreConSuDescripcionYSusLineas()
+        Dim desc = "DIARIO MODIFICADO " & Now.Ticks
+        Dim visto As Object() = Nothing
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Clic("tsmComprobanteDiarioContabilidad")
+                           Dim f = Lista(Of frmMovContabilidadDiario)()
+                           ans.OnForm = Registrar(Of frmMovimientoContabilidadDiarioRegistro)(desc, Nothing, {"910505", "450", ""}, {"914105", "", "450"})
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           Ui.Pump(200)
+                           f.dgvMovimiento.CurrentCell = f.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
+                           ' Modificar: the editor shows the description and the lines; saved with the description changed
+                           ans.OnForm = Function(e)
+                                            Dim r = DirectCast(e, frmMovimientoContabilidadDiarioRegistro)
+                                            r.BeginInvoke(Sub()
+                                                              visto = {r.txtDes.Text, r.dgv.RowCount}
+                                                              r.txtDes.Text = desc & " EDITADO"
+                                                              r.btnGuardar.PerformClick()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           Ui.Item(f, "tsmModificar").PerformClick()
+                           Ui.Pump(200)
+                           Cerrar()
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Assert.Equal(New Object() {desc, 2}, visto)
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM view_con_encabezado_detalle WHERE des_enc = @p0 AND cod_tmc = @p1", desc & " EDITADO", "CCD")))
+    End Sub
+
+    <Fact>
+    Public Sub FacturaConservaElNumeroDigitadoDespuesDeModificarla()
+        Dim desc = "FACTURA NUMERADA " & Now.Ticks
+        Dim num = "FV-" & Unico()
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Clic("tsmFacturaVenta")
+                           Dim f = Lista(Of frmMovContabilidadFactura)()
+                           Dim llenar = Registrar(Of frmMovimientoContabilidadFacturaRegistro)(desc, Nothing, {"910505", "500", ""}, {"914105", "", "500"})
+                           ans.OnForm = Function(e)
+                                            Dim r = TryCast(e, frmMovimientoContabilidadFacturaRegistro)
+                                            If r IsNot Nothing Then r.txtNumDocumento.Text = num : r.txtObs.Text = "REMISION 12"
+                                            Return llenar(e)
+                                        End Function
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           Ui.Pump(200)
+                           f.dgvMovimiento.CurrentCell = f.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
+                           ' Modificar, saved as it is
+                           ans.OnForm = Function(e)
+                                            e.BeginInvoke(Sub() DirectCast(e, frmMovimientoContabilidadFacturaRegistro).btnGuardar.PerformClick())
+                                            Return True
+                                        End Function
+                           Ui.Item(f, "tsmModificar").PerformClick()
+                           Ui.Pump(200)
+                           Cerrar()
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Assert.Equal(num, CStr(Valor("SELECT num_doc FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)))
+    End Sub
 End Class
