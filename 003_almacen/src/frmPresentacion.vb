@@ -187,9 +187,9 @@ L0:
         Dim dt As DataTable
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Exit Sub
         ' With an empty grid CurrentRow is Nothing, and the error goes to L0.
-        If dgvPresentacion.Item("cod_presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
+        If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
         ' Single quotes are doubled so the code stays inside the SQL literal.
-        m_strSQL = "SELECT * FROM presentacion WHERE cod_presentacion ='" & Replace(Convert.ToString(dgvPresentacion.Item("cod_presentacion", dgvPresentacion.CurrentRow.Index).Value), "'", "''") & "'"
+        m_strSQL = "SELECT * FROM presentacion WHERE cod_presentacion ='" & Replace(Convert.ToString(dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value), "'", "''") & "'"
         dt = SqlS.f_dtDataTable(m_strSQL, g_strConexion)
         With frmPresentacionRegistro
             If dt.Rows.Count > 0 Then
@@ -211,11 +211,11 @@ L0:
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         Err.Clear() : On Error GoTo L0
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Exit Sub
-        If dgvPresentacion.Item("cod_presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
+        If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", vbQuestion + vbYesNo + vbDefaultButton2, Me.Text) = vbNo Then Exit Sub
         ' The commit comes before the grid row is removed, so a failed delete leaves the row in
         ' place and L0 rolls the transaction back.
-        g_Transaccion = cn.BeginTransaction() : Call SqlS.f_intSQL("DELETE FROM presentacion WHERE cod_presentacion = '" & Replace(Convert.ToString(dgvPresentacion.Item("cod_presentacion", dgvPresentacion.CurrentRow.Index).Value), "'", "''") & "'", cn, g_Transaccion) : Call g_Transaccion.Commit()
+        g_Transaccion = cn.BeginTransaction() : Call SqlS.f_intSQL("DELETE FROM presentacion WHERE cod_presentacion = '" & Replace(Convert.ToString(dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value), "'", "''") & "'", cn, g_Transaccion) : Call g_Transaccion.Commit()
         ' Removes the row from the grid without reloading it from the database.
         dgvPresentacion.Rows.RemoveAt(dgvPresentacion.CurrentRow.Index)
         'Refrescar Permisos

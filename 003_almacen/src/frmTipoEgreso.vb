@@ -193,33 +193,33 @@ L0:
         objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoSelect = False Then Exit Sub
 
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "REMISION" Then
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "REMISION" Then
             Exit Sub
         End If
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "Orden de Egreso" Then
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "Orden de Egreso" Then
             Exit Sub
         End If
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "Orden de Produccion" Then
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "Orden de Produccion" Then
             Exit Sub
         End If
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "CORRECCION EN INVENTARIOS" Then
-            Exit Sub
-        End If
-
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION ELECTRONICA" Then
-            Exit Sub
-        End If
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION ELECTRONICA POS" Then
-            Exit Sub
-        End If
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION ELECTRONICA CREDITO" Then
-            Exit Sub
-        End If
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION ELECTRONICA POS CREDITO" Then
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "CORRECCION EN INVENTARIOS" Then
             Exit Sub
         End If
 
-        If dgvTipoEgreso.Item("nom_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION BIENES" Then
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION ELECTRONICA" Then
+            Exit Sub
+        End If
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION ELECTRONICA POS" Then
+            Exit Sub
+        End If
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION ELECTRONICA CREDITO" Then
+            Exit Sub
+        End If
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION ELECTRONICA POS CREDITO" Then
+            Exit Sub
+        End If
+
+        If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "FACTURACION BIENES" Then
             Exit Sub
         End If
         If MsgBox("Desea eliminar el registro seleccionado.", vbYesNo + vbQuestion + vbDefaultButton2, Text) = vbNo Then Exit Sub

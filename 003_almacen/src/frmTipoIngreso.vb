@@ -216,16 +216,16 @@ L0:
         ' Code 0 is never deleted.
         If dgvTipoIngreso.Item("cod_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = 0 Then Exit Sub
         ' Built-in types are blocked by exact name match.
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "Por Orden de Compra" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "Por remision" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "Compras por Caja Menor" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "<Inventario Inicial>" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "Mercancia Fabricada por la Empresa" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE REMISION" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE FACTURA DE ARTICULOS A CREDITO" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE FACTURA DE ARTICULOS A CONTADO" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE FACTURA DE SERVICIOS A CONTADO" Then Exit Sub
-        If dgvTipoIngreso.Item("nom_tipo_ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE FACTURA DE SERVICIOS A CREDITO" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "Por Orden de Compra" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "Por remision" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "Compras por Caja Menor" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "<Inventario Inicial>" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "Mercancia Fabricada por la Empresa" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE REMISION" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE FACTURA DE ARTICULOS A CREDITO" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE FACTURA DE ARTICULOS A CONTADO" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE FACTURA DE SERVICIOS A CONTADO" Then Exit Sub
+        If dgvTipoIngreso.Item("Nom_Tipo_Ingreso", dgvTipoIngreso.CurrentRow.Index).Value = "ANULACION DE FACTURA DE SERVICIOS A CREDITO" Then Exit Sub
         ' No is the default button.
         If MsgBox("Desea eliminar el registro seleccionado.", vbYesNo + vbQuestion + vbDefaultButton2, Me.Text) = vbNo Then Exit Sub
         ' If anything fails after this, L0 rolls the transaction back when f_blnError reports an

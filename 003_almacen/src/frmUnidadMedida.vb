@@ -202,11 +202,11 @@ L0:
 
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Exit Sub
         ' A row whose code equals 0 is not opened for editing.
-        If dgvUnidadMedida("cod_unidad_medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
+        If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
 
         ' Single quotes in the code are doubled so the value stays inside the SQL string literal.
         dtUnidadMedida = SqlS.f_dtDataTable("SELECT * FROM unidad_medida " & _
-                                "WHERE cod_unidad_medida ='" & Replace(Convert.ToString(dgvUnidadMedida("cod_unidad_medida", dgvUnidadMedida.CurrentRow.Index).Value), "'", "''") & "'", g_strConexion)
+                                "WHERE cod_unidad_medida ='" & Replace(Convert.ToString(dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value), "'", "''") & "'", g_strConexion)
 
         ' The default instance is used, so the text boxes filled below belong to the same form
         ' that ShowDialog opens.
@@ -239,13 +239,13 @@ L0:
 
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Exit Sub
 
-        If dgvUnidadMedida("cod_unidad_medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
+        If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, Me.Text) = _
             MsgBoxResult.No Then Exit Sub
 
         g_Transaccion = cn.BeginTransaction
 
-        SqlS.f_intSQL("DELETE FROM unidad_medida WHERE cod_unidad_medida = '" & Replace(Convert.ToString(dgvUnidadMedida("cod_unidad_medida", dgvUnidadMedida.CurrentRow.Index).Value), "'", "''") & "'", cn, g_Transaccion)
+        SqlS.f_intSQL("DELETE FROM unidad_medida WHERE cod_unidad_medida = '" & Replace(Convert.ToString(dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value), "'", "''") & "'", cn, g_Transaccion)
 
         g_Transaccion.Commit()
 

@@ -442,10 +442,10 @@ L0:
         ' A missing column leaves that width as it was instead of stopping the form from opening.
         On Error Resume Next
         Dim AnchoColumna1 As Int32 = dgvPermiso.Columns("nom_opcion").Width
-        Dim AnchoColumna2 As Int32 = dgvPermiso.Columns("Per_Select").Width
-        Dim AnchoColumna3 As Int32 = dgvPermiso.Columns("Per_Insert").Width
-        Dim AnchoColumna4 As Int32 = dgvPermiso.Columns("Per_Update").Width
-        Dim AnchoColumna5 As Int32 = dgvPermiso.Columns("Per_Delete").Width
+        Dim AnchoColumna2 As Int32 = dgvPermiso.Columns("per_select").Width
+        Dim AnchoColumna3 As Int32 = dgvPermiso.Columns("per_insert").Width
+        Dim AnchoColumna4 As Int32 = dgvPermiso.Columns("per_update").Width
+        Dim AnchoColumna5 As Int32 = dgvPermiso.Columns("per_delete").Width
         If tlp2.ColumnStyles(0).SizeType <> SizeType.Absolute Then tlp2.ColumnStyles(0).SizeType = SizeType.Absolute
         If tlp2.ColumnStyles(1).SizeType <> SizeType.Absolute Then tlp2.ColumnStyles(1).SizeType = SizeType.Absolute
         If tlp2.ColumnStyles(2).SizeType <> SizeType.Absolute Then tlp2.ColumnStyles(2).SizeType = SizeType.Absolute

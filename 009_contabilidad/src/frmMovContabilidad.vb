@@ -741,13 +741,13 @@ EventError:
         SqlS.f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO;", cn, g_Tran)
 
         If oculto = "1" Then
-            SqlS.f_intSQL("INSERT INTO CON_IMPRIMIR_MOVIMIENTO " & "(ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC) " & "SELECT ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC FROM VIEW_CON_ENCABEZADO_DETALLE1 WHERE ID_ENC=" & f_strNumero(dgvMovimiento.Item("Id_Enc", dgvMovimiento.CurrentRow.Index).Value) & ";", cn, g_Tran)
+            SqlS.f_intSQL("INSERT INTO CON_IMPRIMIR_MOVIMIENTO " & "(ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC) " & "SELECT ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC FROM VIEW_CON_ENCABEZADO_DETALLE1 WHERE ID_ENC=" & f_strNumero(dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value) & ";", cn, g_Tran)
         Else
-            SqlS.f_intSQL("INSERT INTO CON_IMPRIMIR_MOVIMIENTO " & "(ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC) " & "SELECT ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC FROM VIEW_CON_ENCABEZADO_DETALLE WHERE ID_ENC=" & f_strNumero(dgvMovimiento.Item("Id_Enc", dgvMovimiento.CurrentRow.Index).Value) & ";", cn, g_Tran)
+            SqlS.f_intSQL("INSERT INTO CON_IMPRIMIR_MOVIMIENTO " & "(ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC) " & "SELECT ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC FROM VIEW_CON_ENCABEZADO_DETALLE WHERE ID_ENC=" & f_strNumero(dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value) & ";", cn, g_Tran)
         End If
 
         With lblT
-            .Text = UCase(pg.f_strNumeroPalabra(Str(dgvMovimiento.Item("Vlr_Doc", dgvMovimiento.CurrentRow.Index).Value), " " & monedapais, monedapais1 & "", 0))
+            .Text = UCase(pg.f_strNumeroPalabra(Str(dgvMovimiento.Item("vlr_doc", dgvMovimiento.CurrentRow.Index).Value), " " & monedapais, monedapais1 & "", 0))
         End With
         SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & f_strTexto(lblT.Text) & "';", cn, g_Tran)
 

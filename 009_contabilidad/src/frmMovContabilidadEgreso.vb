@@ -64,8 +64,8 @@ Public Class frmMovContabilidadEgreso
     Private tsbSep As ToolStripSeparator
     ''' <summary>
     ''' Creates the toolbar buttons, or disposes them by name. The names used in the two branches
-    ''' must match, and key lookup in Items ignores case. On Error Resume Next skips any button that
-    ''' is missing. When this finishes, tsb refers to the last button created.
+    ''' must match, letter case included. On Error Resume Next skips any button that is missing.
+    ''' When this finishes, tsb refers to the last button created.
     ''' </summary>
     Private Sub VisibleMenu(Optional ByVal Visible As Boolean = True)
         On Error Resume Next
@@ -170,7 +170,7 @@ Public Class frmMovContabilidadEgreso
                 .Items("tsbSep4").Dispose()
                 .Items("tsbCerrar").Dispose()
                 .Items("tsbSep5").Dispose()
-                .Items("tsbImprimircheque").Dispose()
+                .Items("tsbImprimirCheque").Dispose()
             End If
             Me.tsmSalir.Image() = frmImg.img.Images("salir")
 
@@ -594,11 +594,11 @@ HE:
                 "RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, " & _
                 "NOM_TER, COD_TMC, NOM_TMC " & _
                 "FROM VIEW_CON_ENCABEZADO_DETALLE " & _
-                "WHERE ID_ENC=" & .Item("Id_Enc", .CurrentRow.Index).Value & ";", cn, g_Tran)
+                "WHERE ID_ENC=" & .Item("id_enc", .CurrentRow.Index).Value & ";", cn, g_Tran)
 
             ' Str gives invariant text with a "." decimal and a leading space for non-negative
             ' values. For example, 1500.5 becomes " 1500.5" before it is turned into words.
-            lblT.Text = UCase(pg.f_strNumeroPalabra(Str(.Item("Vlr_Doc", .CurrentRow.Index).Value), " " & monedapais, monedapais1 & "", 0))
+            lblT.Text = UCase(pg.f_strNumeroPalabra(Str(.Item("vlr_doc", .CurrentRow.Index).Value), " " & monedapais, monedapais1 & "", 0))
 
             ' With no WHERE clause, every row copied above gets the same amount in words.
             SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & lblT.Text & "';", cn, g_Tran)

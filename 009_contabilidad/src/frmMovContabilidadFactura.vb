@@ -471,9 +471,9 @@ L0:
         g_Tran = cn.BeginTransaction
 
         Call f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO;", cn, g_Tran)
-        Call f_intSQL("INSERT INTO CON_IMPRIMIR_MOVIMIENTO (ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC) SELECT ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC FROM VIEW_CON_ENCABEZADO_DETALLE WHERE ID_ENC=" & Me.dgvMovimiento.Item("Id_Enc", Me.dgvMovimiento.CurrentRow.Index).Value & ";", cn, g_Tran)
+        Call f_intSQL("INSERT INTO CON_IMPRIMIR_MOVIMIENTO (ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC) SELECT ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC FROM VIEW_CON_ENCABEZADO_DETALLE WHERE ID_ENC=" & Me.dgvMovimiento.Item("id_enc", Me.dgvMovimiento.CurrentRow.Index).Value & ";", cn, g_Tran)
 
-        Me.lblT.Text = UCase(f_strNumeroPalabra(Str(Me.dgvMovimiento.Item("Vlr_Doc", Me.dgvMovimiento.CurrentRow.Index).Value), " " & monedapais, monedapais1, 0))
+        Me.lblT.Text = UCase(f_strNumeroPalabra(Str(Me.dgvMovimiento.Item("vlr_doc", Me.dgvMovimiento.CurrentRow.Index).Value), " " & monedapais, monedapais1, 0))
 
         ' The UPDATE has no WHERE, so every row gets the same TOT_LET. After the DELETE above, the
         ' table only holds the selected voucher's lines.

@@ -545,9 +545,9 @@ SubError:
             "SELECT ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, " & _
             "RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, " & _
             "NIT_TER, NOM_TER, COD_TMC, NOM_TMC " & _
-            "FROM VIEW_CON_ENCABEZADO_DETALLE_SAL_INI WHERE ID_ENC=" & dgvMovimiento.Item("Id_Enc", dgvMovimiento.CurrentRow.Index).Value & ";", _
+            "FROM VIEW_CON_ENCABEZADO_DETALLE_SAL_INI WHERE ID_ENC=" & dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value & ";", _
                    cn, g_Tran)
-        lblT.Text = UCase(f_strNumeroPalabra(Str(dgvMovimiento.Item("Vlr_Doc", dgvMovimiento.CurrentRow.Index).Value), " " & monedapais, monedapais1, 0))
+        lblT.Text = UCase(f_strNumeroPalabra(Str(dgvMovimiento.Item("vlr_doc", dgvMovimiento.CurrentRow.Index).Value), " " & monedapais, monedapais1, 0))
         ' The amount in words is written to every staging row just inserted.
         f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & lblT.Text & "';", cn, g_Tran)
 

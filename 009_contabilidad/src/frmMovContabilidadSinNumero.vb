@@ -555,10 +555,10 @@ wcError:
                     "SELECT ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, " & _
                     "NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, OBS_ENC, " & _
                     "COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, NOM_TER, COD_TMC, NOM_TMC " & _
-                    "FROM VIEW_CON_ENCABEZADO_DETALLE WHERE ID_ENC=" & Me.dgvMovimiento.Item("Id_Enc", dgvMovimiento.CurrentRow.Index).Value & ";"
+                    "FROM VIEW_CON_ENCABEZADO_DETALLE WHERE ID_ENC=" & Me.dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value & ";"
         SqlS.f_intSQL(strSQL, cn, g_Tran)
 
-        Me.lblT.Text = UCase(f_strNumeroPalabra(Str(Me.dgvMovimiento.Item("Vlr_Doc", dgvMovimiento.CurrentRow.Index).Value), " " & monedapais, monedapais1 & "", 0))
+        Me.lblT.Text = UCase(f_strNumeroPalabra(Str(Me.dgvMovimiento.Item("vlr_doc", dgvMovimiento.CurrentRow.Index).Value), " " & monedapais, monedapais1 & "", 0))
         ' Quotes are doubled; the text goes to every row of the print table.
         SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & Replace(Me.lblT.Text, "'", "''") & "';", cn, g_Tran)
 

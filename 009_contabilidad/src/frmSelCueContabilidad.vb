@@ -223,7 +223,7 @@ Err_Enviar:
 
             ' Only posting rows (Rec_mov 'S') may be returned, except in homologation mode, which
             ' accepts any row; otherwise a message is shown and nothing is written.
-            If .Item("Rec_mov", dgvCuenta.CurrentRow.Index).Value = "S" Or g_strEnviar = "homologacion enviar" Then
+            If .Item("rec_mov", dgvCuenta.CurrentRow.Index).Value = "S" Or g_strEnviar = "homologacion enviar" Then
                 ' Tag is compared in upper case, so the caller's form name matches regardless of
                 ' letter case.
                 Select Case UCase(Me.Tag)
@@ -356,13 +356,13 @@ Err_Enviar:
                                 Case UCase("frmRetencionFuenteRegistro")
                                     ' A niif row fills only the NIIF fields, with nom_cue_niif;
                                     ' any other row fills only the traditional fields.
-                                    If .Item("niif", .CurrentRow.Index).Value = "S" Then
-                                        frmRetencionFuenteRegistro.txtcueniif.Text = dgvCuenta.Item("Cod_Cue", .CurrentRow.Index).Value
-                                        frmRetencionFuenteRegistro.txtnomniif.Text = dgvCuenta.Item("nom_Cue_niif", .CurrentRow.Index).Value
+                                    If .Item("Niif", .CurrentRow.Index).Value = "S" Then
+                                        frmRetencionFuenteRegistro.txtcueniif.Text = dgvCuenta.Item("cod_cue", .CurrentRow.Index).Value
+                                        frmRetencionFuenteRegistro.txtnomniif.Text = dgvCuenta.Item("nom_cue_niif", .CurrentRow.Index).Value
 
                                     Else
-                                        frmRetencionFuenteRegistro.txtCue.Text = dgvCuenta.Item("Cod_Cue", .CurrentRow.Index).Value
-                                        frmRetencionFuenteRegistro.txtNom.Text = dgvCuenta.Item("nom_Cue", .CurrentRow.Index).Value
+                                        frmRetencionFuenteRegistro.txtCue.Text = dgvCuenta.Item("cod_cue", .CurrentRow.Index).Value
+                                        frmRetencionFuenteRegistro.txtNom.Text = dgvCuenta.Item("nom_cue", .CurrentRow.Index).Value
                                     End If
 
                                     Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -59,6 +59,27 @@ Public Class CatalogosTests
     End Sub
 
     <Fact>
+    Public Sub Presentacion_SeModificaYSeEliminaDesdeSuLista()
+        Sesion.Iniciar()
+        Dim codigo = CStr(Unico())
+        Ejecutar("INSERT INTO presentacion (cod_presentacion, nom_presentacion) VALUES (@p0, @p1)", codigo, "BOLSA " & codigo)
+        Ui.Run(Sub(a)
+                   Dim f = Abrir(Frm.frmPresentacion)
+                   f.dgvPresentacion.CurrentCell = f.dgvPresentacion.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_presentacion").Value) = codigo).Cells(0)
+                   a.OnForm = Dialogo(Of frmPresentacionRegistro)(Sub(r)
+                                                                      r.txtPresentacion.Text = "BOLSA " & codigo & " MODIFICADA"
+                                                                      r.btnAceptar.PerformClick()
+                                                                  End Sub)
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Ui.Pump()
+                   Assert.Equal("BOLSA " & codigo & " MODIFICADA", Valor("SELECT nom_presentacion FROM presentacion WHERE cod_presentacion=@p0", codigo))
+                   f.dgvPresentacion.CurrentCell = f.dgvPresentacion.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_presentacion").Value) = codigo).Cells(0)
+                   Ui.Item(f, "tsmEliminar").PerformClick()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM presentacion WHERE cod_presentacion=@p0", codigo))
+    End Sub
+
+    <Fact>
     Public Sub UnidadMedida_SeRegistraConSuCodigoDian()
         Sesion.Iniciar()
         Dim n = Unico()
