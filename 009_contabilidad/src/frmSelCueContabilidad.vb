@@ -281,7 +281,7 @@ Err_Enviar:
                         ElseIf g_strEnviar = "homologacion enviar" Then
                             ' Homologation rejects only Rec_mov 'M'; for such rows the dialog
                             ' stays open without a message.
-                            If .Item("Rec_mov", .CurrentRow.Index).Value <> "M" Then
+                            If .Item("rec_mov", .CurrentRow.Index).Value <> "M" Then
                                 Enviar_homologacion()
                                 Me.Close()
                             End If
@@ -316,8 +316,8 @@ Err_Enviar:
                                     Me.DialogResult = Windows.Forms.DialogResult.OK
                                     Me.Close()
                                 Case UCase("frmcreeregistro")
-                                    frmCreeRegistro.txtDes.Text = .Item("Cod_Cue", .CurrentRow.Index).Value
-                                    g_strNombreCuenta = .Item("Nom_Cue", .CurrentRow.Index).Value
+                                    frmCreeRegistro.txtDes.Text = .Item("cod_cue", .CurrentRow.Index).Value
+                                    g_strNombreCuenta = .Item("nom_cue", .CurrentRow.Index).Value
                                     Me.DialogResult = Windows.Forms.DialogResult.OK
                                     Me.Close()
                                 Case UCase("frmMovimientoContabilidadSaldoInicialRegistro")
@@ -370,8 +370,8 @@ Err_Enviar:
                                 ' The NIIF Tag writes into frmRetencionFuenteRegistro, the same
                                 ' form as the previous case.
                                 Case UCase("frmRetencionFuenteRegistroniif")
-                                    frmRetencionFuenteRegistro.txtcueniif.Text = .Item("Cod_Cue", .CurrentRow.Index).Value
-                                    frmRetencionFuenteRegistro.txtnomniif.Text = .Item("nom_Cue_niif", .CurrentRow.Index).Value
+                                    frmRetencionFuenteRegistro.txtcueniif.Text = .Item("cod_cue", .CurrentRow.Index).Value
+                                    frmRetencionFuenteRegistro.txtnomniif.Text = .Item("nom_cue_niif", .CurrentRow.Index).Value
                                     Me.DialogResult = Windows.Forms.DialogResult.OK
                                     Me.Close()
                                 Case UCase("frmMovimientoContabilidadDiarioRegistro")

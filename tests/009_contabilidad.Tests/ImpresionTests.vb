@@ -51,7 +51,7 @@ Public Class ImpresionTests
                End Function
     End Function
 
-    ''' <summary>Imprimir of the list of type Tipo prints the found voucher's two lines.</summary>
+    ''' <summary>Imprimir of the list of type Tipo prints the found voucher's two lines, with its value in words.</summary>
     Private Shared Sub ImprimeSusLineas(Of T As {Form, New})(Tipo As String, Titulo As String)
         Dim desc = "IMPRESION " & Tipo & " " & Now.Ticks
         Dim informes As New List(Of List(Of DataRow))
@@ -69,6 +69,7 @@ Public Class ImpresionTests
         Dim lineas = informes.Single()
         Assert.Equal({"910505", "914105"}, lineas.Select(Function(r) CStr(r("cod_cue"))).OrderBy(Function(s) s).ToArray())
         Assert.All(lineas, Sub(r) Assert.Equal(desc, CStr(r("des_enc"))))
+        Assert.All(lineas, Sub(r) Assert.StartsWith("DOSCIENTOS CINCUENTA", CStr(r("tot_let"))))
     End Sub
 
     <Fact>
