@@ -69,17 +69,8 @@ Public Class AbonosTests
                            cli = MenuInformesTests.Tercero("CLIENTE " & desc)
                            Nuevo("tsmFacturaVenta", "FVE", ans, MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadFacturaRegistro)(desc, "05/05/2026", Nothing, {"910505", "450", "", cli}, {"914105", "", "450", ""}))
                            Dim recibo = DirectCast(Nuevo("tsmReciboCaja", "ING", ans, MenuComprobantesTests.Abonar(Of frmMovimientoContabilidadRegistro)(desc, "20/05/2026", "200", {"911005", "200", "", ""}, {"910505", "", "200", cli})), frmMovContabilidad)
-                           recibo.dgvMovimiento.CurrentCell = recibo.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
                            ' Modificar: the editor lists the instalment as it was before this receipt, with what it paid; saved as it is
-                           ans.OnForm = Function(f)
-                                            Dim r = DirectCast(f, frmMovimientoContabilidadRegistro)
-                                            r.BeginInvoke(Sub()
-                                                              cuota = {r.dgvPago.Rows(0).Cells("valor_actual").Value, r.dgvPago.Rows(0).Cells("abono_pago").Value, r.dgvPago.RowCount}
-                                                              r.btnGuardar.PerformClick()
-                                                          End Sub)
-                                            Return True
-                                        End Function
-                           Ui.Item(recibo, "tsmModificar").PerformClick()
+                           MenuComprobantesTests.Modificar(Of frmMovimientoContabilidadRegistro)(ans, recibo, desc, Sub(r) cuota = {r.dgvPago.Rows(0).Cells("valor_actual").Value, r.dgvPago.Rows(0).Cells("abono_pago").Value, r.dgvPago.RowCount})
                        End Sub)
         Assert.Empty(a.Messages)
         Assert.Equal({450.0, 200.0, 1.0}, cuota.Select(Function(v) CDbl(v)).ToArray())
@@ -118,17 +109,8 @@ Public Class AbonosTests
                                                                                                  If r IsNot Nothing Then r.txtNroDoc.Text = "CE-77" : r.txtCodigoPresupuesto.Text = "2101"
                                                                                                  Return llenar(f)
                                                                                              End Function), frmMovContabilidadEgreso)
-                           egreso.dgvMovimiento.CurrentCell = egreso.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
                            ' Modificar: the editor shows the document number, the budget code and the lines; saved as it is
-                           ans.OnForm = Function(f)
-                                            Dim r = DirectCast(f, frmMovimientoContabilidadEgresoRegistro)
-                                            r.BeginInvoke(Sub()
-                                                              visto = {r.txtNroDoc.Text, r.txtCodigoPresupuesto.Text, r.dgv.RowCount}
-                                                              r.btnGuardar.PerformClick()
-                                                          End Sub)
-                                            Return True
-                                        End Function
-                           Ui.Item(egreso, "tsmModificar").PerformClick()
+                           MenuComprobantesTests.Modificar(Of frmMovimientoContabilidadEgresoRegistro)(ans, egreso, desc, Sub(r) visto = {r.txtNroDoc.Text, r.txtCodigoPresupuesto.Text, r.dgv.RowCount})
                        End Sub)
         Assert.Empty(a.Messages)
         Assert.Equal(New Object() {"CE-77", "2101", 2}, visto)

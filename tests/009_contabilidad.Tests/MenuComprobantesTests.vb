@@ -47,6 +47,22 @@ Public Class MenuComprobantesTests
                End Function
     End Function
 
+    ''' <summary>Modificar of the voucher Descripcion in its list: the editor of type T opens, Ver reads it, and it is saved.</summary>
+    Friend Shared Sub Modificar(Of T As frmMovimientoContabilidadRegistro)(ans As DialogAnswerer, Lista As Form, Descripcion As String, Ver As Action(Of T))
+        Dim dgv = Ui.Ctl(Of DataGridView)(Lista, "dgvMovimiento")
+        dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = Descripcion).Cells("num_enc")
+        ans.OnForm = Function(e)
+                         Dim r = DirectCast(e, T)
+                         r.BeginInvoke(Sub()
+                                           Ver(r)
+                                           r.btnGuardar.PerformClick()
+                                       End Sub)
+                         Return True
+                     End Function
+        Ui.Item(Lista, "tsmModificar").PerformClick()
+        Ui.Pump(200)
+    End Sub
+
     Private Shared Function Lista(Of T As Form)() As T
         Return Mdi.MdiChildren.OfType(Of T)().Single()
     End Function
@@ -152,19 +168,11 @@ Public Class MenuComprobantesTests
                            ans.OnForm = Registrar(Of frmMovimientoContabilidadDiarioRegistro)(desc, Nothing, {"910505", "450", ""}, {"914105", "", "450"})
                            Ui.Item(f, "tsmNuevo").PerformClick()
                            Ui.Pump(200)
-                           f.dgvMovimiento.CurrentCell = f.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
                            ' Modificar: the editor shows the description and the lines; saved with the description changed
-                           ans.OnForm = Function(e)
-                                            Dim r = DirectCast(e, frmMovimientoContabilidadDiarioRegistro)
-                                            r.BeginInvoke(Sub()
-                                                              visto = {r.txtDes.Text, r.dgv.RowCount}
-                                                              r.txtDes.Text = desc & " EDITADO"
-                                                              r.btnGuardar.PerformClick()
-                                                          End Sub)
-                                            Return True
-                                        End Function
-                           Ui.Item(f, "tsmModificar").PerformClick()
-                           Ui.Pump(200)
+                           Modificar(Of frmMovimientoContabilidadDiarioRegistro)(ans, f, desc, Sub(r)
+                                                                                                   visto = {r.txtDes.Text, r.dgv.RowCount}
+                                                                                                   r.txtDes.Text = desc & " EDITADO"
+                                                                                               End Sub)
                            Cerrar()
                        End Sub)
         Assert.Empty(a.Messages)
@@ -189,14 +197,9 @@ Public Class MenuComprobantesTests
                                         End Function
                            Ui.Item(f, "tsmNuevo").PerformClick()
                            Ui.Pump(200)
-                           f.dgvMovimiento.CurrentCell = f.dgvMovimiento.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("des_enc").Value) = desc).Cells("num_enc")
                            ' Modificar, saved as it is
-                           ans.OnForm = Function(e)
-                                            e.BeginInvoke(Sub() DirectCast(e, frmMovimientoContabilidadFacturaRegistro).btnGuardar.PerformClick())
-                                            Return True
-                                        End Function
-                           Ui.Item(f, "tsmModificar").PerformClick()
-                           Ui.Pump(200)
+                           Modificar(Of frmMovimientoContabilidadFacturaRegistro)(ans, f, desc, Sub(r)
+                                                                                                End Sub)
                            Cerrar()
                        End Sub)
         Assert.Empty(a.Messages)
