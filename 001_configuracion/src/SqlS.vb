@@ -324,7 +324,7 @@ ErrorRutina:
         On Error Resume Next
         'Efectuar el último On Error Goto 0 para evitar errores
         'de duplicidad de llaves principales por SelectedIndex_Change
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
 
         On Error GoTo 0
         Exit Sub
@@ -378,7 +378,7 @@ ErrorRutina:
         On Error Resume Next
         'Efectuar el último On Error Goto 0 para evitar errores
         'de duplicidad de llaves principales por SelectedIndex_Change
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
 
         On Error GoTo 0
         Exit Sub
