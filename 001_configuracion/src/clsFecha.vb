@@ -37,7 +37,7 @@ Class clsFecha
         End Set
     End Property
 
-    Property TotalDiasEtiqueta() As Integer
+    Property TotalDiasEtiqueta() As String
         Get
             If mvarTotalDias = 1 Then
                 TotalDiasEtiqueta = mvarTotalDias & " Día"
@@ -45,7 +45,7 @@ Class clsFecha
                 TotalDiasEtiqueta = mvarTotalDias & " Días"
             End If
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As String)
             mvarTotalDiasEtiqueta = Value
         End Set
     End Property
@@ -59,7 +59,7 @@ Class clsFecha
         End Set
     End Property
 
-    Property MesesEtiqueta() As Integer
+    Property MesesEtiqueta() As String
         Get
             If mvarMeses = 1 Then
                 MesesEtiqueta = mvarMeses & " Mes"
@@ -67,7 +67,7 @@ Class clsFecha
                 MesesEtiqueta = mvarMeses & " Meses"
             End If
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As String)
             mvarMesesEtiqueta = Value
         End Set
     End Property
@@ -81,7 +81,7 @@ Class clsFecha
         End Set
     End Property
 
-    Property TotalMesesEtiqueta() As Integer
+    Property TotalMesesEtiqueta() As String
         Get
             If mvarTotalMeses = 1 Then
                 TotalMesesEtiqueta = mvarTotalMeses & " Mes"
@@ -89,7 +89,7 @@ Class clsFecha
                 TotalMesesEtiqueta = mvarTotalMeses & " Meses"
             End If
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As String)
             mvarTotalDiasEtiqueta = Value
         End Set
     End Property
@@ -103,7 +103,7 @@ Class clsFecha
         End Set
     End Property
 
-    Property AñosEtiqueta() As Integer
+    Property AñosEtiqueta() As String
         Get
             If mvarAños = 1 Then
                 AñosEtiqueta = mvarAños & " Año"
@@ -111,7 +111,7 @@ Class clsFecha
                 AñosEtiqueta = mvarAños & " Años"
             End If
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As String)
             mvarAñosEtiqueta = Value
         End Set
     End Property
