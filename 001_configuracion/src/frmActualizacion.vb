@@ -19,7 +19,7 @@ Public Class frmActualizacion
             m_blnRutaCorrecta = True
         End If
         rutaDestino = IO.Path.GetDirectoryName(My.Application.Info.DirectoryPath)
-        If Not File.Exists(rutaDestino & "\sys_act_mod\sys_act_mod.exe") Then
+        If Not m_blnRutaCorrecta OrElse Not File.Exists(rutaDestino & "\sys_act_mod\sys_act_mod.exe") Then
             m_blnRutaCorrecta = False
         Else
             m_blnRutaCorrecta = True
@@ -65,7 +65,7 @@ Public Class frmActualizacion
             If pg.f_strNulo(registro.Rows(0).Item("descargando")) = "" OrElse registro.Rows(0).Item("descargando") = "S" Then
                 m_blnRutaCorrecta = False
             Else
-                If pg.f_strNulo(registro.Rows(0).Item("ruta_ftp")) = "" AndAlso Not System.IO.Directory.Exists(registro.Rows(0).Item("ruta_ftp")) Then
+                If pg.f_strNulo(registro.Rows(0).Item("ruta_ftp")) = "" AndAlso Not System.IO.Directory.Exists(pg.f_strNulo(registro.Rows(0).Item("ruta_ftp"))) Then
                     m_blnRutaCorrecta = False
                 Else
                     m_blnRutaCorrecta = True
@@ -101,14 +101,16 @@ Public Class frmActualizacion
 
         Dim reqFTP As FtpWebRequest = Nothing
         Dim ftpStream As Stream = Nothing
+        Dim outputStream As FileStream = Nothing
+        Dim response As FtpWebResponse = Nothing
         Try
-            Dim outputStream As FileStream = New FileStream(filePath & "\" & fileName & ".exe", FileMode.Create)
+            outputStream = New FileStream(filePath & "\" & fileName & ".exe", FileMode.Create)
 
             reqFTP = DirectCast(FtpWebRequest.Create(New Uri(FTPSettings.IP & "/" & fileName & ".exe")), FtpWebRequest)
             reqFTP.Method = WebRequestMethods.Ftp.DownloadFile
             reqFTP.UseBinary = True
             reqFTP.Credentials = New NetworkCredential(FTPSettings.UserID, FTPSettings.Password)
-            Dim response As FtpWebResponse = DirectCast(reqFTP.GetResponse, FtpWebResponse)
+            response = DirectCast(reqFTP.GetResponse, FtpWebResponse)
             ftpStream = response.GetResponseStream
             Dim cl As Long = response.ContentLength
             Dim bufferSize As Integer = 2048
@@ -130,6 +132,12 @@ Public Class frmActualizacion
             If Not ftpStream Is Nothing Then
                 ftpStream.Close()
                 ftpStream.Dispose()
+            End If
+            If Not outputStream Is Nothing Then
+                outputStream.Close()
+            End If
+            If Not response Is Nothing Then
+                response.Close()
             End If
 
             Throw New Exception(ex.Message.ToString)
