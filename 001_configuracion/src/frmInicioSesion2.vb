@@ -382,6 +382,8 @@ Err_Renamed:
         Application.DoEvents()
         Dim strError As String = ""
         f_blnError(strError)
+        If cmd IsNot Nothing Then cmd.Dispose()
+        If cnn IsNot Nothing Then cnn.Close()
     End Sub
 
     Friend Sub CrearCampoUsuarioActivo(ByVal Conexion As FbConnection, ByVal CadenaConexion As String, Optional ByVal ObjetoMensaje As Object = Nothing)
@@ -604,7 +606,7 @@ Err_Renamed:
             If Not f_blnUsuarioActivo() Then Exit Sub
 
             If f_blnConexionExitosa() Then
-                If g_intAño = 0 Then f_Val(cboAño.Text)
+                If g_intAño = 0 Then g_intAño = f_Val(cboAño.Text)
 
                 tmrAnimarTexto.Enabled = False
                 Me.Hide()
@@ -721,8 +723,8 @@ Err_Renamed:
 
 
                         g_strConexion = "Data Source=" & strRutaBD & ";Initial Catalog=" & m_strBaseDatos & ";Persist Security Info=False;" & _
-                                            "Integrated Security=false;" & "User ID=" & _
-                                            ";Password=" & ";Connect Timeout=" & CStr(m_strTimpoSegundosConexion) & ";"
+                                            "Integrated Security=true;" & _
+                                            "Connect Timeout=" & CStr(m_strTimpoSegundosConexion) & ";"
                     Else
 
                         If m_strServidor = "203.0.113.10" Then
@@ -973,8 +975,11 @@ Err_Renamed:
                 Dim errr As System.IO.StreamReader
                 errr = u.StandardOutput
                 strCadena = err.ReadToEnd
-                strCadena1 = err.ReadToEnd
+                strCadena1 = errr.ReadToEnd
                 err.Close()
+                errr.Close()
+                p.Dispose()
+                u.Dispose()
                 textbox1.Text = strCadena
                 Dim unString As String = textbox1.Text
                 Dim sep As Char() = {" ", ",", ".", ":", ControlChars.Tab}
@@ -1017,8 +1022,11 @@ Err_Renamed:
                 err = p.StandardOutput
                 err2 = u.StandardOutput
                 strCadena = err2.ReadToEnd
-                strCadena1 = err2.ReadToEnd
+                strCadena1 = err.ReadToEnd
                 err2.Close()
+                err.Close()
+                p.Dispose()
+                u.Dispose()
                 textbox1.Text = strCadena
                 Dim unString As String = textbox1.Text
                 Dim sep As Char() = {" ", ",", ".", ":", ControlChars.Tab}
