@@ -184,6 +184,7 @@ Public Class frmMunicipio
 
         If Not f_ActBarraGeneral(f_Permiso("Insertar", 1805, g_strConexion, dgvDepartamento.DataMember, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoInsert Then
             Me.Dispose()
+            Exit Sub
         End If
 
         Dim dtDepartamento As DataTable
@@ -215,6 +216,7 @@ Public Class frmMunicipio
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         If Not f_ActBarraGeneral(f_Permiso("Actualizar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoUpdate Then
             Me.Dispose()
+            Exit Sub
         End If
         ' With no municipality rows there is nothing to edit.
         If dgvMunicipio.RowCount < 1 Then Exit Sub
