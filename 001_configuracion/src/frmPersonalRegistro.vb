@@ -42,7 +42,7 @@ Public Class frmPersonalRegistro
                 txtIdentificacion.Focus()
                 Exit Sub
             Else
-                If SqlS.f_blnEncontrado("tercero", "nom_ter='" & f_strTextoSQL(txtPersonal.Text) & "'", "nom_ter", g_strConexion) Then
+                If SqlS.f_blnEncontrado("tercero", "nom_ter='" & f_strTextoSQL(strNombre) & "'", "nom_ter", g_strConexion) Then
                     MsgBox("EL funcionario ya se encuentra registrado.", MsgBoxStyle.Information, My.Application.Info.ProductName)
                     txtPersonal.Focus()
                     Exit Sub
