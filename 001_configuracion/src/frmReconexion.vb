@@ -39,7 +39,8 @@ Public Class frmReconexion
         Dim cIps As Collection
         Dim IpBlanco As Boolean = False
         Dim EsNombreEquipo As Boolean = False
-        Dim EqRed As System.DirectoryServices.DirectoryEntry
+        Dim EqRed As System.DirectoryServices.DirectoryEntry = Nothing
+        Dim blnFinalizado As Boolean = False
         Dim DatosEq As System.DirectoryServices.DirectoryEntries
 
 
@@ -150,12 +151,15 @@ Public Class frmReconexion
                             '##############################################################################################
                         End If
                     End If
+                    Compu.Dispose()
                 Next
+                Grupo.Dispose()
             Next
 
             If ExpandirTodo Then tvwEquipos.ExpandAll()
 
             Mensaje.text = "Carga Finalizada"
+            blnFinalizado = True
         Catch ex As Exception
             Cursor.Current = Cursors.Arrow
             Mensaje.text = ""
@@ -170,7 +174,8 @@ Public Class frmReconexion
                             MessageBoxIcon.Exclamation)
         Finally
             Cursor.Current = Cursors.Arrow
-            Mensaje.text = ""
+            If Not blnFinalizado Then Mensaje.text = ""
+            If EqRed IsNot Nothing Then EqRed.Dispose()
             xTvw.Enabled = True
             EquiposRed = j
         End Try
@@ -260,6 +265,7 @@ Public Class frmReconexion
 
             txtResumenTRAZA.Text &= vbNewLine & vbNewLine & TraceRoute(txtNombreIPRemotoTRAZA.Text, nudSaltosTRAZA.Value, nudTiempoEsperaTRAZA.Value, nudTamañoBuferTRAZA.Value, nudTtlTRAZA.Value, chkNoDesfragmentarTRAZA.Checked)
         Catch ex As Exception
+            txtResumenTRAZA.Text &= vbNewLine & vbNewLine & "x:\>" & ex.Message
             ActDesControles(True)
         Finally
             ActDesControles(True)
@@ -431,10 +437,12 @@ Public Class frmReconexion
 
         Mensaje = "Este proceso puede tardar algunos minutos." & " ¿Desea continuar?"
         If MessageBox.Show(Mensaje, "Buscar Servidores", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
+        ActDesControles(False)
         lblNombresServidores.Text = "Red:"
         ' The instance suffix is off, so node texts are bare computer names and IPs that can go
         ' straight into the trace box.
         NumEquiposEncontrados = EquiposRed(tvwEquipos, lblMensaje, False, "", chkExpandir.Checked)
+        ActDesControles(True)
         ' Nodes.Count counts only the top-level nodes, which are the workgroups. The computer
         ' count comes from EquiposRed.
         lblNombresServidores.Text = String.Format("Grupos de Trabajo [{0}] Equipos en Red [{1}]:", tvwEquipos.Nodes.Count, NumEquiposEncontrados)
