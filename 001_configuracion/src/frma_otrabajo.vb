@@ -171,7 +171,7 @@ L0:     If pg.f_blnError() Then
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", GRupoSeguridad.areatrabajo, Variables.g_strConexion, dgvano), ts, tsmRegistro, dgvano).PermisoInsert = False Then Me.Dispose()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", GRupoSeguridad.areatrabajo, Variables.g_strConexion, dgvano), ts, tsmRegistro, dgvano).PermisoInsert = False Then Me.Dispose() : Exit Sub
 
         Variables.g_blnEditando = False
         Call frmañotrabajoRegistro.ShowDialog()
@@ -181,7 +181,7 @@ L0:     If pg.f_blnError() Then
 
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", GRupoSeguridad.areatrabajo, Variables.g_strConexion, dgvano), ts, tsmRegistro, dgvano).PermisoDelete = False Then Me.Dispose()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", GRupoSeguridad.areatrabajo, Variables.g_strConexion, dgvano), ts, tsmRegistro, dgvano).PermisoDelete = False Then Me.Dispose() : Exit Sub
         ' An empty grid has no valid row index, so there is nothing to delete.
         If dgvano.RowCount = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, My.Application.Info.ProductName) = MsgBoxResult.No Then Exit Sub
@@ -235,7 +235,7 @@ L0:     If pg.f_blnError() Then
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         Dim dt As DataTable
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", GRupoSeguridad.areatrabajo, Variables.g_strConexion, dgvano), ts, tsmRegistro, dgvano).PermisoUpdate = False Then Me.Dispose()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", GRupoSeguridad.areatrabajo, Variables.g_strConexion, dgvano), ts, tsmRegistro, dgvano).PermisoUpdate = False Then Me.Dispose() : Exit Sub
 
         If dgvano.RowCount = 0 Then Exit Sub
 
