@@ -32,7 +32,7 @@ Public Class frmañotrabajoRegistro
             ' duplicates.
             If g_blnEditando Then
 
-                If f_blnEncontrado("con_año_contabilidad", "nom_año='" & Replace(txtCargo.Text, "'", "''") & "' ", "nom_año", g_strConexion) Then
+                If f_blnEncontrado("con_año_contabilidad", "nom_año='" & Replace(txtCargo.Text, "'", "''") & "' AND ide_año<>'" & Replace(txtCodigo.Text, "'", "''") & "' ", "nom_año", g_strConexion) Then
                     MsgBox("El año ya se encuentra registrada con otro código.", MsgBoxStyle.Information, Me.Text)
                     txtCargo.Focus()
                     Exit Sub
