@@ -174,6 +174,7 @@ L0:     pg.f_blnError("")
             Variables.TNiveles.clase, Variables.g_strConexion, dgvmoneda)
         If SqlS.f_ActBarraGeneral(permiso, Variables.ts, tsmRegistro, dgvmoneda).PermisoInsert = False Then
             Me.Dispose()
+            Exit Sub
         End If
         ' The registration dialog opens with this flag False for a new record. The modify path
         ' sets it True.
@@ -193,6 +194,7 @@ L0:     pg.f_blnError("")
             Variables.g_strConexion, dgvmoneda)
         If SqlS.f_ActBarraGeneral(permiso, Variables.ts, tsmRegistro, dgvmoneda).PermisoDelete = False Then
             Me.Dispose()
+            Exit Sub
         End If
         ' With no rows, m_intRow would not point at a record.
         If dgvmoneda.RowCount = 0 Then Exit Sub
@@ -266,6 +268,7 @@ L0:     pg.f_blnError("")
             Variables.TNiveles.clase, Variables.g_strConexion, dgvmoneda)
         If SqlS.f_ActBarraGeneral(permiso, Variables.ts, tsmRegistro, dgvmoneda).PermisoUpdate = False Then
             Me.Dispose()
+            Exit Sub
         End If
         If dgvmoneda.RowCount = 0 Then Exit Sub
         ' The record is reread by id so the dialog gets current values rather than what the grid
