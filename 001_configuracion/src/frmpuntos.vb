@@ -160,6 +160,7 @@ L0:
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoInsert = False Then
             Me.Dispose()
+            Exit Sub
         End If
         ' The flag is False for Nuevo and True for Modificar, and it is set before ShowDialog.
         Variables.g_blnEditando = False
@@ -173,6 +174,7 @@ L0:
         On Error GoTo L0
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoDelete = False Then
             Me.Dispose()
+            Exit Sub
         End If
         ' With no rows, m_intRow would not address a row.
         If Me.dgvsalario.RowCount = 0 Then
@@ -230,6 +232,7 @@ L0:
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoUpdate = False Then
             Me.Dispose()
+            Exit Sub
         End If
 
         If Me.dgvsalario.RowCount = 0 Then Exit Sub
