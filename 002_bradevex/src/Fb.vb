@@ -364,7 +364,7 @@ ErrorG:
         Else
             cmd = New FbCommand("UPDATE " & Tabla & " SET " & Campo & " = @" & Campo, cn, tran)
         End If
-        Dim parImagen As New FbParameter("@" & Campo, FbDbType.Double, abImagen.Length)
+        Dim parImagen As New FbParameter("@" & Campo, FbDbType.Binary, abImagen.Length)
         parImagen.Value = abImagen
         cmd.Parameters.Add(parImagen)
         cmd.ExecuteNonQuery()
@@ -438,6 +438,8 @@ ErrorG:
             daH1.SelectCommand = New FbCommand(Query, Conexion, Transaccion)
         End If
         daH1.Fill(dS, Tabla)
+        daH1.SelectCommand.Dispose()
+        daH1.Dispose()
         Return dS
 
     End Function
