@@ -35,6 +35,11 @@ Public Class frmGenerarcesantias
     Dim m_strCargoRevisa As String
     Dim m_strFirmaElabora As String
     Dim m_strCargoElabora As String
+    ''' <summary>
+    ''' Number of grid columns that exist before Buscar adds the dynamic ones. -1 until the first
+    ''' search.
+    ''' </summary>
+    Dim m_intColumnasFijas As Integer = -1
 
     ''' <summary>
     ''' Clears the global mode flags on close. Whoever opens the form next must set exactly the mode
@@ -294,6 +299,7 @@ Public Class frmGenerarcesantias
                     ' this table. Without a row for the year, the run stops.
                     If dtblAportesCesantias.Rows.Count = 0 Then
                         MsgBox("No se encuentra la configuracion para primas")
+                        DeshacerTransaccion(g_Tran)
                         Exit Function
                     End If
                     If g_blnGenerarDisponibilidad = True Then
@@ -334,7 +340,6 @@ Public Class frmGenerarcesantias
                     End If
                     If g_blnGenerarCausacion = True Then
                         dsConsulta = f_dsDataSet("SELECT * FROM nom_generar_nomina WHERE ide_tercero_cargo ='" & dtblTercero.Rows(i)("ide_tercero_cargo") & "' AND " & "ide_seccion ='" & ItemData(cboSeccion) & "' AND " & "ide_periodo ='" & ItemData(cboPeriodo) & "'", "t", cn, g_Tran)
-                        DeshacerTransaccion(g_Tran)
                         intIdeEncabezado = f_intGuardar_Encabezado_Causacion(dtblTercero.Rows(i)("cod_ter"), strDescripcionDisponibilidad)
                     End If
                     If g_blnGenerarDisponibilidad = True Then
@@ -362,6 +367,8 @@ Public Class frmGenerarcesantias
                     End If
                     If g_blnGenerarCausacion = True Then
                         intIdeDetalle = f_IntGuardar_Detalle_Causacion(intIdeEncabezado, dtblAportesCesantias.Rows(0)("cod_cuenta_debito_causacion"), dtblAportesCesantias.Rows(0)("nom_cuenta_debito_causacion"), dtblAportesCesantias.Rows(0)("cod_cuenta_credito_causacion"), dtblAportesCesantias.Rows(0)("nom_cuenta_credito_causacion"), dtblAportesCesantias.Rows(0)("cod_cuenta_presupuesto"), intIdeRegistro, dblTotalCesantiasIntereses, strDescripcionDisponibilidad)
+                        dsRegistroPresupuestal = f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intIdeEncabezado & "'", "c", cn, g_Tran)
+                        f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dsRegistroPresupuestal.Tables(0).Rows(0)("debito")) & "', cre_enc ='" & Str(dsRegistroPresupuestal.Tables(0).Rows(0)("credito")) & "', vlr_doc ='" & Str(dsRegistroPresupuestal.Tables(0).Rows(0)("debito")) & "' WHERE id_enc ='" & intIdeEncabezado & "'", cn, g_Tran)
                     End If
                 End If
             Next i
@@ -372,10 +379,11 @@ Public Class frmGenerarcesantias
             ' vlr_doc takes the debit total, which equals the credit total because every detail
             ' pair posts the same amount on both sides.
             f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dsRegistroPresupuestal.Tables(0).Rows(0)("debito")) & "', cre_enc ='" & Str(dsRegistroPresupuestal.Tables(0).Rows(0)("credito")) & "', vlr_doc ='" & Str(dsRegistroPresupuestal.Tables(0).Rows(0)("debito")) & "' WHERE id_enc ='" & intIdeEncabezado & "'", cn, g_Tran)
-            ' Closes severance for the period. The lists built at 746 and 1137 show only periods
-            ' where per_cerrado_cesantias is 'N', and btnBuscar_Click refuses periods where it is
-            ' 'S', so the same period cannot be processed twice.
-            f_intSQL("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_cesantias ='S' WHERE mes_periodo ='" & f_strTextoSQL(m_strNombreMes) & "' AND per_desde ='" & Format(m_dtmFechaInicio, "yyyyMMdd") & "'", cn, g_Tran)
+            ' In causation mode, closes severance for the period. The lists built at 746 and 1137
+            ' show only periods where per_cerrado_cesantias is 'N', and btnBuscar_Click refuses
+            ' periods where it is 'S', so the same period cannot be processed twice.
+            If g_blnGenerarCausacion = True Then f_intSQL("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_cesantias ='S' WHERE mes_periodo ='" & f_strTextoSQL(m_strNombreMes) & "' AND per_desde ='" & Format(m_dtmFechaInicio, "yyyyMMdd") & "'", cn, g_Tran)
+            g_Tran.Commit()
             dsCerrar(dsRegistroPresupuestal)
             dtCerrar(dtblTerceroRetiro)
         End If
@@ -624,10 +632,6 @@ L0:
                 .Columns(strColumnaName).DefaultCellStyle.Format = "N0"
             End With
         Next intX
-        dgv.Columns.Add("val_devengado", "Salario Devengado")
-        dgv.Columns("val_devengado").Width = 130
-        dgv.Columns("val_devengado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgv.Columns("val_devengado").DefaultCellStyle.Format = "N0"
         dt = f_dtDataTable("SELECT ide_deduccion, nom_deduccion FROM view_nom_tercero_novedad_deduccion WHERE ide_periodo ='" & ItemData(cboPeriodo) & "' GROUP BY ide_deduccion, nom_deduccion", g_strConexion)
         For intX = 0 To dt.Rows.Count - 1
             With dgv
@@ -782,6 +786,11 @@ L0:
             ' recomputed several times with the same result.
             dgv.Rows(dgv.RowCount - 1).Cells(strColumnaName).Value = f_dblCalcularTotal(dgv, 0, dgv.Columns(strColumnaName).Index, dgv.RowCount - 2, dgv.Columns(strColumnaName).Index)
         Next intX
+        dtbl = f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+        For intX = 0 To dtbl.Rows.Count - 1
+            strColumnaName = "incentivo_" & dtbl.Rows(intX)("ide_incentivo")
+            dgv.Rows(dgv.RowCount - 1).Cells(strColumnaName).Value = f_dblCalcularTotal(dgv, 0, dgv.Columns(strColumnaName).Index, dgv.RowCount - 2, dgv.Columns(strColumnaName).Index)
+        Next intX
         dtbl = f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
         For intX = 0 To dtbl.Rows.Count - 1
             strColumnaName = "auxilio_" & dtbl.Rows(intX)("ide_auxilio")
@@ -853,6 +862,10 @@ L0:
         End If
         If Not (f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect = True) Then Exit Sub
         'Crear la estructura de la grilla dependiendo del tercerocargo
+        If m_intColumnasFijas = -1 Then m_intColumnasFijas = dgvNomina.Columns.Count
+        Do While dgvNomina.Columns.Count > m_intColumnasFijas
+            dgvNomina.Columns.RemoveAt(dgvNomina.Columns.Count - 1)
+        Loop
         Crear_Estructura_Grilla(dgvNomina)
         ' Rows are cleared only after the columns are added, so the dynamic columns exist before
         ' any row is filled.
