@@ -234,10 +234,11 @@ ManejadorError:
             ' Send. The cursor is set back to the arrow on both the reply path and the Catch path.
             Application.DoEvents()
             Cursor.Current = Cursors.WaitCursor
-            Dim p As New System.Net.NetworkInformation.Ping() ' Instanciamos un nuevo ping.
+            Using p As New System.Net.NetworkInformation.Ping() ' Instanciamos un nuevo ping.
 
-            ' Enviamos respuesta desde un servidor remoto.
-            pingOut = p.Send(strNombreServidor)
+                ' Enviamos respuesta desde un servidor remoto.
+                pingOut = p.Send(strNombreServidor)
+            End Using
             Cursor.Current = Cursors.Arrow
 
             ' Every status other than Success, not only a timeout, gets the same
@@ -616,14 +617,15 @@ ManejadorError:
             Dim cntIP As Integer
             Application.DoEvents()
 
-            ' Each IPv4 or IPv6 entry overwrites strTemporal, so the result is the last address of
-            ' either family in AddressList order. The result is "" when the list is empty.
+            ' Each IPv4 entry overwrites strTemporal, and an IPv6 entry is kept only while nothing
+            ' has been taken, so the result is the last IPv4 address, or else the first IPv6
+            ' address, in AddressList order. The result is "" when the list is empty.
             For cntIP = 0 To (objDirIPS.Length - 1)
                 ' Mapear IPv6 a IPv4
                 If objDirIPS(cntIP).AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then strTemporal = objDirIPS(cntIP).ToString
                 If objDirIPS(cntIP).AddressFamily = System.Net.Sockets.AddressFamily.InterNetworkV6 Then
                     Console.WriteLine(objDirIPS(cntIP).IsIPv6LinkLocal)
-                    strTemporal = objDirIPS(cntIP).ToString
+                    If strTemporal.Length = 0 Then strTemporal = objDirIPS(cntIP).ToString
                 End If
             Next
             ConvertirIPv6_IPv4 = strTemporal
