@@ -365,7 +365,7 @@ ErrFunc:
         On Error GoTo 0
 
         On Error Resume Next
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
 
         Exit Sub
 ErrFunc:
@@ -420,7 +420,7 @@ ErrFunc:
 
         On Error GoTo 0
         On Error Resume Next
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
 
         Exit Sub
 ErrFunc:
@@ -477,8 +477,8 @@ ErrFunc:
 
         With dsDataSet.Tables(0)
             If .Rows.Count > 0 Then
-                If Not IsDBNull(.Rows(0).Item(CampoDevolver)) Then
-                    Resultado = .Rows(0).Item(CampoDevolver)
+                If Not IsDBNull(.Rows(0).Item(0)) Then
+                    Resultado = .Rows(0).Item(0)
                 End If
             End If
         End With
@@ -506,8 +506,8 @@ ErrFunc:
 
         With dsDataSet.Tables(0)
             If .Rows.Count > 0 Then
-                If Not IsDBNull(.Rows(0).Item(CampoDevolver)) Then
-                    Resultado = .Rows(0).Item(CampoDevolver)
+                If Not IsDBNull(.Rows(0).Item(0)) Then
+                    Resultado = .Rows(0).Item(0)
                 End If
             End If
         End With
