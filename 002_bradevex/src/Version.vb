@@ -225,6 +225,8 @@ error_Renamed:
 error_Renamed:
         ' Any failed create or alter lands here. The message is shown before f_blnError runs.
         If ObjetoMensaje IsNot Nothing Then ObjetoMensaje.Text = "ERROR AL CREAR NUEVO CAMPO O VISTA."
+        If cms IsNot Nothing Then cms.Dispose()
+        If cn2 IsNot Nothing Then cn2.Close()
         Application.DoEvents()
         f_blnError()
 
@@ -352,6 +354,8 @@ error_Renamed:
 error_Renamed:
         If ObjetoMensaje IsNot Nothing Then ObjetoMensaje.Text = "ERROR AL CREAR NUEVO CAMPO O VISTA."
         Application.DoEvents()
+        If cms IsNot Nothing Then cms.Dispose()
+        If cn2 IsNot Nothing Then cn2.Close()
         f_blnError()
 
     End Sub
