@@ -48,7 +48,7 @@ Public Class frmActualizacion
             m_blnRutaCorrecta = True
         End If
         Dim var_ruta As String = IO.Path.GetDirectoryName(My.Application.Info.DirectoryPath)
-        If (Not IO.File.Exists(var_ruta & "\sys_act_mod\sys_act_mod.exe")) Then
+        If String.IsNullOrEmpty(Convert.ToString(RutaServidor)) OrElse (Not IO.File.Exists(var_ruta & "\sys_act_mod\sys_act_mod.exe")) Then
             m_blnRutaCorrecta = False
         Else
             m_blnRutaCorrecta = True
@@ -121,13 +121,15 @@ Public Class frmActualizacion
 
         Dim reqFTP As Net.FtpWebRequest = Nothing
         stream = Nothing
+        Dim outputStream As IO.FileStream = Nothing
+        Dim response As Net.FtpWebResponse = Nothing
         Try
-            Dim outputStream As New IO.FileStream(filePath & "\" & fileName & ".exe", IO.FileMode.Create)
+            outputStream = New IO.FileStream(filePath & "\" & fileName & ".exe", IO.FileMode.Create)
             reqFTP = DirectCast(Net.FtpWebRequest.Create(New Uri(FTPSettings.IP & "/" & fileName & ".exe")), Net.FtpWebRequest)
             reqFTP.Method = Net.WebRequestMethods.Ftp.DownloadFile
             reqFTP.UseBinary = True
             reqFTP.Credentials = New Net.NetworkCredential(FTPSettings.UserID, FTPSettings.Password)
-            Dim response As Net.FtpWebResponse = DirectCast(reqFTP.GetResponse(), Net.FtpWebResponse)
+            response = DirectCast(reqFTP.GetResponse(), Net.FtpWebResponse)
             stream = response.GetResponseStream()
             fileSize = response.ContentLength
 
@@ -149,6 +151,12 @@ Public Class frmActualizacion
                 stream.Close()
                 stream.Dispose()
             End If
+            If Not outputStream Is Nothing Then
+                outputStream.Close()
+            End If
+            If Not response Is Nothing Then
+                response.Close()
+            End If
             Throw New System.Exception(ex.Message.ToString)
         End Try
     End Sub
@@ -162,8 +170,9 @@ Public Class frmActualizacion
 
         Dim reqFTP As Net.FtpWebRequest = Nothing
         stream = Nothing
+        Dim outputStream As IO.FileStream = Nothing
         Try
-            Dim outputStream As New IO.FileStream(filePath & "\" & fileName & ".pdb", IO.FileMode.Create)
+            outputStream = New IO.FileStream(filePath & "\" & fileName & ".pdb", IO.FileMode.Create)
             reqFTP = DirectCast(Net.FtpWebRequest.Create(New Uri(FTPSettings.IP & "/" & fileName & ".pdb")), Net.FtpWebRequest)
             reqFTP.Method = Net.WebRequestMethods.Ftp.DownloadFile
             reqFTP.UseBinary = True
@@ -190,6 +199,9 @@ Public Class frmActualizacion
                 stream.Close()
                 stream.Dispose()
             End If
+            If Not outputStream Is Nothing Then
+                outputStream.Close()
+            End If
             Throw New System.Exception(ex.Message.ToString)
         End Try
     End Sub
@@ -205,8 +217,9 @@ Public Class frmActualizacion
 
         Dim reqFTP As Net.FtpWebRequest = Nothing
         stream = Nothing
+        Dim outputStream As IO.FileStream = Nothing
         Try
-            Dim outputStream As New IO.FileStream(filePath & "\" & fileName & ".xml", IO.FileMode.Create)
+            outputStream = New IO.FileStream(filePath & "\" & fileName & ".xml", IO.FileMode.Create)
             reqFTP = DirectCast(Net.FtpWebRequest.Create(New Uri(FTPSettings.IP & "/" & fileName & ".xml")), Net.FtpWebRequest)
             reqFTP.Method = Net.WebRequestMethods.Ftp.DownloadFile
             reqFTP.UseBinary = True
@@ -233,6 +246,9 @@ Public Class frmActualizacion
                 stream.Close()
                 stream.Dispose()
             End If
+            If Not outputStream Is Nothing Then
+                outputStream.Close()
+            End If
             Throw New System.Exception(ex.Message.ToString)
         End Try
     End Sub
@@ -249,8 +265,9 @@ Public Class frmActualizacion
 
         Dim reqFTP As Net.FtpWebRequest = Nothing
         stream = Nothing
+        Dim outputStream As IO.FileStream = Nothing
         Try
-            Dim outputStream As New IO.FileStream(filePath & "\" & fileName & ".vshost.exe", IO.FileMode.Create)
+            outputStream = New IO.FileStream(filePath & "\" & fileName & ".vshost.exe", IO.FileMode.Create)
             reqFTP = DirectCast(Net.FtpWebRequest.Create(New Uri(FTPSettings.IP & "/" & fileName & ".vshost.exe")), Net.FtpWebRequest)
             reqFTP.Method = Net.WebRequestMethods.Ftp.DownloadFile
             reqFTP.UseBinary = True
@@ -276,6 +293,9 @@ Public Class frmActualizacion
             If Not stream Is Nothing Then
                 stream.Close()
                 stream.Dispose()
+            End If
+            If Not outputStream Is Nothing Then
+                outputStream.Close()
             End If
             Throw New System.Exception(ex.Message.ToString)
         End Try
