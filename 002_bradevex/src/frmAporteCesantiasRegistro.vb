@@ -29,7 +29,7 @@ Public Class frmAporteCesantiasRegistro
         ElseIf cboClaseFondoCesantias.Text = "" Then
             MsgBox("Debe seleccionar la clase de fondo de cesantías.", MsgBoxStyle.Information, g_strApp)
             cboClaseFondoCesantias.Focus()
-        ElseIf pg.f_Val(txtValorFondoCesantias.Text) = 0 And pg.f_Val(Str(txtPorcentajeFondoCesantias.Text)) = 0 Then
+        ElseIf pg.f_Val(txtValorFondoCesantias.Text) = 0 And pg.f_Val(txtPorcentajeFondoCesantias.Text) = 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para el fondo de cesantías.", MsgBoxStyle.Information, g_strApp)
             txtValorFondoCesantias.Focus()
         ElseIf pg.f_Val(txtValorFondoCesantias.Text) > 0 And pg.f_Val(txtPorcentajeFondoCesantias.Text) > 0 Then
@@ -86,8 +86,8 @@ Public Class frmAporteCesantiasRegistro
                     "cod_cuenta_banco_pago, nom_cuenta_banco_pago, cod_tercero, nit_tercero, nom_tercero, " & _
                     "cod_depende, ide_seccion) " & _
                     "VALUES ('" & f_strMaximoMas1("nom_aporte_cesantias", "ide_aporte_cesantias", cn, g_Tran) & "','" & _
-                    f_strEscaparSQL(txtFondoCesantias.Text) & "','" & g_intAño & "','" & Str(txtValorFondoCesantias.Text) & "','" & _
-                    Str(txtPorcentajeFondoCesantias.Text) & "','" & f_strEscaparSQL(cboClaseFondoCesantias.Text) & "','" & _
+                    f_strEscaparSQL(txtFondoCesantias.Text) & "','" & g_intAño & "','" & Str(pg.f_Val(txtValorFondoCesantias.Text)) & "','" & _
+                    Str(pg.f_Val(txtPorcentajeFondoCesantias.Text)) & "','" & f_strEscaparSQL(cboClaseFondoCesantias.Text) & "','" & _
                     f_strEscaparSQL(txtCodigoPresupuesto.Text) & "','" & f_strEscaparSQL(txtCuentaPresupuesto.Text) & "','" & _
                     f_strEscaparSQL(txtCodigoDebitoCausacion.Text) & "','" & f_strEscaparSQL(txtCuentaDebitoCausacion.Text) & "','" & _
                     f_strEscaparSQL(txtCodigoCreditoCausacion.Text) & "','" & f_strEscaparSQL(txtCuentaCreditoCausacion.Text) & "','" & _
@@ -105,8 +105,8 @@ Public Class frmAporteCesantiasRegistro
             ' that grid must keep its selection while this dialog is open.
             f_intSQL("UPDATE nom_aporte_cesantias SET ide_seccion ='" & pg.ItemData(cboSeccion) & "', " & _
                      "nom_aporte_cesantias ='" & f_strEscaparSQL(txtFondoCesantias.Text) & "', " & _
-                     "val_aporte_cesantias ='" & Str(txtValorFondoCesantias.Text) & "', " & _
-                     "por_aporte_cesantias ='" & Str(txtPorcentajeFondoCesantias.Text) & "', " & _
+                     "val_aporte_cesantias ='" & Str(pg.f_Val(txtValorFondoCesantias.Text)) & "', " & _
+                     "por_aporte_cesantias ='" & Str(pg.f_Val(txtPorcentajeFondoCesantias.Text)) & "', " & _
                      "cla_aporte_cesantias ='" & f_strEscaparSQL(cboClaseFondoCesantias.Text) & "', " & _
                      "cod_cuenta_presupuesto ='" & f_strEscaparSQL(txtCodigoPresupuesto.Text) & "', " & _
                      "nom_cuenta_presupuesto ='" & f_strEscaparSQL(txtCuentaPresupuesto.Text) & "', " & _
