@@ -33,6 +33,11 @@ Public Class frmAporteParafiscalRegistro
         ''===================================================================================================================
         ''VERIFICAR VALOR DEL PARAFISCAL
         ''===================================================================================================================
+        If f_Val((txtValorParafiscal.Text)) = 0 And f_Val((txtPorcentajeParafiscal.Text)) = 0 Then
+            MsgBox("Debe ingresar un valor o porcentaje para el parafiscal.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, g_strApp)
+            txtValorParafiscal.Focus()
+            Exit Function
+        End If
         If f_Val((txtValorParafiscal.Text)) > 0 And f_Val((txtPorcentajeParafiscal.Text)) > 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para el parafiscal.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, g_strApp)
             txtValorParafiscal.Focus()
