@@ -25,7 +25,7 @@ Partial Public Class frmAportePatronalPensionRegistro
         ElseIf cboEntidad.Text = "" Then
             MsgBox("Debe seleccionar la entidad de pensión.", MsgBoxStyle.Information, g_strApp)
             cboEntidad.Focus()
-        ElseIf pg.f_Val(txtValorAporte.Text) = 0 And pg.f_Val(Str(txtPorcentajeAporte.Text)) = 0 Then
+        ElseIf pg.f_Val(txtValorAporte.Text) = 0 And pg.f_Val(txtPorcentajeAporte.Text) = 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para el aporte.", MsgBoxStyle.Information, g_strApp)
             txtValorAporte.Focus()
         ElseIf pg.f_Val(txtValorAporte.Text) > 0 And pg.f_Val(txtPorcentajeAporte.Text) > 0 Then
@@ -78,8 +78,8 @@ Partial Public Class frmAportePatronalPensionRegistro
                                   "VALUES ('" & SqlS.f_strMaximoMas1("nom_aporte_patronal_pension", "ide_patronal_pension", cn, g_Tran) & "','" & _
                                                 f_strTextoSQL(cboEntidad.Text) & "','" & _
                                                 g_intAño & "','" & _
-                                                Str(txtValorAporte.Text) & "','" & _
-                                                Str(txtPorcentajeAporte.Text) & "','" & _
+                                                Str(pg.f_Val(txtValorAporte.Text)) & "','" & _
+                                                Str(pg.f_Val(txtPorcentajeAporte.Text)) & "','" & _
                                                 f_strTextoSQL(txtCodigoPresupuesto.Text) & "','" & f_strTextoSQL(txtCuentaPresupuesto.Text) & "','" & _
                                                 f_strTextoSQL(txtCodigoDebitoCausacion.Text) & "','" & f_strTextoSQL(txtCuentaDebitoCausacion.Text) & "','" & _
                                                 f_strTextoSQL(txtCodigoCreditoCausacion.Text) & "','" & f_strTextoSQL(txtCuentaCreditoCausacion.Text) & "','" & _
@@ -98,8 +98,8 @@ Partial Public Class frmAportePatronalPensionRegistro
                 ' when editing.
                 SqlS.f_intSQL("UPDATE nom_aporte_patronal_pension SET ide_seccion ='" & pg.ItemData(cboSeccion) & "', " & _
                                                                 "nom_patronal_pension ='" & f_strTextoSQL(cboEntidad.Text) & "', " & _
-                                                                "val_patronal_pension ='" & Str(txtValorAporte.Text) & "', " & _
-                                                                "por_patronal_pension ='" & Str(txtPorcentajeAporte.Text) & "', " & _
+                                                                "val_patronal_pension ='" & Str(pg.f_Val(txtValorAporte.Text)) & "', " & _
+                                                                "por_patronal_pension ='" & Str(pg.f_Val(txtPorcentajeAporte.Text)) & "', " & _
                                                                 "cod_cuenta_presupuesto ='" & f_strTextoSQL(txtCodigoPresupuesto.Text) & "', " & _
                                                                 "nom_cuenta_presupuesto ='" & f_strTextoSQL(txtCuentaPresupuesto.Text) & "', " & _
                                                                 "cod_cuenta_debito_causacion ='" & f_strTextoSQL(txtCodigoDebitoCausacion.Text) & "', " & _
@@ -116,6 +116,7 @@ Partial Public Class frmAportePatronalPensionRegistro
 
         ' Closing raises FormClosed, which disposes this form.
         Me.Close()
+        Me.DialogResult = DialogResult.OK
     End Sub
 #End Region
 
@@ -127,7 +128,6 @@ Partial Public Class frmAportePatronalPensionRegistro
                 ' label on success as well, so the rollback depends on what pg.f_blnError returns.
                 On Error GoTo Err_btnAceptar
                 Guardar_Aporte_Patronal()
-                Me.DialogResult = DialogResult.OK
 
 Err_btnAceptar:
                 If pg.f_blnError Then
