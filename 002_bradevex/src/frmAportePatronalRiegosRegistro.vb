@@ -23,7 +23,7 @@ Public Class frmAportePatronalRiegosRegistro
         ElseIf cboEntidad.Text = "" Then
             MsgBox("Debe seleccionar la entidad de riesgos.", MsgBoxStyle.Information, g_strApp)
             cboEntidad.Focus()
-        ElseIf f_Val(txtValorAporte.Text) = 0 And f_Val(Str(txtPorcentajeAporte.Text)) = 0 Then
+        ElseIf f_Val(txtValorAporte.Text) = 0 And f_Val(txtPorcentajeAporte.Text) = 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para el aporte.", MsgBoxStyle.Information, g_strApp)
             txtValorAporte.Focus()
         ElseIf f_Val(txtValorAporte.Text) > 0 And f_Val(txtPorcentajeAporte.Text) > 0 Then
@@ -65,7 +65,7 @@ Public Class frmAportePatronalRiegosRegistro
                     "cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, cod_cuenta_banco_pago, nom_cuenta_banco_pago, " & _
                     "ide_patronal, ide_entidad, cod_depende, ide_seccion) " & _
                     "VALUES ('" & f_strMaximoMas1("nom_aporte_patronal_arp", "ide_patronal_arp", cn, g_Tran) & "','" & TextoSQL(cboEntidad.Text) & "','" & g_intAño & "','" & _
-                    Str(txtValorAporte.Text) & "','" & Str(txtPorcentajeAporte.Text) & "','" & _
+                    Str(f_Val(txtValorAporte.Text)) & "','" & Str(f_Val(txtPorcentajeAporte.Text)) & "','" & _
                     TextoSQL(txtCodigoPresupuesto.Text) & "','" & TextoSQL(txtCuentaPresupuesto.Text) & "','" & TextoSQL(txtCodigoDebitoCausacion.Text) & "','" & TextoSQL(txtCuentaDebitoCausacion.Text) & "','" & _
                     TextoSQL(txtCodigoCreditoCausacion.Text) & "','" & TextoSQL(txtCuentaCreditoCausacion.Text) & "','" & TextoSQL(txtCodigoBancoPago.Text) & "','" & TextoSQL(txtCuentaBancoPago.Text) & "','" & _
                     m_intIdeAportePatronal & "','" & ItemData(cboEntidad, cboEntidad.SelectedIndex) & "','" & ItemData(cboDepende, cboDepende.SelectedIndex) & "','" & ItemData(cboSeccion) & "')", _
@@ -79,7 +79,7 @@ Public Class frmAportePatronalRiegosRegistro
             ' ide_entidad are not part of this update.
             Dim m_strSQL As String = "UPDATE nom_aporte_patronal_arp SET ide_seccion ='" & ItemData(cboSeccion) & "', " & _
                    "nom_patronal_arp ='" & TextoSQL(cboEntidad.Text) & "', " & _
-                   "val_patronal_arp ='" & Str(txtValorAporte.Text) & "', por_patronal_arp ='" & Str(txtPorcentajeAporte.Text) & "', " & _
+                   "val_patronal_arp ='" & Str(f_Val(txtValorAporte.Text)) & "', por_patronal_arp ='" & Str(f_Val(txtPorcentajeAporte.Text)) & "', " & _
                    "cod_cuenta_presupuesto ='" & TextoSQL(txtCodigoPresupuesto.Text) & "', nom_cuenta_presupuesto ='" & TextoSQL(txtCuentaPresupuesto.Text) & "', " & _
                    "cod_cuenta_debito_causacion ='" & TextoSQL(txtCodigoDebitoCausacion.Text) & "', nom_cuenta_debito_causacion ='" & TextoSQL(txtCuentaDebitoCausacion.Text) & "', " & _
                    "cod_cuenta_credito_causacion ='" & TextoSQL(txtCodigoCreditoCausacion.Text) & "', nom_cuenta_credito_causacion ='" & TextoSQL(txtCuentaCreditoCausacion.Text) & "', " & _
