@@ -21,7 +21,7 @@ Public Class frmAportePatronalSaludRegistro
       MsgBox("Debe seleccionar la entidad de salud.", MsgBoxStyle.Information, g_strApp)
       cboEntidad.Focus()
       Exit Function
-    ElseIf pg.f_Val(txtValorAporte.Text) = 0 And pg.f_Val(Str(txtPorcentajeAporte.Text)) = 0 Then
+    ElseIf pg.f_Val(txtValorAporte.Text) = 0 And pg.f_Val(txtPorcentajeAporte.Text) = 0 Then
       MsgBox("Debe ingresar un valor o porcentaje para el aporte.", MsgBoxStyle.Information, g_strApp)
       txtValorAporte.Focus()
       Exit Function
@@ -74,8 +74,8 @@ Public Class frmAportePatronalSaludRegistro
              "'" & f_strMaximoMas1("nom_aporte_patronal_salud", "ide_patronal_salud", cn, g_Tran) & "'," & _
              "'" & f_strComillas(cboEntidad.Text) & "'," & _
              "'" & g_intAño & "'," & _
-             "'" & Str(txtValorAporte.Text) & "'," & _
-             "'" & Str(txtPorcentajeAporte.Text) & "'," & _
+             "'" & Str(pg.f_Val(txtValorAporte.Text)) & "'," & _
+             "'" & Str(pg.f_Val(txtPorcentajeAporte.Text)) & "'," & _
              "'" & f_strComillas(txtCodigoPresupuesto.Text) & "'," & _
              "'" & f_strComillas(txtCuentaPresupuesto.Text) & "'," & _
              "'" & f_strComillas(txtCodigoDebitoCausacion.Text) & "'," & _
@@ -97,8 +97,8 @@ Public Class frmAportePatronalSaludRegistro
       f_intSQL("UPDATE nom_aporte_patronal_salud " & _
              "SET ide_seccion ='" & pg.ItemData(cboSeccion) & "', " & _
              "nom_patronal_salud ='" & f_strComillas(cboEntidad.Text) & "', " & _
-             "val_patronal_salud ='" & Str(txtValorAporte.Text) & "', " & _
-             "por_patronal_salud ='" & Str(txtPorcentajeAporte.Text) & "', " & _
+             "val_patronal_salud ='" & Str(pg.f_Val(txtValorAporte.Text)) & "', " & _
+             "por_patronal_salud ='" & Str(pg.f_Val(txtPorcentajeAporte.Text)) & "', " & _
              "cod_cuenta_presupuesto ='" & f_strComillas(txtCodigoPresupuesto.Text) & "', " & _
              "nom_cuenta_presupuesto ='" & f_strComillas(txtCuentaPresupuesto.Text) & "', " & _
              "cod_cuenta_debito_causacion ='" & f_strComillas(txtCodigoDebitoCausacion.Text) & "', " & _
@@ -114,6 +114,7 @@ Public Class frmAportePatronalSaludRegistro
 
     End If
 
+    Me.DialogResult = Windows.Forms.DialogResult.OK
     Me.Close()
 
   End Sub
@@ -131,7 +132,6 @@ Public Class frmAportePatronalSaludRegistro
     On Error GoTo L0
 
     Guardar_Aporte_Patronal()
-    Me.DialogResult = Windows.Forms.DialogResult.OK
 
 L0:
 
