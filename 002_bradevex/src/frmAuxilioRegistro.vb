@@ -3,6 +3,8 @@ Imports SySObjects.SqlFunctions
 
 Public Class frmAuxilioRegistro
 
+    Private m_blnGuardado As Boolean = False
+
     Private Function f_strComillas(ByVal strTexto As String) As String
         Return Replace(strTexto, "'", "''")
     End Function
@@ -61,6 +63,7 @@ Public Class frmAuxilioRegistro
                 g_Tran.Commit()
         End Select
 
+        m_blnGuardado = True
         Me.Close()
 
     End Sub
@@ -72,7 +75,7 @@ Public Class frmAuxilioRegistro
 
         On Error GoTo MyError
         Guardar_Auxilio()
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        If m_blnGuardado Then Me.DialogResult = Windows.Forms.DialogResult.OK
 MyError:
 
         If pg.f_blnError("") Then
@@ -117,7 +120,7 @@ MyError:
     End Sub
 
     Private Sub txtCodigoPresupuesto_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoPresupuesto.Leave
-        txtCodigoDebitoCausacion.Focus()
+        If Control.MouseButtons = MouseButtons.None AndAlso Control.ModifierKeys = Keys.None Then txtCodigoDebitoCausacion.Focus()
     End Sub
 
     Private Sub txtCodigoPresupuesto_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoPresupuesto.TextChanged
@@ -177,7 +180,7 @@ MyError:
     End Sub
 
     Private Sub txtCodigoDebitoCausacion_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoDebitoCausacion.Leave
-        txtCodigoCreditoCausacion.Focus()
+        If Control.MouseButtons = MouseButtons.None AndAlso Control.ModifierKeys = Keys.None Then txtCodigoCreditoCausacion.Focus()
     End Sub
 
     Private Sub txtCodigoDebitoCausacion_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoDebitoCausacion.TextChanged
@@ -205,7 +208,7 @@ MyError:
     End Sub
 
     Private Sub txtCodigoCreditoCausacion_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoCreditoCausacion.Leave
-        btnAceptar.Focus()
+        If Control.MouseButtons = MouseButtons.None AndAlso Control.ModifierKeys = Keys.None Then btnAceptar.Focus()
     End Sub
 
     Private Sub txtCodigoCreditoCausacion_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoCreditoCausacion.TextChanged
