@@ -19,7 +19,7 @@ Public Class frmBonificacionRegistro
         ElseIf f_Val(txtSalarioHasta.Text) = 0 Then
             MsgBox("Debe ingresar un valor del salario hasta de la bonificación.", MsgBoxStyle.Information, g_strApp)
             txtSalarioHasta.Focus()
-        ElseIf f_Val(txtSalarioDesde.Text) = 0 And f_Val(txtSalarioHasta.Text) = 0 Then
+        ElseIf f_Val(txtSalarioDesde.Text) > f_Val(txtSalarioHasta.Text) Then
             MsgBox("Debe ingresar un valor del salario hasta de la bonificación.", MsgBoxStyle.Information, g_strApp)
             txtSalarioHasta.Focus()
         ElseIf txtCuentaPresupuesto.Text = "" Then
@@ -52,10 +52,10 @@ Public Class frmBonificacionRegistro
                      f_strMaximoMas1("nom_bonificacion", "ide_bonificacion", cn, g_Tran) & "','" & _
                      Replace(txtNombreBonificacion.Text, "'", "''") & "','" & _
                      g_intAño & "','" & _
-                     Str(txtValorBonificacion.Text) & "','" & _
-                     Str(txtPorcentajeBonificacion.Text) & "','" & _
-                     Str(txtSalarioDesde.Text) & "','" & _
-                     Str(txtSalarioHasta.Text) & "','" & _
+                     Str(f_Val(txtValorBonificacion.Text)) & "','" & _
+                     Str(f_Val(txtPorcentajeBonificacion.Text)) & "','" & _
+                     Str(f_Val(txtSalarioDesde.Text)) & "','" & _
+                     Str(f_Val(txtSalarioHasta.Text)) & "','" & _
                      Replace(txtCodigoPresupuesto.Text, "'", "''") & "','" & _
                      Replace(txtCuentaPresupuesto.Text, "'", "''") & "','" & _
                      Replace(txtCodigoDebitoCausacion.Text, "'", "''") & "','" & _
@@ -72,10 +72,10 @@ Public Class frmBonificacionRegistro
             f_intSQL( _
             "UPDATE nom_bonificacion SET " & _
                     "nom_bonificacion ='" & Replace(txtNombreBonificacion.Text, "'", "''") & "', " & _
-                    "val_bonificacion ='" & Str(txtValorBonificacion.Text) & "', " & _
-                    "por_bonificacion ='" & Str(txtPorcentajeBonificacion.Text) & "', " & _
-                    "sal_desde ='" & Str(txtSalarioDesde.Text) & "', " & _
-                    "sal_hasta ='" & Str(txtSalarioHasta.Text) & "', " & _
+                    "val_bonificacion ='" & Str(f_Val(txtValorBonificacion.Text)) & "', " & _
+                    "por_bonificacion ='" & Str(f_Val(txtPorcentajeBonificacion.Text)) & "', " & _
+                    "sal_desde ='" & Str(f_Val(txtSalarioDesde.Text)) & "', " & _
+                    "sal_hasta ='" & Str(f_Val(txtSalarioHasta.Text)) & "', " & _
                     "cod_cuenta_presupuesto ='" & Replace(txtCodigoPresupuesto.Text, "'", "''") & "', " & _
                     "nom_cuenta_presupuesto ='" & Replace(txtCuentaPresupuesto.Text, "'", "''") & "', " & _
                     "cod_cuenta_debito_causacion ='" & Replace(txtCodigoDebitoCausacion.Text, "'", "''") & "', " & _
