@@ -124,8 +124,9 @@ L0:
     Private Sub txtCodigoContable_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigoContable.TextChanged
         On Error GoTo L0
 
-        ' An emptied code returns early, so the account name shown before is kept.
+        ' An emptied code clears the account name and returns early.
         If txtCodigoContable.Text = "" Then
+            txtCuentaContable.Text = ""
             Exit Sub
         End If
 
