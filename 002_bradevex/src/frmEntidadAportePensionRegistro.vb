@@ -45,6 +45,7 @@ Public Class frmEntidadAportePensionRegistro
 
         End If
 
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
 
     End Sub
@@ -58,7 +59,6 @@ Public Class frmEntidadAportePensionRegistro
         '----------------------------------------------------------------------------------------
 
         Guardar_Entidad_Aporte_Pension()
-        Me.DialogResult = Windows.Forms.DialogResult.OK
 
         '----------------------------------------------------------------------------------------
 Err_cmdAceptar_Click:
