@@ -52,7 +52,7 @@ Public Class frmGenerarDocumentoNomina
         dslDatos = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS val_desaplazamiento_gasto FROM view_pre_encabezado_detalle WHERE cod_cue ='" & strCodigoCuenta & "' AND MONTH(fec_enc) <='" & m_bytMesFinalPeriodo & "' AND YEAR(fec_enc) ='" & g_intAño & "' AND cod_tmp ='DPL'", "t", cn, g_Tran)
         dblDesaplazamientoGasto = pg.f_dblNulo(dslDatos.Tables(0).Rows(0).Item("val_desaplazamiento_gasto"))
 
-        dslDatos = SqlS.f_dsDataSet("SELECT SUM(cre_det) AS val_modificacion FROM view_pre_encabezado_detalle WHERE cod_cue ='" & strCodigoCuenta & "' AND MONTH(fec_enc) <='" & pg.ItemData(cboMes) & "' AND YEAR(fec_enc) ='" & g_intAño & "' AND cod_tmp ='XDI'", "t", cn, g_Tran)
+        dslDatos = SqlS.f_dsDataSet("SELECT SUM(cre_det) AS val_modificacion FROM view_pre_encabezado_detalle WHERE cod_cue ='" & strCodigoCuenta & "' AND MONTH(fec_enc) <='" & m_bytMesFinalPeriodo & "' AND YEAR(fec_enc) ='" & g_intAño & "' AND cod_tmp ='XDI'", "t", cn, g_Tran)
         dblModificacion = pg.f_dblNulo(dslDatos.Tables(0).Rows(0).Item("val_modificacion"))
 
         f_dblSaldo_Disponible = Math.Round(dblApropiacion - dblTraslado + dblAdicion - dblReduccion + dblCredito - dblContracredito - dblAplazamientoGasto + dblDesaplazamientoGasto + dblModificacion, 2)
@@ -274,7 +274,6 @@ Public Class frmGenerarDocumentoNomina
 
                     If g_blnGenerarCausacion Then
                         Dim dslCausacionNomina As DataSet = SqlS.f_dsDataSet("SELECT * FROM nom_generar_nomina WHERE ide_tercero_cargo ='" & dtbTerceroCargo.Rows(lng).Item("ide_tercero_cargo") & "' AND " & "ide_seccion ='" & pg.ItemData(Me.cboSeccion) & "' AND " & "ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "'", "t", cn, g_Tran)
-                        SqlS.DeshacerTransaccion(g_Tran)
 
                         intIdeCausacion = f_intGuardar_Encabezado_Causacion(dtbTerceroCargo.Rows(lng).Item("cod_ter"), strRazonNomina)
 
@@ -324,7 +323,7 @@ Public Class frmGenerarDocumentoNomina
                         If g_blnGenerarRegistro Then
                             Dim dslCausacion As DataSet
 
-                            dslCausacion = SqlS.f_dsDataSet("SELECT * FROM view_pre_encabezado_detalle WHERE cod_tmp ='DIS' AND num_enc ='" & m_strNumeroDisponibilidad & "' AND " & "cod_cue ='" & dtbSalarioTercero.Rows(0).Item("cod_cuenta_presupuesto") & "' AND " & "deb_det =" & dblValorNovedad, "t", cn, g_Tran)
+                            dslCausacion = SqlS.f_dsDataSet("SELECT * FROM view_pre_encabezado_detalle WHERE cod_tmp ='DIS' AND num_enc ='" & m_strNumeroDisponibilidad & "' AND " & "cod_cue ='" & dtbNovedadRetrotivaSalarioItem.Rows(lng1).Item("cod_cuenta_presupuesto") & "' AND " & "deb_det =" & dblValorNovedad, "t", cn, g_Tran)
                             If dslCausacion.Tables(0).Rows.Count > 0 Then intItemCausacion = dslCausacion.Tables(0).Rows(0).Item("ide_det")
 
                             intItemRegistro = f_intGuardar_Detalle_Registro(intIdeRegistro, dtbNovedadRetrotivaSalarioItem.Rows(lng1).Item("cod_cuenta_presupuesto"), dtbNovedadRetrotivaSalarioItem.Rows(lng1).Item("nom_cuenta_presupuesto"), intItemCausacion, dblValorNovedad)
@@ -352,7 +351,7 @@ Public Class frmGenerarDocumentoNomina
                         If g_blnGenerarRegistro Then
                             Dim dslCausacion As DataSet
 
-                            dslCausacion = SqlS.f_dsDataSet("SELECT * FROM view_pre_encabezado_detalle WHERE cod_tmp ='DIS' AND num_enc ='" & m_strNumeroDisponibilidad & "' AND " & "cod_cue ='" & dtbSalarioTercero.Rows(0).Item("cod_cuenta_presupuesto") & "' AND " & "deb_det =" & dblValorNovedad, "t", cn, g_Tran)
+                            dslCausacion = SqlS.f_dsDataSet("SELECT * FROM view_pre_encabezado_detalle WHERE cod_tmp ='DIS' AND num_enc ='" & m_strNumeroDisponibilidad & "' AND " & "cod_cue ='" & dtbNovedadRetrotivaSalarioItem.Rows(lng1).Item("cod_cuenta_presupuesto") & "' AND " & "deb_det =" & dblValorNovedad, "t", cn, g_Tran)
                             If dslCausacion.Tables(0).Rows.Count > 0 Then intItemCausacion = dslCausacion.Tables(0).Rows(0).Item("ide_det")
 
                             intItemRegistro = f_intGuardar_Detalle_Registro(intIdeRegistro, dtbNovedadRetrotivaSalarioItem.Rows(lng1).Item("cod_cuenta_presupuesto"), dtbNovedadRetrotivaSalarioItem.Rows(lng1).Item("nom_cuenta_presupuesto"), intItemCausacion, dblValorNovedad)
@@ -455,6 +454,7 @@ Public Class frmGenerarDocumentoNomina
                 End If
             Next
 
+            g_Tran.Commit()
             pg.dtCerrar(dtbTerceroCargo)
         Else
             MsgBox("No se ha generado la nomina para la sección " & cboSeccion.Text & " para el periodo " & cboPeriodo.Text & " por lo tanto no se puede generar las disponibilidades", MsgBoxStyle.Information, g_strApp)
@@ -549,7 +549,9 @@ ErrorHandler:
             strCodigoMes = pg.ItemData(Me.cboMes)
         End If
 
-        If pg.f_Val(txtDia.Text) > 31 Then
+        If pg.f_Val(txtDia.Text) > 31 Or _
+            (pg.f_Val(txtDia.Text) > 30 And (pg.ItemData(Me.cboMes) = 4 Or pg.ItemData(Me.cboMes) = 6 Or pg.ItemData(Me.cboMes) = 9 Or pg.ItemData(Me.cboMes) = 11)) Or _
+            (pg.f_Val(txtDia.Text) > 28 And pg.ItemData(Me.cboMes) = 2 And Not (pg.f_Val(txtDia.Text) = 29 And pg.f_Val(txtAño.Text) Mod 4 = 0)) Then
             If pg.ItemData(Me.cboMes) = 1 Or _
                 pg.ItemData(Me.cboMes) = 3 Or _
                 pg.ItemData(Me.cboMes) = 5 Or _
@@ -581,7 +583,9 @@ ErrorHandler:
             strCodigoMes = pg.ItemData(Me.cboMes)
         End If
 
-        If pg.f_Val(txtDia.Text) > 31 Then
+        If pg.f_Val(txtDia.Text) > 31 Or _
+            (pg.f_Val(txtDia.Text) > 30 And (pg.ItemData(Me.cboMes) = 4 Or pg.ItemData(Me.cboMes) = 6 Or pg.ItemData(Me.cboMes) = 9 Or pg.ItemData(Me.cboMes) = 11)) Or _
+            (pg.f_Val(txtDia.Text) > 28 And pg.ItemData(Me.cboMes) = 2 And Not (pg.f_Val(txtDia.Text) = 29 And pg.f_Val(txtAño.Text) Mod 4 = 0)) Then
             If pg.ItemData(Me.cboMes) = 1 Or _
                 pg.ItemData(Me.cboMes) = 3 Or _
                 pg.ItemData(Me.cboMes) = 5 Or _
@@ -692,11 +696,6 @@ ErrorHandler:
                 .Columns(strColumna).DefaultCellStyle.Format = "N0"
             End With
         Next
-
-        dgv.Columns.Add("val_devengado", "Salario Devengado")
-        dgv.Columns("val_devengado").Width = 130
-        dgv.Columns("val_devengado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgv.Columns("val_devengado").DefaultCellStyle.Format = "N0"
 
         dtbDatos = SqlS.f_dtDataTable("SELECT ide_deduccion, nom_deduccion FROM view_nom_tercero_novedad_deduccion WHERE ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "' GROUP BY ide_deduccion, nom_deduccion", g_strConexion)
         For lng = 0 To dtbDatos.Rows.Count - 1
@@ -851,6 +850,12 @@ ErrorHandler:
                 .Rows(dgv.RowCount - 1).Cells(strColumna).Value = pg.f_dblCalcularTotal(dgv, 0, .Columns(strColumna).Index, .RowCount - 2, .Columns(strColumna).Index)
             Next
 
+            dtbDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "'", g_strConexion)
+            For lng = 0 To dtbDatos.Rows.Count - 1
+                strColumna = "incentivo_" & dtbDatos.Rows(lng).Item("ide_incentivo")
+                .Rows(dgv.RowCount - 1).Cells(strColumna).Value = pg.f_dblCalcularTotal(dgv, 0, .Columns(strColumna).Index, .RowCount - 2, .Columns(strColumna).Index)
+            Next
+
             dtbDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "'", g_strConexion)
             For lng = 0 To dtbDatos.Rows.Count - 1
                 strColumna = "auxilio_" & dtbDatos.Rows(lng).Item("ide_auxilio")
@@ -894,6 +899,18 @@ ErrorHandler:
         End With
     End Sub
 
+    Private Sub Quitar_Columnas_Novedades(ByVal dgv As System.Windows.Forms.DataGridView)
+        Dim strPrefijos() As String = {"retroactivo_", "incentivo_", "auxilio_", "primas_", "bonificacion_", "horasextras_", "deduccion_", "descuento_"}
+        For lng As Integer = dgv.Columns.Count - 1 To 0 Step -1
+            Dim strNombre As String = dgv.Columns(lng).Name
+            Dim blnQuitar As Boolean = (strNombre = "val_devengado" Or strNombre = "net_pagado")
+            For Each strPrefijo As String In strPrefijos
+                If strNombre.StartsWith(strPrefijo) Then blnQuitar = True
+            Next
+            If blnQuitar Then dgv.Columns.RemoveAt(lng)
+        Next
+    End Sub
+
     Private Sub btnBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
         Dim dtbError As DataTable
         On Error GoTo ErrorHandler
@@ -916,6 +933,7 @@ ErrorHandler:
         End If
         If Not SqlS.f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect Then Exit Sub
 
+        Call Quitar_Columnas_Novedades(dgvNomina)
         Call Crear_Estructura_Grilla(dgvNomina)
         dgvNomina.RowCount = 0
 
