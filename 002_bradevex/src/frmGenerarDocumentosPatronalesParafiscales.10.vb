@@ -127,6 +127,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
         btnGenerar.Enabled = False
         Exit Sub
 PError:
+        Me.Cursor = Cursors.Default
         Dim strMensajeError As String = ""
         ' The transaction is undone only when f_blnError returns True.
         If f_blnError(strMensajeError) Then
