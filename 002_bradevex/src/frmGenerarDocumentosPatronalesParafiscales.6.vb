@@ -103,7 +103,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
                 ' A tercero row must exist for cod_ter, or Rows(0) throws.
                 dt_Empleado = SqlS.f_dtDataTable("SELECT * FROM tercero WHERE cod_ter ='" & dt_Aporte_Salud.Rows(i)("cod_ter") & "'", g_strConexion)
                 If dt_Empleado.Rows(0)("tip_personal") = "SI" Then
-                    dblVlr_Aporte = 0
+                    dblVlr_Aporte = dblVlr_Aporte
                 Else
                     ' Pay is prorated on a 30-day month and each person is rounded to whole units
                     ' before summing. Example: salary 1,000,000 plus 200,000 extras, 15 days, 4
