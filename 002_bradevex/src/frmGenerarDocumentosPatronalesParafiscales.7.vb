@@ -89,16 +89,14 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
                 If dtt_empleado.Rows.Count > 0 Then dbl_aporte += f_dblNulo(dtt_empleado.Rows(0)("retroactivo"))
 
                 'Pension Empleado
-                dbl_pension += Math.Round(((dtt_tercero.Rows(j)("val_salario") + dbl_aporte) / 30 * dtt_tercero.Rows(j)("dia_trabajados")) * dtt_porcentaje.Rows(0)("por_pension_empleado") / 100, 0)
-
                 dtt_empleado = f_dtDataTable("SELECT * FROM tercero " &
                                              "WHERE cod_ter ='" & dtt_tercero.Rows(j)("cod_ter") & "'", g_strConexion)
 
-                If dtt_empleado.Rows(0)("tip_personal") = "SI" Then
-                    dgvAportePension.Item("val_empleado_pension", i).Value = 0
-                Else
-                    dgvAportePension.Item("val_empleado_pension", i).Value = dbl_pension
+                If dtt_empleado.Rows(0)("tip_personal") <> "SI" Then
+                    dbl_pension += Math.Round(((dtt_tercero.Rows(j)("val_salario") + dbl_aporte) / 30 * dtt_tercero.Rows(j)("dia_trabajados")) * dtt_porcentaje.Rows(0)("por_pension_empleado") / 100, 0)
                 End If
+
+                dgvAportePension.Item("val_empleado_pension", i).Value = dbl_pension
 
                 'Pension Empleador
                 dbl_empleador += Math.Round(((dtt_tercero.Rows(j)("val_salario") + dbl_aporte) / 30 * dtt_tercero.Rows(j)("dia_trabajados")) * dtt_porcentaje.Rows(0)("por_pension_empleador") / 100, 0)
