@@ -454,7 +454,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
                     ' 0.8 would show "1".
                     lblTotalPago.Text = Format(f_Val(lblTotalPago.Text) + f_Val(.Cells("val_empleado_salud").Value) + f_Val(.Cells("val_empleador_salud").Value), "N0")
                 Else
-                    lblTotalPago.Text = Format(f_Val(lblTotalPago.Text) + f_Val(.Cells("val_empleado_salud").Value), "")
+                    lblTotalPago.Text = Format(f_Val(lblTotalPago.Text) + f_Val(.Cells("val_empleado_salud").Value), "N0")
                 End If
             End With
         Next intRecorrido_Principal
@@ -466,7 +466,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
                 If dgvAportePension.Rows(intRecorrido_Principal).Cells("cod_debito_pension").Value <> "" Then
                     lblTotalPago.Text = Format(f_Val(lblTotalPago.Text) + f_Val(.Cells("val_empleado_pension").Value) + f_Val(.Cells("val_empleador_pension").Value), "N0")
                 Else
-                    lblTotalPago.Text = Format(f_Val(lblTotalPago.Text) + f_Val(.Cells("val_empleado_pension").Value), "")
+                    lblTotalPago.Text = Format(f_Val(lblTotalPago.Text) + f_Val(.Cells("val_empleado_pension").Value), "N0")
                 End If
             End With
         Next intRecorrido_Principal
