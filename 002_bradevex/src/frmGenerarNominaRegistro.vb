@@ -19,6 +19,10 @@ Public Class frmGenerarNominaRegistro
     ''' for every prorated amount.
     ''' </summary>
     Private m_intDiasPeriodo As Integer
+    ''' <summary>
+    ''' Number of designer columns, taken in frm_Load before any novelty column is added.
+    ''' </summary>
+    Private m_intColumnasFijas As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -106,6 +110,7 @@ ErrHandler:
             .Columns("cod_ter").Visible = False
 
             .AutoGenerateColumns = False
+            m_intColumnasFijas = .Columns.Count
         End With
     End Sub
 
@@ -135,6 +140,13 @@ ErrHandler:
             dtmTable = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_retroactivo WHERE ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "'", g_strConexion)
             For intIndexColumnRetroactivo = 0 To dtmTable.Rows.Count - 1
                 strColumName = "retroactivo_" & dtmTable.Rows(intIndexColumnRetroactivo).Item("ide_retroactivo")
+                .Rows(dgvNomina.RowCount - 1).Cells(strColumName).Value = f_dblCalcularTotal(dgvNomina, 0, .Columns(strColumName).Index, .RowCount - 2, .Columns(strColumName).Index)
+            Next
+
+            '*************  INCENTIVO  **********************
+            dtmTable = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "'", g_strConexion)
+            For intIndexColumnRetroactivo = 0 To dtmTable.Rows.Count - 1
+                strColumName = "incentivo_" & dtmTable.Rows(intIndexColumnRetroactivo).Item("ide_incentivo")
                 .Rows(dgvNomina.RowCount - 1).Cells(strColumName).Value = f_dblCalcularTotal(dgvNomina, 0, .Columns(strColumName).Index, .RowCount - 2, .Columns(strColumName).Index)
             Next
 
@@ -223,6 +235,7 @@ ErrHandler:
     Private Sub cboPeriodo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPeriodo.SelectedIndexChanged
         Dim dtmPeriodo As DataTable
 
+        dgvNomina.RowCount = 0
         dtmPeriodo = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_periodo ='" & pg.ItemData(cboPeriodo, cboPeriodo.SelectedIndex) & "'", g_strConexion)
         ' The form's month and year come from per_hasta, the period end. txtAño is used later to
         ' build the payroll date. Rows(0) expects the selected period to exist.
@@ -474,8 +487,11 @@ ErrHandler:
 
         If Not f_blnDatosCorrectos() Then Exit Sub
 
-        ' Columns are added each time Generar runs, while the designer columns stay. The grid rows
-        ' are cleared next so no stale employee rows remain.
+        ' Columns from the previous run are removed and added again each time Generar runs, while
+        ' the designer columns stay. The grid rows are cleared next so no stale employee rows remain.
+        Do While dgvNomina.Columns.Count > m_intColumnasFijas
+            dgvNomina.Columns.RemoveAt(dgvNomina.Columns.Count - 1)
+        Loop
         Crear_Estructura_Grilla()
         dgvNomina.RowCount = 0
 
@@ -523,6 +539,7 @@ ErrHandler:
         Dim dtmPeriodos As DataTable
         Dim intIndex As Integer
 
+        dgvNomina.RowCount = 0
         Me.cboPeriodo.Items.Clear()
         ' The period list is cleared first, so an empty section selection leaves no stale periods.
         If Me.cboSeccion.SelectedIndex = -1 Then Exit Sub
