@@ -23,7 +23,7 @@ Public Class frmIncentivoRegistro
             MsgBox("Debe ingresar un valor del salario hasta de la bonificación.", MsgBoxStyle.Information, g_strApp)
             txtSalarioHasta.Focus()
 
-        ElseIf f_Val(txtSalarioDesde.Text) = 0 And f_Val(txtSalarioHasta.Text) = 0 Then
+        ElseIf f_Val(txtSalarioDesde.Text) > f_Val(txtSalarioHasta.Text) Then
             MsgBox("Debe ingresar un valor del salario hasta de la bonificación.", MsgBoxStyle.Information, g_strApp)
             txtSalarioHasta.Focus()
 
@@ -82,10 +82,10 @@ Public Class frmIncentivoRegistro
                                             ") VALUES ('" & SqlS.f_strMaximoMas1("nom_incentivo", "ide_incentivo", cn, g_Tran) & "','" & _
                                             Replace(txtNombreIncentivo.Text, "'", "''") & "','" & _
                                             g_intAño & "','" & _
-                                            Str(txtValorIncentivo.Text) & "','" & _
-                                            Str(txtPorcentajeIncentivo.Text) & "','" & _
-                                            Str(txtSalarioDesde.Text) & "','" & _
-                                            Str(txtSalarioHasta.Text) & "','" & _
+                                            Str(f_Val(txtValorIncentivo.Text)) & "','" & _
+                                            Str(f_Val(txtPorcentajeIncentivo.Text)) & "','" & _
+                                            Str(f_Val(txtSalarioDesde.Text)) & "','" & _
+                                            Str(f_Val(txtSalarioHasta.Text)) & "','" & _
                                             Replace(txtCodigoPresupuesto.Text, "'", "''") & "','" & _
                                             Replace(txtCuentaPresupuesto.Text, "'", "''") & "','" & _
                                             Replace(txtCodigoDebitoCausacion.Text, "'", "''") & "','" & _
@@ -183,13 +183,16 @@ L0:
         txtCodigoDebitoCausacion.Focus()
     End Sub
     ''' <summary>
-    ''' An emptied code returns early, so the previous account name stays in place.
+    ''' An emptied code clears the account name and returns early.
     ''' </summary>
     Private Sub txtCodigoPresupuesto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigoPresupuesto.TextChanged
         Dim dt As DataTable
         On Error GoTo L0
 
-        If txtCodigoPresupuesto.Text = "" Then Exit Sub
+        If txtCodigoPresupuesto.Text = "" Then
+            txtCuentaPresupuesto.Text = ""
+            Exit Sub
+        End If
 
         ' The code matches either cod_cue or cod_equivalente, limited to the current year and to
         ' rows with rec_mov = 'S'.
