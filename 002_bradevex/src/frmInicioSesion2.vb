@@ -198,11 +198,11 @@ L0:
                 End If
             End If
 
-            f_blnConexionExitosa = True
             g_strNombreUsuario = dtUsuario.Rows(0)("nom_usuario")
-            g_strNombreCompleto = dtUsuario.Rows(0)("nom_completo")
+            g_strNombreCompleto = f_strNulo(dtUsuario.Rows(0)("nom_completo"))
             g_intIdeUsuario = dtUsuario.Rows(0)("ide_usuario")
             g_lngIdeUsuario = g_intIdeUsuario
+            f_blnConexionExitosa = True
 
             dtCerrar(dtUsuario)
         End If
@@ -575,6 +575,8 @@ L0:
 
         Application.DoEvents()
         Dim msg As String = f_blnError()
+        If Not cm Is Nothing Then cm.Dispose()
+        If Not cn Is Nothing Then cn.Close()
 
     End Sub
 
@@ -728,6 +730,7 @@ L0:
             strCadenaSql = "ALTER TABLE anno_trabajo ALTER COLUMN rango_regalias varchar(10) NOT NULL "
             cm.CommandText = strCadenaSql
             cm.ExecuteNonQuery()
+            da.Dispose()
         End If
 
         Application.DoEvents()
@@ -749,6 +752,9 @@ L0:
 
         Application.DoEvents()
         Dim msg As String = f_blnError()
+        If Not da Is Nothing Then da.Dispose()
+        If Not cm Is Nothing Then cm.Dispose()
+        If Not cn Is Nothing Then cn.Close()
 
     End Sub
 
@@ -903,7 +909,7 @@ L0:
                 Exit Sub
             Else
                 If f_blnConexionExitosa() = True Then
-                    If g_intAño = 0 Then f_Val(cboAño.Text)
+                    If g_intAño = 0 Then g_intAño = f_Val(cboAño.Text)
                     tmrAnimarTexto.Enabled = False
                     Me.Hide()
                     mdinomina.Show()
@@ -1037,8 +1043,8 @@ L0:
                         End If
 
                         g_strConexion = "Data Source=" & pstrDireccionIPHostAlterno & ";Initial Catalog=" & m_strBaseDatos & _
-               ";Persist Security Info=False;Integrated Security=false;User ID=" & _
-               ";Password=" & ";Connect Timeout=" & CStr(m_strTimpoSegundosConexion) & ";"
+               ";Persist Security Info=False;Integrated Security=True" & _
+               ";Connect Timeout=" & CStr(m_strTimpoSegundosConexion) & ";"
 
                     Else
                         g_strConexion = "Data Source=" & m_strServidor & ";Initial Catalog=" & m_strBaseDatos & _
@@ -1348,6 +1354,9 @@ L0:
                 strPizza = re.ReadToEnd()
 
                 re.Close()
+                relista.Close()
+                Pizza.Dispose()
+                Pizza1.Dispose()
 
                 textbox1.Text = strNombre
                 'TEXTO PARA PARSEAR
