@@ -81,8 +81,8 @@ terror:
             .Visible = False
         End With
 
-        ' tsb points at whichever button was assigned to it last. VisibleMenu leaves it on
-        ' tsbCerrar, and tsmBuscar_Click points it at tsbBuscar.
+        ' tsb points at whichever button was assigned to it last. VisibleMenu and
+        ' tsmBuscar_Click both leave it on tsbBuscar.
         If tsb.Checked = False Then
             With dgvNomina
                 .SetBounds(0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height)
@@ -178,6 +178,7 @@ terror:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
 
 
             Else
@@ -268,6 +269,7 @@ terror:
     ''' </summary>
     Public Sub Buscar()
         grp.Visible = Not grp.Visible
+        If tsb IsNot Nothing Then tsb.Checked = grp.Visible
         Call frm_Resize(Me, New System.EventArgs)
     End Sub
 
