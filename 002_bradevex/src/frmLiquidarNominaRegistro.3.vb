@@ -101,6 +101,8 @@ Partial Public Class frmLiquidarNominaRegistro
 
                 If dsCausacion.Tables(0).Rows.Count > 0 Then
                     m_strNumeroCausacion = dsCausacion.Tables(0).Rows(0).Item("num_causacion")
+                Else
+                    m_strNumeroCausacion = ""
                 End If
 
                 ' A single employee without an accrual number stops the whole run. The partial
@@ -136,7 +138,7 @@ Partial Public Class frmLiquidarNominaRegistro
                                                "ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
 
                 For intDetalle = 0 To dtDetalle.Rows.Count - 1
-                    Guardar_Detalle_Debito_Egreso(intEncabezado, dtDetalle.Rows(intDetalle).Item("cod_cuenta_credito_causacion"), dtDetalle.Rows(intDetalle).Item("nom_cuenta_credito_causacion"), dtDetalle.Rows(intDetalle).Item("cod_cuenta_presupuesto"), dtDetalle.Rows(intDetalle).Item("can_primas"), dtDetalle.Rows(intDetalle).Item("val_aporte_primaservicios"), strNumeroComprobante)
+                    Guardar_Detalle_Debito_Egreso(intEncabezado, dtDetalle.Rows(intDetalle).Item("cod_cuenta_credito_causacion"), dtDetalle.Rows(intDetalle).Item("nom_cuenta_credito_causacion"), dtDetalle.Rows(intDetalle).Item("cod_cuenta_presupuesto"), dtDetalle.Rows(intDetalle).Item("can_primas"), dtDetalle.Rows(intDetalle).Item("val_novedad_primas"), strNumeroComprobante)
                     dblValorPagado += dtDetalle.Rows(intDetalle).Item("val_novedad_primas")
                 Next
 
@@ -154,7 +156,7 @@ Partial Public Class frmLiquidarNominaRegistro
                 For intNovedad = 0 To dtDetalle.Rows.Count - 1
                     ' Deductions are prorated by days worked and are not rounded. Example: a
                     ' 90,000 deduction over a 30-day period with 20 days worked gives 60,000.
-                    dblDeducciones = (dtDetalle(intNovedad).Item("val_novedad_deduccion") / m_intDiasPeriodo) * dtNomina.Rows(0).Item("dia_trabajados")
+                    dblDeducciones = (dtDetalle.Rows(intNovedad).Item("val_novedad_deduccion") / m_intDiasPeriodo) * dtNomina.Rows(0).Item("dia_trabajados")
                     Guardar_Detalle_Credito_Egreso(intEncabezado, dtDetalle.Rows(intNovedad).Item("cod_cuenta_egreso"), dtDetalle.Rows(intNovedad).Item("nom_cuenta_egreso"), 60 - intNovedad, dblDeducciones, strDescripcionComprobante)
                     dblValorPagado -= dblDeducciones
                 Next
