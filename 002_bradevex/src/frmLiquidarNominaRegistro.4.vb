@@ -70,10 +70,10 @@ Partial Public Class frmLiquidarNominaRegistro
              "firma_aprueba, cargo_aprueba, firma_revisa, cargo_revisa, firma_elabora, cargo_elabora) " & _
              "VALUES('" & strContador & "','" & Format(CDate(mskFechaNomina.Text), "yyyyMMdd") & "','RES','DIS','" & _
                           Format(CDate(mskFechaNomina.Text), "yyyyMMdd") & "','" & m_strNumeroDisponibilidad & "','" & _
-                          strCodigoTercero & "','','','" & strDescripcion & UCase(MonthName(m_bytMesFinalPeriodo)) & "','" & _
-                          Str(dblValor) & "','" & Str(dblValor) & "','','S','" & m_strFirmaAprueba & "','" & _
-                          m_strCargoAprueba & "','" & m_strFirmaRevisa & "','" & m_strCargoRevisa & "','" & m_strFirmaElabora & "','" & _
-                          m_strCargoElabora & "')", cn, g_Tran)
+                          Replace(strCodigoTercero, "'", "''") & "','','','" & Replace(strDescripcion & UCase(MonthName(m_bytMesFinalPeriodo)), "'", "''") & "','" & _
+                          Str(dblValor) & "','" & Str(dblValor) & "','','S','" & Replace(m_strFirmaAprueba, "'", "''") & "','" & _
+                          Replace(m_strCargoAprueba, "'", "''") & "','" & Replace(m_strFirmaRevisa, "'", "''") & "','" & Replace(m_strCargoRevisa, "'", "''") & "','" & Replace(m_strFirmaElabora, "'", "''") & "','" & _
+                          Replace(m_strCargoElabora, "'", "''") & "')", cn, g_Tran)
 
     ds = f_dsDataSet("SELECT @@identity AS ide_encabezado", "t", cn, g_Tran)
     If ds.Tables(0).Rows.Count > 0 Then
