@@ -82,7 +82,7 @@ Partial Public Class frmLiquidarNominaRegistro
 
             intEgr = f_intGuardar_Encabezado_Egreso(dta.Rows(intRow).Item("cod_tercero"), dta.Rows(intRow).Item("num_cheque"), strEgreso)
             Guardar_Detalle_Debito_Egreso(intEgr, dta.Rows(intRow).Item("cod_cuenta_credito_causacion"), dta.Rows(intRow).Item("nom_cuenta_credito_causacion"), dta.Rows(intRow).Item("cod_cuenta_presupuesto"), intDetCau, dta.Rows(intRow).Item("val_patronal_salud"), strEgreso)
-            Guardar_Detalle_Credito_Egreso(intEgr, dta.Rows(0).Item("cod_cuenta_banco_pago"), dta.Rows(0).Item("nom_cuenta_banco_pago"), 1, dta.Rows(intRow).Item("val_patronal_salud"), strEgreso)
+            Guardar_Detalle_Credito_Egreso(intEgr, dta.Rows(intRow).Item("cod_cuenta_banco_pago"), dta.Rows(intRow).Item("nom_cuenta_banco_pago"), 1, dta.Rows(intRow).Item("val_patronal_salud"), strEgreso)
             dts = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intCau & "'", "c", cn, g_Tran)
             SqlS.f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dts.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(dts.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(dts.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intCau & "'", cn, g_Tran)
             dts = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intEgr & "'", "c", cn, g_Tran)
@@ -122,7 +122,7 @@ Partial Public Class frmLiquidarNominaRegistro
 
             intEgr = f_intGuardar_Encabezado_Egreso(dta.Rows(intRow).Item("cod_tercero"), dta.Rows(intRow).Item("num_cheque"), strEgreso)
             Guardar_Detalle_Debito_Egreso(intEgr, dta.Rows(intRow).Item("cod_cuenta_credito_causacion"), dta.Rows(intRow).Item("nom_cuenta_credito_causacion"), dta.Rows(intRow).Item("cod_cuenta_presupuesto"), intDetCau, dta.Rows(intRow).Item("val_patronal_pension"), strEgreso)
-            Guardar_Detalle_Credito_Egreso(intEgr, dta.Rows(0).Item("cod_cuenta_banco_pago"), dta.Rows(0).Item("nom_cuenta_banco_pago"), 1, dta.Rows(intRow).Item("val_patronal_pension"), strEgreso)
+            Guardar_Detalle_Credito_Egreso(intEgr, dta.Rows(intRow).Item("cod_cuenta_banco_pago"), dta.Rows(intRow).Item("nom_cuenta_banco_pago"), 1, dta.Rows(intRow).Item("val_patronal_pension"), strEgreso)
             dts = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intCau & "'", "c", cn, g_Tran)
             SqlS.f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dts.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(dts.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(dts.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intCau & "'", cn, g_Tran)
             dts = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intEgr & "'", "c", cn, g_Tran)
