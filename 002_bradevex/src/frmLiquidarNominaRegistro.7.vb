@@ -226,16 +226,21 @@ error_Renamed:
         Else
             l_strMes = cboMes.ItemData()
         End If
-        ' Only days above 31 are clamped to the month's last day, so "45" in April becomes 30.
-        ' February and any other month value fall to 28, and days 29 to 31 are never adjusted.
-        If f_Val(txtDia.Text) > 31 Then
-            If cboMes.ItemData() = 1 Or cboMes.ItemData() = 3 Or cboMes.ItemData() = 5 Or cboMes.ItemData() = 7 Or cboMes.ItemData() = 8 Or cboMes.ItemData() = 10 Or cboMes.ItemData() = 12 Then
-                txtDia.Text = 31
-            ElseIf cboMes.ItemData() = 4 Or cboMes.ItemData() = 6 Or cboMes.ItemData() = 9 Or cboMes.ItemData() = 11 Then
-                txtDia.Text = 30
-            Else
-                txtDia.Text = 28
-            End If
+        ' Days above the month's last day are clamped to it, so "45" in April becomes 30.
+        ' February allows 29 in leap years, and February and any other month value otherwise fall to 28.
+        Dim l_intUltimoDia As Integer
+        Dim l_dblAño As Double = f_Val(txtAño.Text)
+        If cboMes.ItemData() = 1 Or cboMes.ItemData() = 3 Or cboMes.ItemData() = 5 Or cboMes.ItemData() = 7 Or cboMes.ItemData() = 8 Or cboMes.ItemData() = 10 Or cboMes.ItemData() = 12 Then
+            l_intUltimoDia = 31
+        ElseIf cboMes.ItemData() = 4 Or cboMes.ItemData() = 6 Or cboMes.ItemData() = 9 Or cboMes.ItemData() = 11 Then
+            l_intUltimoDia = 30
+        ElseIf cboMes.ItemData() = 2 AndAlso l_dblAño >= 1 AndAlso l_dblAño <= 9999 AndAlso Date.IsLeapYear(CInt(l_dblAño)) Then
+            l_intUltimoDia = 29
+        Else
+            l_intUltimoDia = 28
+        End If
+        If f_Val(txtDia.Text) > l_intUltimoDia Then
+            txtDia.Text = l_intUltimoDia
         End If
         ' Builds the date as dd/MM/yyyy from the day, the padded month and the year text.
         mskFechaNomina.Text = txtDia.Text & "/" & l_strMes & "/" & txtAño.Text
