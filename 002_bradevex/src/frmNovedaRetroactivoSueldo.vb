@@ -7,8 +7,8 @@ Public Class frmNovedaRetroactivoSueldo
     Dim m_strSQL As String
     ''' <summary>
     ''' frm_Resize decides the layout from tsb.Checked, so tsb must point at the Buscar button when
-    ''' a resize runs. VisibleMenu leaves it on the last button it created, and tsmBuscar_Click
-    ''' points it back at Buscar.
+    ''' a resize runs. VisibleMenu points it back at Buscar after creating the buttons, and
+    ''' tsmBuscar_Click does the same.
     ''' </summary>
     Dim WithEvents tsb As ToolStripButton
     Dim tsbSep As ToolStripSeparator
@@ -196,6 +196,7 @@ Err:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf Me.tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 .Items("tsbNuevo").Dispose()
                 .Items("tsbSep1").Dispose()
