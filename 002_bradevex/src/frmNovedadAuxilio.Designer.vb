@@ -387,6 +387,7 @@ Partial Class frmNovedadAuxilio
         '
         'ide_periodo
         '
+        Me.ide_periodo.DataPropertyName = "ide_periodo"
         Me.ide_periodo.HeaderText = "ide_periodo"
         Me.ide_periodo.Name = "ide_periodo"
         Me.ide_periodo.ReadOnly = True
