@@ -198,6 +198,7 @@ L0:     Call f_blnError("")
                     AddHandler .Click, AddressOf tsmCerrar_Click
                     ts.Items.Add(tsb)
                 End With
+                tsb = ts.Items("tsbBuscar")
             Else
                 'Desactivar botones de la barra
                 ts.Items("tsbNuevo").Dispose()
@@ -375,9 +376,8 @@ L0:     If f_blnError("") Then
 
     Private Sub tsmBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
         grp.Visible = Not grp.Visible
-        ' frm_Resize decides the layout from tsb.Checked, so tsb must point back at the Buscar
-        ' toolbar button before the resize call. VisibleMenu leaves it on the last button it
-        ' created.
+        ' frm_Resize decides the layout from tsb.Checked, so tsb must point at the Buscar toolbar
+        ' button before the resize call, as VisibleMenu also leaves it.
         tsb = ts.Items("tsbBuscar")
         tsb.Checked = grp.Visible
         frm_Resize(Me, New System.EventArgs)
