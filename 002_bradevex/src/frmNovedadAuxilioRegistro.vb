@@ -170,7 +170,7 @@ HayError:
                                     & Replace(m_strNombreCuentaCreditoCausacion, "'", "''") & "')", cn, g_Tran)
                 End If
             Case True
-                If f_blnEncontrado("nom_novedad_auxilio", "ide_auxilio = '" & ItemData(Me.cboAuxilio, Me.cboAuxilio.SelectedIndex) & "' AND " & "ide_periodo ='" & Me.txtPeriodo.Tag & "' AND " & "cod_tercero ='" & Replace(Me.txtCodigo.Text, "'", "''") & "'", "ide_auxilio, ide_periodo, cod_tercero", g_strConexion) = True Then
+                If f_blnEncontrado("nom_novedad_auxilio", "ide_auxilio = '" & ItemData(Me.cboAuxilio, Me.cboAuxilio.SelectedIndex) & "' AND " & "ide_periodo ='" & Me.txtPeriodo.Tag & "' AND " & "cod_tercero ='" & Replace(Me.txtCodigo.Text, "'", "''") & "' AND " & "ide_novedad_auxilio <> '" & frmNovedadAuxilio.dgvNovedadAuxilio.Rows(frmNovedadAuxilio.dgvNovedadAuxilio.CurrentRow.Index).Cells("ide_novedad_auxilio").Value & "'", "ide_auxilio, ide_periodo, cod_tercero", g_strConexion) = True Then
                     MsgBox("El auxilio ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
                     Exit Function
                 End If
@@ -178,7 +178,13 @@ HayError:
                 f_intSQL("UPDATE nom_novedad_auxilio SET ide_periodo ='" & Me.txtPeriodo.Tag & "', " _
                                 & "ide_auxilio ='" & ItemData(Me.cboAuxilio, Me.cboAuxilio.SelectedIndex) & "', " _
                                 & "cod_tercero ='" & Replace(Me.txtCodigo.Text, "'", "''") & "', " _
-                                & "val_novedad_auxilio ='" & Str(dblValorAuxilio) & "' " _
+                                & "val_novedad_auxilio ='" & Str(dblValorAuxilio) & "', " _
+                                & "cod_cuenta_presupuesto ='" & Replace(m_strCodigoCuentaPresupuesto, "'", "''") & "', " _
+                                & "nom_cuenta_presupuesto ='" & Replace(m_strNombreCuentaPresupuesto, "'", "''") & "', " _
+                                & "cod_cuenta_debito_causacion ='" & Replace(m_strCodigoCuentaDebitoCausacion, "'", "''") & "', " _
+                                & "nom_cuenta_debito_causacion ='" & Replace(m_strNombreCuentaDebitoCausacion, "'", "''") & "', " _
+                                & "cod_cuenta_credito_causacion ='" & Replace(m_strCodigoCuentaCreditoCausacion, "'", "''") & "', " _
+                                & "nom_cuenta_credito_causacion ='" & Replace(m_strNombreCuentaCreditoCausacion, "'", "''") & "' " _
                                 & "WHERE ide_novedad_auxilio ='" & frmNovedadAuxilio.dgvNovedadAuxilio.Rows(frmNovedadAuxilio.dgvNovedadAuxilio.CurrentRow.Index).Cells("ide_novedad_auxilio").Value & "'", cn, g_Tran)
         End Select
 
