@@ -207,6 +207,9 @@ EH:
             'ADD
             tso.Items.Add(tsb)
 
+            ' tsb is left on the search button, whose Checked state frm_Resize reads.
+            tsb = CType(tso.Items("tsbBuscar"), ToolStripButton)
+
 
         Else
             ' These names must match the ones given to the buttons when they are added above. On
