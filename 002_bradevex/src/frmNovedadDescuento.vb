@@ -186,6 +186,7 @@ L0:
                     AddHandler .Click, AddressOf tsmCerrar_Click
                 End With
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else
                 .Items("tsbNuevo").Dispose()
                 .Items("tsbSep1").Dispose()
@@ -356,7 +357,7 @@ L0:
     Private Sub tsmBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
         grp.Visible = Not grp.Visible
         ' frm_Resize reads tsb.Checked, so tsb must point at the Buscar button before the resize
-        ' call below. VisibleMenu leaves it on the last button it created.
+        ' call below. VisibleMenu also points it there after building the toolbar.
         tsb = CType(ts.Items("tsbBuscar"), ToolStripButton)
         tsb.Checked = grp.Visible
         frm_Resize(Me, New System.EventArgs)
