@@ -129,7 +129,10 @@ Error_Renamed:
                 m_strSQL = "UPDATE nom_novedad_descuento SET ide_periodo ='" & txtPeriodo.Tag & "', " _
                            & "ide_descuento ='" & pg.ItemData(cboDescuento, cboDescuento.SelectedIndex) & "', " _
                            & "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "', " _
-                           & "val_novedad_descuento ='" & Str(lon_ValorDescuento) & "' " _
+                           & "val_novedad_descuento ='" & Str(lon_ValorDescuento) & "', " _
+                           & "cod_cuenta_egreso ='" & Replace(m_strCodigoCuentaEgreso, "'", "''") & "', " _
+                           & "nom_cuenta_egreso ='" & Replace(m_strNombreCuentaEgreso, "'", "''") & "', " _
+                           & "cod_depende ='" & pg.ItemData(cboDepende, cboDepende.SelectedIndex) & "' " _
                            & "WHERE ide_novedad_descuento ='" & frmNovedadDescuento.dgvNovedadDescuento.Rows(frmNovedadDescuento.dgvNovedadDescuento.CurrentRow.Index).Cells("ide_novedad_descuento").Value & "'"
                 sqls.f_intSQL(m_strSQL, cn, g_Tran)
         End Select
@@ -228,10 +231,12 @@ Error_Renamed:
     Private Sub cboDepende_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDepende.SelectedIndexChanged
         Dim strDepende As String = pg.ItemData(cboDepende, cboDepende.SelectedIndex)
         If strDepende = "1" Then
+            txtTotalPorcentajeDescuento.Text = "0"
             pg.ActDes(txtPorcentajeDescuento, False, Nothing, "Vacio", "Vacio")
             pg.ActDes(txtValorDescuento, True, Nothing, "Vacio", "Vacio")
             txtValorDescuento.Focus()
         Else
+            txtTotalValorDescuento.Text = "0"
             pg.ActDes(txtPorcentajeDescuento, True, Nothing, "Vacio", "Vacio")
             pg.ActDes(txtValorDescuento, False, Nothing, "Vacio", "Vacio")
             txtPorcentajeDescuento.Focus()
