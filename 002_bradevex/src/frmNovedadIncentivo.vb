@@ -174,6 +174,7 @@ L0:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf Me.tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 .Items.Item("tsbNuevo").Dispose()
                 .Items.Item("tsbSep1").Dispose()
@@ -363,8 +364,8 @@ L0:
     End Sub
     Private Sub tsmBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
         grp.Visible = Not grp.Visible
-        ' Re-points tsb at the toolbar's Buscar button, because VisibleMenu leaves it on the last
-        ' button it created. frm_Resize reads tsb.Checked.
+        ' Points tsb at the toolbar's Buscar button, as VisibleMenu also does. frm_Resize reads
+        ' tsb.Checked.
         tsb = ts.Items("tsbBuscar")
         tsb.Checked = grp.Visible
         frm_Resize(Me, New System.EventArgs())
