@@ -187,6 +187,7 @@ L0:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items.Item("tsbBuscar")
             Else
                 .Items.Item("tsbNuevo").Dispose()
                 .Items.Item("tsbSep1").Dispose()
@@ -397,8 +398,7 @@ L0:
     Private Sub tsmBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
 
         grp.Visible = Not grp.Visible
-        ' Points tsb back at the Buscar button, since VisibleMenu leaves tsb on whichever button
-        ' it created last, and frm_Resize reads tsb.Checked.
+        ' Points tsb at the Buscar button, since frm_Resize reads tsb.Checked.
         tsb = ts.Items.Item("tsbBuscar")
         tsb.Checked = grp.Visible
         frm_Resize(Me, New EventArgs)
