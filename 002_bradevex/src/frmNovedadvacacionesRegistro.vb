@@ -180,7 +180,8 @@ Err_Renamed:
                 ' duplicate branch must roll back before exiting.
                 If SqlS.f_blnEncontrado("nom_novedad_vacaciones", "ide_vacaciones = '" & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "' AND " & _
                                               "ide_periodo ='" & Replace(txtPeriodo.Tag & "", "'", "''") & "' AND " & _
-                                              "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "'", "ide_vacaciones, ide_periodo, cod_tercero", g_strConexion) Then
+                                              "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "' AND " & _
+                                              "ide_novedad_vacaciones <> '" & Replace(frmNovedadvacaciones.dgvNovedadBonificacion.Rows(frmNovedadvacaciones.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_vacaciones").Value & "", "'", "''") & "'", "ide_vacaciones, ide_periodo, cod_tercero", g_strConexion) Then
                     MsgBox("Las vacaciones ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strapp)
                     g_Tran.Rollback()
                     Exit Function
@@ -190,7 +191,13 @@ Err_Renamed:
                                                           "ide_vacaciones ='" & Replace(pg.ItemData(cboBonificacion, cboBonificacion.SelectedIndex) & "", "'", "''") & "', " & _
                                                           "cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "', " & _
                                                           "can_vacaciones ='" & Replace(txtCantidad.Text, "'", "''") & "', " & _
-                                                          "val_novedad_vacaciones ='" & Str(dblValor) & "' " & _
+                                                          "val_novedad_vacaciones ='" & Str(dblValor) & "', " & _
+                                                          "cod_cuenta_presupuesto ='" & Replace(m_strCodigoCuentaPresupuesto & "", "'", "''") & "', " & _
+                                                          "nom_cuenta_presupuesto ='" & Replace(m_strNombreCuentaPresupuesto & "", "'", "''") & "', " & _
+                                                          "cod_cuenta_debito_causacion ='" & Replace(m_strCodigoCuentaDebitoCausacion & "", "'", "''") & "', " & _
+                                                          "nom_cuenta_debito_causacion ='" & Replace(m_strNombreCuentaDebitoCausacion & "", "'", "''") & "', " & _
+                                                          "cod_cuenta_credito_causacion ='" & Replace(m_strCodigoCuentaCreditoCausacion & "", "'", "''") & "', " & _
+                                                          "nom_cuenta_credito_causacion ='" & Replace(m_strNombreCuentaCreditoCausacion & "", "'", "''") & "' " & _
                                            "WHERE ide_novedad_vacaciones ='" & frmNovedadvacaciones.dgvNovedadBonificacion.Rows(frmNovedadvacaciones.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_vacaciones").Value & "'", cn, g_Tran)
         End Select
 
@@ -253,7 +260,7 @@ Err_Renamed:
                     ' and quantity shown at the moment the type is selected.
                     txtTotalPorcentajeBonificacion.Text = Format((f_Val(txtPorcentajeBonficacion.Text) / 100) * f_Val(txtSalario.Text) * f_Val(txtCantidad.Text), "N0")
                 ElseIf dtsBonificacion.Rows(0)("cod_depende") = "3" Then
-                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonficacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text) * f_Val(txtCantidad.Text), "N0")
+                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonficacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text), "N0")
                 End If
             End If
 
