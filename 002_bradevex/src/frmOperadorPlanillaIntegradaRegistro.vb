@@ -76,6 +76,8 @@ Public Class frmOperadorPlanillaIntegradaRegistro
         End Select
 
         Me.Close()
+
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub btnAceptar_Click(sender As System.Object, e As System.EventArgs) Handles btnAceptar.Click
@@ -88,8 +90,6 @@ Public Class frmOperadorPlanillaIntegradaRegistro
         On Error GoTo ErrHandler
 
         Call Guardar_Operador_Planilla_Integrada()
-
-        Me.DialogResult = Windows.Forms.DialogResult.OK
 
 ' This label is also reached after a successful save; the transaction is rolled back only when
 ' pg.f_blnError returns True.
