@@ -22,6 +22,12 @@ Public Class frmPeriodoRegistro
             Exit Function
         End If
 
+        If CDate(mskFechaDesde.Text) > CDate(mskFechaHasta.Text) Then
+            MsgBox("La fecha desde no puede ser mayor que la fecha hasta", MsgBoxStyle.Information, g_strApp)
+            mskFechaDesde.Focus()
+            Exit Function
+        End If
+
         If cboMes.Text = "" Then
             MsgBox("Debe seleccionar el mes correspondiente al periodo de liquidación", MsgBoxStyle.Information, g_strApp)
             cboMes.Focus()
