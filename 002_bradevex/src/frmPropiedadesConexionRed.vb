@@ -367,7 +367,7 @@ Public Class frmPropiedadesConexionRed
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbNewLine & "Origen: " & ex.Source & " " & vbNewLine & "Descripción: " & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             Cursor.Current = Cursors.Arrow
-            Mensaje.text = ""
+            If xCbo.Items.Count > 0 Then Mensaje.text = ""
             xCbo.Enabled = True
             CargarBaseDatosPostgres = xCbo.Items.Count
             If cn.State = ConnectionState.Open Then cn.Close()
@@ -420,7 +420,7 @@ Public Class frmPropiedadesConexionRed
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbNewLine & "Origen: " & ex.Source & " " & vbNewLine & "Descripción: " & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             Cursor.Current = Cursors.Arrow
-            Mensaje.text = ""
+            If xCbo.Items.Count > 0 Then Mensaje.text = ""
             xCbo.Enabled = True
             CargarBaseDatosSQL = xCbo.Items.Count
             If cn.State = ConnectionState.Open Then cn.Close()
@@ -438,12 +438,12 @@ Public Class frmPropiedadesConexionRed
 
             If strCon = "" Then Exit Function
 
-            Select Case g_strTipoServidor
-                Case "FIREBIRDSQL"
+            Select Case True
+                Case rbtFirebird.Checked
                     m_strConexion = "Server=" & strCon & ";User=SYSDBA;Password=masterkey;Database=" & txtPathBdFirebird.Text & ";CHARACTER SET=UTF8"
-                Case "POSTGRESQL"
+                Case rbtPostgres.Checked
                     m_strConexion = "Host=" & strCon & ";User Id=" & g_strInicioSesion & ";Password=" & g_strPWD & ";Database=" & cboBaseDatos.Text & ";"
-                Case "SQL SERVER"
+                Case rbtSQLServer.Checked
                     m_strConexion = "Data Source=" & strCon & ";Initial Catalog=" & cboBaseDatos.Text & ";Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPWD & ";"
             End Select
 
@@ -455,7 +455,7 @@ Public Class frmPropiedadesConexionRed
                 strContraseña = txtContraseña.Text
             End If
 
-            strSQl = "SELECT * FROM seg_usuario WHERE lower(nom_usuario) ='" & Replace(txtNombreUsuario.Text, "'", "''") & "' AND con_usuario ='" & Replace(strContraseña, "'", "''") & "'"
+            strSQl = "SELECT * FROM seg_usuario WHERE lower(nom_usuario) ='" & Replace(txtNombreUsuario.Text.ToLower, "'", "''") & "' AND con_usuario ='" & Replace(strContraseña, "'", "''") & "'"
 
             dt = SqlS.f_dtDataTable(strSQl, m_strConexion)
             Application.DoEvents()
@@ -838,6 +838,7 @@ Public Class frmPropiedadesConexionRed
         rbtInstanciaSQLExressPersonalizado.Enabled = chkInstanciaSQLExpress.Checked
 
         If chkInstanciaSQLExpress.Checked = True Then
+            QuitarInstanciaSQl()
             RecorrerTreeView(tvwEquipos, "\SQLEXPRESS")
         Else
             QuitarInstanciaSQl()
