@@ -132,8 +132,11 @@ Public Class frmReconexion
                             xChild.ImageKey = "pcs"
                         End If
                     End If
+                    adGroupings2.Dispose()
                 Next
+                adGroupings.Dispose()
             Next
+            rootEntry.Dispose()
             If ExpandirTodo Then tvwEquipos.ExpandAll()
             Mensaje.text = "Carga Finalizada"
         Catch ex As Exception
@@ -212,8 +215,9 @@ Public Class frmReconexion
             ' to 65500 in steps of 32, TTL 1 to 255.
             txtResumenPING.Text &= vbNewLine & vbNewLine & xPing(txtNombreIPRemotoPING.Text, nudSaltosPING.Value, nudTiempoEsperaPING.Value, nudTamañoBuferPING.Value, nudTtlPING.Value, chkNoDesfragmentar.Checked)
         Catch ex As Exception
-            ' The exception is dropped without a message. Finally re-enables the controls either
-            ' way.
+            ' The exception message is appended to the output. Finally re-enables the controls
+            ' either way.
+            txtResumenPING.Text &= vbNewLine & vbNewLine & "x:\>" & ex.Message
             ActDesControles(True)
         Finally
             ActDesControles(True)
@@ -246,6 +250,7 @@ Public Class frmReconexion
             ' Trace settings default to 6 hops and TTL 1, so the first hop answers first.
             txtResumenTRAZA.Text &= vbNewLine & vbNewLine & TraceRoute(txtNombreIPRemotoTRAZA.Text, nudSaltosTRAZA.Value, nudTiempoEsperaTRAZA.Value, nudTamañoBuferTRAZA.Value, nudTtlTRAZA.Value, chkNoDesfragmentarTRAZA.Checked)
         Catch ex As Exception
+            txtResumenTRAZA.Text &= vbNewLine & vbNewLine & "x:\>" & ex.Message
             ActDesControles(True)
         Finally
             ActDesControles(True)
@@ -445,7 +450,9 @@ Public Class frmReconexion
         End If
         lblNombresServidores.Text = "Red:"
         ' IncluirInstanciaSQLExress is left False, so names are shown without an instance suffix.
+        ActDesControles(False)
         intCantidadEquipos = EquiposRed(tvwEquipos, lblMensaje, , , chkExpandir.Checked)
+        ActDesControles(True)
         ' The node count at the root is the number of workgroups. The returned value is the number
         ' of computers.
         lblNombresServidores.Text = String.Format("Grupos de Trabajo [{0}] Equipos en Red [{1}]:", tvwEquipos.Nodes.Count, intCantidadEquipos)
