@@ -72,10 +72,12 @@ Public Class frmReporteNet
             spc.SplitterWidth = 4
 
             If tsmVertical.Checked Then
+                spc.Orientation = Orientation.Vertical
                 ' The Double result is rounded on assignment to the Integer property; a width of
                 ' 865 gives 432.5, stored as 432.
                 spc.SplitterDistance = spc.ClientRectangle.Width / 2
             ElseIf tsmHorizontal.Checked Then
+                spc.Orientation = Orientation.Horizontal
                 spc.SplitterDistance = spc.ClientRectangle.Height / 2
             End If
 
@@ -85,7 +87,11 @@ Public Class frmReporteNet
     End Sub
 
     Private Sub frmReporte_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        g_Reporte.Close()
+        g_Reporte.Dispose()
         g_Reporte = Nothing
+        g_Reporte1.Close()
+        g_Reporte1.Dispose()
         g_Reporte1 = Nothing
         ' Setting an Integer to Nothing stores 0.
         g_lngZoom1 = Nothing

@@ -60,6 +60,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Load(fileName)
         End Sub
 
+        ''' <summary>The stand-in opens no file or connection, so closing releases nothing.</summary>
+        Public Sub Close()
+        End Sub
+
         Public Sub SetDataSource(dataSource As Object)
             _DataSource = dataSource
             If TypeOf dataSource Is DataTable Then
