@@ -222,8 +222,11 @@ ERR_Renamed:
 
         On Error GoTo MostrarError
 
-        ' An empty code returns early, so the name found for the previous code stays in the box.
-        If Me.txtCodigoPresupuesto.Text = "" Then Exit Sub
+        ' An empty code clears the name found for the previous code and returns early.
+        If Me.txtCodigoPresupuesto.Text = "" Then
+            Me.txtCuentaPresupuesto.Text = ""
+            Exit Sub
+        End If
 
         ' The code may match either cod_cue or cod_equivalente, limited to the current year and
         ' rec_mov = 'S'. Zero or several matches clear the name.
@@ -285,7 +288,10 @@ MostrarError:    'Requerida porque es un sub
 
         On Error GoTo MostrarError
 
-        If Me.txtCodigoDebitoCausacion.Text = "" Then Exit Sub
+        If Me.txtCodigoDebitoCausacion.Text = "" Then
+            Me.txtCuentaDebitoCausacion.Text = ""
+            Exit Sub
+        End If
 
         ' Accounting codes match cod_cue only. There is no equivalent-code lookup here.
         Dim dtCuenta As DataTable = SqlS.f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov FROM contabilidad WHERE cod_cue = '" & f_strTextoSql(Me.txtCodigoDebitoCausacion.Text) & "' AND anno_con ='" & Variables.g_intAño & "' AND rec_mov = 'S'", Variables.g_strConexion)
@@ -313,7 +319,10 @@ MostrarError:    'Requerida porque es un sub
 
         On Error GoTo MostrarError
 
-        If Me.txtCodigoCreditoCausacion.Text = "" Then Exit Sub
+        If Me.txtCodigoCreditoCausacion.Text = "" Then
+            Me.txtCuentaCreditoCausacion.Text = ""
+            Exit Sub
+        End If
 
         Dim dtCuenta As DataTable = SqlS.f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov FROM contabilidad WHERE cod_cue = '" & f_strTextoSql(Me.txtCodigoCreditoCausacion.Text) & "' AND anno_con ='" & Variables.g_intAño & "' AND rec_mov = 'S'", Variables.g_strConexion)
         If dtCuenta.Rows.Count = 1 Then
