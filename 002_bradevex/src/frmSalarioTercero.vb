@@ -214,6 +214,7 @@ ErrTrap:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf Me.tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
 
             Else
                 'tsbNuevo
@@ -318,6 +319,7 @@ ErrTrap:
         '************************************************************
 
         grp.Visible = Not grp.Visible
+        tsb.Checked = grp.Visible
         frm_Resize(Me, New System.EventArgs)
 
     End Sub
