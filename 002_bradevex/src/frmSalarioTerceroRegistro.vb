@@ -99,12 +99,12 @@ Public Class frmSalarioTerceroRegistro
 
                 End If
 
+                g_Tran = cn.BeginTransaction
                 SqlS.f_intSQL("UPDATE tercero SET tip_personal ='" & strMaternidad & "'WHERE cod_ter = '" & Replace(txtCodigo.Text, "'", "''") & "'", cn, g_Tran)
 
                 ' The next ide_salario is read with f_strMaximoMas1 on this same transaction, just
                 ' before the insert. Any error goes to the fin label in btnAceptar_Click, which
                 ' hands g_Tran to SqlS.DeshacerTransaccion.
-                g_Tran = cn.BeginTransaction
                 'insertar
                 SqlS.f_intSQL("INSERT INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, dia_trabajados, val_dia_salario, val_hora_salario, val_maximo_descuento, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, cod_cuenta_banco_pago, nom_cuenta_banco_pago, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias) " & _
                 "VALUES ('" & SqlS.f_strMaximoMas1("nom_salario_tercero", "ide_salario", cn, g_Tran) & "','" & _
@@ -143,9 +143,9 @@ Public Class frmSalarioTerceroRegistro
 
                 End If
 
+                g_Tran = cn.BeginTransaction
                 SqlS.f_intSQL("UPDATE tercero SET tip_personal ='" & strMaternidad & "'WHERE cod_ter = '" & Replace(txtCodigo.Text, "'", "''") & "'", cn, g_Tran)
 
-                g_Tran = cn.BeginTransaction
                 SqlS.f_intSQL("UPDATE nom_salario_tercero SET cod_tercero ='" & Replace(txtCodigo.Text, "'", "''") & "', " & _
                         "val_salario ='" & Str(txtValorSalario.Text) & "', " & _
                         "val_hora_salario ='" & Str(txtValorHoraSalario.Text) & "', " & _
@@ -237,8 +237,11 @@ fin:
     Private Sub txtCodigoPresupuesto_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtCodigoPresupuesto.TextChanged
         On Error GoTo fin
 
-        ' An empty code exits without clearing the account name, so a name found earlier stays.
-        If txtCodigoPresupuesto.Text = "" Then Exit Sub
+        ' An empty code clears the account name and exits.
+        If txtCodigoPresupuesto.Text = "" Then
+            txtCuentaPresupuesto.Text = ""
+            Exit Sub
+        End If
         ' Matches either cod_cue or cod_equivalente, only for accounts with rec_mov = 'S' in the
         ' current year. Zero or several matches clear the name.
         Dim dttDatos As DataTable = SqlS.f_dtDataTable( _
@@ -298,7 +301,10 @@ fin:
     Private Sub txtCodigoDebitoCausacion_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtCodigoDebitoCausacion.TextChanged
         On Error GoTo fin
 
-        If txtCodigoDebitoCausacion.Text = "" Then Exit Sub
+        If txtCodigoDebitoCausacion.Text = "" Then
+            txtCuentaDebitoCausacion.Text = ""
+            Exit Sub
+        End If
         ' Unlike the budget lookup, this matches cod_cue only.
         Dim dttDatos As DataTable = SqlS.f_dtDataTable( _
          "SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov FROM contabilidad " & _
