@@ -639,8 +639,13 @@ Err_Renamed:
         obCelda = dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
 
         If obCelda.Cells("rec_movimiento").Value() = "S" Then
-            frmprimaserviciosregistro.txtCodigoBancoPago.Text = obCelda.Cells("cod_cuenta").Value
-            frmprimaserviciosregistro.txtCuentaBancoPago.Text = obCelda.Cells("nom_cuenta").Value
+            If UCase(g_strEnviar) = UCase("Codigo Cuenta Banco Pago Aporte Cesantias") Then
+                frmAporteCesantiasRegistro.txtCodigoBancoPago.Text = obCelda.Cells("cod_cuenta").Value
+                frmAporteCesantiasRegistro.txtCuentaBancoPago.Text = obCelda.Cells("nom_cuenta").Value
+            Else
+                frmprimaserviciosregistro.txtCodigoBancoPago.Text = obCelda.Cells("cod_cuenta").Value
+                frmprimaserviciosregistro.txtCuentaBancoPago.Text = obCelda.Cells("nom_cuenta").Value
+            End If
             Me.Close()
 
         Else
