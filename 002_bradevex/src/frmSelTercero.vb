@@ -338,12 +338,12 @@ L0:
     End Sub
 
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
-        ' With no selected row, CurrentRow is Nothing and the Enviar call fails. Resume Next then
-        ' continues after that Call, so nothing is sent and Close is not reached. A DBNull cell
-        ' fails the same way and leaves the later fields unfilled. When the dialog is shown with
+        ' With no selected row, CurrentRow is Nothing and the Enviar call fails. The error goes to
+        ' pg.f_blnError, so nothing is sent and Close is not reached. A DBNull cell fails the same
+        ' way and leaves the later fields unfilled. When the dialog is shown with
         ' ShowDialog, btnAceptar's DialogResult of Cancel still closes it, and the caller receives
         ' Cancel even after a selection.
-        On Error Resume Next
+        On Error GoTo L0
         Select Case UCase(g_strEnviar)
             Case UCase("Codigo Tercero Salario")
                 Call Enviar_Codigo_Tercero_Salario()
@@ -384,6 +384,9 @@ L0:
             Case UCase("Codigo Tercero vacaciones")
                 Call Enviar_Codigo_Tercero_vacaciones()
         End Select
+        Exit Sub
+L0:
+        Call pg.f_blnError("")
     End Sub
 
     Private Sub frmSelTercero_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
