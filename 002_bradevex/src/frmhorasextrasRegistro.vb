@@ -116,6 +116,7 @@ Public Class frmhorasextrasRegistro
         End Select
         ' Reached only after a commit, or skipped when a duplicate exits early. An error raised
         ' above jumps straight to the caller's handler.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
         '************************************************************************************************************************
     End Sub
@@ -138,7 +139,6 @@ Public Class frmhorasextrasRegistro
         ' On Error must be set before this call, because Guardar_Bonificación has no handler of
         ' its own.
         Guardar_Bonificación()
-        Me.DialogResult = Windows.Forms.DialogResult.OK
         '************************************************************************************************************************
 ErrPtr: Dim strError As String = ""
         ' The ErrPtr line is also reached on success, since no Exit Sub comes before it. The
@@ -213,7 +213,7 @@ ErrPtr: Dim strError As String = ""
         '************************************************************************************************************************
         On Error GoTo ErrL
         '************************************************************************************************************************
-        If txtCodigoPresupuesto.Text = "" Then Exit Sub
+        If txtCodigoPresupuesto.Text = "" Then txtCuentaPresupuesto.Text = "" : Exit Sub
         '************************************************************************************************************************
         dtr = f_dtDataTable("SELECT ide_presupuesto, cod_cue, nom_cue, rec_mov " & _
                                         "FROM presupuesto WHERE cod_cue = '" & Replace(txtCodigoPresupuesto.Text, "'", "''") & _
@@ -284,7 +284,7 @@ ErrL:   If f_blnError("") Then Exit Sub
         '************************************************************************************************************************
         On Error GoTo ErrL
         '************************************************************************************************************************
-        If txtCodigoDebitoCausacion.Text = "" Then Exit Sub
+        If txtCodigoDebitoCausacion.Text = "" Then txtCuentaDebitoCausacion.Text = "" : Exit Sub
         '************************************************************************************************************************
         dtr = f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov " & _
                                         "FROM contabilidad WHERE cod_cue = '" & Replace(txtCodigoDebitoCausacion.Text, "'", "''") & _
@@ -319,7 +319,7 @@ ErrL:   If f_blnError("") Then Exit Sub
         '************************************************************************************************************************
         On Error GoTo ErrL
         '************************************************************************************************************************
-        If txtCodigoCreditoCausacion.Text = "" Then Exit Sub
+        If txtCodigoCreditoCausacion.Text = "" Then txtCuentaCreditoCausacion.Text = "" : Exit Sub
         '************************************************************************************************************************
         dtr = f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov " & _
                                         "FROM contabilidad WHERE cod_cue = '" & Replace(txtCodigoCreditoCausacion.Text, "'", "''") & _
