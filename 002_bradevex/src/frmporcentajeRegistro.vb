@@ -16,6 +16,18 @@ Public Class frmporcentajeRegistro
         ElseIf por_primaservicios.Text = "" Then
             MsgBox("Debe ingresar un porcentaje valido", MsgBoxStyle.Information, g_strApp)
             por_primaservicios.Focus()
+        ElseIf por_salud_empleado.Text = "" Then
+            MsgBox("Debe ingresar un porcentaje valido", MsgBoxStyle.Information, g_strApp)
+            por_salud_empleado.Focus()
+        ElseIf por_pension_empleado.Text = "" Then
+            MsgBox("Debe ingresar un porcentaje valido", MsgBoxStyle.Information, g_strApp)
+            por_pension_empleado.Focus()
+        ElseIf por_fondo_solidaridad.Text = "" Then
+            MsgBox("Debe ingresar un porcentaje valido", MsgBoxStyle.Information, g_strApp)
+            por_fondo_solidaridad.Focus()
+        ElseIf por_cesantias_intereces.Text = "" Then
+            MsgBox("Debe ingresar un porcentaje valido", MsgBoxStyle.Information, g_strApp)
+            por_cesantias_intereces.Focus()
         Else
             Return True
         End If
