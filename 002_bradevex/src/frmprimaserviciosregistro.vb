@@ -35,7 +35,7 @@ Public Class frmprimaserviciosregistro
         End If
 
         ' At least one of value or percentage must be non-zero.
-        If f_Val(txtValorFondoCesantias.Text) = 0 And f_Val(Str(txtPorcentajeFondoCesantias.Text)) = 0 Then
+        If f_Val(txtValorFondoCesantias.Text) = 0 And f_Val(txtPorcentajeFondoCesantias.Text) = 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para la prima de servicios.", MsgBoxStyle.Information, g_strApp)
             txtValorFondoCesantias.Focus()
             Exit Function
@@ -112,8 +112,8 @@ Public Class frmprimaserviciosregistro
                        f_strMaximoMas1("nom_aporte_primaservicios", "ide_aporte_primaservicios", cn, g_Tran) & "','" & _
                        SqlTexto(txtFondoCesantias.Text) & "','" & _
                        g_intAño & "','" & _
-                       Str(txtValorFondoCesantias.Text) & "','" & _
-                       Str(txtPorcentajeFondoCesantias.Text) & "','" & _
+                       Str(f_Val(txtValorFondoCesantias.Text)) & "','" & _
+                       Str(f_Val(txtPorcentajeFondoCesantias.Text)) & "','" & _
                        SqlTexto(cboClaseFondoCesantias.Text) & "','" & _
                        SqlTexto(txtCodigoPresupuesto.Text) & "','" & _
                        SqlTexto(txtCuentaPresupuesto.Text) & "','" & _
@@ -137,8 +137,8 @@ Public Class frmprimaserviciosregistro
                 f_intSQL("UPDATE nom_aporte_primaservicios SET " & _
                        "ide_seccion ='" & ItemData(cboSeccion) & "', " & _
                        "nom_aporte_primaservicios ='" & SqlTexto(txtFondoCesantias.Text) & "', " & _
-                       "val_aporte_primaservicios ='" & Str(txtValorFondoCesantias.Text) & "', " & _
-                       "por_aporte_primaservicios ='" & Str(txtPorcentajeFondoCesantias.Text) & "', " & _
+                       "val_aporte_primaservicios ='" & Str(f_Val(txtValorFondoCesantias.Text)) & "', " & _
+                       "por_aporte_primaservicios ='" & Str(f_Val(txtPorcentajeFondoCesantias.Text)) & "', " & _
                        "cla_aporte_primaservicios ='" & SqlTexto(cboClaseFondoCesantias.Text) & "', " & _
                        "cod_cuenta_presupuesto ='" & SqlTexto(txtCodigoPresupuesto.Text) & "', " & _
                        "nom_cuenta_presupuesto ='" & SqlTexto(txtCuentaPresupuesto.Text) & "', " & _
@@ -155,6 +155,7 @@ Public Class frmprimaserviciosregistro
                        "WHERE ide_aporte_primaservicios ='" & frmprimaservicios.dgvAporteCesantias.Rows(frmprimaservicios.dgvAporteCesantias.CurrentRow.Index).Cells("ide_aporte_primaservicios").Value & "'", cn, g_Tran)
                 g_Tran.Commit()
         End Select
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
@@ -173,7 +174,6 @@ Public Class frmprimaserviciosregistro
         On Error GoTo vError
         Call Guardar_Aporte_Cesantias()
 
-        Me.DialogResult = Windows.Forms.DialogResult.OK
 vError:
         If f_blnError("") Then
             DeshacerTransaccion(g_Tran)
@@ -233,8 +233,8 @@ vError:
 
         On Error GoTo vError
 
-        ' An emptied code returns here without clearing the account name already shown.
-        If txtCodigoPresupuesto.Text = "" Then Exit Sub
+        ' An emptied code clears the account name already shown and returns here.
+        If txtCodigoPresupuesto.Text = "" Then txtCuentaPresupuesto.Text = "" : Exit Sub
         'Bucar cuenta de presupuesto
         dtDatos = f_dtDataTable("SELECT ide_presupuesto, cod_cue, cod_equivalente, nom_cue, rec_mov FROM presupuesto WHERE (cod_cue = '" & SqlTexto(txtCodigoPresupuesto.Text) & "' OR cod_equivalente = '" & _
                                 SqlTexto(txtCodigoPresupuesto.Text) & "') AND anno_pre ='" & g_intAño & "' AND rec_mov = 'S'", g_strConexion)
@@ -283,7 +283,7 @@ vError:
 
         On Error GoTo vError
 
-        If txtCodigoDebitoCausacion.Text = "" Then Exit Sub
+        If txtCodigoDebitoCausacion.Text = "" Then txtCuentaDebitoCausacion.Text = "" : Exit Sub
         'Bucar cuenta de contabilidad
         dtDatos = f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov FROM contabilidad WHERE cod_cue = '" & SqlTexto(txtCodigoDebitoCausacion.Text) & "' AND anno_con ='" & g_intAño & "' AND rec_mov = 'S'", g_strConexion)
         If dtDatos.Rows.Count = 1 Then
@@ -306,7 +306,7 @@ vError:
 
         On Error GoTo vError
 
-        If txtCodigoCreditoCausacion.Text = "" Then Exit Sub
+        If txtCodigoCreditoCausacion.Text = "" Then txtCuentaCreditoCausacion.Text = "" : Exit Sub
         'Bucar cuenta de contabilidad
         dtDatos = f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov FROM contabilidad WHERE cod_cue = '" & SqlTexto(txtCodigoCreditoCausacion.Text) & "' AND anno_con ='" & g_intAño & "' AND rec_mov = 'S'", g_strConexion)
         If dtDatos.Rows.Count = 1 Then
@@ -350,7 +350,7 @@ vError:
 
         On Error GoTo vError
 
-        If txtCodigoBancoPago.Text = "" Then Exit Sub
+        If txtCodigoBancoPago.Text = "" Then txtCuentaBancoPago.Text = "" : Exit Sub
         'Bucar cuenta de contabilidad
         dtDatos = f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov FROM contabilidad WHERE cod_cue = '" & SqlTexto(txtCodigoBancoPago.Text) & "' AND anno_con ='" & g_intAño & "' AND rec_mov = 'S'", g_strConexion)
         If dtDatos.Rows.Count = 1 Then
