@@ -532,8 +532,8 @@ L0:
             'Aca va todo normal                
             g_Tran = cn.BeginTransaction
 
-            f_intSQL("INSERT INTO version(ruta) VALUES('" & _
-                     Replace(m_strVersion, "'", "''") & "')", cn, g_Tran)
+            f_intSQL("INSERT INTO version(ide_programa, nom_programa, ruta) VALUES('" & _
+                     17 & "','Nómina','" & Replace(m_strVersion, "'", "''") & "')", cn, g_Tran)
             g_Tran.Commit()
 
         Else  'Aca se modifica la ruta
