@@ -146,7 +146,7 @@ retornar:
                         Else
                             ' ToString follows the current culture, so numbers and dates come out
                             ' in the same regional format the grid value has.
-                            strResultadoEncabezado = strResultadoEncabezado & strCaracteresComilla & .Rows(intCantRows).Cells(intCantColumns).Value.ToString & strCaracteresComilla & chCaraterSeparador
+                            strResultadoEncabezado = strResultadoEncabezado & strCaracteresComilla & Replace(.Rows(intCantRows).Cells(intCantColumns).Value.ToString, strCaracteresComilla, strCaracteresComilla & strCaracteresComilla) & strCaracteresComilla & chCaraterSeparador
                         End If
                     Next
                     objTW.WriteLine(strResultadoEncabezado.Remove(strResultadoEncabezado.Length - 1, 1))
@@ -169,14 +169,15 @@ retornar:
             ' when every write above succeeded.
             objTW.Close()
 
+            MessageBox.Show(text:="Información exportada con éxito.", caption:=g_strApp, buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Information)
             Return True
 
         Catch ex As Exception
             MessageBox.Show(text:="Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbCrLf & "Origen: " & ex.Source & " " & vbCrLf & "Descripción: " & vbCrLf & ex.Message, caption:=g_strApp, buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Exclamation)
             Return False
         Finally
+            If objTW IsNot Nothing Then objTW.Close()
             objTW = Nothing
-            MessageBox.Show(text:="Información exportada con éxito.", caption:=g_strApp, buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Information)
         End Try
 
     End Function
@@ -288,7 +289,9 @@ retornar:
             Return True
 
         Catch ex As Exception : blnExportandoArchivoPlano = False : Return False
-        Finally : blnExportandoArchivoPlano = False : objTW = Nothing
+        Finally : blnExportandoArchivoPlano = False
+            If objTW IsNot Nothing Then objTW.Close()
+            objTW = Nothing
         End Try
 
     End Function
@@ -348,7 +351,7 @@ Salir:
             ' Opening the writer truncates any existing file, so from this point a failure leaves
             ' a partial file at the chosen path.
             objTW = New StreamWriter(path:=strArchivo, append:=False, encoding:=System.Text.Encoding.Default)
-            strTituloCaracteresEspecial = strTitulo
+            strTituloCaracteresEspecial = Replace(Replace(Replace(strTitulo, "&", "&amp;"), Chr(60), "&lt;"), Chr(62), "&gt;")
             Cursor.Current = Cursors.WaitCursor
 
             ''**** Escribiendo la cabecera y los estilos del documento Excel.****
@@ -481,7 +484,7 @@ Salir:
                         End If
                         ' Every data cell is typed String, so numbers in this export open in Excel
                         ' as text. The query overload is the one that types numbers and dates.
-                        strResultado = "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "String" & c & ">" & SrtTextoCelda & "                </Data></Cell>"
+                        strResultado = "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "String" & c & ">" & SrtTextoCelda & "</Data></Cell>"
                         objTW.WriteLine(strResultado)
                         objTW.Flush()
                     Next
@@ -525,14 +528,15 @@ Salir:
             ' succeeds.
             objTW.Close()
             Cursor.Current = Cursors.Arrow
+            MessageBox.Show(text:="Información exportada con éxito.", caption:=g_strApp, buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Information)
             Return True
 
         Catch ex As Exception
             MessageBox.Show(text:="Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbCrLf & "Origen: " & ex.Source & " " & vbCrLf & "Descripción: " & vbCrLf & ex.Message, caption:=g_strApp, buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Exclamation)
             Return False
         Finally
+            If objTW IsNot Nothing Then objTW.Close()
             objTW = Nothing
-            MessageBox.Show(text:="Información exportada con éxito.", caption:=g_strApp, buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Information)
         End Try
 
     End Function
@@ -604,7 +608,7 @@ Salir:
 
             ' Example: title "Nomina" with 1234 rows gives "Nomina - Registros (1,234)", with the
             ' group separator taken from the culture.
-            strTituloRegistros = strTitulo & " - Registros (" & FormatNumber(dtbExportar.Rows.Count, 0) & ")"
+            strTituloRegistros = Replace(Replace(Replace(strTitulo, "&", "&amp;"), Chr(60), "&lt;"), Chr(62), "&gt;") & " - Registros (" & FormatNumber(dtbExportar.Rows.Count, 0) & ")"
 
             ''**** Escribiendo la cabecera y los estilos del documento Excel.****
             Cursor.Current = Cursors.WaitCursor
@@ -652,14 +656,14 @@ Salir:
                     ' IsNumeric runs on the already escaped text. Examples: "1500" and "-5" become
                     ' Number cells, while "0123", "0" and "0.5" stay String because their first
                     ' character is "0", which keeps leading zeros in codes.
-                    If IsNumeric(strValorActualCelda) Then
+                    If IsNumeric(strValorActualCelda) AndAlso Double.TryParse(strValorActualCelda, System.Globalization.NumberStyles.AllowLeadingSign Or System.Globalization.NumberStyles.AllowDecimalPoint, System.Globalization.CultureInfo.InvariantCulture, Nothing) Then
                         If Mid(strValorActualCelda, 1, 1) <> "0" Then
                             strCuerpoDataTable = strCuerpoDataTable & "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "Number" & c & ">" & strValorActualCelda & "</Data></Cell>" & vbLf
                         Else
                             strCuerpoDataTable = strCuerpoDataTable & "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "String" & c & ">" & strValorActualCelda & "</Data></Cell>" & vbLf
                         End If
                     ElseIf IsDate(strValorActualCelda) Then
-                        strCuerpoDataTable = strCuerpoDataTable & "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "DateTime" & c & ">" & Format(CDate(strValorActualCelda), "dd/MM/yyyy") & "</Data></Cell>" & vbLf
+                        strCuerpoDataTable = strCuerpoDataTable & "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "DateTime" & c & ">" & CDate(strValorActualCelda).ToString("yyyy-MM-dd\THH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "</Data></Cell>" & vbLf
                     Else
                         strCuerpoDataTable = strCuerpoDataTable & "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "String" & c & ">" & strValorActualCelda & "</Data></Cell>" & vbLf
                     End If
@@ -792,7 +796,9 @@ Salir:
             Return True
 
         Catch ex As Exception : blnExportandoArchivoXML = False : Return False
-        Finally : blnExportandoArchivoXML = False : objTW = Nothing
+        Finally : blnExportandoArchivoXML = False
+            If objTW IsNot Nothing Then objTW.Close()
+            objTW = Nothing
         End Try
 
     End Function
