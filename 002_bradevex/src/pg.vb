@@ -66,6 +66,8 @@ Module pg
                             Else
                                 lcRetorno = lcRetorno & " con " & f_strNumeroPalabra(lcCadena, glbSubS, glbSubP, 1) & Space(1)
                             End If
+                        Else
+                            lcRetorno = lcRetorno & Space(1)
                         End If
 
                     Else
@@ -643,7 +645,7 @@ Lbl:
     End Function
 
     Public Function f_strCompletarCeros(ByRef Cadena As String, ByRef Longitud As Byte) As String
-        Dim iContador As Byte
+        Dim iContador As Integer
 
         ' Pads the trimmed text, so " 45" with 4 gives "0045". Cadena is changed in place, and
         ' text already at or past Longitud is returned untrimmed.
@@ -1251,10 +1253,15 @@ Lbl:
 
         Try
             strFechaSalida = ""
-            ' Fecha is read late-bound through .text, so only objects with a Text property get
-            ' past this line. Anything else raises, and the Catch returns "NULL".
-            If Fecha.text = "" Or Fecha.ToString.Length = 0 Or Fecha.ToString.ToUpper = "NULL" Then Return "NULL"
-            strFechaSalida = Fecha.text
+            ' A Date value is read directly. Any other Fecha is read late-bound through .text, so
+            ' only objects with a Text property get past this line. Anything else raises, and the
+            ' Catch returns "NULL".
+            If TypeOf Fecha Is Date Then
+                strFechaSalida = CDate(Fecha).ToString
+            Else
+                If Fecha.text = "" Or Fecha.ToString.Length = 0 Or Fecha.ToString.ToUpper = "NULL" Then Return "NULL"
+                strFechaSalida = Fecha.text
+            End If
 
             ' "NULL" comes back unquoted so it can go straight into the SQL text.
             If Not IsDate(strFechaSalida) Then Return "NULL"
@@ -1311,22 +1318,28 @@ Lbl:
 
     Public Function Image2Bytes(img As Image) As Byte()
         Dim sTempFileName As String = System.IO.Path.GetTempFileName()
+        Dim fs As System.IO.FileStream = Nothing
 
-        ' Save image to temporary file.
-        Dim fs As New System.IO.FileStream(sTempFileName, IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite)
-        ' The stored bytes are BMP whatever the source format, read back whole from a temporary
-        ' file.
-        img.Save(fs, System.Drawing.Imaging.ImageFormat.Bmp)
+        Try
+            ' Save image to temporary file.
+            fs = New System.IO.FileStream(sTempFileName, IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite)
+            ' The stored bytes are BMP whatever the source format, read back whole from a temporary
+            ' file.
+            img.Save(fs, System.Drawing.Imaging.ImageFormat.Bmp)
 
-        ' Resets the stream back to the beginning.
-        fs.Position = 0
+            ' Resets the stream back to the beginning.
+            fs.Position = 0
 
-        ' Copy file to a byte array.
-        Dim iSize As Integer = fs.Length
-        Dim b(iSize - 1) As Byte
-        fs.Read(b, 0, iSize)
-        fs.Close()
-        Return b
+            ' Copy file to a byte array.
+            Dim iSize As Integer = fs.Length
+            Dim b(iSize - 1) As Byte
+            fs.Read(b, 0, iSize)
+            fs.Close()
+            Return b
+        Finally
+            If fs IsNot Nothing Then fs.Close()
+            System.IO.File.Delete(sTempFileName)
+        End Try
     End Function
 
     Public Function Bytes2Image(bytes As Byte()) As Image
@@ -1350,20 +1363,26 @@ Lbl:
 
     Public Function Icon2Bytes(img As Icon) As Byte()
         Dim sTempFileName As String = System.IO.Path.GetTempFileName()
+        Dim fs As System.IO.FileStream = Nothing
 
-        ' Save image to temporary file.
-        Dim fs As New System.IO.FileStream(sTempFileName, IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite)
-        img.Save(fs)
+        Try
+            ' Save image to temporary file.
+            fs = New System.IO.FileStream(sTempFileName, IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite)
+            img.Save(fs)
 
-        ' Resets the stream back to the beginning.
-        fs.Position = 0
+            ' Resets the stream back to the beginning.
+            fs.Position = 0
 
-        ' Copy file to a byte array.
-        Dim iSize As Integer = fs.Length
-        Dim b(iSize - 1) As Byte
-        fs.Read(b, 0, iSize)
-        fs.Close()
-        Return b
+            ' Copy file to a byte array.
+            Dim iSize As Integer = fs.Length
+            Dim b(iSize - 1) As Byte
+            fs.Read(b, 0, iSize)
+            fs.Close()
+            Return b
+        Finally
+            If fs IsNot Nothing Then fs.Close()
+            System.IO.File.Delete(sTempFileName)
+        End Try
     End Function
 
     Public Function Bytes2Icon(bytes As Byte()) As Icon
