@@ -15,14 +15,16 @@ Module Procedimientos
 
         On Error GoTo Err_Handler
 
-        strSQL = "SELECT " & CampoDevolver & " FROM " & Tabla
+        strSQL = "SELECT MAX(" & CampoDevolver & ") FROM " & Tabla
         ds = f_dsDataSet(strSQL, Tabla, cn, g_Transaccion)
         tb = ds.Tables(0)
 
-        If tb.Rows.Count <> 0 Then
-            ' Only the first row is used, and with no rows the result stays Nothing. Ex.: a key of
+        If tb.Rows.Count <> 0 AndAlso Not IsDBNull(tb.Rows(0).Item(0)) Then
+            ' The highest key is used, and an empty table gives the first code. Ex.: a key of
             ' 41 returns "42".
             f_strCodigo = tb.Rows(0).Item(0) + 1
+        Else
+            f_strCodigo = "1"
         End If
         tb = Nothing
         Exit Function
@@ -54,9 +56,9 @@ Err_Handler:
         wMes = Month(Fecha)
         wAño = Year(Fecha)
         For wdt = 28 To 32
-            ' The string is read day-first, so this depends on the current culture's date order.
-            ' Day 32 never parses, so the loop stops by then. Ex.: 30/2/2024 fails, giving 29.
-            If Not IsDate(wdt & "/" & wMes & "/" & wAño) Then
+            ' The day is checked against the month's length, whatever the current culture.
+            ' Day 32 never exists, so the loop stops by then. Ex.: 30/2/2024 fails, giving 29.
+            If wdt > Date.DaysInMonth(wAño, wMes) Then
                 wUltimo = wdt - 1
                 Exit For
             Else
