@@ -142,6 +142,7 @@ Public Class frmArticulo
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
                 tsmCerrar.Image = frmImg.img.Images.Item("cerrar")
+                tsb = CType(.Items.Item("tsbBuscar"), ToolStripButton)
 
             Else
                 .Items.Item("tsbNuevo").Dispose()
@@ -256,11 +257,12 @@ Public Class frmArticulo
     End Sub
 
     Public Sub btnBuscar_Click(sender As System.Object, e As System.EventArgs) Handles btnBuscar.Click
-        ' A null or non-date fec_vencimiento makes CDate throw and jumps to L0, so later rows stay
-        ' uncoloured and the permission check below is skipped.
+        ' Rows with a null or non-date fec_vencimiento are skipped, so CDate only sees dates and
+        ' the permission check below still runs.
         On Error GoTo L0
         Me.BuscarArticulo()
         For q As Integer = 0 To Me.dgvArticulo.Rows.Count - 1
+            If Not IsDate(Me.dgvArticulo.Rows(q).Cells.Item("fec_vencimiento").Value) Then Continue For
             Dim Mes As Integer = Month(CDate(Me.dgvArticulo.Rows(q).Cells.Item("fec_vencimiento").Value))
             Dim año As Integer = Year(CDate(Me.dgvArticulo.Rows(q).Cells.Item("fec_vencimiento").Value))
             Dim dias As Integer = DateDiff(DateInterval.Day, Now, CDate(Me.dgvArticulo.Rows(q).Cells.Item("fec_vencimiento").Value))
@@ -406,19 +408,19 @@ L0:
                 .txtAccesorio.Text = dt_articulo.Rows(0).Item("acc_articulo")
                 .txtCaracteristica.Text = dt_articulo.Rows(0).Item("car_articulo")
 
-                If f_strNulo(dt_articulo.Rows(0).Item("vendido") = "S") Then
+                If f_strNulo(dt_articulo.Rows(0).Item("vendido")) = "S" Then
                     .chkvendido.Checked = True
                 Else
                     .chkvendido.Checked = False
                 End If
 
-                If f_strNulo(dt_articulo.Rows(0).Item("comprado") = "S") Then
+                If f_strNulo(dt_articulo.Rows(0).Item("comprado")) = "S" Then
                     .chkcomprado.Checked = True
                 Else
                     .chkcomprado.Checked = False
                 End If
 
-                If f_strNulo(dt_articulo.Rows(0).Item("activo") = "S") Then
+                If f_strNulo(dt_articulo.Rows(0).Item("activo")) = "S" Then
                     .chkactivo.Checked = True
                 Else
                     .chkactivo.Checked = False
@@ -426,21 +428,21 @@ L0:
 
                 ' Stored codes are 1-based and the combo index is 0-based, so estado 1 selects the
                 ' first item and estado 3 the third.
-                .cboestado.SelectedIndex = f_strNulo(dt_articulo.Rows(0).Item("estado") - 1)
-                .cboabas.SelectedIndex = f_strNulo(dt_articulo.Rows(0).Item("abastecimiento") - 1)
-                .cbodeabas.SelectedIndex = f_strNulo(dt_articulo.Rows(0).Item("deabastecimiento") - 1)
+                .cboestado.SelectedIndex = Val(f_strNulo(dt_articulo.Rows(0).Item("estado"))) - 1
+                .cboabas.SelectedIndex = Val(f_strNulo(dt_articulo.Rows(0).Item("abastecimiento"))) - 1
+                .cbodeabas.SelectedIndex = Val(f_strNulo(dt_articulo.Rows(0).Item("deabastecimiento"))) - 1
 
                 .txtplazo.Text = (dt_articulo.Rows(0).Item("plazo_fabricacion"))
                 .txtplazocliente.Text = (dt_articulo.Rows(0).Item("plazo_entrega"))
                 .txtgarantia.Text = (dt_articulo.Rows(0).Item("garantia"))
 
-                If f_strNulo(dt_articulo.Rows(0).Item("fabricar") = "S") Then
+                If f_strNulo(dt_articulo.Rows(0).Item("fabricar")) = "S" Then
                     .chkfabricar.Checked = True
                 Else
                     .chkfabricar.Checked = False
                 End If
 
-                If f_strNulo(dt_articulo.Rows(0).Item("bajo_pedido") = "S") Then
+                If f_strNulo(dt_articulo.Rows(0).Item("bajo_pedido")) = "S" Then
                     .chkpedido.Checked = True
                 Else
                     .chkpedido.Checked = False
