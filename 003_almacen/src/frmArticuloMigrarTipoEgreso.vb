@@ -123,6 +123,10 @@ siguiente:
         For intFilaM = dgvMigrar.RowCount - 1 To 0 Step -1
             If dgvMigrar.Rows(intFilaM).Cells("cod_articulo").Value = "" Then dgvMigrar.Rows.RemoveAt(intFilaM)
         Next
+        TituloExamen()
+        For intFila = 0 To dgvAsignar.Rows.Count - 1
+            dgvAsignar.Rows(intFila).Cells("numero_a").Value = intFila + 1
+        Next
     End Sub
 
     Private Sub btnRemover_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemover.Click
@@ -194,6 +198,7 @@ siguiente:
         For intFilaM = dgvAsignar.RowCount - 1 To 0 Step -1
             If dgvAsignar.Rows(intFilaM).Cells("cod_articulo1").Value = "" Then dgvAsignar.Rows.RemoveAt(intFilaM)
         Next
+        TituloExamen()
     End Sub
     ''' <summary>
     ''' The shared toolbar is rebuilt each time the form is activated and torn down on Deactivate.
