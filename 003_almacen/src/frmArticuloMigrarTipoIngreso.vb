@@ -123,6 +123,10 @@ Public Class frmArticuloMigrarTipoIngreso
                     dgvMigrar.Rows(b).Cells("cod_articulo").Value = ""
                 End If
             Next
+            TituloExamen()
+            For a = 0 To dgvAsignar.Rows.Count - 1
+                dgvAsignar.Rows(a).Cells("numero_a").Value = a + 1
+            Next
         End If
         ' Walks backwards so removing a marked row doesn't shift the rows still to be checked. A
         ' row whose code was already empty is removed as well.
@@ -134,7 +138,7 @@ Public Class frmArticuloMigrarTipoIngreso
         Next
     End Sub
     Private Sub btnRemover_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemover.Click
-        Dim a As Integer
+        Dim a, b As Integer
         If dgvAsignar.RowCount = 0 Then Exit Sub
         If dgvAsignar.RowCount > 0 Then
             ' If the article is already listed on the left it is only dropped from the right, so
@@ -143,6 +147,10 @@ Public Class frmArticuloMigrarTipoIngreso
 
                 If dgvAsignar.Rows(dgvAsignar.CurrentRow.Index).Cells("cod_articulo1").Value = dgvMigrar.Rows(a).Cells("cod_articulo").Value Then
                     dgvAsignar.Rows.RemoveAt(dgvAsignar.CurrentRow.Index)
+                    TituloExamen()
+                    For b = 0 To dgvAsignar.Rows.Count - 1
+                        dgvAsignar.Rows(b).Cells("numero_a").Value = b + 1
+                    Next
                     Exit Sub
                 End If
             Next
@@ -213,6 +221,7 @@ Public Class frmArticuloMigrarTipoIngreso
 
             End If
         Next
+        TituloExamen()
     End Sub
     Private Sub frmRecaudoTipoMigrarAño_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ts.Visible = True
