@@ -113,6 +113,7 @@ Public Class frmArticuloMigrarvnr
                     dgvAsignar.Rows.Add()
                     vrow = dgvAsignar.Rows(dgvAsignar.RowCount - 1)
 
+                    vrow.Cells.Item("numero_a").Value = dgvAsignar.RowCount
                     vrow.Cells.Item("cod_articulo1").Value = dgvMigrar.Item("cod_articulo", i).Value
                     vrow.Cells.Item("nom_articulo1").Value = dgvMigrar.Item("nom_articulo", i).Value
                     vrow.Cells.Item("nom_tipo_ingreso1").Value = dgvMigrar.Item("nom_tipo_ingreso", i).Value
@@ -132,6 +133,7 @@ Public Class frmArticuloMigrarvnr
         For i = dgvMigrar.RowCount - 1 To 0 Step -1
             If dgvMigrar.Rows(i).Cells.Item("cod_articulo").Value = "" Then dgvMigrar.Rows.RemoveAt(i)
         Next
+        TituloExamen()
 
     End Sub
 
@@ -215,6 +217,7 @@ Public Class frmArticuloMigrarvnr
         For i = dgvAsignar.RowCount - 1 To 0 Step -1
             If dgvAsignar.Rows(i).Cells.Item("cod_articulo1").Value = "" Then dgvAsignar.Rows.RemoveAt(i)
         Next
+        TituloExamen()
 
     End Sub
 
@@ -239,14 +242,11 @@ Public Class frmArticuloMigrarvnr
 
             'Eliminar todos los enlaces contables para luego insertarlos a todos
             g_Tran = cn.BeginTransaction
-            ' The delete is committed in its own transaction before the inserts begin, so a
-            ' failure in the insert loop rolls back only the inserts and the deleted rows stay
-            ' deleted.
+            ' The delete and the inserts share one transaction, so a failure in the insert loop
+            ' rolls back the delete as well.
             m_strSQL = "DELETE FROM alm_articulo_vna_contabilidad "
             Call SqlS.f_intSQL(m_strSQL, cn, g_Tran)
-            g_Tran.Commit()
 
-            g_Tran = cn.BeginTransaction
             ' Only cod_articulo1 is read from the target grid. Number, name and income type are
             ' for display and are not stored.
             For i = 0 To dgvAsignar.RowCount - 1
