@@ -62,9 +62,9 @@ Partial Public Class frmArticuloRegistro
                 "garantia='" & escapar(txtgarantia.Text) & "', " & _
                 "fabricar='" & IIf(chkfabricar.Checked = True, "S", "N") & "', " & _
                 "bajo_pedido='" & IIf(chkpedido.Checked = True, "S", "N") & "', " & _
-                "volumen='" & Str(txtvolumen.Text) & "', " & _
-                "peso_bruto='" & Str(txtpesobruto.Text) & "', " & _
-                "peso_neto='" & Str(txtpesoneto.Text) & "', " & _
+                "volumen='" & Str(f_Val(txtvolumen.Text)) & "', " & _
+                "peso_bruto='" & Str(f_Val(txtpesobruto.Text)) & "', " & _
+                "peso_neto='" & Str(f_Val(txtpesoneto.Text)) & "', " & _
                 "bloque='" & escapar(txtbloque.Text) & "', " & _
                 "cuerpo='" & escapar(txtcuerpo.Text) & "', " & _
                 "estante='" & escapar(txtestante.Text) & "', " & _
@@ -126,7 +126,7 @@ Partial Public Class frmArticuloRegistro
         ' Unlike the two blocks above, this runs for both new and edited articles.
         For c = 0 To dgvvna.RowCount - 1
             With dgvvna.Rows(c)
-                If .Cells("aplica1").Value = True Then
+                If .Cells("aplica1").Value = True AndAlso Not (g_blnEditando AndAlso f_blnEncontrado("alm_articulo_vna_contabilidad", "cod_articulo='" & escapar(txtCodigoArticuloServicio.Text) & "'", "cod_articulo", g_strConexion)) Then
                     f_intSQL("INSERT INTO alm_articulo_vna_contabilidad(ide_registro, cod_articulo,debito_codigo, debito_cuenta, credito_codigo, credito_cuenta) VALUES ('" & f_strMaximoMas1("alm_articulo_vna_contabilidad", "ide_registro", cn, g_Transaccion) & "','" & escapar(txtCodigoArticuloServicio.Text) & "','" & "" & "','" & "" & "','" & "" & "','" & "" & "')", cn, g_Transaccion)
                 End If
             End With
