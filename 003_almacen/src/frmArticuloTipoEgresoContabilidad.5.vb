@@ -332,7 +332,7 @@ L0:
             If txtcuentacosto.Text = "" Then
                 btnSeleccionarCodigocosto.Focus()
             Else
-                txtcodigocosto.Focus()
+                txtcodigodescuentos.Focus()
             End If
         End If
     End Sub
