@@ -154,7 +154,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
             If Me.txtcuentadescuentosniif.Text = "" Then
                 Me.btnSeleccionarCodigodescuentosniif.Focus()
             Else
-                Me.txtcodigodescuentosniif.Focus()
+                Me.btnAsignar.Focus()
             End If
         End If
 
