@@ -220,9 +220,9 @@ L0:
     Public Sub BuscarCodigoDebitoniif()
         Dim dttCodigo As DataTable
         On Error GoTo L0
-        dttCodigo = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue= '" & f_strSQLTexto(txtCodigoDebitoniif.Text) & "' AND tradicional = 'S' and anno_con = " & g_intAñoProcesar & "", g_strConexion)
+        dttCodigo = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif= '" & f_strSQLTexto(txtCodigoDebitoniif.Text) & "' AND cod_cue_niif > '0' and anno_con = " & g_intAñoProcesar & "", g_strConexion)
         If dttCodigo.Rows.Count > 1 Then
-            dttCodigo = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue ='" & f_strSQLTexto(txtCodigoDebitoniif.Text) & "' AND anno_con = " & g_intAñoProcesar & " " & " AND cod_cue_niif > '0' and aux_ter = 'S'", g_strConexion)
+            dttCodigo = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue_niif ='" & f_strSQLTexto(txtCodigoDebitoniif.Text) & "' AND anno_con = " & g_intAñoProcesar & " " & " AND cod_cue_niif > '0' and aux_ter = 'S'", g_strConexion)
         End If
         If dttCodigo.Rows.Count Then
             If dttCodigo.Rows(0)("Rec_Mov") = "N" And dttCodigo.Rows(0)("Aux_Ter") = "N" Then
