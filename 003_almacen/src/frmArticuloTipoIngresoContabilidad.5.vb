@@ -117,7 +117,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
             If Me.txtCuentaCreditoniif.Text = "" Then
                 btnSeleccionarCodigoCreditoniif.Focus()
             Else
-                Me.txtCuentaIVAniif.Focus()
+                Me.txtCodigoIVAniif.Focus()
             End If
         End If
     End Sub
