@@ -392,7 +392,7 @@ L0:
             MsgBox("Debe ingresar la cuenta contable debito.", vbInformation, My.Application.Info.ProductName)
             txtCodigoDebito.Focus()
             Exit Function
-        ElseIf txtporcentajegasto.Text = 0 And txtvalorgasto.Text = 0 Then
+        ElseIf f_Val(txtporcentajegasto.Text) = 0 And f_Val(txtvalorgasto.Text) = 0 Then
             MsgBox("Debe ingresar gasto de ventas.", vbInformation, My.Application.Info.ProductName)
             txtvalorgasto.Focus()
             Exit Function
@@ -451,8 +451,8 @@ L0:
                     .Rows(i).Cells("vnr").Value = f_Val(.Rows(i).Cells("valor_estimado").Value) - f_Val(.Rows(i).Cells("valor_gasto").Value)
                 Else
                     ' The two cells hold the text copied from the expense boxes at assignment. The
-                    ' multiplication converts that text to numbers.
-                    .Rows(i).Cells("valor_gasto").Value = Math.Round(f_Val(.Rows(i).Cells("porcentaje").Value * .Rows(i).Cells("porcentaje_gasto").Value), 2)
+                    ' values are converted to numbers before the multiplication.
+                    .Rows(i).Cells("valor_gasto").Value = Math.Round(f_Val(.Rows(i).Cells("porcentaje").Value) * f_Val(.Rows(i).Cells("porcentaje_gasto").Value), 2)
                     .Rows(i).Cells("vnr").Value = Math.Round(f_Val(.Rows(i).Cells("valor_estimado").Value) - f_Val(.Rows(i).Cells("valor_gasto").Value), 2)
                 End If
 
