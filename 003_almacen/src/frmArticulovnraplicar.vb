@@ -271,6 +271,7 @@ Err_btnBuscar_Click:
     ' when calcular_vnr returns.
     g_Tran = cn.BeginTransaction
 
+    total = 0
     calcular_vnr()
 
     If correcto = 1 Then
@@ -461,8 +462,11 @@ Err_TsmGuardar:
   ''' </summary>
   Private Sub afecta_contabilidad()
 
+    correcto = 0
     GuardarEncabezadoContabilidadniif()
-    GuardarDetallesContabilidadniif()
+    If ejecuta = "1" Then
+      GuardarDetallesContabilidadniif()
+    End If
 
   End Sub
 
@@ -526,6 +530,7 @@ Err_TsmGuardar:
 
     With dgvArticulo
       correcto = 0
+      intConsecutivoItem = 1
       For fila = 0 To .RowCount - 1
 
         ' Verificar si el artículo aplica
@@ -536,7 +541,6 @@ Err_TsmGuardar:
           If f_Val(.Rows(fila).Cells("total_ajustes").Value) > 0 And dgvArticulo("aplica_vnr", fila).Value = True Then
 
             'Guarda el Detalle de Contabilidad inicio
-            intConsecutivoItem = 1
             ' This is the first line of the pair: total_ajustes is credited to the row's credit
             ' account, with tradicional 'S'.
             f_intSQL("INSERT INTO CON_DETALLE_MOVIMIENTO(ide_det, id_enc, cod_ter, item, cod_cue, " &
@@ -570,7 +574,8 @@ Err_TsmGuardar:
   ''' <summary>
   ''' For each row with stock above zero, diferencia is valor_estimado minus vnr. When diferencia is
   ''' positive, total_ajustes is diferencia times existencias. For example, 12 - 10 = 2, and 2 * 5
-  ''' units = 10. Rows failing either test keep whatever total_ajustes they already had.
+  ''' units = 10. Rows with no stock keep whatever total_ajustes they already had; rows whose
+  ''' diferencia is not positive get zero.
   ''' </summary>
   Public Sub calcular_vnr()
     Dim ii As Integer
@@ -589,14 +594,20 @@ Err_TsmGuardar:
 
             .Rows(ii).Cells("total_ajustes").Value = f_Val(.Rows(ii).Cells("diferencia").Value * .Rows(ii).Cells("existencias").Value)
 
+          Else
+
+            .Rows(ii).Cells("total_ajustes").Value = 0
+
           End If
 
         End If
 
-        ' This sits outside both tests, so every row's total_ajustes is added to total. Total
-        ' becomes the header's debit, credit and document value. It is reset to zero only after a
-        ' successful commit.
-        total = total + f_Val(.Rows(ii).Cells("total_ajustes").Value)
+        ' Only rows whose aplica_vnr box is checked add their total_ajustes to total. Total
+        ' becomes the header's debit, credit and document value. It is reset to zero before each
+        ' calculation and after a successful commit.
+        If dgvArticulo("aplica_vnr", ii).Value = True Then
+          total = total + f_Val(.Rows(ii).Cells("total_ajustes").Value)
+        End If
 
       Next ii
 
