@@ -238,6 +238,8 @@ Public Class frmCalculo
                                  "' WHERE ide_inventario =" & dtKardex.Rows(lngFiladKardex).Item("ide_inventario"), cn, g_Transaccion) = 0 Then
                     End If
 
+                    g_Transaccion.Commit()
+
                 Case Else
                     lblNombreMovimiento.Text = "Movimiento egreso: "
 
@@ -270,6 +272,7 @@ Public Class frmCalculo
                                                      "' WHERE ide_inventario =" & dtKardex.Rows(lngFiladKardex).Item("ide_inventario"), cn, g_Transaccion) = 0 Then
                         End If
 
+                        g_Transaccion.Commit()
                     End If
 
                     lblNombreMovimiento.Text = "Movimiento Factura bienes: "
@@ -283,6 +286,7 @@ Public Class frmCalculo
                                                      "', can_existencia ='" & m_lngExistenciaAnterior &
                                                      "' WHERE ide_inventario =" & dtKardex.Rows(lngFiladKardex).Item("ide_inventario"), cn, g_Transaccion) = 0 Then
                         End If
+                        g_Transaccion.Commit()
                     End If
 
                     lblNombreMovimiento.Text = "Movimiento Factura Anulada: "
