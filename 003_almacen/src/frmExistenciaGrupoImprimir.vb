@@ -159,8 +159,8 @@ Public Class frmExistenciaGrupoImprimir
         'Borrar preliminarmente si existe
         f_intSQL("DELETE FROM alm_existencia_grupo_subgrupo WHERE ide_registro ='" & m_lngIdeRegistro & "'", cn, g_Transaccion)
 
-        ' Also removes staged rows whose fec_registro is earlier than the server's current time.
-        f_intSQL("DELETE FROM alm_existencia_grupo_subgrupo WHERE fec_registro < getdate()", cn, g_Transaccion)
+        ' Also removes staged rows whose fec_registro is earlier than today.
+        f_intSQL("DELETE FROM alm_existencia_grupo_subgrupo WHERE fec_registro < CAST(getdate() AS DATE)", cn, g_Transaccion)
 
         g_Transaccion.Commit()
 L0:
