@@ -153,6 +153,7 @@ L0:
                 tsb = New ToolStripButton
                 tsb.Name = "tsbCerrar" : tsb.Text = "Cerrar" : tsb.Image = frmImg.img.Images("cerrar") : AddHandler tsb.Click, AddressOf tsmCerrar_Click : .Items.Add(tsb)
                 tsmCerrar.Image = frmImg.img.Images("cerrar")
+                tsb = .Items("tsbBuscar")
             Else
                 .Items.Item("tsbNuevo").Dispose()
                 .Items.Item("tsbSep1").Dispose()
