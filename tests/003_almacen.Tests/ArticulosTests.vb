@@ -98,4 +98,42 @@ Public Class ArticulosTests
         Assert.Equal(n & "1/PROVEEDOR " & n & ";" & m & "2/PROVEEDOR " & m,
                      Valor("SELECT GROUP_CONCAT(CONCAT(nit_ter, '/', nom_ter) ORDER BY nit_ter SEPARATOR ';') FROM alm_articulo_provedor WHERE cod_articulo=@p0", "A" & n))
     End Sub
+
+    ''' <summary>Modificar and Aceptar on a saved article: its VNR link is not inserted a second time, and a weight with
+    ''' decimals (shown as 2,5000) is saved back as 2.5.</summary>
+    <Fact>
+    Public Sub Articulo_AlModificarloNoDuplicaSuEnlaceVnr()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Catalogos(n)
+        Ui.Run(Sub(a)
+                   Dim f = Abrir(Frm.frmArticulo)
+                   a.OnForm = Dialogo(Of frmArticuloRegistro)(Sub(r)
+                                                                  Llenar(r, n)
+                                                                  r.btnAceptar.PerformClick()
+                                                              End Sub)
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Ui.Pump()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_articulo_vna_contabilidad WHERE cod_articulo=@p0", "A" & n))
+        Ejecutar("UPDATE alm_articulo SET peso_bruto=2.5 WHERE cod_articulo=@p0", "A" & n)
+        Dim mensajes = Ui.Run(Sub(a)
+                                  Dim f = Abrir(Frm.frmArticulo)
+                                  Ui.Ctl(Of RadioButton)(f, "rbtCodigo").Checked = True
+                                  Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = "A" & n
+                                  Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()
+                                  Dim g = Ui.Ctl(Of DataGridView)(f, "dgvArticulo")
+                                  Assert.Equal(1, g.RowCount)
+                                  g.CurrentCell = g.Rows(0).Cells("cod_articulo")
+                                  a.OnForm = Dialogo(Of frmArticuloRegistro)(Sub(r)
+                                                                                 r.mskFechaven.Text = "31/12/2027" : r.mskfechaingreso.Text = "01/02/2026"
+                                                                                 r.btnAceptar.PerformClick()
+                                                                             End Sub)
+                                  Ui.Item(f, "tsmModificar").PerformClick()
+                                  Ui.Pump()
+                              End Sub, DialogResult.Yes).Messages
+        Assert.Equal({"Desea guardar los cambios realizados?"}, mensajes.ToArray())
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_articulo_vna_contabilidad WHERE cod_articulo=@p0", "A" & n))
+        Assert.Equal(2.5, CDbl(Valor("SELECT peso_bruto FROM alm_articulo WHERE cod_articulo=@p0", "A" & n)))
+    End Sub
 End Class

@@ -113,4 +113,33 @@ Public Class EnlacesContablesTests
         Dim enc = Valor("SELECT d.id_enc FROM con_detalle_movimiento d JOIN con_encabezado_movimiento e ON e.id_enc = d.id_enc WHERE e.cod_tmc='VNR' AND d.des_det=@p0", "C" & n)
         Assert.Equal("500/500", Valor("SELECT CONCAT(ROUND(SUM(CASE WHEN cod_cue='6135' THEN deb_det END)), '/', ROUND(SUM(CASE WHEN cod_cue='1435' THEN cre_det END))) FROM con_detalle_movimiento WHERE id_enc=@p0", enc))
     End Sub
+
+    ''' <summary>Two articles, Calcular clicked twice before Guardar: the voucher header carries the adjustments once (500 +
+    ''' 600) and its four lines are numbered 1 to 4.</summary>
+    <Fact>
+    Public Sub AplicaVnr_CalcularDosVecesNoDuplicaElTotal()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Articulo(n)
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, pre_articulo, val_promedio, can_articulo) VALUES (@p0, @p1, @p2, 'C', 1000, 700, 2)", "C" & n & "B", "ARTICULO C" & n & "B", "A" & n & "01")
+        Ejecutar("UPDATE alm_articulo SET can_articulo=5 WHERE cod_articulo=@p0", "C" & n)
+        Ejecutar("INSERT INTO alm_articulo_vna_contabilidad (ide_registro, cod_articulo, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, valor_estimado, vna) VALUES (@p0, @p1, '6135', 'COMERCIO', '1435', 'MERCANCIAS', 1500, 1400), (@p2, @p3, '6135', 'COMERCIO', '1435', 'MERCANCIAS', 1000, 700)", CStr(n), "C" & n, CStr(n) & "1", "C" & n & "B")
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Frm.frmArticulovnraplicar)
+                           Ui.Ctl(Of RadioButton)(f, "rbtCodigo").Checked = True
+                           Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = "C" & n
+                           Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()
+                           Assert.Equal(2, Ui.Ctl(Of DataGridView)(f, "dgvArticulo").RowCount)
+                           Dim todo = Ui.Ctl(Of CheckBox)(f, "chkseleccionartodovna")
+                           todo.Checked = False : todo.Checked = True
+                           Ui.Ctl(Of MaskedTextBox)(f, "mskfechacomprobante").Text = "01/01/2026"
+                           Ui.Ctl(Of Button)(f, "btnAsignar").PerformClick()
+                           Ui.Ctl(Of Button)(f, "btnAsignar").PerformClick()
+                           Ui.Ctl(Of Button)(f, "btnguardar").PerformClick()
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("Comprobante contable realizado con exito", a.Messages)
+        Dim enc = Valor("SELECT d.id_enc FROM con_detalle_movimiento d JOIN con_encabezado_movimiento e ON e.id_enc = d.id_enc WHERE e.cod_tmc='VNR' AND d.des_det=@p0", "C" & n)
+        Assert.Equal("1100/1100/1100", Valor("SELECT CONCAT(ROUND(deb_enc), '/', ROUND(cre_enc), '/', ROUND(vlr_doc)) FROM con_encabezado_movimiento WHERE id_enc=@p0", enc))
+        Assert.Equal("1,2,3,4", Valor("SELECT GROUP_CONCAT(item ORDER BY item) FROM con_detalle_movimiento WHERE id_enc=@p0", enc))
+    End Sub
 End Class
