@@ -334,7 +334,10 @@ fin:
     Private Sub txtCodigoCreditoCausacion_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtCodigoCreditoCausacion.TextChanged
         On Error GoTo fin
 
-        If txtCodigoCreditoCausacion.Text = "" Then Exit Sub
+        If txtCodigoCreditoCausacion.Text = "" Then
+            txtCuentaCreditoCausacion.Text = ""
+            Exit Sub
+        End If
         Dim dttDatos As DataTable = SqlS.f_dtDataTable( _
          "SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov FROM contabilidad " & _
          "WHERE cod_cue = '" & Replace(txtCodigoCreditoCausacion.Text, "'", "''") & "' AND anno_con ='" & g_intAño & "' AND rec_mov = 'S'", g_strConexion)
@@ -402,7 +405,10 @@ fin:
     Private Sub txtCodigoBanco_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtCodigoBanco.TextChanged
         On Error GoTo fin
 
-        If txtCodigoBanco.Text = "" Then Exit Sub
+        If txtCodigoBanco.Text = "" Then
+            txtCuentaBanco.Text = ""
+            Exit Sub
+        End If
         Dim dttDatos As DataTable = SqlS.f_dtDataTable( _
          "SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov FROM contabilidad " & _
          "WHERE cod_cue = '" & Replace(txtCodigoBanco.Text, "'", "''") & "' AND anno_con ='" & g_intAño & "' AND rec_mov = 'S'", g_strConexion)
