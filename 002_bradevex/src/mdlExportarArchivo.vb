@@ -445,7 +445,7 @@ Salir:
                     strColumnEx = Replace(strColumnEx, Chr(34), "&quot;")
                     strColumnEx = Replace(strColumnEx, "'", "&apos;")
                     ' All header cells are typed String with style s66.
-                    strResultado = "                <Cell ss:StyleID=" & c & "s66" & c & "><Data ss:Type=" & c & "String" & c & ">" & strColumnEx & "                </Data></Cell>"
+                    strResultado = "                <Cell ss:StyleID=" & c & "s66" & c & "><Data ss:Type=" & c & "String" & c & ">" & strColumnEx & "</Data></Cell>"
                     objTW.WriteLine(strResultado)
                     objTW.Flush()
                 Next
