@@ -177,6 +177,8 @@ Err_Renamed:
             Case True
                 g_Tran = cn.BeginTransaction
                 cmd.Transaction = g_Tran
+                cmd.Parameters.AddWithValue("@novedad", frmNovedadprimas.dgvNovedadBonificacion.Rows(frmNovedadprimas.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_primas").Value)
+                cmd.CommandText &= " AND ide_novedad_primas <> @novedad"
 
                 ' In edit mode the transaction is already open when this check runs, so the
                 ' duplicate branch must roll back before exiting.
@@ -187,8 +189,16 @@ Err_Renamed:
                 End If
 
                 cmd.CommandText = "UPDATE nom_novedad_primas SET ide_periodo = @periodo, ide_primas = @primas, cod_tercero = @tercero, " & _
-                                  "can_primas = @cantidad, val_novedad_primas = @valor WHERE ide_novedad_primas = @novedad"
-                cmd.Parameters.AddWithValue("@novedad", frmNovedadprimas.dgvNovedadBonificacion.Rows(frmNovedadprimas.dgvNovedadBonificacion.CurrentRow.Index).Cells("ide_novedad_primas").Value)
+                                  "can_primas = @cantidad, val_novedad_primas = @valor, cod_cuenta_presupuesto = @cod_cuenta_presupuesto, " & _
+                                  "nom_cuenta_presupuesto = @nom_cuenta_presupuesto, cod_cuenta_debito_causacion = @cod_cuenta_debito_causacion, " & _
+                                  "nom_cuenta_debito_causacion = @nom_cuenta_debito_causacion, cod_cuenta_credito_causacion = @cod_cuenta_credito_causacion, " & _
+                                  "nom_cuenta_credito_causacion = @nom_cuenta_credito_causacion WHERE ide_novedad_primas = @novedad"
+                cmd.Parameters.AddWithValue("@cod_cuenta_presupuesto", m_strCodigoCuentaPresupuesto & "")
+                cmd.Parameters.AddWithValue("@nom_cuenta_presupuesto", m_strNombreCuentaPresupuesto & "")
+                cmd.Parameters.AddWithValue("@cod_cuenta_debito_causacion", m_strCodigoCuentaDebitoCausacion & "")
+                cmd.Parameters.AddWithValue("@nom_cuenta_debito_causacion", m_strNombreCuentaDebitoCausacion & "")
+                cmd.Parameters.AddWithValue("@cod_cuenta_credito_causacion", m_strCodigoCuentaCreditoCausacion & "")
+                cmd.Parameters.AddWithValue("@nom_cuenta_credito_causacion", m_strNombreCuentaCreditoCausacion & "")
                 cmd.ExecuteNonQuery()
         End Select
 
@@ -251,7 +261,7 @@ Err_Renamed:
                     ' and quantity shown at the moment the type is selected.
                     txtTotalPorcentajeBonificacion.Text = Format((f_Val(txtPorcentajeBonficacion.Text) / 100) * f_Val(txtSalario.Text) * f_Val(txtCantidad.Text), "N0")
                 ElseIf dtsBonificacion.Rows(0)("cod_depende") = "3" Then
-                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonficacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text) * f_Val(txtCantidad.Text), "N0")
+                    txtTotalPorcentajeBonificacion.Text = Format(((f_Val(txtPorcentajeBonficacion.Text) / 100) * f_Val(txtValorHora.Text)) * f_Val(txtCantidad.Text), "N0")
                 End If
             End If
 
