@@ -13,6 +13,9 @@ Public Class frmPeriodoRegistro
         ElseIf Not IsDate(mskFechaHasta.Text) Then
             MsgBox("Debe ingresar un formato de fecha válido", MsgBoxStyle.Information, g_strApp)
             mskFechaHasta.Focus()
+        ElseIf CDate(mskFechaDesde.Text) > CDate(mskFechaHasta.Text) Then
+            MsgBox("La fecha desde no puede ser mayor que la fecha hasta", MsgBoxStyle.Information, g_strApp)
+            mskFechaDesde.Focus()
         ElseIf cboMes.Text = "" Then
             MsgBox("Debe seleccionar el mes correspondiente al periodo de liquidación", MsgBoxStyle.Information, g_strApp)
             cboMes.Focus()
