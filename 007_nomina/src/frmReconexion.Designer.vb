@@ -528,7 +528,7 @@ Partial Class frmReconexion
         Me.txtNombreIPRemotoTRAZA.MaxLength = 100
         Me.txtNombreIPRemotoTRAZA.Name = "txtNombreIPRemotoTRAZA"
         Me.txtNombreIPRemotoTRAZA.Size = New System.Drawing.Size(172, 20)
-        Me.txtNombreIPRemotoTRAZA.SyS.AdditionalChar = ".ABCDEFGHIJKLMNÑOPQRSTUVWXYZabcdefghijklmnñopqrstuvwxyz"
+        Me.txtNombreIPRemotoTRAZA.SyS.AdditionalChar = "-_.ABCDEFGHIJKLMNÑOPQRSTUVWXYZabcdefghijklmnñopqrstuvwxyz"
         Me.txtNombreIPRemotoTRAZA.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.txtNombreIPRemotoTRAZA.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
         Me.txtNombreIPRemotoTRAZA.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.IP
