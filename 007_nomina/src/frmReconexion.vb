@@ -208,8 +208,8 @@ Public Class frmReconexion
                 txtResumenPING.Text &= vbNewLine & vbNewLine & xPing(txtNombreIPRemotoPING.Text, nudSaltosPING.Value, nudTiempoEsperaPING.Value, nudTamañoBuferPING.Value, nudTtlPING.Value, chkNoDesfragmentar.Checked)
             End If
         Catch ex As Exception
-            ' Exceptions are swallowed here without any message; the output box keeps only the
-            ' header and "Ejecutando comando...".
+            ' The exception message is appended to the output.
+            txtResumenPING.Text &= vbNewLine & vbNewLine & "x:\>" & ex.Message
             ActDesControles(True)
         Finally
             ActDesControles(True)
@@ -242,6 +242,7 @@ Public Class frmReconexion
             txtResumenTRAZA.Text &= vbNewLine & vbNewLine & "x:\> Ejecutando comando..." : Application.DoEvents()
             txtResumenTRAZA.Text &= vbNewLine & vbNewLine & TraceRoute(txtNombreIPRemotoTRAZA.Text, nudSaltosTRAZA.Value, nudTiempoEsperaTRAZA.Value, nudTamañoBuferTRAZA.Value, nudTtlTRAZA.Value, chkNoDesfragmentarTRAZA.Checked)
         Catch ex As Exception
+            txtResumenTRAZA.Text &= vbNewLine & vbNewLine & "x:\>" & ex.Message
             ActDesControles(True)
         Finally
             ActDesControles(True)
