@@ -508,7 +508,7 @@ L0:
             g_Tran = Cn.BeginTransaction
             ' Single quotes are doubled so a path such as C:\O'Neil\app stays inside the SQL
             ' string literal.
-            f_intSQL("INSERT INTO version(ruta) VALUES('" & Replace(m_strVersion, "'", "''") & "')", Cn, g_Tran)
+            f_intSQL("INSERT INTO version(ide_programa, nom_programa, ruta) VALUES('" & 17 & "','Nómina','" & Replace(m_strVersion, "'", "''") & "')", Cn, g_Tran)
             g_Tran.Commit()
         Else
             g_Tran = Cn.BeginTransaction
