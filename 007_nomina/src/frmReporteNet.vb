@@ -60,9 +60,11 @@ Public Class frmReporteNet
             crv1.Visible = True
             spc.SplitterWidth = 4
             If tsmVertical.Checked Then
+                spc.Orientation = Orientation.Vertical
                 ' A width of 864 gives 432.
                 spc.SplitterDistance = spc.ClientRectangle.Width / 2
             ElseIf tsmHorizontal.Checked Then
+                spc.Orientation = Orientation.Horizontal
                 spc.SplitterDistance = spc.ClientRectangle.Height / 2
             End If
         End If
