@@ -82,4 +82,31 @@ Public Class HerramientasTests
             Sql("DELETE FROM version WHERE ide_programa = 17")
         End Try
     End Sub
+
+    ''' <summary>The first start writes the install path into program 17's version row, the one the update check reads.</summary>
+    <Fact>
+    Public Sub PrimerInicioGuardaLaRutaDeInstalacion()
+        Sql("DELETE FROM version WHERE ide_programa = 17")
+        Try
+            Ui.Run(Sub()
+                       Dim m = Iniciar()
+                       Ui.Invoke(m, "Actualizalugarinstalacion")
+                       Ui.Invoke(m, "Actualizar_Version")
+                   End Sub)
+            Assert.EndsWith("actualizacion", Convert.ToString(Valor("SELECT ruta FROM version WHERE ide_programa = 17")))
+        Finally
+            Sql("DELETE FROM version WHERE ide_programa = 17 OR (ide_programa IS NULL AND ruta LIKE '%actualizacion')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompletarCerosDejaElTextoMasLargo()
+        Assert.Equal("12345", pg.f_strCompletarCeros("12345", 3))
+        Assert.Equal("0045", pg.f_strCompletarCeros("45", 4))
+    End Sub
+
+    <Fact>
+    Public Sub FechaDeUnaVariableDate()
+        Assert.Equal("'20260305'", pg.f_dtmFecha(New Date(2026, 3, 5)))
+    End Sub
 End Class

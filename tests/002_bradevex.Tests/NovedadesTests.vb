@@ -145,4 +145,51 @@ Public Class NovedadesTests
     Public Sub CopiarDescuento()
         Copiar(Of frmCopiarNovedadDescuento)("tsmCopiarDescuento", "nom_novedad_descuento", "ide_novedad_descuento, ide_descuento, val_novedad_descuento, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso", 29201, 291, 30000, 1, "250505", "SALARIOS POR PAGAR")
     End Sub
+
+    ''' <summary>A vacation type of dependency 3 is its percentage of the hourly rate times the quantity: 10 % of 10,000 for 2 hours is 2,000.</summary>
+    <Fact>
+    Public Sub NovedadVacacionesPorHoraCuentaLaCantidadUnaVez()
+        Datos()
+        Sql("DELETE FROM nom_aporte_vacaciones WHERE ide_aporte_vacaciones = 29302")
+        Sql("INSERT INTO nom_aporte_vacaciones (ide_aporte_vacaciones, nom_aporte_vacaciones, año_aporte_vacaciones, val_aporte_vacaciones, por_aporte_vacaciones, cod_depende, ide_seccion" & C6 & ") " &
+            "VALUES (29302, 'VACACIONES POR HORA', 2026, 0, 10, 3, 291, '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
+        Sql("DELETE FROM nom_novedad_vacaciones WHERE cod_tercero = 'BT91'")
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Iniciar(), Formas.frmNovedadvacaciones)
+                           AlAbrir(Of frmNovedadvacacionesRegistro)(ans, Sub(d)
+                                                                              Elegir(d.cboSeccion, "ADMIN BRADEVEX")
+                                                                              Ui.Escribir(d, "txtIdentificacion", "2091")
+                                                                              Ui.Ctl(Of Control)(d, "txtCantidad").Text = "2"
+                                                                              Elegir(d.cboBonificacion, "VACACIONES POR HORA")
+                                                                          End Sub)
+                           Barra(f, "tsbNuevo")
+                       End Sub)
+        Assert.True(2000 = CDbl(Valor("SELECT val_novedad_vacaciones FROM nom_novedad_vacaciones WHERE cod_tercero = 'BT91' AND ide_periodo = 291")),
+                    "messages: " & String.Join(" | ", a.Messages))
+    End Sub
+
+    ''' <summary>Modificar on a vacation entry, accepted as it is, saves it with its type's accounts.</summary>
+    <Fact>
+    Public Sub NovedadVacacionesModificar()
+        Datos()
+        Sql("DELETE FROM nom_novedad_vacaciones WHERE cod_tercero = 'BT91'")
+        Sql("INSERT INTO nom_novedad_vacaciones (ide_novedad_vacaciones, ide_vacaciones, ide_periodo, cod_tercero, can_vacaciones, val_novedad_vacaciones" & C6 & ") " &
+            "VALUES (29301, 291, 291, 'BT91', 1, 100000, '', '', '', '', '', '')")
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Iniciar(), Formas.frmNovedadvacaciones)
+                           Barra(f, "tsbBuscar")
+                           Elegir(f.cboSeccion, "ADMIN BRADEVEX")
+                           f.cboPeriodo.SelectedIndex = f.cboPeriodo.Items.Cast(Of Elementos.ItemData)().ToList().FindIndex(Function(i) i.ItemData = "291")
+                           Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()
+                           Dim g = f.dgvNovedadBonificacion
+                           Dim fila = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CInt(r.Cells("ide_novedad_vacaciones").Value) = 29301)
+                           If fila Is Nothing Then Throw New Exception("not listed: " & g.RowCount & " rows, period " & f.cboPeriodo.Text & "; messages: " & String.Join(" | ", ans.Messages))
+                           g.CurrentCell = fila.Cells("ide_novedad_vacaciones")
+                           AlAbrir(Of frmNovedadvacacionesRegistro)(ans, Sub(d)
+                                                                          End Sub)
+                           Barra(f, "tsbModificar")
+                       End Sub)
+        Assert.True("2101" = CStr(Valor("SELECT cod_cuenta_presupuesto FROM nom_novedad_vacaciones WHERE ide_novedad_vacaciones = 29301")),
+                    "messages: " & String.Join(" | ", a.Messages))
+    End Sub
 End Class
