@@ -247,7 +247,7 @@ Err_Renamed:
         Tbl.Dispose()
         On Error GoTo 0
         On Error Resume Next
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
         Exit Sub
 Err_Renamed:
         Dim strErr As String = ""
@@ -283,7 +283,7 @@ Err_Renamed:
         Tbl.Dispose()
         On Error GoTo 0
         On Error Resume Next
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
         Exit Sub
 Err_Renamed:
         Dim strErr As String = ""
