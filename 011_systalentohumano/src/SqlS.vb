@@ -255,7 +255,7 @@ GestErr:
         On Error GoTo 0
 
         On Error Resume Next
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
 
         Exit Sub
 
@@ -297,7 +297,7 @@ GestErr:
         On Error GoTo 0
 
         On Error Resume Next
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
 
         Exit Sub
 
