@@ -44,7 +44,7 @@ Friend Class clsFecha
 
     '------------------------------------------------------------------
     'Total de Dias
-    Public Property TotalDiasEtiqueta() As Integer
+    Public Property TotalDiasEtiqueta() As String
         Get
             If mvarTotalDias = 1 Then
                 TotalDiasEtiqueta = mvarTotalDias & " Día"
@@ -52,7 +52,7 @@ Friend Class clsFecha
                 TotalDiasEtiqueta = mvarTotalDias & " Días"
             End If
         End Get
-        Set(ByVal vdata As Integer)
+        Set(ByVal vdata As String)
             mvarTotalDiasEtiqueta = vdata
         End Set
     End Property
@@ -69,15 +69,15 @@ Friend Class clsFecha
     '------------------------------------------------------------------
 
     'Meses
-    Public Property MesesEtiqueta() As Integer
+    Public Property MesesEtiqueta() As String
         Get
             If mvarMeses = 1 Then
-                MesesEtiqueta = CType(mvarMeses & " Mes", Integer)
+                MesesEtiqueta = mvarMeses & " Mes"
             Else
-                MesesEtiqueta = CType(mvarMeses & " Meses", Integer)
+                MesesEtiqueta = mvarMeses & " Meses"
             End If
         End Get
-        Set(ByVal vdata As Integer)
+        Set(ByVal vdata As String)
             mvarMesesEtiqueta = vdata
         End Set
     End Property
@@ -94,7 +94,7 @@ Friend Class clsFecha
     '------------------------------------------------------------------
     'Total de Meses
 
-    Public Property TotalMesesEtiqueta() As Integer
+    Public Property TotalMesesEtiqueta() As String
         Get
             If mvarTotalMeses = 1 Then
                 TotalMesesEtiqueta = mvarTotalMeses & " Mes"
@@ -102,7 +102,7 @@ Friend Class clsFecha
                 TotalMesesEtiqueta = mvarTotalMeses & " Meses"
             End If
         End Get
-        Set(ByVal vdata As Integer)
+        Set(ByVal vdata As String)
             mvarTotalDiasEtiqueta = vdata
         End Set
     End Property
@@ -118,15 +118,15 @@ Friend Class clsFecha
 
     '------------------------------------------------------------------
     'Años
-    Public Property AñosEtiqueta() As Integer
+    Public Property AñosEtiqueta() As String
         Get
             If mvarAños = 1 Then
-                AñosEtiqueta = CType(mvarAños & " Año", Integer)
+                AñosEtiqueta = mvarAños & " Año"
             Else
-                AñosEtiqueta = CType(mvarAños & " Años", Integer)
+                AñosEtiqueta = mvarAños & " Años"
             End If
         End Get
-        Set(ByVal vdata As Integer)
+        Set(ByVal vdata As String)
             mvarAñosEtiqueta = vdata
         End Set
     End Property
