@@ -53,7 +53,7 @@ Public Class frmActualizacion
         End If
         strCarpetaActulizacion = IO.Path.GetDirectoryName(My.Application.Info.DirectoryPath)
 
-        If Not File.Exists(strCarpetaActulizacion & "\sys_act_mod\sys_act_mod.exe") Then
+        If Not m_blnRutaCorrecta OrElse Not File.Exists(strCarpetaActulizacion & "\sys_act_mod\sys_act_mod.exe") Then
             m_blnRutaCorrecta = False
         Else
             m_blnRutaCorrecta = True
@@ -94,7 +94,7 @@ Public Class frmActualizacion
             If pg.f_strNulo(dt.Rows(0)("descargando")) = "" OrElse dt.Rows(0)("descargando") = "S" Then
                 m_blnRutaCorrecta = False
             Else
-                If pg.f_strNulo(dt.Rows(0)("ruta_ftp")) = "" AndAlso Not Directory.Exists(dt.Rows(0)("ruta_ftp")) Then
+                If pg.f_strNulo(dt.Rows(0)("ruta_ftp")) = "" AndAlso Not Directory.Exists(pg.f_strNulo(dt.Rows(0)("ruta_ftp"))) Then
                     m_blnRutaCorrecta = False
                 Else
                     m_blnRutaCorrecta = True
