@@ -86,7 +86,7 @@ Public Class frmActualizacion
             If f_strNulo(dt.Rows(0)("descargando")) = "" OrElse dt.Rows(0)("descargando") = "S" Then
                 m_blnRutaCorrecta = False
             Else
-                If f_strNulo(dt.Rows(0)("ruta_ftp")) = "" AndAlso Not IO.Directory.Exists(dt.Rows(0)("ruta_ftp")) Then
+                If f_strNulo(dt.Rows(0)("ruta_ftp")) = "" AndAlso Not IO.Directory.Exists(f_strNulo(dt.Rows(0)("ruta_ftp"))) Then
                     m_blnRutaCorrecta = False
                 Else
                     m_blnRutaCorrecta = True
