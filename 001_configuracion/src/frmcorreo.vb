@@ -154,6 +154,7 @@ L0:   f_blnError()
    Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
       If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoInsert = False Then
          Me.Dispose()
+         Exit Sub
       End If
       ' This flag is a global that Modificar sets to True, so it is cleared before the dialog
       ' opens.
@@ -168,6 +169,7 @@ L0:   f_blnError()
       On Error GoTo L0
       If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoDelete = False Then
          Me.Dispose()
+         Exit Sub
       End If
       If Me.dgvsalario.RowCount = 0 Then Exit Sub
       ' DefaultButton2 makes No the default, so pressing Enter does not delete.
@@ -211,6 +213,7 @@ L0:   f_blnError()
       Dim dta As DataTable
       If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoUpdate = False Then
          Me.Dispose()
+         Exit Sub
       End If
       If Me.dgvsalario.RowCount = 0 Then Exit Sub
 
