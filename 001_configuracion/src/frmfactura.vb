@@ -175,6 +175,7 @@ L0:
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoInsert = False Then
             Me.Dispose()
+            Exit Sub
         End If
 
         g_blnEditando = False
@@ -192,6 +193,7 @@ L0:
         Dim strResultado As String
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoDelete = False Then
             Me.Dispose()
+            Exit Sub
         End If
 
         ' Guards the m_intRow lookups below against an empty grid.
@@ -265,6 +267,7 @@ L0:
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoUpdate = False Then
             Me.Dispose()
+            Exit Sub
         End If
 
         If dgvsalario.RowCount = 0 Then Exit Sub
