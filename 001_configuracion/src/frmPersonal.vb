@@ -233,8 +233,8 @@ Fin:
 
         ' Evaluar permisos de actualización para el usuario
         If f_ActBarraGeneral(f_Permiso("Actualizar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoUpdate = False Then
-            ' Close does not leave this method, so the lines below still run.
             Me.Close()
+            Exit Sub
         End If
 
         If Me.dgvTercero.RowCount = 0 Then Exit Sub
@@ -302,6 +302,7 @@ Fin:
         ' Evaluar permisos de eliminación para el usuario
         If f_ActBarraGeneral(f_Permiso("Eliminar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoDelete = False Then
             Me.Close()
+            Exit Sub
         End If
         '
         If dgvTercero.RowCount = 0 Then Exit Sub
