@@ -54,7 +54,7 @@ Partial Class frmañotrabajoRegistro
         'txtCodigo
         '
         Me.txtCodigo.Location = New System.Drawing.Point(60, 6)
-        Me.txtCodigo.MaxLength = 1
+        Me.txtCodigo.MaxLength = 20
         Me.txtCodigo.Name = "txtCodigo"
         Me.txtCodigo.Size = New System.Drawing.Size(304, 20)
         Me.txtCodigo.SyS.AutoTab = False
