@@ -32,4 +32,28 @@ Public Class ActualizacionTests
             Ejecutar("UPDATE version SET descargando = NULL, ruta_ftp = NULL WHERE ide_programa = 18")
         End Try
     End Sub
+
+    ''' <summary>A version row without an FTP address: the check has nothing to download and the form closes.</summary>
+    <Fact>
+    Public Sub SinDireccionFtpNoDescargaYCierra()
+        Dim Abierta As Boolean = True
+        Try
+            Dim a = Ui.Run(Sub(r)
+                               Dim Mdi = Iniciar()
+                               ServidorFtp.SinArgumentos(Programa)
+                               Ejecutar("UPDATE version SET descargando = 'N', ruta_ftp = NULL WHERE ide_programa = 18")
+                               Clic(Mdi, "BuscarActualizacionesToolStripMenuItem")
+                               For i = 1 To 50
+                                   If Not Mdi.MdiChildren.Any() Then Exit For
+                                   Ui.Pump(100)
+                               Next
+                               Abierta = Mdi.MdiChildren.Any()
+                           End Sub, DialogResult.Yes)
+            Assert.Contains("Desea buscar Actualizaciones?", a.Messages)
+            Assert.Empty(a.Forms)
+            Assert.False(Abierta)
+        Finally
+            Ejecutar("UPDATE version SET descargando = NULL, ruta_ftp = NULL WHERE ide_programa = 18")
+        End Try
+    End Sub
 End Class
