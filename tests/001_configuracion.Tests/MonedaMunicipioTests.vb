@@ -59,4 +59,30 @@ Public Class MonedaMunicipioTests
         Assert.Equal("CAPITAL SUR", Consulta("SELECT nom_mun FROM municipio WHERE ide_mun = @p0", D2 & "001").Rows(0)(0))
         Assert.Empty(Consulta("SELECT * FROM municipio WHERE ide_mun = @p0", D1 & "001").Rows)
     End Sub
+
+    ''' <summary>
+    ''' A user whose insert right is taken by an administrator while the list is open (the menu still enabled):
+    ''' Nuevo refuses and the registration dialog does not open.
+    ''' </summary>
+    <Fact>
+    Public Sub NuevoSinPermisoNoAbreElRegistro()
+        Dim Ide = 100000 + CInt(Codigo()) Mod 800000, Usuario = "consulta" & Ide
+        Ejecutar("INSERT INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES (@p0, @p1, 'CONSULTA', '', 'N', 'S')", Ide, Usuario)
+        Ejecutar("INSERT INTO seg_permiso (ide_usuario, ide_opcion, per_select, per_insert, per_update, per_delete) VALUES (@p0, 1802, 'S', 'S', 'S', 'S')", Ide)
+        Try
+            Dim a = Ui.Run(Sub(r)
+                               Dim Mdi = Iniciar()
+                               Ui.SetGlobal(Programa, "g_strNombreUsuario", Usuario)
+                               Dim f = Abrir(Mdi, "MonedaToolStripMenuItem", "frmmoneda")
+                               Ejecutar("UPDATE seg_permiso SET per_insert = 'N' WHERE ide_usuario = @p0", Ide)
+                               Ui.Item(f, "tsmNuevo").PerformClick()
+                               Ui.Pump()
+                           End Sub, DialogResult.Yes)
+            Assert.Contains(a.Messages, Function(m) m.StartsWith("El permiso para insertar"))
+            Assert.DoesNotContain(a.Forms, Function(d) d.GetType().Name = "frmmonedaRegistro")
+        Finally
+            Ejecutar("DELETE FROM seg_permiso WHERE ide_usuario = @p0", Ide)
+            Ejecutar("DELETE FROM seg_usuario WHERE ide_usuario = @p0", Ide)
+        End Try
+    End Sub
 End Class
