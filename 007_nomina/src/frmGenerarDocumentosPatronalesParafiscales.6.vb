@@ -79,10 +79,10 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
 
                 Dim l_data_ter_clase_personal As DataTable = f_dtDataTable("SELECT * FROM tercero WHERE " & "cod_ter ='" & l_data_ter_cod_patronal_salud.Rows(j)("cod_ter") & "'", g_strConexion)
 
-                ' When tip_personal is "SI", the assignment resets the employee total built so far
+                ' When tip_personal is "SI", the employee adds nothing to the total built so far
                 ' for this grid row. The employer share below is still added.
                 If l_data_ter_clase_personal.Rows(0)("tip_personal") = "SI" Then
-                    l_dblTotalEmpleadoSalud = 0
+                    l_dblTotalEmpleadoSalud = l_dblTotalEmpleadoSalud
                 Else
                     ' The base is salary plus novelties, prorated over a 30-day month. Each
                     ' employee is rounded to whole units before summing. For example, (1,000,000 +
