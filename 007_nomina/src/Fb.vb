@@ -208,7 +208,7 @@ Err:
         Else
             cmd = New FbCommand("UPDATE " & Tabla & " SET " & Campo & " = @" & Campo, cn, tran)
         End If
-        Dim prm As New FbParameter("@" & Campo, FbDbType.Double, abImagen.Length)
+        Dim prm As New FbParameter("@" & Campo, FbDbType.Binary, abImagen.Length)
         prm.Value = abImagen
         cmd.Parameters.Add(prm)
 
