@@ -305,4 +305,24 @@ Public Class CatalogosTests
         Assert.Contains(informe.Rows.Cast(Of DataRow)(), Function(r) CStr(r("cod_ter")) = "BT91")
         Assert.Equal("'" & CStr(Valor("SELECT UPPER(dat_entidad) FROM configuracion")) & "'", informe.DataDefinition.FormulaFields("informacion").Text)
     End Sub
+
+    ''' <summary>A cesantías fund of a percentage only, its value box left empty, is saved with a zero value.</summary>
+    <Fact>
+    Public Sub CesantiasSinValor()
+        Dim n = Unico("FONDO")
+        Dim a = Nuevo(Of frmAporteCesantiasRegistro)(Function() Formas.frmAporteCesantias,
+                     Sub(d)
+                         Elegir(d.cboSeccion, "ADMIN BRADEVEX")
+                         d.txtFondoCesantias.Text = n
+                         Primero(d, "cboClaseFondoCesantias")
+                         Primero(d, "cboDepende")
+                         d.txtValorFondoCesantias.Text = ""
+                         d.txtPorcentajeFondoCesantias.Text = "8,33"
+                         Ui.Escribir(d, "txtIdentificacion", "28002")
+                         Cuentas(d, True)
+                     End Sub)
+        Hay("nom_aporte_cesantias", "nom_aporte_cesantias", n, a)
+        Assert.Equal(0D, CDec(Valor("SELECT val_aporte_cesantias FROM nom_aporte_cesantias WHERE nom_aporte_cesantias = @p0", n)))
+        Assert.Equal(8.33D, CDec(Valor("SELECT por_aporte_cesantias FROM nom_aporte_cesantias WHERE nom_aporte_cesantias = @p0", n)))
+    End Sub
 End Class

@@ -106,4 +106,39 @@ Public Class DocumentosTests
         Assert.True("S" = CStr(Valor("SELECT per_cerrado_patronal_parafiscal FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 2911")), msg)
         Assert.True(antes + 1 = CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'EGR' AND cod_ter = 'BE91'")), msg)
     End Sub
+
+    ''' <summary>
+    ''' BRA-46: a cesantías provision dated before the saves' end (30/11/2021), of a section with two employees, posts one
+    ''' accounting header per employee, each with its debit and credit totals, and closes the period for cesantías.
+    ''' </summary>
+    <Fact>
+    Public Sub ProvisionarCesantiasTotalizaCadaEncabezado()
+        Datos()
+        Sql("INSERT IGNORE INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, por_pension_empleado, por_pension_empleador, por_fondo_solidaridad, por_cesantias, por_cesantias_intereces, por_primaservicios) VALUES (1, 2026, 4, 8.5, 4, 12, 1, 8.33, 1, 8.33)")
+        ' the year's cesantías fund carries the accounts the accrual posts to
+        Sql("UPDATE nom_aporte_cesantias SET cod_cuenta_presupuesto = '2101', cod_cuenta_debito_causacion = '510506', nom_cuenta_debito_causacion = 'SUELDOS', cod_cuenta_credito_causacion = '250505', nom_cuenta_credito_causacion = 'SALARIOS POR PAGAR' WHERE año_aporte_cesantias = 2026 AND cod_cuenta_debito_causacion IS NULL")
+        Sql("INSERT IGNORE INTO nom_nomina_seccion (ide_seccion, nom_seccion, ide_clase_nomina) VALUES (297, 'CESANTIAS BRADEVEX', 1)")
+        Sql("REPLACE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion, per_cerrado_cesantias) VALUES (2971, '20211101', '20211130', 'NOVIEMBRE', 'S', 297, 'N')")
+        Sql("INSERT IGNORE INTO nom_generar_nomina (ide_nomina, ide_periodo, ide_seccion, ide_tercero_cargo, fec_nomina, fec_generacion, ide_usuario) VALUES (29701, 2971, 297, 2971, '20211130', '20211130', 1)")
+        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero, tip_personal) VALUES ('BT971', '2971', '2971', 'RUTH LEON', '1', 'E'), ('BT972', '2972', '2972', 'JUAN MORA', '1', 'E')")
+        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) VALUES (2971, 'BT971', 297, 'AUX', 'AUXILIAR', 'S', 1500000), (2972, 'BT972', 297, 'AUX', 'AUXILIAR', 'S', 3000000)")
+        Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias) " &
+            "VALUES (2971, 'BT971', 2026, 1500000, 50000, 6250, 30, 291, 291, 291), (2972, 'BT972', 2026, 3000000, 100000, 12500, 30, 291, 291, 291)")
+        Sql("DELETE FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND cod_ter IN ('BT971', 'BT972')")
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           Variables.g_blnGenerarCausacion = True
+                           AlAbrir(Of frmGenerarcesantias)(ans, Sub(d)
+                                                                  Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "CESANTIAS BRADEVEX")
+                                                                  Primero(d, "cboPeriodo")
+                                                                  Ui.Ctl(Of Control)(d, "mskFechaNomina").Text = "30/11/2021"
+                                                                  Ui.Ctl(Of Button)(d, "btnBuscar").PerformClick()
+                                                              End Sub)
+                           Formas.frmGenerarcesantias.ShowDialog()
+                       End Sub)
+        Dim msg = String.Join(" | ", a.Messages)
+        Assert.True(2 = CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND cod_ter IN ('BT971', 'BT972')")), msg)
+        Assert.True(2 = CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND cod_ter IN ('BT971', 'BT972') AND deb_enc > 0 AND cre_enc = deb_enc")), msg)
+        Assert.True("S" = CStr(Valor("SELECT per_cerrado_cesantias FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 2971")), msg)
+    End Sub
 End Class
