@@ -126,18 +126,15 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
 
                 ' Each employee's share is rounded to whole units before being added. Example:
                 ' salary 1,500,000 plus extras 300,000 is 1,800,000. That gives 60,000 per day,
-                ' times 15 days is 900,000, and at a 4 percent rate 36,000.
-                l_dblValTotalEmpleado = l_dblValTotalEmpleado + Math.Round((((l_dtsTercero.Rows(l_intContador_2)("val_salario") + l_dblPorcentaje) / 30) * l_dtsTercero.Rows(l_intContador_2)("dia_trabajados")) * l_dtsPorcentaje.Rows(0)("por_pension_empleado") / 100, 0)
-
-                ' This cell is rewritten for every employee with the running total. The value left
-                ' is decided by the last employee processed: 0 if that one is marked "SI", else
-                ' the full total. The total itself keeps accumulating either way.
+                ' times 15 days is 900,000, and at a 4 percent rate 36,000. An employee marked
+                ' "SI" adds no employee share.
                 If SqlS.f_dtDataTable("SELECT * FROM tercero " &
-                                      "WHERE cod_ter ='" & f_strLiteralSql(l_dtsTercero.Rows(l_intContador_2)("cod_ter")) & "'", g_strConexion).Rows(0)("tip_personal") = "SI" Then
-                    dgvAportePension("val_empleado_pension", l_intContador_3).Value = 0
-                Else
-                    dgvAportePension("val_empleado_pension", l_intContador_3).Value = l_dblValTotalEmpleado
+                                      "WHERE cod_ter ='" & f_strLiteralSql(l_dtsTercero.Rows(l_intContador_2)("cod_ter")) & "'", g_strConexion).Rows(0)("tip_personal") <> "SI" Then
+                    l_dblValTotalEmpleado = l_dblValTotalEmpleado + Math.Round((((l_dtsTercero.Rows(l_intContador_2)("val_salario") + l_dblPorcentaje) / 30) * l_dtsTercero.Rows(l_intContador_2)("dia_trabajados")) * l_dtsPorcentaje.Rows(0)("por_pension_empleado") / 100, 0)
                 End If
+
+                ' This cell is rewritten for every employee with the running total.
+                dgvAportePension("val_empleado_pension", l_intContador_3).Value = l_dblValTotalEmpleado
 
                 l_dblValTotalEmpleador = l_dblValTotalEmpleador + Math.Round((((l_dtsTercero.Rows(l_intContador_2)("val_salario") + l_dblPorcentaje) / 30) * l_dtsTercero.Rows(l_intContador_2)("dia_trabajados")) * l_dtsPorcentaje.Rows(0)("por_pension_empleador") / 100, 0)
                 ' Written on every pass; the value left after the last employee is the sum for the
