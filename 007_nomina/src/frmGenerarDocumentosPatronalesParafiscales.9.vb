@@ -461,9 +461,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
                     ' as "1,235" and then read back as the next starting value.
                     lblTotalPago.Text = Format(pg.f_Val(lblTotalPago.Text) + pg.f_Val(.Cells("val_empleado_salud").Value) + pg.f_Val(.Cells("val_empleador_salud").Value), "N0")
                 Else
-                    ' The empty format string keeps the decimals of the running total, unlike the
-                    ' "N0" branch.
-                    lblTotalPago.Text = Format(pg.f_Val(lblTotalPago.Text) + pg.f_Val(.Cells("val_empleado_salud").Value), "")
+                    lblTotalPago.Text = Format(pg.f_Val(lblTotalPago.Text) + pg.f_Val(.Cells("val_empleado_salud").Value), "N0")
                 End If
 
             End With
@@ -476,7 +474,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
                     lblTotalPago.Text = Format(pg.f_Val(lblTotalPago.Text) + pg.f_Val(.Cells("val_empleado_pension").Value) + pg.f_Val(.Cells("val_empleador_pension").Value), "N0")
 
                 Else
-                    lblTotalPago.Text = Format(pg.f_Val(lblTotalPago.Text) + pg.f_Val(.Cells("val_empleado_pension").Value), "")
+                    lblTotalPago.Text = Format(pg.f_Val(lblTotalPago.Text) + pg.f_Val(.Cells("val_empleado_pension").Value), "N0")
                 End If
             End With
         Next
