@@ -284,6 +284,7 @@ L0:
 
     Private Sub cboPeriodo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPeriodo.SelectedIndexChanged
 
+        dgvNomina.RowCount = 0
         Dim dtsPeriodo As DataTable = f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_periodo ='" & ItemData(cboPeriodo, cboPeriodo.SelectedIndex) & "'", g_strConexion)
 
         ' Month and year are taken from the period end date, per_hasta. txtMes is hidden, while
@@ -770,6 +771,7 @@ L0:
 
         Dim dtsDatos As DataTable
 
+        dgvNomina.RowCount = 0
         ' Clearing the periods here means a period from another section can never stay selected.
         cboPeriodo.Items.Clear()
 
