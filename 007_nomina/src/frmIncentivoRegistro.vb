@@ -39,7 +39,7 @@ Public Class frmIncentivoRegistro
 		ElseIf pg.f_Val(txtSalarioHasta.Text) = 0 Then
 			MsgBox("Debe ingresar un valor del salario hasta de la bonificación.", MsgBoxStyle.Information, g_strApp)
 			txtSalarioHasta.Focus()
-        ElseIf pg.f_Val(txtSalarioDesde.Text) = 0 And pg.f_Val(txtSalarioHasta.Text) = 0 Then
+        ElseIf pg.f_Val(txtSalarioDesde.Text) > pg.f_Val(txtSalarioHasta.Text) Then
             MsgBox("Debe ingresar un valor del salario hasta de la bonificación.", MsgBoxStyle.Information, g_strApp)
             txtSalarioHasta.Focus()
 
@@ -239,7 +239,10 @@ mControlError:
 
 		On Error GoTo mError
 
-		If txtCodigoPresupuesto.Text = "" Then Exit Sub
+		If txtCodigoPresupuesto.Text = "" Then
+			txtCuentaPresupuesto.Text = ""
+			Exit Sub
+		End If
 
 		Dim m_dtDatos As DataTable
 
