@@ -99,6 +99,8 @@ Partial Public Class frmLiquidarNominaRegistro
 
                 If dtsConsulta.Tables(0).Rows.Count > 0 Then
                     m_strNumeroCausacion = dtsConsulta.Tables(0).Rows(0)("num_causacion")
+                Else
+                    m_strNumeroCausacion = ""
                 End If
 
                 If m_strNumeroCausacion = "" Then
@@ -139,7 +141,7 @@ Partial Public Class frmLiquidarNominaRegistro
                                                       "ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
 
                 For intConsecutivo = 0 To dtaNovedadPrimas.Rows.Count - 1
-                    Guardar_Detalle_Debito_Egreso(intIdeComprobante, dtaNovedadPrimas.Rows(intConsecutivo)("cod_cuenta_credito_causacion"), dtaNovedadPrimas.Rows(intConsecutivo)("nom_cuenta_credito_causacion"), dtaNovedadPrimas.Rows(intConsecutivo)("cod_cuenta_credito_causacion_niif"), dtaNovedadPrimas.Rows(intConsecutivo)("nom_cuenta_credito_causacion_niif"), dtaNovedadPrimas.Rows(intConsecutivo)("cod_cuenta_presupuesto"), dtaNovedadPrimas.Rows(intConsecutivo)("can_primas"), dtaNovedadPrimas.Rows(intConsecutivo)("val_aporte_primaservicios"), strDescripcionCausacion)
+                    Guardar_Detalle_Debito_Egreso(intIdeComprobante, dtaNovedadPrimas.Rows(intConsecutivo)("cod_cuenta_credito_causacion"), dtaNovedadPrimas.Rows(intConsecutivo)("nom_cuenta_credito_causacion"), dtaNovedadPrimas.Rows(intConsecutivo)("cod_cuenta_credito_causacion_niif"), dtaNovedadPrimas.Rows(intConsecutivo)("nom_cuenta_credito_causacion_niif"), dtaNovedadPrimas.Rows(intConsecutivo)("cod_cuenta_presupuesto"), dtaNovedadPrimas.Rows(intConsecutivo)("can_primas"), dtaNovedadPrimas.Rows(intConsecutivo)("val_novedad_primas"), strDescripcionCausacion)
 
                     dblValor += dtaNovedadPrimas.Rows(intConsecutivo)("val_novedad_primas")
                 Next
