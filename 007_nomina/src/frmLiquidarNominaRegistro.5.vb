@@ -227,8 +227,6 @@ HayError:
         Dim strDetalle As String
         Dim strDetalleFormaPago As String
 
-        ' With no rows the loop does not run, so the Rows(0) reads below run only when at least
-        ' one row exists.
         dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_liquidar_aporte_patronal_salud WHERE ide_seccion ='" & pg.ItemData(cboSeccion, cboSeccion.SelectedIndex) & "' AND ide_periodo ='" & pg.ItemData(cboPeriodo, cboPeriodo.SelectedIndex) & "' ORDER BY nom_tercero", g_strConexion)
         strDetalle = "APORTE PATRONAL DE SALUD CORRESPONDIENTE AL MES DE "
         strDetalleFormaPago = "PAGO DE APORTE PATRONAL DE SALUD CORRESPONDIENTE AL MES DE "
@@ -248,9 +246,8 @@ HayError:
 
             intEncabezadoEgreso = f_intGuardar_Encabezado_Egreso(dtDatos.Rows(lngIndice).Item("cod_tercero"), dtDatos.Rows(lngIndice).Item("num_cheque"), strDetalleFormaPago)
             Guardar_Detalle_Debito_Egreso(intEncabezadoEgreso, dtDatos.Rows(lngIndice).Item("cod_cuenta_credito_causacion"), dtDatos.Rows(lngIndice).Item("nom_cuenta_credito_causacion"), dtDatos.Rows(lngIndice).Item("cod_cuenta_credito_causacion_niif"), dtDatos.Rows(lngIndice).Item("nom_cuenta_credito_causacion_niif"), dtDatos.Rows(lngIndice).Item("cod_cuenta_presupuesto"), intDetalleCausacion, dtDatos.Rows(lngIndice).Item("val_patronal_salud"), strDetalleFormaPago)
-            ' The bank account is always read from the first row, so every egreso in this loop
-            ' credits the same bank account. The amount still comes from the current row.
-            Guardar_Detalle_Credito_Egreso(intEncabezadoEgreso, dtDatos.Rows(0).Item("cod_cuenta_banco_pago"), dtDatos.Rows(0).Item("nom_cuenta_banco_pago"), dtDatos.Rows(0).Item("cod_cuenta_banco_pago_niif"), dtDatos.Rows(0).Item("nom_cuenta_banco_pago_niif"), 1, dtDatos.Rows(lngIndice).Item("val_patronal_salud"), strDetalleFormaPago)
+            ' Each payment credits its own row's bank account with the current row's amount.
+            Guardar_Detalle_Credito_Egreso(intEncabezadoEgreso, dtDatos.Rows(lngIndice).Item("cod_cuenta_banco_pago"), dtDatos.Rows(lngIndice).Item("nom_cuenta_banco_pago"), dtDatos.Rows(lngIndice).Item("cod_cuenta_banco_pago_niif"), dtDatos.Rows(lngIndice).Item("nom_cuenta_banco_pago_niif"), 1, dtDatos.Rows(lngIndice).Item("val_patronal_salud"), strDetalleFormaPago)
 
             ' The header totals are recalculated from the detail lines already written, so this
             ' must run after the detail calls. For causation, vlr_doc takes the debit sum. If the
@@ -299,8 +296,6 @@ HayError:
         strDetalle = "APORTE PATRONAL DE PENSION CORRESPONDIENTE AL MES DE "
         strDetalleFormaPago = "PAGO DE APORTE PATRONAL DE PENSION CORRESPONDIENTE AL MES DE "
 
-        ' With no rows the loop does not run, so the Rows(0) reads below run only when at least
-        ' one row exists.
         dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_liquidar_aporte_patronal_pension WHERE ide_seccion ='" & pg.ItemData(cboSeccion, cboSeccion.SelectedIndex) & "' AND ide_periodo ='" & pg.ItemData(cboPeriodo, cboPeriodo.SelectedIndex) & "' ORDER BY nom_tercero", g_strConexion)
 
         For lngIndice As Integer = 0 To dtDatos.Rows.Count - 1
@@ -315,9 +310,8 @@ HayError:
 
             intEncabezadoEgreso = f_intGuardar_Encabezado_Egreso(dtDatos.Rows(lngIndice).Item("cod_tercero"), dtDatos.Rows(lngIndice).Item("num_cheque"), strDetalleFormaPago)
             Guardar_Detalle_Debito_Egreso(intEncabezadoEgreso, dtDatos.Rows(lngIndice).Item("cod_cuenta_credito_causacion"), dtDatos.Rows(lngIndice).Item("nom_cuenta_credito_causacion"), dtDatos.Rows(lngIndice).Item("cod_cuenta_credito_causacion_niif"), dtDatos.Rows(lngIndice).Item("nom_cuenta_credito_causacion_niif"), dtDatos.Rows(lngIndice).Item("cod_cuenta_presupuesto"), intDetalleCausacion, dtDatos.Rows(lngIndice).Item("val_patronal_pension"), strDetalleFormaPago)
-            ' The bank account is always read from the first row, so all pension payments credit
-            ' the same bank account.
-            Guardar_Detalle_Credito_Egreso(intEncabezadoEgreso, dtDatos.Rows(0).Item("cod_cuenta_banco_pago"), dtDatos.Rows(0).Item("nom_cuenta_banco_pago"), dtDatos.Rows(0).Item("cod_cuenta_banco_pago_niif"), dtDatos.Rows(0).Item("nom_cuenta_banco_pago_niif"), 1, dtDatos.Rows(lngIndice).Item("val_patronal_pension"), strDetalleFormaPago)
+            ' Each payment credits its own row's bank account.
+            Guardar_Detalle_Credito_Egreso(intEncabezadoEgreso, dtDatos.Rows(lngIndice).Item("cod_cuenta_banco_pago"), dtDatos.Rows(lngIndice).Item("nom_cuenta_banco_pago"), dtDatos.Rows(lngIndice).Item("cod_cuenta_banco_pago_niif"), dtDatos.Rows(lngIndice).Item("nom_cuenta_banco_pago_niif"), 1, dtDatos.Rows(lngIndice).Item("val_patronal_pension"), strDetalleFormaPago)
             ' Header totals are rebuilt from the details just written: causation vlr_doc takes the
             ' debit sum, and egreso vlr_doc takes the credit sum.
             With SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intEncabezadoCausacion & "'", "c", cn, g_Tran)
