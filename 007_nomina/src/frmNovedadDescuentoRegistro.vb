@@ -125,7 +125,8 @@ Err_:
                 SqlS.f_intSQL("UPDATE nom_novedad_descuento SET ide_periodo ='" & f_strLiteral(txtPeriodo.Tag) & "', " & _
                             "ide_descuento ='" & f_strLiteral(ItemData(cboDescuento, cboDescuento.SelectedIndex)) & "', " & _
                             "cod_tercero ='" & f_strLiteral(txtCodigo.Text) & "', " & _
-                            "val_novedad_descuento ='" & Str(dblValor) & "' " & _
+                            "val_novedad_descuento ='" & Str(dblValor) & "', " & _
+                            "cod_depende ='" & f_strLiteral(ItemData(cboDepende, cboDepende.SelectedIndex)) & "' " & _
                             "WHERE ide_novedad_descuento ='" & f_strLiteral(frmNovedadDescuento.dgvNovedadDescuento.Rows(frmNovedadDescuento.dgvNovedadDescuento.CurrentRow.Index).Cells("ide_novedad_descuento").Value) & "'", cn, g_Tran)
             Case Else
                 ' The duplicate check uses discount, period and employee, and runs before any
@@ -251,10 +252,12 @@ Err_:
         ' Code "1" enables the fixed value. Every other code enables the percentage.
         Select Case ItemData(cboDepende, cboDepende.SelectedIndex)
             Case "1" 'Valor
+                txtTotalPorcentajeDescuento.Text = "0"
                 ActDes(txtPorcentajeDescuento, False, Nothing, "Vacio", "Vacio")
                 ActDes(txtValorDescuento, True, Nothing, "Vacio", "Vacio")
                 txtValorDescuento.Focus()
             Case Else 'Porcentaje
+                txtTotalValorDescuento.Text = "0"
                 ActDes(txtPorcentajeDescuento, True, Nothing, "Vacio", "Vacio")
                 ActDes(txtValorDescuento, False, Nothing, "Vacio", "Vacio")
                 txtPorcentajeDescuento.Focus()
