@@ -179,6 +179,7 @@ ERR_btnBuscar:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
 
             Else
                 ' Each item is looked up by name. A name that is not found raises, Resume Next
