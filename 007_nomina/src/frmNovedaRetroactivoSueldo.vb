@@ -203,6 +203,7 @@ L0:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 ' These names must match the Name given to each item when it was added.
                 .Items("tsbNuevo").Dispose()
