@@ -140,6 +140,7 @@ Err_Renamed:
                     AddHandler .Click, AddressOf tsmCerrar_Click
                     ts.Items.Add(tsb)
                 End With
+                tsb = ts.Items("tsbBuscar")
             Else
                 .Items.Item("tsbNuevo").Dispose()
                 .Items.Item("tsbSep1").Dispose()
