@@ -171,6 +171,7 @@ L0:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 .Items("tsbNuevo").Dispose()
                 .Items("tsbSep1").Dispose()
