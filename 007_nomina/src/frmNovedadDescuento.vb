@@ -184,6 +184,7 @@ L0:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else 'elimina menu
                 ' These names must match the ones given in the adding branch; buttons are added on
                 ' every Activated and disposed on Deactivate, so a name missing here would leave a
@@ -383,8 +384,7 @@ L0:
 
     Private Sub tsmBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
         grp.Visible = Not grp.Visible 'ocultar o mostrar groupbox de buscar
-        ' tsb holds whichever button VisibleMenu created last, so the Buscar button is looked up
-        ' by name before its checked state is changed.
+        ' The Buscar button is looked up by name before its checked state is changed.
         tsb = ts.Items("tsbBuscar") 'buscar boton que ejecuto el evento
         tsb.Checked = grp.Visible
         frm_Resize(Me, New System.EventArgs) 'llamar el evento resize para acomodar groupbox de buscar
