@@ -215,6 +215,7 @@ L0:
                     AddHandler .Click, AddressOf tsmCerrar_Click
                 End With
                 .Items.Add(tsb)
+                tsb = CType(.Items.Item("tsbBuscar"), ToolStripButton)
             Else
                 ' Each button is looked up by the name given in the branch above, so names must
                 ' stay in step. Resume Next lets the rest run when a named item is not on ts.
@@ -424,8 +425,8 @@ L0:
         ' Xor True flips the panel's visibility.
         grp.Visible = grp.Visible Xor True
 
-        ' Repoint tsb at the search button, because VisibleMenu leaves it on the last button it
-        ' built and frm_Resize reads tsb.Checked.
+        ' Points tsb at the search button, as VisibleMenu also leaves it, since frm_Resize reads
+        ' tsb.Checked.
         tsb = CType(ts.Items.Item("tsbBuscar"), ToolStripButton)
         tsb.Checked = grp.Visible
         frm_Resize(Me, New System.EventArgs())
