@@ -175,6 +175,7 @@ L0:
             tsb.Image = My.Resources.Recursos.cerrar24
             AddHandler tsb.Click, AddressOf tsmCerrar_Click
             ts.Items.Add(tsb)
+            tsb = ts.Items("tsbBuscar")
         Else
             ts.Items("tsbNuevo").Dispose()
             ts.Items("tsbSep1").Dispose()
