@@ -111,4 +111,27 @@ Public Class InicioSesionTests
         Assert.Contains("Ping realizado con éxito", ping)
         Assert.Contains("127.0.0.1", traza)
     End Sub
+
+    ''' <summary>A user whose full name is empty (NULL) logs in with every user global set.</summary>
+    <Fact>
+    Public Sub LoginSinNombreCompleto()
+        Dim clave = String.Concat(Security.Cryptography.MD5.Create().ComputeHash(Text.Encoding.UTF8.GetBytes("sinnombre")).Select(Function(b) b.ToString("x2")))
+        Sql("DELETE FROM seg_usuario WHERE ide_usuario = 29501")
+        Sql("INSERT INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES (29501, 'sinnombre', NULL, @p0, 'N', 'S')", clave)
+        Try
+            Dim ok As Boolean, ide As Integer
+            Dim a = Ui.Run(Sub(ans)
+                               Dim f = Abrir()
+                               Ui.Ctl(Of TextBox)(f, "txtUsuario").Text = "sinnombre"
+                               Ui.Ctl(Of TextBox)(f, "txtContraseña").Text = "sinnombre"
+                               ok = f.f_blnConexionExitosa()
+                               ide = CInt(Variables.g_intIdeUsuario)
+                           End Sub)
+            Assert.True(ok, "refused; messages: " & String.Join(" | ", a.Messages))
+            Assert.Equal(29501, ide)
+            Assert.Empty(a.Messages)
+        Finally
+            Sql("DELETE FROM seg_usuario WHERE ide_usuario = 29501")
+        End Try
+    End Sub
 End Class

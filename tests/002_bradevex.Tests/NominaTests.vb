@@ -57,4 +57,31 @@ Public Class NominaTests
         Assert.True(a.Messages.Exists(Function(m) m.Contains("Error crítico")), String.Join(" | ", a.Messages))
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM nom_liquidar_nomina WHERE ide_periodo = 291")))
     End Sub
+
+    ''' <summary>An incentive change of the period is totalled in the totals row, like the other changes.</summary>
+    <Fact>
+    Public Sub GenerarNominaTotalizaIncentivos()
+        Datos()
+        Sql("DELETE FROM nom_generar_nomina WHERE ide_periodo = 291")
+        Sql("INSERT IGNORE INTO nom_incentivo (ide_incentivo, nom_incentivo, año_incentivo, val_incentivo, cod_depende) VALUES (29301, 'INCENTIVO TOTALIZADO', 2026, 90000, 1)")
+        Sql("DELETE FROM nom_novedad_incentivo WHERE ide_periodo = 291")
+        Sql("INSERT INTO nom_novedad_incentivo (ide_novedad_incentivo, ide_incentivo, ide_periodo, cod_tercero, can_incentivo, val_novedad_incentivo) VALUES (29301, 29301, 291, 'BT91', 1, 90000)")
+        Dim total As Object = Nothing
+        Try
+            Dim a = Ui.Run(Sub(ans)
+                               Dim f = Abrir(Iniciar(), Formas.frmGenerarNomina)
+                               AlAbrir(Of frmGenerarNominaRegistro)(ans, Sub(d)
+                                                                            Llenar(d)
+                                                                            With d.dgvNomina
+                                                                                If .Columns.Contains("incentivo_29301") Then total = .Rows(.RowCount - 1).Cells("incentivo_29301").Value
+                                                                            End With
+                                                                        End Sub)
+                               Barra(f, "tsbNuevo")
+                           End Sub)
+            ' 90,000 prorated over the 31 days of March for the 30 days worked: 87,097.
+            Assert.True(total IsNot Nothing AndAlso Math.Round(CDbl(total)) = 87097, "total: " & (total & "") & "; messages: " & String.Join(" | ", a.Messages))
+        Finally
+            Sql("DELETE FROM nom_novedad_incentivo WHERE ide_novedad_incentivo = 29301")
+        End Try
+    End Sub
 End Class

@@ -192,4 +192,54 @@ Public Class NovedadesTests
         Assert.True("2101" = CStr(Valor("SELECT cod_cuenta_presupuesto FROM nom_novedad_vacaciones WHERE ide_novedad_vacaciones = 29301")),
                     "messages: " & String.Join(" | ", a.Messages))
     End Sub
+
+    ''' <summary>Editing an allowance change is not refused as a duplicate of itself, and the change takes its concept's accounts.</summary>
+    <Fact>
+    Public Sub NovedadAuxilioModificada()
+        Datos()
+        Sql("DELETE FROM nom_novedad_auxilio WHERE cod_tercero = 'BT91'")
+        Sql("INSERT INTO nom_novedad_auxilio (ide_novedad_auxilio, ide_auxilio, ide_periodo, cod_tercero, val_novedad_auxilio) VALUES (29401, 291, 291, 'BT91', 70000)")
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Iniciar(), Formas.frmNovedadAuxilio)
+                           ' Buscar shows the search panel.
+                           Barra(f, "tsbBuscar")
+                           Elegir(Ui.Ctl(Of ComboBox)(f, "cboSeccion"), "ADMIN BRADEVEX")
+                           ' The list offers every period of the section: the open March one, as the list writes it.
+                           Elegir(Ui.Ctl(Of ComboBox)(f, "cboPeriodo"), Format(#3/1/2026#, "dd - MMM - yyyy") & " - " & Format(#3/31/2026#, "dd - MMM - yyyy"))
+                           Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()
+                           Dim g = Ui.Ctl(Of DataGridView)(f, "dgvNovedadAuxilio")
+                           If g.RowCount > 0 Then g.CurrentCell = g.Rows(0).Cells("nom_ter")
+                           ' The dialog opens with the change's data; Aceptar saves it as it stands.
+                           AlAbrir(Of frmNovedadAuxilioRegistro)(ans, Sub(d)
+                                                                     End Sub)
+                           Barra(f, "tsbModificar")
+                       End Sub)
+        Assert.True("2101" = (Valor("SELECT cod_cuenta_presupuesto FROM nom_novedad_auxilio WHERE ide_novedad_auxilio = 29401") & ""),
+                    "not saved; messages: " & String.Join(" | ", a.Messages))
+        Assert.Equal(70000D, CDec(Valor("SELECT val_novedad_auxilio FROM nom_novedad_auxilio WHERE ide_novedad_auxilio = 29401")))
+    End Sub
+
+    ''' <summary>A fixed amount typed before the discount is switched to a percentage of the salary is not what is saved.</summary>
+    <Fact>
+    Public Sub NovedadDescuentoPorcentajeTrasValor()
+        Datos()
+        Sql("DELETE FROM nom_novedad_descuento WHERE cod_tercero = 'BT91'")
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Iniciar(), Formas.frmNovedadDescuento)
+                           AlAbrir(Of frmNovedadDescuentoRegistro)(ans, Sub(d)
+                                                                       Elegir(Ui.Ctl(Of ComboBox)(d, "cboSeccion"), "ADMIN BRADEVEX")
+                                                                       Ui.Escribir(d, "txtIdentificacion", "2091")
+                                                                       Elegir(Ui.Ctl(Of ComboBox)(d, "cboDescuento"), "DESCUENTO PRUEBA")
+                                                                       Elegir(Ui.Ctl(Of ComboBox)(d, "cboDepende"), "VALOR")
+                                                                       Ui.Escribir(d, "txtValorDescuento", "30000")
+                                                                       Elegir(Ui.Ctl(Of ComboBox)(d, "cboDepende"), "SALARIO")
+                                                                       Ui.Escribir(d, "txtPorcentajeDescuento", "10")
+                                                                   End Sub)
+                           Barra(f, "tsbNuevo")
+                       End Sub)
+        ' 10 percent of the salary of 2,400,000 (30 of 30 days).
+        Dim guardado = Valor("SELECT val_novedad_descuento FROM nom_novedad_descuento WHERE cod_tercero = 'BT91' AND ide_periodo = 291")
+        Assert.True(guardado IsNot Nothing AndAlso Not IsDBNull(guardado) AndAlso CDec(guardado) = 240000D,
+                    "saved: " & (guardado & "") & "; messages: " & String.Join(" | ", a.Messages))
+    End Sub
 End Class
