@@ -15,6 +15,11 @@ Partial Public Class frmLiquidarNominaRegistro
                 strCelda = "retroactivo_" & dta.Rows(intRow).Item("ide_retroactivo")
                 .Rows(dgvNomina.RowCount - 1).Cells(strCelda).Value = pg.f_dblCalcularTotal(dgvNomina, 0, .Columns(strCelda).Index, .RowCount - 2, .Columns(strCelda).Index)
             Next intRow
+            dta = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
+            For intRow = 0 To dta.Rows.Count - 1
+                strCelda = "incentivo_" & dta.Rows(intRow).Item("ide_incentivo")
+                .Rows(dgvNomina.RowCount - 1).Cells(strCelda).Value = pg.f_dblCalcularTotal(dgvNomina, 0, .Columns(strCelda).Index, .RowCount - 2, .Columns(strCelda).Index)
+            Next intRow
             dta = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
             For intRow = 0 To dta.Rows.Count - 1
                 strCelda = "auxilio_" & dta.Rows(intRow).Item("ide_auxilio")
