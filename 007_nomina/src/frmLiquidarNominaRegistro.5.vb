@@ -70,6 +70,16 @@ Partial Public Class frmLiquidarNominaRegistro
                                                                                             .Columns(strColumna).Index)
             Next
 
+            dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
+            For lngIndice = 0 To dtDatos.Rows.Count - 1
+                strColumna = "incentivo_" & dtDatos.Rows(lngIndice).Item("ide_incentivo")
+                .Rows(dgvNomina.RowCount - 1).Cells(strColumna).Value = pg.f_dblCalcularTotal(dgvNomina, _
+                                                                                            0, _
+                                                                                            .Columns(strColumna).Index, _
+                                                                                            .RowCount - 2, _
+                                                                                            .Columns(strColumna).Index)
+            Next
+
             dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
             For lngIndice = 0 To dtDatos.Rows.Count - 1
                 strColumna = "auxilio_" & dtDatos.Rows(lngIndice).Item("ide_auxilio")
