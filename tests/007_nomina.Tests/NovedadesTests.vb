@@ -63,4 +63,34 @@ Public Class NovedadesTests
         Assert.Equal(41665D, Registrar(Catalogo, Concepto, "txtNombre" & Campo & "={nombre};cboDepende=VALOR HORA;txtValor" & Campo & "=0;txtPorcentaje" & Campo & "=125",
                                        Lista, Concepto, "cbo" & Campo, Sub(dlg) Ui.Escribir(dlg, "txtCantidad", "4")))
     End Sub
+
+    ''' <summary>
+    ''' NOM-41: a fixed amount typed before the discount is switched to a percentage of the salary is not what is saved;
+    ''' 10 % of the salary of 2,000,000 (30 of 30 days) is.
+    ''' </summary>
+    <Fact>
+    Public Sub DescuentoPorcentajeTrasValor()
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Sql("DELETE FROM nom_novedad_descuento WHERE cod_tercero = @p0", Datos.Tercero)
+                           AbrirLista("frmNovedadDescuento")
+                           AlDialogo(ans, Sub(dlg)
+                                              Dim sec = Ui.Ctl(Of ComboBox)(dlg, "cboSeccion")
+                                              sec.SelectedIndex = sec.FindStringExact(Datos.Seccion)
+                                              Ui.Escribir(dlg, "txtIdentificacion", Datos.Identificacion)
+                                              Dim c = Ui.Ctl(Of ComboBox)(dlg, "cboDescuento")
+                                              c.SelectedIndex = c.FindStringExact("DESCUENTO")
+                                              Dim dep = Ui.Ctl(Of ComboBox)(dlg, "cboDepende")
+                                              dep.SelectedIndex = dep.FindStringExact("VALOR")
+                                              Ui.Escribir(dlg, "txtValorDescuento", "30000")
+                                              dep.SelectedIndex = dep.FindStringExact("SALARIO")
+                                              Ui.Escribir(dlg, "txtPorcentajeDescuento", "10")
+                                              Clic(dlg, "btnAceptar")
+                                          End Sub)
+                           Barra("tsbNuevo")
+                       End Sub, DialogResult.Yes, 60)
+        Dim valor = Empresa.Valor("SELECT val_novedad_descuento FROM nom_novedad_descuento WHERE cod_tercero = @p0 AND ide_periodo = 702", Datos.Tercero)
+        Assert.True(valor IsNot Nothing AndAlso Not IsDBNull(valor) AndAlso CDec(valor) = 200000D, "saved: " & (valor & "") & "; " & String.Join(" | ", a.Messages))
+    End Sub
 End Class
