@@ -141,4 +141,61 @@ Public Class DocumentosTests
         Assert.True(2 = CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND cod_ter IN ('BT971', 'BT972') AND deb_enc > 0 AND cre_enc = deb_enc")), msg)
         Assert.True("S" = CStr(Valor("SELECT per_cerrado_cesantias FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 2971")), msg)
     End Sub
+
+    ''' <summary>
+    ''' The employee pension share of a section and pension fund counts every employee of the pair but those of personnel
+    ''' type SI, whichever comes last: here ANA PEREZ's 4 % of 2,400,000 and no share of an SI employee of the same pair.
+    ''' </summary>
+    <Fact>
+    Public Sub GenerarDocumentosPatronalesSinAporteDelPersonalSI()
+        Datos()
+        AportesPatronales()
+        Sql("INSERT IGNORE INTO nom_periodo_liquidacion_pago (ide_periodo, per_desde, per_hasta, mes_periodo, per_cerrado, ide_seccion, per_cerrado_patronal_parafiscal) VALUES (2911, '20260201', '20260228', 'FEBRERO', 'S', 291, 'N')")
+        Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_patronal_parafiscal = 'N' WHERE ide_periodo = 2911")
+        Sql("INSERT IGNORE INTO nom_salario_minimo (ide_salario_minimo, año_salario_minimo, val_salario_minimo) VALUES (291, 2026, 1423500)")
+        Sql("INSERT IGNORE INTO nom_porcentaje_descuentos (ide_porcentaje, año_porcentaje, por_salud_empleado, por_salud_empleador, por_pension_empleado, por_pension_empleador, por_fondo_solidaridad, por_cesantias, por_cesantias_intereces, por_primaservicios) VALUES (1, 2026, 4, 8.5, 4, 12, 1, 8.33, 1, 8.33)")
+        Sql("INSERT IGNORE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion, val_deduccion, por_deduccion, cla_deduccion, cod_depende, cod_cuenta_egreso, nom_cuenta_egreso) " &
+            "VALUES (2911, 'SALUD EMPLEADO', 2026, 0, 4, 'Salud', 2, '250505', 'SALARIOS POR PAGAR'), (2912, 'PENSION EMPLEADO', 2026, 0, 4, 'Pensión', 2, '250505', 'SALARIOS POR PAGAR')")
+        Sql("INSERT IGNORE INTO nom_operador_planilla (ide_operador, cod_operador, nit_operador, nom_operador, cod_cuenta_banco, nom_cuenta_banco) VALUES (291, 'BE91', '28001', 'OPERADOR BRADEVEX', '111005', 'BANCOS')")
+        Sql("INSERT IGNORE INTO nom_aporte_parafiscal (ide_parafiscal, nom_parafiscal, año_parafiscal, por_parafiscal, cod_depende, ide_seccion, cod_tercero, nit_tercero, nom_tercero, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " &
+            "VALUES (291, 'CAJA DE COMPENSACION', 2026, 4, 2, 291, 'BE91', '28001', 'EPS UNO', '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')")
+        Sql("INSERT IGNORE INTO nom_configuracion (ide_configuracion, nom_entidad) VALUES (1, 'COMERCIALIZADORA DEL VALLE DE PRUEBAS')")
+        ' The form computes every section with salaries of the year: the provision tests' section (293) gets its contributions too.
+        For Each c In {"salud", "pension", "arp"}
+            Sql("INSERT IGNORE INTO nom_aporte_patronal_" & c & " (ide_patronal_" & c & ", ide_patronal, nom_patronal_" & c & ", año_patronal_" & c & ", val_patronal_" & c & ", por_patronal_" & c & ", cod_depende, ide_seccion, ide_entidad, " &
+                "cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion) " &
+                "VALUES (2931, 1, @p0, 2026, 0, 8.5, 2, 293, 291, '2101', 'GASTOS DE PERSONAL', '510506', 'SUELDOS', '250505', 'SALARIOS POR PAGAR')", "APORTE " & c.ToUpper())
+        Next
+        ' An employee of personnel type SI in the same section and pension fund as ANA PEREZ.
+        Sql("INSERT IGNORE INTO tercero (cod_ter, num_identificacion, nit_ter, nom_ter, est_tercero, tip_personal) VALUES ('BT95', '2095', '2095', 'ZOE SALAS', '1', 'SI')")
+        Sql("INSERT IGNORE INTO thu_tercero_cargo (ide_tercero_cargo, cod_ter, ide_seccion, cod_cargo, nom_cargo, car_actual, sal_basico) VALUES (295, 'BT95', 291, 'AUX', 'AUXILIAR', 'S', 3000000)")
+        Sql("INSERT IGNORE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias) " &
+            "VALUES (295, 'BT95', 2026, 3000000, 100000, 12500, 30, 291, 291, 291)")
+        Try
+            ' The shares of the pair's employees that are not of type SI, each rounded to whole units.
+            Dim esperado = CDec(Valor("SELECT SUM(ROUND(val_salario / 30 * dia_trabajados * 4 / 100, 0)) FROM view_nom_tercero_salario " &
+                                      "WHERE ide_seccion = 291 AND año_salario = 2026 AND est_tercero = '1' AND ide_entidad_pension = 291 AND tip_personal <> 'SI'"))
+            Dim celda As Object = Nothing
+            Dim a = Ui.Run(Sub(ans)
+                               Dim m = Iniciar()
+                               AlAbrir(Of frmGenerarDocumentosPatronalesParafiscales)(ans, Sub(d)
+                                                                                              Dim p = Ui.Ctl(Of ComboBox)(d, "cboPeriodo")
+                                                                                              For i = 0 To p.Items.Count - 1
+                                                                                                  If p.Items(i).ToString().EndsWith("--> FEBRERO") Then p.SelectedIndex = i : Exit For
+                                                                                              Next
+                                                                                              Elegir(Ui.Ctl(Of ComboBox)(d, "cboOperadorPlanilla"), "OPERADOR BRADEVEX")
+                                                                                              Ui.Ctl(Of Button)(d, "btnGenerar").PerformClick()
+                                                                                              Dim g = Ui.Ctl(Of DataGridView)(d, "dgvAportePension")
+                                                                                              For Each r As DataGridViewRow In g.Rows
+                                                                                                  If (r.Cells("ide_seccion_pension").Value & "") = "291" AndAlso (r.Cells("ide_entidad_pension").Value & "") = "291" Then celda = r.Cells("val_empleado_pension").Value
+                                                                                              Next
+                                                                                          End Sub, "btnCancelar")
+                               Clic(m, "tsmGenerarDocumentos")
+                           End Sub)
+            Assert.True(celda IsNot Nothing AndAlso CDec(celda) = esperado, "cell: " & (celda & "") & ", expected " & esperado & "; messages: " & String.Join(" | ", a.Messages))
+        Finally
+            Sql("DELETE FROM nom_salario_tercero WHERE ide_salario = 295")
+            Sql("DELETE FROM thu_tercero_cargo WHERE ide_tercero_cargo = 295")
+        End Try
+    End Sub
 End Class
