@@ -40,6 +40,16 @@ Public Class DocumentosTests
     End Function
 
     ''' <summary>A provision of the settled January of PROVISIONES BRADEVEX: each employee's prima change is in the prima concept's column.</summary>
+    ''' <summary>In the generate window: the FEBRERO period, the operator OPERADOR BRADEVEX, then Generar.</summary>
+    Private Shared Sub GenerarFebrero(d As Form)
+        Dim p = Ui.Ctl(Of ComboBox)(d, "cboPeriodo")
+        For i = 0 To p.Items.Count - 1
+            If p.Items(i).ToString().EndsWith("--> FEBRERO") Then p.SelectedIndex = i : Exit For
+        Next
+        Elegir(Ui.Ctl(Of ComboBox)(d, "cboOperadorPlanilla"), "OPERADOR BRADEVEX")
+        Ui.Ctl(Of Button)(d, "btnGenerar").PerformClick()
+    End Sub
+
     Private Shared Sub Provisionar(Of T As Form)(Dialogo As Func(Of Form))
         Dim primas = Rechazado(Of T)(Dialogo, "PROVISIONES BRADEVEX")
         Dim celda = Function(Tercero As String) If(primas.ContainsKey(Tercero), primas(Tercero), 0D)
@@ -91,12 +101,7 @@ Public Class DocumentosTests
         Dim a = Ui.Run(Sub(ans)
                            Dim m = Iniciar()
                            AlAbrir(Of frmGenerarDocumentosPatronalesParafiscales)(ans, Sub(d)
-                                                                                          Dim p = Ui.Ctl(Of ComboBox)(d, "cboPeriodo")
-                                                                                          For i = 0 To p.Items.Count - 1
-                                                                                              If p.Items(i).ToString().EndsWith("--> FEBRERO") Then p.SelectedIndex = i : Exit For
-                                                                                          Next
-                                                                                          Elegir(Ui.Ctl(Of ComboBox)(d, "cboOperadorPlanilla"), "OPERADOR BRADEVEX")
-                                                                                          Ui.Ctl(Of Button)(d, "btnGenerar").PerformClick()
+                                                                                          GenerarFebrero(d)
                                                                                           filas = Ui.Ctl(Of DataGridView)(d, "dgvLiquidarAportes").RowCount
                                                                                       End Sub)
                            Clic(m, "tsmGenerarDocumentos")
@@ -179,12 +184,7 @@ Public Class DocumentosTests
             Dim a = Ui.Run(Sub(ans)
                                Dim m = Iniciar()
                                AlAbrir(Of frmGenerarDocumentosPatronalesParafiscales)(ans, Sub(d)
-                                                                                              Dim p = Ui.Ctl(Of ComboBox)(d, "cboPeriodo")
-                                                                                              For i = 0 To p.Items.Count - 1
-                                                                                                  If p.Items(i).ToString().EndsWith("--> FEBRERO") Then p.SelectedIndex = i : Exit For
-                                                                                              Next
-                                                                                              Elegir(Ui.Ctl(Of ComboBox)(d, "cboOperadorPlanilla"), "OPERADOR BRADEVEX")
-                                                                                              Ui.Ctl(Of Button)(d, "btnGenerar").PerformClick()
+                                                                                              GenerarFebrero(d)
                                                                                               Dim g = Ui.Ctl(Of DataGridView)(d, "dgvAportePension")
                                                                                               For Each r As DataGridViewRow In g.Rows
                                                                                                   If (r.Cells("ide_seccion_pension").Value & "") = "291" AndAlso (r.Cells("ide_entidad_pension").Value & "") = "291" Then celda = r.Cells("val_empleado_pension").Value

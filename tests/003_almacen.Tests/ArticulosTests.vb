@@ -32,13 +32,8 @@ Public Class ArticulosTests
         r.mskFechaven.Text = "31/12/2027" : r.mskfechaingreso.Text = "01/02/2026"
     End Sub
 
-    <Fact>
-    Public Sub Articulo_SeRegistraConSusEnlacesYCuentas()
-        Sesion.Iniciar()
-        Dim n = Unico()
-        Catalogos(n)
-        Ejecutar("UPDATE alm_configuracion SET codigo_cuenta_debito='1435', nombre_cuenta_debito='MERCANCIAS', codigo_cuenta_credito='2205', nombre_cuenta_credito='PROVEEDORES'")
-        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'S')", CStr(n), "TIPO A" & n)
+    ''' <summary>Nuevo in the article list, the dialog filled by Llenar and accepted.</summary>
+    Private Shared Sub Registrar(n As Integer)
         Ui.Run(Sub(a)
                    Dim f = Abrir(Frm.frmArticulo)
                    a.OnForm = Dialogo(Of frmArticuloRegistro)(Sub(r)
@@ -48,6 +43,16 @@ Public Class ArticulosTests
                    Ui.Item(f, "tsmNuevo").PerformClick()
                    Ui.Pump()
                End Sub, DialogResult.Yes)
+    End Sub
+
+    <Fact>
+    Public Sub Articulo_SeRegistraConSusEnlacesYCuentas()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Catalogos(n)
+        Ejecutar("UPDATE alm_configuracion SET codigo_cuenta_debito='1435', nombre_cuenta_debito='MERCANCIAS', codigo_cuenta_credito='2205', nombre_cuenta_credito='PROVEEDORES'")
+        Ejecutar("INSERT INTO alm_orden_ingreso_tipo (cod_tipo_ingreso, nom_tipo_ingreso, interno_externo, afecta_contabilidad) VALUES (@p0, @p1, 'E', 'S')", CStr(n), "TIPO A" & n)
+        Registrar(n)
         Assert.Equal("ARTICULO A" & n & "/A" & n & "01/C", Valor("SELECT CONCAT(nom_articulo, '/', cod_subgrupo, '/', con_devolutivo) FROM alm_articulo WHERE cod_articulo=@p0", "A" & n))
         Assert.Equal(1500.0, CDbl(Valor("SELECT pre_articulo FROM alm_articulo WHERE cod_articulo=@p0", "A" & n)))
         Assert.Equal("1435/2205", Valor("SELECT CONCAT(debito_codigo, '/', credito_codigo) FROM alm_articulo_orden_ingreso_tipo_contabilidad WHERE cod_articulo=@p0 AND cod_tipo_ingreso=@p1", "A" & n, CStr(n)))
@@ -106,15 +111,7 @@ Public Class ArticulosTests
         Sesion.Iniciar()
         Dim n = Unico()
         Catalogos(n)
-        Ui.Run(Sub(a)
-                   Dim f = Abrir(Frm.frmArticulo)
-                   a.OnForm = Dialogo(Of frmArticuloRegistro)(Sub(r)
-                                                                  Llenar(r, n)
-                                                                  r.btnAceptar.PerformClick()
-                                                              End Sub)
-                   Ui.Item(f, "tsmNuevo").PerformClick()
-                   Ui.Pump()
-               End Sub, DialogResult.Yes)
+        Registrar(n)
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_articulo_vna_contabilidad WHERE cod_articulo=@p0", "A" & n))
         Ejecutar("UPDATE alm_articulo SET peso_bruto=2.5 WHERE cod_articulo=@p0", "A" & n)
         Dim mensajes = Ui.Run(Sub(a)
