@@ -78,8 +78,8 @@ Public Class frmExistenciaImprimir
         ' The range labels are set only when the filter is on, matching the clause f_strDonde
         ' builds from the same check box.
         If chkArticulo.CheckState = CheckState.Checked Then
-            fHija.g_Reporte.DataDefinition.FormulaFields("art_desde").Text = "'" & txtDesde.Text & "'"
-            fHija.g_Reporte.DataDefinition.FormulaFields("art_hasta").Text = "'" & txtHasta.Text & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("art_desde").Text = "'" & Replace(txtDesde.Text, "'", "''") & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("art_hasta").Text = "'" & Replace(txtHasta.Text, "'", "''") & "'"
         End If
 
         If chkFechaOrden.CheckState = CheckState.Checked Then
@@ -156,8 +156,8 @@ Public Class frmExistenciaImprimir
         fHija.g_Reporte.DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
         fHija.g_Reporte.DataDefinition.FormulaFields("Departamento").Text = "'" & UCase(g_strNombreDepartamento) & "'"
         If chkArticulo.CheckState = CheckState.Checked Then
-            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & txtDesde.Text & "'"
-            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & txtHasta.Text & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & Replace(txtDesde.Text, "'", "''") & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & Replace(txtHasta.Text, "'", "''") & "'"
         End If
         ' chkseries counts only while it is enabled, so a check left over from Existencias is
         ' ignored once another report disables it.
@@ -200,8 +200,8 @@ Public Class frmExistenciaImprimir
         fHija.g_Reporte.DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
         fHija.g_Reporte.DataDefinition.FormulaFields("Departamento").Text = "'" & UCase(g_strNombreDepartamento) & "'"
         If chkArticulo.CheckState = CheckState.Checked Then
-            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & txtDesde.Text & "'"
-            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & txtHasta.Text & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & Replace(txtDesde.Text, "'", "''") & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & Replace(txtHasta.Text, "'", "''") & "'"
         End If
         If chkseries.CheckState = CheckState.Checked And chkseries.Enabled = True Then
             fHija.g_Reporte.SetDataSource(SqlS.f_dtDataTable("SELECT alm_articulo_serial.cod_articulo, alm_articulo_serial.serie as cantidad, alm_articulo_serial.cant_articulo as existencias, view_alm_articulo.*  FROM view_alm_articulo INNER JOIN dbo.alm_articulo_serial ON dbo.alm_articulo_serial.cod_articulo = dbo.view_alm_articulo.cod_articulo  WHERE view_alm_articulo.maneja_serie = 'S' ", g_strConexion))
@@ -254,8 +254,8 @@ Public Class frmExistenciaImprimir
         fHija.g_Reporte.DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
         fHija.g_Reporte.DataDefinition.FormulaFields("Departamento").Text = "'" & UCase(g_strNombreDepartamento) & "'"
         If chkArticulo.CheckState = CheckState.Checked Then
-            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & txtDesde.Text & "'"
-            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & txtHasta.Text & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & Replace(txtDesde.Text, "'", "''") & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & Replace(txtHasta.Text, "'", "''") & "'"
         End If
         If chkseries.CheckState = CheckState.Checked And chkseries.Enabled = True Then
             fHija.g_Reporte.SetDataSource(SqlS.f_dtDataTable("SELECT alm_articulo_serial.cod_articulo, alm_articulo_serial.serie as cantidad, alm_articulo_serial.cant_articulo as existencias, view_alm_articulo.*  FROM view_alm_articulo INNER JOIN dbo.alm_articulo_serial ON dbo.alm_articulo_serial.cod_articulo = dbo.view_alm_articulo.cod_articulo  WHERE view_alm_articulo.maneja_serie = 'S' ", g_strConexion))
@@ -303,8 +303,8 @@ Public Class frmExistenciaImprimir
         fHija.g_Reporte.DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
         fHija.g_Reporte.DataDefinition.FormulaFields("Departamento").Text = "'" & UCase(g_strNombreDepartamento) & "'"
         If chkArticulo.CheckState = CheckState.Checked Then
-            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & txtDesde.Text & "'"
-            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & txtHasta.Text & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & Replace(txtDesde.Text, "'", "''") & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & Replace(txtHasta.Text, "'", "''") & "'"
         End If
         If chkseries.CheckState = CheckState.Checked And chkseries.Enabled = True Then
             fHija.g_Reporte.SetDataSource(SqlS.f_dtDataTable("SELECT alm_articulo_serial.cod_articulo, alm_articulo_serial.serie as cantidad, alm_articulo_serial.cant_articulo as existencias, view_alm_articulo.*  FROM view_alm_articulo INNER JOIN dbo.alm_articulo_serial ON dbo.alm_articulo_serial.cod_articulo = dbo.view_alm_articulo.cod_articulo  WHERE view_alm_articulo.maneja_serie = 'S' ", g_strConexion))
@@ -351,8 +351,8 @@ Public Class frmExistenciaImprimir
         fHija.g_Reporte.DataDefinition.FormulaFields("fecha").Text = "'Desde: " & mskFechaDesde.Text & "   -   Hasta: " & mskFechaHasta.Text & "'"
 
         If chkArticulo.CheckState = CheckState.Checked Then
-            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & txtDesde.Text & "'"
-            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & txtHasta.Text & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & Replace(txtDesde.Text, "'", "''") & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & Replace(txtHasta.Text, "'", "''") & "'"
         End If
         If chkseries.CheckState = CheckState.Checked And chkseries.Enabled = True Then
             fHija.g_Reporte.SetDataSource(SqlS.f_dtDataTable("SELECT alm_articulo_serial.cod_articulo, alm_articulo_serial.serie as cantidad, alm_articulo_serial.cant_articulo as existencias, view_alm_articulo.*  FROM view_alm_articulo INNER JOIN dbo.alm_articulo_serial ON dbo.alm_articulo_serial.cod_articulo = dbo.view_alm_articulo.cod_articulo  WHERE view_alm_articulo.maneja_serie = 'S' ", g_strConexion))
@@ -390,8 +390,8 @@ Public Class frmExistenciaImprimir
         fHija.g_Reporte.DataDefinition.FormulaFields("Informacion").Text = "'" & UCase(g_strInformacion) & "'"
         fHija.g_Reporte.DataDefinition.FormulaFields("Departamento").Text = "'" & UCase(g_strNombreDepartamento) & "'"
         If chkArticulo.CheckState = CheckState.Checked Then
-            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & txtDesde.Text & "'"
-            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & txtHasta.Text & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Des_Articulo").Text = "'" & Replace(txtDesde.Text, "'", "''") & "'"
+            fHija.g_Reporte.DataDefinition.FormulaFields("Has_Articulo").Text = "'" & Replace(txtHasta.Text, "'", "''") & "'"
         End If
         fHija.g_Reporte.SetDataSource(SqlS.f_dtDataTable("SELECT * FROM view_alm_articulo " & f_strDonde(), g_strConexion))
         Cursor.Current = Cursors.WaitCursor
@@ -412,9 +412,9 @@ Public Class frmExistenciaImprimir
         If tbc.Enabled = False Then Return ""
 
         If tbc.TabPages.Item(0).Enabled Then
-            ' The invoice-based reports filter on fec_factura further down, so they are kept out
-            ' of this kardex date clause.
-            If chkFechaOrden.CheckState = CheckState.Checked And rbtporentregarfactura.Checked = False And rbtutilidad.Checked = False And rbtutilidadarticulo.Checked = False Then
+            ' The invoice-based reports are kept out of this kardex date clause; some of them
+            ' filter on fec_factura further down.
+            If chkFechaOrden.CheckState = CheckState.Checked And rbtporentregar.Checked = False And rbtporentregarfactura.Checked = False And rbtutilidad.Checked = False And rbtutilidadarticulo.Checked = False Then
                 If strDonde <> "" Then strDonde = strDonde & " AND "
                 ' Dates are sent as yyyyMMdd, eight digits with no separators, which SQL Server
                 ' reads the same under any language setting. CDate parses the typed text by the
@@ -424,7 +424,7 @@ Public Class frmExistenciaImprimir
         End If
 
         If tbc.TabPages.Item(1).Enabled Then
-            If chkArticulo.CheckState = CheckState.Checked Then
+            If chkArticulo.CheckState = CheckState.Checked And (rbtTarjetaKardex.Checked Or rbtExistencias.Checked) Then
                 If strDonde <> "" Then
                     strDonde = strDonde & " AND "
                 Else
@@ -442,16 +442,16 @@ Public Class frmExistenciaImprimir
             End If
         End If
 
-        ' Applies only while the box is enabled. Checked keeps only zero balances, unchecked
+        ' Applies only to Existencias while the box is enabled. Checked keeps only zero balances, unchecked
         ' removes them, and Indeterminate adds nothing.
-        If chkSaldoCero.CheckState = CheckState.Checked And chkSaldoCero.Enabled = True Then
+        If chkSaldoCero.CheckState = CheckState.Checked And chkSaldoCero.Enabled = True And rbtExistencias.Checked Then
             If strDonde <> "" Then
                 strDonde = strDonde & " AND "
             Else
                 strDonde = strDonde & " WHERE "
             End If
             strDonde = strDonde & "view_alm_articulo.existencias  = '0'"
-        ElseIf chkSaldoCero.CheckState = CheckState.Unchecked And chkSaldoCero.Enabled = True Then
+        ElseIf chkSaldoCero.CheckState = CheckState.Unchecked And chkSaldoCero.Enabled = True And rbtExistencias.Checked Then
             If strDonde <> "" Then
                 strDonde = strDonde & " AND "
             Else
@@ -461,14 +461,14 @@ Public Class frmExistenciaImprimir
         End If
 
         ' Checked keeps maneja_serie = 'S'; unchecked excludes rows with 'T'.
-        If chkseries.CheckState = CheckState.Checked And chkseries.Enabled = True Then
+        If chkseries.CheckState = CheckState.Checked And chkseries.Enabled = True And rbtExistencias.Checked Then
             If strDonde <> "" Then
                 strDonde = strDonde & " AND "
             Else
                 strDonde = strDonde & " WHERE "
             End If
             strDonde = strDonde & "view_alm_articulo.maneja_serie  = 'S'"
-        ElseIf chkseries.CheckState = CheckState.Unchecked And chkseries.Enabled = True Then
+        ElseIf chkseries.CheckState = CheckState.Unchecked And chkseries.Enabled = True And rbtExistencias.Checked Then
             If strDonde <> "" Then
                 strDonde = strDonde & " AND "
             Else
