@@ -249,7 +249,7 @@ L0:
 
     Private Sub tsmRefrescar_Click(sender As Object, e As EventArgs) Handles tsmRefrescar.Click
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoInsert) Then Return
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then Return
 
         LlenarGrupo()
 
