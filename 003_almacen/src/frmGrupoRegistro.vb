@@ -32,13 +32,15 @@ Public Class frmGrupoRegistro
                 ' as 'A''B'.
                 If f_blnEncontrado("alm_grupo", "cod_grupo='" & Replace(Me.txtCodigo.Text, "'", "''") & "'", "cod_grupo", g_strConexion) = True Then
                     MsgBox("El código del grupo ya se encuentra registrado.", MsgBoxStyle.Information, g_strApp)
-                    Me.txtGrupo.Focus()
+                    Me.txtCodigo.Focus()
+                    DeshacerTransaccion(g_Transaccion)
                     Exit Sub
                 End If
 
                 If f_blnEncontrado("alm_grupo", "nom_grupo='" & Replace(Me.txtGrupo.Text, "'", "''") & "'", "nom_grupo", g_strConexion) = True Then
                     MsgBox("El grupo ya se encuentra registrado.", MsgBoxStyle.Information, g_strApp)
                     Me.txtGrupo.Focus()
+                    DeshacerTransaccion(g_Transaccion)
                     Exit Sub
                 End If
 
@@ -50,6 +52,7 @@ Public Class frmGrupoRegistro
                 If f_blnEncontrado("alm_grupo", "nom_grupo='" & Replace(Me.txtGrupo.Text, "'", "''") & "' AND cod_grupo <>'" & Replace(Me.txtCodigo.Text, "'", "''") & "'", "cod_grupo", g_strConexion) = True Then
                     MsgBox("El grupo ya se encuentra registrado con otro código.", MsgBoxStyle.Information, My.Application.Info.ProductName)
                     Me.txtGrupo.Focus()
+                    DeshacerTransaccion(g_Transaccion)
                     Exit Sub
                 End If
 
