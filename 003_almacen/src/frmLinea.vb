@@ -186,7 +186,7 @@ L0:
 
     Private Sub tsmRefrescar_Click(sender As Object, e As EventArgs) Handles tsmRefrescar.Click
         With Me
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoInsert = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then Exit Sub
         End With
         Call LlenarLinea()
 
