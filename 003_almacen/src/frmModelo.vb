@@ -238,7 +238,7 @@ L0:     Dim strError As String = ""
         On Error GoTo L0
 
         ' Verificar permisos y continuar solo si tiene acceso
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1414, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1414, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoUpdate Then Exit Sub
 
         ' No hacer nada si no hay registros
         If dgvModelo("cod_modelo", Me.dgvModelo.CurrentRow.Index).Value = 0 Then
@@ -281,7 +281,7 @@ L0:     Dim strError As String = ""
         On Error GoTo L0
 
         ' Verificar permiso de eliminación
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoDelete Then Exit Sub
 
         ' No hacer nada si no hay registros
         If dgvModelo("cod_modelo", Me.dgvModelo.CurrentRow.Index).Value = 0 Then Exit Sub
