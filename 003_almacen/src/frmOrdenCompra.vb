@@ -610,7 +610,7 @@ Err_Renamed:
             Next
 
         End With
-        If (dblSubTotal + dblTotalIva) < Val(txtValorDisponibilidad.Text) Then
+        If pg.f_Val(txtValorDisponibilidad.Text) > 0 And (dblSubTotal + dblTotalIva) > pg.f_Val(txtValorDisponibilidad.Text) Then
             MsgBox("El valor de la orden de compra supera el valor de la disponibilidad.", MsgBoxStyle.Information, g_strApp)
             dgvDetalle.Focus()
             Exit Function
@@ -626,8 +626,8 @@ Err_Renamed:
 
         If m_blnEditando = False Then
 
-            txtNumOrden.Text = sqls.f_strMaximoMas1("alm_configuracion", "num_orden_compra", cn, g_Transaccion)
             g_Transaccion = cn.BeginTransaction
+            txtNumOrden.Text = sqls.f_strMaximoMas1("alm_configuracion", "num_orden_compra", cn, g_Transaccion)
 
             sqls.f_intSQL("UPDATE alm_configuracion SET num_orden_compra = num_orden_compra + 1", cn, g_Transaccion)
 
@@ -774,6 +774,7 @@ Err_Renamed:
     End Sub
 
     Public Sub tsmEliminarFila_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminarFila.Click
+        If dgvDetalle.CurrentRow Is Nothing OrElse dgvDetalle.CurrentRow.IsNewRow Then Exit Sub
         dgvDetalle.Rows.RemoveAt(dgvDetalle.CurrentRow.Index)
         CalcularTotal()
     End Sub
