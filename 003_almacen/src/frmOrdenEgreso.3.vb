@@ -319,10 +319,10 @@ Partial Public Class frmOrdenEgreso
                 Next
 
                 For l_intFila = 0 To dgvDetalle.RowCount - 1
-                    If .Rows(l_intFila).Cells("codigo_debito").Value = "" Then MsgBox("Debe ingresar el código de la cuenta contable de inventario/servicio o gasto.", 64, g_strApp) : dgvDetalle.Focus() : Exit Function
+                    If .Rows(l_intFila).Cells("codigo_credito").Value = "" Then MsgBox("Debe ingresar el código de la cuenta contable crédito.", 64, g_strApp) : dgvDetalle.Focus() : Exit Function
                 Next
                 For l_intFila = 0 To dgvDetalle.RowCount - 1
-                    If .Rows(l_intFila).Cells("cuenta_debito").Value = "" Then MsgBox("Debe ingresar el código de la cuenta contable de inventario/servicio o gasto.", 64, g_strApp) : dgvDetalle.Focus() : Exit Function
+                    If .Rows(l_intFila).Cells("cuenta_credito").Value = "" Then MsgBox("Debe ingresar el código de la cuenta contable crédito.", 64, g_strApp) : dgvDetalle.Focus() : Exit Function
                 Next
                 If m_blnEditando = False Then
                 End If
