@@ -123,8 +123,8 @@ Partial Public Class frmOrdenEgreso
                 Next
             End With
         End If
-        MsgBox("La orden de egreso se registro con éxito.", MsgBoxStyle.Information, "Importante")
         g_Transaccion.Commit()
+        MsgBox("La orden de egreso se registro con éxito.", MsgBoxStyle.Information, "Importante")
     End Sub
 
     Private Sub Actualizar_Inventario(ByVal Fila As Long, ByVal Num_Mov As String)
