@@ -82,7 +82,7 @@ Partial Public Class frmOrdenEgreso
                                             lngLargoCodigo = Len(.Rows(lngRow).Cells("con_codigo").Value)
                                             strCodigo = .Rows(lngRow).Cells("con_codigo").Value
                                             CodigoDependeNivel()
-                                            SqlS.f_intSQL("INSERT INTO contabilidad(anno_con, cod_cue, cod_cue_niif, cod_depende, nom_cue, nom_cue_niif, rec_mov, aux_ter, pid_ter, nat_cue, cod_ter, tip_cuenta, niv_cuenta, niif, tradicional, sal_0,  deb_0, cre_0) " + "VALUES('" & g_intAñoProcesar & "','" & SqlTexto(.Rows(lngRow).Cells("con_codigo").Value) & "','" & SqlTexto(.Rows(lngRow).Cells("con_codigo_niif").Value) & "','" & SqlTexto(strCodigoDepende) & "','" & "-" & "','" & Replace(txtTercero.Text, "'", "''") & "','" & Replace(txtTercero.Text, "'", "''") & "','" & "S" & "','" & "N" & "','" & "N" & "','" & "C" & "','" & SqlTexto(m_strCodigoTerceroContabilidad) & "','" & "A" & "','" & lngNivel & "','" & "0" & "','" & "0" & "','" & "S" & "','" & "S" & "','" & "0" & "')", cn, g_Transaccion)
+                                            SqlS.f_intSQL("INSERT INTO contabilidad(anno_con, cod_cue, cod_cue_niif, cod_depende, nom_cue, nom_cue_niif, rec_mov, aux_ter, pid_ter, nat_cue, cod_ter, tip_cuenta, niv_cuenta, niif, tradicional, sal_0,  deb_0, cre_0) " + "VALUES('" & g_intAñoProcesar & "','" & SqlTexto(.Rows(lngRow).Cells("con_codigo").Value) & "','" & SqlTexto(.Rows(lngRow).Cells("con_codigo_niif").Value) & "','" & SqlTexto(strCodigoDepende) & "','" & Replace(txtTercero.Text, "'", "''") & "','" & Replace(txtTercero.Text, "'", "''") & "','" & "S" & "','" & "N" & "','" & "N" & "','" & "C" & "','" & SqlTexto(m_strCodigoTerceroContabilidad) & "','" & "A" & "','" & lngNivel & "','" & "S" & "','" & "S" & "','" & "0" & "','" & "0" & "','" & "0" & "')", cn, g_Transaccion)
                                         End If
 
                                         dtsAuxiliar = SqlS.f_dsDataSet("SELECT * FROM Contabilidad WHERE cod_cue='" & SqlTexto(.Rows(lngRow).Cells("con_codigo").Value) & "' AND anno_con='" & g_intAñoProcesar & "' AND " + _
@@ -154,6 +154,8 @@ Partial Public Class frmOrdenEgreso
                         AfectarCuentasMadreContabilidad()
                         strAuxiliarCodigoCuenta = ""
                     Case 1
+                        strAuxiliarCodigoCuenta = ""
+                    Case Else
                         strAuxiliarCodigoCuenta = ""
                 End Select
             End While
