@@ -64,7 +64,7 @@ Partial Public Class frmOrdenEgreso
             ' Only sub-accounts with an empty cod_ter are summed. When no row matches, SQL SUM
             ' returns NULL rather than zero.
             dsVerificarSaldo = SqlS.f_dsDataSet("SELECT SUM(" & strCampo & ") AS TotalAuxiliares FROM contabilidad WHERE cod_depende ='" & Replace(strAuxiliarCodigoCuenta, "'", "''") & "' AND cod_ter ='' AND anno_con ='" & g_intAñoProcesar & "'", "contabilidad", cn, g_Transaccion)
-            If dblcan_articuloMadre = dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares") Then
+            If Not IsDBNull(dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares")) AndAlso dblcan_articuloMadre = dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares") Then
                 ' Str always writes a period as the decimal separator and pads positive numbers
                 ' with a space, so 150.5 becomes " 150.5". Only rows with rec_mov = 'N' are
                 ' updated, and none matching is not an error.
