@@ -320,9 +320,8 @@ Partial Public Class frmOrdenEgreso
     ''' </summary>
     Private Sub mskFechaEgreso_TextChanged(sender As Object, e As EventArgs) Handles mskFechaEgreso.TextChanged
         If IsDate(mskFechaEgreso.Text) Then
-            ' The date is formatted to a dd/MM/yyyy string before Month reads it back, so the
-            ' month taken depends on that string being parsed again as a date.
-            byMesAfecta = Month(Format(CDate(mskFechaEgreso.Text), "dd/MM/yyyy"))
+            ' The month is read directly from the parsed date, so it follows the date as entered.
+            byMesAfecta = Month(CDate(mskFechaEgreso.Text))
         Else
             ' 0 marks "no valid date". SeleccionarMes matches no case for it, so no month fields
             ' are chosen.
@@ -334,7 +333,7 @@ Partial Public Class frmOrdenEgreso
         If IsDate(mskFechaEgreso.Text) Then
             ' Compares against the fiscal year being processed in g_intAñoProcesar, not against
             ' the current calendar year.
-            If g_intAñoProcesar <> Year(Format(CDate(mskFechaEgreso.Text), "dd/MM/yyyy")) Then
+            If g_intAñoProcesar <> Year(CDate(mskFechaEgreso.Text)) Then
                 MsgBox("La fecha de la orden de egreso no corresponde al año en proceso", vbInformation, g_strApp)
             End If
         End If
