@@ -365,7 +365,7 @@ L0:
       End If
     End If
 
-    If chkGrupo.CheckState = CheckState.Checked Then
+    If tbc.TabPages(5).Enabled = True AndAlso chkGrupo.CheckState = CheckState.Checked Then
       If cboGrupo.Text <> "" Then
         If strWhere <> "" Then
           strWhere = strWhere & " AND "
@@ -511,6 +511,7 @@ L0:
       If chkGrupo.CheckState = CheckState.Checked Then
         If cboGrupo.Text = "" Then
           MsgBox("Debe seleccionar un grupo.", MsgBoxStyle.Information, g_strApp)
+          tbc.SelectedIndex = 5
           cboGrupo.Focus()
           Exit Function
         End If
