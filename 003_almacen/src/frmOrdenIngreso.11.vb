@@ -146,7 +146,7 @@ Partial Public Class frmOrdenIngreso
 
     ''' <summary>
     ''' Same walk as SeleccionarCuentaMadreContable, starting from column cue_codigo. Each level is
-    ''' handed to AfectarCuentasMadreContabilidad.
+    ''' handed to AfectarCuentasMadreContabilidadCuentaCero.
     ''' </summary>
     Private Sub SeleccionarCuentaMadreContableCuentaCero(ByVal Grilla As DataGridView)
 
@@ -158,22 +158,22 @@ Partial Public Class frmOrdenIngreso
                 Select Case Len(strAuxiliarCodigoCuenta)
                     Case 12
                         strAuxiliarCodigoCuenta = Mid(strAuxiliarCodigoCuenta, 1, 10)
-                        AfectarCuentasMadreContabilidad(Grilla)
+                        AfectarCuentasMadreContabilidadCuentaCero(Grilla)
                     Case 10
                         strAuxiliarCodigoCuenta = Mid(strAuxiliarCodigoCuenta, 1, 8)
-                        AfectarCuentasMadreContabilidad(Grilla)
+                        AfectarCuentasMadreContabilidadCuentaCero(Grilla)
                     Case 8
                         strAuxiliarCodigoCuenta = Mid(strAuxiliarCodigoCuenta, 1, 6)
-                        AfectarCuentasMadreContabilidad(Grilla)
+                        AfectarCuentasMadreContabilidadCuentaCero(Grilla)
                     Case 6
                         strAuxiliarCodigoCuenta = Mid(strAuxiliarCodigoCuenta, 1, 4)
-                        AfectarCuentasMadreContabilidad(Grilla)
+                        AfectarCuentasMadreContabilidadCuentaCero(Grilla)
                     Case 4
                         strAuxiliarCodigoCuenta = Mid(strAuxiliarCodigoCuenta, 1, 2)
-                        AfectarCuentasMadreContabilidad(Grilla)
+                        AfectarCuentasMadreContabilidadCuentaCero(Grilla)
                     Case 2
                         strAuxiliarCodigoCuenta = Mid(strAuxiliarCodigoCuenta, 1, 1)
-                        AfectarCuentasMadreContabilidad(Grilla)
+                        AfectarCuentasMadreContabilidadCuentaCero(Grilla)
                         ' The one-character root has no parent. Clearing the code ends the loop.
                         strAuxiliarCodigoCuenta = ""
                     Case 1
