@@ -233,7 +233,7 @@ Partial Public Class frmOrdenIngreso
         SqlS.f_intSQL("INSERT INTO con_encabezado_cuenta_cero(num_encabezado, fec_encabezado, des_encabezado, deb_encabezado, cre_encabezado, ide_Encabezado_mvto, num_encabezado_mvto, tip_mvto)" &
         " VALUES('" & g_strNumeroEncabezadoCuentaCero & "','" & Format(CDate(mskFechaIngreso.Text), "yyyyMMdd") & "','" & txtObservacion.Text.Replace("'", "''") & "','" & Str(dblValorDisponibilidad) & "','" & Str(dblValorDisponibilidad) & "','" &
         CStr(lngIdeEncabezadoPresupuesto) & "','" & g_strNumeroRegistroPresupuestal & "','RES')", cn, Nothing)
-        tabla = SqlS.f_dtDataTable("SELECT * FROM CON_ENCABEZADO_CUENTA_CERO WHERE ide_encabezado_mvto =" & CStr(lngIdeEncabezadoPresupuesto), g_strConexion)
+        tabla = SqlS.f_dtDataTable("SELECT * FROM CON_ENCABEZADO_CUENTA_CERO WHERE ide_encabezado_mvto =" & CStr(lngIdeEncabezadoPresupuesto) & " AND tip_mvto = 'RES' ORDER BY ide_encabezado DESC", g_strConexion)
         lngIdeEncabezadoCuentaCero = CLng(tabla.Rows(0).Item("ide_encabezado"))
     End Sub
 
