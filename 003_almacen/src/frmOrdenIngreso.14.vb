@@ -20,12 +20,16 @@ Partial Public Class frmOrdenIngreso
             dgvDetalle.Item("cuenta_causacion_niif", dgvDetalle.CurrentRow.Index).Value = dtArticulo.Rows(0).Item("cuenta_causacion_niif")
 
         Else
-            ' On no match the name and code columns are set to empty strings.
+            ' On no match the name, code and account columns are set to empty strings.
             dgvDetalle.Item("nom_articulo", dgvDetalle.CurrentRow.Index).Value = ""
             dgvDetalle.Item("codigo_inventario", dgvDetalle.CurrentRow.Index).Value = ""
+            dgvDetalle.Item("cuenta_inventario", dgvDetalle.CurrentRow.Index).Value = ""
             dgvDetalle.Item("codigo_causacion", dgvDetalle.CurrentRow.Index).Value = ""
+            dgvDetalle.Item("cuenta_causacion", dgvDetalle.CurrentRow.Index).Value = ""
             dgvDetalle.Item("codigo_inventario_niif", dgvDetalle.CurrentRow.Index).Value = ""
+            dgvDetalle.Item("cuenta_inventario_niif", dgvDetalle.CurrentRow.Index).Value = ""
             dgvDetalle.Item("codigo_causacion_niif", dgvDetalle.CurrentRow.Index).Value = ""
+            dgvDetalle.Item("cuenta_causacion_niif", dgvDetalle.CurrentRow.Index).Value = ""
         End If
         dtCerrar(dtArticulo)
 ' Normal completion also falls through to this label, so f_blnError runs on every exit, not only
