@@ -233,7 +233,7 @@ Partial Public Class frmOrdenIngreso
 ' reports an error.
 L0:
         strCodigo = ""
-        If f_blnError(strCodigo) = True Then DeshacerTransaccion(g_Transaccion)
+        If f_blnError(strCodigo) = True Then DeshacerTransaccion(g_Transaccion) : Exit Sub
         MsgBox("La orden de ingreso se registro con éxito.", MsgBoxStyle.Information, "Importante")
     End Sub
     Public Sub tsmEliminarFila_Click(sender As Object, e As EventArgs) Handles tsmEliminarFila.Click
