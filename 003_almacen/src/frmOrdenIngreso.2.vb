@@ -267,7 +267,7 @@ Partial Public Class frmOrdenIngreso
 
     Private Sub tsmmodificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         MsgBox("Recuerde que solo puede editar datos del Encabezado como tercerero fecha.", MsgBoxStyle.Information, "Importante")
-        If Not f_ActivarBarra(f_Permiso("Actualizar", 1402, g_strConexion)).PermisoSelect Then Me.Close()
+        If Not f_ActivarBarra(f_Permiso("Actualizar", 1402, g_strConexion)).PermisoUpdate Then Exit Sub
         ActDesObjeto(True)
         ' Marks the save as a change to an existing receipt rather than a new one.
         m_blnEditando = True
