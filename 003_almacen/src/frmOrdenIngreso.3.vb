@@ -202,7 +202,7 @@ Error_ubicarEncabezado_Click:
       g_blnEditando = False
 
       With frmArticuloRegistro
-         .txtCodigoArticuloServicio.Focus()
+         .ActiveControl = .txtCodigoArticuloServicio
          .ShowDialog()
       End With
    End Sub
