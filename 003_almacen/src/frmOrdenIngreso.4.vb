@@ -266,8 +266,8 @@ Partial Public Class frmOrdenIngreso
             End With
         End If
 
-        MsgBox("La orden de ingreso se registro con éxito.", MsgBoxStyle.Information, "Importante")
         g_Transaccion.Commit()
+        MsgBox("La orden de ingreso se registro con éxito.", MsgBoxStyle.Information, "Importante")
 
         ' The supporting document is issued after the commit, so a failure there does not undo the
         ' saved receipt.
