@@ -32,7 +32,7 @@ Partial Public Class frmOrdenIngreso
             Dim consulta As String = "SELECT * FROM alm_articulo_serial WHERE serie ='" & f_strTexto(dgvDetalle.Rows(Fila).Cells("serial").Value) & "' and " &
                 "cod_articulo = '" & f_strTexto(dgvDetalle.Rows(Fila).Cells("cod_articulo").Value) & "'"
 
-            Dim dtDatos As DataTable = f_dtDataTable(consulta, g_strConexion)
+            Dim dtDatos As DataTable = f_dsDataSet(consulta, "alm_articulo_serial", cn, g_Transaccion).Tables(0)
 
             '   Calculo dblCostoUnitario
             dblCostoUnitario = Math.Round((f_Val(dgvDetalle.Rows(Fila).Cells("val_articulo").Value) - dblImprevisto + dblIva), 0)
