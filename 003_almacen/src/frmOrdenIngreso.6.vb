@@ -54,12 +54,6 @@ Partial Public Class frmOrdenIngreso
                             blnEncontroClave = True
                             Exit For
 
-                        ElseIf dgvDetalle.Rows(i).Cells("codigo_inventario_niif").Value = dgvContabilidad.Rows(xr).Cells("con_codigo_niif").Value Then
-                            ' A match on the NIIF code alone also merges. Two lines with different
-                            ' local inventory accounts but the same NIIF account share one row,
-                            ' which keeps the first line's local account.
-                            blnEncontroClave = True
-                            Exit For
                         End If
                     Next
                     ' metodo encontro la clave ?? debito credito 
