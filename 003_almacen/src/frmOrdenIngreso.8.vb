@@ -90,7 +90,7 @@ Partial Public Class frmOrdenIngreso
                         ' A positive debit marks the line as a debit. Any other value, including
                         ' zero or text that Val cannot parse, falls back to the credit amount,
                         ' which may itself be zero.
-                        If Val(Str(.Rows(lngRow).Cells("con_Debito").Value)) > 0 Then
+                        If Val(Str(.Rows(lngRow).Cells("cue_Debito").Value)) > 0 Then
                             dCantSub = Val(Str(.Rows(lngRow).Cells("cue_Debito").Value))
                         Else
                             dCantSub = Val(Str(.Rows(lngRow).Cells("cue_Credito").Value))
@@ -103,14 +103,14 @@ Partial Public Class frmOrdenIngreso
                         ' always writes a period as the decimal separator and a leading space for
                         ' positives, e.g. 1234.5 becomes " 1234.5", so the literal does not depend
                         ' on the culture.
-                        SqlS.f_intSQL("UPDATE Contabilidad SET " & strCampo & " ='" & Str(dCantSub) & "', " & strCampo1 & " ='" & Str(dblSaldo) & "' WHERE cod_cue = '" & TextoSql(.Rows(lngRow).Cells("con_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "' AND " & "cod_ter = '" & TextoSql(dtContabilidad.Tables(0).Rows(0)("cod_ter")) & "'", cn)
+                        SqlS.f_intSQL("UPDATE Contabilidad SET " & strCampo & " ='" & Str(dCantSub) & "', " & strCampo1 & " ='" & Str(dblSaldo) & "' WHERE cod_cue = '" & TextoSql(.Rows(lngRow).Cells("cue_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "' AND " & "cod_ter = '" & TextoSql(dtContabilidad.Tables(0).Rows(0)("cod_ter")) & "'", cn, g_Transaccion)
 
                         If blnEncontradoTercero = True Then
                             ' The second pass reloads the account's row flagged aux_ter = 'S',
                             ' taking the first if there are several. Rows inserted by this method
                             ' carry aux_ter 'N', so this query never picks them up. The account
                             ' must already have such a row for the year.
-                            dtContabilidad = SqlS.f_dsDataSet("SELECT * FROM Contabilidad WHERE cod_cue = '" & TextoSql(.Rows(lngRow).Cells("con_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "' AND " & "aux_ter = 'S'", "contabilidad", cn, g_Transaccion)
+                            dtContabilidad = SqlS.f_dsDataSet("SELECT * FROM Contabilidad WHERE cod_cue = '" & TextoSql(.Rows(lngRow).Cells("cue_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "' AND " & "aux_ter = 'S'", "contabilidad", cn, g_Transaccion)
                             dDeb1 = dtContabilidad.Tables(0).Rows(0)("Deb_1")
                             dDeb2 = dtContabilidad.Tables(0).Rows(0)("Deb_2")
                             dDeb3 = dtContabilidad.Tables(0).Rows(0)("Deb_3")
@@ -150,14 +150,14 @@ Partial Public Class frmOrdenIngreso
                             dSal11 = dtContabilidad.Tables(0).Rows(0)("Sal_11")
                             dSal12 = dtContabilidad.Tables(0).Rows(0)("Sal_12")
 
-                            If Val(Str(.Rows(lngRow).Cells("con_Debito").Value)) > 0 Then
-                                dCantSub = Val(Str(.Rows(lngRow).Cells("con_Debito").Value))
+                            If Val(Str(.Rows(lngRow).Cells("cue_Debito").Value)) > 0 Then
+                                dCantSub = Val(Str(.Rows(lngRow).Cells("cue_Debito").Value))
                             Else
-                                dCantSub = Val(Str(.Rows(lngRow).Cells("con_Credito").Value))
+                                dCantSub = Val(Str(.Rows(lngRow).Cells("cue_Credito").Value))
                             End If
                             SeleccionarMesContabilidadCuentaCero(Grilla)
 
-                            SqlS.f_intSQL("UPDATE Contabilidad SET " & strCampo & " = '" & Str(dCantSub) & "'," & strCampo1 & " = '" & Str(dblSaldo) & "' WHERE cod_cue = '" & TextoSql(.Rows(lngRow).Cells("con_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "' AND " & "aux_ter='S'", cn)
+                            SqlS.f_intSQL("UPDATE Contabilidad SET " & strCampo & " = '" & Str(dCantSub) & "'," & strCampo1 & " = '" & Str(dblSaldo) & "' WHERE cod_cue = '" & TextoSql(.Rows(lngRow).Cells("cue_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "' AND " & "aux_ter='S'", cn, g_Transaccion)
                             blnEncontradoTercero = False
                         End If
                         ' Only the table loaded last is passed to dtCerrar. Earlier loads in this
@@ -165,7 +165,7 @@ Partial Public Class frmOrdenIngreso
                         pg.dtCerrar(dtContabilidad.Tables(0))
                         ' Parent accounts are updated once per grid line and only after the
                         ' account's own rows, so they are updated in the same grid-line order.
-                        SeleccionarCuentaMadreContable(Grilla)
+                        SeleccionarCuentaMadreContableCuentaCero(Grilla)
                     End If
                 Next
             ElseIf g_strAfectarContabilidad = "S" And g_dtAfectaContabilidad.Rows(0)("afecta_contabilidad") = "S" And g_dtAfectaContabilidad.Rows(0)("nom_tipo_ingreso") <> "Por Orden de Compra" Then
@@ -173,7 +173,7 @@ Partial Public Class frmOrdenIngreso
                     If .Rows(lngRow).Cells("con_codigo").Value <> "" Then
                         dtContabilidad = SqlS.f_dsDataSet("SELECT * FROM Contabilidad WHERE cod_cue ='" & TextoSql(.Rows(lngRow).Cells("con_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "'", "contabilidad", cn, g_Transaccion)
                         If dtContabilidad.Tables(0).Rows(0)("Aux_Ter") = "S" Then
-                            dtContabilidad = SqlS.f_dsDataSet("SELECT * FROM contabilidad WHERE cod_cue = '" & TextoSql(.Rows(lngRow).Cells("con_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "' AND " & "cod_ter = '" & TextoSql(m_strCodigoTerceroContabilidad) & "'", "contabilidad", cn, g_Transaccion)
+                            dtContabilidad = SqlS.f_dsDataSet("SELECT * FROM contabilidad WHERE cod_cue = '" & TextoSql(.Rows(lngRow).Cells("con_codigo").Value) & "' AND " & "anno_con = '" & g_intAñoProcesar & "' AND " & "cod_ter = '" & TextoSql(g_strCodigoEntidad) & "'", "contabilidad", cn, g_Transaccion)
                             ' Here the row is created under the entity's code and name, and the
                             ' select below reads it back by g_strCodigoEntidad.
                             If dtContabilidad.Tables(0).Rows.Count = 0 Then SqlS.f_intSQL("INSERT INTO Contabilidad(anno_con, cod_cue, nom_cue, rec_mov, aux_ter, pid_ter, nat_cue, cod_ter, cod_pre, sal_0, deb_0, cre_0) VALUES('" & g_intAñoProcesar & "','" & TextoSql(.Rows(lngRow).Cells("con_codigo").Value) & "','" & Replace(g_strNombreEntidad, "'", "''") & "','" & "S" & "','" & "N" & "','" & "N" & "','" & "C" & "','" & TextoSql(g_strCodigoEntidad) & "','" & "" & "'," & "0" & "," & "0" & "," & "0" & ")", cn, g_Transaccion)
