@@ -127,9 +127,9 @@ L0:
         Dim strDonde As String = ""
         If tbc.TabPages(0).Enabled Then
             If chkNumOrden.CheckState = CheckState.Checked Then
-                ' Bounds are inserted as typed and checked only for being non-empty. Desde 10 and
+                ' Bounds are checked as numeric and inserted as invariant numbers. Desde 10 and
                 ' Hasta 20 give "{...numero} >= 10 AND {...numero} <= 20".
-                strDonde = "{alm_contrato_orden_suministro.numero} >= " & txtDesde.Text & " AND {alm_contrato_orden_suministro.numero} <= " & txtHasta.Text
+                strDonde = "{alm_contrato_orden_suministro.numero} >= " & CDbl(txtDesde.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND {alm_contrato_orden_suministro.numero} <= " & CDbl(txtHasta.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
             End If
             If chkFechaOrden.CheckState = CheckState.Checked Then
                 If strDonde <> "" Then
@@ -142,7 +142,7 @@ L0:
 
         End If
         If tbc.TabPages(1).Enabled Then
-            If chkTodosProveedores.CheckState = CheckState.Unchecked Then
+            If chkIncluirProveedores.CheckState = CheckState.Checked AndAlso chkTodosProveedores.CheckState = CheckState.Unchecked Then
                 If strDonde <> "" Then
                     strDonde = strDonde & " AND "
                 End If
@@ -158,12 +158,12 @@ L0:
     Private Function f_blnDatosCorrectos() As Boolean
         If tbc.TabPages(0).Enabled Then
             If chkNumOrden.CheckState = CheckState.Checked Then
-                If txtDesde.Text = "" Then
+                If Not IsNumeric(txtDesde.Text) Then
                     MsgBox("Debe ingresar el número inicial de las ordenes de compra.", MsgBoxStyle.Information, g_strApp)
                     tbc.SelectedIndex = 0
                     txtDesde.Focus()
                     Exit Function
-                ElseIf txtHasta.Text = "" Then
+                ElseIf Not IsNumeric(txtHasta.Text) Then
                     MsgBox("Debe ingresar el número final de las ordenes de compra.", MsgBoxStyle.Information, g_strApp)
                     tbc.SelectedIndex = 0
                     txtHasta.Focus()
