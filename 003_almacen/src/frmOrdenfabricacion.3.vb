@@ -448,16 +448,16 @@ Partial Public Class frmOrdenfabricacion
                 Next
 
                 For c = 0 To .RowCount - 1
-                    If .Rows(c).Cells("codigo_debito").Value = "" Then
-                        MsgBox("Debe ingresar el código de la cuenta contable de inventario/servicio o gasto.", 64, g_strApp)
+                    If .Rows(c).Cells("codigo_credito").Value = "" Then
+                        MsgBox("Debe ingresar el código de la cuenta contable crédito.", 64, g_strApp)
                         dgvDetalle.Focus()
                         Exit Function
                     End If
                 Next
 
                 For c = 0 To .RowCount - 1
-                    If .Rows(c).Cells("cuenta_debito").Value = "" Then
-                        MsgBox("Debe ingresar el código de la cuenta contable de inventario/servicio o gasto.", 64, g_strApp)
+                    If .Rows(c).Cells("cuenta_credito").Value = "" Then
+                        MsgBox("Debe ingresar el código de la cuenta contable crédito.", 64, g_strApp)
                         dgvDetalle.Focus()
                         Exit Function
                     End If
