@@ -248,6 +248,8 @@ herror:
             m_strCodigoTercero = ""
         End If
 
+        dtCerrar(dt)
+
 herror:
 
         Dim errorlocal As String = ""
@@ -368,6 +370,7 @@ herror:
         ' 'S' is kept. If none is flagged, the name stays empty.
         If dt.Rows.Count > 1 Then
             'buscar por auxiliar de tercero
+            dtCerrar(dt)
             dt = f_dtDataTable("SELECT * FROM Contabilidad WHERE cod_cue = '" & Replace(txtCodigoCredito.Text, "'", "''") & "' AND anno_con = " & Year(f_dtmFechaServidor(g_strConexion)) & " AND aux_ter='S'", g_strConexion)
         End If
         If dt.Rows.Count <> 0 Then
@@ -385,6 +388,8 @@ herror:
             txtCuentaCredito.Text = ""
 
         End If
+
+        dtCerrar(dt)
 
 herror:
 
