@@ -187,9 +187,9 @@ Partial Public Class frmOrdenfabricacion
         txtCodigoCreditoniif.Text = ""
         txtCuentaCreditoniif.Text = ""
         txtCodigoArticulo.Focus()
-        MsgBox("La orden de egreso se registro con éxito.", MsgBoxStyle.Information, "Importante")
-        ' The transaction is committed only after the success message has been closed.
+        ' The transaction is committed before the success message is shown.
         g_Transaccion.Commit()
+        MsgBox("La orden de egreso se registro con éxito.", MsgBoxStyle.Information, "Importante")
     End Sub
 
     Private Sub dgvDetalle_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvDetalle.GotFocus
@@ -205,7 +205,7 @@ Partial Public Class frmOrdenfabricacion
     ''' </summary>
     Private Sub Actualizar_Inventario(ByVal Fila As Long, ByVal Num_Mov As String)
         Dim Tabla As DataSet
-        Dim Existencias As Long
+        Dim Existencias As Double
 
         Tabla = SqlS.f_dsDataSet("SELECT val_promedio, can_articulo FROM alm_articulo WHERE cod_articulo='" & TextoSql(dgvDetalle.Rows(Fila).Cells("cod_articulo").Value) & "'", "alm_articulo", cn, g_Transaccion)
         'hay que restar La cantidad y Determinar las Entradas y las salidas
@@ -230,13 +230,13 @@ Partial Public Class frmOrdenfabricacion
                                "E" & "','" & _
                                Format(CDate(mskFechaEgreso.Text), "yyyyMMdd") & "','" & _
                                "0" & "','" & _
-                               TextoSql(dgvDetalle.Rows(Fila).Cells("Can_Articulo").Value) & "','" & _
+                               Str(dgvDetalle.Rows(Fila).Cells("Can_Articulo").Value) & "','" & _
                               Str(dgvDetalle.Rows(Fila).Cells("Val_Articulo").Value) & "','" & _
-                              Existencias & "','" & _
+                              Str(Existencias) & "','" & _
                               Str(dgvDetalle.Rows(Fila).Cells("Val_Articulo").Value) & "','" & _
                               Replace(txtTercero.Text, "'", "''") & "','" & _
                                Replace(txtObservacion.Text, "'", "''") & "')", cn, g_Transaccion)
-        SqlS.f_intSQL("UPDATE alm_articulo SET can_articulo='" & Existencias & "' WHERE cod_articulo = '" & TextoSql(dgvDetalle.Rows(Fila).Cells("cod_articulo").Value) & "'", cn, g_Transaccion)
+        SqlS.f_intSQL("UPDATE alm_articulo SET can_articulo='" & Str(Existencias) & "' WHERE cod_articulo = '" & TextoSql(dgvDetalle.Rows(Fila).Cells("cod_articulo").Value) & "'", cn, g_Transaccion)
         pg.dtCerrar(Tabla.Tables(0))
     End Sub
 
