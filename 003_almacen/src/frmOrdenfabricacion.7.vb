@@ -127,9 +127,9 @@ Partial Public Class frmOrdenfabricacion
             ' parameter.
             dsVerificarSaldo = f_dsDataSet("SELECT SUM(" & strCampo & ") AS TotalAuxiliares FROM contabilidad WHERE cod_depende ='" & Replace(strAuxiliarCodigoCuenta, "'", "''") & "' AND cod_ter ='' AND anno_con ='" & g_intAñoProcesar & "'", "contabilidad", cn, g_Transaccion)
 
-            ' This is exact Double equality, so any difference, even a rounding one, takes the
-            ' error branch. The UPDATE only touches rows with rec_mov = 'N'.
-            If dblcan_articuloMadre = dsVerificarSaldo.Tables(0).Rows(0)("TotalAuxiliares") Then
+            ' Both values are compared as Decimal (15 significant digits), and a null sum counts as
+            ' zero. The UPDATE only touches rows with rec_mov = 'N'.
+            If CDec(dblcan_articuloMadre) = CDec(If(IsDBNull(dsVerificarSaldo.Tables(0).Rows(0)("TotalAuxiliares")), 0, dsVerificarSaldo.Tables(0).Rows(0)("TotalAuxiliares"))) Then
 
                 'Actualización de la Cuenta Madre
                 f_intSQL("UPDATE contabilidad SET " & strCampo & "='" & Str(dblcan_articuloMadre) & "', " & strCampo1 & "='" & Str(dblSaldo) & "' WHERE cod_cue= '" & Replace(strAuxiliarCodigoCuenta, "'", "''") & "' AND anno_con= '" & g_intAñoProcesar & "' AND rec_mov = 'N'", cn, g_Transaccion)
