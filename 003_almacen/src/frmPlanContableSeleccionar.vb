@@ -78,6 +78,9 @@ L0:
                 dgvPlanContable.Columns(1).Visible = False
                 dgvPlanContable.Columns(3).Visible = False
                 dgvPlanContable.Columns(8).Visible = False
+            Else
+                dgvPlanContable.Columns(1).Visible = True
+                dgvPlanContable.Columns(3).Visible = True
             End If
 
             ' Codes shorter than five characters are shown bold: "1105" (4) is bold, "110505" (6)
