@@ -185,7 +185,7 @@ L0:
         g_blnEditando = True
         Err.Clear() : On Error GoTo L0
         Dim dt As DataTable
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoUpdate Then Exit Sub
         ' With an empty grid CurrentRow is Nothing, and the error goes to L0.
         If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
         ' Single quotes are doubled so the code stays inside the SQL literal.
@@ -210,7 +210,7 @@ L0:
 
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         Err.Clear() : On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoDelete Then Exit Sub
         If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", vbQuestion + vbYesNo + vbDefaultButton2, Me.Text) = vbNo Then Exit Sub
         ' The commit comes before the grid row is removed, so a failed delete leaves the row in
@@ -256,7 +256,7 @@ L0: mdisysalmacen.Enabled = True : If f_blnError() Then Exit Sub
     End Sub
 
     Private Sub tsmRefrescar_Click(sender As Object, e As EventArgs) Handles tsmRefrescar.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoInsert Then LlenarPresentacion() Else Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then LlenarPresentacion() Else Exit Sub
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Dispose()
     End Sub
 End Class
