@@ -254,6 +254,7 @@ Public Class frmRecalcularKardex
     End Sub
 
     Private Sub tsmInsertarfila_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmInsertarfila.Click
+        On Error Resume Next
         Me.dgvKardex.Rows.Add()
         If Me.tsmEliminarFila.Enabled = False And Me.dgvKardex.RowCount > 1 Then
             Me.tsmEliminarFila.Enabled = True
