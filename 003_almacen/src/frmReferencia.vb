@@ -275,7 +275,7 @@ L0:
     End Sub
 
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoInsert Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
             Exit Sub
         End If
 
