@@ -22,6 +22,7 @@ Public Class frmSubgrupoActualizarCodigo
         g_Transaccion = cn.BeginTransaction()
         If SqlS.f_blnEncontrado("alm_subgrupo", "cod_subgrupo = '" & Replace(txtCodigoActual.Text, "'", "''") & "'", "cod_subgrupo", g_strConexion) And Not g_blnEditando Then
             MsgBox("El código ya se encuentra asignado a otro subgrupo.", vbInformation, g_strApp)
+            g_Transaccion.Rollback()
             txtCodigoActual.Focus()
         Else
             SqlS.f_intSQL("UPDATE alm_subgrupo SET cod_subgrupo = '" & Replace(txtCodigoActual.Text, "'", "''") & "', nom_subgrupo = '" & Replace(txtNuevoNombre.Text, "'", "''") & "' WHERE cod_subgrupo = '" & Replace(txtCodigoAnterior.Text, "'", "''") & "'", cn, g_Transaccion)
