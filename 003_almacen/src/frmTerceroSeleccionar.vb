@@ -165,6 +165,7 @@ L0:
     End Sub
 
     Private Sub dgvTercero_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTercero.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         On Error GoTo L0
         EnviarTercero()
         Me.Close()
