@@ -31,6 +31,7 @@ Public Class frmTipoEgresoRegistro
                 If SqlS.f_blnEncontrado("alm_orden_egreso_tipo", "nom_tipo_egreso='" & Replace(txtTipoEgreso.Text, "'", "''") & "'", "nom_tipo_egreso", g_strConexion) Then
                     MsgBox("El tipo de egreso ya se encuentra registrado.", MsgBoxStyle.Information, g_strApp)
                     txtTipoEgreso.Focus()
+                    SqlS.DeshacerTransaccion(g_Transaccion)
                     Exit Sub
                 End If
 
@@ -46,6 +47,7 @@ Public Class frmTipoEgresoRegistro
                 If SqlS.f_blnEncontrado("alm_orden_egreso_tipo", "nom_tipo_egreso='" & Replace(txtTipoEgreso.Text, "'", "''") & "' AND cod_tipo_egreso <>'" & g_lngCodTipoEgreso & "'", "cod_tipo_egreso", g_strConexion) Then
                     MsgBox("El tipo de orden de egreso se encuentra registrado con otro código.", MsgBoxStyle.Information, g_strApp)
                     txtTipoEgreso.Focus()
+                    SqlS.DeshacerTransaccion(g_Transaccion)
                     Exit Sub
                 End If
                 SqlS.f_intSQL("UPDATE alm_orden_egreso_tipo " & _
