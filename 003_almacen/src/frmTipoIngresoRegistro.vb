@@ -38,12 +38,7 @@ Public Class frmTipoIngresoRegistro
                 If SqlS.f_blnEncontrado("ALM_ORDEN_INGRESO_TIPO", "Nom_Tipo_Ingreso='" & Replace(Me.txtTipoIngreso.Text, "'", "''") & "'", "nom_tipo_ingreso", g_strConexion) Then
                     MsgBox("El tipo de ingreso ya se encuentra registrado.", MsgBoxStyle.Information, g_strApp)
                     Me.txtTipoIngreso.Focus()
-                    Exit Sub
-                End If
-
-                If SqlS.f_blnEncontrado("UNIDAD_MEDIDA", "Nom_Unidad_Medida='" & Replace(Me.txtTipoIngreso.Text, "'", "''") & "'", "Nom_Unidad_Medida", g_strConexion) Then
-                    MsgBox("La unidad de medida ya se encuentra registrada.", MsgBoxStyle.Information, g_strApp)
-                    Me.txtTipoIngreso.Focus()
+                    SqlS.DeshacerTransaccion(g_Transaccion)
                     Exit Sub
                 End If
 
@@ -57,6 +52,7 @@ Public Class frmTipoIngresoRegistro
                 If SqlS.f_blnEncontrado("ALM_ORDEN_INGRESO_TIPO", "Nom_Tipo_Ingreso='" & Replace(Me.txtTipoIngreso.Text, "'", "''") & "' AND Cod_Tipo_Ingreso <>'" & g_lngCodTipoIngreso & "'", "Cod_Tipo_Ingreso", g_strConexion) Then
                     MsgBox(cnsTipoRegistrado, vbInformation, My.Application.Info.ProductName)
                     Me.txtTipoIngreso.Focus()
+                    SqlS.DeshacerTransaccion(g_Transaccion)
                     Exit Sub
                 End If
 
