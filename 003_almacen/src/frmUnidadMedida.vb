@@ -309,7 +309,7 @@ L0:
     End Sub
 
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, Me.dgvUnidadMedida), ts, tsmRegistro, Me.dgvUnidadMedida).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, Me.dgvUnidadMedida), ts, tsmRegistro, Me.dgvUnidadMedida).PermisoSelect Then Exit Sub
 
         LlenarUnidadMedida()
 
