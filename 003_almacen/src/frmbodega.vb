@@ -1,4 +1,6 @@
 Public Class frmbodega
+    Private m_blnGuardado As Boolean = False
+
     Private Function f_blnDatosCorrectos() As Boolean
 
         ' Only emptiness is checked here. Whether the invoice exists is shown when BuscarRegistro
@@ -15,6 +17,7 @@ Public Class frmbodega
 
     Private Sub GuardarRegistro()
         Dim cant_entre As Double = 0
+        m_blnGuardado = False
         g_Transaccion = cn.BeginTransaction
         ' Stops at Count - 2 because the last grid row is the empty new-row placeholder. Any
         ' rejected row rolls back the whole transaction, so no row is saved unless every row
@@ -60,6 +63,7 @@ s:
 
         ' The commit is reached only after every row has passed both checks.
         g_Transaccion.Commit()
+        m_blnGuardado = True
 
         ' Clearing the form after the commit leaves it ready for the next invoice.
         txtCodigoAnterior.Text = ""
@@ -76,7 +80,7 @@ s:
         On Error GoTo 1
 
         GuardarRegistro()
-        MsgBox("Articulos Entregados con exito.", vbInformation, g_strApp)
+        If m_blnGuardado Then MsgBox("Articulos Entregados con exito.", vbInformation, g_strApp)
 1:
         Dim strError As String = ""
         If f_blnError(strError) Then
