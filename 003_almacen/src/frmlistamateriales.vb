@@ -239,6 +239,7 @@ Public Class frmlistamateriales
         tsmGuardar.Enabled = mskFecha.Enabled
         ' Print and Modify also need a product code on screen, that is, a list loaded by a search.
         tsmImprimir.Enabled = PermisoUsuario.PermisoSelect And txtcodigoproducto.Text <> "" And Not mskFecha.Enabled
+        tsmModificar.Enabled = PermisoUsuario.PermisoUpdate And txtcodigoproducto.Text <> "" And Not mskFecha.Enabled
 
         With ts
             .Items("tsbInsertarFila").Enabled = False
@@ -755,7 +756,9 @@ L0:
                 If pg.f_Val(.Rows(j).Cells("iva_articulo").Value) > 100 Then
                     MsgBox("El valor del I.V.A. no puede ser mayor de 100.", vbInformation, g_strApp)
                     Exit Function
-
+                ElseIf Not IsDate(.Rows(j).Cells("fec_desde").Value) Or Not IsDate(.Rows(j).Cells("fec_hasta").Value) Then
+                    MsgBox("Debe ingresar las fechas del elemento.", vbInformation, g_strApp)
+                    Exit Function
                 End If
             Next
 
@@ -886,7 +889,7 @@ L0:
                                                  "FROM alm_articulo WHERE cod_articulo ='" & _
                                                  Replace(dt1.Rows(i).Item("cod_articulo") & "", "'", "''") & "' and " & _
                                                  "con_devolutivo<>'S'", g_strConexion)
-                    .Rows(i).Cells("nom_articulo").Value = dtt.Rows(0).Item("nom_articulo")
+                    If dtt.Rows.Count > 0 Then .Rows(i).Cells("nom_articulo").Value = dtt.Rows(0).Item("nom_articulo")
                     .Rows(i).Cells("descripcion").Value = dt1.Rows(i).Item("des_articulo")
                     .Rows(i).Cells("can_articulo").Value = dt1.Rows(i).Item("can_articulo")
                     .Rows(i).Cells("val_articulo").Value = dt1.Rows(i).Item("val_articulo")
@@ -958,6 +961,7 @@ L0:
 
     Public Sub tsmEliminarFila_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminarFila.Click
         ' Totals are recalculated because the removed row's values no longer count.
+        If dgvDetalle.CurrentRow Is Nothing OrElse dgvDetalle.CurrentRow.IsNewRow Then Exit Sub
         dgvDetalle.Rows.RemoveAt(dgvDetalle.CurrentRow.Index)
         CalcularTotal()
 
