@@ -714,7 +714,7 @@ salir:
         m_dtVersion = f_dtDataTable("SELECT * FROM version WHERE ide_programa ='14'", g_strConexion)
         If m_dtVersion.Rows.Count = 0 Then
             g_Tran = cn.BeginTransaction
-            f_intSQL("INSERT INTO version(ruta) VALUES('" & m_strVersion1.Replace("'", "''") & "')", cn, g_Tran)
+            f_intSQL("INSERT INTO version(ide_programa, nom_programa, ruta) VALUES('14','Almacen','" & m_strVersion1.Replace("'", "''") & "')", cn, g_Tran)
             g_Tran.Commit()
         Else
             g_Tran = cn.BeginTransaction
