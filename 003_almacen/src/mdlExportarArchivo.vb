@@ -76,7 +76,7 @@ Module mdlExportarArchivo
         End With
 
         'Exportar datos
-        Dim swStreamWriter As IO.StreamWriter
+        Dim swStreamWriter As IO.StreamWriter = Nothing
         Try
             ' Passing False overwrites an existing file, which the user already confirmed through
             ' OverwritePrompt. Encoding.Default is the machine's ANSI code page.
@@ -122,7 +122,7 @@ Module mdlExportarArchivo
                             ' as the headers.
                             strRegistroArchivoPlano += strComilla & strComilla & chCaraterSeparador
                         Else
-                            strRegistroArchivoPlano += strComilla & .Rows(Row).Cells(Col).Value.ToString & strComilla & chCaraterSeparador 'se cambio debido a que no convertia unas columnas a String (boleanos)
+                            strRegistroArchivoPlano += strComilla & Replace(.Rows(Row).Cells(Col).Value.ToString, strComilla, strComilla & strComilla) & strComilla & chCaraterSeparador 'se cambio debido a que no convertia unas columnas a String (boleanos)
                         End If
                     Next
 
@@ -141,6 +141,7 @@ Module mdlExportarArchivo
             End If
 
             swStreamWriter.Close()
+            MessageBox.Show("Información exportada con éxito.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Return True
 
@@ -149,8 +150,8 @@ Module mdlExportarArchivo
             & ex.Source & " " & vbNewLine & "Descripción: " & vbNewLine & ex.Message, g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return Nothing
         Finally
+            If swStreamWriter IsNot Nothing Then swStreamWriter.Close()
             swStreamWriter = Nothing
-            MessageBox.Show("Información exportada con éxito.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Function
@@ -202,7 +203,7 @@ Module mdlExportarArchivo
             End With
 
             'Exportar datos
-            Dim swEv As IO.StreamWriter
+            Dim swEv As IO.StreamWriter = Nothing
             Try
                 ' The flag is set only after a file was chosen, so a cancelled dialog leaves it
                 ' False.
@@ -236,7 +237,7 @@ Module mdlExportarArchivo
 
                     For col = 0 To dtFuente.Columns.Count - 1
                         My.Application.DoEvents()
-                        strRegistroArchivoPlano &= Chr(34) & dtFuente.Rows(row).Item(col) & Chr(34) & chCaraterSeparador
+                        strRegistroArchivoPlano &= Chr(34) & Replace(dtFuente.Rows(row).Item(col) & "", Chr(34), Chr(34) & Chr(34)) & Chr(34) & chCaraterSeparador
                     Next
 
                     'Escribir registro
@@ -259,6 +260,7 @@ Module mdlExportarArchivo
                 ' Finally runs on every exit from the Try, including Return True and Return False.
                 ' The flag therefore cannot stay True after an exception.
                 blnExportandoArchivoPlano = False
+                If swEv IsNot Nothing Then swEv.Close()
                 swEv = Nothing
             End Try
         End If
@@ -317,13 +319,13 @@ Module mdlExportarArchivo
         End With
 
         'Exportar datos
-        Dim swEv As IO.StreamWriter
+        Dim swEv As IO.StreamWriter = Nothing
         Try
             ' The file is created or truncated here, before any content is written.
             swEv = New IO.StreamWriter(Fname, False, System.Text.Encoding.Default)
             Dim strTA001 As String
 
-            strTA001 = strTitulo
+            strTA001 = System.Security.SecurityElement.Escape(strTitulo)
             Cursor.Current = Cursors.WaitCursor
             'Por defecto Excel incorpora 2 separadores (SheetNames), en dado caso estos separadores huerfanos harian que no se pudiera exportar el correcto 
             'Entonces inicializar variables de excel con los parámetros para poder exportar correctamente la información
@@ -408,7 +410,7 @@ Module mdlExportarArchivo
                 swEv.Flush()
                 For Col = 0 To .ColumnCount - 1
                     ' Header cells use the bold style s66 and show HeaderText in upper case.
-                    strbEncabezado = "                <Cell ss:StyleID=" & Q & "s66" & Q & "><Data ss:Type=" & Q & "String" & Q & ">" & xDgv.Columns(Col).HeaderText.ToString.ToUpper & _
+                    strbEncabezado = "                <Cell ss:StyleID=" & Q & "s66" & Q & "><Data ss:Type=" & Q & "String" & Q & ">" & System.Security.SecurityElement.Escape(xDgv.Columns(Col).HeaderText.ToString.ToUpper) & _
                                 "                </Data></Cell>"
 
                     swEv.WriteLine(strbEncabezado)
@@ -445,7 +447,7 @@ Module mdlExportarArchivo
                         End If
 
                         strbEncabezado = "                <Cell ss:StyleID=" & Q & "s67" & Q & "><Data ss:Type=" & Q & "String" & Q & ">" & strCampos & _
-                                "                </Data></Cell>"
+                                "</Data></Cell>"
 
                         swEv.WriteLine(strbEncabezado)
                         swEv.Flush()
@@ -491,6 +493,7 @@ Module mdlExportarArchivo
             swEv.Close()
 
             Cursor.Current = Cursors.Arrow
+            MessageBox.Show("Información exportada con éxito.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Return True
 
@@ -499,8 +502,8 @@ Module mdlExportarArchivo
             & ex.Source & " " & vbNewLine & "Descripción: " & vbNewLine & ex.Message, g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return Nothing
         Finally
+            If swEv IsNot Nothing Then swEv.Close()
             swEv = Nothing
-            MessageBox.Show("Información exportada con éxito.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Function
@@ -552,7 +555,7 @@ Module mdlExportarArchivo
             End With
 
             'Exportar datos
-            Dim swEv As IO.StreamWriter
+            Dim swEv As IO.StreamWriter = Nothing
             Try
                 blnExportandoArchivoXML = True
 
@@ -561,7 +564,7 @@ Module mdlExportarArchivo
                 Dim strTA001 As String
                 ' The merged title cell includes the record count with culture grouping, for
                 ' example "Stock - Registros (1,250)".
-                strTA001 = strTitulo & " - Registros (" & FormatNumber(dtDatos.Rows.Count, 0) & ")"
+                strTA001 = System.Security.SecurityElement.Escape(strTitulo & " - Registros (" & FormatNumber(dtDatos.Rows.Count, 0) & ")")
 
                 Cursor.Current = Cursors.WaitCursor
 
@@ -573,7 +576,7 @@ Module mdlExportarArchivo
 
                 For Col = 0 To dtDatos.Columns.Count - 1
                     Application.DoEvents()
-                    strEncabezadosCeldas &= "                <Cell ss:StyleID=" & Q & "s66" & Q & "><Data ss:Type=" & Q & "String" & Q & ">" & dtDatos.Columns(Col).ColumnName.ToUpper & "</Data></Cell>" & vbLf
+                    strEncabezadosCeldas &= "                <Cell ss:StyleID=" & Q & "s66" & Q & "><Data ss:Type=" & Q & "String" & Q & ">" & System.Security.SecurityElement.Escape(dtDatos.Columns(Col).ColumnName.ToUpper) & "</Data></Cell>" & vbLf
                 Next
                 strEncabezadosCeldas &= "            </Row>"
 
@@ -623,13 +626,13 @@ Module mdlExportarArchivo
                             ' "00123" keep their leading zeros. This also sends "0" and "0.5" as
                             ' String. Any other text that IsNumeric accepts is written as Number.
                             If Mid(strCeldas, 1, 1) <> "0" Then
-                                strCelda &= "                <Cell ss:StyleID=" & Q & "s67" & Q & "><Data ss:Type=" & Q & "Number" & Q & ">" & strCeldas & "</Data></Cell>" & vbLf
+                                strCelda &= "                <Cell ss:StyleID=" & Q & "s67" & Q & "><Data ss:Type=" & Q & "Number" & Q & ">" & CDbl(strCeldas).ToString(System.Globalization.CultureInfo.InvariantCulture) & "</Data></Cell>" & vbLf
                             Else
                                 strCelda &= "                <Cell ss:StyleID=" & Q & "s67" & Q & "><Data ss:Type=" & Q & "String" & Q & ">" & strCeldas & "</Data></Cell>" & vbLf
                             End If
                             'Entonces no es un número
                         ElseIf IsDate(strCeldas) Then
-                            strCelda &= "                <Cell ss:StyleID=" & Q & "s67" & Q & "><Data ss:Type=" & Q & "DateTime" & Q & ">" & Format(CDate(strCeldas), "dd/MM/yyyy") & "</Data></Cell>" & vbLf
+                            strCelda &= "                <Cell ss:StyleID=" & Q & "s67" & Q & "><Data ss:Type=" & Q & "DateTime" & Q & ">" & CDate(strCeldas).ToString("yyyy-MM-dd\THH\:mm\:ss", System.Globalization.CultureInfo.InvariantCulture) & "</Data></Cell>" & vbLf
                         Else
                             strCelda &= "                <Cell ss:StyleID=" & Q & "s67" & Q & "><Data ss:Type=" & Q & "String" & Q & ">" & strCeldas & "</Data></Cell>" & vbLf
                         End If
@@ -766,6 +769,7 @@ Module mdlExportarArchivo
                 ' Finally also runs after Return True and Return False, so the flag is always
                 ' cleared once the Try was entered.
                 blnExportandoArchivoXML = False
+                If swEv IsNot Nothing Then swEv.Close()
                 swEv = Nothing
             End Try
         End If
