@@ -155,6 +155,8 @@ ErrProcedimiento:
         Exit Sub
 ' Any failure during creation lands here. The Sub then returns normally, so the caller carries on.
 ErrValidar:
+        If cms IsNot Nothing Then cms.Dispose()
+        If cn IsNot Nothing Then cn.Close()
         If ObjetoMensaje IsNot Nothing Then ObjetoMensaje.Text = "ERROR AL CREAR NUEVO CAMPO O VISTA."
         Application.DoEvents()
         Call f_blnError("")
@@ -243,6 +245,8 @@ ErrValidar:
         Application.DoEvents()
         Exit Sub
 ErrValidar:
+        If cms IsNot Nothing Then cms.Dispose()
+        If cn IsNot Nothing Then cn.Close()
         If ObjetoMensaje IsNot Nothing Then ObjetoMensaje.Text = "ERROR AL CREAR NUEVO CAMPO O VISTA."
         Application.DoEvents()
         Call f_blnError("")
@@ -358,7 +362,7 @@ errInsert:
         Dim strRutaVersion As String = Ruta + "\" + Archivo
         If System.IO.File.Exists(strRutaVersion) = False Then Return dtmFechaVersionLocal
         Dim VR As IO.FileStream : Dim SR As IO.StreamReader
-        VR = New IO.FileStream(strRutaVersion, IO.FileMode.Open)
+        VR = New IO.FileStream(strRutaVersion, IO.FileMode.Open, IO.FileAccess.Read)
         SR = New IO.StreamReader(VR)
         Dim sLine As String = ""
         sLine = SR.ReadLine
@@ -392,13 +396,13 @@ errInsert:
         Dim responseStream As System.IO.Stream = response.GetResponseStream
         Dim sr As System.IO.StreamReader = New System.IO.StreamReader(responseStream)
         Dim result As String = sr.ReadToEnd
+        sr.Close() : response.Close()
         Console.WriteLine(result)
         linea = result
         If linea <> "" Then
             linea = Format(CDate(linea), "yyyy-MM-dd HH:mm:ss")
             dtmFechaVersionLocal = New Date(CInt(Mid(linea, 1, 4)), CInt(Mid(linea, 6, 2)), CInt(Mid(linea, 9, 2)), CInt(Mid(linea, 12, 2)), CInt(Mid(linea, 15, 2)), CInt(Mid(linea, 18, 2)))
         End If
-        sr.Close()
         Return dtmFechaVersionLocal
     End Function
     ''' <summary>
