@@ -20,6 +20,12 @@ Public Class frmAporteParafiscalRegistro
             Exit Function
         End If
 
+        If pg.f_Val(txtValorParafiscal.Text) = 0 And pg.f_Val(txtPorcentajeParafiscal.Text) = 0 Then
+            MsgBox("Debe ingresar un valor o porcentaje para el parafiscal.", MsgBoxStyle.Information, g_strApp)
+            txtValorParafiscal.Focus()
+            Exit Function
+        End If
+
         If pg.f_Val(txtValorParafiscal.Text) > 0 And pg.f_Val(txtPorcentajeParafiscal.Text) > 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para el parafiscal.", MsgBoxStyle.Information, g_strApp)
             txtValorParafiscal.Focus()
@@ -292,7 +298,7 @@ CtrlError:
         dtCuenta = SqlS.f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov, niif, nom_cue_niif, cod_cue_niif FROM contabilidad WHERE cod_cue = '" & f_strComillas(txtCodigoDebitoCausacion.Text) & "' AND anno_con ='" & g_intAño & "' AND tradicional = 'S' and rec_mov = 'S'", g_strConexion)
 
         If dtCuenta.Rows.Count = 1 Then
-            txtCodigoDebitoCausacionniif.Text = dtCuenta.Rows(0).Item("cod_cue")
+            txtCodigoDebitoCausacionniif.Text = dtCuenta.Rows(0).Item("cod_cue_niif")
             txtCuentaDebitoCausacionniif.Text = dtCuenta.Rows(0).Item("nom_cue_niif")
             txtCuentaDebitoCausacion.Text = dtCuenta.Rows(0).Item("nom_cue")
         Else
@@ -390,7 +396,7 @@ CtrlError:
 
         Dim dtCuenta As DataTable
 
-        dtCuenta = SqlS.f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov, cod_cue_niif, nom_cue_niif FROM contabilidad WHERE cod_cue_niif = '" & f_strComillas(txtCodigoBancoPago.Text) & "' AND anno_con ='" & g_intAño & "' AND tradicional = 'S' and rec_mov = 'S'", g_strConexion)
+        dtCuenta = SqlS.f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov, cod_cue_niif, nom_cue_niif FROM contabilidad WHERE cod_cue = '" & f_strComillas(txtCodigoBancoPago.Text) & "' AND anno_con ='" & g_intAño & "' AND tradicional = 'S' and rec_mov = 'S'", g_strConexion)
 
         If dtCuenta.Rows.Count = 1 Then
             txtCodigoBancoPagoniif.Text = dtCuenta.Rows(0).Item("cod_cue_niif")
