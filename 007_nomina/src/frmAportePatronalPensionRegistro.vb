@@ -6,6 +6,7 @@ Public Class frmAportePatronalPensionRegistro
 #Region "Variables generales"
     Private m_intIdeAportePatronal As Integer
     Private m_strNombreAportePatronal As String
+    Private m_blnGuardado As Boolean
 #End Region
 #Region "Funciones"
     ''' <summary>
@@ -20,7 +21,7 @@ Public Class frmAportePatronalPensionRegistro
         ElseIf cboEntidad.Text = "" Then
             MsgBox("Debe seleccionar la entidad de pensión.", MsgBoxStyle.Information, g_strApp)
             cboEntidad.Focus()
-        ElseIf f_Val(txtValorAporte.Text) = 0 And f_Val(Str(txtPorcentajeAporte.Text)) = 0 Then
+        ElseIf f_Val(txtValorAporte.Text) = 0 And f_Val(txtPorcentajeAporte.Text) = 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para el aporte.", MsgBoxStyle.Information, g_strApp)
             txtValorAporte.Focus()
         ElseIf f_Val(txtValorAporte.Text) > 0 And f_Val(txtPorcentajeAporte.Text) > 0 Then
@@ -63,7 +64,7 @@ Public Class frmAportePatronalPensionRegistro
                 g_Tran = cn.BeginTransaction
 
                 SqlS.f_intSQL("UPDATE nom_aporte_patronal_pension SET ide_seccion ='" & ItemData(cboSeccion) & "', nom_patronal_pension ='" & f_strTextoSql(cboEntidad.Text) & "', " & _
-                                "val_patronal_pension ='" & Str(txtValorAporte.Text) & "', por_patronal_pension ='" & Str(txtPorcentajeAporte.Text) & "', " & _
+                                "val_patronal_pension ='" & Str(f_Val(txtValorAporte.Text)) & "', por_patronal_pension ='" & Str(f_Val(txtPorcentajeAporte.Text)) & "', " & _
                                 "cod_cuenta_presupuesto ='" & f_strTextoSql(txtCodigoPresupuesto.Text) & "', nom_cuenta_presupuesto ='" & f_strTextoSql(txtCuentaPresupuesto.Text) & "', " & _
                                 "cod_cuenta_debito_causacion ='" & f_strTextoSql(txtCodigoDebitoCausacion.Text) & "', nom_cuenta_debito_causacion ='" & f_strTextoSql(txtCuentaDebitoCausacion.Text) & "', " & _
                                 "cod_cuenta_credito_causacion ='" & f_strTextoSql(txtCodigoCreditoCausacion.Text) & "', nom_cuenta_credito_causacion ='" & f_strTextoSql(txtCuentaCreditoCausacion.Text) & "', " & _
@@ -95,13 +96,14 @@ Public Class frmAportePatronalPensionRegistro
                               "nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, cod_cuenta_banco_pago, nom_cuenta_banco_pago, " & _
                               "cod_cuenta_debito_causacion_niif, nom_cuenta_debito_causacion_niif, cod_cuenta_credito_causacion_niif, nom_cuenta_credito_causacion_niif, " & _
                               "cod_cuenta_banco_pago_niif, nom_cuenta_banco_pago_niif, ide_patronal, ide_entidad, cod_depende, ide_seccion) " & _
-                              "VALUES ('" & SqlS.f_strMaximoMas1("nom_aporte_patronal_pension", "ide_patronal_pension", cn, g_Tran) & "','" & f_strTextoSql(cboEntidad.Text) & "','" & CStr(g_intAño) & "','" & Str(txtValorAporte.Text) & "','" & Str(txtPorcentajeAporte.Text) & "','" & f_strTextoSql(txtCodigoPresupuesto.Text) & "','" & f_strTextoSql(txtCuentaPresupuesto.Text) & "','" & f_strTextoSql(txtCodigoDebitoCausacion.Text) & "','" & f_strTextoSql(txtCuentaDebitoCausacion.Text) & "','" & f_strTextoSql(txtCodigoCreditoCausacion.Text) & "','" & f_strTextoSql(txtCuentaCreditoCausacion.Text) & "','" & f_strTextoSql(txtCodigoBancoPago.Text) & "','" & f_strTextoSql(txtCuentaBancoPago.Text) & "','" & f_strTextoSql(txtCodigoDebitoCausacionniif.Text) & "','" & f_strTextoSql(txtCuentaDebitoCausacionniif.Text) & "','" & f_strTextoSql(txtCodigoCreditoCausacionniif.Text) & "','" & f_strTextoSql(txtCuentaCreditoCausacionniif.Text) & "','" & f_strTextoSql(txtCodigoBancoPagoniif.Text) & "','" & f_strTextoSql(txtCuentaBancoPagoniif.Text) & "','" & m_intIdeAportePatronal & "','" & ItemData(cboEntidad, cboEntidad.SelectedIndex) & "','" & ItemData(cboDepende, cboDepende.SelectedIndex) & "','" & ItemData(cboSeccion) & "')", cn, g_Tran)
+                              "VALUES ('" & SqlS.f_strMaximoMas1("nom_aporte_patronal_pension", "ide_patronal_pension", cn, g_Tran) & "','" & f_strTextoSql(cboEntidad.Text) & "','" & CStr(g_intAño) & "','" & Str(f_Val(txtValorAporte.Text)) & "','" & Str(f_Val(txtPorcentajeAporte.Text)) & "','" & f_strTextoSql(txtCodigoPresupuesto.Text) & "','" & f_strTextoSql(txtCuentaPresupuesto.Text) & "','" & f_strTextoSql(txtCodigoDebitoCausacion.Text) & "','" & f_strTextoSql(txtCuentaDebitoCausacion.Text) & "','" & f_strTextoSql(txtCodigoCreditoCausacion.Text) & "','" & f_strTextoSql(txtCuentaCreditoCausacion.Text) & "','" & f_strTextoSql(txtCodigoBancoPago.Text) & "','" & f_strTextoSql(txtCuentaBancoPago.Text) & "','" & f_strTextoSql(txtCodigoDebitoCausacionniif.Text) & "','" & f_strTextoSql(txtCuentaDebitoCausacionniif.Text) & "','" & f_strTextoSql(txtCodigoCreditoCausacionniif.Text) & "','" & f_strTextoSql(txtCuentaCreditoCausacionniif.Text) & "','" & f_strTextoSql(txtCodigoBancoPagoniif.Text) & "','" & f_strTextoSql(txtCuentaBancoPagoniif.Text) & "','" & m_intIdeAportePatronal & "','" & ItemData(cboEntidad, cboEntidad.SelectedIndex) & "','" & ItemData(cboDepende, cboDepende.SelectedIndex) & "','" & ItemData(cboSeccion) & "')", cn, g_Tran)
 
                 g_Tran.Commit()
 
         End Select
 
         ' Both saving paths end by closing the form, and the FormClosed handler then disposes it.
+        m_blnGuardado = True
         Me.Close()
 
     End Sub
@@ -118,7 +120,7 @@ Public Class frmAportePatronalPensionRegistro
                 ' back.
                 On Error GoTo Problema
                 Guardar_Aporte_Patronal()
-                Me.DialogResult = Windows.Forms.DialogResult.OK
+                If m_blnGuardado Then Me.DialogResult = Windows.Forms.DialogResult.OK
 Problema:
                 If f_blnError("") = True Then
                     SqlS.DeshacerTransaccion(g_Tran)
@@ -137,7 +139,7 @@ Problema:
     End Sub
     Private Sub frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' With g_strNormaniif equal to "N", the NIIF code boxes and the debit and credit NIIF
+        ' With g_strNormaniif equal to "N", the NIIF code boxes and the NIIF
         ' pickers are turned off. The local-account lookups still fill them.
         If g_strNormaniif = "N" Then
             ActDes(txtCodigoCreditoCausacionniif, False)
@@ -145,6 +147,7 @@ Problema:
             ActDes(txtCodigoBancoPagoniif, False)
             btnSeleccionarCodigoCreditoniif.Enabled = False
             btnSeleccionarCodigoDebitoniif.Enabled = False
+            btnSeleccionarCuentaniif.Enabled = False
         End If
 
         ' Image loading has its own handler. A failure here jumps to Controlado and ends Load, so
@@ -224,9 +227,8 @@ AvisoaUsuario:
         Dim dtCodigoPresupuesto As DataTable
 
         On Error GoTo Problema
-        ' An emptied code returns before the lookup, so the account name shown from the last match
-        ' stays in place.
-        If txtCodigoPresupuesto.Text = "" Then Exit Sub
+        ' An emptied code clears the account name and returns before the lookup.
+        If txtCodigoPresupuesto.Text = "" Then txtCuentaPresupuesto.Text = "" : Exit Sub
         ' Matches either cod_cue or cod_equivalente, within the working year, for accounts with
         ' rec_mov = 'S' only. The name is filled only when exactly one row comes back, so zero or
         ' several matches leave it empty.
@@ -291,11 +293,11 @@ AvisoaUsuario:
 
         On Error GoTo Problema
 
-        If txtCodigoDebitoCausacion.Text = "" Then Exit Sub
+        If txtCodigoDebitoCausacion.Text = "" Then txtCuentaDebitoCausacion.Text = "" : txtCodigoDebitoCausacionniif.Text = "" : txtCuentaDebitoCausacionniif.Text = "" : Exit Sub
 
-        ' From here on, lookup errors jump to AvisoaUsuario and end without a message. The credit
-        ' and bank handlers report theirs through f_blnError.
-        On Error GoTo AvisoaUsuario
+        ' From here on, lookup errors jump to Problema and are reported through f_blnError, as in
+        ' the credit and bank handlers.
+        On Error GoTo Problema
         'buscar cuenta contable
         Dim dtCodigoContable As DataTable
         dtCodigoContable = SqlS.f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov, cod_cue_niif, nom_cue_niif FROM contabilidad WHERE cod_cue = '" & f_strTextoSql(txtCodigoDebitoCausacion.Text) & "' AND anno_con ='" & CStr(g_intAño) & "' AND tradicional = 'S' and rec_mov = 'S'", g_strConexion)
@@ -333,7 +335,7 @@ AvisoaUsuario:
     Private Sub txtCodigoCreditoCausacion_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigoCreditoCausacion.TextChanged
 
         On Error GoTo Problema
-        If txtCodigoCreditoCausacion.Text = "" Then Exit Sub
+        If txtCodigoCreditoCausacion.Text = "" Then txtCuentaCreditoCausacion.Text = "" : txtCodigoCreditoCausacionniif.Text = "" : txtCuentaCreditoCausacionniif.Text = "" : Exit Sub
 
         Dim dtCodigoContable As DataTable
         dtCodigoContable = SqlS.f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov, cod_cue_niif, nom_cue_niif  FROM contabilidad WHERE cod_cue = '" & f_strTextoSql(txtCodigoCreditoCausacion.Text) & "' AND anno_con ='" & CStr(g_intAño) & "' AND tradicional = 'S' and rec_mov = 'S'", g_strConexion)
@@ -389,7 +391,7 @@ AvisoaUsuario:
     Private Sub txtCodigoBancoPago_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigoBancoPago.TextChanged
 
         On Error GoTo Problema
-        If txtCodigoBancoPago.Text = "" Then Exit Sub
+        If txtCodigoBancoPago.Text = "" Then txtCuentaBancoPago.Text = "" : txtCodigoBancoPagoniif.Text = "" : txtCuentaBancoPagoniif.Text = "" : Exit Sub
 
         'buscar cuenta contable
         Dim dtCodigoContable As DataTable
