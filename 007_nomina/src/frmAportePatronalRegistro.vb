@@ -21,6 +21,12 @@ Public Class frmAportePatronalRegistro
             Case True
 
                 'Si ya se encuentra registrada actualizar                
+                If SqlS.f_blnEncontrado("nom_aporte_patronal", "nom_patronal ='" & Replace(txtNombreAporte.Text, "'", "''") & "' AND ide_patronal <>'" & Replace(CStr(frmAportePatronal.dgvAportePatronal.Rows(frmAportePatronal.dgvAportePatronal.CurrentRow.Index).Cells("ide_patronal").Value), "'", "''") & "'", "ide_patronal", g_strConexion) Then
+                    MsgBox("El aporte patronal ya encuentra registrado.", vbInformation, g_strApp)
+                    txtNombreAporte.Focus()
+                    Exit Sub
+                End If
+
                 g_Tran = cn.BeginTransaction
                 ' The identifier comes from the current row of the list grid, so a row must be
                 ' selected while editing. Quotes are doubled so a name with an apostrophe stays
