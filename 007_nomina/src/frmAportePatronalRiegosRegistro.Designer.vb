@@ -146,7 +146,7 @@ Partial Class frmAportePatronalRiegosRegistro
         Me.txtPorcentajeAporte.Size = New System.Drawing.Size(136, 20)
         Me.txtPorcentajeAporte.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.txtPorcentajeAporte.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.txtPorcentajeAporte.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.INTEGERNUMBER
+        Me.txtPorcentajeAporte.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.NUMBER
         Me.txtPorcentajeAporte.SyS.FormatText = Nothing
         Me.txtPorcentajeAporte.SyS.MaxValue = 1.7976931348623157E+308R
         Me.txtPorcentajeAporte.SyS.MinValue = -1.7976931348623157E+308R
