@@ -27,7 +27,7 @@ Public Class frmAportePatronalRiegosRegistro
         ElseIf cboEntidad.Text = "" Then
             MsgBox("Debe seleccionar la entidad de riesgos.", vbInformation, Variables.g_strApp)
             cboEntidad.Focus()
-        ElseIf pg.f_Val(txtValorAporte.Text) = 0 And pg.f_Val(Str(txtPorcentajeAporte.Text)) = 0 Then
+        ElseIf pg.f_Val(txtValorAporte.Text) = 0 And pg.f_Val(txtPorcentajeAporte.Text) = 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para el aporte.", vbInformation, Variables.g_strApp)
             txtValorAporte.Focus()
         ElseIf pg.f_Val(txtValorAporte.Text) > 0 And pg.f_Val(txtPorcentajeAporte.Text) > 0 Then
@@ -64,8 +64,8 @@ Public Class frmAportePatronalRiegosRegistro
                 ' rewritten here.
                 SqlS.f_intSQL("UPDATE nom_aporte_patronal_arp SET ide_seccion ='" & pg.ItemData(cboSeccion) _
                         & "', nom_patronal_arp ='" & f_strSQL(cboEntidad.Text) _
-                        & "', val_patronal_arp ='" & Str(txtValorAporte.Text) _
-                        & "', por_patronal_arp ='" & Str(txtPorcentajeAporte.Text) _
+                        & "', val_patronal_arp ='" & Str(pg.f_Val(txtValorAporte.Text)) _
+                        & "', por_patronal_arp ='" & Str(pg.f_Val(txtPorcentajeAporte.Text)) _
                         & "', cod_cuenta_presupuesto ='" & f_strSQL(txtCodigoPresupuesto.Text) _
                         & "', nom_cuenta_presupuesto ='" & f_strSQL(txtCuentaPresupuesto.Text) _
                         & "', cod_cuenta_debito_causacion ='" & f_strSQL(txtCodigoDebitoCausacion.Text) _
@@ -127,8 +127,8 @@ Public Class frmAportePatronalRiegosRegistro
                                   & SqlS.f_strMaximoMas1("nom_aporte_patronal_arp", "ide_patronal_arp", Variables.cn, Variables.g_Tran) & "','" _
                                   & f_strSQL(cboEntidad.Text) & "','" _
                                   & Variables.g_intAño & "','" _
-                                  & Str(txtValorAporte.Text) & "','" _
-                                  & Str(txtPorcentajeAporte.Text) & "','" _
+                                  & Str(pg.f_Val(txtValorAporte.Text)) & "','" _
+                                  & Str(pg.f_Val(txtPorcentajeAporte.Text)) & "','" _
                                   & f_strSQL(txtCodigoPresupuesto.Text) & "','" _
                                   & f_strSQL(txtCuentaPresupuesto.Text) & "','" _
                                   & f_strSQL(txtCodigoDebitoCausacion.Text) & "','" _
@@ -152,6 +152,7 @@ Public Class frmAportePatronalRiegosRegistro
                 End If
         End Select
         ' Closing raises FormClosed, which disposes this form.
+        Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
 
@@ -163,7 +164,6 @@ Public Class frmAportePatronalRiegosRegistro
             ' runs when pg.f_blnError returns True.
             On Error GoTo error_handler
             Guardar_Aporte_Patronal()
-            Me.DialogResult = DialogResult.OK
 error_handler:
             If pg.f_blnError() = True Then
                 SqlS.DeshacerTransaccion(Variables.g_Tran)
