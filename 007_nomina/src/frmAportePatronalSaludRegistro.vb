@@ -12,7 +12,7 @@ Public Class frmAportePatronalSaludRegistro
         ElseIf cboEntidad.Text = "" Then
             MsgBox("Debe seleccionar la entidad de salud.", vbInformation, g_strApp)
             cboEntidad.Focus()
-        ElseIf f_Val(txtValorAporte.Text) = 0 And f_Val(Str(txtPorcentajeAporte.Text)) = 0 Then
+        ElseIf f_Val(txtValorAporte.Text) = 0 And f_Val(txtPorcentajeAporte.Text) = 0 Then
             MsgBox("Debe ingresar un valor o porcentaje para el aporte.", vbInformation, g_strApp)
             txtValorAporte.Focus()
         ElseIf f_Val(txtValorAporte.Text) > 0 And f_Val(txtPorcentajeAporte.Text) > 0 Then
@@ -46,8 +46,8 @@ Public Class frmAportePatronalSaludRegistro
                 f_intSQL("UPDATE nom_aporte_patronal_salud SET " _
                         & "ide_seccion ='" & ItemData(cboSeccion) _
                         & "', nom_patronal_salud ='" & f_strComilla(cboEntidad.Text) _
-                        & "', val_patronal_salud ='" & Str(txtValorAporte.Text) _
-                        & "', por_patronal_salud ='" & Str(txtPorcentajeAporte.Text) _
+                        & "', val_patronal_salud ='" & Str(f_Val(txtValorAporte.Text)) _
+                        & "', por_patronal_salud ='" & Str(f_Val(txtPorcentajeAporte.Text)) _
                         & "', cod_cuenta_presupuesto ='" & f_strComilla(Me.txtCodigoPresupuesto.Text) _
                         & "', nom_cuenta_presupuesto ='" & f_strComilla(Me.txtCuentaPresupuesto.Text) _
                         & "', cod_cuenta_debito_causacion ='" & f_strComilla(Me.txtCodigoDebitoCausacion.Text) _
@@ -82,8 +82,8 @@ Public Class frmAportePatronalSaludRegistro
                             & f_strMaximoMas1("nom_aporte_patronal_salud", "ide_patronal_salud", cn, g_Tran) _
                             & "','" & f_strComilla(cboEntidad.Text) _
                             & "','" & g_intAño _
-                            & "','" & Str(txtValorAporte.Text) _
-                            & "','" & Str(txtPorcentajeAporte.Text) _
+                            & "','" & Str(f_Val(txtValorAporte.Text)) _
+                            & "','" & Str(f_Val(txtPorcentajeAporte.Text)) _
                             & "','" & f_strComilla(Me.txtCodigoPresupuesto.Text) _
                             & "','" & f_strComilla(Me.txtCuentaPresupuesto.Text) _
                             & "','" & f_strComilla(Me.txtCodigoDebitoCausacion.Text) _
