@@ -2,6 +2,8 @@ Imports SySObjects
 
 Public Class frmAuxilioRegistro
 
+    Private m_blnGuardado As Boolean
+
     Private Function f_strSQL(ByVal strValor As String) As String
         Return Replace(strValor, "'", "''")
     End Function
@@ -50,10 +52,10 @@ Public Class frmAuxilioRegistro
                 g_Tran = cn.BeginTransaction
                 SqlS.f_intSQL("UPDATE nom_auxilio SET " & _
                                 "nom_auxilio ='" & f_strSQL(txtNombreAuxilio.Text) & "', " & _
-                                "val_auxilio ='" & Str(txtValorAuxilio.Text) & "', " & _
-                                "por_auxilio ='" & Str(txtPorcentajeAuxilio.Text) & "', " & _
-                                "sal_desde ='" & Str(txtSalarioDesde.Text) & "', " & _
-                                "sal_hasta ='" & Str(txtSalarioHasta.Text) & "', " & _
+                                "val_auxilio ='" & Str(pg.f_Val(txtValorAuxilio.Text)) & "', " & _
+                                "por_auxilio ='" & Str(pg.f_Val(txtPorcentajeAuxilio.Text)) & "', " & _
+                                "sal_desde ='" & Str(pg.f_Val(txtSalarioDesde.Text)) & "', " & _
+                                "sal_hasta ='" & Str(pg.f_Val(txtSalarioHasta.Text)) & "', " & _
                                 "cod_cuenta_presupuesto ='" & f_strSQL(txtCodigoPresupuesto.Text) & "', " & _
                                 "nom_cuenta_presupuesto ='" & f_strSQL(txtCuentaPresupuesto.Text) & "', " & _
                                 "cod_cuenta_debito_causacion ='" & f_strSQL(txtCodigoDebitoCausacion.Text) & "', " & _
@@ -99,10 +101,10 @@ Public Class frmAuxilioRegistro
                             "'" & SqlS.f_strMaximoMas1("nom_auxilio", "ide_auxilio", cn, g_Tran) & "'," & _
                             "'" & f_strSQL(txtNombreAuxilio.Text) & "'," & _
                             "'" & g_intAño & "'," & _
-                            "'" & Str(txtValorAuxilio.Text) & "'," & _
-                            "'" & Str(txtPorcentajeAuxilio.Text) & "'," & _
-                            "'" & Str(txtSalarioDesde.Text) & "'," & _
-                            "'" & Str(txtSalarioHasta.Text) & "'," & _
+                            "'" & Str(pg.f_Val(txtValorAuxilio.Text)) & "'," & _
+                            "'" & Str(pg.f_Val(txtPorcentajeAuxilio.Text)) & "'," & _
+                            "'" & Str(pg.f_Val(txtSalarioDesde.Text)) & "'," & _
+                            "'" & Str(pg.f_Val(txtSalarioHasta.Text)) & "'," & _
                             "'" & f_strSQL(txtCodigoPresupuesto.Text) & "'," & _
                             "'" & f_strSQL(txtCuentaPresupuesto.Text) & "'," & _
                             "'" & f_strSQL(txtCodigoDebitoCausacion.Text) & "'," & _
@@ -118,6 +120,7 @@ Public Class frmAuxilioRegistro
                 End If
         End Select
 
+        m_blnGuardado = True
         Me.Close()
     End Sub
 
@@ -132,7 +135,7 @@ Public Class frmAuxilioRegistro
         On Error GoTo PROBLEMA
 
         Guardar_Auxilio()
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        If m_blnGuardado Then Me.DialogResult = Windows.Forms.DialogResult.OK
 
 PROBLEMA:
         If pg.f_blnError("") Then SqlS.DeshacerTransaccion(g_Tran)
