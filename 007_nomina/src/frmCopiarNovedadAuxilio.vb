@@ -39,6 +39,7 @@ ErrorLlenar:
 
         On Error GoTo ErrorLlenar
 
+        cboPeriodoOrigen.Items.Clear()
         If cboSeccion.Text = "" Then Exit Sub
         ' Only closed periods (per_cerrado = 'S') can be a source.
         dtPeriodos = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE per_cerrado ='S' AND ide_seccion ='" & pg.ItemData(cboSeccion) & "'", Variables.g_strConexion)
@@ -57,6 +58,7 @@ ErrorLlenar:
 
         On Error GoTo ErrorLlenar
 
+        cboPeriodoDestino.Items.Clear()
         If cboSeccion.Text = "" Then Exit Sub
 
         ' Only open periods (per_cerrado = 'N') can be a destination.
