@@ -90,6 +90,7 @@ Public Class frmDeduccionRegistro
         End Select
 
         ' Closing raises FormClosed, which disposes the form.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
     End Sub
@@ -103,7 +104,6 @@ Public Class frmDeduccionRegistro
             ' the open transaction is rolled back.
             On Error GoTo error1
             Guardar_Deduccion()
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
 error1:
             If f_blnError("") Then
