@@ -1,5 +1,7 @@
 Public Class frmDescuentoRegistro
 
+    Private m_blnGuardado As Boolean
+
     ''' <summary>
     ''' Returns False after showing a message for the first missing field.
     ''' </summary>
@@ -51,6 +53,7 @@ Public Class frmDescuentoRegistro
                 g_Tran.Commit()
         End Select
 
+        m_blnGuardado = True
         Me.Close()
     End Sub
 
@@ -61,9 +64,10 @@ Public Class frmDescuentoRegistro
                 ' Any error raised while saving jumps to f_blnError. The rollback happens only
                 ' when pg.f_blnError returns True.
                 On Error GoTo f_blnError
+                m_blnGuardado = False
                 Guardar_Descuento()
 
-                Me.DialogResult = Windows.Forms.DialogResult.OK
+                If m_blnGuardado Then Me.DialogResult = Windows.Forms.DialogResult.OK
                 Exit Sub
 
 f_blnError:
