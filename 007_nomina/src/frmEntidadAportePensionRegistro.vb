@@ -40,6 +40,8 @@ Public Class frmEntidadAportePensionRegistro
             & f_strTextoSQL(txtEntidad.Text) & "')", cn, g_Tran)
             g_Tran.Commit()
         End If
+        'Si todo es correcto retorna un valor
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
     End Sub
@@ -55,8 +57,6 @@ Public Class frmEntidadAportePensionRegistro
             On Error GoTo ErrD
             Guardar_Entidad_Aporte_Pension()
 
-            'Si todo es correcto retorna un valor
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 ErrD:       If pg.f_blnError Then
                 SqlS.DeshacerTransaccion(g_Tran)
             End If
