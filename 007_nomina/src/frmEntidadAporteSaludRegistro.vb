@@ -4,6 +4,8 @@ Imports FirebirdSql.Data.FirebirdClient
 
 Public Class frmEntidadAporteSaludRegistro
 
+    Private m_blnGuardado As Boolean
+
     Private Function f_blnDatosCorrectos() As Boolean
         If Trim(txtEntidad.Text) = "" Then
             MsgBox("Debe ingresar una entidad de salud.", MsgBoxStyle.Information, g_strApp)
@@ -41,6 +43,7 @@ Public Class frmEntidadAporteSaludRegistro
                 g_Tran.Commit()
         End Select
 
+        m_blnGuardado = True
         Me.Close()
     End Sub
 
@@ -53,7 +56,7 @@ Public Class frmEntidadAporteSaludRegistro
         ' OK.
         On Error GoTo DeshacerCambios
         Guardar_Entidad_Aporte_Salud()
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        If m_blnGuardado Then Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Exit Sub
 
