@@ -81,7 +81,7 @@ Public Class frmGenerarDocumentoNomina
     dblDesaplazamientos = f_dblNulo(ds.Tables(0).Rows(0).Item("val_desaplazamiento_gasto"))
 
     ds = SqlS.f_dsDataSet("SELECT SUM(cre_det) AS val_modificacion FROM view_pre_encabezado_detalle WHERE cod_cue ='" & f_strLiteral(strCodigoCuenta) & "' AND " &
-                       "MONTH(fec_enc) <='" & cboMes.ItemData & "' AND YEAR(fec_enc) ='" & g_intAño & "' AND cod_tmp ='XDI'", "t", cn, g_Tran)
+                       "MONTH(fec_enc) <='" & m_bytMesFinalPeriodo & "' AND YEAR(fec_enc) ='" & g_intAño & "' AND cod_tmp ='XDI'", "t", cn, g_Tran)
     dblModificaciones = f_dblNulo(ds.Tables(0).Rows(0).Item("val_modificacion"))
 
     f_dblSaldo_Disponible = Math.Round(dblAprInicial - _
@@ -260,7 +260,7 @@ Public Class frmGenerarDocumentoNomina
 
     SqlS.f_intSQL("UPDATE con_tipo_movimiento SET con_tmc ='" & numero_encabezado & "' WHERE cod_tmc ='NOM' and anno = " & g_intAñoTrabajo & " ", cn, g_Tran)
 
-    ds = SqlS.f_dsDataSet("SELECT * FROM CON_ENCABEZADO_MOVIMIENTO WHERE Cod_Tmc = 'NOM ' AND Num_Enc ='" & numero_encabezado & "'", "t", cn, g_Tran)
+    ds = SqlS.f_dsDataSet("SELECT * FROM CON_ENCABEZADO_MOVIMIENTO WHERE Cod_Tmc = 'NOM ' AND Num_Enc ='" & numero_encabezado & "' ORDER BY id_enc DESC", "t", cn, g_Tran)
     If ds.Tables(0).Rows.Count > 0 Then
       ide_encabezado = ds.Tables(0).Rows(0).Item("id_enc")
     End If
@@ -449,7 +449,6 @@ Public Class frmGenerarDocumentoNomina
             SqlS.f_dsDataSet("SELECT * FROM nom_generar_nomina WHERE ide_tercero_cargo ='" & dsTercero.Rows(intTercero)("ide_tercero_cargo") & "'" & _
                              " AND " & "ide_seccion ='" & cboSeccion.ItemData & "'" & _
                              " AND " & "ide_periodo ='" & cboPeriodo.ItemData & "'", "t", cn, g_Tran)
-            SqlS.DeshacerTransaccion(g_Tran)
             ide_encabezado_causacion = f_intGuardar_Encabezado_Causacion(dsTercero.Rows(intTercero)("cod_ter"), strDescripcion)
 
             SqlS.f_intSQL("UPDATE nom_generar_nomina SET gen_causacion ='S', " & _
@@ -791,6 +790,7 @@ Public Class frmGenerarDocumentoNomina
 
           Next
 
+          If g_blnGenerarCausacion Then
           ds = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, " & _
                                           "SUM(cre_det) AS credito " & _
                                           "FROM con_detalle_movimiento " & _
@@ -800,6 +800,7 @@ Public Class frmGenerarDocumentoNomina
                            "cre_enc ='" & Str(ds.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(ds.Tables(0).Rows(0).Item("debito")) & "' " & _
                            "WHERE id_enc ='" & ide_encabezado_causacion & "'", cn, g_Tran)
           dsCerrar(ds)
+          End If
 
         dtCerrar(dtSueldoTercero)
 
@@ -807,6 +808,7 @@ Public Class frmGenerarDocumentoNomina
 
       Next
       dtCerrar(dsTercero)
+      g_Tran.Commit()
 
     Else
       MsgBox("No se ha generado la nomina para la sección " & cboSeccion.Text & " para el periodo " & cboPeriodo.Text & " por lo tanto no se puede generar las disponibilidades", MsgBoxStyle.Information, g_strApp)
@@ -994,7 +996,7 @@ ControlError:
                            " WHERE ide_periodo ='" & cboPeriodo.ItemData(cboPeriodo.SelectedIndex) & "'" & _
                            " and YEAR(per_desde)='" & g_intAñoTrabajo & "'", g_strConexion)
     m_intDiasPeriodo = DateDiff(DateInterval.Day, CDate(n.Rows(0).Item("per_desde")), CDate(n.Rows(0).Item("per_hasta")), Microsoft.VisualBasic.FirstDayOfWeek.Sunday, Microsoft.VisualBasic.FirstWeekOfYear.Jan1) + 1
-    If m_intDiasPeriodo < 30 Then
+    If m_intDiasPeriodo < 30 Or m_intDiasPeriodo > 30 Then
         m_intDiasPeriodo = 30
       End If
     m_bytMesFinalPeriodo = Month(CDate(n.Rows(0).Item("per_hasta")))
@@ -1086,11 +1088,6 @@ ControlError:
         .Columns(strColumn).DefaultCellStyle.Format = "N0"
       End With
     Next
-
-    dgv.Columns.Add("val_devengado", "Salario Devengado")
-    dgv.Columns("val_devengado").Width = 130
-    dgv.Columns("val_devengado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-    dgv.Columns("val_devengado").DefaultCellStyle.Format = "N0"
     
 
     dt = SqlS.f_dtDataTable("SELECT ide_deduccion, nom_deduccion FROM view_nom_tercero_novedad_deduccion WHERE ide_periodo ='" & cboPeriodo.ItemData & "'" & _
@@ -1239,6 +1236,12 @@ ControlError:
       dt = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_retroactivo WHERE ide_periodo ='" & cboPeriodo.ItemData & "'", g_strConexion)
       For intdeduccion = 0 To dt.Rows.Count - 1
         strColumn = "retroactivo_" & dt.Rows(intdeduccion).Item("ide_retroactivo")
+        .Rows(dgv.RowCount - 1).Cells(strColumn).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumn).Index, .RowCount - 2, .Columns(strColumn).Index)
+      Next
+      'INCENTIVOS
+      dt = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & cboPeriodo.ItemData & "'", g_strConexion)
+      For intdeduccion = 0 To dt.Rows.Count - 1
+        strColumn = "incentivo_" & dt.Rows(intdeduccion).Item("ide_incentivo")
         .Rows(dgv.RowCount - 1).Cells(strColumn).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumn).Index, .RowCount - 2, .Columns(strColumn).Index)
       Next
       'AUXILIOS
