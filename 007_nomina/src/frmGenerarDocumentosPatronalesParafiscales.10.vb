@@ -50,6 +50,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
         Exit Sub
 
 Err_Renamed:
+        Cursor = Cursors.Default
         Dim errdato As String
         errdato = ""
         ' Rolls back the shared transaction only when f_blnError returns True. Otherwise the error
@@ -100,7 +101,7 @@ Err_Renamed:
         Dim strMes As String = ""
         ' Lists only periods already closed for payroll (per_cerrado = 'S') whose employer
         ' contributions are still open.
-        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE per_cerrado_patronal_parafiscal ='N' AND per_cerrado ='S' ", g_strConexion)
+        dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE per_cerrado_patronal_parafiscal ='N' AND per_cerrado ='S' AND YEAR(per_desde)='" & g_intAñoTrabajo & "' ORDER BY per_desde", g_strConexion)
         For intI = 0 To dtDatos.Rows.Count - 1
             ' An entry is added only when mes_periodo differs from the last added row's month.
             ' Rows of one month collapse to one entry only when they come back next to each other.
