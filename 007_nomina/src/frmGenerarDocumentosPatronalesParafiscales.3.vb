@@ -64,11 +64,12 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
         m_strNumeroCausacion = strNumeroMovimiento
         ' Rows(0) is read without checking the count, so this throws if there is no NOM type row
         ' for g_intAñoTrabajo.
-        f_intSQL("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, id_tmc, fec_enc, cod_ter, des_enc, num_doc, fec_doc, cod_ret, obs_enc) VALUES('" & f_strMaximoMas1("con_encabezado_movimiento", "id_enc", cn, g_Tran) & "','" & strNumeroMovimiento & "','" & "NOM" & "','" & dtsTmc.Tables(0).Rows(0).Item("id_tmc") & "','" & Format(CDate(txtFechaCausacion.Text), "yyyyMMdd") & "','" & f_strLiteral(strCodigoTercero) & "','" & f_strLiteral(strDescripcion) & "','" & "','" & Format(CDate(txtFechaCausacion.Text), "yyyyMMdd") & "','" & "" & "','" & "" & "')", cn, g_Tran)
+        Dim strIdeEncabezado As String = f_strMaximoMas1("con_encabezado_movimiento", "id_enc", cn, g_Tran)
+        f_intSQL("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, id_tmc, fec_enc, cod_ter, des_enc, num_doc, fec_doc, cod_ret, obs_enc) VALUES('" & strIdeEncabezado & "','" & strNumeroMovimiento & "','" & "NOM" & "','" & dtsTmc.Tables(0).Rows(0).Item("id_tmc") & "','" & Format(CDate(txtFechaCausacion.Text), "yyyyMMdd") & "','" & f_strLiteral(strCodigoTercero) & "','" & f_strLiteral(strDescripcion) & "','" & "','" & Format(CDate(txtFechaCausacion.Text), "yyyyMMdd") & "','" & "" & "','" & "" & "')", cn, g_Tran)
         f_intSQL("UPDATE con_tipo_movimiento SET con_tmc ='" & strNumeroMovimiento & "' WHERE cod_tmc ='NOM' and anno = " & g_intAñoTrabajo & " ", cn, g_Tran)
-        ' The id came from f_strMaximoMas1, not an identity, so it is read back using the document
-        ' number just assigned.
-        Dim dtsIdeUltimoRegistro As DataSet = f_dsDataSet("SELECT * FROM CON_ENCABEZADO_MOVIMIENTO WHERE Cod_Tmc = 'NOM ' AND Num_Enc ='" & strNumeroMovimiento & "'", "t", cn, g_Tran)
+        ' The id came from f_strMaximoMas1, not an identity, so it is read back using the id and
+        ' document number just assigned.
+        Dim dtsIdeUltimoRegistro As DataSet = f_dsDataSet("SELECT * FROM CON_ENCABEZADO_MOVIMIENTO WHERE Cod_Tmc = 'NOM ' AND Num_Enc ='" & strNumeroMovimiento & "' AND id_Enc ='" & strIdeEncabezado & "'", "t", cn, g_Tran)
         If dtsIdeUltimoRegistro.Tables(0).Rows.Count > 0 Then
             intIdeCON = dtsIdeUltimoRegistro.Tables(0).Rows(0).Item("id_enc")
         End If
@@ -98,7 +99,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
 
         ' Returns the ide_det of the first detail row found for this voucher, not necessarily the
         ' last one inserted.
-        Dim dtsIdeDesCausacion As DataSet = f_dsDataSet("SELECT * FROM CON_detalle_MOVIMIENTO WHERE Cod_Tmc = 'NOM ' AND id_Enc ='" & intIdeCausacion & "'", "t", cn, g_Tran)
+        Dim dtsIdeDesCausacion As DataSet = f_dsDataSet("SELECT * FROM CON_detalle_MOVIMIENTO WHERE id_Enc ='" & intIdeCausacion & "'", "t", cn, g_Tran)
         If dtsIdeDesCausacion.Tables(0).Rows.Count > 0 Then
             intIdeCON = dtsIdeDesCausacion.Tables(0).Rows(0).Item("ide_det")
         End If
@@ -119,11 +120,12 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
             strNumeroMovimiento = (dtsTmc.Tables(0).Rows(0).Item("con_tmc") + 1).ToString.PadLeft(8, "0")
         End If
         ' The cheque number is stored as num_doc.
-        f_intSQL("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, id_tmc, fec_enc, cod_ter, des_enc, num_doc, fec_doc, cod_ret, obs_enc) VALUES('" & f_strMaximoMas1("con_encabezado_movimiento", "id_enc", cn, g_Tran) & "','" & strNumeroMovimiento & "','" & "EGR" & "','" & dtsTmc.Tables(0).Rows(0).Item("id_tmc") & "','" & Format(CDate(txtFechaEgreso.Text), "yyyyMMdd") & "','" & f_strLiteral(strCodigoTercero) & "','" & f_strLiteral(strDescripcion) & "','" & f_strLiteral(strNumeroCheque) & "','" & Format(CDate(txtFechaEgreso.Text), "yyyyMMdd") & "','" & "" & "','" & "" & "')", cn, g_Tran)
+        Dim strIdeEncabezado As String = f_strMaximoMas1("con_encabezado_movimiento", "id_enc", cn, g_Tran)
+        f_intSQL("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, id_tmc, fec_enc, cod_ter, des_enc, num_doc, fec_doc, cod_ret, obs_enc) VALUES('" & strIdeEncabezado & "','" & strNumeroMovimiento & "','" & "EGR" & "','" & dtsTmc.Tables(0).Rows(0).Item("id_tmc") & "','" & Format(CDate(txtFechaEgreso.Text), "yyyyMMdd") & "','" & f_strLiteral(strCodigoTercero) & "','" & f_strLiteral(strDescripcion) & "','" & f_strLiteral(strNumeroCheque) & "','" & Format(CDate(txtFechaEgreso.Text), "yyyyMMdd") & "','" & "" & "','" & "" & "')", cn, g_Tran)
         f_intSQL("UPDATE con_tipo_movimiento SET con_tmc ='" & strNumeroMovimiento & "' WHERE cod_tmc ='EGR' and anno = " & g_intAñoTrabajo & " ", cn, g_Tran)
 
-        ' The id is read back by document number, as for the causation header.
-        Dim dtsIdeUltimoRegistro As DataSet = f_dsDataSet("SELECT * FROM CON_ENCABEZADO_MOVIMIENTO WHERE Cod_Tmc = 'EGR ' AND Num_Enc ='" & strNumeroMovimiento & "'", "t", cn, g_Tran)
+        ' The id is read back by id and document number, as for the causation header.
+        Dim dtsIdeUltimoRegistro As DataSet = f_dsDataSet("SELECT * FROM CON_ENCABEZADO_MOVIMIENTO WHERE Cod_Tmc = 'EGR ' AND Num_Enc ='" & strNumeroMovimiento & "' AND id_Enc ='" & strIdeEncabezado & "'", "t", cn, g_Tran)
         If dtsIdeUltimoRegistro.Tables(0).Rows.Count > 0 Then
             intIdeEgreso = dtsIdeUltimoRegistro.Tables(0).Rows(0).Item("id_enc")
         End If
