@@ -725,7 +725,7 @@ Partial Class frmGenerarDocumentosPatronalesParafiscales
         'tot_pension
         '
         DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle17.NullValue = "N2"
+        DataGridViewCellStyle17.Format = "N2"
         Me.tot_pension.DefaultCellStyle = DataGridViewCellStyle17
         Me.tot_pension.HeaderText = "Total pensión"
         Me.tot_pension.Name = "tot_pension"
