@@ -277,6 +277,7 @@ Public Class frmGenerarprimaservicios
                     dtAporte = f_dtDataTable("SELECT * FROM nom_aporte_primaservicios WHERE año_aporte_primaservicios = " & g_intAño, g_strConexion)
                     If dtAporte.Rows.Count = 0 Then
                         MsgBox("No se encuentra la configuracion para primas")
+                        Call DeshacerTransaccion(g_Tran)
                         Exit Function
 
                     End If
@@ -319,8 +320,6 @@ Public Class frmGenerarprimaservicios
                                               "ide_tercero_cargo ='" & dtTercero.Rows(i).Item("ide_tercero_cargo") & "' AND " & _
                                               "ide_seccion ='" & ItemData(cboSeccion) & "' AND " & _
                                               "ide_periodo ='" & ItemData(cboPeriodo) & "'", "t", cn, g_Tran)
-                        Call DeshacerTransaccion(g_Tran)
-
                         intIdeCausacion = f_intGuardar_Encabezado_Causacion(dtTercero.Rows(i).Item("cod_ter"), chrSerie)
                         'CIERRA EL PERIODO PARA PRIMA DE SERVICIOS
                         f_intSQL("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_primaservicios ='S' WHERE mes_periodo ='" & m_strNombreMes & "' AND  ide_seccion ='" & ItemData(cboSeccion) & "' AND per_desde ='" & Format(m_dtmFechaInicio, "yyyyMMdd") & "'", cn, g_Tran)
@@ -364,21 +363,22 @@ Public Class frmGenerarprimaservicios
                              dtAporte.Rows(0).Item("cod_cuenta_debito_causacion_niif"), dtAporte.Rows(0).Item("nom_cuenta_debito_causacion_niif"),
                          dtAporte.Rows(0).Item("cod_cuenta_credito_causacion_niif"), dtAporte.Rows(0).Item("nom_cuenta_credito_causacion_niif"),
                         dtAporte.Rows(0).Item("cod_cuenta_presupuesto"), intIdeDetalleRegistro, dblSalarioBasico, chrSerie)
+                        dsTmp = f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intIdeCausacion & "'", "c", cn, g_Tran)
+                        f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dsTmp.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(dsTmp.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(dsTmp.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intIdeCausacion & "'", cn, g_Tran)
+                        Call dsCerrar(dsTmp)
 
                     End If
                 End If
             Next i
 
-            dsTmp = f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intIdeCausacion & "'", "c", cn, g_Tran)
-            f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dsTmp.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(dsTmp.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(dsTmp.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intIdeCausacion & "'", cn, g_Tran)
-            Call dsCerrar(dsTmp)
             dtCerrar(dtSalario)
+            g_Tran.Commit()
+            MsgBox(" Se ha generado la PROVISION para la sección " & cboSeccion.Text & " para el periodo " & cboPeriodo.Text & " por lo tanto se generaron los docuemntos contables", 64, g_strApp)
 
         End If
         dtCerrar(dtTercero)
 
         Call dtCerrar(dtAporte)
-        MsgBox(" Se ha generado la PROVISION para la sección " & cboSeccion.Text & " para el periodo " & cboPeriodo.Text & " por lo tanto se generaron los docuemntos contables", 64, g_strApp)
 
     End Function
 #Region " EXPORTAR A EXCEL - CSV "
@@ -559,7 +559,7 @@ Errores:
 
         'SACA CANTIDAD DE DIAS DEL PERIODO
         m_intDiasPeriodo = DateDiff(DateInterval.Day, dtPeriodo.Rows(0).Item("per_desde"), dtPeriodo.Rows(0).Item("per_hasta")) + 1
-        If m_intDiasPeriodo < 30 Then
+        If m_intDiasPeriodo < 30 Or m_intDiasPeriodo > 30 Then
             m_intDiasPeriodo = 30
         End If
         m_bytMesFinalPeriodo = Month(dtPeriodo.Rows(0).Item("per_hasta"))
@@ -666,11 +666,6 @@ Errores:
             dgv.Columns.Item(strNombreColumna).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             dgv.Columns.Item(strNombreColumna).DefaultCellStyle.Format = "N0"
         Next i
-        'AGREGA COLUMNA SALARIO DEVENGADO Y CONCEPTO CONSTITUTIVOS DE SALARIO
-        dgv.Columns.Add("val_devengado", "Salario Devengado")
-        dgv.Columns.Item("val_devengado").Width = 130
-        dgv.Columns.Item("val_devengado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgv.Columns.Item("val_devengado").DefaultCellStyle.Format = "N0"
 
         '**********************************************************************************************
         'AQUI IRIAN LAS NOVEDADES QUE TIENEN CARACTER SALARIAL.
@@ -938,6 +933,10 @@ Errores:
             If Not f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect Then Exit Sub
 
             'ALMACENA DIAS DEL PERIODO DE PAGO
+            ' The six designer columns stay; the columns of an earlier search are removed first.
+            Do While dgvNomina.Columns.Count > 6
+                dgvNomina.Columns.RemoveAt(dgvNomina.Columns.Count - 1)
+            Loop
             Call Crear_Estructura_Grilla(dgvNomina)
             dgvNomina.RowCount = 0
             dtPeriodo = f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
