@@ -414,8 +414,6 @@ Public Class frmGenerarvacacionesNomina
                                             & "ide_seccion ='" & ItemData(cboSeccion) & "' AND " _
                                             & "ide_periodo ='" & ItemData(cboPeriodo) & "'", "t", cn, g_Tran)
 
-                        SqlS.DeshacerTransaccion(g_Tran)
-
                         intIdeCausacion = f_intGuardar_Encabezado_Causacion(dt.Rows(i).Item("cod_ter"), strDescripcion)
                         SqlS.f_intSQL("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_vacaciones ='S' WHERE mes_periodo ='" & m_strNombreMes & "' AND  ide_seccion ='" & ItemData(cboSeccion) & "' AND per_desde ='" & Format(m_dtmFechaInicio, "yyyyMMdd") & "'", cn, g_Tran)
 
@@ -448,25 +446,27 @@ Public Class frmGenerarvacacionesNomina
                                                                                 dtSaldoDinamico.Rows(0).Item("cod_cuenta_debito_causacion"), dtSaldoDinamico.Rows(0).Item("nom_cuenta_debito_causacion"), dtSaldoDinamico.Rows(0).Item("cod_cuenta_credito_causacion"), dtSaldoDinamico.Rows(0).Item("nom_cuenta_credito_causacion"),
                                                                                 dtSaldoDinamico.Rows(0).Item("cod_cuenta_debito_causacion_niif"), dtSaldoDinamico.Rows(0).Item("nom_cuenta_debito_causacion_niif"), dtSaldoDinamico.Rows(0).Item("cod_cuenta_credito_causacion_niif"), dtSaldoDinamico.Rows(0).Item("nom_cuenta_credito_causacion_niif"),
                                                                                 dtSaldoDinamico.Rows(0).Item("cod_cuenta_presupuesto"), intIdeDetalleRegistro, dblValorNomina, strDescripcion)
+                        ds = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intIdeCausacion & "'", "c", cn, g_Tran)
+                        SqlS.f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(ds.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(ds.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(ds.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intIdeCausacion & "'", cn, g_Tran)
+
+                        dsCerrar(ds)
                     End If
 
                 End If
 
             Next
 
-            ds = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intIdeCausacion & "'", "c", cn, g_Tran)
-            SqlS.f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(ds.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(ds.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(ds.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intIdeCausacion & "'", cn, g_Tran)
+            g_Tran.Commit()
 
-            dsCerrar(ds)
             dtCerrar(dtTercero2)
+
+            MsgBox(" se ha generado la PROVISION para la sección " & cboSeccion.Text & " para el periodo " & cboPeriodo.Text & " por lo tanto se generaron los docuemntos contables", MsgBoxStyle.Information, g_strApp)
 
         End If
 
         dtCerrar(dt)
 
         dtCerrar(dtSaldoDinamico)
-
-        MsgBox(" se ha generado la PROVISION para la sección " & cboSeccion.Text & " para el periodo " & cboPeriodo.Text & " por lo tanto se generaron los docuemntos contables", MsgBoxStyle.Information, g_strApp)
 
     End Function
     Private Sub btnExportar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
@@ -559,6 +559,7 @@ Error_:
         If cboSeccion.SelectedIndex = -1 Then Exit Sub
 
         dt = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_seccion ='" & ItemData(cboSeccion) & "' AND per_cerrado = 'S'  AND per_cerrado_vacaciones ='N'", g_strConexion)
+        If dt.Rows.Count = 0 Then Exit Sub
 
         m_bytMesFinalPeriodo = Month(dt.Rows(0).Item("per_hasta"))
         m_strNombreMes = dt.Rows(0).Item("mes_periodo")
@@ -721,11 +722,6 @@ Error_:
                 .Columns(nom_columna).DefaultCellStyle.Format = "N0"
             End With
         Next
-
-        dgv.Columns.Add("val_devengado", "Salario Devengado")
-        dgv.Columns("val_devengado").Width = 130
-        dgv.Columns("val_devengado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgv.Columns("val_devengado").DefaultCellStyle.Format = "N0"
 
         dt = SqlS.f_dtDataTable("SELECT ide_deduccion, nom_deduccion FROM view_nom_tercero_novedad_deduccion WHERE ide_periodo ='" & ItemData(cboPeriodo) & "' GROUP BY ide_deduccion, nom_deduccion", g_strConexion)
         For i = 0 To dt.Rows.Count - 1
@@ -980,6 +976,10 @@ Error_:
 
         If Not SqlS.f_Permiso("Seleccionar", CInt(1726), g_strConexion).PermisoSelect Then Exit Sub
 
+        ' The six designer columns stay; the columns of an earlier search are removed first.
+        Do While Me.dgvNomina.Columns.Count > 6
+            Me.dgvNomina.Columns.RemoveAt(Me.dgvNomina.Columns.Count - 1)
+        Loop
         Crear_Estructura_Grilla(Me.dgvNomina)
 
         Me.dgvNomina.RowCount = 0
