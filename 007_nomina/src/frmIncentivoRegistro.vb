@@ -145,6 +145,7 @@ Public Class frmIncentivoRegistro
 
         ' The form closes only if no error was raised. An error jumps to the handler in
         ' btnAceptar_Click instead.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
     End Sub
@@ -158,7 +159,6 @@ Public Class frmIncentivoRegistro
 
                 Guardar_Incentivo()
 
-                Me.DialogResult = System.Windows.Forms.DialogResult.OK
 mControlError:
                 If pg.f_blnError() = True Then
                     SqlS.DeshacerTransaccion(g_Tran)
