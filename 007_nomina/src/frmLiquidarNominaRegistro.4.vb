@@ -207,8 +207,9 @@ Partial Public Class frmLiquidarNominaRegistro
         SqlS.f_intSQL("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, id_tmc, fec_enc, cod_ter, des_enc, num_doc, fec_doc, cod_ret, obs_enc) VALUES('" & SqlS.f_strMaximoMas1("con_encabezado_movimiento", "id_enc", cn, g_Tran) & "','" & strNumeroCausacion & "','NOM','" & dtsContador.Tables(0).Rows(0)("id_tmc") & "','" & Format(CDate(mskFechaNomina.Text), "yyyyMMdd") & "','" & f_strLiteral(strCodigoTercero) & "','" & f_strLiteral(strDescripcion) & "','" & f_strLiteral(strNumeroCheque) & "','" & Format(CDate(mskFechaNomina.Text), "yyyyMMdd") & "','" & "" & "','" & "" & "')", cn, g_Tran)
         SqlS.f_intSQL("UPDATE con_tipo_movimiento SET con_tmc ='" & strNumeroCausacion & "' WHERE cod_tmc ='NOM' and anno = " & g_intAñoTrabajo & " ", cn, g_Tran)
 
-        ' The new id is found by type and the number just written, not read back from the insert.
-        dtsEncabezado = SqlS.f_dsDataSet("SELECT * FROM CON_ENCABEZADO_MOVIMIENTO WHERE Cod_Tmc = 'NOM ' AND Num_Enc ='" & strNumeroCausacion & "'", "t", cn, g_Tran)
+        ' The new id is found by type, the working year's id_tmc and the number just written, not
+        ' read back from the insert.
+        dtsEncabezado = SqlS.f_dsDataSet("SELECT * FROM CON_ENCABEZADO_MOVIMIENTO WHERE Cod_Tmc = 'NOM ' AND id_tmc ='" & dtsContador.Tables(0).Rows(0)("id_tmc") & "' AND Num_Enc ='" & strNumeroCausacion & "'", "t", cn, g_Tran)
         If dtsEncabezado.Tables(0).Rows.Count > 0 Then
             intIdeEncabezado = dtsEncabezado.Tables(0).Rows(0)("id_enc")
         End If
