@@ -189,13 +189,15 @@ L0:
             strMes = pg.ItemData(cboMes)
         End If
 
-        ' Only days above 31 are clamped to the month's last day, e.g. 45 in April becomes 30.
-        ' February is always set to 28, with no leap-year check.
-        If f_Val(txtDia.Text) > 31 Then
+        ' Days above the month's last day are clamped to it, e.g. 31 in April becomes 30.
+        ' February allows 29 only when txtAño is a leap year.
+        If f_Val(txtDia.Text) > 28 Then
             If pg.ItemData(cboMes) = 1 Or pg.ItemData(cboMes) = 3 Or pg.ItemData(cboMes) = 5 Or pg.ItemData(cboMes) = 7 Or pg.ItemData(cboMes) = 8 Or pg.ItemData(cboMes) = 10 Or pg.ItemData(cboMes) = 12 Then
-                txtDia.Text = "31"
+                If f_Val(txtDia.Text) > 31 Then txtDia.Text = "31"
             ElseIf pg.ItemData(cboMes) = 4 Or pg.ItemData(cboMes) = 6 Or pg.ItemData(cboMes) = 9 Or pg.ItemData(cboMes) = 11 Then
-                txtDia.Text = "30"
+                If f_Val(txtDia.Text) > 30 Then txtDia.Text = "30"
+            ElseIf f_Val(txtAño.Text) >= 1 And f_Val(txtAño.Text) <= 9999 AndAlso Date.IsLeapYear(CInt(f_Val(txtAño.Text))) Then
+                txtDia.Text = "29"
             Else
                 txtDia.Text = "28"
             End If
