@@ -329,7 +329,7 @@ L0:
                     ' percentage box, otherwise to the value box. "N0" formats 1234567.4 as
                     ' 1,234,567 in an en-US culture.
                     If dtsRetroactivos.Rows(0).Item("cod_depende") > 1 Then
-                        .txtTotalPorcentajeRetroactivo.Text = Format(f_Val(dtsNovedades.Rows(0).Item("val_novedad_retroactivo")), "N0")
+                        .txtTotalPorcentajeRetroactivo.Text = CStr(f_Val(dtsNovedades.Rows(0).Item("val_novedad_retroactivo")))
                     Else
                         .txtTotalValorRetroactivo.Text = Format(f_Val(dtsNovedades.Rows(0).Item("val_novedad_retroactivo")), "N0")
                     End If
