@@ -98,8 +98,8 @@ Err_Renamed:
       .Visible = False
     End With
 
-    ' Here tsb must point at the Buscar button; tsmBuscar_Click sets it to that button before
-    ' calling this method.
+    ' Here tsb must point at the Buscar button; VisibleMenu and tsmBuscar_Click set it to that
+    ' button.
     If Not tsb.Checked Then
       With DirectCast(Me.Controls("dgvNovedadDeduccion"), DataGridView)
         .SetBounds(0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height)
@@ -183,6 +183,7 @@ Err_Renamed:
         tsb.Image = My.Resources.Recursos.cerrar24
         AddHandler tsb.Click, AddressOf tsmCerrar_Click
         .Items.Add(tsb)
+        tsb = .Items("tsbBuscar")
       Else
         ' These names must match the ones given to the buttons and separators when they are
         ' created.
