@@ -130,18 +130,20 @@ error1:
         ' new-record path.
         Select Case g_blnEditando
             Case blnIniciando
-               g_Tran = cn.BeginTransaction
                ' One deduction is allowed per deduction type, period and person. A match shows a
                ' message and returns False, so the dialog stays open.
                If f_blnEncontrado("nom_novedad_deduccion", "ide_deduccion = '" & f_strTextoSQL(ItemData(cboDeduccion, cboDeduccion.SelectedIndex)) & "' AND ide_periodo ='" & f_strTextoSQL(txtPeriodo.Tag) & "' AND " _
-                               & "cod_tercero ='" & f_strTextoSQL(txtCodigo.Text) & "'", "ide_deduccion, ide_periodo, cod_tercero", g_strConexion) Then
+                               & "cod_tercero ='" & f_strTextoSQL(txtCodigo.Text) & "' AND ide_novedad_deduccion <> '" & f_strTextoSQL(frmNovedadDeduccion.dgvNovedadDeduccion.Rows(frmNovedadDeduccion.dgvNovedadDeduccion.CurrentRow.Index).Cells("ide_novedad_deduccion").Value) & "'", "ide_deduccion, ide_periodo, cod_tercero", g_strConexion) Then
                   MsgBox("La deducción ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
                   Exit Function
                End If
+               g_Tran = cn.BeginTransaction
                'Modificar
                f_intSQL("UPDATE nom_novedad_deduccion SET ide_periodo ='" & f_strTextoSQL(txtPeriodo.Tag) _
                       & "', ide_deduccion ='" & f_strTextoSQL(ItemData(cboDeduccion, cboDeduccion.SelectedIndex)) & "', " _
                       & "cod_tercero ='" & f_strTextoSQL(txtCodigo.Text) & "', val_novedad_deduccion ='" & Str(dblValorTotal) _
+                      & "', cod_cuenta_egreso ='" & f_strTextoSQL(m_strCodigoCuentaEgreso) & "', nom_cuenta_egreso ='" & f_strTextoSQL(m_strNombreCuentaEgreso) _
+                      & "', cod_cuenta_egreso_niif ='" & f_strTextoSQL(m_strCodigoCuentaEgresoniif) & "', nom_cuenta_egreso_niif ='" & f_strTextoSQL(m_strNombreCuentaEgresoniif) _
                       & "' WHERE ide_novedad_deduccion ='" & f_strTextoSQL(frmNovedadDeduccion.dgvNovedadDeduccion.Rows(frmNovedadDeduccion.dgvNovedadDeduccion.CurrentRow.Index).Cells("ide_novedad_deduccion").Value) _
                       & "'", cn, g_Tran)
             Case Else
@@ -191,8 +193,7 @@ error1:
         dtsDeduccion = f_dtDataTable("SELECT * FROM nom_deduccion WHERE ide_deduccion ='" & f_strTextoSQL(ItemData(cboDeduccion, cboDeduccion.SelectedIndex)) & "'", g_strConexion)
 
         If dtsDeduccion.Rows.Count > 0 Then
-            ' The expense account codes and names are kept only for the INSERT. The UPDATE branch
-            ' does not write them.
+            ' The expense account codes and names are kept for the INSERT and the UPDATE.
             m_strCodigoCuentaEgreso = dtsDeduccion.Rows(0)("cod_cuenta_egreso")
             m_strNombreCuentaEgreso = dtsDeduccion.Rows(0)("nom_cuenta_egreso")
             m_strCodigoCuentaEgresoniif = dtsDeduccion.Rows(0)("cod_cuenta_egreso_niif")
@@ -263,14 +264,12 @@ error1:
         If dtsDatos.Rows.Count > 0 Then
             dblValor = 0
             dblValor = f_dblNulo(dtsDatos.Rows(0)("auxilio"))
-            txtBonificacion.Text = Format(dblValor, "N0")
         End If
         '
         dtsDatos = f_dtDataTable("SELECT SUM(val_novedad_horasextras) AS horasextras FROM nom_novedad_horasextras WHERE cod_tercero ='" & f_strTextoSQL(txtCodigo.Text) & "' AND ide_periodo ='" & f_strTextoSQL(txtPeriodo.Tag) & "'", g_strConexion)
         If dtsDatos.Rows.Count > 0 Then
             dblValor = 0
             dblValor = f_dblNulo(dtsDatos.Rows(0)("horasextras"))
-            txtBonificacion.Text = Format(dblValor, "N0")
             dblValorTotalHorasExtras = Format(f_Val(dblValorSubTotal) + dblValor, "N0")
         End If
         '
@@ -278,7 +277,6 @@ error1:
         If dtsDatos.Rows.Count > 0 Then
             dblValor = 0
             dblValor = dblValor + f_dblNulo(dtsDatos.Rows(0)("retroactivo"))
-            txtBonificacion.Text = Format(dblValor, "N0")
             txtTotal.Text = Format(f_Val(dblValorTotalHorasExtras) + dblValor, "N0")
         End If
         '
@@ -326,6 +324,7 @@ error1:
         frmSelTercero.Tag = ItemData(cboSeccion)
         frmSelTercero.ShowDialog()
         Call txtIdentificacion_Leave(Nothing, Nothing)
+        Call cboDeduccion_SelectedIndexChanged(Nothing, Nothing)
         cboDeduccion.Focus()
     End Sub
 
