@@ -156,7 +156,7 @@ Err:
             Case blnGuardado
                 If SqlS.f_blnEncontrado("nom_novedad_retroactivo",
                                                      "ide_retroactivo = '" & f_strTextoSql(pg.ItemData(cboRetroactivo, Me.cboRetroactivo.SelectedIndex)) & "' AND ide_periodo ='" & f_strTextoSql(Me.txtPeriodo.Tag) & "' AND " &
-                                                     "cod_tercero ='" & f_strTextoSql(Me.txtCodigo.Text) & "'", "ide_retroactivo, ide_periodo, cod_tercero", g_strConexion) Then
+                                                     "cod_tercero ='" & f_strTextoSql(Me.txtCodigo.Text) & "' AND ide_novedad_retroactivo <> '" & f_strTextoSql(frmNovedaRetroactivoSueldo.dgvNovedadSueldoRetroactivo.Rows(frmNovedaRetroactivoSueldo.dgvNovedadSueldoRetroactivo.CurrentRow.Index).Cells("ide_novedad_retroactivo").Value) & "'", "ide_retroactivo, ide_periodo, cod_tercero", g_strConexion) Then
                     MsgBox("El retroactivo de sueldo ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
                     Exit Function
                 End If
@@ -315,8 +315,8 @@ Err:
                 Me.txtValorRetroactivo.Text = Format(dtDatos.Rows(0).Item("val_retroactivo"), "N0")
                 Me.txtPorcentajeRetroactivo.Text = Format(dtDatos.Rows(0).Item("por_retroactivo"), "N2")
 
-                ' Totals are computed once, when the type is selected, from the salary already
-                ' loaded. Changing the employee afterwards does not recalculate them.
+                ' Totals are computed when the type is selected, from the salary already
+                ' loaded, and again when a different salary is loaded for a newly chosen employee.
                 If dtDatos.Rows(0).Item("cod_depende") = "1" Then
                     Me.txtTotalValorRetroactivo.Text = Format(dtDatos.Rows(0).Item("val_retroactivo"), "N0")
                 ElseIf dtDatos.Rows(0).Item("cod_depende") = "2" Then 'Cuando el retroactivo depende del salario del empleado.
@@ -347,6 +347,7 @@ Err:
         On Error GoTo Err
 
         Dim dtDatos As DataTable
+        Dim strSalarioAnterior As String = Me.txtSalario.Text & "|" & Me.txtValorHora.Text
 
         ' Exactly one salary row for the year is required; otherwise salary and hourly rate show
         ' 0, and percentage totals become 0.
@@ -361,6 +362,10 @@ Err:
         End If
 
         pg.dtCerrar(dtDatos)
+
+        If Not g_blnEditando AndAlso Me.cboRetroactivo.SelectedIndex <> -1 AndAlso Me.txtSalario.Text & "|" & Me.txtValorHora.Text <> strSalarioAnterior Then
+            cboAuxilio_SelectedIndexChanged(Nothing, Nothing)
+        End If
 
         ' Focus goes to the type so it is chosen after the salary is known.
         Me.cboRetroactivo.Focus()
