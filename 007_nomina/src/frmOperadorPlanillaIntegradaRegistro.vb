@@ -82,6 +82,8 @@ Public Class frmOperadorPlanillaIntegradaRegistro
             g_Tran.Commit()
         End If
 
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+
         Call Me.Close()
     End Sub
 
@@ -101,8 +103,6 @@ Public Class frmOperadorPlanillaIntegradaRegistro
         On Error GoTo Falla
 
         Call Guardar_Operador_Planilla_Integrada()
-
-        Me.DialogResult = Windows.Forms.DialogResult.OK
 
 ' Success also falls through to this label, so whether the rollback runs depends only on what
 ' f_blnError returns.
