@@ -151,6 +151,8 @@ L0:
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
+        ' An empty grid has no current row to read the id from.
+        If Me.dgvRetroactivo.RowCount = 0 Then Exit Sub
 
         Dim dtDatos As DataTable
         With frmRetroactivoSueldoRegistro
