@@ -1,4 +1,5 @@
 Public Class frmRetroactivoSueldoRegistro
+    Private blnGuardado As Boolean = False
 #Region "Funciones Locales"
     Private Function f_strComillas(ByVal strValor As String) As String
         Return Replace(strValor, "'", "''")
@@ -57,6 +58,7 @@ Public Class frmRetroactivoSueldoRegistro
             SqlS.f_intSQL("INSERT INTO nom_retroactivo_sueldo (ide_retroactivo, nom_retroactivo, año_retroactivo, val_retroactivo, por_retroactivo, sal_desde, sal_hasta, cod_cuenta_presupuesto, nom_cuenta_presupuesto, cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, cod_depende) VALUES ('" & SqlS.f_strMaximoMas1("nom_retroactivo_sueldo", "ide_retroactivo", cn, g_Tran) & "','" & f_strComillas(txtNombreRetroactivo.Text) & "','" & g_intAño & "','" & Str(txtValorRetroactivo.Text) & "','" & Str(txtPorcentajeRetroactivo.Text) & "','" & Str(txtSalarioDesde.Text) & "','" & Str(txtSalarioHasta.Text) & "','" & f_strComillas(txtCodigoPresupuesto.Text) & "','" & f_strComillas(txtCuentaPresupuesto.Text) & "','" & f_strComillas(txtCodigoDebitoCausacion.Text) & "','" & f_strComillas(txtCuentaDebitoCausacion.Text) & "','" & f_strComillas(txtCodigoCreditoCausacion.Text) & "','" & f_strComillas(txtCuentaCreditoCausacion.Text) & "','" & ItemData(cboDepende, cboDepende.SelectedIndex) & "')", cn, g_Tran)
             g_Tran.Commit()
         End Select
+        blnGuardado = True
         Me.Close()
     End Sub
 #End Region
@@ -66,7 +68,7 @@ Public Class frmRetroactivoSueldoRegistro
         If MsgBox("Desea guardar los cambios realizados?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, g_strApp) = MsgBoxResult.No Then Exit Sub
         On Error GoTo ErrorG
         Guardar_Retroactivo()
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        If blnGuardado Then Me.DialogResult = System.Windows.Forms.DialogResult.OK
 ErrorG:
         Dim strError As String = ""
         If f_blnError(strError) = True Then
