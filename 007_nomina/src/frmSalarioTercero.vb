@@ -89,8 +89,8 @@ L0:
         On Error Resume Next
         With ts
             If Visible Then
-                ' tsb is reused for every button, so after this branch it refers to the last one
-                ' added, not to tsbBuscar.
+                ' tsb is reused for every button and is pointed back at tsbBuscar at the end of
+                ' this branch.
                 tsb = New ToolStripButton
                 tsb.Name = "tsbNuevo"
                 tsb.Text = "Nuevo"
@@ -155,6 +155,7 @@ L0:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items.Item("tsbBuscar")
 
             Else
                 ' These names are the keys given to the buttons in the branch above; renaming one
@@ -226,6 +227,7 @@ L0:
     End Sub
     Public Sub Buscar()
         grp.Visible = Not grp.Visible
+        If tsb IsNot Nothing Then tsb.Checked = grp.Visible
         frm_Resize(Me, New System.EventArgs)
     End Sub
     Public Sub Salir()
