@@ -10,7 +10,7 @@ Public Class frmSalarioTerceroRegistro
             MsgBox("Debe ingresar una identificación de una persona que pertenezca a nómina.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, g_strApp)
             txtIdentificacion.Focus()
 
-        ElseIf f_Val(txtDiasTrabajados.Text) < 0 Then
+        ElseIf Not IsNumeric(txtDiasTrabajados.Text) OrElse f_Val(txtDiasTrabajados.Text) < 0 Then
             MsgBox("Debe ingresar los dias trabajados.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, g_strApp)
             txtDiasTrabajados.Focus()
         ElseIf f_Val(txtDiasTrabajados.Text) > 30 Then
@@ -64,8 +64,8 @@ Public Class frmSalarioTerceroRegistro
                     mtipo_personal = "N0"
                 End If
 
-                f_intSQL("UPDATE tercero SET tip_personal ='" & mtipo_personal & "'WHERE cod_ter = '" & f_strComillas(txtCodigo.Text) & "'", cn, g_Tran)
                 g_Tran = cn.BeginTransaction
+                f_intSQL("UPDATE tercero SET tip_personal ='" & mtipo_personal & "'WHERE cod_ter = '" & f_strComillas(txtCodigo.Text) & "'", cn, g_Tran)
                 f_intSQL("UPDATE nom_salario_tercero SET cod_tercero ='" & f_strComillas(txtCodigo.Text) & _
                                                         "', val_salario ='" & Str(txtValorSalario.Text) & _
                                                         "', val_hora_salario ='" & Str(txtValorHoraSalario.Text) & _
@@ -97,8 +97,8 @@ Public Class frmSalarioTerceroRegistro
                 Else
                     mtipo_personal = "N0"
                 End If
-                f_intSQL("UPDATE tercero SET tip_personal ='" & mtipo_personal & "'WHERE cod_ter = '" & f_strComillas(txtCodigo.Text) & "'", cn, g_Tran)
                 g_Tran = cn.BeginTransaction
+                f_intSQL("UPDATE tercero SET tip_personal ='" & mtipo_personal & "'WHERE cod_ter = '" & f_strComillas(txtCodigo.Text) & "'", cn, g_Tran)
                 f_intSQL("INSERT INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, dia_trabajados, val_dia_salario, val_hora_salario, val_maximo_descuento, cod_cuenta_presupuesto, nom_cuenta_presupuesto, " & _
                                     "cod_cuenta_debito_causacion, nom_cuenta_debito_causacion, cod_cuenta_credito_causacion, nom_cuenta_credito_causacion, " & _
                                     "cod_cuenta_banco_pago, nom_cuenta_banco_pago, " & _
