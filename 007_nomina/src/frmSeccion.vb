@@ -126,7 +126,7 @@ Public Class frmSeccion
     End Sub
 
 
-    Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim objPermiso As clsPermiso
         objPermiso = f_Permiso("Insertar", 1720, g_strConexion, Me.dgvSeccion)
         objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
@@ -147,10 +147,11 @@ Public Class frmSeccion
         End If
     End Sub
 
-    Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo ErrFuncion
         Dim objPermiso As clsPermiso
         Dim dt As DataTable
+        If Me.dgvSeccion.RowCount = 0 Then Exit Sub
         With frmSeccionRegistro
             objPermiso = f_Permiso("actualizar", 1720, g_strConexion, Me.dgvSeccion)
             objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
@@ -189,7 +190,7 @@ ErrFuncion:
         f_blnError(strEtiqueta)
     End Sub
 
-    Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo ErrFuncion
         Dim objPermiso As clsPermiso
         ' Checked before anything reads CurrentRow, which has no row when the grid is empty.
