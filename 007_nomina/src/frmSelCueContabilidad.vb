@@ -94,6 +94,9 @@ L1:
                 ' is hidden.
                 dgvCuenta.Columns(1).Visible = False
                 dgvCuenta.Columns(3).Visible = False
+            Else
+                dgvCuenta.Columns(1).Visible = True
+                dgvCuenta.Columns(3).Visible = True
             End If
             ' Codes shorter than 5 characters are bold: '5105' (4) is bold, '51050' (5) is not.
             ' The length is taken from the local code even when the NIIF columns are the ones
@@ -252,7 +255,7 @@ L1:
         End With
     End Sub
     ''' <summary>
-    ''' Reached only from the double-click dispatch, because btnSeleccionar_Click has no key for it.
+    ''' Reached from both the double-click dispatch and btnSeleccionar_Click.
     ''' </summary>
     Private Sub Enviar_Codigo_Cuenta_Contable_Descuento_niif()
 
@@ -1182,7 +1185,7 @@ L1:
         End With
     End Sub
     ''' <summary>
-    ''' Reached only from the double-click dispatch.
+    ''' Reached from both dispatch lists.
     ''' </summary>
     Private Sub Enviar_Codigo_Cuenta_Debito_Causacion_vacaciones_niif()
         With dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
@@ -1199,7 +1202,7 @@ L1:
         End With
     End Sub
     ''' <summary>
-    ''' Reached only from the double-click dispatch.
+    ''' Reached from both dispatch lists.
     ''' </summary>
     Private Sub Enviar_Codigo_Cuenta_Credito_Causacion_vacaciones_niif()
         With dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
@@ -1311,7 +1314,7 @@ L1:
         End With
     End Sub
     ''' <summary>
-    ''' Reached only from the double-click dispatch.
+    ''' Reached from both dispatch lists.
     ''' </summary>
     Private Sub Enviar_Codigo_Cuenta_Banco_Pago_Aporte_vacaciones_niif()
         With dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
@@ -1346,16 +1349,13 @@ L1:
         End With
     End Sub
     ''' <summary>
-    ''' Unlike the other niif senders, this one writes only when tradicional is "S". For any other
-    ''' row that accepts postings, the dialog closes with nothing sent.
+    ''' Like the other niif senders, this one writes the NIIF pair whatever tradicional holds.
     ''' </summary>
     Private Sub Enviar_Codigo_Cuenta_Banco_Pago_Aporte_primaservicios_niif()
         With dgvCuenta.Rows(dgvCuenta.CurrentRow.Index)
             If .Cells("rec_movimiento").Value = "S" Then
-                If .Cells("tradicional").Value = "S" Then
-                    frmprimaserviciosregistro.txtCodigoBancoPagoniif.Text = .Cells("cod_cuenta_niif").Value
-                    frmprimaserviciosregistro.txtCuentaBancoPagoniif.Text = .Cells("nom_cuenta_niif").Value
-                End If
+                frmprimaserviciosregistro.txtCodigoBancoPagoniif.Text = .Cells("cod_cuenta_niif").Value
+                frmprimaserviciosregistro.txtCuentaBancoPagoniif.Text = .Cells("nom_cuenta_niif").Value
                 Me.Close()
             Else
                 MsgBox("La cuenta no se puede asignar por que no tiene movimiento.", MsgBoxStyle.Information, g_strApp)
@@ -1385,6 +1385,7 @@ L1:
             Case UCase("Codigo Cuenta Contable Deduccion") : Enviar_Codigo_Cuenta_Contable_Deduccion()
             Case UCase("Codigo Cuenta Contable Deduccion niif") : Enviar_Codigo_Cuenta_Contable_Deduccion_niif()
             Case UCase("Codigo Cuenta Contable Descuento") : Enviar_Codigo_Cuenta_Contable_Descuento()
+            Case UCase("Codigo Cuenta Contable Descuento niif") : Enviar_Codigo_Cuenta_Contable_Descuento_niif()
             Case UCase("Codigo Debito Causacion Salario") : Enviar_Codigo_Cuenta_Debito_Causacion_Salario()
             Case UCase("Codigo Credito Causacion Salario") : Enviar_Codigo_Cuenta_Credito_Causacion_Salario()
             Case UCase("Codigo Banco Salario") : Enviar_Codigo_Cuenta_Banco_Salario()
@@ -1452,8 +1453,9 @@ L1:
 
             Case UCase("Codigo Debito Causacion aporte vacaciones") : Enviar_Codigo_Cuenta_Debito_Causacion_vacaciones()
             Case UCase("Codigo Credito Causacion aporte vacaciones") : Enviar_Codigo_Cuenta_Credito_Causacion_vacaciones()
-
-
+            Case UCase("Codigo Debito Causacion aporte vacaciones niif") : Enviar_Codigo_Cuenta_Debito_Causacion_vacaciones_niif()
+            Case UCase("Codigo Credito Causacion aporte vacaciones niif") : Enviar_Codigo_Cuenta_Credito_Causacion_vacaciones_niif()
+            Case UCase("Codigo Cuenta Banco Pago Aporte vacaciones niif") : Enviar_Codigo_Cuenta_Banco_Pago_Aporte_vacaciones_niif()
 
             Case UCase("Codigo Debito Causacion horasextras") : Enviar_Codigo_Cuenta_Debito_hora_extra()
             Case UCase("Codigo Credito Causacion horasextras") : Enviar_Codigo_Cuenta_Credito_hora_extra()
@@ -1544,8 +1546,8 @@ L1:
     ''' Acts on CurrentRow and ignores e, so double-clicking a column header (RowIndex -1) sends
     ''' whichever row is current at that moment. This key list is kept apart from the one in
     ''' btnSeleccionar_Click, and the two do not hold the same keys. Descuento niif and the
-    ''' vacaciones niif keys are handled only here. Most other niif keys are handled only by the
-    ''' button. A key added to one list is not picked up by the other.
+    ''' vacaciones niif keys are handled here and by the button. Most other niif keys are handled
+    ''' only by the button. A key added to one list is not picked up by the other.
     ''' </summary>
     Private Sub dgvCuenta_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCuenta.CellDoubleClick
         ' Same handling as in btnSeleccionar_Click: errors from a sender are swallowed, and the
