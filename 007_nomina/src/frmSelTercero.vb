@@ -180,8 +180,8 @@ L1:
 
     '------------------Enviar Codigo -----------------------------'
     Private Sub Enviar_Codigo_Tercero_Salario()
-        ' With an empty grid CurrentRow is Nothing, and the error goes back to the caller's On
-        ' Error Resume Next. Nothing is copied and the dialog stays open. A DBNull cell cannot be
+        ' With an empty grid CurrentRow is Nothing, and the error goes back to the caller's error
+        ' handler. Nothing is copied and the dialog stays open. A DBNull cell cannot be
         ' converted to String, so the copy stops there. Fields already written keep their new
         ' values, and Close is not reached.
         Dim vRow As DataGridViewRow
@@ -376,9 +376,9 @@ L1:
     End Sub
 
     Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
-        ' An error raised inside the called Enviar procedure ends that call. Execution resumes
-        ' after End Select, leaving the dialog open.
-        On Error Resume Next
+        ' An error raised inside the called Enviar procedure ends that call. Execution jumps
+        ' to L1, which reports it and leaves the dialog open.
+        On Error GoTo L1
         Select Case UCase(g_strEnviar)
             Case UCase("Codigo Tercero Salario")
                 Enviar_Codigo_Tercero_Salario()
@@ -418,6 +418,9 @@ L1:
                 Enviar_Codigo_Tercero_vacaciones()
 
         End Select
+        Exit Sub
+L1:
+        pg.f_blnError("")
     End Sub
 
     Private Sub frmSelTercero_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -444,7 +447,7 @@ L1:
     ''' if there is one. The key list must match btnAceptar_Click.
     ''' </summary>
     Private Sub dgvTercero_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTercero.CellDoubleClick
-        On Error Resume Next
+        On Error GoTo L1
         Select Case UCase(g_strEnviar)
             Case UCase("Codigo Tercero Salario")
                 Enviar_Codigo_Tercero_Salario()
@@ -484,5 +487,8 @@ L1:
                 Enviar_Codigo_Tercero_vacaciones()
 
         End Select
+        Exit Sub
+L1:
+        pg.f_blnError("")
     End Sub
 End Class
