@@ -136,7 +136,7 @@ Partial Class frmporcentaje
         '
         Me.año_porcentaje.DataPropertyName = "año_porcentaje"
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        DataGridViewCellStyle2.Format = "dd - MMM - yyyy"
+        DataGridViewCellStyle2.Format = ""
         DataGridViewCellStyle2.NullValue = Nothing
         Me.año_porcentaje.DefaultCellStyle = DataGridViewCellStyle2
         Me.año_porcentaje.FillWeight = 50.0!
