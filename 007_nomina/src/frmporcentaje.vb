@@ -42,6 +42,7 @@ Public Class frmporcentaje
                 tsb.Name = "tsbNuevo"
                 tsb.Text = "Nuevo"
                 tsb.Image = My.Resources.Recursos.nuevo24
+                AddHandler tsb.Click, AddressOf tsmNuevo_Click
                 .Items.Add(tsb)
                 tsmNuevo.Image = My.Resources.Recursos.nuevo24
                 tsbSep = New ToolStripSeparator
@@ -58,6 +59,7 @@ Public Class frmporcentaje
                 tsb.Name = "tsbEliminar"
                 tsb.Text = "Eliminar"
                 tsb.Image = My.Resources.Recursos.eliminar24
+                AddHandler tsb.Click, AddressOf tsmEliminar_Click
                 .Items.Add(tsb)
                 tsmEliminar.Image = My.Resources.Recursos.eliminar24
                 tsbSep = New ToolStripSeparator
