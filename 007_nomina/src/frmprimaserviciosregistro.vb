@@ -8,6 +8,7 @@ Imports SySObjects.SySTextBox
 Public Class frmprimaserviciosregistro
 
 #Region "Propiedades y metodos privados"
+    Private m_blnGuardado As Boolean
     ''' <summary>
     ''' Doubles each single quote so the text can sit inside a quoted SQL literal, e.g. O'Neil
     ''' becomes O''Neil. Every free-text value built into this form's SQL goes through here.
@@ -35,7 +36,7 @@ Public Class frmprimaserviciosregistro
 
             MsgBox("Debe seleccionar la clase de fondo de giro.", MsgBoxStyle.Information, g_strApp)
             Me.cboClaseFondoCesantias.Focus()
-        ElseIf pg.f_Val(Me.txtValorFondoCesantias.Text) = 0 And pg.f_Val(Str(Me.txtPorcentajeFondoCesantias.Text)) = 0 Then
+        ElseIf pg.f_Val(Me.txtValorFondoCesantias.Text) = 0 And pg.f_Val(Me.txtPorcentajeFondoCesantias.Text) = 0 Then
 
             MsgBox("Debe ingresar un valor o porcentaje para la prima de servicios.", MsgBoxStyle.Information, g_strApp)
             Me.txtValorFondoCesantias.Focus()
@@ -199,6 +200,7 @@ Public Class frmprimaserviciosregistro
         End If
 
         ' Closing raises FormClosed, which disposes this instance.
+        m_blnGuardado = True
         Me.Close()
 
     End Sub
@@ -212,7 +214,7 @@ Public Class frmprimaserviciosregistro
             If MsgBox("Desea guardar los cambios realizados?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, g_strApp) <> MsgBoxResult.No Then
                 On Error GoTo E
                 Guardar_Aporte_Cesantias()
-                Me.DialogResult = DialogResult.OK
+                If m_blnGuardado Then Me.DialogResult = DialogResult.OK
 ' E is reached both after an error and after a normal save. The rollback runs only when
 ' pg.f_blnError returns True.
 E:
@@ -273,7 +275,7 @@ E:
     Private Sub txtCodigoPresupuesto_TextChanged(sender As Object, e As EventArgs) Handles txtCodigoPresupuesto.TextChanged
 
         On Error GoTo E
-        ' When the code is emptied, the lookup is skipped and the last resolved name stays.
+        ' When the code is emptied, the lookup is skipped and the name is cleared.
         If Me.txtCodigoPresupuesto.Text <> "" Then
 
             ' Matches either cod_cue or cod_equivalente, limited to the working year and postable
@@ -293,6 +295,8 @@ E:
 
             pg.dtCerrar(dtPresupuesto)
 
+        Else
+            Me.txtCuentaPresupuesto.Text = ""
         End If
         Exit Sub
 E:
