@@ -140,7 +140,7 @@ Module mdlExportarArchivo
                            Else
                               ' ToString uses the current culture, so numbers and dates follow the
                               ' user's regional settings.
-                              s &= strCarGuardar & .Rows(i).Cells(n).Value.ToString & strCarGuardar & chCaraterSeparador
+                              s &= strCarGuardar & Replace(.Rows(i).Cells(n).Value.ToString, strCarGuardar, strCarGuardar & strCarGuardar) & strCarGuardar & chCaraterSeparador
                            End If
                         Next
                         sw.WriteLine(s.Remove(s.Length - 1, 1))
@@ -163,6 +163,7 @@ Module mdlExportarArchivo
                   MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbCrLf & "Origen: " & ex.Source & " " & vbCrLf & "Descripción: " & vbCrLf & ex.Message, Variables.g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                   Return False
                Finally
+                  If sw IsNot Nothing Then sw.Close()
                   sw = Nothing
                End Try
             End If
@@ -236,7 +237,7 @@ Module mdlExportarArchivo
                      My.Application.DoEvents()
                      For c = 0 To dtt.Columns.Count - 1
                         My.Application.DoEvents()
-                        s &= Chr(34) & dtt.Rows(r).Item(c) & Chr(34) & chCaraterSeparador
+                        s &= Chr(34) & Replace(dtt.Rows(r).Item(c) & "", Chr(34), Chr(34) & Chr(34)) & Chr(34) & chCaraterSeparador
                      Next
                      sw.WriteLine(s.Remove(s.Length - 1, 1))
                      s = String.Empty
@@ -255,6 +256,7 @@ Module mdlExportarArchivo
                   Return False
                Finally
                   blnExportandoArchivoPlano = False
+                  If sw IsNot Nothing Then sw.Close()
                   sw = Nothing
                End Try
             End If
@@ -299,7 +301,7 @@ Module mdlExportarArchivo
 
             Try
                sw = New StreamWriter(strNombreArchivoExportar, False, System.Text.Encoding.Default)
-               strTitulo2 = strTitulo
+               strTitulo2 = f_strEscaparXml(strTitulo)
                Cursor.Current = Cursors.WaitCursor
                sw.WriteLine("<?xml version=" & c & "1.0" & c & " encoding=" & c & "ISO-8859-1" & c & "?>")
                ' This processing instruction is what lets Windows hand the .xml file to Excel when
@@ -392,7 +394,7 @@ Module mdlExportarArchivo
 
                With xDgv
                   For n = 0 To .ColumnCount - 1
-                     strColEncabezado = "                <Cell ss:StyleID=" & c & "s66" & c & "><Data ss:Type=" & c & "String" & c & ">" & .Columns.Item(n).HeaderText.ToString.ToUpper & "                </Data></Cell>"
+                     strColEncabezado = "                <Cell ss:StyleID=" & c & "s66" & c & "><Data ss:Type=" & c & "String" & c & ">" & f_strEscaparXml(.Columns.Item(n).HeaderText.ToString.ToUpper) & "</Data></Cell>"
                      sw.WriteLine(strColEncabezado)
                      sw.Flush()
                   Next
@@ -437,7 +439,7 @@ Module mdlExportarArchivo
 
                         ' Every grid value is written with type String, whatever it holds. Only
                         ' the query overload types cells as Number or DateTime.
-                        strColDatos = "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "String" & c & ">" & strColDatos & "                </Data></Cell>"
+                        strColDatos = "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "String" & c & ">" & strColDatos & "</Data></Cell>"
                         sw.WriteLine(strColDatos)
                         sw.Flush()
                      Next
@@ -486,6 +488,7 @@ Module mdlExportarArchivo
                MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbCrLf & "Origen: " & ex.Source & " " & vbCrLf & "Descripción: " & vbCrLf & ex.Message, Variables.g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                Return False
             Finally
+               If sw IsNot Nothing Then sw.Close()
                sw = Nothing
             End Try
          End If
@@ -535,7 +538,7 @@ Module mdlExportarArchivo
                   sw = New StreamWriter(strNombreArchivoExportar, False, System.Text.Encoding.Default)
                   ' For "Nomina" with 1234 rows this gives "Nomina - Registros (1,234)" where
                   ' commas group digits.
-                  strTitulo2 = strTitulo & " - Registros (" & FormatNumber(dt2.Rows.Count, 0) & ")"
+                  strTitulo2 = f_strEscaparXml(strTitulo & " - Registros (" & FormatNumber(dt2.Rows.Count, 0) & ")")
                   Cursor.Current = Cursors.WaitCursor
 
                   'Datos(Encabezados)
@@ -545,7 +548,7 @@ Module mdlExportarArchivo
                   With dt2
                      For n = 0 To .Columns.Count - 1
                         Application.DoEvents()
-                        encabezados &= "                <Cell ss:StyleID=" & c & "s66" & c & "><Data ss:Type=" & c & "String" & c & ">" & dt2.Columns(n).ColumnName.ToUpper & "</Data></Cell>" & vbLf
+                        encabezados &= "                <Cell ss:StyleID=" & c & "s66" & c & "><Data ss:Type=" & c & "String" & c & ">" & f_strEscaparXml(dt2.Columns(n).ColumnName.ToUpper) & "</Data></Cell>" & vbLf
                      Next
                      encabezados &= "            </Row>"
                   End With
@@ -588,15 +591,15 @@ Module mdlExportarArchivo
                         ' "0.5" and "0" itself to String. The "-" placeholder is never numeric.
                         If IsNumeric(col) Then
                            If Mid(col, 1, 1) <> "0" Then
-                              l2 &= "                " & "<Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "Number" & c & ">" & col & "</Data></Cell>" & vbLf
+                              l2 &= "                " & "<Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "Number" & c & ">" & CDbl(col).ToString("R", System.Globalization.CultureInfo.InvariantCulture) & "</Data></Cell>" & vbLf
                            Else
                               l2 &= "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "String" & c & ">" & col & "</Data></Cell>" & vbLf
                            End If
                         Else
-                           ' Text that IsDate accepts is rewritten day first, with two digits each
-                           ' for day and month, before it is typed as DateTime.
+                           ' Text that IsDate accepts is rewritten in ISO form, year first,
+                           ' before it is typed as DateTime.
                            If IsDate(col) Then
-                              l2 &= "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "DateTime" & c & ">" & Format(CDate(col), "dd/MM/yyyy") & "</Data></Cell>" & vbLf
+                              l2 &= "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "DateTime" & c & ">" & CDate(col).ToString("s", System.Globalization.CultureInfo.InvariantCulture) & "</Data></Cell>" & vbLf
                            Else
                               l2 &= "                <Cell ss:StyleID=" & c & "s67" & c & "><Data ss:Type=" & c & "String" & c & ">" & col & "</Data></Cell>" & vbLf
                            End If
@@ -732,12 +735,17 @@ Module mdlExportarArchivo
                Finally
                   blnExportandoArchivoXML = False
 
+                  If sw IsNot Nothing Then sw.Close()
                   sw = Nothing
                End Try
             End If
          End If
 
       End If
+   End Function
+
+   Private Function f_strEscaparXml(ByVal strTexto As String) As String
+      Return Replace(Replace(Replace(strTexto, "&", "&amp;"), "<", "&lt;"), ">", "&gt;")
    End Function
 
 End Module
