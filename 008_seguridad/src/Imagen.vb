@@ -10,7 +10,7 @@ Module Imagen
     ''' cancel it returns strDirAnterior, with "-" turned into an empty string.
     ''' </summary>
     Friend Function f_strAbrirImagen(xPic As PictureBox, Optional strDirAnterior As String = "", Optional strPathAdicional As String = "") As String
-        Dim openFD As New OpenFileDialog()
+        Using openFD As New OpenFileDialog()
         Dim objImageStream As Stream = Nothing
         f_strAbrirImagen = ""
         If strDirAnterior = "-" Then strDirAnterior = ""
@@ -59,6 +59,7 @@ Module Imagen
                 f_strAbrirImagen = strDirAnterior
             End If
         End With
+        End Using
     End Function
 
     ''' <summary>
@@ -147,6 +148,7 @@ Module Imagen
             Using G As Graphics = Graphics.FromImage(bitReturn)
                 G.DrawImage(bitMap, 0, 0, bitReturn.Width, bitReturn.Height)
             End Using
+            bitMap.Dispose()
             xPic.Image = bitReturn
         End If
     End Sub
@@ -161,11 +163,12 @@ Module Imagen
             xPic.SizeMode = pSizeMode
             If Not File.Exists(ImagePath) Then Exit Sub
 
-            Dim bitOriginal, bmp As Bitmap
+            Dim bitOriginal As System.Drawing.Image, bmp As Bitmap
             Dim HorizontalThumbnailSize, VerticalThumbnailSize As Integer
             ' FromFile keeps the file locked until the image is disposed. Drawing into a new
             ' bitmap and disposing the original releases the file.
             bitOriginal = System.Drawing.Image.FromFile(ImagePath)
+            Try
 
             Dim width As Double = (bitOriginal.Width / xPic.Width), height As Double = bitOriginal.Height / xPic.Height,
                 thumbnaiSize As Double
@@ -199,7 +202,9 @@ Module Imagen
                              GraphicsUnit.Pixel)
                 gr.Dispose()
             End If
+            Finally
             bitOriginal.Dispose()
+            End Try
             xPic.Image = bmp
         Catch ex As Exception
             MessageBox.Show(ex.ToString, g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -271,6 +276,7 @@ Module Imagen
         g.RotateTransform(Angulo)
         g.TranslateTransform(-ImagenOriginal.Width / 2, -ImagenOriginal.Height / 2)
         g.DrawImage(ImagenOriginal, New Point(0, 0))
+        g.Dispose()
         xPic.Image = bmp
     End Sub
 
