@@ -254,6 +254,8 @@ EE:
         Application.DoEvents()
         Exit Sub
 EE:
+        If cmm IsNot Nothing Then cmm.Dispose()
+        If cnLoc IsNot Nothing Then cnLoc.Close()
         If ObjetoMensaje IsNot Nothing Then ObjetoMensaje.Text = "ERROR AL CREAR NUEVO CAMPO O VISTA."
         Application.DoEvents()
         f_blnError()
@@ -480,12 +482,14 @@ EE:
                                         vrl = System.IO.File.ReadAllText(rutaArchivo)
                                     Else
                                         MessageBox.Show("El archivo no existe en la ruta especificada.")
+                                        m_blnNoConexion = True
+                                        Exit Sub
                                     End If
                                 End If
                                 g_strConexion = "Data Source=" & vrl & ";" _
                              & "Initial Catalog=" & m_strBaseDatos & ";" _
                             & "Persist Security Info=False;" _
-                            & "Integrated Security=false;" _
+                            & "Integrated Security=true;" _
                             & "User ID=" & ";" _
                             & "Password=" & ";Connect Timeout=" & m_strTimpoSegundosConexion & ";"
                             Else
@@ -658,8 +662,10 @@ EE:
                 Dim salida As StreamReader = proceso.StandardOutput
                 Dim salida2 As StreamReader = proceso2.StandardOutput
                 Dim resultado As String = salida.ReadToEnd()
-                Dim resultado2 As String = salida.ReadToEnd()
+                Dim resultado2 As String = salida2.ReadToEnd()
                 salida.Close() : textbox1.Text = resultado
+                salida2.Close()
+                proceso.Dispose() : proceso2.Dispose()
                 Dim words As String() = textbox1.Text.Split(New Char() {" "c, ","c, "."c, ":"c, vbTab})
                 For Each word As String In words
                     If Not word.Trim() = "" Then
@@ -690,8 +696,10 @@ EE:
                 Dim salida2 As StreamReader = proceso2.StandardOutput
                 Dim salida As StreamReader = proceso.StandardOutput
                 Dim resultado As String = salida.ReadToEnd()
-                Dim resultado2 As String = salida.ReadToEnd()
+                Dim resultado2 As String = salida2.ReadToEnd()
                 salida.Close() : textbox1.Text = resultado
+                salida2.Close()
+                proceso.Dispose() : proceso2.Dispose()
                 Dim words As String() = textbox1.Text.Split(New Char() {" "c, ","c, "."c, ":"c, vbTab})
                 For Each word As String In words
                     If Not word.Trim() = "" Then
