@@ -127,7 +127,7 @@ L0:     If pg.f_blnError("") = True Then Exit Sub
                 ' DataMember must match the table name passed to f_dsDataSet, here "opcion".
                 dgvOpcion.DataSource = SqlS.f_dsDataSet("SELECT * FROM seg_opcion WHERE ide_programa =" & .Item("ide_programa", e.RowIndex).Value, "opcion", mdlVariables.cn, Nothing)
                 dgvOpcion.DataMember = "opcion"
-                If dgvOpcion.RowCount = 0 Then stbTotalRegistrosOpcion.Text = "No se encontraron coincidencias" : Exit Sub
+                If dgvOpcion.RowCount = 0 Then stbTotalRegistrosOpcion.Text = "No se encontraron coincidencias" : ActivarBarra() : Exit Sub
                 stbTotalRegistrosOpcion.Text = "Total opciones: " & FormatNumber(Me.dgvOpcion.RowCount, 0)
             End If
         End With
