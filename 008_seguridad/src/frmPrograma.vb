@@ -152,9 +152,11 @@ L0:
         If dgvPrograma.RowCount = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado? ", MsgBoxStyle.Question + MsgBoxStyle.YesNo + vbDefaultButton2, My.Application.Info.ProductName) = vbNo Then Exit Sub
 
+        On Error GoTo L0
         g_Tran = cn.BeginTransaction
         SqlS.f_intSQL("DELETE FROM seg_programa WHERE ide_programa  =" & CLng(dgvPrograma.Rows(dgvPrograma.CurrentRow.Index).Cells("ide_programa").Value), cn, g_Tran)
         g_Tran.Commit()
+        On Error GoTo L1
         ' After the delete is committed, the grid is reloaded so it matches the table and its
         ' nom_programa order.
         dgvPrograma.Rows.RemoveAt(dgvPrograma.CurrentRow.Index)
@@ -163,9 +165,14 @@ L0:
             .DataMember = "programa"
         End With
         ActivarBarra()
+        Exit Sub
+L0:
         If pg.f_blnError("") = True Then
             SqlS.DeshacerTransaccion(g_Tran)
         End If
+        Exit Sub
+L1:
+        pg.f_blnError("")
     End Sub
     Private Sub tsmCerrar_Click(sender As Object, e As EventArgs)
         Me.Close()
