@@ -155,7 +155,7 @@ L0:
         g_blnEditando = True
         On Error GoTo L0
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then Exit Sub
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoUpdate) Then Exit Sub
 
         Dim dtGrupoPadre As DataTable = SqlS.f_dtDataTable("SELECT * FROM alm_grupo WHERE cod_grupo ='" & Replace(Convert.ToString(dgvGrupo("cod_grupo", dgvGrupo.CurrentRow.Index).Value), "'", "''") & "'", g_strConexion)
         With frmGrupoRegistro
@@ -181,7 +181,7 @@ L0:
 
         On Error GoTo L0
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then Exit Sub
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoDelete) Then Exit Sub
 
         If dgvGrupo("cod_grupo", dgvGrupo.CurrentRow.Index).Value = "0" Then Exit Sub
 
