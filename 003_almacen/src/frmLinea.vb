@@ -91,7 +91,7 @@ L0:
         g_blnEditando = True
         On Error GoTo L0
         With Me
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("actualizar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoUpdate = False Then
                 Exit Sub
             End If
         End With
@@ -122,7 +122,7 @@ L0:
     Private Sub tsmEliminar_Click(sender As Object, e As EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         With Me
-            If f_ActBarraGeneral(f_Permiso("delete", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("delete", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoDelete = False Then
                 Exit Sub
             End If
         End With
