@@ -244,7 +244,7 @@ Partial Public Class frmOrdenEgreso
                 MsgBox("La fecha del egreso no debe ser mayor de la fecha actual: " & Today, vbInformation, g_strApp)
                 mskFechaEgreso.Focus()
                 Exit Function
-            ElseIf g_intAñoProcesar <> Year(CDate(Format(CDate(mskFechaEgreso.Text), "dd/MM/yyyy"))) Then
+            ElseIf g_intAñoProcesar <> Year(CDate(mskFechaEgreso.Text)) Then
                 MsgBox("La fecha de la orden de egreso no corresponde al año en proceso", MsgBoxStyle.Information, g_strApp)
                 Exit Function
             ElseIf cboTipoEgreso.Text = "" Then
