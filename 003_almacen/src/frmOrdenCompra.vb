@@ -545,7 +545,7 @@ Err_Renamed:
             MsgBox("La fecha de la orden de compra no debe ser mayor de la fecha actual: " & CStr(Today), MsgBoxStyle.Information, g_strApp)
             mskFecha.Focus()
             Exit Function
-        ElseIf g_intAñoProcesar <> Year(CDate(Format(CDate(mskFecha.Text), "dd/MM/yyyy"))) Then
+        ElseIf g_intAñoProcesar <> Year(CDate(mskFecha.Text)) Then
             MsgBox("La fecha de la orden de compra no corresponde al año en proceso", MsgBoxStyle.Information, g_strApp)
             Exit Function
         ElseIf (txtNumDisponibilidad.Text = "" Or Val(txtNumDisponibilidad.Text) = 0) And g_strAfectarContabilidad = "S" Then
@@ -830,7 +830,7 @@ Err_Renamed:
 
     Private Sub mskFecha_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskFecha.LostFocus
         If IsDate(mskFecha.Text) = True Then
-            If g_intAñoProcesar <> Year(CDate(Format(CDate(mskFecha.Text), "dd/MM/yyyy"))) Then
+            If g_intAñoProcesar <> Year(CDate(mskFecha.Text)) Then
                 MsgBox("La fecha de la orden de compra no corresponde al año en proceso", MsgBoxStyle.Information, g_strApp)
                 Exit Sub
             End If
