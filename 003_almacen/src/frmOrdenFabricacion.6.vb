@@ -128,7 +128,7 @@ Partial Public Class frmOrdenfabricacion
                         strAuxiliarCodigoCuenta = Mid(strAuxiliarCodigoCuenta, 1, 1)
                         Call AfectarCuentasMadreContabilidad()
                         strAuxiliarCodigoCuenta = ""
-                    Case 1
+                    Case Else
                         Exit Do
                 End Select
             Loop
