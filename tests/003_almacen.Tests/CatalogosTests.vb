@@ -28,6 +28,27 @@ Public Class CatalogosTests
         Assert.Equal(5.0, CDbl(Valor("SELECT por_deterioro FROM alm_grupo WHERE cod_grupo=@p0", "G" & n)))
     End Sub
 
+    ''' <summary>A code already registered is refused; corrected in the same dialog, the group then saves.</summary>
+    <Fact>
+    Public Sub Grupo_TrasUnCodigoRepetidoSeCorrigeYSeRegistra()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO alm_grupo (cod_grupo, nom_grupo, por_deterioro) VALUES (@p0, @p1, 0)", "R" & n, "GRUPO R" & n)
+        Ui.Run(Sub(a)
+                   Dim lista = Abrir(Frm.frmGrupo)
+                   a.OnForm = Dialogo(Of frmGrupoRegistro)(Sub(r)
+                                                                r.txtCodigo.Text = "R" & n : r.txtGrupo.Text = "GRUPO " & n : r.txtdeterioro.Text = "0"
+                                                                Ui.Ctl(Of Button)(r, "btnAceptar").PerformClick()
+                                                                r.txtCodigo.Text = "G" & n
+                                                                Ui.Ctl(Of Button)(r, "btnAceptar").PerformClick()
+                                                                If Not r.IsDisposed Then r.Close()
+                                                            End Sub)
+                   Ui.Item(lista, "tsmNuevo").PerformClick()
+                   Ui.Pump()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("GRUPO " & n, Valor("SELECT nom_grupo FROM alm_grupo WHERE cod_grupo=@p0", "G" & n))
+    End Sub
+
     <Fact>
     Public Sub Subgrupo_SeRegistraEnElGrupoElegido()
         Sesion.Iniciar()
