@@ -32,6 +32,22 @@ Public Class ExistenciasTests
         Assert.Equal("10/-4", String.Join("/", rep.Rows.Cast(Of DataRow)().Select(Function(x) CDbl(x("can_entrada")) - CDbl(x("can_salida")))))
     End Sub
 
+    ''' <summary>Artículos por entregar with the date box checked (its page stays enabled from the kardex card).</summary>
+    <Fact>
+    Public Sub PorEntregar_ConLaFechaMarcadaLlevaLasLineasPendientes()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Movimientos(n)
+        Ejecutar("INSERT INTO alm_factura_detalle (num_factura, cod_articulo, can_articulo, cant_entregado) VALUES (@p0, @p1, 5, 2)", "F" & n, "K" & n)
+        Dim rep = ReportesTests.Informe(Of frmExistenciaImprimir)(Sub(f)
+                                                                      f.rbtporentregar.Checked = True
+                                                                      f.chkFechaOrden.Checked = True
+                                                                      f.mskFechaDesde.Text = "01/04/2026" : f.mskFechaHasta.Text = "30/04/2026"
+                                                                      Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                                                                  End Sub)
+        Assert.Contains(rep.Rows.Cast(Of DataRow)(), Function(x) CStr(x("nom_grupo")) = "F" & n)
+    End Sub
+
     <Fact>
     Public Sub ExistenciaPorGrupo_LlevaElUltimoSaldoDelArticulo()
         Sesion.Iniciar()
