@@ -121,9 +121,9 @@ Partial Public Class frmOrdenIngreso
                                                "WHERE cod_depende ='" & Replace(strAuxiliarCodigoCuenta, "'", "''") & "' AND cod_ter ='' AND " &
                                                "anno_con ='" & g_intAñoProcesar & "'", "contabilidad", cn, g_Transaccion)
 
-            ' Only direct children with an empty cod_ter are summed. The comparison is exact
-            ' Double equality, so amounts that differ only in rounding count as a mismatch.
-            If dblcan_articuloMadre = dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares") Then
+            ' Only direct children with an empty cod_ter are summed. Both values are compared as
+            ' Decimal (15 significant digits), and a null sum counts as zero.
+            If CDec(dblcan_articuloMadre) = CDec(If(IsDBNull(dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares")), 0, dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares"))) Then
                 'Afectando la contabilidad
 
                 f_intSQL("UPDATE contabilidad SET " & strCampo & "='" & Str(dblcan_articuloMadre) & "', " &
@@ -257,9 +257,9 @@ Partial Public Class frmOrdenIngreso
                                                "WHERE cod_depende ='" & Replace(strAuxiliarCodigoCuenta, "'", "''") & "' AND cod_ter ='' AND " &
                                                "anno_con ='" & g_intAñoProcesar & "'", "contabilidad", cn, g_Transaccion)
 
-            ' Exact match against the sum of the direct children with an empty cod_ter. Only then
+            ' Match, as Decimal, against the sum of the direct children with an empty cod_ter. Only then
             ' are the month and balance fields written, and only on rows with rec_mov = 'N'.
-            If dblcan_articuloMadre = dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares") Then
+            If CDec(dblcan_articuloMadre) = CDec(If(IsDBNull(dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares")), 0, dsVerificarSaldo.Tables(0).Rows(0).Item("TotalAuxiliares"))) Then
                 'Afectando la contabilidad
 
                 f_intSQL("UPDATE contabilidad SET " & strCampo & "='" & Str(dblcan_articuloMadre) & "', " &
