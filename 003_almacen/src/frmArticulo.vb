@@ -336,7 +336,7 @@ L0:
         mdlVariable.g_blnEditando = False
 
         With frmArticuloRegistro
-            .txtCodigoArticuloServicio.Focus()
+            .ActiveControl = .txtCodigoArticuloServicio
             .ShowDialog()
         End With
 
