@@ -49,6 +49,32 @@ Public Class MovimientosTests
         Assert.Equal("1000", Valor("SELECT ROUND(SUM(cre_det)) FROM con_detalle_movimiento WHERE id_enc=@p0 AND cod_cue='2205'", enc))
     End Sub
 
+    ''' <summary>Two receipt lines whose local inventory accounts differ (1435, 1405) but share the NIIF account
+    ''' keep one debit each on their own local account.</summary>
+    <Fact>
+    Public Sub OrdenIngreso_CuentasLocalesDistintasConIgualNiifNoSeJuntan()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Articulo(n)
+        Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo, maneja_serie) VALUES (@p0, @p1, @p2, 'C', 'N')", "B" & n, "ARTICULO B" & n, "A" & n & "01")
+        Ejecutar("INSERT INTO alm_articulo_orden_ingreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_ingreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES (@p0, @p1, @p2, '1405', 'MATERIAS PRIMAS', '2205', 'PROVEEDORES NACIONALES', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '2205', 'PROVEEDORES NACIONALES')", CStr(n), "B" & n, CStr(n))
+        Dim debitos As String = Nothing
+        Ui.Run(Sub(ans)
+                   Dim f = Abrir(Frm.frmOrdenIngreso)
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   f.cboTipoIngreso.SelectedIndex = f.cboTipoIngreso.FindStringExact("COMPRA " & n)
+                   For Each c In {"A", "B"}
+                       f.txtCodigoArticulo.Text = c & n
+                       f.txtcan_articulo.Text = "1" : f.txtValor.Text = If(c = "A", "200", "300")
+                       Ui.Invoke(f, "txtUtilidad_KeyPress", f.txtUtilidad, New KeyPressEventArgs(ChrW(13)))
+                   Next
+                   Assert.True(2 = f.dgvDetalle.RowCount, String.Join(" | ", ans.Messages))
+                   Ui.Invoke(f, "LlenarGrillaContabilidad")
+                   debitos = String.Join(",", f.dgvContabilidad.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Val(r.Cells("con_debito").Value) > 0).Select(Function(r) r.Cells("con_codigo").Value & ":" & Val(r.Cells("con_debito").Value)))
+               End Sub)
+        Assert.Equal("1435:200,1405:300", debitos)
+    End Sub
+
     <Fact>
     Public Sub OrdenEgreso_RestaDelKardexAlCostoPromedioYContabiliza()
         Sesion.Iniciar()
