@@ -82,4 +82,37 @@ Public Class ManufacturaTests
         Assert.NotEqual("", enc)
         Assert.Equal("1000/1000", Valor("SELECT CONCAT(ROUND(SUM(CASE WHEN cod_cue='6135' THEN deb_det END)), '/', ROUND(SUM(CASE WHEN cod_cue='1435' THEN cre_det END))) FROM con_detalle_movimiento WHERE id_enc=@p0", enc))
     End Sub
+
+    ''' <summary>A bill of materials in fractions (1.25 units of M a product): an order for 2 issues 2.5 of M's 10 units
+    ''' and leaves 7.5, in the kardex and in the stock.</summary>
+    <Fact>
+    Public Sub OrdenDeProduccion_ConsumeCantidadesFraccionarias()
+        Sesion.Iniciar()
+        Dim n = Unico(), nit = CStr(n) & "5"
+        Articulos(n)
+        Ejecutar("INSERT INTO alm_lista_encabezado (cod_producto, fec_desde, fec_hasta, año) VALUES (@p0, '20260101', '20261231', 2026)", "P" & n)
+        Ejecutar("INSERT INTO alm_lista_detalle (cod_producto, cod_articulo, des_articulo, can_articulo, val_articulo) VALUES (@p0, @p1, @p2, 1.25, 100)", "P" & n, "M" & n, "ARTICULO M" & n)
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES (@p0, @p1, @p2, 'CALLE 3')", CStr(n), nit, "PLANTA " & n)
+        Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES (@p0, 'Orden de Produccion', 'E', 'N')", CStr(n))
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Frm.frmOrdenfabricacion)
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           For i = 0 To f.cboTipoEgreso.Items.Count - 1
+                               If CStr(CObj(f.cboTipoEgreso.Items(i)).ItemData) = CStr(n) Then f.cboTipoEgreso.SelectedIndex = i
+                           Next
+                           f.txtIdentificacionTercero.Text = nit
+                           f.txtObservacion.Text = "PRODUCCION FRACCIONARIA " & n
+                           f.txtCodigoArticulo.Text = "P" & n
+                           f.txtcan_articulo.Text = "2"
+                           Dim pagina As Control = f.btnAsignar
+                           Do Until TypeOf pagina Is TabPage : pagina = pagina.Parent : Loop
+                           f.tabEgreso.SelectedTab = DirectCast(pagina, TabPage)
+                           f.btnAsignar.PerformClick()
+                           Ui.Item(f, "tsmGuardar").PerformClick()
+                           Ui.Pump()
+                       End Sub, DialogResult.Yes)
+        Dim num = Valor("SELECT num_egreso FROM alm_orden_egreso_encabezado WHERE det_egreso=@p0", "PRODUCCION FRACCIONARIA " & n)
+        Assert.True(num <> "", String.Join(" | ", a.Messages))
+        Assert.Equal("2.5/7.5/7.5", Valor("SELECT CONCAT(ROUND(k.can_salida, 1), '/', ROUND(k.can_existencia, 1), '/', ROUND(a.can_articulo, 1)) FROM alm_kardex k JOIN alm_articulo a ON a.cod_articulo = k.cod_articulo WHERE k.num_ingreso_egreso=@p0 AND k.cod_articulo=@p1", num, "M" & n))
+    End Sub
 End Class
