@@ -75,6 +75,29 @@ Public Class MovimientosTests
         Assert.Equal("1435:200,1405:300", debitos)
     End Sub
 
+    ''' <summary>A user who may browse and enter receipts but not change them: Modificar is refused and the fields
+    ''' stay locked.</summary>
+    <Fact>
+    Public Sub OrdenIngreso_ModificarSinPermisoDeActualizarNoAbreLaEdicion()
+        Sesion.Iniciar()
+        Dim n = Unico(), consulta = "consulta" & n
+        Ejecutar("INSERT INTO seg_usuario (ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES (@p0, @p1, 'CONSULTA', '', 'N', 'S')", n, consulta)
+        Ejecutar("INSERT INTO seg_permiso (ide_usuario, ide_opcion, per_select, per_insert, per_update, per_delete) VALUES (@p0, 1402, 'S', 'S', 'N', 'N')", n)
+        Try
+            Dim a = Ui.Run(Sub(ans)
+                               g_strNombreUsuario = consulta
+                               Dim f = Abrir(Frm.frmOrdenIngreso)
+                               Ui.Item(f, "tsmModificar").PerformClick()
+                               Assert.False(f.mskFechaIngreso.Enabled)
+                           End Sub, DialogResult.OK)
+            Assert.Contains(a.Messages, Function(m) m.StartsWith("El permiso para actualizar"))
+        Finally
+            g_strNombreUsuario = USUARIO
+            Ejecutar("DELETE FROM seg_permiso WHERE ide_usuario = @p0", n)
+            Ejecutar("DELETE FROM seg_usuario WHERE ide_usuario = @p0", n)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub OrdenEgreso_RestaDelKardexAlCostoPromedioYContabiliza()
         Sesion.Iniciar()
