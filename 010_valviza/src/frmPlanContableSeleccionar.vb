@@ -80,6 +80,9 @@ L0:
                 ' this runs inside the row loop, with no rows they stay visible.
                 dgvPlanContable.Columns(1).Visible = False
                 dgvPlanContable.Columns(3).Visible = False
+            Else
+                dgvPlanContable.Columns(1).Visible = True
+                dgvPlanContable.Columns(3).Visible = True
             End If
             ' Codes under five characters, such as 41 or 4135, are shown in bold.
             If Len(dgvPlanContable.Rows(i).Cells("cod_cue").Value) < 5 Then
