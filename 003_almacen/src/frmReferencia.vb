@@ -181,7 +181,7 @@ L0:
         Dim dtDataTable As DataTable
 
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoUpdate Then
             Exit Sub
         End If
         ' A row whose code is 0 is skipped. With no current row, this line raises an error, which
@@ -208,7 +208,7 @@ L0:
 
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoDelete Then
             Exit Sub
         End If
         If dgvReferencia.Item("cod_referencia", dgvReferencia.CurrentRow.Index).Value = 0 Then Exit Sub
