@@ -200,7 +200,7 @@ L0:
         Dim dtUnidadMedida As DataTable
         Dim frm As frmUnidadMedidaRegistro
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoUpdate Then Exit Sub
         ' A row whose code equals 0 is not opened for editing.
         If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
 
@@ -237,7 +237,7 @@ L0:
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoDelete Then Exit Sub
 
         If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, Me.Text) = _
