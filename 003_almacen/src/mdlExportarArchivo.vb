@@ -411,7 +411,7 @@ Module mdlExportarArchivo
                 For Col = 0 To .ColumnCount - 1
                     ' Header cells use the bold style s66 and show HeaderText in upper case.
                     strbEncabezado = "                <Cell ss:StyleID=" & Q & "s66" & Q & "><Data ss:Type=" & Q & "String" & Q & ">" & System.Security.SecurityElement.Escape(xDgv.Columns(Col).HeaderText.ToString.ToUpper) & _
-                                "                </Data></Cell>"
+                                "</Data></Cell>"
 
                     swEv.WriteLine(strbEncabezado)
                     swEv.Flush()
