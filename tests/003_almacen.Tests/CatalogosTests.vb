@@ -17,6 +17,22 @@ Public Class CatalogosTests
                End Sub, DialogResult.Yes)
     End Sub
 
+    ''' <summary>Like Nuevo, once per name; a dialog that refuses its name stays open and is closed here.</summary>
+    Private Shared Sub Nuevos(Of TLista As Form, TRegistro As Form)(Crear As Func(Of TLista), Fill As Action(Of TRegistro, String), ParamArray nombres As String())
+        Ui.Run(Sub(a)
+                   Dim lista = Abrir(Crear())
+                   For Each nombre In nombres
+                       a.OnForm = Dialogo(Of TRegistro)(Sub(r)
+                                                             Fill(r, nombre)
+                                                             Ui.Ctl(Of Button)(r, "btnAceptar").PerformClick()
+                                                             If Not r.IsDisposed Then r.Close()
+                                                         End Sub)
+                       Ui.Item(lista, "tsmNuevo").PerformClick()
+                       Ui.Pump()
+                   Next
+               End Sub, DialogResult.Yes)
+    End Sub
+
     <Fact>
     Public Sub Grupo_SeRegistra()
         Sesion.Iniciar()
@@ -175,5 +191,29 @@ Public Class CatalogosTests
                                                                                 r.txtTipoEgreso.Text = "CONSUMO " & n : r.rbtExterno.Checked = True : r.rbtNo.Checked = True
                                                                             End Sub)
         Assert.Equal("EN", Valor("SELECT CONCAT(interno_externo, afecta_contabilidad) FROM alm_orden_egreso_tipo WHERE nom_tipo_egreso=@p0", "CONSUMO " & n))
+    End Sub
+
+    ''' <summary>A name a unit of measure has is a valid entry type; a repeated name is refused without leaving the
+    ''' shared connection in a transaction, so the next type is saved.</summary>
+    <Fact>
+    Public Sub TipoIngreso_NombreRepetidoNoImpideElSiguiente()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO unidad_medida (cod_unidad_medida, nom_unidad_medida, cod_dian) VALUES (@p0, @p1, '94')", "T" & n, "DONACION " & n)
+        Nuevos(Of frmTipoIngreso, frmTipoIngresoRegistro)(Function() Frm.frmTipoIngreso, Sub(r, nombre)
+                                                                                   r.txtTipoIngreso.Text = nombre : r.rbtInterno.Checked = True : r.rbtSi.Checked = True
+                                                                               End Sub, "DONACION " & n, "DONACION " & n, "TRASLADO " & n)
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_orden_ingreso_tipo WHERE nom_tipo_ingreso=@p0", "DONACION " & n))
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_orden_ingreso_tipo WHERE nom_tipo_ingreso=@p0", "TRASLADO " & n))
+    End Sub
+
+    <Fact>
+    Public Sub TipoEgreso_NombreRepetidoNoImpideElSiguiente()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Nuevos(Of frmTipoEgreso, frmTipoEgresoRegistro)(Function() Frm.frmTipoEgreso, Sub(r, nombre)
+                                                                                 r.txtTipoEgreso.Text = nombre : r.rbtExterno.Checked = True : r.rbtNo.Checked = True
+                                                                             End Sub, "BAJA " & n, "BAJA " & n, "PRESTAMO " & n)
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_orden_egreso_tipo WHERE nom_tipo_egreso=@p0", "PRESTAMO " & n))
     End Sub
 End Class
