@@ -40,6 +40,19 @@ Public Class ActualizarCodigoTests
         Assert.Equal("SUBGRUPO NUEVO " & n, Valor("SELECT nom_subgrupo FROM alm_subgrupo WHERE cod_subgrupo=@p0", "A" & n & "02"))
     End Sub
 
+    ''' <summary>A code another subgroup has is refused without leaving the shared connection in a transaction.</summary>
+    <Fact>
+    Public Sub Subgrupo_CodigoRepetidoNoImpideElSiguienteCambio()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        ArticulosTests.Catalogos(n)
+        Ejecutar("INSERT INTO alm_subgrupo (cod_grupo, cod_subgrupo, nom_subgrupo) VALUES (@p0, @p1, @p2)", "A" & n, "A" & n & "02", "SUBGRUPO B" & n)
+        g_blnEditando = False
+        Renombrar(Function() Frm.frmSubgrupoActualizarCodigo, "A" & n & "01", "A" & n & "02", "SUBGRUPO NUEVO " & n)
+        Renombrar(Function() Frm.frmSubgrupoActualizarCodigo, "A" & n & "01", "A" & n & "03", "SUBGRUPO NUEVO " & n)
+        Assert.Equal("SUBGRUPO NUEVO " & n, Valor("SELECT nom_subgrupo FROM alm_subgrupo WHERE cod_subgrupo=@p0", "A" & n & "03"))
+    End Sub
+
     <Fact>
     Public Sub Grupo_CambiaDeCodigo()
         Sesion.Iniciar()
