@@ -40,6 +40,21 @@ Public Class ManufacturaTests
         Assert.Equal("M" & n & ":2,N" & n & ":3", Valor("SELECT GROUP_CONCAT(CONCAT(cod_articulo, ':', ROUND(can_articulo)) ORDER BY cod_articulo) FROM alm_lista_detalle WHERE cod_producto=@p0", "P" & n))
     End Sub
 
+    ''' <summary>Eliminar fila on the grid's empty last row (the one for a new line) leaves the grid as it is.</summary>
+    <Fact>
+    Public Sub ListaDeMateriales_EliminarLaFilaVaciaNoFalla()
+        Sesion.Iniciar()
+        Ui.Run(Sub()
+                   Dim f = Abrir(Frm.frmlistamateriales)
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Dim g = f.dgvDetalle
+                   g.CurrentCell = g.Rows(g.RowCount - 1).Cells("cod_articulo")
+                   Dim filas = g.RowCount
+                   f.tsmEliminarFila_Click(f.tsmEliminarFila, EventArgs.Empty)
+                   Assert.Equal(filas, g.RowCount)
+               End Sub, DialogResult.Yes)
+    End Sub
+
     ''' <summary>An order for 2 products issues the components of its bill of materials (2 x 2 and 2 x 3 units at 100)
     ''' to the kardex, takes the product in at their cost (1000 / 2 = 500 each) and posts the issue.</summary>
     <Fact>
