@@ -127,10 +127,12 @@ Public Class frmActualizacion
         frmActualizacion.FTPSettings.UserID = user
         frmActualizacion.FTPSettings.Password = pass
         Dim responseStream As Stream = Nothing
+        Dim fileStream As FileStream = Nothing
+        Dim response As FtpWebResponse = Nothing
 
         Try
             'Will overwrite an existing file if there is one.
-            Dim fileStream As New FileStream(filePath & "\" & fileName & ".exe", FileMode.Create)
+            fileStream = New FileStream(filePath & "\" & fileName & ".exe", FileMode.Create)
 
 
             Dim reqFTP2 As FtpWebRequest
@@ -140,7 +142,7 @@ Public Class frmActualizacion
             reqFTP2.Credentials = New NetworkCredential(frmActualizacion.FTPSettings.UserID, frmActualizacion.FTPSettings.Password)
 
 
-            Dim response As FtpWebResponse = DirectCast(reqFTP2.GetResponse(), FtpWebResponse)
+            response = DirectCast(reqFTP2.GetResponse(), FtpWebResponse)
             responseStream = response.GetResponseStream()
 
             Dim size As Long = response.ContentLength
@@ -163,6 +165,8 @@ Public Class frmActualizacion
             responseStream.Close()
             responseStream.Dispose()
             End If
+            If response IsNot Nothing Then response.Close()
+            If fileStream IsNot Nothing Then fileStream.Close()
             Throw New Exception(ex.Message.ToString())
         End Try
     End Sub
