@@ -145,7 +145,7 @@ Err:
         dt.Dispose()
         On Error GoTo 0
         On Error Resume Next
-        CheckedListBox.SelectedIndex = -1
+        CheckedListBox.SelectedIndex = SelectedIndex
         Exit Sub
 Err:
         Dim Descripcion As String = ""
@@ -213,6 +213,7 @@ Err:
         cmd.Parameters.Add(prm)
 
         cmd.ExecuteNonQuery()
+        cmd.Dispose()
     End Sub
 
     Friend Shared Function f_strMaximoMas1(Tabla As String, Campo As String, Conexion As FbConnection, Optional ByRef Transaccion As FbTransaction = Nothing) As String
@@ -262,6 +263,8 @@ Err:
             da.SelectCommand = New FbCommand(Query, Conexion, Transaccion)
         End If
         da.Fill(ds, Tabla)
+        da.SelectCommand.Dispose()
+        da.Dispose()
         Return ds
     End Function
 
@@ -277,7 +280,7 @@ Err:
             comm.Transaction = Transaccion
         End If
         Dim orows As Integer = comm.ExecuteNonQuery()
-        comm = Nothing
+        comm.Dispose()
         Return orows
 
     End Function
