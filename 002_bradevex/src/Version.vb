@@ -505,7 +505,7 @@ error_Renamed:
         If Not File.Exists(strRutaArchivoOrigen) Then
             Return dtmFechaArchivo
         End If
-        FileLectura = New FileStream(strRutaArchivoOrigen, FileMode.Open)
+        FileLectura = New FileStream(strRutaArchivoOrigen, FileMode.Open, FileAccess.Read)
         arch = New StreamReader(FileLectura)
         strFecha = arch.ReadLine()
         arch.Close()
@@ -546,6 +546,7 @@ error_Renamed:
         Dim reader As New StreamReader(request.GetResponse().GetResponseStream())
         Dim Archivos As String
         Archivos = reader.ReadToEnd()
+        reader.Close()
 
         Console.WriteLine(Archivos)
 
@@ -556,7 +557,6 @@ error_Renamed:
             'creando la fecha
             dtmFechaArchivo = New Date(CInt(Mid(Archivos, 1, 4)), CInt(Mid(Archivos, 6, 2)), CInt(Mid(Archivos, 9, 2)), CInt(Mid(Archivos, 12, 2)), CInt(Mid(Archivos, 15, 2)), CInt(Mid(Archivos, 18, 2)))
         End If
-        reader.Close()
 
         Return dtmFechaArchivo
 
