@@ -109,6 +109,7 @@ Public Class frmAportePatronalSaludRegistro
         ' Reached only after a commit on either branch, because a failed statement jumps to the
         ' caller's error label first.
         Me.Close()
+        DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
@@ -118,7 +119,6 @@ Public Class frmAportePatronalSaludRegistro
             ' while saving reach Mostrar.
             On Error GoTo Mostrar
             Guardar_Aporte_Patronal()
-            DialogResult = DialogResult.OK
 
 ' Execution also falls through to this label after a successful save, so whether the rollback runs
 ' depends on what f_blnError reports.
