@@ -187,7 +187,7 @@ error_handler:
         On Error GoTo 0
 
         On Error GoTo error_handler
-        ' With g_strNormaniif = "N", the three NIIF code boxes and the NIIF debit and credit
+        ' With g_strNormaniif = "N", the three NIIF code boxes and the NIIF
         ' pickers are disabled. The NIIF fields are still written on save, with whatever they
         ' hold.
         If Variables.g_strNormaniif = "N" Then
@@ -196,6 +196,7 @@ error_handler:
             pg.ActDes(txtCodigoBancoPagoniif, False, Nothing)
             btnSeleccionarCodigoCreditoniif.Enabled = False
             btnSeleccionarCodigoDebitoniif.Enabled = False
+            btnSeleccionarCuentaniif.Enabled = False
         End If
         Dim l_dtbConsulta As New DataTable
         ' This needs a row named 'RIESGOS PROFESIONALES' in nom_aporte_patronal. If the table
