@@ -141,8 +141,8 @@ Mostrar:
         On Error GoTo 0
         On Error GoTo Mostrar
 
-        ' When g_strNormaniif is "N", the NIIF debit and credit codes cannot be entered or picked
-        ' by hand.
+        ' When g_strNormaniif is "N", the NIIF codes cannot be entered or picked by
+        ' hand.
         If g_strNormaniif = "N" Then
             ActDes(txtCodigoCreditoCausacionniif, False, Nothing, "Vacio", "Vacio")
             ActDes(txtCodigoDebitoCausacionniif, False, Nothing, "Vacio", "Vacio")
@@ -150,6 +150,7 @@ Mostrar:
 
             btnSeleccionarCodigoCreditoniif.Enabled = False
             btnSeleccionarCodigoDebitoniif.Enabled = False
+            btnSeleccionarCuentaniif.Enabled = False
         End If
 
         Dim dtParaf As DataTable
