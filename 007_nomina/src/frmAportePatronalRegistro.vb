@@ -51,6 +51,7 @@ Public Class frmAportePatronalRegistro
         End Select
 
         Me.Close()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 
@@ -66,8 +67,6 @@ Public Class frmAportePatronalRegistro
             On Error GoTo L0
 
             Call Guardar_Aporte_Patronal()
-
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
 L0:         Dim strError As String = ""
             ' On a reported error the transaction opened in the save is rolled back so it is not
