@@ -123,6 +123,7 @@ f_blnError:
         On Error GoTo f_blnError
 
         If txtCodigoContable.Text = "" Then
+            txtCuentaContable.Text = ""
             Exit Sub
         End If
 
