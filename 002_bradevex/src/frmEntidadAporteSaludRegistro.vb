@@ -56,6 +56,7 @@ Public Class frmEntidadAporteSaludRegistro
         End If
 
         Me.Close()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
@@ -66,7 +67,6 @@ Public Class frmEntidadAporteSaludRegistro
         ' DialogResult then stays unset.
         On Error GoTo Err_btnAceptar_Click
         Guardar_Entidad_Aporte_Salud()
-        Me.DialogResult = DialogResult.OK
         Exit Sub
 
 Err_btnAceptar_Click:
