@@ -77,6 +77,7 @@ Public Class frmDeduccionRegistro
         End Select
 
         Me.Close()
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
     End Sub
 
@@ -89,7 +90,6 @@ Public Class frmDeduccionRegistro
         ' on an error the open transaction is rolled back.
         On Error GoTo L0
         Call Guardar_Deduccion()
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
 L0:
         If f_blnError("") Then DeshacerTransaccion(g_Tran)
     End Sub
