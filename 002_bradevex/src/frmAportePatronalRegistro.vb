@@ -60,6 +60,7 @@ Public Class frmAportePatronalRegistro
                 Variables.g_Tran.Commit()
         End Select
         Me.Close()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 #End Region
@@ -74,8 +75,6 @@ Public Class frmAportePatronalRegistro
         On Error GoTo L0
 
         Guardar_Aporte_Patronal()
-
-        Me.DialogResult = Windows.Forms.DialogResult.OK
 
 L0:
         Dim l_sql As String = ""
