@@ -92,6 +92,7 @@ Public Class frmAportePatronalRiegosRegistro
 
         ' The form is disposed once it is closed, so it cannot be reused.
         Me.Close()
+        DialogResult = Windows.Forms.DialogResult.OK
     End Sub
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         If Not f_blnDatosCorrectos() Then Exit Sub
@@ -101,7 +102,6 @@ Public Class frmAportePatronalRiegosRegistro
         ' returns.
         On Error GoTo Error1
         Guardar_Aporte_Patronal()
-        DialogResult = Windows.Forms.DialogResult.OK
 Error1:
         If f_blnError("") Then DeshacerTransaccion(g_Tran)
     End Sub
