@@ -63,6 +63,7 @@ Public Class frmDescuentoRegistro
 
         ' A duplicate name exits before this, leaving the dialog open for correction.
         Me.Close()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
@@ -78,8 +79,6 @@ Public Class frmDescuentoRegistro
         On Error GoTo L0
 
         Guardar_Descuento()
-
-        Me.DialogResult = DialogResult.OK
 
 ' Reached after a normal save as well as after an error; the rollback runs only when f_blnError
 ' reports one.
