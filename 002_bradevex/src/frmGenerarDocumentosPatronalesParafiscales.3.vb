@@ -153,7 +153,7 @@ Partial Public Class frmGenerarDocumentosPatronalesParafiscales
 
         Dim dtsDetalleMovimiento As DataSet
 
-        dtsDetalleMovimiento = SQLS.f_dsDataSet("SELECT * FROM CON_detalle_MOVIMIENTO WHERE Cod_Tmc = 'NOM ' AND id_Enc ='" & intIdeCausacion & "'", "t", cn, g_Tran)
+        dtsDetalleMovimiento = SQLS.f_dsDataSet("SELECT * FROM CON_detalle_MOVIMIENTO WHERE id_Enc ='" & intIdeCausacion & "'", "t", cn, g_Tran)
 
         If dtsDetalleMovimiento.Tables(0).Rows.Count > 0 Then
             f_IntGuardar_Detalle_Causacion = dtsDetalleMovimiento.Tables(0).Rows(0).Item("ide_det")
