@@ -16,8 +16,11 @@ Public Class CatalogosTests
     <InlineData("frmDescuento", "nom_descuento")>
     <InlineData("frmAportePatronal", "nom_aporte_patronal")>
     <InlineData("frmAportePatronalSalud", "nom_aporte_patronal_salud", "limpiar=ide_seccion=701 AND ide_patronal_salud<>701;cboSeccion=SECCION NOMINA 007")>
+    <InlineData("frmAportePatronalSalud", "nom_aporte_patronal_salud", "limpiar=ide_seccion=701 AND ide_patronal_salud<>701;cboSeccion=SECCION NOMINA 007;txtPorcentajeAporte=")>
     <InlineData("frmAportePatronalPension", "nom_aporte_patronal_pension", "limpiar=ide_seccion=701 AND ide_patronal_pension<>701;cboSeccion=SECCION NOMINA 007")>
+    <InlineData("frmAportePatronalPension", "nom_aporte_patronal_pension", "limpiar=ide_seccion=701 AND ide_patronal_pension<>701;cboSeccion=SECCION NOMINA 007;txtPorcentajeAporte=")>
     <InlineData("frmAportePatronalRiegos", "nom_aporte_patronal_arp", "limpiar=ide_seccion=701 AND ide_patronal_arp<>701;cboSeccion=SECCION NOMINA 007")>
+    <InlineData("frmAportePatronalRiegos", "nom_aporte_patronal_arp", "limpiar=ide_seccion=701 AND ide_patronal_arp<>701;cboSeccion=SECCION NOMINA 007;txtPorcentajeAporte=")>
     <InlineData("frmAporteParafiscal", "nom_aporte_parafiscal")>
     <InlineData("frmAporteCesantias", "nom_aporte_cesantias")>
     <InlineData("frmprimaservicios", "nom_aporte_primaservicios")>
