@@ -75,4 +75,23 @@ Public Class CatalogosTests
                        End Sub, DialogResult.Yes, 60)
         Assert.True("APORTE 007 RENOMBRADO" = CStr(Valor("SELECT nom_patronal FROM nom_aporte_patronal WHERE ide_patronal = 709")), String.Join(" | ", a.Messages))
     End Sub
+
+    ''' <summary>Deducciones: a deduction name already used this year is refused; the dialog is not closed as saved.</summary>
+    <Fact>
+    Public Sub DeduccionRepetidaNoCierraComoGuardada()
+        Dim r As DialogResult
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Sql("REPLACE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion) VALUES (709, 'DEDUCCION 007', @p0)", Anno)
+                           AbrirLista("frmDeduccion")
+                           AlDialogo(ans, Sub(dlg)
+                                              Llenar(dlg, Pares("txtNombreDeduccion=DEDUCCION 007"))
+                                              Clic(dlg, "btnAceptar")
+                                              r = dlg.DialogResult
+                                          End Sub)
+                           Barra("tsbNuevo")
+                       End Sub, DialogResult.Yes, 60)
+        Assert.True(r <> DialogResult.OK, String.Join(" | ", a.Messages))
+    End Sub
 End Class
