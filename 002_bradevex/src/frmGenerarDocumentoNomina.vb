@@ -446,10 +446,12 @@ Public Class frmGenerarDocumentoNomina
                     Next
 
                     'Actualizar encabezado causacion
-                    Dim dslTotales As DataSet = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intIdeCausacion & "'", "c", cn, g_Tran)
-                    SqlS.f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dslTotales.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(dslTotales.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(dslTotales.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intIdeCausacion & "'", cn, g_Tran)
+                    If g_blnGenerarCausacion Then
+                        Dim dslTotales As DataSet = SqlS.f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intIdeCausacion & "'", "c", cn, g_Tran)
+                        SqlS.f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dslTotales.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(dslTotales.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(dslTotales.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intIdeCausacion & "'", cn, g_Tran)
 
-                    pg.dsCerrar(dslTotales)
+                        pg.dsCerrar(dslTotales)
+                    End If
                     pg.dtCerrar(dtbSalarioTercero)
                 End If
             Next
@@ -611,7 +613,7 @@ ErrorHandler:
         Dim dtbPeriodo As DataTable = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_periodo ='" & pg.ItemData(cboPeriodo, cboPeriodo.SelectedIndex) & "'", g_strConexion)
 
         m_intDiasPeriodo = CInt(DateDiff(DateInterval.Day, CDate(dtbPeriodo.Rows(0).Item("per_desde")), CDate(dtbPeriodo.Rows(0).Item("per_hasta"))) + 1)
-        If m_intDiasPeriodo < 30 Then m_intDiasPeriodo = 30
+        If m_intDiasPeriodo < 30 Or m_intDiasPeriodo > 30 Then m_intDiasPeriodo = 30
 
         m_bytMesFinalPeriodo = CByte(Month(CDate(dtbPeriodo.Rows(0).Item("per_hasta"))))
         Me.txtMes.Text = UCase(MonthName(Month(CDate(dtbPeriodo.Rows(0).Item("per_hasta"))), False))
