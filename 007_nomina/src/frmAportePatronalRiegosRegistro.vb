@@ -246,7 +246,7 @@ error_handler:
     Private Sub txtCodigoPresupuesto_TextChanged(sender As Object, e As EventArgs) Handles txtCodigoPresupuesto.TextChanged
 
         On Error GoTo error_handler
-        If txtCodigoPresupuesto.Text = "" Then Exit Sub
+        If txtCodigoPresupuesto.Text = "" Then txtCuentaPresupuesto.Text = "" : Exit Sub
         Dim l_dtbConsulta As New DataTable
         ' A budget code matches on either cod_cue or cod_equivalente, for the current year and
         ' rec_mov = 'S' only. Zero or several matches clear the name, which blocks saving.
@@ -381,7 +381,7 @@ error_handler:
 
     Private Sub txtCodigoDebitoCausacion_TextChanged_1(sender As Object, e As EventArgs) Handles txtCodigoDebitoCausacion.TextChanged
         On Error GoTo error_handler
-        If txtCodigoDebitoCausacion.Text = "" Then Exit Sub
+        If txtCodigoDebitoCausacion.Text = "" Then txtCuentaDebitoCausacion.Text = "" : txtCodigoDebitoCausacionniif.Text = "" : txtCuentaDebitoCausacionniif.Text = "" : Exit Sub
 
         Dim l_dtbResultado As New DataTable
         ' The traditional lookup also requires tradicional = 'S'. On a unique match it copies the
@@ -428,7 +428,7 @@ error_handler:
 
     Private Sub txtCodigoCreditoCausacion_TextChanged_1(sender As Object, e As EventArgs) Handles txtCodigoCreditoCausacion.TextChanged
         On Error GoTo error_handler
-        If txtCodigoCreditoCausacion.Text = "" Then Exit Sub
+        If txtCodigoCreditoCausacion.Text = "" Then txtCuentaCreditoCausacion.Text = "" : txtCodigoCreditoCausacionniif.Text = "" : txtCuentaCreditoCausacionniif.Text = "" : Exit Sub
 
         Dim l_dtbResultado As New DataTable
         ' Same sequence as the debit lookup: NIIF code, then NIIF name, then traditional name. On
@@ -470,7 +470,7 @@ error_handler:
 
     Private Sub txtCodigoBancoPago_TextChanged_1(sender As Object, e As EventArgs) Handles txtCodigoBancoPago.TextChanged
         On Error GoTo error_handler
-        If txtCodigoBancoPago.Text = "" Then Exit Sub
+        If txtCodigoBancoPago.Text = "" Then txtCuentaBancoPago.Text = "" : txtCodigoBancoPagoniif.Text = "" : txtCuentaBancoPagoniif.Text = "" : Exit Sub
 
         Dim l_dtbResultado As New DataTable
         ' Same sequence for the bank account. A unique traditional match also fills the bank NIIF
