@@ -199,7 +199,7 @@ Mostrar:
 
     Private Sub txtCodigoPresupuesto_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoPresupuesto.TextChanged
         On Error GoTo Mostrar
-        If txtCodigoPresupuesto.Text = "" Then Exit Sub
+        If txtCodigoPresupuesto.Text = "" Then txtCuentaPresupuesto.Text = "" : Exit Sub
         Dim dtParaf As DataTable
         ' The code may match either cod_cue or cod_equivalente, but only movement accounts of the
         ' working year. Any count other than one clears the name, so duplicates count as no match.
@@ -249,7 +249,7 @@ Mostrar:
     Private Sub txtCodigoDebitoCausacion_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoDebitoCausacion.TextChanged
         On Error GoTo Mostrar
 
-        If txtCodigoDebitoCausacion.Text = "" Then Exit Sub
+        If txtCodigoDebitoCausacion.Text = "" Then txtCuentaDebitoCausacion.Text = "" : txtCodigoDebitoCausacionniif.Text = "" : txtCuentaDebitoCausacionniif.Text = "" : Exit Sub
 
         'en el evento TextChanged, se ejecuta un query al escribirse en la caja de Texto.
         On Error GoTo Mostrar
@@ -284,7 +284,7 @@ Mostrar:
     Private Sub txtCodigoCreditoCausacion_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoCreditoCausacion.TextChanged
         On Error GoTo Mostrar
 
-        If txtCodigoCreditoCausacion.Text = "" Then Exit Sub
+        If txtCodigoCreditoCausacion.Text = "" Then txtCuentaCreditoCausacion.Text = "" : txtCodigoCreditoCausacionniif.Text = "" : txtCuentaCreditoCausacionniif.Text = "" : Exit Sub
 
         Dim dtParaf As DataTable
         dtParaf = f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov, cod_cue_niif, nom_cue_niif  FROM contabilidad WHERE cod_cue = '" & f_strComilla(txtCodigoCreditoCausacion.Text) & "' AND anno_con ='" & g_intAño & "' AND tradicional = 'S' and rec_mov = 'S'", g_strConexion)
@@ -328,7 +328,7 @@ Mostrar:
 
     Private Sub txtCodigoBancoPago_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoBancoPago.TextChanged
         On Error GoTo Mostrar
-        If txtCodigoBancoPago.Text = "" Then Exit Sub
+        If txtCodigoBancoPago.Text = "" Then txtCuentaBancoPago.Text = "" : txtCodigoBancoPagoniif.Text = "" : txtCuentaBancoPagoniif.Text = "" : Exit Sub
         Dim dtParaf As DataTable
         dtParaf = f_dtDataTable("SELECT ide_contabilidad, cod_cue, nom_cue, rec_mov, cod_cue_niif, nom_cue_niif FROM contabilidad WHERE cod_cue = '" & f_strComilla(txtCodigoBancoPago.Text) & "' AND anno_con ='" & g_intAño & "' AND tradicional = 'S' and rec_mov = 'S'", g_strConexion)
         Select Case dtParaf.Rows.Count
