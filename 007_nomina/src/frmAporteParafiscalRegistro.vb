@@ -228,6 +228,7 @@ CtrlError:
         On Error GoTo CtrlError
 
         If txtCodigoPresupuesto.Text = "" Then
+            txtCuentaPresupuesto.Text = ""
             Exit Sub
         End If
 
@@ -290,6 +291,9 @@ CtrlError:
         On Error GoTo CtrlError
 
         If txtCodigoDebitoCausacion.Text = "" Then
+            txtCuentaDebitoCausacion.Text = ""
+            txtCodigoDebitoCausacionniif.Text = ""
+            txtCuentaDebitoCausacionniif.Text = ""
             Exit Sub
         End If
 
@@ -327,6 +331,9 @@ CtrlError:
         On Error GoTo CtrlError
 
         If txtCodigoCreditoCausacion.Text = "" Then
+            txtCuentaCreditoCausacion.Text = ""
+            txtCodigoCreditoCausacionniif.Text = ""
+            txtCuentaCreditoCausacionniif.Text = ""
             Exit Sub
         End If
 
@@ -391,6 +398,9 @@ CtrlError:
         On Error GoTo CtrlError
 
         If txtCodigoBancoPago.Text = "" Then
+            txtCuentaBancoPago.Text = ""
+            txtCodigoBancoPagoniif.Text = ""
+            txtCuentaBancoPagoniif.Text = ""
             Exit Sub
         End If
 
