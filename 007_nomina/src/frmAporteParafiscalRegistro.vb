@@ -75,8 +75,8 @@ Public Class frmAporteParafiscalRegistro
                 SqlS.f_intSQL("UPDATE nom_aporte_parafiscal SET" _
                 & " ide_seccion ='" & ItemData(cboSeccion) _
                 & "', nom_parafiscal ='" & f_strComillas(txtNombreParafiscal.Text) _
-                & "', val_parafiscal ='" & Str(txtValorParafiscal.Text) _
-                & "', por_parafiscal ='" & Str(txtPorcentajeParafiscal.Text) _
+                & "', val_parafiscal ='" & Str(pg.f_Val(txtValorParafiscal.Text)) _
+                & "', por_parafiscal ='" & Str(pg.f_Val(txtPorcentajeParafiscal.Text)) _
                 & "', cod_cuenta_presupuesto ='" & f_strComillas(txtCodigoPresupuesto.Text) _
                 & "', nom_cuenta_presupuesto ='" & f_strComillas(txtCuentaPresupuesto.Text) _
                 & "', cod_cuenta_debito_causacion ='" & f_strComillas(txtCodigoDebitoCausacion.Text) _
@@ -119,8 +119,8 @@ Public Class frmAporteParafiscalRegistro
                 & SqlS.f_strMaximoMas1("nom_aporte_parafiscal", "ide_parafiscal", cn, g_Tran) _
                 & "','" & f_strComillas(txtNombreParafiscal.Text) _
                 & "','" & g_intAño _
-                & "','" & Str(txtValorParafiscal.Text) _
-                & "','" & Str(txtPorcentajeParafiscal.Text) _
+                & "','" & Str(pg.f_Val(txtValorParafiscal.Text)) _
+                & "','" & Str(pg.f_Val(txtPorcentajeParafiscal.Text)) _
                 & "','" & f_strComillas(txtCodigoPresupuesto.Text) _
                 & "','" & f_strComillas(txtCuentaPresupuesto.Text) _
                 & "','" & f_strComillas(txtCodigoDebitoCausacion.Text) _
