@@ -90,6 +90,7 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
                 tsb = New ToolStripButton : tsb.Name = "tsbImprimir" : tsb.Text = "Imprimir" : tsb.Image = My.Resources.Recursos.imprimir24 : AddHandler tsb.Click, AddressOf tsmImprimir_Click : .Items.Add(tsb) : tsmImprimir.Image = My.Resources.Recursos.imprimir24
                 tsbSep = New ToolStripSeparator : tsbSep.Name = "tsbSep4" : .Items.Add(tsbSep)
                 tsb = New ToolStripButton : tsb.Name = "tsbCerrar" : tsb.Text = "Cerrar" : tsb.Image = My.Resources.Recursos.cerrar24 : AddHandler tsb.Click, AddressOf tsmCerrar_Click : .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 .Items("tsbNuevo").Dispose() : .Items("tsbSep1").Dispose()
                 .Items("tsbModificar").Dispose() : .Items("tsbEliminar").Dispose()
