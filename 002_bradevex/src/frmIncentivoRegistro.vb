@@ -120,6 +120,7 @@ Public Class frmIncentivoRegistro
                 g_Tran.Commit()
         End Select
 
+        Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
 
@@ -132,8 +133,6 @@ Public Class frmIncentivoRegistro
         On Error GoTo L0
 
         Call Guardar_Incentivo()
-
-        Me.DialogResult = DialogResult.OK
 
 L0:
         If f_blnError() Then
