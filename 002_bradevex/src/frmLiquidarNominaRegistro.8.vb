@@ -14,13 +14,15 @@ Partial Public Class frmLiquidarNominaRegistro
             strPeriodo = cboMes.ItemData
         End If
 
-        ' Only a day above 31 is capped, and only to its month's length. February always takes 28,
-        ' whatever the year.
-        If pg.f_Val(txtDia.Text) > 31 Then
+        ' The day is capped to the last day of the month. February allows 29 only when txtAño is a
+        ' leap year.
+        If pg.f_Val(txtDia.Text) > 28 Then
             If cboMes.ItemData = 1 Or cboMes.ItemData = 3 Or cboMes.ItemData = 5 Or cboMes.ItemData = 7 Or cboMes.ItemData = 8 Or cboMes.ItemData = 10 Or cboMes.ItemData = 12 Then
-                txtDia.Text = "31"
+                If pg.f_Val(txtDia.Text) > 31 Then txtDia.Text = "31"
             ElseIf cboMes.ItemData = 4 Or cboMes.ItemData = 6 Or cboMes.ItemData = 9 Or cboMes.ItemData = 11 Then
-                txtDia.Text = "30"
+                If pg.f_Val(txtDia.Text) > 30 Then txtDia.Text = "30"
+            ElseIf pg.f_Val(txtAño.Text) >= 1 And pg.f_Val(txtAño.Text) <= 9999 AndAlso Date.IsLeapYear(CInt(pg.f_Val(txtAño.Text))) Then
+                txtDia.Text = "29"
             Else
                 txtDia.Text = "28"
             End If
