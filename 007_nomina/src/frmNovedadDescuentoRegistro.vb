@@ -271,12 +271,12 @@ Err_:
             Case "1" 'VALOR
                 txtTotalValorDescuento.Text = Format(f_Val(txtValorDescuento.Text), "N0") : txtValorDescuento.Text = Format(f_Val(txtValorDescuento.Text), "N0")
             Case "2" 'SALARIO 
-                ' The total is computed from the unrounded percentage before the box is
-                ' reformatted with N0, so the saved amount keeps the fraction. Example: 10 percent
+                ' The total is computed from the percentage as typed, and the box keeps its
+                ' fraction, so a later recomputation uses the same percentage. Example: 10 percent
                 ' of a salary of 1,500,000 gives 150,000.
-                txtTotalPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text) / 100 * f_Val(txtSalario.Text), "N0") : txtPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text), "N0")
+                txtTotalPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text) / 100 * f_Val(txtSalario.Text), "N0") : txtPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text), "G")
             Case "3" 'VALOR HORA
-                txtTotalPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text) / 100 * f_Val(txtValorHora.Text), "N0") : txtPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text), "N0")
+                txtTotalPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text) / 100 * f_Val(txtValorHora.Text), "N0") : txtPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text), "G")
         End Select
     End Sub
     Private Sub txtValorDescuento_Leave(sender As Object, e As EventArgs) Handles txtValorDescuento.Leave
@@ -284,9 +284,9 @@ Err_:
             Case "1" 'VALOR
                 txtTotalValorDescuento.Text = Format(f_Val(txtValorDescuento.Text), "N0") : txtValorDescuento.Text = Format(f_Val(txtValorDescuento.Text), "N0")
             Case "2" 'SALARIO 
-                txtTotalPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text) / 100 * f_Val(txtSalario.Text), "N0") : txtPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text), "N0")
+                txtTotalPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text) / 100 * f_Val(txtSalario.Text), "N0") : txtPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text), "G")
             Case "3" 'VALOR HORA
-                txtTotalPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text) / 100 * f_Val(txtValorHora.Text), "N0") : txtPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text), "N0")
+                txtTotalPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text) / 100 * f_Val(txtValorHora.Text), "N0") : txtPorcentajeDescuento.Text = Format(f_Val(txtPorcentajeDescuento.Text), "G")
         End Select
     End Sub
 End Class
