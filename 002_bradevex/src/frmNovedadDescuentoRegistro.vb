@@ -250,10 +250,10 @@ Error_Renamed:
                 txtValorDescuento.Text = Format(pg.f_Val(txtValorDescuento.Text), "N0")
             Case "2"
                 txtTotalPorcentajeDescuento.Text = Format((pg.f_Val(txtPorcentajeDescuento.Text) / 100) * pg.f_Val(txtSalario.Text), "N0")
-                txtPorcentajeDescuento.Text = Format(pg.f_Val(txtPorcentajeDescuento.Text), "N0")
+                txtPorcentajeDescuento.Text = Format(pg.f_Val(txtPorcentajeDescuento.Text), "G")
             Case "3"
                 txtTotalPorcentajeDescuento.Text = Format((pg.f_Val(txtPorcentajeDescuento.Text) / 100) * pg.f_Val(txtValorHora.Text), "N0")
-                txtPorcentajeDescuento.Text = Format(pg.f_Val(txtPorcentajeDescuento.Text), "N0")
+                txtPorcentajeDescuento.Text = Format(pg.f_Val(txtPorcentajeDescuento.Text), "G")
         End Select
     End Sub
 
@@ -264,10 +264,10 @@ Error_Renamed:
                 txtValorDescuento.Text = Format(pg.f_Val(txtValorDescuento.Text), "N0")
             Case "2"
                 txtTotalPorcentajeDescuento.Text = Format((pg.f_Val(txtPorcentajeDescuento.Text) / 100) * pg.f_Val(txtSalario.Text), "N0")
-                txtPorcentajeDescuento.Text = Format(pg.f_Val(txtPorcentajeDescuento.Text), "N0")
+                txtPorcentajeDescuento.Text = Format(pg.f_Val(txtPorcentajeDescuento.Text), "G")
             Case "3"
                 txtTotalPorcentajeDescuento.Text = Format((pg.f_Val(txtPorcentajeDescuento.Text) / 100) * pg.f_Val(txtValorHora.Text), "N0")
-                txtPorcentajeDescuento.Text = Format(pg.f_Val(txtPorcentajeDescuento.Text), "N0")
+                txtPorcentajeDescuento.Text = Format(pg.f_Val(txtPorcentajeDescuento.Text), "G")
         End Select
     End Sub
 
