@@ -71,4 +71,21 @@ Public Class ProvisionesTests
     Public Sub ProvisionarVacacionesCierraElPeriodo()
         Provisionar("frmGenerarvacacionesNomina", "per_cerrado_vacaciones")
     End Sub
+
+    ''' <summary>NOM-47, 48: with two salaried employees in the section, each one's provision voucher carries its own totals.</summary>
+    <Theory>
+    <InlineData("frmGenerarprimaservicios", "per_cerrado_primaservicios", "PROVISION DE PRIMA%")>
+    <InlineData("frmGenerarvacacionesNomina", "per_cerrado_vacaciones", "PROVISION DE VACACIONES%")>
+    Public Sub ProvisionarTotalizaCadaComprobante(Dialogo As String, Campo As String, Descripcion As String)
+        Sql("REPLACE INTO nom_salario_tercero (ide_salario, cod_tercero, año_salario, val_salario, val_dia_salario, val_hora_salario, dia_trabajados, " &
+                   "val_maximo_descuento, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, " & Datos.Cuentas("banco_pago") & ") " &
+                   "VALUES (702, 'T702', @p0, 1500000, 50000, 6250, 30, 0, 701, 701, 701, " & Datos.Marcadores(1, Datos.Valores("banco_pago").Length) & ")",
+                   New Object() {Anno}.Concat(Datos.Valores("banco_pago")).ToArray())
+        Try
+            Provisionar(Dialogo, Campo)
+        Finally
+            Sql("DELETE FROM nom_salario_tercero WHERE ide_salario = 702")
+        End Try
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND des_enc LIKE @p0 AND (deb_enc IS NULL OR deb_enc = 0)", Descripcion)))
+    End Sub
 End Class
