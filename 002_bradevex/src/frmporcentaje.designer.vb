@@ -135,7 +135,7 @@ Partial Class frmporcentaje
         '
         Me.año_porcentaje.DataPropertyName = "año_porcentaje"
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        DataGridViewCellStyle9.Format = "dd - MMM - yyyy"
+        DataGridViewCellStyle9.Format = ""
         DataGridViewCellStyle9.NullValue = Nothing
         Me.año_porcentaje.DefaultCellStyle = DataGridViewCellStyle9
         Me.año_porcentaje.FillWeight = 50.0!
