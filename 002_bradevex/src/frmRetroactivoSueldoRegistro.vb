@@ -138,6 +138,7 @@ Public Class frmRetroactivoSueldoRegistro
 
 
         End Select
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
@@ -151,12 +152,11 @@ Public Class frmRetroactivoSueldoRegistro
 
         If MsgBox("Desea guardar los cambios realizados?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Variables.g_strApp) = MsgBoxResult.No Then Exit Sub
 
-        ' The handler covers saving only. DialogResult is set to OK only when Guardar_Retroactivo
-        ' returns without raising an error.
+        ' The handler covers saving only. Guardar_Retroactivo sets DialogResult to OK only when
+        ' it saves; a refused duplicate leaves the dialog open.
         On Error GoTo ERR_Renamed
 
         Call Guardar_Retroactivo()
-        Me.DialogResult = Windows.Forms.DialogResult.OK
         Exit Sub
 
 ERR_Renamed:
