@@ -16,7 +16,7 @@ Public Class frmSalarioTerceroRegistro
         End If
 
         ' Days worked may range from 0 to 30; 0 is accepted.
-        If pg.f_Val(txtDiasTrabajados.Text) < 0 Then
+        If Not IsNumeric(txtDiasTrabajados.Text) OrElse pg.f_Val(txtDiasTrabajados.Text) < 0 Then
             MsgBox("Debe ingresar los dias trabajados.", MsgBoxStyle.Information, g_strApp)
             txtDiasTrabajados.Focus()
             Return Nothing
