@@ -122,7 +122,7 @@ Public Class frmSeccion
         Me.Dispose()
     End Sub
 
-    Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("Insertar", 1720, g_strConexion, dgvSeccion)
         If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoInsert Then
             Exit Sub
@@ -144,9 +144,10 @@ Public Class frmSeccion
         End If
     End Sub
 
-    Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo Err_Main
         Dim lng_Permiso As clsPermiso
+        If dgvSeccion.RowCount = 0 Then Exit Sub
         With frmSeccionRegistro
             lng_Permiso = SqlS.f_Permiso("actualizar", 1720, g_strConexion, dgvSeccion)
             If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoUpdate Then
@@ -187,7 +188,7 @@ Err_Main:
         f_blnError("")
     End Sub
 
-    Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo Err_Main
         ' With no rows CurrentRow is Nothing, so the key below could not be read.
         If dgvSeccion.RowCount = 0 Then Exit Sub
