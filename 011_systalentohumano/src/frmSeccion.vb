@@ -123,7 +123,7 @@ Public Class frmSeccion
         Me.Dispose()
     End Sub
 
-    Private Sub tsmNuevo_Click(sender As Object, e As EventArgs)
+    Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
         Dim perm As clsPermiso = SqlS.f_Permiso("Insertar", 2201, g_strConexion, dgvSeccion)
         If SqlS.f_ActBarraGeneral(perm, ts, tsmRegistro, dgvSeccion).PermisoInsert Then
             ' False tells frmSeccionRegistro that a new section is being created.
@@ -139,12 +139,13 @@ Public Class frmSeccion
         End If
     End Sub
 
-    Private Sub tsmModificar_Click(sender As Object, e As EventArgs)
+    Private Sub tsmModificar_Click(sender As Object, e As EventArgs) Handles tsmModificar.Click
 
         ' Normal completion also falls through into ErrorHandler, so f_blnError runs on every
         ' path.
         On Error GoTo ErrorHandler
         Dim perm As clsPermiso
+        If dgvSeccion.RowCount = 0 Then Exit Sub
         With frmSeccionRegistro
             Dim dt As DataTable
 
