@@ -122,8 +122,8 @@ Public Class frmprimaserviciosregistro
                               SqlS.f_strMaximoMas1("nom_aporte_primaservicios", "ide_aporte_primaservicios", cn, g_Tran) & "','" & _
                               f_strTextoSQL(Me.txtFondoCesantias.Text) & "','" & _
                               g_intAño & "','" & _
-                              Str(Me.txtValorFondoCesantias.Text) & "','" & _
-                              Str(Me.txtPorcentajeFondoCesantias.Text) & "','" & _
+                              Str(pg.f_Val(Me.txtValorFondoCesantias.Text)) & "','" & _
+                              Str(pg.f_Val(Me.txtPorcentajeFondoCesantias.Text)) & "','" & _
                               f_strTextoSQL(Me.cboClaseFondoCesantias.Text) & "','" & _
                               f_strTextoSQL(Me.txtCodigoPresupuesto.Text) & "','" & _
                               f_strTextoSQL(Me.txtCuentaPresupuesto.Text) & "','" & _
@@ -170,8 +170,8 @@ Public Class frmprimaserviciosregistro
                 SqlS.f_intSQL("UPDATE nom_aporte_primaservicios SET " & _
                               "ide_seccion ='" & pg.ItemData(Me.cboSeccion) & "', " & _
                               "nom_aporte_primaservicios ='" & f_strTextoSQL(Me.txtFondoCesantias.Text) & "', " & _
-                              "val_aporte_primaservicios ='" & Str(Me.txtValorFondoCesantias.Text) & "', " & _
-                              "por_aporte_primaservicios ='" & Str(Me.txtPorcentajeFondoCesantias.Text) & "', " & _
+                              "val_aporte_primaservicios ='" & Str(pg.f_Val(Me.txtValorFondoCesantias.Text)) & "', " & _
+                              "por_aporte_primaservicios ='" & Str(pg.f_Val(Me.txtPorcentajeFondoCesantias.Text)) & "', " & _
                               "cla_aporte_primaservicios ='" & f_strTextoSQL(Me.cboClaseFondoCesantias.Text) & "', " & _
                               "cod_cuenta_presupuesto ='" & f_strTextoSQL(Me.txtCodigoPresupuesto.Text) & "', " & _
                               "nom_cuenta_presupuesto ='" & f_strTextoSQL(Me.txtCuentaPresupuesto.Text) & "', " & _
