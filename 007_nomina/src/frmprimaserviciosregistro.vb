@@ -361,6 +361,8 @@ E:
 
             pg.dtCerrar(dtContabilidad)
 
+        Else
+            Me.txtCuentaDebitoCausacion.Text = ""
         End If
 
         Exit Sub
@@ -397,6 +399,8 @@ E:
 
             pg.dtCerrar(dtContabilidad)
 
+        Else
+            Me.txtCuentaCreditoCausacion.Text = ""
         End If
 
         Exit Sub
@@ -454,6 +458,8 @@ E:
 
             pg.dtCerrar(dtContabilidad)
 
+        Else
+            Me.txtCuentaBancoPago.Text = ""
         End If
 
         Exit Sub
