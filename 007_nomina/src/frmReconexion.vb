@@ -137,8 +137,11 @@ Public Class frmReconexion
                             tvnPC.ImageKey = "pcs"
                         End If
                     End If
+                    objDEChild.Dispose()
                 Next
+                objDE.Dispose()
             Next
+            objDESound.Dispose()
             If ExpandirTodo Then
                 tvwEquipos.ExpandAll()
             End If
