@@ -94,4 +94,37 @@ Public Class CatalogosTests
                        End Sub, DialogResult.Yes, 60)
         Assert.True(r <> DialogResult.OK, String.Join(" | ", a.Messages))
     End Sub
+
+    ''' <summary>A retroactive concept named as one of the year's is refused, and its dialog stays open with what was typed.</summary>
+    <Fact>
+    Public Sub RetroactivoRepetidoNoCierraElDialogo()
+        Dim resultado = DialogResult.None
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           AbrirLista("frmRetroactivoSueldo")
+                           AlDialogo(ans, Sub(dlg)
+                                              Llenar(dlg, Pares("txtNombreRetroactivo=RETROACTIVO"))
+                                              Clic(dlg, "btnAceptar")
+                                              resultado = dlg.DialogResult
+                                          End Sub)
+                           Barra("tsbNuevo")
+                       End Sub, DialogResult.Yes, 60)
+        Assert.Contains("El retroactivo ya encuentra registrado.", a.Messages)
+        Assert.Equal(DialogResult.None, resultado)
+    End Sub
+
+    ''' <summary>Registro › Nuevo of the sections list opens the new-section dialog, as the toolbar's Nuevo does.</summary>
+    <Fact>
+    Public Sub SeccionMenuNuevoAbreElRegistro()
+        Dim abierto As Form = Nothing
+        Ui.Run(Sub(ans)
+                   Sesion.Iniciar()
+                   Dim f = DirectCast(AbrirLista("frmSeccion"), frmSeccion)
+                   AlDialogo(ans, Sub(dlg) abierto = dlg)
+                   f.tsmNuevo.PerformClick()
+                   Ui.Pump(200)
+               End Sub, DialogResult.OK, 60)
+        Assert.IsType(Of frmSeccionRegistro)(abierto)
+    End Sub
 End Class
