@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The account pickers a registration dialog opens fill the boxes of the button that opened them (keys in g_strEnviar):
-''' the NIIF credit of a bonificación, the NIIF accounts of the patronal salud contribution, the budget line of horas extras.
+''' the NIIF credit of a bonificación, the NIIF accounts of the patronal salud contribution, the budget line of horas extras,
+''' the NIIF account of a descuento.
 ''' </summary>
 Public Class SelectoresTests
     <Theory>
@@ -9,6 +10,7 @@ Public Class SelectoresTests
     <InlineData("frmAportePatronalSaludRegistro", "btnSeleccionarCodigoCreditoniif", "txtCodigoCreditoCausacionniif", "txtCodigoCreditoCausacion")>
     <InlineData("frmAportePatronalSaludRegistro", "btnSeleccionarCuentaniif", "txtCodigoBancoPagoniif", "txtCodigoBancoPago")>
     <InlineData("frmhorasextrasRegistro", "btnSeleccionarCodigoPresupuesto", "txtCodigoPresupuesto", "txtCodigoDebitoCausacion")>
+    <InlineData("frmDescuentoRegistro", "btnSeleccionarCuentaniif", "txtCodigoContableniif", "txtCodigoContable")>
     Public Sub ElSelectorLlenaLaCasillaDeSuBoton(Registro As String, Boton As String, Casilla As String, Otra As String)
         Dim elegido = "", valor = "", otro = ""
         Dim a = Ui.Run(Sub(ans)
