@@ -238,7 +238,7 @@ L0:     Dim strError As String = ""
         On Error GoTo L0
 
         ' Verificar permisos y continuar solo si tiene acceso
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1413, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1413, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoUpdate Then Exit Sub
 
         ' No hacer nada si no hay registros
         If dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value = 0 Then
@@ -284,7 +284,7 @@ L0:     Dim strError As String = ""
         On Error GoTo L0
 
         ' Verificar permiso de eliminación
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoDelete Then Exit Sub
 
         ' No hacer nada si no hay registros
         If dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value = 0 Then Exit Sub

@@ -158,7 +158,7 @@ L0:
         'Validar permisos
         On Error GoTo L0
         Dim dt As DataTable
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoUpdate = False Then
             Exit Sub
         End If
 
@@ -210,7 +210,7 @@ L0:
 
         'Eliminar registro
         On Error GoTo L0
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoDelete = False Then
             Exit Sub
         End If
         ' Code 0 is never deleted.

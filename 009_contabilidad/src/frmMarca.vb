@@ -132,7 +132,7 @@ L0:     pg.f_blnError("")
         Dim dtm As DataTable
         g_blnEditando = True
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoUpdate Then Exit Sub
         If dgvMarca.Item("cod_tipo", dgvMarca.CurrentRow.Index).Value = 0 Then Exit Sub
         dtm = SqlS.f_dtDataTable("SELECT * FROM con_tipo_niif WHERE cod_tipo ='" & dgvMarca.Item("cod_tipo", dgvMarca.CurrentRow.Index).Value & "'", g_strConexion)
         With frmMarcaRegistro
@@ -151,7 +151,7 @@ L0:     pg.f_blnError("")
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         Dim intResp As Integer
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoDelete Then Exit Sub
         If dgvMarca.Item("cod_tipo", dgvMarca.CurrentRow.Index).Value = 0 Then Exit Sub
         intResp = MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, Me.Text)
         If intResp = vbNo Then Exit Sub
