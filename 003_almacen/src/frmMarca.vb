@@ -396,8 +396,8 @@ L0:     mdisysalmacen.Enabled = True
     ''' <param name="sender">Objeto que envió el evento</param>
     ''' <param name="e">Argumentos del evento</param>
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
-        ' Verificar permiso para refrescar (se usa permiso de inserción)
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoInsert Then Exit Sub
+        ' Verificar permiso para refrescar
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
 
         ' Recargar datos
         LlenarMarca()

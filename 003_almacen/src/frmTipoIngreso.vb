@@ -291,7 +291,7 @@ L0:
 
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         'control permisos 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoInsert = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Exit Sub
 
         Call LlenarTipoIngreso()
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Me.Dispose()

@@ -201,7 +201,7 @@ L0:         mdiContabilidad.Enabled = True
     End Sub
 
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
         LlenarMarca()
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
     End Sub
