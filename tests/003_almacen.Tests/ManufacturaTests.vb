@@ -67,26 +67,11 @@ Public Class ManufacturaTests
         Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES (@p0, @p1, @p2, 'CALLE 3')", CStr(n), nit, "PLANTA " & n)
         Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES (@p0, 'Orden de Produccion', 'E', 'S')", CStr(n))        ' the type the form lists
         Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (ide_registro, cod_articulo, cod_tipo_egreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, debito_codigo_niif, debito_cuenta_niif, credito_codigo_niif, credito_cuenta_niif) VALUES (@p0, @p1, @p2, '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA', '6135', 'COMERCIO AL POR MAYOR Y AL POR MENOR', '1435', 'MERCANCIAS NO FABRICADAS POR LA EMPRESA')", CStr(n), "P" & n, CStr(n))
-        Dim a = Ui.Run(Sub(ans)
-                           Dim f = Abrir(Frm.frmOrdenfabricacion)
-                           Ui.Item(f, "tsmNuevo").PerformClick()
-                           For i = 0 To f.cboTipoEgreso.Items.Count - 1
-                               If CStr(CObj(f.cboTipoEgreso.Items(i)).ItemData) = CStr(n) Then f.cboTipoEgreso.SelectedIndex = i
-                           Next
-                           f.txtIdentificacionTercero.Text = nit
-                           Assert.Equal("PLANTA " & n, f.txtTercero.Text)
-                           f.txtObservacion.Text = "PRODUCCION DE PRUEBA " & n
-                           f.txtCodigoArticulo.Text = "P" & n
-                           Assert.Equal("ARTICULO P" & n, f.txtArticulo.Text)
-                           f.txtcan_articulo.Text = "2"
-                           Dim pagina As Control = f.btnAsignar
-                           Do Until TypeOf pagina Is TabPage : pagina = pagina.Parent : Loop
-                           f.tabEgreso.SelectedTab = DirectCast(pagina, TabPage)     ' the articles' tab
-                           f.btnAsignar.PerformClick()
-                           Assert.True(2 = f.dgvDetalle.RowCount, "filas " & f.dgvDetalle.RowCount & ": " & String.Join(" | ", ans.Messages))
-                           Ui.Item(f, "tsmGuardar").PerformClick()
-                           Ui.Pump()
-                       End Sub, DialogResult.Yes)
+        Dim a = Producir(n, nit, "PRODUCCION DE PRUEBA " & n, Sub(f, ans)
+                                                                   Assert.Equal("PLANTA " & n, f.txtTercero.Text)
+                                                                   Assert.Equal("ARTICULO P" & n, f.txtArticulo.Text)
+                                                                   Assert.True(2 = f.dgvDetalle.RowCount, "filas " & f.dgvDetalle.RowCount & ": " & String.Join(" | ", ans.Messages))
+                                                               End Sub)
         Assert.Contains("La orden de egreso se registro con éxito.", a.Messages)
         Dim num = Valor("SELECT num_egreso FROM alm_orden_egreso_encabezado WHERE det_egreso=@p0", "PRODUCCION DE PRUEBA " & n)
         Assert.True(num <> "", String.Join(" | ", a.Messages))
@@ -109,25 +94,32 @@ Public Class ManufacturaTests
         Ejecutar("INSERT INTO alm_lista_detalle (cod_producto, cod_articulo, des_articulo, can_articulo, val_articulo) VALUES (@p0, @p1, @p2, 1.25, 100)", "P" & n, "M" & n, "ARTICULO M" & n)
         Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES (@p0, @p1, @p2, 'CALLE 3')", CStr(n), nit, "PLANTA " & n)
         Ejecutar("INSERT INTO alm_orden_egreso_tipo (cod_tipo_egreso, nom_tipo_egreso, interno_externo, afecta_contabilidad) VALUES (@p0, 'Orden de Produccion', 'E', 'N')", CStr(n))
-        Dim a = Ui.Run(Sub(ans)
-                           Dim f = Abrir(Frm.frmOrdenfabricacion)
-                           Ui.Item(f, "tsmNuevo").PerformClick()
-                           For i = 0 To f.cboTipoEgreso.Items.Count - 1
-                               If CStr(CObj(f.cboTipoEgreso.Items(i)).ItemData) = CStr(n) Then f.cboTipoEgreso.SelectedIndex = i
-                           Next
-                           f.txtIdentificacionTercero.Text = nit
-                           f.txtObservacion.Text = "PRODUCCION FRACCIONARIA " & n
-                           f.txtCodigoArticulo.Text = "P" & n
-                           f.txtcan_articulo.Text = "2"
-                           Dim pagina As Control = f.btnAsignar
-                           Do Until TypeOf pagina Is TabPage : pagina = pagina.Parent : Loop
-                           f.tabEgreso.SelectedTab = DirectCast(pagina, TabPage)
-                           f.btnAsignar.PerformClick()
-                           Ui.Item(f, "tsmGuardar").PerformClick()
-                           Ui.Pump()
-                       End Sub, DialogResult.Yes)
+        Dim a = Producir(n, nit, "PRODUCCION FRACCIONARIA " & n)
         Dim num = Valor("SELECT num_egreso FROM alm_orden_egreso_encabezado WHERE det_egreso=@p0", "PRODUCCION FRACCIONARIA " & n)
         Assert.True(num <> "", String.Join(" | ", a.Messages))
         Assert.Equal("2.5/7.5/7.5", Valor("SELECT CONCAT(ROUND(k.can_salida, 1), '/', ROUND(k.can_existencia, 1), '/', ROUND(a.can_articulo, 1)) FROM alm_kardex k JOIN alm_articulo a ON a.cod_articulo = k.cod_articulo WHERE k.num_ingreso_egreso=@p0 AND k.cod_articulo=@p1", num, "M" & n))
     End Sub
+
+    ''' <summary>Orden de producción › Nuevo: 2 units of P{n} for the plant of NIT nit, by the issue type n, then Guardar;
+    ''' Revisar checks the filled form before it is saved.</summary>
+    Private Shared Function Producir(n As Integer, nit As String, Observacion As String, Optional Revisar As Action(Of frmOrdenfabricacion, DialogAnswerer) = Nothing) As DialogAnswerer
+        Return Ui.Run(Sub(ans)
+                          Dim f = Abrir(Frm.frmOrdenfabricacion)
+                          Ui.Item(f, "tsmNuevo").PerformClick()
+                          For i = 0 To f.cboTipoEgreso.Items.Count - 1
+                              If CStr(CObj(f.cboTipoEgreso.Items(i)).ItemData) = CStr(n) Then f.cboTipoEgreso.SelectedIndex = i
+                          Next
+                          f.txtIdentificacionTercero.Text = nit
+                          f.txtObservacion.Text = Observacion
+                          f.txtCodigoArticulo.Text = "P" & n
+                          f.txtcan_articulo.Text = "2"
+                          Dim pagina As Control = f.btnAsignar
+                          Do Until TypeOf pagina Is TabPage : pagina = pagina.Parent : Loop
+                          f.tabEgreso.SelectedTab = DirectCast(pagina, TabPage)     ' the articles' tab
+                          f.btnAsignar.PerformClick()
+                          If Revisar IsNot Nothing Then Revisar(f, ans)
+                          Ui.Item(f, "tsmGuardar").PerformClick()
+                          Ui.Pump()
+                      End Sub, DialogResult.Yes)
+    End Function
 End Class

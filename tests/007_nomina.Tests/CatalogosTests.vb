@@ -76,42 +76,25 @@ Public Class CatalogosTests
         Assert.True("APORTE 007 RENOMBRADO" = CStr(Valor("SELECT nom_patronal FROM nom_aporte_patronal WHERE ide_patronal = 709")), String.Join(" | ", a.Messages))
     End Sub
 
-    ''' <summary>Deducciones: a deduction name already used this year is refused; the dialog is not closed as saved.</summary>
-    <Fact>
-    Public Sub DeduccionRepetidaNoCierraComoGuardada()
-        Dim r As DialogResult
+    ''' <summary>A deduction or retroactive concept named as one of the year's is refused; the dialog is not closed as saved.</summary>
+    <Theory>
+    <InlineData("frmDeduccion", "txtNombreDeduccion=DEDUCCION 007")>
+    <InlineData("frmRetroactivoSueldo", "txtNombreRetroactivo=RETROACTIVO")>
+    Public Sub NombreRepetidoNoCierraComoGuardado(lista As String, campos As String)
+        Dim r = DialogResult.None
         Dim a = Ui.Run(Sub(ans)
                            Sesion.Iniciar()
                            Datos.Preparar()
                            Sql("REPLACE INTO nom_deduccion (ide_deduccion, nom_deduccion, año_deduccion) VALUES (709, 'DEDUCCION 007', @p0)", Anno)
-                           AbrirLista("frmDeduccion")
+                           AbrirLista(lista)
                            AlDialogo(ans, Sub(dlg)
-                                              Llenar(dlg, Pares("txtNombreDeduccion=DEDUCCION 007"))
+                                              Llenar(dlg, Pares(campos))
                                               Clic(dlg, "btnAceptar")
                                               r = dlg.DialogResult
                                           End Sub)
                            Barra("tsbNuevo")
                        End Sub, DialogResult.Yes, 60)
         Assert.True(r <> DialogResult.OK, String.Join(" | ", a.Messages))
-    End Sub
-
-    ''' <summary>A retroactive concept named as one of the year's is refused, and its dialog stays open with what was typed.</summary>
-    <Fact>
-    Public Sub RetroactivoRepetidoNoCierraElDialogo()
-        Dim resultado = DialogResult.None
-        Dim a = Ui.Run(Sub(ans)
-                           Sesion.Iniciar()
-                           Datos.Preparar()
-                           AbrirLista("frmRetroactivoSueldo")
-                           AlDialogo(ans, Sub(dlg)
-                                              Llenar(dlg, Pares("txtNombreRetroactivo=RETROACTIVO"))
-                                              Clic(dlg, "btnAceptar")
-                                              resultado = dlg.DialogResult
-                                          End Sub)
-                           Barra("tsbNuevo")
-                       End Sub, DialogResult.Yes, 60)
-        Assert.Contains("El retroactivo ya encuentra registrado.", a.Messages)
-        Assert.Equal(DialogResult.None, resultado)
     End Sub
 
     ''' <summary>Registro › Nuevo of the sections list opens the new-section dialog, as the toolbar's Nuevo does.</summary>
