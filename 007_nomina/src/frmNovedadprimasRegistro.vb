@@ -146,6 +146,12 @@ Err_Renamed:
         cmd.Parameters.AddWithValue("@tercero", txtCodigo.Text)
         cmd.Parameters.AddWithValue("@cantidad", f_Val(txtCantidad.Text))
         cmd.Parameters.AddWithValue("@valor", dblValor)
+        cmd.Parameters.AddWithValue("@cod_cuenta_presupuesto", m_strCodigoCuentaPresupuesto & "")
+        cmd.Parameters.AddWithValue("@nom_cuenta_presupuesto", m_strNombreCuentaPresupuesto & "")
+        cmd.Parameters.AddWithValue("@cod_cuenta_debito_causacion", m_strCodigoCuentaDebitoCausacion & "")
+        cmd.Parameters.AddWithValue("@nom_cuenta_debito_causacion", m_strNombreCuentaDebitoCausacion & "")
+        cmd.Parameters.AddWithValue("@cod_cuenta_credito_causacion", m_strCodigoCuentaCreditoCausacion & "")
+        cmd.Parameters.AddWithValue("@nom_cuenta_credito_causacion", m_strNombreCuentaCreditoCausacion & "")
 
         Select Case g_blnEditando
             Case False
@@ -167,12 +173,6 @@ Err_Renamed:
                                          "@nom_cuenta_presupuesto, @cod_cuenta_debito_causacion, @nom_cuenta_debito_causacion, " & _
                                          "@cod_cuenta_credito_causacion, @nom_cuenta_credito_causacion)"
                 cmd.Parameters.AddWithValue("@novedad", SqlS.f_strMaximoMas1("nom_novedad_primas", "ide_novedad_primas", g_strConexion))
-                cmd.Parameters.AddWithValue("@cod_cuenta_presupuesto", m_strCodigoCuentaPresupuesto & "")
-                cmd.Parameters.AddWithValue("@nom_cuenta_presupuesto", m_strNombreCuentaPresupuesto & "")
-                cmd.Parameters.AddWithValue("@cod_cuenta_debito_causacion", m_strCodigoCuentaDebitoCausacion & "")
-                cmd.Parameters.AddWithValue("@nom_cuenta_debito_causacion", m_strNombreCuentaDebitoCausacion & "")
-                cmd.Parameters.AddWithValue("@cod_cuenta_credito_causacion", m_strCodigoCuentaCreditoCausacion & "")
-                cmd.Parameters.AddWithValue("@nom_cuenta_credito_causacion", m_strNombreCuentaCreditoCausacion & "")
                 cmd.ExecuteNonQuery()
             Case True
                 g_Tran = cn.BeginTransaction
@@ -193,12 +193,6 @@ Err_Renamed:
                                   "nom_cuenta_presupuesto = @nom_cuenta_presupuesto, cod_cuenta_debito_causacion = @cod_cuenta_debito_causacion, " & _
                                   "nom_cuenta_debito_causacion = @nom_cuenta_debito_causacion, cod_cuenta_credito_causacion = @cod_cuenta_credito_causacion, " & _
                                   "nom_cuenta_credito_causacion = @nom_cuenta_credito_causacion WHERE ide_novedad_primas = @novedad"
-                cmd.Parameters.AddWithValue("@cod_cuenta_presupuesto", m_strCodigoCuentaPresupuesto & "")
-                cmd.Parameters.AddWithValue("@nom_cuenta_presupuesto", m_strNombreCuentaPresupuesto & "")
-                cmd.Parameters.AddWithValue("@cod_cuenta_debito_causacion", m_strCodigoCuentaDebitoCausacion & "")
-                cmd.Parameters.AddWithValue("@nom_cuenta_debito_causacion", m_strNombreCuentaDebitoCausacion & "")
-                cmd.Parameters.AddWithValue("@cod_cuenta_credito_causacion", m_strCodigoCuentaCreditoCausacion & "")
-                cmd.Parameters.AddWithValue("@nom_cuenta_credito_causacion", m_strNombreCuentaCreditoCausacion & "")
                 cmd.ExecuteNonQuery()
         End Select
 
