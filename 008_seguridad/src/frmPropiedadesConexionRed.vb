@@ -927,6 +927,7 @@ Public Class frmPropiedadesConexionRed
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
+            If g_TranFB IsNot Nothing AndAlso g_TranFB.Connection IsNot Nothing Then g_TranFB.Rollback()
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbCrLf & _
                                     "Origen: " & ex.Source & " " & vbCrLf & _
                                     "Descripción: " & vbCrLf & _
@@ -1060,6 +1061,7 @@ Public Class frmPropiedadesConexionRed
         rbtInstanciaSQLExressPersonalizado.Enabled = chkInstanciaSQLExpress.Checked
 
         If chkInstanciaSQLExpress.Checked Then
+            QuitarInstanciaSQl()
             RecorrerTreeView(tvwEquipos, "\SQLEXPRESS")
         Else
             QuitarInstanciaSQl()
@@ -1350,6 +1352,7 @@ Public Class frmPropiedadesConexionRed
                 Case True
                     If xDgv.AllowUserToAddRows Then
                         If .RowCount = 1 Or .CurrentRow.Index = 0 Or .CurrentRow.IsNewRow Then
+                            xDgv.Rows.Insert(intFila, temp)
                             Exit Sub
                         End If
                     Else
@@ -1371,7 +1374,10 @@ Public Class frmPropiedadesConexionRed
 
                 Case False
 
-                    If .CurrentRow.IsNewRow Then Exit Sub
+                    If .CurrentRow.IsNewRow Then
+                        xDgv.Rows.Insert(intFila, temp)
+                        Exit Sub
+                    End If
                     intFila = intFila + 1
 
                     If intFila > .RowCount Then intFila = 0
