@@ -58,15 +58,6 @@ Public Class DataGridViewMaskedTextBoxCell
         DirectCast(DataGridView.EditingControl, DataGridViewMaskedTextBoxEditingControl)
 
         If textBox IsNot Nothing Then
-            ' A Nothing cell value opens the editor with empty text.
-            If Me.Value Is Nothing Then
-                textBox.Text = ""
-            Else
-                ' Values that VB cannot convert to String throw InvalidCastException here.
-                textBox.Text = CType(Me.Value, String)
-                Me.Value.ToString()
-            End If
-
             Dim self As DataGridViewMaskedTextBoxColumn = _
             DirectCast(Me.OwningColumn, DataGridViewMaskedTextBoxColumn)
 
@@ -74,6 +65,15 @@ Public Class DataGridViewMaskedTextBoxCell
                 ' The mask is read from the owning column at the start of every edit, so a change
                 ' to the column's Mask takes effect on the next edit.
                 textBox.Mask = self.Mask
+            End If
+
+            ' A Nothing cell value opens the editor with empty text.
+            If Me.Value Is Nothing Then
+                textBox.Text = ""
+            Else
+                ' Values that VB cannot convert to String throw InvalidCastException here.
+                textBox.Text = CType(Me.Value, String)
+                Me.Value.ToString()
             End If
         End If
     End Sub
