@@ -34,6 +34,7 @@ Public Class frmAuxiliarTercero
     Private dblCredito As Double
     Private dblTerceroSaldoDebito As Double
     Private dblTerceroSaldoCredito As Double
+    Private blnFallo As Boolean
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         If f_blnDatosCorrectos() = False Then
@@ -42,8 +43,11 @@ Public Class frmAuxiliarTercero
 
         ' The order is fixed. Rows are collected and committed, then the totals are added to those
         ' rows, then the report reads the table.
+        blnFallo = False
         Call Seleccionar()
+        If blnFallo Then Exit Sub
         Call Auxiliar_Tercero()
+        If blnFallo Then Exit Sub
         Call Imprimir_Auxiliar_Tercero()
     End Sub
     Private Function f_blnDatosCorrectos() As Boolean
@@ -157,11 +161,11 @@ Public Class frmAuxiliarTercero
                 Else
                     If rs_Tercero.Tables(0).Rows(mes).Item("Nat_Cue") = "D" Then
                         For i = 0 To (ItemData(cboMesInicio, (cboMesInicio.SelectedIndex)) - 1)
-                            dblSaldoDebito = dblSaldoDebito + (rs_Tercero.Tables(0).Rows(mes).Item("sal_" & i))
+                            dblSaldoDebito = dblSaldoDebito + (rs_Tercero.Tables(0).Rows(mes).Item(If(i = 0 AndAlso Not rbtno.Checked, "Sal_0_niif", "sal_" & i)))
                         Next i
                     Else
                         For i = 0 To (ItemData(cboMesInicio, (cboMesInicio.SelectedIndex)) - 1)
-                            dblSaldoCredito = dblSaldoCredito + (rs_Tercero.Tables(0).Rows(mes).Item("sal_" & i))
+                            dblSaldoCredito = dblSaldoCredito + (rs_Tercero.Tables(0).Rows(mes).Item(If(i = 0 AndAlso Not rbtno.Checked, "Sal_0_niif", "sal_" & i)))
                         Next i
                     End If
                 End If
@@ -201,9 +205,10 @@ Public Class frmAuxiliarTercero
         pgb.Visible = False
         g_Tran.Commit()
         Exit Sub
-' The rollback runs only when f_blnError returns True. The error is not raised again, so
-' btnAceptar_Click still goes on to the next steps.
+' The rollback runs only when f_blnError returns True. The error is not raised again; the
+' flag set here makes btnAceptar_Click stop before the next steps.
 L0:
+        blnFallo = True
         If f_blnError("") Then
             DeshacerTransaccion(g_Tran)
         End If
@@ -226,6 +231,7 @@ L0:
         Exit Sub
 
 L0:
+        blnFallo = True
         If f_blnError("") Then
             DeshacerTransaccion(g_Tran)
         End If
