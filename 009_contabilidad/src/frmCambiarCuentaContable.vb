@@ -46,7 +46,7 @@ Public Class frmCambiarCuentaContable
             sIn = "SELECT nom_cue " & _
                   "FROM contabilidad " & _
                   "WHERE cod_cue ='" & Replace(Trim(txtCodigoCuenta.Text), "'", "''") & "' AND " & _
-                  "anno_con ='" & g_intAñoActual & "' AND " & _
+                  "anno_con ='" & Replace(Trim(txtAno.Text), "'", "''") & "' AND " & _
                   "rec_mov ='S' AND cod_ter='' AND " & _
                   "cod_cue BETWEEN '1' AND '999999999999' "
             dt = SqlS.f_dtDataTable(sIn, g_strConexion)
@@ -66,7 +66,7 @@ Public Class frmCambiarCuentaContable
 
         sIn = "SELECT * FROM contabilidad " & _
               "WHERE cod_cue ='" & Replace(Trim(txtCuentaAnterior.Text), "'", "''") & "' AND " & _
-              "anno_con ='" & Trim(txtAno.Text) & "' AND rec_mov ='S'"
+              "anno_con ='" & Replace(Trim(txtAno.Text), "'", "''") & "' AND rec_mov ='S'"
         dt = SqlS.f_dtDataTable(sIn, g_strConexion)
         If dt.Rows.Count = 0 Then
             MsgBox("La cuenta que desea cambiar no existe o no es una cuenta auxiliar en el plan contable.", 64, g_strApp)
@@ -74,7 +74,7 @@ Public Class frmCambiarCuentaContable
         Else
             sIn = "SELECT * FROM contabilidad " & _
               "WHERE cod_cue ='" & Replace(Trim(txtCuentaNueva.Text), "'", "''") & "' AND " & _
-              "anno_con ='" & Trim(txtAno.Text) & "' AND rec_mov ='S'"
+              "anno_con ='" & Replace(Trim(txtAno.Text), "'", "''") & "' AND rec_mov ='S'"
             dt = SqlS.f_dtDataTable(sIn, g_strConexion)
             If dt.Rows.Count = 0 Then
                 MsgBox("La cuenta nueva no existe o no es una cuenta auxilair en el plan contable.", 64, g_strApp)
@@ -94,12 +94,12 @@ Public Class frmCambiarCuentaContable
         Dim i As Integer
 
         sIn = "SELECT * FROM view_con_encabezado_detalle " & _
-              "WHERE cod_cue ='" & Replace(txtCuentaAnterior.Text, "'", "''") & "' AND YEAR(fec_enc) ='" & txtAno.Text & "'"
+              "WHERE cod_cue ='" & Replace(Trim(txtCuentaAnterior.Text), "'", "''") & "' AND YEAR(fec_enc) ='" & Replace(Trim(txtAno.Text), "'", "''") & "'"
         dt = SqlS.f_dtDataTable(sIn, g_strConexion)
 
         For i = 0 To dt.Rows.Count - 1
             sIn = "UPDATE con_detalle_movimiento " & _
-                  "SET cod_cue ='" & Replace(txtCuentaNueva.Text, "'", "''") & "', " & _
+                  "SET cod_cue ='" & Replace(Trim(txtCuentaNueva.Text), "'", "''") & "', " & _
                   "nom_cue ='" & Replace(strNombreCuentaNueva, "'", "''") & "' " & _
                   "WHERE ide_det ='" & dt.Rows(i)("ide_det") & "'"
 
