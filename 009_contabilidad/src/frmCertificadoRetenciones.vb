@@ -215,7 +215,7 @@ L0:
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         If Not f_blnFechaCorrecta(mskFecha, True) Then Exit Sub
-        If txtAño.TextLength = 0 Then
+        If txtAño.TextLength = 0 OrElse Not Integer.TryParse(txtAño.Text, New Integer) Then
             MsgBox("Debe ingresar el año para realizar el certificado de retenciones.", MsgBoxStyle.Information, g_strApp)
             txtAño.Focus()
             Exit Sub
