@@ -43,7 +43,7 @@ Public Class frmChequesConciliacion
                     'Mostrar este registro                            
                     dgvMovimiento.Rows.Add()
                     With dgvMovimiento.Rows(dgvMovimiento.RowCount - 1)
-                        If dtMovimientos.Rows(intCont)("reg_cheque") = "S" And g_bytMes >= dtMovimientos.Rows(intCont)("mes_conciliado") Then
+                        If dtMovimientos.Rows(intCont)("reg_cheque") = "S" And (g_intAñoActual > dtMovimientos.Rows(intCont)("año_conciliado") Or (g_intAñoActual = dtMovimientos.Rows(intCont)("año_conciliado") And g_bytMes >= dtMovimientos.Rows(intCont)("mes_conciliado"))) Then
                             .Cells("chk").Value = True
                         End If
 
@@ -70,7 +70,7 @@ Public Class frmChequesConciliacion
 
                         If g_intAñoActual > dtMovimientos.Rows(intCont)("año_conciliado") Then
                             .Cells("chk").Value = True
-                        ElseIf g_bytMes >= dtMovimientos.Rows(intCont)("Mes_Conciliado") Then
+                        ElseIf g_intAñoActual = dtMovimientos.Rows(intCont)("año_conciliado") And g_bytMes >= dtMovimientos.Rows(intCont)("Mes_Conciliado") Then
                             .Cells("chk").Value = True
                         End If
 
@@ -227,7 +227,7 @@ Public Class frmChequesConciliacion
 
                 End With
             End If
-            pgb.Value = intCont
+            pgb.Value = Math.Min(intCont, pgb.Maximum)
         Next
 
         pgb.Visible = False
@@ -339,9 +339,10 @@ LblError:
     End Sub
 
     Private Sub btnBuscarTodosCheques_Click(sender As System.Object, e As System.EventArgs) Handles btnBuscarTodosCheques.Click
-        ' No shown code resets this flag, so later searches through rbtbuscar also list every row.
+        ' Show-all mode applies to this search only; the flag is cleared afterwards.
         blnMostrarCheques = True
         Buscar_Cheques()
+        blnMostrarCheques = False
     End Sub
 
     Private Sub dgvMovimiento_RowEnter(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
