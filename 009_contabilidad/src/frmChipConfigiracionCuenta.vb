@@ -136,6 +136,12 @@ L0:
         Me.Close()
 
 L0:
+        If Err.Number <> 0 Then
+            Me.ControlBox = True
+            Me.btnAceptar.Enabled = True
+            Me.btnCancelar.Enabled = True
+        End If
+
         Dim strError As String
 
         strError = ""
