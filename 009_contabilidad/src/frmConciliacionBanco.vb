@@ -256,15 +256,15 @@ SALIR_Click:
                              "ORDER BY fec_cheque"
                 f_intSQL(sql, cn, g_Tran)
 
-                ' Compares the month number only, with the year allowed to be equal or later. With
-                ' period month 3, a cheque reconciled in month 5 counts as still pending.
+                ' Compares year and month together. With period month 11, a cheque reconciled in
+                ' month 1 of the following year counts as still pending.
                 sql = "INSERT INTO CON_CONCILIACION(cod_tmc, nro_che, deb_che, cre_che, vlr_che, fec_che, num_com, ben_che) " & _
                            "SELECT cod_comprobante, num_cheque, deb_comprobante, cre_comprobante, val_cheque, fec_cheque, num_comprobante, nom_tercero" & _
                            " FROM con_conciliacion_cheque_mano" & _
                            " WHERE cod_cuenta='" & SqlTexto(.Rows(.CurrentRow.Index).Cells("cod_cue").Value) & "' AND " & _
                            "fec_cheque <='" & Format(CDate(Me.mskFec.Text), "yyyyMMdd") & "' AND " & _
-                           "reg_cheque ='S' AND mes_conciliado >" & g_bytMes & " AND " & _
-                           "año_conciliado >='" & g_intAñoActual & "'" & _
+                           "reg_cheque ='S' AND (año_conciliado >'" & g_intAñoActual & "' OR " & _
+                           "(año_conciliado ='" & g_intAñoActual & "' AND mes_conciliado >" & g_bytMes & ")) " & _
                            "ORDER BY fec_cheque"
                 f_intSQL(sql, cn, g_Tran)
             End If
@@ -424,6 +424,9 @@ SALIR_Click:
         Dim bas As String = ""
         If f_blnError(bas) Then
             DeshacerTransaccion(g_Tran)
+            Me.btnAceptar.Enabled = True
+            Me.btnCancelar.Enabled = True
+            Me.ControlBox = True
         End If
     End Sub
 
