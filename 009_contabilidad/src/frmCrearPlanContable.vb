@@ -411,7 +411,7 @@ Public Class frmCrearPlanContable
         ' The aggregate is read from the view through the connection string, outside g_Tran, so it
         ' sees committed vouchers only.
         dtbCue = f_dtDataTable(m_strSQL, g_strConexion)
-        pgb.Value = 0 : pgb.Maximum = dtbCue.Rows.Count - 1 : pgb.Visible = True
+        pgb.Value = 0 : pgb.Maximum = Math.Max(0, dtbCue.Rows.Count - 1) : pgb.Visible = True
         For i = 0 To dtbCue.Rows.Count - 1
             If i = 50 Or i = 500 Or i = 1000 Then Application.DoEvents()
 
@@ -483,7 +483,7 @@ Public Class frmCrearPlanContable
         ' keeps a zero balance.
         f_intSQL(m_strSQL, cn, g_Tran)
         m_strSQL = "SELECT * FROM contabilidad_aux " & _
-                   "WHERE cod_ter <>'' AND cod_cue BETWEEN '1' AND '399999999999' and niif='S'" & _
+                   "WHERE cod_ter <>'' AND cod_cue BETWEEN '1' AND '399999999999' and tradicional='S'" & _
                    " ORDER BY cod_cue, cod_ter"
         dtsAuxTer = f_dsDataSet(m_strSQL, "t", cn, g_Tran)
         If dtsAuxTer.Tables(0).Rows.Count = 0 Then Exit Sub 'NO EXISTEN TERCEROS EN CONTABILIDAD AUXILIDAR MENOR A 4
