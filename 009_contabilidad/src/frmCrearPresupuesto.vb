@@ -301,7 +301,7 @@ Public Class frmCrearpresupuesto
         dttPuc = SqlS.f_dtDataTable(m_strSQL, g_strConexion)
 
         pgb.Value = 0
-        pgb.Maximum = dttPuc.Rows.Count - 1
+        pgb.Maximum = Math.Max(0, dttPuc.Rows.Count - 1)
         pgb.Visible = True
 
         For I = 0 To dttPuc.Rows.Count - 1
@@ -359,7 +359,7 @@ Public Class frmCrearpresupuesto
         With dtsResultado.Tables(0)
 
             pgb.Value = 0
-            pgb.Maximum = .Rows.Count - 1
+            pgb.Maximum = Math.Max(0, .Rows.Count - 1)
             pgb.Visible = True
 
             For I = 0 To .Rows.Count - 1
