@@ -46,11 +46,11 @@ Public Class frmCreeRegistro
         Else
             Select Case g_blnEditando
                 Case False
-                    If SqlS.f_blnEncontrado("con_tipo_movimiento", "cod_tmc='" & f_strSql(txtCod.Text) & "'", "cod_tmc", cn) Then
+                    If SqlS.f_blnEncontrado("CON_impuesto_cree_tabla", "cod_impuesto='" & f_strSql(txtCod.Text) & "'", "cod_impuesto", cn) Then
                         MsgBox("La cuenta ya se encuentra registrada en la base de datos.", MsgBoxStyle.Information, g_strApp)
                         txtCod.Focus()
                         Exit Function
-                    ElseIf SqlS.f_blnEncontrado("con_tipo_movimiento", "nom_tmc='" & f_strSql(txtNom.Text) & "'", "nom_tmc", cn) Then
+                    ElseIf SqlS.f_blnEncontrado("CON_impuesto_cree_tabla", "nom_impuesto='" & f_strSql(txtNom.Text) & "'", "nom_impuesto", cn) Then
                         MsgBox("EL nombre de la cuanta ya se encuentra registrada en la base de datos.", MsgBoxStyle.Information, g_strApp)
                         txtNom.Focus()
                         Exit Function
@@ -60,7 +60,7 @@ Public Class frmCreeRegistro
                 Case ac
                     ' The record's own code is excluded, so saving an edit that keeps the same
                     ' name passes.
-                    If SqlS.f_blnEncontrado("con_tipo_movimiento", "nom_tmc='" & f_strSql(txtNom.Text) & "' AND cod_tmc<>'" & f_strSql(txtCod.Text) & "'", "nom_tmc", cn) Then
+                    If SqlS.f_blnEncontrado("CON_impuesto_cree_tabla", "nom_impuesto='" & f_strSql(txtNom.Text) & "' AND cod_impuesto<>'" & f_strSql(txtCod.Text) & "'", "nom_impuesto", cn) Then
                         MsgBox("EL nombre de la cuanta ya se encuentra registrada en la base de datos con otro código.", MsgBoxStyle.Information, g_strApp)
                         txtNom.Focus()
                         Exit Function
@@ -93,6 +93,9 @@ Public Class frmCreeRegistro
                 Case False
                     If ((txtCue.Text = " ") And (Not (txtCon.Text = " "))) Then
                         MsgBox("La cuenta Contable no es valida")
+                        pgb.Visible = False
+                        SqlS.DeshacerTransaccion(g_Tran)
+                        Exit Sub
 
                     Else
                         SqlS.f_intSQL("INSERT INTO CON_impuesto_cree_tabla (cod_impuesto, nom_impuesto, por_tarifa, cod_cuenta_contable) " &
@@ -102,6 +105,9 @@ Public Class frmCreeRegistro
                 Case ac
                     If (txtCue.Text = "") And (Not (txtCon.Text = "")) Then
                         MsgBox("La cuenta Contable no es valida")
+                        pgb.Visible = False
+                        SqlS.DeshacerTransaccion(g_Tran)
+                        Exit Sub
                     Else
                         SqlS.f_intSQL("UPDATE CON_impuesto_cree_tabla SET nom_impuesto='" & f_strSql(txtNom.Text) &
                                    "',por_tarifa='" & f_Str(_Tarifa) & "', cod_cuenta_contable='" & f_strSql(txtDes.Text) &
