@@ -375,7 +375,7 @@ Partial Class frmCuentaCobrarCuentaPagar
         Me.lbl3.BackColor = System.Drawing.SystemColors.Control
         Me.lbl3.Cursor = System.Windows.Forms.Cursors.Default
         Me.lbl3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lbl3.Location = New System.Drawing.Point(8, 88)
+        Me.lbl3.Location = New System.Drawing.Point(8, 24)
         Me.lbl3.Name = "lbl3"
         Me.lbl3.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.lbl3.Size = New System.Drawing.Size(45, 13)
