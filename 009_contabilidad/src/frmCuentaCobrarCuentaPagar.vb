@@ -240,7 +240,7 @@ L0:
                                                          "GROUP BY MONTH(fec_abono), YEAR(fec_abono), cod_ter, tip_movimiento", mdlVariable.g_strConexion)
 
 
-                If dtEncabezadoDetalle.Rows.Count > 0 Then
+                If dtEncabezadoDetalle IsNot Nothing Then
                     Call UbicarEstadoDetalladoCarteraAbono(dtEncabezadoDetalle)
                 End If
             Else
@@ -262,7 +262,7 @@ L0:
                                                 "GROUP BY MONTH(fec_abono), YEAR(fec_abono), cod_ter, tip_movimiento", mdlVariable.g_strConexion)
 
 
-                If dtEncabezadoDetalle.Rows.Count > 0 Then
+                If dtEncabezadoDetalle IsNot Nothing Then
                     Call UbicarEstadoDetalladoCarteraAbono(dtEncabezadoDetalle)
                 End If
             Else
@@ -294,9 +294,9 @@ L0:
 
 #Region "Ubicar Estado Detallado Abono"
     Private Sub UbicarEstadoDetalladoCarteraAbono(ByVal dtEncabezadoDetalle As DataTable)
-        Dim intIng As Integer = 0
-        Dim intEgr As Integer = 0
-        Dim intSal As Integer = 0
+        Dim intIng As Decimal = 0
+        Dim intEgr As Decimal = 0
+        Dim intSal As Decimal = 0
         Dim intcont As Integer
 
         With grdEstadoDetallado
@@ -486,7 +486,7 @@ L0:
                                                       "tip_movimiento <>'' AND anno = " & mdlVariable.g_intAñoTrabajo & "  " & _
                                                       "GROUP BY MONTH(fec_abono), YEAR(fec_abono), cod_ter, tip_movimiento", mdlVariable.g_strConexion)
 
-            If dtEncabezadoDetalle.Rows.Count > 0 Then
+            If dtEncabezadoDetalle IsNot Nothing Then
                 Call UbicarEstadoDetalladoAcreedorAbono(dtEncabezadoDetalle)
             End If
         Else
@@ -513,9 +513,9 @@ L0:
 
 #Region "Ubicar Estado Detallado Acreedor abono"
     Private Sub UbicarEstadoDetalladoAcreedorAbono(ByVal dtEncabezadoDetalle As DataTable)
-        Dim intIng As Integer = 0
-        Dim intEgr As Integer = 0
-        Dim intSal As Integer = 0
+        Dim intIng As Decimal = 0
+        Dim intEgr As Decimal = 0
+        Dim intSal As Decimal = 0
         Dim intcont As Integer
 
         With grdEstadoDetallado
