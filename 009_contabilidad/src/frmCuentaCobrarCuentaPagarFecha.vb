@@ -217,10 +217,10 @@ Public Class frmCuentaCobrarCuentaPagarFecha
         Rptestado_general_corriente_cliente.DataDefinition.FormulaFields("Ano").Text = "'" & Format(CDate(mskHasta.Text), "yyyy") & "'"
         Rptestado_general_corriente_cliente.DataDefinition.FormulaFields("Mes").Text = "'" & Format(CDate(mskHasta.Text), "MM") & "'"
         Rptestado_general_corriente_cliente.DataDefinition.FormulaFields("Dia").Text = "'" & Format(CDate(mskHasta.Text), "dd") & "'"
-        ' FechaCorte is a Crystal date expression built from mskDesde, the field labelled "Fecha
-        ' inicial" for this report, while the rows are cut by mskHasta below. An entry of day 7,
+        ' FechaCorte is a Crystal date expression built from mskHasta, the field labelled "Fecha
+        ' Corte" for this report, which also cuts the rows below. An entry of day 7,
         ' month 2 becomes date( with the four-digit year, then 02 and 07.
-        Rptestado_general_corriente_cliente.DataDefinition.FormulaFields("FechaCorte").Text = "date(" & Format(CDate(mskDesde.Text), "yyyy,MM,dd") & ")"
+        Rptestado_general_corriente_cliente.DataDefinition.FormulaFields("FechaCorte").Text = "date(" & Format(CDate(mskHasta.Text), "yyyy,MM,dd") & ")"
         If oculto = "1" Then
             ' The rows are every document with fec_encabezado on or before mskHasta; mskDesde sets
             ' no lower limit on the rows.
@@ -456,8 +456,8 @@ Public Class frmCuentaCobrarCuentaPagarFecha
         Rptestado_general_corriente_acreedor.DataDefinition.FormulaFields("Ano").Text = "'" & Format(CDate(mskHasta.Text), "yyyy") & "'"
         Rptestado_general_corriente_acreedor.DataDefinition.FormulaFields("Mes").Text = "'" & Format(CDate(mskHasta.Text), "MM") & "'"
         Rptestado_general_corriente_acreedor.DataDefinition.FormulaFields("Dia").Text = "'" & Format(CDate(mskHasta.Text), "dd") & "'"
-        ' FechaCorte is taken from mskDesde, while the row limit below uses mskHasta.
-        Rptestado_general_corriente_acreedor.DataDefinition.FormulaFields("FechaCorte").Text = "date(" & Format(CDate(mskDesde.Text), "yyyy,MM,dd") & ")"
+        ' FechaCorte is taken from mskHasta, the same date the row limit below uses.
+        Rptestado_general_corriente_acreedor.DataDefinition.FormulaFields("FechaCorte").Text = "date(" & Format(CDate(mskHasta.Text), "yyyy,MM,dd") & ")"
 
         ' Same row rule as the client version: fec_encabezado on or before mskHasta, no lower
         ' limit and no oculto switch.
@@ -485,8 +485,8 @@ Public Class frmCuentaCobrarCuentaPagarFecha
         Rptestado_general_edad_acreedor = I_Rptestado_general_edad_acreedor.g_Reporte
 
         Rptestado_general_edad_acreedor.Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Estado_General_Edad_Acreedor.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
-        ' FechaCorte is taken from mskDesde here, while the row limit uses mskHasta.
-        Rptestado_general_edad_acreedor.DataDefinition.FormulaFields("FechaCorte").Text = "date(" & Format(CDate(mskDesde.Text), "yyyy,MM,dd") & ")"
+        ' FechaCorte is taken from mskHasta here, the same date the row limit uses.
+        Rptestado_general_edad_acreedor.DataDefinition.FormulaFields("FechaCorte").Text = "date(" & Format(CDate(mskHasta.Text), "yyyy,MM,dd") & ")"
 
         ' Rows are limited to fec_encabezado on or before mskHasta with vlr_cuota minus vlr_abono
         ' above zero.
@@ -514,8 +514,8 @@ Public Class frmCuentaCobrarCuentaPagarFecha
         Rptestado_detallado_edad_acreedor = I_Rptestado_detallado_edad_acreedor.g_Reporte
 
         Rptestado_detallado_edad_acreedor.Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Estado_Detallado_Edad_Acreedor.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
-        ' FechaCorte is taken from mskDesde, and the rows are limited by mskHasta below.
-        Rptestado_detallado_edad_acreedor.DataDefinition.FormulaFields("FechaCorte").Text = "date(" & Format(CDate(mskDesde.Text), "yyyy,MM,dd") & ")"
+        ' FechaCorte is taken from mskHasta, which also limits the rows below.
+        Rptestado_detallado_edad_acreedor.DataDefinition.FormulaFields("FechaCorte").Text = "date(" & Format(CDate(mskHasta.Text), "yyyy,MM,dd") & ")"
 
         ' This uses the same filter as the general payables ageing, so the detailed view has no
         ' 5000 threshold, unlike the client side.
