@@ -47,20 +47,19 @@ Public Class frmDatosEntidadRegistro
 
             With dtServer
                 If .Rows.Count > 0 Then
-                    ' A NULL column throws when converted to text, leaving this and later fields
-                    ' empty.
-                    Me.txtCodigo.Text = .Rows(0).Item("Cod_Entidad")
-                    Me.txtNit.Text = .Rows(0).Item("Nit_Entidad")
-                    Me.txtNombre.Text = .Rows(0).Item("Nom_Entidad")
-                    Me.txtDireccion.Text = .Rows(0).Item("Dir_Entidad")
-                    Me.txtTelefono.Text = .Rows(0).Item("Tel_Entidad")
-                    Me.txtMunicipio.Text = .Rows(0).Item("Nom_Municipio")
-                    Me.txtNitRepresentante.Text = .Rows(0).Item("Nit_Alcalde")
-                    Me.txtNombreRepresentante.Text = .Rows(0).Item("Nom_Alcalde")
-                    Me.txtCargoRepresentante.Text = .Rows(0).Item("Car_Alcalde")
-                    Me.txtNitJefe.Text = .Rows(0).Item("Nit_Tesorero")
-                    Me.txtNombreJefe.Text = .Rows(0).Item("Nom_Tesorero")
-                    Me.txtCargoJefe.Text = .Rows(0).Item("Car_Tesorero")
+                    ' A NULL column is shown as an empty field; the later fields still load.
+                    Me.txtCodigo.Text = .Rows(0).Item("Cod_Entidad").ToString()
+                    Me.txtNit.Text = .Rows(0).Item("Nit_Entidad").ToString()
+                    Me.txtNombre.Text = .Rows(0).Item("Nom_Entidad").ToString()
+                    Me.txtDireccion.Text = .Rows(0).Item("Dir_Entidad").ToString()
+                    Me.txtTelefono.Text = .Rows(0).Item("Tel_Entidad").ToString()
+                    Me.txtMunicipio.Text = .Rows(0).Item("Nom_Municipio").ToString()
+                    Me.txtNitRepresentante.Text = .Rows(0).Item("Nit_Alcalde").ToString()
+                    Me.txtNombreRepresentante.Text = .Rows(0).Item("Nom_Alcalde").ToString()
+                    Me.txtCargoRepresentante.Text = .Rows(0).Item("Car_Alcalde").ToString()
+                    Me.txtNitJefe.Text = .Rows(0).Item("Nit_Tesorero").ToString()
+                    Me.txtNombreJefe.Text = .Rows(0).Item("Nom_Tesorero").ToString()
+                    Me.txtCargoJefe.Text = .Rows(0).Item("Car_Tesorero").ToString()
                 End If
             End With
         Catch ex As Exception
