@@ -56,8 +56,7 @@ Public Class frmInformacionExogena
         Dim strSQL As String
         Dim dtParametros As DataTable
         ' Only checks whether the year has any EGR voucher. When it has none, the working table is
-        ' not cleared, so the report opened afterwards in btnAceptar_Click shows what the previous
-        ' run left in it.
+        ' emptied, so the report opened afterwards in btnAceptar_Click shows no rows.
         dtParametros = f_dtDataTable("SELECT * FROM VIEW_CON_ENCABEZADO_DETALLE WHERE Cod_Tmc ='EGR' AND YEAR(Fec_Enc) ='" & txtAño.Text & "'", g_strConexion)
         With dtParametros
             If .Rows.Count = 0 Then 'Debe salir del proceso.
@@ -65,6 +64,9 @@ Public Class frmInformacionExogena
                 '=======================================
                 'Eliminar toda la información histórica.
                 '=======================================
+                g_Tran = cn.BeginTransaction
+                Call f_intSQL("DELETE FROM con_informacion_exogena", cn, g_Tran)
+                g_Tran.Commit()
             Else
                 ' DoEvents lets the status text repaint before the long work. The buttons are
                 ' already disabled, so queued clicks do nothing.
@@ -170,12 +172,14 @@ Public Class frmInformacionExogena
         Dim dtDatos As DataTable 'Carga movimientos principales.
         Dim dtBusqueda As DataTable 'Carga la cuenta de retención.
         Dim strCodigoConcepto As String
+        Dim lstDocumentos As New List(Of String)
         dtDatos = f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE cod_tmc ='EGR' AND YEAR(fec_enc) ='" & txtAño.Text & "' AND ret_enc =0 ORDER BY nom_ter", g_strConexion)
         With dtDatos
             For intI = 0 To .Rows.Count - 1
                 ' The view returns one row per detail line, so the same id_enc and num_enc come up
                 ' once for every line of the document.
-                If f_blnEncontrado("con_detalle_movimiento", "cod_cue LIKE '23%'  AND id_enc='" & SqlTexto(dtDatos.Rows(intI).Item("id_enc")) & "'", "cod_cue", g_strConexion) = False Then
+                If Not lstDocumentos.Contains(SqlTexto(dtDatos.Rows(intI).Item("id_enc"))) AndAlso f_blnEncontrado("con_detalle_movimiento", "cod_cue LIKE '23%'  AND id_enc='" & SqlTexto(dtDatos.Rows(intI).Item("id_enc")) & "'", "cod_cue", g_strConexion) = False Then
+                    lstDocumentos.Add(SqlTexto(dtDatos.Rows(intI).Item("id_enc")))
                     ' No wildcard is added, so this LIKE matches the account code as written. When
                     ' no mapping exists the concept falls back to 5016.
                     dtBusqueda = f_dtDataTable("SELECT * FROM con_exogena_concepto_dian WHERE cod_cuenta LIKE '" & SqlTexto(dtDatos.Rows(intI).Item("cod_cue")) & "'", g_strConexion)
@@ -188,7 +192,7 @@ Public Class frmInformacionExogena
                     ' each update overwrites it, so a row remembers only the last document added
                     ' to it. For example, a document with three detail lines gives three rows with
                     ' the same cre_enc. The first is inserted with its num_enc, and the next two
-                    ' find that number and add nothing.
+                    ' are skipped because their id_enc was already taken.
                     If f_blnEncontrado("con_informacion_exogena", "cod_tercero ='" & SqlTexto(dtDatos.Rows(intI).Item("cod_ter")) & "' AND " & _
                                    "cod_concepto ='" & SqlTexto(strCodigoConcepto) & "'", "cod_tercero", g_strConexion) Then
                         'Actualizar que ya existe
@@ -400,13 +404,13 @@ Public Class frmInformacionExogena
         With dtDatos
             For intI = 0 To .Rows.Count - 1
                 ' The first row of each cod_tercero and cod_concepto pair is inserted whole. A
-                ' later row of the same pair only adds its valor_retenido. For example, two rows
-                ' of one pair with 100 and 50 retained become one row with 150, keeping the
-                ' account, names and pago_abono_no_deducible of the first row.
+                ' later row of the same pair only adds its valor_retenido and
+                ' pago_abono_no_deducible. For example, two rows of one pair with 100 and 50
+                ' retained become one row with 150, keeping the account and names of the first row.
                 If f_blnEncontrado("con_informacion_exogena", "cod_tercero ='" & SqlTexto(dtDatos.Rows(intI).Item("cod_tercero")) & "' AND " & _
                                    "cod_concepto ='" & SqlTexto(dtDatos.Rows(intI).Item("cod_concepto")) & "'", "cod_tercero", g_strConexion) Then
                     'Actualizar que ya existe
-                    Call f_intSQL("UPDATE con_informacion_exogena SET valor_retenido = valor_retenido + '" & Str(dtDatos.Rows(intI).Item("valor_retenido")) & "' " & _
+                    Call f_intSQL("UPDATE con_informacion_exogena SET valor_retenido = valor_retenido + '" & Str(dtDatos.Rows(intI).Item("valor_retenido")) & "', pago_abono_no_deducible = pago_abono_no_deducible + '" & Str(dtDatos.Rows(intI).Item("pago_abono_no_deducible")) & "' " & _
                                   "WHERE cod_tercero ='" & SqlTexto(dtDatos.Rows(intI).Item("cod_tercero")) & "' AND " & _
                                   "cod_concepto ='" & SqlTexto(dtDatos.Rows(intI).Item("cod_concepto")) & "'", cn, g_Tran)
 
@@ -595,7 +599,7 @@ Public Class frmInformacionExogena
 
 ' Err_ is also reached when no error happened, because nothing exits the Sub before it. g_Tran is
 ' passed to DeshacerTransaccion only when f_blnError returns True.
-Err_:   : Dim sMsgError As String = "" : If f_blnError(sMsgError) Then DeshacerTransaccion(g_Tran)
+Err_:   : Dim sMsgError As String = "" : If f_blnError(sMsgError) Then DeshacerTransaccion(g_Tran) : ActDesControles()
 
     End Sub
     ''' <summary>
