@@ -124,6 +124,10 @@ Public Class frmModificaCuentaConta
         End If
 
         If Len(frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("cod_cue").Value) = 1 Then
+            Cursor.Current = Cursors.Arrow
+            g_Tran.Commit()
+            frmPlanContable.btnBuscar_Click(frmPlanContable.btnBuscar, New System.EventArgs())
+            Me.Close()
             Exit Sub
         End If
 
@@ -256,8 +260,8 @@ L0:
 
     Private Sub frmModificaCuentaConta_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim dt As DataTable
-        ' Errors here are skipped silently. The previous values below are read only when neither
-        ' check fires; otherwise they keep their defaults.
+        ' Errors here are skipped silently. The previous values below are read before the
+        ' movement checks run.
         On Error Resume Next
         ' An opening debit in the grid row locks the credit box, and an opening credit locks the
         ' debit box.
@@ -273,6 +277,12 @@ L0:
                                 "%' AND " & _
                                 "anno_con=" & g_intAñoActual & ";", g_strConexion)
 
+        dSalAnterior = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Sal_0").Value
+        dDebAnterior = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Deb_0").Value
+        dCreAnterior = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Cre_0").Value
+        sNatCueAnterior = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Nat_Cue").Value
+        strMovimientoCuenta = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Rec_Mov").Value
+
         If dt.Rows.Count > 1 And cboMov.Text <> "N" Then
             MsgBox("No se puede asignar movimiento, posee subcuentas.", MsgBoxStyle.Information, My.Application.Info.ProductName)
             pg.f_intEncontrarCombo(cboMov, "N")
@@ -284,12 +294,6 @@ L0:
                 pg.f_intEncontrarCombo(cboMov, "S")
                 Me.cboMov.Focus()
                 Exit Sub
-            Else
-                dSalAnterior = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Sal_0").Value
-                dDebAnterior = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Deb_0").Value
-                dCreAnterior = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Cre_0").Value
-                sNatCueAnterior = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Nat_Cue").Value
-                strMovimientoCuenta = frmPlanContable.dgvPlanContable.Rows(frmPlanContable.dgvPlanContable.CurrentRow.Index).Cells("Rec_Mov").Value
             End If
         End If
 
