@@ -71,6 +71,8 @@ Public Class frmModificaCuentapresupuesto
             End If
         End If
         If Len(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cod_cue").Value) = 1 Then
+            Cursor.Current = Cursors.Arrow
+            g_Tran.Commit()
             Exit Sub
         End If
         Cursor.Current = Cursors.Arrow
@@ -175,7 +177,15 @@ pdiError:
         ElseIf frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("cre_ini").Value > 0 Then
             txtDeb.Enabled = False
         End If
-        Dim rsPresupuesto As DataTable = SqlS.f_dtDataTable("SELECT * FROM presupuesto WHERE cod_cue LIKE '" & Replace(txtCodCue.Text, "'", "''") & "*' AND anno_pre=" & g_intAñoActual & ";", g_strConexion)
+        ' These previous values are taken before the movement rules are checked. The save
+        ' computes its differences from them, and leaving the movement combo restores
+        ' strMovimientoCuenta.
+        dSalAnterior = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("apr_ini").Value
+        dDebAnterior = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("Deb_ini").Value
+        dCreAnterior = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("Cre_ini").Value
+        sNatCueAnterior = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("Nat_Cue").Value
+        strMovimientoCuenta = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("Rec_Mov").Value
+        Dim rsPresupuesto As DataTable = SqlS.f_dtDataTable("SELECT * FROM presupuesto WHERE cod_cue LIKE '" & Replace(txtCodCue.Text, "'", "''") & "%' AND anno_pre=" & g_intAñoActual & ";", g_strConexion)
         If rsPresupuesto.Rows.Count > 1 And cboMov.Text <> "N" Then
             MsgBox("No se puede asignar movimiento, posee subcuentas.", vbInformation, My.Application.Info.ProductName)
             Call f_intEncontrarCombo(cboMov, "N")
@@ -184,15 +194,6 @@ pdiError:
             MsgBox("No se puede cambiar movimiento, la cuenta es mayor de 0.", vbInformation, My.Application.Info.ProductName)
             Call f_intEncontrarCombo(cboMov, "S")
             cboMov.Focus()
-        Else
-            ' These previous values are taken only when neither movement rule fires. The save
-            ' computes its differences from them, and leaving the movement combo restores
-            ' strMovimientoCuenta.
-            dSalAnterior = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("apr_ini").Value
-            dDebAnterior = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("Deb_ini").Value
-            dCreAnterior = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("Cre_ini").Value
-            sNatCueAnterior = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("Nat_Cue").Value
-            strMovimientoCuenta = frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("Rec_Mov").Value
         End If
     End Sub
 End Class
