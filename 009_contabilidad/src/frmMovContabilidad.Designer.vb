@@ -299,7 +299,7 @@ Partial Class frmMovContabilidad
         '
         'obs_enc
         '
-        Me.obs_enc.DataPropertyName = "num_doc"
+        Me.obs_enc.DataPropertyName = "obs_enc"
         Me.obs_enc.HeaderText = "Observaciones"
         Me.obs_enc.Name = "obs_enc"
         Me.obs_enc.ReadOnly = True
