@@ -13,6 +13,7 @@ Public Class frmMovContabilidad
     Private m_intRow As Integer
     Private m_blnMostrado As Boolean        'Indica si ya se mostro el formulario
     Private m_strSQL As String              'Contiene SQL con el que se carga clases
+    Private m_blnComprobanteListo As Boolean 'Indica si ImprimirComprobante confirmo los datos
 
 #End Region
     'Variable para crear tsb que se presentara en Toolstrip comun de la aplicacion
@@ -421,7 +422,7 @@ Handles tsmModificar.Click
             .cboMes.Text = UCase(MonthName(Month(CDate(dt.Rows(0)("Fec_Enc"))), False))
             .txtAño.Text = Year(CDate(dt.Rows(0)("Fec_Enc")))
             .txtDes.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("des_enc").Value
-            ' In the designer the column named obs_enc is bound to num_doc, so this reads num_doc.
+            ' The column named obs_enc is bound to obs_enc, so this reads the observations.
             ' The AHO check below reads the same cell.
             .txtObs.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("obs_enc").Value
             .txtVlrDoc.Text = Format(dt.Rows(0)("Vlr_Doc"), "N2")
@@ -671,6 +672,10 @@ EventError:
             .Text = "Listado de Terceros por Código"
 
             Call ImprimirComprobante()
+            If Not m_blnComprobanteListo Then
+                Cursor.Current = Cursors.Arrow
+                Exit Sub
+            End If
             If oculto = "1" Then
                 dt = SqlS.f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion)
                 If dt.Rows.Count > 0 Then
@@ -736,6 +741,7 @@ EventError:
     ''' single voucher. A current row in dgvMovimiento is required.
     ''' </summary>
     Private Sub ImprimirComprobante()
+        m_blnComprobanteListo = False
         On Error GoTo EventError
         g_Tran = cn.BeginTransaction
         SqlS.f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO;", cn, g_Tran)
@@ -752,6 +758,7 @@ EventError:
         SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & f_strTexto(lblT.Text) & "';", cn, g_Tran)
 
         g_Tran.Commit()
+        m_blnComprobanteListo = True
 
 
 EventError:
@@ -769,6 +776,9 @@ EventError:
     ''' </summary>
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmEliminar.Click
         Dim dt As DataTable
+        If dgvMovimiento.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         If Not Procedimientos.f_dblPeriodoCerrado(dgvMovimiento.Item("fec_enc", dgvMovimiento.CurrentRow.Index).Value, 0) Then
             Exit Sub
         End If
