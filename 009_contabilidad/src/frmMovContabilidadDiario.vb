@@ -7,6 +7,7 @@ Public Class frmMovContabilidadDiario
     Private m_intRow As Integer
     Private m_blnMostrado As Boolean
     Private m_strSQL As String
+    Private m_blnImpreso As Boolean
     Private WithEvents tsb As ToolStripButton
     Private tsbSep As ToolStripSeparator
 
@@ -132,6 +133,8 @@ Public Class frmMovContabilidadDiario
                 tsb.Image = frmImg.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                ' frm_Resize reads tsb.Checked, so tsb is left on the Buscar button.
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else 'Los elimina.
                 ' Removed by name, so these names must match the ones given above. A missing item
                 ' raises an error that On Error Resume Next swallows.
@@ -206,8 +209,9 @@ Public Class frmMovContabilidadDiario
                 Me.mskFecha1.Focus()
                 Exit Sub
             End If
-            ' BETWEEN includes both end dates, and each date is sent as dd/MM/yyyy text.
-            strSQL = strSQL & " WHERE Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "dd/MM/yyyy") & "' AND '" & Format(CDate(mskFecha1.Text), "dd/MM/yyyy") & "'"
+            ' BETWEEN includes both end dates, limited to the movement type in Me.Tag, and each
+            ' date is sent in a form the server reads the same under any date setting.
+            strSQL = strSQL & " WHERE COD_TMC='" & Replace(Convert.ToString(Me.Tag), "'", "''") & "' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), If(g_strTipoServidor = "FIREBIRDSQL", "yyyy-MM-dd", "yyyyMMdd")) & "' AND '" & Format(CDate(mskFecha1.Text), If(g_strTipoServidor = "FIREBIRDSQL", "yyyy-MM-dd", "yyyyMMdd")) & "'"
         End If
         With dgvMovimiento
             .DataSource = SqlS.f_dsDataSet(strSQL & " ORDER BY Num_Enc", "t", cn, g_Tran) : .DataMember = "t" : .Refresh()
@@ -330,8 +334,8 @@ ErrHandler:
     End Sub
     Private Sub tsmBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
         Me.grp.Visible = Not grp.Visible
-        ' frm_Resize reads tsb.Checked, and after VisibleMenu tsb holds the last button it
-        ' created. So tsb is pointed back at the Buscar button before the resize call below.
+        ' frm_Resize reads tsb.Checked, so tsb is pointed at the Buscar button before the
+        ' resize call below.
         tsb = ts.Items("tsbBuscar")
         tsb.Checked = Me.grp.Visible
         Call frm_Resize(Me, New System.EventArgs)
@@ -441,6 +445,7 @@ ErrHandler:
             ' Must run before SetDataSource below. It clears CON_IMPRIMIR_MOVIMIENTO and refills
             ' it with only the selected voucher, which is the table the report reads.
             Call ImprimirComprobante()
+            If Not m_blnImpreso Then Cursor.Current = Cursors.Arrow : Exit Sub
             With .g_Reporte
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\con_comprobante_movimiento.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 'Pasamos la fórmula de el Reporte
@@ -457,6 +462,7 @@ ErrHandler:
 
     Private Sub ImprimirComprobante()
         On Error GoTo ErrHandler
+        m_blnImpreso = False
         g_Tran = cn.BeginTransaction
         'Se borra la tabla auxiliar
         SqlS.f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO;", cn, g_Tran)
@@ -468,6 +474,7 @@ ErrHandler:
         ' Quotes are doubled so the text stays inside the SQL literal.
         SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & Replace(lblT.Text, "'", "''") & "';", cn, g_Tran)
         g_Tran.Commit()
+        m_blnImpreso = True
 ' Reached on the normal path too, since no Exit Sub comes before it. The rollback runs only when
 ' f_blnError returns True, so a committed fill is left alone.
 ErrHandler:
