@@ -5,6 +5,7 @@ Public Class frmMovContabilidadEgreso
     Private m_intRow As Integer
     Private m_blnMostrado As Boolean
     Private m_strSQL As String
+    Private m_blnErrorImprimir As Boolean
 
     Private Sub frmMovContabilidadEgreso_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         VisibleMenu(False)
@@ -65,7 +66,7 @@ Public Class frmMovContabilidadEgreso
     ''' <summary>
     ''' Creates the toolbar buttons, or disposes them by name. The names used in the two branches
     ''' must match, letter case included. On Error Resume Next skips any button that is missing.
-    ''' When this finishes, tsb refers to the last button created.
+    ''' When this finishes, tsb refers to the Buscar button.
     ''' </summary>
     Private Sub VisibleMenu(Optional ByVal Visible As Boolean = True)
         On Error Resume Next
@@ -158,6 +159,7 @@ Public Class frmMovContabilidadEgreso
                 Me.tsb.Image() = frmImg.img.Images("cerrar")
                 AddHandler Me.tsb.Click, AddressOf Me.tsmCerrar_Click
                 .Items.Add(Me.tsb)
+                Me.tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else
                 .Items("tsbNuevo").Dispose()
                 .Items("tsbSep1").Dispose()
@@ -313,7 +315,7 @@ HE:
         clsP = SqlS.f_Permiso("modificar", 1104, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoUpdate Then Exit Sub
         dtb = SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE cod_tmc ='CCA' " & _
-            " AND YEAR(FEC_ENC)=" & g_intAñoActual, g_strConexion)
+            " AND " & If(g_strTipoServidor = "FIREBIRDSQL", "extract (YEAR from FEC_ENC)", "YEAR(FEC_ENC)") & "=" & g_intAñoActual, g_strConexion)
 
         If dtb.Rows.Count > 0 Then
             MsgBox("Ya existe un comprobante de cierre para el periodo. ", vbInformation, g_strApp)
@@ -330,7 +332,7 @@ HE:
         ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
             dtt = SqlS.f_dtDataTable("SELECT * FROM view_con_enc_tipo_movimiento WHERE id_enc ='" & dgvMovimiento("id_enc", dgvMovimiento.CurrentRow.Index).Value & "'", g_strConexion)
         End If
-        dtt1 = SqlS.f_dtDataTable("SELECT * FROM dbo.con_detalle_movimiento WHERE id_enc ='" & dgvMovimiento("id_enc", dgvMovimiento.CurrentRow.Index).Value & "'", g_strConexion)
+        dtt1 = SqlS.f_dtDataTable("SELECT * FROM con_detalle_movimiento WHERE id_enc ='" & dgvMovimiento("id_enc", dgvMovimiento.CurrentRow.Index).Value & "'", g_strConexion)
         With frmMovimientoContabilidadEgresoRegistro
             .txtNro.Text = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("num_enc").Value()
             .txtFecha.Text = Format(CDate(dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("fec_enc").Value), "dd/MM/yyyy")
@@ -504,6 +506,8 @@ HE:
                 'suma el valor credito
                 dgv1.Rows(0).Cells(1).Value = _
                             Format(pg.f_Val(dgv1.Rows(0).Cells(1).Value) + pg.f_Val(dgv.Rows(dgv.RowCount - 1).Cells("credito").Value), "N2")
+                dgv1.Rows(0).Cells(2).Value = _
+                            Format(pg.f_Val(dgv1.Rows(0).Cells(0).Value) - pg.f_Val(dgv1.Rows(0).Cells(1).Value), "N2")
 
             Next
         End If
@@ -519,7 +523,7 @@ HE:
         clsP = SqlS.f_Permiso("Insertar", 1104, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoInsert Then Exit Sub
         dtt = SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE cod_tmc ='CCA' " & _
-            " AND YEAR(FEC_ENC)=" & g_intAñoActual, g_strConexion)
+            " AND " & If(g_strTipoServidor = "FIREBIRDSQL", "extract (YEAR from FEC_ENC)", "YEAR(FEC_ENC)") & "=" & g_intAñoActual, g_strConexion)
 
         g_blnEditando = False
         If dtt.Rows.Count = 0 Then
@@ -549,10 +553,11 @@ HE:
             Cursor.Current = Cursors.WaitCursor
             .Text = "Listado de Terceros por Código"
 
-            ' This must run before SetDataSource below. The report reads every row of
-            ' con_imprimir_movimiento with no filter, so it prints whatever this step left in the
-            ' table.
+            ' This must run before SetDataSource below. The report reads the rows of
+            ' con_imprimir_movimiento for the selected voucher, so it prints what this step left in
+            ' the table.
             ImprimirComprobante()
+            If m_blnErrorImprimir Then Cursor.Current = Cursors.Arrow : Exit Sub
 
             With .g_Reporte
                 ' The report file is loaded from the Reportes folder beside the executable.
@@ -565,7 +570,7 @@ HE:
                 .DataDefinition.FormulaFields("entidad").Text = "'" & g_strNombreEntidad & "'"
                 .DataDefinition.FormulaFields("informacion").Text = "'" & g_strInformacion & "'"
 
-                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
+                .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM con_imprimir_movimiento WHERE ID_ENC=" & dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value, g_strConexion))
             End With
             Cursor.Current = Cursors.Arrow
             .ShowDialog()
@@ -574,17 +579,18 @@ HE:
         pg.f_blnError()
     End Sub
     ''' <summary>
-    ''' Rebuilds the shared print table for one voucher inside a single transaction: it empties
-    ''' CON_IMPRIMIR_MOVIMIENTO, copies the selected voucher's rows from
+    ''' Rebuilds the shared print table for one voucher inside a single transaction: it removes the
+    ''' selected voucher's rows from CON_IMPRIMIR_MOVIMIENTO, copies them again from
     ''' VIEW_CON_ENCABEZADO_DETALLE, then stamps the amount in words. The rollback runs only when
     ''' pg.f_blnError reports True; on success the code also falls through into HE.
     ''' </summary>
     Private Sub ImprimirComprobante()
+        m_blnErrorImprimir = False
         With dgvMovimiento
             On Error GoTo HE
             g_Tran = cn.BeginTransaction
 
-            SqlS.f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO;", cn, g_Tran)
+            SqlS.f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO WHERE ID_ENC=" & .Item("id_enc", .CurrentRow.Index).Value & ";", cn, g_Tran)
             SqlS.f_intSQL("INSERT INTO CON_IMPRIMIR_MOVIMIENTO " & _
                 "(ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, " & _
                 "RET_ENC, IVA_ENC, OBS_ENC, COD_CUE, NOM_CUE, DEB_DET, CRE_DET, BAS_GRA, COD_TER, NIT_TER, " & _
@@ -600,14 +606,15 @@ HE:
             ' values. For example, 1500.5 becomes " 1500.5" before it is turned into words.
             lblT.Text = UCase(pg.f_strNumeroPalabra(Str(.Item("vlr_doc", .CurrentRow.Index).Value), " " & monedapais, monedapais1 & "", 0))
 
-            ' With no WHERE clause, every row copied above gets the same amount in words.
-            SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & lblT.Text & "';", cn, g_Tran)
+            ' Every row copied above gets the same amount in words.
+            SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & lblT.Text & "' WHERE ID_ENC=" & .Item("id_enc", .CurrentRow.Index).Value & ";", cn, g_Tran)
 
             g_Tran.Commit()
         End With
 HE:
         If pg.f_blnError() Then
             SqlS.DeshacerTransaccion(g_Tran)
+            m_blnErrorImprimir = True
         End If
     End Sub
 
@@ -630,7 +637,7 @@ HE:
 
         If Not Procedimientos.f_dblPeriodoCerrado(dgvMovimiento("fec_enc", dgvMovimiento.CurrentRow.Index).Value, 0) Then Exit Sub
         dtt = SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE cod_tmc ='CCA' " & _
-            " AND YEAR(FEC_ENC)=" & g_intAñoActual, g_strConexion)
+            " AND " & If(g_strTipoServidor = "FIREBIRDSQL", "extract (YEAR from FEC_ENC)", "YEAR(FEC_ENC)") & "=" & g_intAñoActual, g_strConexion)
         If dtt.Rows.Count > 0 Then
             MsgBox("Ya existe un comprobante de cierre para el periodo. ", vbInformation, g_strApp)
             Exit Sub
