@@ -304,7 +304,7 @@ Partial Class frmMovContabilidadFactura
         '
         'obs_enc
         '
-        Me.obs_enc.DataPropertyName = "num_doc"
+        Me.obs_enc.DataPropertyName = "obs_enc"
         Me.obs_enc.HeaderText = "Observaciones"
         Me.obs_enc.Name = "obs_enc"
         Me.obs_enc.ReadOnly = True
