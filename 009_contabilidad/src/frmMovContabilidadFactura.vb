@@ -7,6 +7,7 @@ Public Class frmMovContabilidadFactura
 #Region "Declaraciones"
     Private m_blnMostrado As Boolean
     Private m_strSQL As String
+    Private m_blnImpreso As Boolean
     Private WithEvents tsb As ToolStripButton
     Private tsbSep As ToolStripSeparator
 #End Region
@@ -113,6 +114,7 @@ Public Class frmMovContabilidadFactura
                 tsb.Image = frmImg.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else
                 .Items("tsbNuevo").Dispose()
                 .Items("tsbSep1").Dispose()
@@ -182,9 +184,10 @@ Public Class frmMovContabilidadFactura
                 Me.mskFecha1.Focus()
                 Exit Sub
             Else
-                ' Both dates are written as dd/MM/yyyy text literals, and BETWEEN includes both
-                ' ends of the range.
-                strSQL &= " WHERE Fec_Enc" & " BETWEEN " & "'" & Format(CDate(Me.mskFecha0.Text), "dd/MM/yyyy") & "' AND " & "'" & Format(CDate(Me.mskFecha1.Text), "dd/MM/yyyy") & "'"
+                ' Both dates are written as year-first text literals, the search is limited to
+                ' this screen's movement code, and BETWEEN includes both ends of the range.
+                Dim strFormatoFecha As String = If(g_strTipoServidor = "SQL SERVER", "yyyyMMdd", "yyyy-MM-dd")
+                strSQL &= " WHERE COD_TMC='" & SqlTexto(Me.Tag) & "' AND Fec_Enc" & " BETWEEN " & "'" & Format(CDate(Me.mskFecha0.Text), strFormatoFecha) & "' AND " & "'" & Format(CDate(Me.mskFecha1.Text), strFormatoFecha) & "'"
             End If
 
         End If
@@ -446,6 +449,10 @@ L0:
             ' This must run before SetDataSource, because the report reads the table that
             ' ImprimirComprobante fills.
             Call ImprimirComprobante()
+            If Not m_blnImpreso Then
+                Cursor.Current = Cursors.Arrow
+                Exit Sub
+            End If
             With .g_Reporte
                 ' The report file is loaded from the Reportes folder next to the executable.
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
@@ -465,6 +472,7 @@ L0:
     End Sub
     Private Sub ImprimirComprobante()
         On Error GoTo L0
+        m_blnImpreso = False
         ' CON_IMPRIMIR_MOVIMIENTO is a work table for the report. It is emptied, filled with the
         ' selected voucher's lines and stamped with the amount in words, all in one transaction
         ' that L0 rolls back on error.
@@ -480,6 +488,7 @@ L0:
         Call f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & SqlTexto(Me.lblT.Text) & "';", cn, g_Tran)
 
         g_Tran.Commit()
+        m_blnImpreso = True
 L0:
         If f_blnError() Then
             Call DeshacerTransaccion(g_Tran)
