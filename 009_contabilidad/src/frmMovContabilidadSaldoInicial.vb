@@ -144,6 +144,7 @@ Public Class frmMovContabilidadSaldoInicial
                 tsb.Image = frmImg.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else
                 .Items("tsbNuevo").Dispose()
                 .Items("tsbSep1").Dispose()
@@ -579,9 +580,11 @@ SubError:
         f_intSQL("UPDATE contabilidad SET sal_0 = 0, deb_0 = 0, cre_0 = 0 ", cn, g_Tran)
 
         If dgvMovimiento.RowCount = 0 Then
+            DeshacerTransaccion(g_Tran)
             Exit Sub
         End If
         If dgv.RowCount = 0 Then
+            DeshacerTransaccion(g_Tran)
             Exit Sub
         End If
         ' Every row of dgv carries the selected header's id, number and type, so the current
