@@ -12,6 +12,7 @@ Public Class frmMovContabilidadSaldoInicialniif
     Private m_intRow As Integer
     Private m_blnMostrado As Boolean
     Private m_strSQL As String
+    Private m_blnImpresionOk As Boolean
     Private WithEvents tsb As System.Windows.Forms.ToolStripButton
     Private tsbSep As System.Windows.Forms.ToolStripSeparator
 
@@ -60,8 +61,8 @@ Public Class frmMovContabilidadSaldoInicialniif
     End Sub
 
     ''' <summary>
-    ''' Builds or removes the toolbar mirror of the Registro menu. Afterwards tsb points at the last
-    ''' button added, Cerrar; frm_Resize reads tsb.Checked, and tsmBuscar_Click repoints tsb at
+    ''' Builds or removes the toolbar mirror of the Registro menu. Afterwards tsb points at
+    ''' tsbBuscar; frm_Resize reads tsb.Checked, and tsmBuscar_Click also repoints tsb at
     ''' tsbBuscar before calling it.
     ''' </summary>
     Private Sub VisibleMenu(Optional ByVal Visible As Boolean = True)
@@ -131,6 +132,7 @@ Public Class frmMovContabilidadSaldoInicialniif
                 tsb.Image = frmImg.img.Images.Item("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 'Hacer no visible
                 .Items("tsbNuevo").Dispose()
@@ -486,6 +488,7 @@ CatchError:
             .Text = "Listado de Terceros por Código"
 
             ImprimirComprobante()
+            If Not m_blnImpresionOk Then Cursor.Current = Cursors.Arrow : Exit Sub
 
             With .g_Reporte
                 ' Egreso vouchers use their own report, which also takes the manager and treasurer
@@ -519,6 +522,7 @@ CatchError:
     ''' failure rolls back the delete as well.
     ''' </summary>
     Private Sub ImprimirComprobante()
+        m_blnImpresionOk = False
         On Error GoTo CatchError
         'Comenzar transacción
         g_Tran = cn.BeginTransaction
@@ -541,6 +545,7 @@ CatchError:
 
         'Confirmar transacción
         g_Tran.Commit()
+        m_blnImpresionOk = True
 CatchError:
         Dim strError As String = ""
         If f_blnError(strError) Then DeshacerTransaccion(g_Tran)
@@ -563,8 +568,8 @@ CatchError:
         ' of this voucher.
         f_intSQL("UPDATE contabilidad SET sal_0_niif = 0, deb_0_niif = 0, cre_0_niif = 0 ", cn, g_Tran)
 
-        If dgvMovimiento.RowCount = 0 Then Exit Sub
-        If dgv.RowCount = 0 Then Exit Sub
+        If dgvMovimiento.RowCount = 0 Then DeshacerTransaccion(g_Tran) : Exit Sub
+        If dgv.RowCount = 0 Then DeshacerTransaccion(g_Tran) : Exit Sub
 
         With dgv
             ' Detail lines are deleted before the header they belong to.
