@@ -57,7 +57,7 @@ Public Class frmMovContabilidadSinNumero
     End Sub
     ''' <summary>
     ''' Button names must match those looked up in the Else branch and in tsmBuscar_Click. After the
-    ''' True branch, tsb refers to the close button.
+    ''' True branch, tsb refers to the Buscar button.
     ''' </summary>
     Private Sub VisibleMenu(Optional ByVal Visible As Boolean = True)
         On Error Resume Next
@@ -131,6 +131,7 @@ Public Class frmMovContabilidadSinNumero
                 tsb.Image = frmImg.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else
                 .Items.Item("tsbNuevo").Dispose()
                 .Items.Item("tsbSep1").Dispose()
@@ -176,6 +177,7 @@ Public Class frmMovContabilidadSinNumero
     ''' Uses id_enc of the current row, so a row must be current.
     ''' </summary>
     Private Sub tsmImprimirCheque_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimirCheque.Click
+        If dgvMovimiento.CurrentRow Is Nothing Then Exit Sub
 
         With frmChequeImprimir
             .m_strIdeEncabezado = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("id_enc").Value
@@ -210,7 +212,7 @@ Public Class frmMovContabilidadSinNumero
             End If
             ' Dates are sent as dd/MM/yyyy text however they were typed, e.g. 1/2/2024 becomes
             ' 01/02/2024. BETWEEN includes both end dates.
-            strSQL = strSQL & " WHERE Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "dd/MM/yyyy") & _
+            strSQL = strSQL & " WHERE COD_TMC='" & Tag & "' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "dd/MM/yyyy") & _
                                         "' AND '" & Format(CDate(mskFecha1.Text), "dd/MM/yyyy") & "'"
         End If
         With dgvMovimiento
@@ -462,6 +464,7 @@ wcError:
                 End With
                 dgv1.Rows(0).Cells(0).Value = Format(f_Val(dgv1.Rows(0).Cells(0).Value) + f_Val(dgv.Rows(dgv.RowCount - 1).Cells("debito").Value), "N2")
                 dgv1.Rows(0).Cells(1).Value = Format(f_Val(dgv1.Rows(0).Cells(1).Value) + f_Val(dgv.Rows(dgv.RowCount - 1).Cells("credito").Value), "N2")
+                dgv1.Rows(0).Cells(2).Value = Format(f_Val(dgv1.Rows(0).Cells(0).Value) - f_Val(dgv1.Rows(0).Cells(1).Value), "N2")
             Next
 
         End If
@@ -511,15 +514,15 @@ wcError:
                     .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Egreso.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                     ' Formula text is wrapped in single quotes so it becomes a string literal in
                     ' the report formula.
-                    .DataDefinition.FormulaFields.Item("Nombre_Gerente").Text = "'" & UCase(g_strNombreGerente) & "'"
-                    .DataDefinition.FormulaFields.Item("Cargo_Gerente").Text = "'" & UCase(g_strCargoGerente) & "'"
-                    .DataDefinition.FormulaFields.Item("Nombre_Tesorero").Text = "'" & UCase(g_strNombreTesorero) & "'"
-                    .DataDefinition.FormulaFields.Item("Cargo_Tesorero").Text = "'" & UCase(g_strCargoTesorero) & "'"
+                    .DataDefinition.FormulaFields.Item("Nombre_Gerente").Text = "'" & Replace(UCase(g_strNombreGerente), "'", "''") & "'"
+                    .DataDefinition.FormulaFields.Item("Cargo_Gerente").Text = "'" & Replace(UCase(g_strCargoGerente), "'", "''") & "'"
+                    .DataDefinition.FormulaFields.Item("Nombre_Tesorero").Text = "'" & Replace(UCase(g_strNombreTesorero), "'", "''") & "'"
+                    .DataDefinition.FormulaFields.Item("Cargo_Tesorero").Text = "'" & Replace(UCase(g_strCargoTesorero), "'", "''") & "'"
                 Else
                     .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 End If
-                .DataDefinition.FormulaFields.Item("entidad").Text = "'" & g_strNombreEntidad & "'"
-                .DataDefinition.FormulaFields.Item("informacion").Text = "'" & g_strInformacion & "'"
+                .DataDefinition.FormulaFields.Item("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+                .DataDefinition.FormulaFields.Item("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
                 .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
             End With
             Cursor.Current = Cursors.Arrow
