@@ -12,6 +12,7 @@ Imports Procedimientos = contabilidad.modProcedimientos
 Public Class frmMovContabilidadniif
     Private m_intRow As Integer
     Private m_blnMostrado As Boolean
+    Private m_blnTablaImpresion As Boolean
     Dim m_strSQL As String
 
     Private WithEvents tsb As ToolStripButton
@@ -136,6 +137,7 @@ Public Class frmMovContabilidadniif
                 tsb.Image = frmImg.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf Me.tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else
                 ' These names must match the ones given when the buttons are built.
                 .Items("tsbNuevo").Dispose()
@@ -222,7 +224,7 @@ Public Class frmMovContabilidadniif
             End If
             ' The dates are sent as yyyyMMdd text. BETWEEN includes both ends.
             strSQL = strSQL & _
-                " WHERE Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & "' AND '" & Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
+                " WHERE COD_TMC='" & f_strLiteral(Me.Tag) & "' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & "' AND '" & Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
         End If
 
         With dgvMovimiento
@@ -391,8 +393,7 @@ Err_Renamed:
 #Region "TmsSalir"
     Private Sub tsmBuscar_Click(sender As Object, e As EventArgs) Handles tsmBuscar.Click
         grp.Visible = Not grp.Visible
-        ' frm_Resize reads tsb.Checked, so tsb must point at the Buscar button first. After
-        ' VisibleMenu runs, tsb holds the last button it created, Cerrar.
+        ' frm_Resize reads tsb.Checked, so tsb must point at the Buscar button first.
         tsb = CType(ts.Items("tsbBuscar"), ToolStripButton)
         tsb.Checked = grp.Visible
         frm_Resize(Me, New EventArgs)
@@ -557,6 +558,7 @@ Err_Renamed:
             .Text = "Listado de Terceros por Código"
 
             ImprimirComprobante()
+            If Not m_blnTablaImpresion Then Cursor.Current = Cursors.Arrow : GoTo Err_Renamed
 
             With .g_Reporte
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
@@ -584,6 +586,7 @@ Err_Renamed:
     Private Sub ImprimirComprobante()
         Dim Resp As String
         On Error GoTo Err_Renamed
+        m_blnTablaImpresion = False
 
         g_Tran = cn.BeginTransaction
         SqlS.f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO;", cn, g_Tran)
@@ -597,6 +600,7 @@ Err_Renamed:
         SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & f_strLiteral(lblT.Text) & "';", cn, g_Tran)
 
         g_Tran.Commit()
+        m_blnTablaImpresion = True
 
 Err_Renamed:
         Dim strMsg As String = ""
