@@ -57,8 +57,7 @@ Public Class frmMovpresupuestoSaldoInicial
 
    Private Sub VisibleMenu(Optional ByVal Visible As Boolean = True)
       On Error Resume Next
-      ' tsb is left pointing at the last button added. tsmBuscar_Click looks the Buscar button up
-      ' again by name before frm_Resize reads Checked.
+      ' tsb is left pointing at the Buscar button, whose Checked state frm_Resize reads.
       With ts
          If Visible Then
             tsb = New ToolStripButton
@@ -126,6 +125,7 @@ Public Class frmMovpresupuestoSaldoInicial
             tsb.Image = frmImg.img.Images("cerrar")
             AddHandler tsb.Click, AddressOf tsmCerrar_Click
             .Items.Add(tsb)
+            tsb = .Items.Item("tsbBuscar")
          Else
             ' These names must match the ones set above. On Error Resume Next skips any that are
             ' missing.
@@ -538,18 +538,16 @@ Err_Renamed:
       On Error GoTo Err_Renamed
       If MsgBox("Desea eliminar el registro seleccionado?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, g_strApp) = vbNo Then Exit Sub
 
+      If dgvMovimiento.RowCount = 0 Then
+         Exit Sub
+      End If
+
       g_Tran = cn.BeginTransaction
       ' This zeroes the opening columns of every PRESUPUESTO row for the current year, not only
       ' the accounts in this entry.
       f_intSQL("UPDATE PRESUPUESTO SET cre_INI = 0, deb_INI = 0, apr_ini = 0 where anno_pre = '" & g_intAñoActual & "'", cn, g_Tran)
 
-      If dgvMovimiento.RowCount = 0 Then
-         Exit Sub
-      End If
-
-      If dgv.RowCount = 0 Then
-         Exit Sub
-      End If
+      If dgv.RowCount <> 0 Then
 
       With dgv
          f_intSQL("DELETE FROM CON_DETALLE_MOVIMIENTO_SAL_INI WHERE Id_enc =" & .Rows(.CurrentRow.Index).Cells("id_encabezado").Value & ";", cn, g_Tran)
@@ -562,9 +560,6 @@ Err_Renamed:
             f_intSQL("UPDATE con_cartera_detalle SET vlr_abono = '0', tip_movimiento = '', num_movimiento ='', des_detalle ='' WHERE num_movimiento =" & .Rows(.CurrentRow.Index).Cells("num_enc1").Value & " AND " & "tip_movimiento ='" & .Rows(.CurrentRow.Index).Cells("cod_tmc1").Value & "'", cn, g_Tran)
          End If
       End With
-
-      If dgv.RowCount = 0 Then
-         Exit Sub
       End If
 
       With dgvMovimiento
