@@ -68,6 +68,12 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
             Me.Close()
             Exit Sub
         Else
+            dt = SqlS.f_dtDataTable("SELECT * FROM CON_CUENTA_TRATAMIENTO_ESPECIAL", g_strConexion)
+            If dt.Rows.Count = 0 Then
+                MsgBox("El año " & g_intAñoActual & " no se puede procesar, porque no existen cuentas de tratamiento especial.", MsgBoxStyle.Information, g_strApp)
+                Me.Close()
+                Exit Sub
+            End If
             ' The header must be created before any lines are added. Income, expenses and costs
             ' are cancelled before TrasladarValores moves their totals to equity.
             CrearComprobanteCierre()
