@@ -16,16 +16,16 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
             MsgBox("Digite el código de la cuenta.", MsgBoxStyle.Information, g_strApp)
             txtCodC.Focus()
             Exit Sub
-        ElseIf pg.f_Val(txtDeb.Text) = 0 And txtCre.Text = 0 Then
+        ElseIf pg.f_Val(txtDeb.Text) = 0 And pg.f_Val(txtCre.Text) = 0 Then
             MsgBox("La cantidad débito o crédito debe ser diferente de 0.", MsgBoxStyle.Information, g_strApp)
             txtDeb.Focus()
             Exit Sub
         End If
         Dim dRestante As Double
-        If sNaturaleza = "D" And txtCre.Text > 0 Then
-            dRestante = dSaldoCuenta - txtCre.Text
-        ElseIf sNaturaleza = "C" And txtDeb.Text > 0 Then
-            dRestante = dSaldoCuenta - txtDeb.Text
+        If sNaturaleza = "D" And pg.f_Val(txtCre.Text) > 0 Then
+            dRestante = dSaldoCuenta - pg.f_Val(txtCre.Text)
+        ElseIf sNaturaleza = "C" And pg.f_Val(txtDeb.Text) > 0 Then
+            dRestante = dSaldoCuenta - pg.f_Val(txtDeb.Text)
         End If
 
         With dgv
@@ -180,12 +180,12 @@ rError:
     End Sub
     Private Sub btnAceptarPago_Click(sender As System.Object, e As System.EventArgs) Handles btnAceptarPago.Click
         Dim j As Integer
-        Dim z As Integer
+        Dim z As Double
         With dgvPago
             For J = 0 To dgvPago.RowCount - 1
-                z += dgvPago.Rows(J).Cells(4).Value
+                z += pg.f_Val(dgvPago.Rows(J).Cells(4).Value)
             Next
-            If z <> pg.f_Val(lblAsentado.Text) Then
+            If Math.Round(z, 2) <> Math.Round(pg.f_Val(lblAsentado.Text), 2) Then
                 MsgBox("El valor de la cuota no corresponde al valor que se desea asentar.", MsgBoxStyle.Information, g_strApp)
                 Exit Sub
             End If
@@ -231,7 +231,7 @@ rError:
     End Sub
     Private Sub txtVlrDoc_Leave(sender As System.Object, e As System.EventArgs) Handles txtVlrDoc.Leave
         If txtVlrDoc.Text = "" Then txtVlrDoc.Text = "0"
-        txtVlrDoc.Text = Format(txtVlrDoc.Text, "N2")
+        txtVlrDoc.Text = Format(pg.f_Val(txtVlrDoc.Text), "N2")
     End Sub
     Private Sub btnGuardar_Click(sender As System.Object, e As System.EventArgs) Handles btnGuardar.Click
         If Not f_blnDatosCorrectos() Then Exit Sub
@@ -303,15 +303,15 @@ L0:
             cr.Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Egreso.rpt", OpenReportMethod.OpenReportByDefault)
             ' Each value is wrapped in single quotes so that Crystal Reports treats it as a string
             ' literal in the formula.
-            cr.DataDefinition.FormulaFields.Item("Nombre_Gerente").Text = "'" & UCase(g_strNombreGerente) & "'"
-            cr.DataDefinition.FormulaFields.Item("Cargo_Gerente").Text = "'" & UCase(g_strCargoGerente) & "'"
-            cr.DataDefinition.FormulaFields.Item("Nombre_Tesorero").Text = "'" & UCase(g_strNombreTesorero) & "'"
-            cr.DataDefinition.FormulaFields.Item("Cargo_Tesorero").Text = "'" & UCase(g_strCargoTesorero) & "'"
+            cr.DataDefinition.FormulaFields.Item("Nombre_Gerente").Text = "'" & Replace(UCase(g_strNombreGerente), "'", "''") & "'"
+            cr.DataDefinition.FormulaFields.Item("Cargo_Gerente").Text = "'" & Replace(UCase(g_strCargoGerente), "'", "''") & "'"
+            cr.DataDefinition.FormulaFields.Item("Nombre_Tesorero").Text = "'" & Replace(UCase(g_strNombreTesorero), "'", "''") & "'"
+            cr.DataDefinition.FormulaFields.Item("Cargo_Tesorero").Text = "'" & Replace(UCase(g_strCargoTesorero), "'", "''") & "'"
         Else
             cr.Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt", OpenReportMethod.OpenReportByDefault)
         End If
-        cr.DataDefinition.FormulaFields.Item("entidad").Text = "'" & g_strNombreEntidad & "'"
-        cr.DataDefinition.FormulaFields.Item("informacion").Text = "'" & g_strInformacion & "'"
+        cr.DataDefinition.FormulaFields.Item("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+        cr.DataDefinition.FormulaFields.Item("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
         cr.SetDataSource(f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
 
 
