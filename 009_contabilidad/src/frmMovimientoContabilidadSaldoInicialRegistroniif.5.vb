@@ -21,8 +21,10 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
                 '3. Cuando se le da Cerrar y se encuentra en Modo de Edicion
                 'El Numero consecutivo se debe consutar desde la Tabla Tipo de Movimiento Contable
                 Dim dtSQL As DataTable = f_dtDataTable("SELECT * FROM CON_TIPO_MOVIMIENTO WHERE cod_tmc='" & Me.Tag & "' and anno= " & mdlVariable.g_intAñoTrabajo & " ;", mdlVariable.g_strConexion)
-                If dtSQL.Rows.Count > 0 Then txtNro.Text = (dtSQL.Rows(0)("Con_Tmc") + 1).ToString.PadLeft(8, "0")
-                txtNro.Tag = dtSQL.Rows(0)("id_Tmc")
+                If dtSQL.Rows.Count > 0 Then
+                    txtNro.Text = (dtSQL.Rows(0)("Con_Tmc") + 1).ToString.PadLeft(8, "0")
+                    txtNro.Tag = dtSQL.Rows(0)("id_Tmc")
+                End If
                 GuardarEncabezado()
             ElseIf Not mdlVariable.g_blnGuardarEncabezado Then 'Encabezado ya Fue Guardado bajo los Datos Suministrado por el Usurio
                 If dgv.RowCount > 0 Then 'Se guardó Encabezado y Tiene Detalle para Afectar la Contabilidad del Tercero
@@ -52,14 +54,14 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
                     Next
                 End If
                 If blnSumador = "S" Then
-                    ds = f_dsDataSet("SELECT * FROM contabilidad WHERE cod_cue_niif ='" & f_strLiteral(dgv.Rows(i).Cells("codigo").Value) & "' AND cod_ter='" & f_strLiteral(dgv.Rows(i).Cells("codigo_tercero").Value) & "'", "t", mdlVariable.cn, mdlVariable.g_Tran)
+                    ds = f_dsDataSet("SELECT * FROM contabilidad WHERE cod_cue_niif ='" & f_strLiteral(dgv.Rows(i).Cells("codigo").Value) & "' AND cod_ter='" & f_strLiteral(dgv.Rows(i).Cells("codigo_tercero").Value) & "' AND anno_con=" & mdlVariable.g_intAñoActual, "t", mdlVariable.cn, mdlVariable.g_Tran)
                     With ds.Tables(0)
                         If .Rows.Count > 0 Then
                             Sumar_Valor_Anterior(.Rows(0))
                         End If
                     End With
                 Else
-                    ds = f_dsDataSet("SELECT * FROM contabilidad WHERE cod_cue_niif ='" & f_strLiteral(dgv.Rows(i).Cells("codigo").Value) & "'", "t", mdlVariable.cn, mdlVariable.g_Tran)
+                    ds = f_dsDataSet("SELECT * FROM contabilidad WHERE cod_cue_niif ='" & f_strLiteral(dgv.Rows(i).Cells("codigo").Value) & "' AND anno_con=" & mdlVariable.g_intAñoActual, "t", mdlVariable.cn, mdlVariable.g_Tran)
                     With ds.Tables(0)
                         If .Rows.Count > 0 Then
                             Sumar_Valor_Anterior(.Rows(0))
@@ -87,10 +89,10 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
             System.Windows.Forms.Application.DoEvents()
             With ds.Tables(0)
                 If .Rows.Count > 0 Then
-                    s = "UPDATE contabilidad SET deb_0_niif = deb_0_niif + " & Str(drContabilidad("Deb_0_niif")) & ", cre_0_niif = cre_0_niif + " & Str(drContabilidad("Cre_0_niif")) & ", sal_0_niif = sal_0_niif + " & Str(drContabilidad("sal_0_niif")) & " WHERE cod_cue_niif ='" & drContabilidad("cod_cue") & "' AND " _
+                    s = "UPDATE contabilidad SET deb_0_niif = deb_0_niif + " & Str(drContabilidad("Deb_0_niif")) & ", cre_0_niif = cre_0_niif + " & Str(drContabilidad("Cre_0_niif")) & ", sal_0_niif = sal_0_niif + " & Str(drContabilidad("sal_0_niif")) & " WHERE cod_cue_niif ='" & drContabilidad("cod_cue_niif") & "' AND " _
                         & "cod_ter =''"
                     f_intSQL(s, mdlVariable.cn, mdlVariable.g_Tran)
-                    s = "UPDATE contabilidad_niif SET deb_0_niif = deb_0_niif + " & Str(drContabilidad("Deb_0_niif")) & ", cre_0_niif = cre_0_niif + " & Str(drContabilidad("Cre_0_niif")) & ", sal_0_niif = sal_0_niif + " & Str(drContabilidad("sal_0_niif")) & " WHERE cod_cue ='" & drContabilidad("cod_cue") & "' AND " _
+                    s = "UPDATE contabilidad_niif SET deb_0_niif = deb_0_niif + " & Str(drContabilidad("Deb_0_niif")) & ", cre_0_niif = cre_0_niif + " & Str(drContabilidad("Cre_0_niif")) & ", sal_0_niif = sal_0_niif + " & Str(drContabilidad("sal_0_niif")) & " WHERE cod_cue ='" & drContabilidad("cod_cue_niif") & "' AND " _
                         & "cod_ter =''"
                     f_intSQL(s, mdlVariable.cn, mdlVariable.g_Tran)
                     strCodigo = .Rows(0).Item("cod_depende_niif")
