@@ -11,7 +11,7 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
 
         ds = SqlS.f_dsDataSet("SELECT * FROM Contabilidad WHERE cod_cue_niif='" & TextoSql(dgv.Rows(intIndice).Cells("codigo").Value) & "' AND anno_con=" & g_intAñoActual & ";", "t", cn, g_Tran)
 
-        If ds.Tables(0).Rows.Count > 1 Then
+        If ds.Tables(0).Rows.Count > 0 Then
 
             For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
 
