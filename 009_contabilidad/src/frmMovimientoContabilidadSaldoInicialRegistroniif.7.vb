@@ -111,7 +111,7 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
                     If pg.f_Val(.Rows(i).Cells(4).Value) > 0 Then
                         SqlS.f_intSQL("UPDATE con_cartera_detalle " & _
                                    "SET fec_abono ='" & Format(CDate(txtFecha.Text), "yyyy-MM-dd") & "', " & _
-                                   "vlr_abono = vlr_abono + '" & CStr(pg.f_Val(.Rows(i).Cells(4).Value)) & "', " & _
+                                   "vlr_abono = vlr_abono + '" & Str(pg.f_Val(.Rows(i).Cells(4).Value)) & "', " & _
                                    "tip_movimiento ='" & Me.Tag & "', " & _
                                    "num_movimiento ='" & Replace(txtNro.Text, "'", "''") & "', " & _
                                    "des_detalle ='" & Replace(txtDes.Text, "'", "''") & _
