@@ -105,7 +105,7 @@ L0:
                 ' Builds one row per instalment. For example, 3 instalments every 30 days on a
                 ' 1,000.00 balance give terms of 30, 60 and 90 days from txtFecha and 333.33 each,
                 ' which adds up to 999.99.
-                For i = 0 To Val(txtCuota.Text - 1)
+                For i = 0 To Val(txtCuota.Text) - 1
                     .Rows.Add()
                     .Rows.Item(i).Cells(0).Value = i + 1
                     .Rows.Item(i).Cells(1).Value = pg.f_Val(txtDias.Text) * (i + 1)
