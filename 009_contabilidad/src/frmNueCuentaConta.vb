@@ -87,18 +87,17 @@ Public Class frmNueCuentaConta
             MsgBox("Debe ingrese el nombre de la cuenta contable.", MsgBoxStyle.Information, g_strApp)
             Exit Sub
         End If
-        ' The table checked here is chosen by rbtsi (Ajuste para NIIF), while the INSERT below
-        ' picks its table from rbtsi1. Together these two radio groups decide whether the check
-        ' and the insert look at the same table. txtAux3 is never part of the code checked or
+        ' The table checked here is chosen by rbtsi1, as for the INSERT below, so the check and
+        ' the insert look at the same table. txtAux3 is the last segment of the code checked and
         ' saved.
-        If rbtsi.Checked = True Then
+        If rbtsi1.Checked = False Then
             ' Single quotes are doubled so the code stays inside the SQL literal.
-            If f_blnEncontrado("contabilidad_niif", "cod_cue='" & Replace(Trim(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text), "'", "''") & "' and anno_con='" & g_intAñoActual & "' ", "cod_cue, anno_con", g_strConexion) = True Then
+            If f_blnEncontrado("contabilidad_niif", "cod_cue='" & Replace(Trim(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text & txtAux3.Text), "'", "''") & "' and anno_con='" & g_intAñoActual & "' ", "cod_cue, anno_con", g_strConexion) = True Then
                 MsgBox("El código contable a ingresar ya se encuentra registrado.", MsgBoxStyle.Information, g_strApp)
                 Exit Sub
             End If
         Else
-            If f_blnEncontrado("contabilidad", "cod_cue='" & Replace(Trim(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text), "'", "''") & "' and anno_con='" & g_intAñoActual & "' ", "cod_cue, anno_con", g_strConexion) = True Then
+            If f_blnEncontrado("contabilidad", "cod_cue='" & Replace(Trim(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text & txtAux3.Text), "'", "''") & "' and anno_con='" & g_intAñoActual & "' ", "cod_cue, anno_con", g_strConexion) = True Then
                 MsgBox("El código contable a ingresar ya se encuentra registrado.", MsgBoxStyle.Information, g_strApp)
                 Exit Sub
             End If
@@ -138,11 +137,11 @@ Public Class frmNueCuentaConta
             ' A new account starts with zero debit, credit and opening balance. With chkMovimiento
             ' checked it is saved as rec_mov "S" and tip_cuenta "A"; otherwise as "N" and "M".
             ' Level and parent come from the last name Leave, not from the code length.
-            f_intSQL(("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, nom_cue, nom_cue_niif, rec_mov, aux_ter, pid_ter, nat_cue, cod_ter, tip_cuenta, niv_cuenta, deb_0, cre_0, sal_corriente, pid_costo, niif, tradicional, sal_0) VALUES('" & g_intAñoActual & "','" & Replace(Trim(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text), "'", "''") & "','" & Replace(strCodigoDepende, "'", "''") & "','" & Replace(strNombreCuenta, "'", "''") & "','" & Replace(strNombreCuentaniif, "'", "''") & "','" & IIf(Me.chkMovimiento.CheckState = CheckState.Checked, "S", "N") & "','" & "N" & "','" & "N" & "','" & strNaturaleza & "','" & "" & "','" & IIf(Me.chkMovimiento.CheckState = CheckState.Checked, "A", "M") & "','" & lngNivel & "','" & "0" & "','" & "0" & "','" & "S" & "','" & "N" & "','" & strNIIF & "','" & strTRADICIONAL & "','" & "0" & "');"), cn, g_Tran)
+            f_intSQL(("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, nom_cue, nom_cue_niif, rec_mov, aux_ter, pid_ter, nat_cue, cod_ter, tip_cuenta, niv_cuenta, deb_0, cre_0, sal_corriente, pid_costo, niif, tradicional, sal_0) VALUES('" & g_intAñoActual & "','" & Replace(Trim(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text & txtAux3.Text), "'", "''") & "','" & Replace(strCodigoDepende, "'", "''") & "','" & Replace(strNombreCuenta, "'", "''") & "','" & Replace(strNombreCuentaniif, "'", "''") & "','" & IIf(Me.chkMovimiento.CheckState = CheckState.Checked, "S", "N") & "','" & "N" & "','" & "N" & "','" & strNaturaleza & "','" & "" & "','" & IIf(Me.chkMovimiento.CheckState = CheckState.Checked, "A", "M") & "','" & lngNivel & "','" & "0" & "','" & "0" & "','" & "S" & "','" & "N" & "','" & strNIIF & "','" & strTRADICIONAL & "','" & "0" & "');"), cn, g_Tran)
         Else
             ' The NIIF table takes two extra zero columns, cre_0_niif and sal_0_niif.
             ' strNombreCuenta fills both name columns.
-            f_intSQL(("INSERT INTO contabilidad_niif (anno_con, cod_cue, cod_depende, nom_cue, nom_cue_niif, rec_mov, aux_ter, pid_ter, nat_cue, cod_ter, tip_cuenta, niv_cuenta, deb_0, cre_0, sal_corriente, pid_costo, niif, tradicional, cre_0_niif, sal_0_niif, sal_0) VALUES('" & g_intAñoActual & "','" & Replace(Trim(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text), "'", "''") & "','" & Replace(strCodigoDepende, "'", "''") & "','" & Replace(strNombreCuenta, "'", "''") & "','" & Replace(strNombreCuenta, "'", "''") & "','" & IIf(Me.chkMovimiento.CheckState = CheckState.Checked, "S", "N") & "','" & "N" & "','" & "N" & "','" & strNaturaleza & "','" & "" & "','" & IIf(Me.chkMovimiento.CheckState = CheckState.Checked, "A", "M") & "','" & lngNivel & "','" & "0" & "','" & "0" & "','" & "S" & "','" & "N" & "','" & strNIIF & "','" & strTRADICIONAL & "','" & "0" & "','" & "0" & "','" & "0" & "');"), cn, g_Tran)
+            f_intSQL(("INSERT INTO contabilidad_niif (anno_con, cod_cue, cod_depende, nom_cue, nom_cue_niif, rec_mov, aux_ter, pid_ter, nat_cue, cod_ter, tip_cuenta, niv_cuenta, deb_0, cre_0, sal_corriente, pid_costo, niif, tradicional, cre_0_niif, sal_0_niif, sal_0) VALUES('" & g_intAñoActual & "','" & Replace(Trim(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text & txtAux3.Text), "'", "''") & "','" & Replace(strCodigoDepende, "'", "''") & "','" & Replace(strNombreCuenta, "'", "''") & "','" & Replace(strNombreCuenta, "'", "''") & "','" & IIf(Me.chkMovimiento.CheckState = CheckState.Checked, "S", "N") & "','" & "N" & "','" & "N" & "','" & strNaturaleza & "','" & "" & "','" & IIf(Me.chkMovimiento.CheckState = CheckState.Checked, "A", "M") & "','" & lngNivel & "','" & "0" & "','" & "0" & "','" & "S" & "','" & "N" & "','" & strNIIF & "','" & strTRADICIONAL & "','" & "0" & "','" & "0" & "','" & "0" & "');"), cn, g_Tran)
         End If
         Cursor.Current = Cursors.Arrow
         g_Tran.Commit()
@@ -360,10 +359,9 @@ L0:     Dim strError As String = ""
         If txtGru.Text = "" Then
             Exit Sub
         End If
-        ' CONTABILIDAD is read only when rbtsi1 and rbtno are both checked. With Ajuste para NIIF
-        ' on, the lookup goes to CONTABILIDAD_NIIF even if rbtsi1 is checked. txtCla_Leave uses
-        ' rbtsi1 alone.
-        If rbtsi1.Checked = True And rbtno.Checked = True Then
+        ' CONTABILIDAD is read when rbtsi1 is checked, as in txtCla_Leave and the INSERT;
+        ' otherwise the lookup goes to CONTABILIDAD_NIIF.
+        If rbtsi1.Checked = True Then
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
         Else
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD_NIIF WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
@@ -414,7 +412,7 @@ L0:     Dim strError As String = ""
         ' queried prefix and the text later joined into the code then match. From this level on,
         ' each segment adds two characters to the code length.
         txtCue.Text = f_strCompletarCeros(txtCue.Text, 2)
-        If rbtsi1.Checked = True And rbtno.Checked = True Then
+        If rbtsi1.Checked = True Then
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
         Else
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD_NIIF WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
@@ -462,7 +460,7 @@ L0:     Dim strError As String = ""
             Exit Sub
         End If
         txtSub.Text = f_strCompletarCeros(txtSub.Text, 2)
-        If rbtsi1.Checked = True And rbtno.Checked = True Then
+        If rbtsi1.Checked = True Then
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
         Else
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD_NIIF WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
@@ -511,7 +509,7 @@ L0:     Dim strError As String = ""
         End If
         txtAux.Text = f_strCompletarCeros(txtAux.Text, 2)
 
-        If rbtsi1.Checked = True And rbtno.Checked = True Then
+        If rbtsi1.Checked = True Then
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
         Else
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD_NIIF WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
@@ -560,7 +558,7 @@ L0:     Dim strError As String = ""
         End If
         txtAux1.Text = f_strCompletarCeros(txtAux1.Text, 2)
 
-        If rbtsi1.Checked = True And rbtno.Checked = True Then
+        If rbtsi1.Checked = True Then
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text & Me.txtAux1.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
         Else
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD_NIIF WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text & Me.txtAux1.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
@@ -608,7 +606,7 @@ L0:     Dim strError As String = ""
         End If
         txtAux2.Text = f_strCompletarCeros(txtAux2.Text, 2)
 
-        If rbtsi1.Checked = True And rbtno.Checked = True Then
+        If rbtsi1.Checked = True Then
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text & Me.txtAux1.Text & Me.txtAux2.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
         Else
             dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD_NIIF WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text & Me.txtAux1.Text & Me.txtAux2.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
@@ -655,9 +653,12 @@ L0:     Dim strError As String = ""
             Exit Sub
         End If
         txtAux3.Text = f_strCompletarCeros(txtAux3.Text, 2)
-        ' This lookup always reads CONTABILIDAD, whatever the radio buttons say. The code it looks
-        ' up ends at txtAux2.
-        dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text & Me.txtAux1.Text & Me.txtAux2.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
+        ' The table follows rbtsi1, as in the other levels. The code it looks up ends at txtAux3.
+        If rbtsi1.Checked = True Then
+            dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text & Me.txtAux1.Text & Me.txtAux2.Text & Me.txtAux3.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
+        Else
+            dtb = f_dtDataTable("SELECT ANNO_CON, COD_CUE, NOM_CUE, REC_MOV, AUX_TER FROM CONTABILIDAD_NIIF WHERE cod_cue='" & Replace(Me.txtCla.Text & Me.txtGru.Text & Me.txtCue.Text & Me.txtSub.Text & Me.txtAux.Text & Me.txtAux1.Text & Me.txtAux2.Text & Me.txtAux3.Text, "'", "''") & "' AND anno_con=" & g_intAñoActual & ";", g_strConexion)
+        End If
         With dtb
             If .Rows.Count = 0 Then
                 If MsgBox("No existe, desea crearlo?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, My.Application.Info.ProductName) & "" = vbNo Then
