@@ -49,6 +49,7 @@ Public Class frmPeriodoCierreRegistro
                     'La fecha ya existe
                     MsgBox("La fecha inicial ya se encuentra registrada.", MsgBoxStyle.Information, g_strApp)
                     mskFechaInicial.Focus()
+                    g_Tran.Rollback()
                     Exit Sub
                 End If
 
@@ -68,6 +69,7 @@ Public Class frmPeriodoCierreRegistro
         End Select
 
         g_Tran.Commit()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
@@ -84,7 +86,6 @@ Public Class frmPeriodoCierreRegistro
         End If
 
         Guardar_Periodo_Cierre()
-        Me.DialogResult = Windows.Forms.DialogResult.OK
 
 ' Execution also reaches this label after a normal save, because no Exit Sub precedes it; the
 ' rollback runs only when f_blnError returns True.
