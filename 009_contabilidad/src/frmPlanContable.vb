@@ -293,6 +293,7 @@ Public Class frmPlanContable
                 tsb.Image = frmImg.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
 
             Else
 
@@ -329,8 +330,8 @@ Public Class frmPlanContable
             .Visible = False
         End With
 
-        ' This reads the Buscar state from tsb. tsmBuscar_Click points tsb at the Buscar button
-        ' before calling this handler.
+        ' This reads the Buscar state from tsb. VisibleMenu and tsmBuscar_Click point tsb at the
+        ' Buscar button.
         If Not tsb.Checked Then
             With dgvPlanContable
                 .SetBounds(0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height)
@@ -388,6 +389,7 @@ Public Class frmPlanContable
                     .Columns(11).Visible = True
                     .Columns(12).Visible = True
                     .Columns(13).Visible = True
+                    .Columns(3).Visible = True
                     .Columns(8).Visible = False
                     .Columns(9).Visible = False
                     .Columns(10).Visible = False
@@ -535,7 +537,7 @@ L0:
         g_blnEditando = True
 
         pr = f_Permiso("actualizar", 1105, g_strConexion, dgvPlanContable)
-        If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Exit Sub
+        If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoUpdate Then Exit Sub
 
 
         If rbtno.Checked Then
@@ -598,7 +600,7 @@ L0:
         If dgvPlanContable.RowCount = 0 Then Exit Sub
 
         pr = f_Permiso("delete", 1105, g_strConexion, dgvPlanContable)
-        If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Exit Sub
+        If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoDelete Then Exit Sub
 
         If MsgBox("Desea eliminar el registro seleccionado?. ", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MyBase.Text) = MsgBoxResult.No Then
             Exit Sub
