@@ -385,7 +385,7 @@ SinDatos:
 
         Dim Permisos As clsPermiso
         Permisos = f_Permiso("actualizar", 1105, g_strConexion, dgvPlanContable)
-        If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
+        If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoUpdate = False Then 'Verificar si tiene permiso de actualizar
             Exit Sub
         End If
 
@@ -435,9 +435,9 @@ SinDatos:
 
         Dim Permisos As clsPermiso
         Permisos = f_Permiso("delete", 1105, g_strConexion, dgvPlanContable)
-        ' The delete permission is requested, but the check reads PermisoSelect from the returned
+        ' The delete permission is requested, and the check reads PermisoDelete from the returned
         ' flags.
-        If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
+        If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoDelete = False Then 'Verificar si tiene permiso de eliminar
             Exit Sub
         End If
 
@@ -455,7 +455,7 @@ SinDatos:
                 MsgBox("No se puede eliminar, posee subcuentas.", MsgBoxStyle.Information, My.Application.Info.ProductName)
 
                 Exit Sub
-            ElseIf (CDbl(f_Val(Dt.Rows(0)("apr_ini"))) > 0) Or (CDbl(f_Val(Dt.Rows(0)("apr_ini"))) > 0) Then
+            ElseIf (CDbl(f_Val(Dt.Rows(0)("apr_ini"))) > 0) Or (CDbl(f_Val(Dt.Rows(0)("Deb_ini"))) > 0) Or (CDbl(f_Val(Dt.Rows(0)("Cre_ini"))) > 0) Then
                 MsgBox("No se puede eliminar, la cuenta tiene saldo inicial.", MsgBoxStyle.Information, My.Application.Info.ProductName)
                 Exit Sub
             End If
