@@ -154,6 +154,7 @@ Partial Class frmRangos
         '
         Me.Panel2.Controls.Add(Me.Label3)
         Me.Panel2.Controls.Add(Me.rbtno)
+        Me.Panel2.Controls.Add(Me.rbtsi)
         Me.Panel2.Location = New System.Drawing.Point(4, 12)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(53, 19)
@@ -203,7 +204,6 @@ Partial Class frmRangos
         Me.ClientSize = New System.Drawing.Size(220, 184)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.stb)
-        Me.Controls.Add(Me.rbtsi)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.btnCancelar)
         Me.Controls.Add(Me.btnAceptar)
