@@ -184,7 +184,7 @@ Public Class frmRangos
     ''' <summary>
     ''' Rebuilds the shared scratch table CON_AUXILIARES inside one transaction: wipe it, copy the
     ''' movements in the range, then fill the opening balances. Every run replaces what any earlier
-    ''' report left there. On error the rollback happens only when f_blnError returns True.
+    ''' report left there. On error the transaction is rolled back and the error goes to the caller.
     ''' </summary>
     Private Sub Auxiliares()
         On Error GoTo salir
@@ -256,9 +256,9 @@ Public Class frmRangos
         Exit Sub
 salir:
 
-        If f_blnError() = True Then
-            SqlS.DeshacerTransaccion(g_Tran)
-        End If
+        Dim exAuxiliares As Exception = Err.GetException()
+        SqlS.DeshacerTransaccion(g_Tran)
+        Throw exAuxiliares
 
     End Sub
     ''' <summary>
@@ -284,7 +284,7 @@ salir:
                                                                                       "tradicional = '" & "S" & " ' AND " & _
                                                                                       "anno_con ='" & Year(CDate(Me.mskFecIni.Text)) & "'", g_strConexion)
                 Else
-                    dtVariable = SqlS.f_dtDataTable("SELECT * FROM CONTABILIDAD WHERE Cod_Cue ='" & f_strTextoSQL(.Tables(0).Rows(intCont).Item("Cod_Cuenta")) & "' AND " & _
+                    dtVariable = SqlS.f_dtDataTable("SELECT * FROM CONTABILIDAD WHERE cod_cue_niif ='" & f_strTextoSQL(.Tables(0).Rows(intCont).Item("Cod_Cuenta")) & "' AND " & _
                                                                                       "niif = '" & "S" & " ' AND " & _
                                                                                       "anno_con ='" & Year(CDate(Me.mskFecIni.Text)) & "'", g_strConexion)
                 End If
@@ -458,7 +458,7 @@ salir:
                                         "Nit_Ter," & _
                                         "Nom_Ter " & _
                                         "FROM VIEW_CON_ENCABEZADO_DETALLE " & _
-                                        "WHERE Cod_Cue_niif BETWEEN '1105%' AND '1105999999999999' AND Fec_Enc Between '" & f_dtmFecha(mskFecIni.Text) & "' AND '" & f_strFormatoFecha(mskFecFin.Text, "yyyyMMdd") & "' ORDER BY Num_Enc, Fec_Enc", "t", cn, g_Tran)
+                                        "WHERE Cod_Cue_niif BETWEEN '1105%' AND '1105999999999999' AND Fec_Enc Between '" & f_strFormatoFecha(mskFecIni.Text, "yyyyMMdd") & "' AND '" & f_strFormatoFecha(mskFecFin.Text, "yyyyMMdd") & "' ORDER BY Num_Enc, Fec_Enc", "t", cn, g_Tran)
         End If
         ' Same ordering rule as in Auxiliares: the balance step runs inside the open transaction.
         Saldo_Inicial_Auxiliar()
@@ -467,9 +467,9 @@ salir:
         Exit Sub
 salir:
 
-        If f_blnError() = True Then
-            SqlS.DeshacerTransaccion(g_Tran)
-        End If
+        Dim exAuxiliares As Exception = Err.GetException()
+        SqlS.DeshacerTransaccion(g_Tran)
+        Throw exAuxiliares
 
     End Sub
 
@@ -714,7 +714,7 @@ salir:
     ''' </summary>
     Private Sub ImprimirEstadoCajaBancos()
         Dim intCont As Integer
-        Dim sSQL As String = "SELECT * FROM Contabilidad_Aux ORDER BY cod_cue;"
+        Dim sSQL As String = "SELECT * FROM Contabilidad_Aux WHERE anno_con ='" & Year(CDate(Me.mskFecIni.Text)) & "' ORDER BY cod_cue;"
         Dim dtsCuentas As DataSet = SqlS.f_dsDataSet(sSQL, "t", cn, g_Tran)
 
         ' Overwrites g_bytMes with the start month after btnAceptar_Click set it from the end
@@ -732,6 +732,7 @@ salir:
             pgb.Visible = True
             ' Clearing these per account keeps one account's values from carrying into the next.
             For intCont = 0 To .Rows.Count - 1
+                dblSaldos = 0
                 dblDebito = 0
                 dblCredito = 0
                 dblDebitoAnterior = 0
@@ -767,23 +768,27 @@ salir:
                             If Me.rbtno.Checked = True Then
                                 sSQL = "SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                                         "WHERE cod_cue LIKE '" & f_strTextoSQL(.Rows(intCont).Item("cod_cue")) & "%' AND " & _
-                                        "fec_enc <= '" & f_strFormatoFecha(DateAdd("d", -1, mskFecIni.Text), "yyyyMMdd") & "' and " & _
+                                        "fec_enc <= '" & f_strFormatoFecha(DateAdd("d", -1, mskFecIni.Text), "yyyyMMdd") & "' AND " & _
+                                        "YEAR(fec_enc) ='" & Year(CDate(Me.mskFecIni.Text)) & "' and " & _
                                             "tradicional = '" & "S" & "' "
                             Else
                                 sSQL = "SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                                         "WHERE cod_cue_niif LIKE '" & f_strTextoSQL(.Rows(intCont).Item("cod_cue_niif")) & "%' AND " & _
-                                        "fec_enc <= '" & f_strFormatoFecha(DateAdd("d", -1, mskFecIni.Text), "yyyyMMdd") & "' "
+                                        "fec_enc <= '" & f_strFormatoFecha(DateAdd("d", -1, mskFecIni.Text), "yyyyMMdd") & "' AND " & _
+                                        "YEAR(fec_enc) ='" & Year(CDate(Me.mskFecIni.Text)) & "' "
                             End If
                         Else
                             If Me.rbtno.Checked = True Then
                                 sSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                                         "WHERE cod_cue LIKE '" & f_strTextoSQL(.Rows(intCont).Item("cod_cue")) & "%' AND " & _
-                                        "fec_enc <= '" & f_strFormatoFecha(DateAdd("d", -1, mskFecIni.Text), "yyyyMMdd") & "' and " & _
+                                        "fec_enc <= '" & f_strFormatoFecha(DateAdd("d", -1, mskFecIni.Text), "yyyyMMdd") & "' AND " & _
+                                        "YEAR(fec_enc) ='" & Year(CDate(Me.mskFecIni.Text)) & "' and " & _
                                              "tradicional = '" & "S" & "' GROUP BY cod_cue"
                             Else
                                 sSQL = "SELECT cod_cue_niif, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                                         "WHERE cod_cue_niif LIKE '" & f_strTextoSQL(.Rows(intCont).Item("cod_cue_niif")) & "%' AND " & _
-                                        "fec_enc <= '" & f_strFormatoFecha(DateAdd("d", -1, mskFecIni.Text), "yyyyMMdd") & "' " & _
+                                        "fec_enc <= '" & f_strFormatoFecha(DateAdd("d", -1, mskFecIni.Text), "yyyyMMdd") & "' AND " & _
+                                        "YEAR(fec_enc) ='" & Year(CDate(Me.mskFecIni.Text)) & "' " & _
                                              "GROUP BY cod_cue_niif"
                             End If
                         End If
@@ -837,7 +842,8 @@ salir:
                                 sSQL = "SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
                                                        "WHERE cod_cue LIKE '" & f_strTextoSQL(.Rows(intCont).Item("cod_cue")) & "%' AND " & _
                                                         "fec_enc BETWEEN '" & f_strFormatoFecha(mskFecIni.Text, "yyyyMMdd") & "' AND '" & _
-                                                        f_strFormatoFecha(mskFecFin.Text, "yyyyMMdd") & "' "
+                                                        f_strFormatoFecha(mskFecFin.Text, "yyyyMMdd") & "' and " & _
+                                                        "tradicional = '" & "S" & "' "
                             End If
                         Else
                             sSQL = "SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
