@@ -47,7 +47,7 @@ Public Class frmRangosListado
             Exit Sub
         End If
 
-        If cboCom.SelectedIndex <> 0 Then
+        If cboCom.SelectedIndex > 0 Then
             ' BETWEEN includes both end dates; a chosen type adds a COD_TMC match.
             strFiltro = "WHERE FEC_ENC BETWEEN '" & _
                       f_strFormatoFecha(mskFecIni.Text, "yyyyMMdd") & _
