@@ -53,7 +53,7 @@ Public Class frmRangosMovCuenta
                 txtTFin.Focus()
                 Exit Sub
             End If
-            If cboCom.SelectedIndex <> 0 Then
+            If cboCom.SelectedIndex > 0 Then
                 ' NO filters on COD_CUE and keeps only rows with tradicional = 'S'; SI filters on
                 ' COD_CUE_niif with no tradicional condition. rbtno starts checked.
                 If rbtno.Checked = True Then
