@@ -120,7 +120,7 @@ Public Class frmRetencionFuenteRegistro
         ElseIf txtCue.TextLength = 0 Then
             MsgBox("Digite el código de la cuenta contable.", vbInformation, g_strApp)
             txtCue.Focus()
-        ElseIf txtPBas.TextLength <= 0 Then
+        ElseIf f_Val(txtPBas.Text) <= 0 Then
             MsgBox("El porcentaje debe ser mayor que cero (ø).", vbInformation, g_strApp)
             txtPBas.Focus()
         ElseIf f_Val(txtPApl.Text) <= 0 Then
