@@ -315,17 +315,17 @@ Public Class frmSaldosContabilidad
                 .Item("saldo", 11).Value = FormatNumber(f_Val(.Item("saldo", 10).Value) + f_Val(.Item("debito", 11).Value) - f_Val(.Item("credito", 11).Value), , -2, , -2)
             Else
                 .Item("saldo", 0).Value = FormatNumber(f_Val(txtSalIni.Text) + f_Val(dgvMovimiento.Item("credito", 0).Value) - f_Val(dgvMovimiento.Item("debito", 0).Value), , -2, , -2)
-                .Item("saldo", 1).Value = FormatNumber(f_Val(.Item("saldo", 0).Value) + f_Val(.Item("credito", 1).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 1).Value))
-                .Item("saldo", 2).Value = FormatNumber(f_Val(.Item("saldo", 1).Value) + f_Val(.Item("credito", 2).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 2).Value))
-                .Item("saldo", 3).Value = FormatNumber(f_Val(.Item("saldo", 2).Value) + f_Val(.Item("credito", 3).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 3).Value))
-                .Item("saldo", 4).Value = FormatNumber(f_Val(.Item("saldo", 3).Value) + f_Val(.Item("credito", 4).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 4).Value))
-                .Item("saldo", 5).Value = FormatNumber(f_Val(.Item("saldo", 4).Value) + f_Val(.Item("credito", 5).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 5).Value))
-                .Item("saldo", 6).Value = FormatNumber(f_Val(.Item("saldo", 5).Value) + f_Val(.Item("credito", 6).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 6).Value))
-                .Item("saldo", 7).Value = FormatNumber(f_Val(.Item("saldo", 6).Value) + f_Val(.Item("credito", 7).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 7).Value))
-                .Item("saldo", 8).Value = FormatNumber(f_Val(.Item("saldo", 7).Value) + f_Val(.Item("credito", 8).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 8).Value))
-                .Item("saldo", 9).Value = FormatNumber(f_Val(.Item("saldo", 8).Value) + f_Val(.Item("credito", 9).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 9).Value))
-                .Item("saldo", 10).Value = FormatNumber(f_Val(.Item("saldo", 9).Value) + f_Val(.Item("credito", 10).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 10).Value))
-                .Item("saldo", 11).Value = FormatNumber(f_Val(.Item("saldo", 10).Value) + f_Val(.Item("credito", 11).Value), , -2, , -2) - f_Val(f_dblNulo(.Item("debito", 11).Value))
+                .Item("saldo", 1).Value = FormatNumber(f_Val(.Item("saldo", 0).Value) + f_Val(.Item("credito", 1).Value) - f_Val(.Item("debito", 1).Value), , -2, , -2)
+                .Item("saldo", 2).Value = FormatNumber(f_Val(.Item("saldo", 1).Value) + f_Val(.Item("credito", 2).Value) - f_Val(.Item("debito", 2).Value), , -2, , -2)
+                .Item("saldo", 3).Value = FormatNumber(f_Val(.Item("saldo", 2).Value) + f_Val(.Item("credito", 3).Value) - f_Val(.Item("debito", 3).Value), , -2, , -2)
+                .Item("saldo", 4).Value = FormatNumber(f_Val(.Item("saldo", 3).Value) + f_Val(.Item("credito", 4).Value) - f_Val(.Item("debito", 4).Value), , -2, , -2)
+                .Item("saldo", 5).Value = FormatNumber(f_Val(.Item("saldo", 4).Value) + f_Val(.Item("credito", 5).Value) - f_Val(.Item("debito", 5).Value), , -2, , -2)
+                .Item("saldo", 6).Value = FormatNumber(f_Val(.Item("saldo", 5).Value) + f_Val(.Item("credito", 6).Value) - f_Val(.Item("debito", 6).Value), , -2, , -2)
+                .Item("saldo", 7).Value = FormatNumber(f_Val(.Item("saldo", 6).Value) + f_Val(.Item("credito", 7).Value) - f_Val(.Item("debito", 7).Value), , -2, , -2)
+                .Item("saldo", 8).Value = FormatNumber(f_Val(.Item("saldo", 7).Value) + f_Val(.Item("credito", 8).Value) - f_Val(.Item("debito", 8).Value), , -2, , -2)
+                .Item("saldo", 9).Value = FormatNumber(f_Val(.Item("saldo", 8).Value) + f_Val(.Item("credito", 9).Value) - f_Val(.Item("debito", 9).Value), , -2, , -2)
+                .Item("saldo", 10).Value = FormatNumber(f_Val(.Item("saldo", 9).Value) + f_Val(.Item("credito", 10).Value) - f_Val(.Item("debito", 10).Value), , -2, , -2)
+                .Item("saldo", 11).Value = FormatNumber(f_Val(.Item("saldo", 10).Value) + f_Val(.Item("credito", 11).Value) - f_Val(.Item("debito", 11).Value), , -2, , -2)
 
             End If
         End With
