@@ -102,10 +102,10 @@ Public Class frmSaldosPresupuesto
         Else
             dblCredito = dt.Rows(0).Item("credito")
         End If
-        ' Both natures use the same formula, apr_ini + changes − expenses. For example, 1,000 +
-        ' 300 − 200 = 1,100.
+        ' Nature "D" uses apr_ini − expenses − changes, matching the monthly balance. Other natures
+        ' use apr_ini + changes − expenses. For example, 1,000 + 300 − 200 = 1,100.
         If frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("nat_cue").Value = "D" Then
-            txtSalAct.Text = FormatNumber(pg.f_Val(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("apr_ini").Value) + dblCredito - dblDebito)
+            txtSalAct.Text = FormatNumber(pg.f_Val(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("apr_ini").Value) - dblDebito - dblCredito)
         Else
             txtSalAct.Text = FormatNumber(pg.f_Val(frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("apr_ini").Value) + dblCredito - dblDebito)
         End If
@@ -179,10 +179,10 @@ Public Class frmSaldosPresupuesto
         For i = 0 To dt.Rows.Count - 1
             ' The month number from the query is used as the row index (month 3 goes to row 2), so
             ' the 12 rows from LLenarMes must already exist. When a query groups by code and
-            ' month, several rows can share a month, and each later one overwrites that month's
+            ' month, several rows can share a month, and each one is added to that month's
             ' cells.
-            dgvMovimiento.Item("debito", dt.Rows(i).Item("mes") - 1).Value = FormatNumber(pg.f_dblNulo(dt.Rows(i).Item("debito")))
-            dgvMovimiento.Item("credito", dt.Rows(i).Item("mes") - 1).Value = FormatNumber(pg.f_dblNulo(dt.Rows(i).Item("credito")))
+            dgvMovimiento.Item("debito", dt.Rows(i).Item("mes") - 1).Value = FormatNumber(pg.f_Val(dgvMovimiento.Item("debito", dt.Rows(i).Item("mes") - 1).Value) + pg.f_dblNulo(dt.Rows(i).Item("debito")))
+            dgvMovimiento.Item("credito", dt.Rows(i).Item("mes") - 1).Value = FormatNumber(pg.f_Val(dgvMovimiento.Item("credito", dt.Rows(i).Item("mes") - 1).Value) + pg.f_dblNulo(dt.Rows(i).Item("credito")))
         Next
         With dgvMovimiento
             If frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("nat_cue").Value = "D" Then
@@ -205,17 +205,17 @@ Public Class frmSaldosPresupuesto
                 ' Other natures run the balance as previous plus changes minus expenses. For
                 ' example, 1,000.00 + 50.00 − 200.00 gives 850.00 for January.
                 .Item("saldo", 0).Value = FormatNumber(pg.f_Val(txtSalIni.Text) + pg.f_Val(.Item("credito", 0).Value) - pg.f_Val(.Item("debito", 0).Value))
-                .Item("saldo", 1).Value = FormatNumber(pg.f_Val(.Item("saldo", 0).Value) + pg.f_Val(.Item("credito", 1).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 1).Value))
-                .Item("saldo", 2).Value = FormatNumber(pg.f_Val(.Item("saldo", 1).Value) + pg.f_Val(.Item("credito", 2).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 2).Value))
-                .Item("saldo", 3).Value = FormatNumber(pg.f_Val(.Item("saldo", 2).Value) + pg.f_Val(.Item("credito", 3).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 3).Value))
-                .Item("saldo", 4).Value = FormatNumber(pg.f_Val(.Item("saldo", 3).Value) + pg.f_Val(.Item("credito", 4).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 4).Value))
-                .Item("saldo", 5).Value = FormatNumber(pg.f_Val(.Item("saldo", 4).Value) + pg.f_Val(.Item("credito", 5).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 5).Value))
-                .Item("saldo", 6).Value = FormatNumber(pg.f_Val(.Item("saldo", 5).Value) + pg.f_Val(.Item("credito", 6).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 6).Value))
-                .Item("saldo", 7).Value = FormatNumber(pg.f_Val(.Item("saldo", 6).Value) + pg.f_Val(.Item("credito", 7).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 7).Value))
-                .Item("saldo", 8).Value = FormatNumber(pg.f_Val(.Item("saldo", 7).Value) + pg.f_Val(.Item("credito", 8).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 8).Value))
-                .Item("saldo", 9).Value = FormatNumber(pg.f_Val(.Item("saldo", 8).Value) + pg.f_Val(.Item("credito", 9).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 9).Value))
-                .Item("saldo", 10).Value = FormatNumber(pg.f_Val(.Item("saldo", 9).Value) + pg.f_Val(.Item("credito", 10).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 10).Value))
-                .Item("saldo", 11).Value = FormatNumber(pg.f_Val(.Item("saldo", 10).Value) + pg.f_Val(.Item("credito", 11).Value)) - pg.f_Val(pg.f_dblNulo(.Item("debito", 11).Value))
+                .Item("saldo", 1).Value = FormatNumber(pg.f_Val(.Item("saldo", 0).Value) + pg.f_Val(.Item("credito", 1).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 1).Value)))
+                .Item("saldo", 2).Value = FormatNumber(pg.f_Val(.Item("saldo", 1).Value) + pg.f_Val(.Item("credito", 2).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 2).Value)))
+                .Item("saldo", 3).Value = FormatNumber(pg.f_Val(.Item("saldo", 2).Value) + pg.f_Val(.Item("credito", 3).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 3).Value)))
+                .Item("saldo", 4).Value = FormatNumber(pg.f_Val(.Item("saldo", 3).Value) + pg.f_Val(.Item("credito", 4).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 4).Value)))
+                .Item("saldo", 5).Value = FormatNumber(pg.f_Val(.Item("saldo", 4).Value) + pg.f_Val(.Item("credito", 5).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 5).Value)))
+                .Item("saldo", 6).Value = FormatNumber(pg.f_Val(.Item("saldo", 5).Value) + pg.f_Val(.Item("credito", 6).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 6).Value)))
+                .Item("saldo", 7).Value = FormatNumber(pg.f_Val(.Item("saldo", 6).Value) + pg.f_Val(.Item("credito", 7).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 7).Value)))
+                .Item("saldo", 8).Value = FormatNumber(pg.f_Val(.Item("saldo", 7).Value) + pg.f_Val(.Item("credito", 8).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 8).Value)))
+                .Item("saldo", 9).Value = FormatNumber(pg.f_Val(.Item("saldo", 8).Value) + pg.f_Val(.Item("credito", 9).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 9).Value)))
+                .Item("saldo", 10).Value = FormatNumber(pg.f_Val(.Item("saldo", 9).Value) + pg.f_Val(.Item("credito", 10).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 10).Value)))
+                .Item("saldo", 11).Value = FormatNumber(pg.f_Val(.Item("saldo", 10).Value) + pg.f_Val(.Item("credito", 11).Value) - pg.f_Val(pg.f_dblNulo(.Item("debito", 11).Value)))
             End If
         End With
         Cursor.Current = Cursors.Arrow
