@@ -114,13 +114,23 @@ Partial Public Class frmSelAnoContraloria
 
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
-                strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " &
-                         "FROM view_con_encabezado_detalle " &
-                         "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " &
-                                "AND extract (MONTH from fec_enc) BETWEEN '1' AND '12' " &
-                                "AND cod_cue BETWEEN '1' AND '399999999999' " &
-                         "GROUP BY cod_cue, cod_ter " &
-                         "ORDER BY cod_cue"
+                If rbtno.Checked = True Then
+                    strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " &
+                             "FROM view_con_encabezado_detalle " &
+                             "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " &
+                                    "AND extract (MONTH from fec_enc) BETWEEN '1' AND '12' " &
+                                    "AND cod_cue BETWEEN '1' AND '399999999999' " &
+                             "GROUP BY cod_cue, cod_ter " &
+                             "ORDER BY cod_cue"
+                Else
+                    strSQL = "SELECT cod_cue_niif, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " &
+                             "FROM view_con_encabezado_detalle " &
+                             "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " &
+                                    "AND extract (MONTH from fec_enc) BETWEEN '1' AND '12' " &
+                                    "AND cod_cue_niif BETWEEN '1' AND '399999999999' " &
+                             "GROUP BY cod_cue_niif, cod_ter " &
+                             "ORDER BY cod_cue_niif"
+                End If
 
             End If
 
@@ -157,13 +167,23 @@ Partial Public Class frmSelAnoContraloria
 
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
-                strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
-                         "FROM view_con_encabezado_detalle " & _
-                         "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " & _
-                                "AND extract (MONTH from fec_enc) <'" & dblMesInicio & "' " & _
-                                "AND cod_tmc <> 'CCA' " & _
-                         "GROUP BY cod_cue, cod_ter " & _
-                         "ORDER BY cod_cue"
+                If rbtno.Checked = True Then
+                    strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
+                             "FROM view_con_encabezado_detalle " & _
+                             "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " & _
+                                    "AND extract (MONTH from fec_enc) <'" & dblMesInicio & "' " & _
+                                    "AND cod_tmc <> 'CCA' " & _
+                             "GROUP BY cod_cue, cod_ter " & _
+                             "ORDER BY cod_cue"
+                Else
+                    strSQL = "SELECT cod_cue_niif, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
+                             "FROM view_con_encabezado_detalle " & _
+                             "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " & _
+                                    "AND extract (MONTH from fec_enc) <'" & dblMesInicio & "' " & _
+                                    "AND cod_tmc <> 'CCA' " & _
+                             "GROUP BY cod_cue_niif, cod_ter " & _
+                             "ORDER BY cod_cue_niif"
+                End If
 
             End If
 
@@ -239,13 +259,23 @@ Partial Public Class frmSelAnoContraloria
 
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
-                strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " &
-                         "FROM view_con_encabezado_detalle " &
-                         "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " &
-                                "AND extract (MONTH from fec_enc) BETWEEN '1'  AND '12' " &
-                                "AND cod_cue BETWEEN '4' AND '599999999999' " &
-                         "GROUP BY cod_cue, cod_ter " &
-                         "ORDER BY cod_cue"
+                If rbtno.Checked = True Then
+                    strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " &
+                             "FROM view_con_encabezado_detalle " &
+                             "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " &
+                                    "AND extract (MONTH from fec_enc) BETWEEN '1'  AND '12' " &
+                                    "AND cod_cue BETWEEN '4' AND '599999999999' " &
+                             "GROUP BY cod_cue, cod_ter " &
+                             "ORDER BY cod_cue"
+                Else
+                    strSQL = "SELECT cod_cue_niif, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " &
+                             "FROM view_con_encabezado_detalle " &
+                             "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " &
+                                    "AND extract (MONTH from fec_enc) BETWEEN '1'  AND '12' " &
+                                    "AND cod_cue_niif BETWEEN '4' AND '599999999999' " &
+                             "GROUP BY cod_cue_niif, cod_ter " &
+                             "ORDER BY cod_cue_niif"
+                End If
 
             End If
         Else
@@ -279,13 +309,23 @@ Partial Public Class frmSelAnoContraloria
 
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
 
-                strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
-                         "FROM view_con_encabezado_detalle " & _
-                         "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " & _
-                                "AND extract (MONTH from fec_enc) BETWEEN '" & dblMesInicio & "' AND '" & dblMesFinal & "' " & _
-                                "AND cod_tmc <> 'CCA' " & _
-                         "GROUP BY cod_cue, cod_ter " & _
-                         "ORDER BY cod_cue"
+                If rbtno.Checked = True Then
+                    strSQL = "SELECT cod_cue, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
+                             "FROM view_con_encabezado_detalle " & _
+                             "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " & _
+                                    "AND extract (MONTH from fec_enc) BETWEEN '" & dblMesInicio & "' AND '" & dblMesFinal & "' " & _
+                                    "AND cod_tmc <> 'CCA' " & _
+                             "GROUP BY cod_cue, cod_ter " & _
+                             "ORDER BY cod_cue"
+                Else
+                    strSQL = "SELECT cod_cue_niif, cod_ter, SUM(deb_det) AS debito, SUM(cre_det) AS credito " & _
+                             "FROM view_con_encabezado_detalle " & _
+                             "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' " & _
+                                    "AND extract (MONTH from fec_enc) BETWEEN '" & dblMesInicio & "' AND '" & dblMesFinal & "' " & _
+                                    "AND cod_tmc <> 'CCA' " & _
+                             "GROUP BY cod_cue_niif, cod_ter " & _
+                             "ORDER BY cod_cue_niif"
+                End If
 
             End If
 
