@@ -51,9 +51,15 @@ Partial Public Class frmSelAnoContraloria
                 End If
 
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
+                If rbtno.Checked Then
                 strq = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
                           & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '1' AND '12' AND cod_cue BETWEEN '1' AND '399999999999' " _
                                  & "GROUP BY cod_cue ORDER BY cod_cue"
+                Else
+                    strq = "SELECT cod_cue_niif, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
+                          & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '1' AND '12' AND cod_cue_niif BETWEEN '1' AND '399999999999' and niif = 'S' " _
+                                 & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
+                End If
             End If
         Else
             If g_strTipoServidor = "SQL SERVER" Then
@@ -71,9 +77,15 @@ Partial Public Class frmSelAnoContraloria
                 End If
 
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
+                If rbtno.Checked Then
                 strq = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
                      & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) <'" & CStr(dblMesInicio) & "' AND cod_tmc <> 'CCA' " _
                         & "GROUP BY cod_cue ORDER BY cod_cue"
+                Else
+                    strq = "SELECT cod_cue_niif, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
+                     & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) <'" & CStr(dblMesInicio) & "' AND cod_tmc <> 'ICC' and niif = 'S' " _
+                        & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
+                End If
             End If
         End If
 
@@ -155,13 +167,19 @@ Partial Public Class frmSelAnoContraloria
                      & "GROUP BY cod_cue ORDER BY cod_cue"
                 Else
                     strq = "SELECT cod_cue_niif, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
-                    & "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) BETWEEN '1'  AND '12' AND cod_cue BETWEEN '4' AND '599999999999' and niif = 'S' " _
+                    & "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) BETWEEN '1'  AND '12' AND cod_cue_niif BETWEEN '4' AND '599999999999' and niif = 'S' " _
                      & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
+                If rbtno.Checked Then
                 strq = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
                           & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '1'  AND '12' AND cod_cue BETWEEN '4' AND '599999999999' " _
                                  & "GROUP BY cod_cue ORDER BY cod_cue"
+                Else
+                    strq = "SELECT cod_cue_niif, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
+                          & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '1'  AND '12' AND cod_cue_niif BETWEEN '4' AND '599999999999' and niif = 'S' " _
+                                 & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
+                End If
             End If
         Else
             If g_strTipoServidor = "SQL SERVER" Then
@@ -178,9 +196,15 @@ Partial Public Class frmSelAnoContraloria
                              & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
+                If rbtno.Checked Then
                 strq = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
                      & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '" & CStr(dblMesInicio) & "' AND '" & CStr(dblMesFinal) & "' AND cod_tmc <> 'CCA' " _
                             & "GROUP BY cod_cue ORDER BY cod_cue"
+                Else
+                    strq = "SELECT cod_cue_niif, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " _
+                     & "WHERE extract (YEAR from fec_enc) ='" & g_intAñoActual & "' AND extract (MONTH from fec_enc) BETWEEN '" & CStr(dblMesInicio) & "' AND '" & CStr(dblMesFinal) & "' AND cod_tmc <> 'ICC' and niif = 'S' " _
+                            & "GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
+                End If
             End If
         End If
 
