@@ -43,7 +43,7 @@ Partial Public Class frmSelAnoContraloria
                 dCredito = 0
 
                 ' Only two-character account codes get Sum_Valor "S".
-                If Len(.Rows(i).Item("Cod_Cue")) = 2 Then
+                If Len(.Rows(i).Item(If(rbtno.Checked, "Cod_Cue", "Cod_Cue_niif"))) = 2 Then
                     strSumaValor = "S"
                 Else
                     strSumaValor = "N"
