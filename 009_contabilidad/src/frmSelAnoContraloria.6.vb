@@ -91,8 +91,8 @@ Partial Public Class frmSelAnoContraloria
         pgb.Visible = True
         If dtbNumeroRegistros.Rows.Count > 0 Then
             For i = 0 To dtbNumeroRegistros.Rows.Count - 1
-                Debug.Print(CStr(dtbNumeroRegistros.Rows(i).Item("cod_cue")))
-                If rbtno.Checked = True Then
+                Debug.Print(CStr(dtbNumeroRegistros.Rows(i).Item(0)))
+                If rbtno.Checked = True Or g_strTipoServidor = "FIREBIRDSQL" Then
                     ' Str always writes a period as the decimal separator, whatever the regional
                     ' settings, and puts a leading space before non-negative values, so 1234.5
                     ' becomes " 1234.5" inside the quotes. UPDATE overwrites the columns, so the
@@ -109,7 +109,7 @@ Partial Public Class frmSelAnoContraloria
                     "tradicional = " & "'" & "S" & "'"
                 End If
                 f_intSQL(strSql, cn, g_Tran)
-                If rbtno.Checked = True Then
+                If rbtno.Checked = True Or g_strTipoServidor = "FIREBIRDSQL" Then
                     strSql = "SELECT * FROM contabilidad_aux WHERE cod_cue =" & "'" & dtbNumeroRegistros.Rows(i).Item("cod_cue") & "'"
                 Else
                     strSql = "SELECT * FROM contabilidad_aux WHERE cod_cue_niif =" & "'" & dtbNumeroRegistros.Rows(i).Item("cod_cue_niif") & "'"
@@ -119,7 +119,7 @@ Partial Public Class frmSelAnoContraloria
                 ' contabilidad_aux.
                 dtsActualizarLlaves = f_dsDataSet(strSql, "t", cn, g_Tran)
                 dtbActualizarLlaves = dtsActualizarLlaves.Tables(0)
-                If rbtno.Checked = True Then
+                If rbtno.Checked = True Or g_strTipoServidor = "FIREBIRDSQL" Then
                     ' Passing the parent code carries this account's prior-period totals up to the
                     ' parent accounts.
                     Sumar_Valor_Anterior(dtbActualizarLlaves.Rows(0).Item("cod_depende"), dtbActualizarLlaves.Rows(0).Item("deb_1"), dtbActualizarLlaves.Rows(0).Item("cre_1"))
@@ -197,7 +197,7 @@ Partial Public Class frmSelAnoContraloria
             pgb.Value = 0
             pgb.Visible = True
             For i = 0 To dtbNumeroRegistros.Rows.Count - 1
-                If rbtno.Checked = True Then
+                If rbtno.Checked = True Or g_strTipoServidor = "FIREBIRDSQL" Then
                     ' The range totals go to deb_2/cre_2, separate from the earlier deb_1/cre_1,
                     ' so each account keeps both periods side by side.
                     strSql = "UPDATE contabilidad_aux SET deb_2 =" & "'" & Str(dtbNumeroRegistros.Rows(i).Item("debito")) & "', " & _
@@ -219,7 +219,7 @@ Partial Public Class frmSelAnoContraloria
                 dtsActualizarLlaves = f_dsDataSet(strSql, "t", cn, g_Tran)
                 dtbActualizarLlaves = dtsActualizarLlaves.Tables(0)
 
-                If rbtno.Checked = True Then
+                If rbtno.Checked = True Or g_strTipoServidor = "FIREBIRDSQL" Then
                     ' This rolls the range totals up to the parent accounts, the same way the
                     ' first pass does for the prior period.
                     Sumar_Valor_Rango_Seleccionado(dtbActualizarLlaves.Rows(0).Item("cod_depende"), dtbActualizarLlaves.Rows(0).Item("deb_2"), dtbActualizarLlaves.Rows(0).Item("cre_2"))
