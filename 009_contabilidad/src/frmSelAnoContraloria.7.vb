@@ -79,15 +79,15 @@ Partial Public Class frmSelAnoContraloria
 
             ' The class total rows set the income, expense and cost figures. Their subaccounts
             ' sort after them, so each inserted subaccount row carries its class totals.
-            If dtbConsecutivo.Rows(i)("Cod_Cue") = "4" Then
+            If dtbConsecutivo.Rows(i)(If(rbtno.Checked, "Cod_Cue", "Cod_Cue_niif")) = "4" Then
                 dblValorMesIngreso = dSaldo
                 dblSaldoIngreso = dSaldos
             End If
-            If dtbConsecutivo.Rows(i)("Cod_Cue") = "5" Then
+            If dtbConsecutivo.Rows(i)(If(rbtno.Checked, "Cod_Cue", "Cod_Cue_niif")) = "5" Then
                 dblValorMesGasto = dSaldo
                 dblSaldoGasto = dSaldos
             End If
-            If dtbConsecutivo.Rows(i)("Cod_Cue") = "6" Then
+            If dtbConsecutivo.Rows(i)(If(rbtno.Checked, "Cod_Cue", "Cod_Cue_niif")) = "6" Then
                 dblValorMesCostos = dSaldo
                 dblSaldoCostos = dSaldos
             End If
