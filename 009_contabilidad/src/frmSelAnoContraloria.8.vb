@@ -17,14 +17,14 @@ Partial Public Class frmSelAnoContraloria
         strSQL = "DELETE FROM CON_CGN_CHIP;"
         SqlS.f_intSQL(strSQL, cn, g_Tran)
 
-        ' Only when the range starts in month 1, cre_0 is negated in contabilidad_aux itself for
-        ' the rows of the chosen standard. The change runs inside g_Tran and is committed along
-        ' with the inserted rows.
+        ' Only when the range starts in month 1, cre_0 (cre_0_niif for NIIF) is negated in
+        ' contabilidad_aux itself for the rows of the chosen standard. The change runs inside
+        ' g_Tran and is committed along with the inserted rows.
         If dblMesInicio = 1 Then
             If rbtno.Checked = True Then
                 SqlS.f_intSQL("UPDATE contabilidad_aux SET cre_0 = cre_0 * -1 WHERE tradicional = 'S' ", cn, g_Tran)
             Else
-                SqlS.f_intSQL("UPDATE contabilidad_aux SET cre_0 = cre_0 * -1 WHERE niif = 'S' ", cn, g_Tran)
+                SqlS.f_intSQL("UPDATE contabilidad_aux SET cre_0_niif = cre_0_niif * -1 WHERE niif = 'S' ", cn, g_Tran)
             End If
 
         End If
@@ -220,7 +220,7 @@ Partial Public Class frmSelAnoContraloria
         Next
         pgb.Visible = False
         tabla = Nothing
-        ' The rows and the sign change on cre_0 are committed before the current/non-current
+        ' The rows and the sign change on cre_0 or cre_0_niif are committed before the current/non-current
         ' adjustments run in a transaction of their own.
         g_Tran.Commit()
         '*******************************************************************************************************
