@@ -213,9 +213,9 @@ Err_Enviar:
 
     Private Sub Enviar()
 
-        ' Each failing statement is skipped and the following ones still run, so later assignments
-        ' and Close still execute after an earlier one fails.
-        On Error Resume Next
+        ' A failing statement stops Enviar and the error goes to the caller's handler, so later
+        ' assignments and Close do not run after an earlier one fails.
+        On Error GoTo 0
 
 
 
