@@ -117,9 +117,9 @@ Public Class frmSeleccionarrevelacion
         Application.DoEvents()
         If DsDepende.Tables(0).Rows.Count > 0 Then
             If rbtno.Checked = True Then
-                strSQL = "UPDATE contabilidad_aux SET deb_2 = deb_2 + " & Str(CStr(strDeb_1)) & ", cre_2 = cre_2 + " & Str(CStr(strCre_1)) & " WHERE cod_cue ='" & f_strLiteral(strCod_Depende) & "' AND tradicional = 'S' AND cod_ter =''"
+                strSQL = "UPDATE contabilidad_aux SET deb_1 = deb_1 + " & Str(CStr(strDeb_1)) & ", cre_1 = cre_1 + " & Str(CStr(strCre_1)) & " WHERE cod_cue ='" & f_strLiteral(strCod_Depende) & "' AND tradicional = 'S' AND cod_ter =''"
             Else
-                strSQL = "UPDATE contabilidad_aux SET deb_2 = deb_2 + " & Str(CStr(strDeb_1)) & ", cre_2 = cre_2 + " & Str(CStr(strCre_1)) & " WHERE cod_cue ='" & f_strLiteral(strCod_Depende) & "' AND niif = 'S' AND cod_ter =''"
+                strSQL = "UPDATE contabilidad_aux SET deb_1 = deb_1 + " & Str(CStr(strDeb_1)) & ", cre_1 = cre_1 + " & Str(CStr(strCre_1)) & " WHERE cod_cue ='" & f_strLiteral(strCod_Depende) & "' AND niif = 'S' AND cod_ter =''"
             End If
             SqlS.f_intSQL(strSQL, cn, g_Tran)
             strCod_Depende_Nuevo = CStr(DsDepende.Tables(0).Rows(0).Item("cod_depende"))
@@ -134,9 +134,9 @@ Public Class frmSeleccionarrevelacion
                 End If
                 DsDepende = SqlS.f_dsDataSet(strSQL, "t", cn, g_Tran)
                 If rbtno.Checked = True Then
-                    strSQL = "UPDATE contabilidad_aux SET deb_2 = deb_2 + " & Str(CStr(strDeb_1)) & ", cre_2 = cre_2 + " & Str(CStr(strCre_1)) & " WHERE cod_cue ='" & f_strLiteral(strCod_Depende_Nuevo) & "' AND tradicional = 'S' AND cod_ter =''"
+                    strSQL = "UPDATE contabilidad_aux SET deb_1 = deb_1 + " & Str(CStr(strDeb_1)) & ", cre_1 = cre_1 + " & Str(CStr(strCre_1)) & " WHERE cod_cue ='" & f_strLiteral(strCod_Depende_Nuevo) & "' AND tradicional = 'S' AND cod_ter =''"
                 Else
-                    strSQL = "UPDATE contabilidad_aux SET deb_2 = deb_2 + " & Str(CStr(strDeb_1)) & ", cre_2 = cre_2 + " & Str(CStr(strCre_1)) & " WHERE cod_cue ='" & f_strLiteral(strCod_Depende_Nuevo) & "' AND niif = 'S' AND cod_ter =''"
+                    strSQL = "UPDATE contabilidad_aux SET deb_1 = deb_1 + " & Str(CStr(strDeb_1)) & ", cre_1 = cre_1 + " & Str(CStr(strCre_1)) & " WHERE cod_cue ='" & f_strLiteral(strCod_Depende_Nuevo) & "' AND niif = 'S' AND cod_ter =''"
                 End If
                 SqlS.f_intSQL(strSQL, cn, g_Tran)
                 strCod_Depende_Nuevo = CStr(DsDepende.Tables(0).Rows(0).Item("cod_depende"))
@@ -1421,6 +1421,7 @@ L0:     If f_blnError() Then
             MsgBox("No hay datos que mostrar.", MsgBoxStyle.Information, g_strApp)
             mdiContabilidad.blnLibDiaMayorizado = False
             pgb.Visible = False
+            g_Tran.Commit()
             Exit Sub
         End If
 
@@ -1494,7 +1495,7 @@ L0:     If f_blnError() Then
             "FROM  dbo.con_revelaciones_niif INNER JOIN " & _
                       "dbo.con_concepto_niif ON dbo.con_revelaciones_niif.cod_concepto = dbo.con_concepto_niif.cod_concepto INNER JOIN " & _
                       "dbo.CON_DETALLE_MOVIMIENTO ON dbo.con_concepto_niif.cod_concepto = dbo.CON_DETALLE_MOVIMIENTO.cod_concepto " & _
-                      "WHERE dbo.con_revelaciones_niif.anno = '" & g_intAñoTrabajo & "' and dbo.con_revelaciones_niif.mostrar = 'S' and dbo.con_revelaciones_niif.cod_tipo = '" & pg.ItemData(cbotipo) & "'"
+                      "WHERE dbo.con_revelaciones_niif.anno = '" & g_intAñoActual & "' and dbo.con_revelaciones_niif.mostrar = 'S' and dbo.con_revelaciones_niif.cod_tipo = '" & pg.ItemData(cbotipo) & "'"
 
         ' Only the first three principal notes fill nota1..3 and codigo1..3. With none, or more
         ' than three, no note formula is set.
