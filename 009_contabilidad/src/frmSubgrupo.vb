@@ -32,7 +32,7 @@ Public Class frmSubgrupo
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
 
-        If f_ActBarraGeneral(f_Permiso("Actualizar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoInsert = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Actualizar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoUpdate = False Then Exit Sub
 
         ' Marks an edit, as opposed to the False set by Nuevo, before the dialog opens.
         g_blnEditando = True
@@ -296,7 +296,7 @@ Err_Rep:
         'Eliminar el registro del d.gb
         If Me.dgvSubgrupo.RowCount = 0 Then Exit Sub
 
-        If f_ActBarraGeneral(f_Permiso("delete", 1105, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoSelect = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("delete", 1105, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoDelete = False Then Exit Sub
 
         'Permiso
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.No Then Exit Sub
