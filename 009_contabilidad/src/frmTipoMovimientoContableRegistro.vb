@@ -79,7 +79,7 @@ Public Class frmTipoMovimientoContableRegistro
             pgb.Value = 40
             Select Case g_blnEditando
                 Case False
-                    f_intSQL("INSERT INTO CON_TIPO_MOVIMIENTO (cod_tmc, nom_tmc, des_tmc, con_tmc) VALUES('" & Replace(txtCod.Text, "'", "''") & "','" & Replace(txtNom.Text, "'", "''") & "','" & Replace(txtDes.Text, "'", "''") & "','" & Replace(txtCon.Text, "'", "''") & "');", cn, g_Tran)
+                    f_intSQL("INSERT INTO CON_TIPO_MOVIMIENTO (cod_tmc, nom_tmc, des_tmc, con_tmc, tradicional, mov_niif, anno) VALUES('" & Replace(txtCod.Text, "'", "''") & "','" & Replace(txtNom.Text, "'", "''") & "','" & Replace(txtDes.Text, "'", "''") & "','" & Replace(txtCon.Text, "'", "''") & "','" & IIf(chktradicional.Checked = True, "S", "N") & "','" & IIf(chkniif.Checked = True, "S", "N") & "'," & g_intAñoTrabajo & ");", cn, g_Tran)
                 Case True
                     ' Only the row of the working year is updated. The flags are stored as 'S' or
                     ' 'N'.
