@@ -103,7 +103,7 @@ Public Class frmbscseleccionar
 
     Private Sub OrdenEgreso()
         With frmgraficasRegistro
-            .txtobjetivo.Text = dgvCentroCosto.Item("nom_objetivo", dgvCentroCosto.CurrentRow.Index).Value
+            .txtobjetivo.Text = dgvCentroCosto.Item("nom_politica_seccion", dgvCentroCosto.CurrentRow.Index).Value
         End With
     End Sub
 
@@ -161,6 +161,8 @@ Public Class frmbscseleccionar
                     OrdenEgreso()
                 Case "comprobante egreso"
                     Egreso()
+                Case "comprobante egreso1"
+                    Egreso1()
                 Case "comprobante factura"
                     factura()
                 Case "Imprimir Orden Ingreso"
@@ -175,9 +177,12 @@ Public Class frmbscseleccionar
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Only the section is checked here.
+        ' The section and the policy are checked here.
         If Me.cbogrupo.Text = "" Then
             MsgBox("Debe seleccinar una seccion.", MsgBoxStyle.Information, My.Application.Info.ProductName)
+
+        ElseIf Me.cbosubprograma.SelectedIndex < 0 Then
+            MsgBox("Debe seleccionar una politica.", MsgBoxStyle.Information, My.Application.Info.ProductName)
 
         Else
             LlenarCentroCosto()
