@@ -183,11 +183,11 @@ L0:     If f_blnError("") Then SqlS.DeshacerTransaccion(g_Tran)
                 ActDes(.txtCodigo, False, Nothing, "Vacio", "Vacio")
                 .txtdepartamento.Text = tblDepartamento.Rows(0)("nom_estrategias").ToString
                 .txtpais.Text = tblDepartamento.Rows(0)("det_estrategias").ToString
-                .cbotactica1.Text = tblDepartamento.Rows(0)("nom_tactica1")
-                .cbotactica2.Text = tblDepartamento.Rows(0)("nom_tactica2")
-                .cbotactica3.Text = tblDepartamento.Rows(0)("nom_tactica3")
-                .cbotactica4.Text = tblDepartamento.Rows(0)("nom_tactica4")
-                .cbotactica5.Text = tblDepartamento.Rows(0)("nom_tactica5")
+                .cbotactica1.Text = tblDepartamento.Rows(0)("nom_tactica1").ToString
+                .cbotactica2.Text = tblDepartamento.Rows(0)("nom_tactica2").ToString
+                .cbotactica3.Text = tblDepartamento.Rows(0)("nom_tactica3").ToString
+                .cbotactica4.Text = tblDepartamento.Rows(0)("nom_tactica4").ToString
+                .cbotactica5.Text = tblDepartamento.Rows(0)("nom_tactica5").ToString
                 ' This is set only when the record was found.
                 g_blnEditando = True
             End If
@@ -199,7 +199,7 @@ L0:     If f_blnError("") Then SqlS.DeshacerTransaccion(g_Tran)
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1106, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1106, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoInsert Then Exit Sub
         ' Cleared before the dialog opens so that it treats the entry as a new record.
         g_blnEditando = False
         frmestrategiasRegistro.ShowDialog()
