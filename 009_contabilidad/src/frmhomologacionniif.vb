@@ -171,6 +171,9 @@ llenar_lnx:
         Me.Close()
         Exit Sub
 grabar_lnx:
+        Me.ControlBox = True
+        btnAceptar.Enabled = True
+        btnCancelar.Enabled = True
         Dim strError As String = ""
         ' The rollback runs only when pg.f_blnError returns True.
         If pg.f_blnError(strError) = True Then
@@ -229,6 +232,10 @@ grabar_lnx:
     Private Sub dgvEstadoChip_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgvEstadoChip.CellBeginEdit
         ' Records the column so KeyPress and CellEndEdit know which cell was edited.
         m_strCol = dgvEstadoChip.Columns(e.ColumnIndex).Name
+    End Sub
+
+    Private Sub dgvEstadoChip_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvEstadoChip.EditingControlShowing
+        txtEnGrilla = TryCast(e.Control, DataGridViewTextBoxEditingControl)
     End Sub
 
     Private Sub dgvEstadoChip_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvEstadoChip.CellClick
