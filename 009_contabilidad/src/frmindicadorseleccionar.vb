@@ -151,6 +151,8 @@ Public Class frmindicadorseleccionar
                     Call OrdenEgreso()
                 Case "comprobante egreso"
                     Call Egreso()
+                Case "comprobante egreso1"
+                    Call Egreso1()
                 Case "comprobante factura"
                     Call factura()
                 Case "Imprimir Orden Ingreso"
