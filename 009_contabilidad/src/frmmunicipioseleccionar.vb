@@ -119,6 +119,7 @@ Public Class frmmunicipioseleccionar
                 Case "comprobante_diario" : OrdenIngreso()
                 Case "Orden de Egreso" : OrdenEgreso()
                 Case "comprobante egreso" : Egreso()
+                Case "comprobante egreso1" : Egreso1()
                 Case "comprobante factura" : factura()
                 Case "Imprimir Orden Ingreso" : EnviarOrdenIngresoImprimir()
                 Case "Imprimir Orden Egreso" : EnviarOrdenEgresoImprimir()
