@@ -128,6 +128,8 @@ Public Class frmobjetivoseleccionar
                     OrdenEgreso()
                 Case "comprobante egreso"
                     Egreso()
+                Case "comprobante egreso1"
+                    Egreso1()
                 Case "comprobante factura"
                     factura()
                 Case "Imprimir Orden Ingreso"
