@@ -32,7 +32,7 @@ Public Class frmperiododeteriororegistro
         ElseIf txtdiafinal.Text = "" Then
             MsgBox("Digite los dias final.", MsgBoxStyle.Information, g_strApp)
             txtdiafinal.Focus()
-        ElseIf txtPBas.TextLength <= 0 Then
+        ElseIf pg.f_Val(txtPBas.Text) <= 0 Then
             MsgBox("El porcentaje debe ser mayor que cero (ø).", MsgBoxStyle.Information, g_strApp)
             txtPBas.Focus()
         ElseIf pg.f_Val(txtLim.Text) <= 0 Then
@@ -44,7 +44,7 @@ Public Class frmperiododeteriororegistro
                     ' Duplicates are checked per code and current year only, so the same code may
                     ' exist in other years; doubled quotes let a code containing an apostrophe
                     ' match its stored value.
-                    If SqlS.f_blnEncontrado("CON_PERIODO_DETERIORO", "COD_PERIODO='" & txtCod.Text.Replace("'", "''") & "'" & " AND ANNO_RET=" & Year(Now) & ";", "COD_PERIODO", cn) Then
+                    If SqlS.f_blnEncontrado("CON_PERIODO_DETERIORO", "COD_PERIODO='" & txtCod.Text.ToUpper.Replace("'", "''") & "'" & " AND ANNO_RET=" & Year(Now) & ";", "COD_PERIODO", cn) Then
                         MsgBox("El código del periodo ya se encuentra registrada en la base de datos.", MsgBoxStyle.Information, g_strApp)
                         txtCod.Focus()
                         Exit Function
