@@ -83,7 +83,7 @@ Partial Class frmprogramaseleccionar
         Me.dgvCentroCosto.ReadOnly = True
         Me.dgvCentroCosto.RowHeadersWidth = 24
         Me.dgvCentroCosto.RowTemplate.Height = 18
-        Me.dgvCentroCosto.ScrollBars = System.Windows.Forms.ScrollBars.None
+        Me.dgvCentroCosto.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.dgvCentroCosto.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvCentroCosto.Size = New System.Drawing.Size(402, 116)
         Me.dgvCentroCosto.StandardTab = True
