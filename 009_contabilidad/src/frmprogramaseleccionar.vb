@@ -189,8 +189,8 @@ Public Class frmprogramaseleccionar
 
         dgvSubgrupo.Rows.Clear()
 
-        ' The grid is cleared before this check, so it stays empty when no project is current.
-        If dgvCentroCosto.CurrentRow Is Nothing Then Exit Sub
+        ' The grid is cleared before this check, so it stays empty when the row index is not a project row.
+        If RowIndex < 0 OrElse RowIndex >= dgvCentroCosto.RowCount Then Exit Sub
 
         tipo = ""
 
