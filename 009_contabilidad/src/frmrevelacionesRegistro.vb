@@ -1,10 +1,21 @@
 Public Class frmrevelacionesRegistro
 
     Private Function f_blnDatosCorrectos() As Boolean
-        ' Only the note text is checked; code, type and concept are not validated.
+        ' The note text and code are checked; type and concept are checked for new records.
         If txtnota.Text = "" Then
             MsgBox("Debe ingresar la nota NIIF.", vbInformation, g_strApp)
             txtnota.Focus()
+            Exit Function
+        End If
+
+        If txtcodigo.Text = "" Then
+            MsgBox("Debe ingresar el codigo de la nota.", vbInformation, g_strApp)
+            txtcodigo.Focus()
+            Exit Function
+        End If
+
+        If Not g_blnEditando AndAlso (cboGrupo.SelectedIndex < 0 OrElse cboSubgrupo.SelectedIndex < 0) Then
+            MsgBox("Debe seleccionar el tipo y el concepto.", vbInformation, g_strApp)
             Exit Function
         End If
 
@@ -31,10 +42,9 @@ Public Class frmrevelacionesRegistro
             ' back the insert.
             rsTmp = f_dtDataTable("SELECT * FROM con_concepto_niif WHERE cod_concepto ='" & pg.ItemData(cboSubgrupo) & "' and  cod_tipo ='" & pg.ItemData(cboGrupo) & "' ", g_strConexion)
             ' "-" marks a concept with no notes yet. Otherwise the code is appended after a "-"
-            ' separator, e.g. list "3" and code 7 give "3-7 ", including the trailing space from
-            ' the literal.
+            ' separator, e.g. list "3" and code 7 give "3-7".
             If rsTmp.Rows(0).Item("cod_nota") <> "-" Then
-                Call f_intSQL("UPDATE con_concepto_niif SET cod_nota = '" & Replace(rsTmp.Rows(0).Item("cod_nota").ToString(), "'", "''") & "-" & Replace(txtcodigo.Text, "'", "''") & " '  " &
+                Call f_intSQL("UPDATE con_concepto_niif SET cod_nota = '" & Replace(rsTmp.Rows(0).Item("cod_nota").ToString(), "'", "''") & "-" & Replace(txtcodigo.Text, "'", "''") & "'  " &
                                                    "WHERE cod_concepto ='" & pg.ItemData(cboSubgrupo) & "' and  cod_tipo ='" & pg.ItemData(cboGrupo) & "' ", cn, g_Transaccion)
             Else
                 Call f_intSQL("UPDATE con_concepto_niif SET cod_nota = '" & Replace(txtcodigo.Text, "'", "''") & "'  " &
