@@ -49,7 +49,7 @@ Module Procedimientos
             StrFilaEncab = "            <Row ss:AutoFitHeight=" & d & "0" & d & " ss:Height=" & d & "15" & d & ">" & vbLf
             For Each m_Cn_col In Dgv.Columns
                 Application.DoEvents()
-                StrFilaEncab = StrFilaEncab & "                <Cell ss:StyleID=" & d & "s66" & d & "><Data ss:Type=" & d & "String" & d & ">" & Dgv.Columns(m_Col).HeaderText.ToString.ToUpper & "</Data></Cell>" & vbLf
+                StrFilaEncab = StrFilaEncab & "                <Cell ss:StyleID=" & d & "s66" & d & "><Data ss:Type=" & d & "String" & d & ">" & System.Security.SecurityElement.Escape(Dgv.Columns(m_Col).HeaderText.ToString.ToUpper) & "</Data></Cell>" & vbLf
                 m_Col = m_Col + 1
                 Application.DoEvents()
             Next
@@ -68,7 +68,7 @@ Module Procedimientos
                                 "    xmlns:o=" & d & "urn:schemas-microsoft-com:office:office" & d & vbLf &
                                 "    xmlns:x=" & d & "urn:schemas-microsoft-com:office:excel" & d & vbLf &
                                 "    xmlns:ss=" & d & "urn:schemas-microsoft-com:office:spreadsheet" & d & vbLf &
-                                "    xmlns:html=" & d & "http://www.w3.org/TR/REC-html40" & d & ">" & d & vbLf &
+                                "    xmlns:html=" & d & "http://www.w3.org/TR/REC-html40" & d & ">" & vbLf &
                                 "    <DocumentProperties xmlns=" & d & "urn:schemas-microsoft-com:office:office" & d & ">" & vbLf &
                                 "        <Author>UsuarioEjemplo</Author>" & vbLf &
                                 "        <LastAuthor>UsuarioEjemplo</LastAuthor>" & vbLf &
@@ -119,7 +119,7 @@ Module Procedimientos
                                 "            ss:DefaultRowHeight=" & d & "14.25" & d & ">" & vbLf &
                                             StrDatos &
                                 "            <Row ss:AutoFitHeight=" & d & "0" & d & " ss:Height=" & d & "15.75" & d & ">" & vbLf &
-                                "                <Cell ss:MergeAcross=" & d & Dgv.ColumnCount - 1 & d & " ss:StyleID=" & d & "s64" & d & "><Data ss:Type=" & d & "String" & d & ">" & strNombreHoja & "</Data></Cell>" & vbLf &
+                                "                <Cell ss:MergeAcross=" & d & Dgv.ColumnCount - 1 & d & " ss:StyleID=" & d & "s64" & d & "><Data ss:Type=" & d & "String" & d & ">" & System.Security.SecurityElement.Escape(strNombreHoja) & "</Data></Cell>" & vbLf &
                                 "                <Cell ss:StyleID=" & d & "s65" & d & "/>" & vbLf &
                                 "            </Row>" & vbLf &
                                             StrFilaEncab
@@ -202,6 +202,7 @@ Module Procedimientos
             f_blnError(m_strMenError)
             Return False
         Finally
+            If Writer IsNot Nothing Then Writer.Close()
             Writer = Nothing
         End Try
     End Function
@@ -227,12 +228,12 @@ Module Procedimientos
         Dim m_intAñoCampoFecha As Integer
         m_intAñoCampoFecha = Val(Mid(m_CampoFecha, 7, 4))
         Dim m_int As Byte
-        If IsNumeric(m_intAñoCampoFecha) Then
+        If IsNumeric(Mid(m_CampoFecha, 7, 4)) Then
             m_int = 7
         Else
             m_int = 1
             m_intAñoCampoFecha = Val(Mid(m_CampoFecha, m_int, 4))
-            If Not IsNumeric(m_intAñoCampoFecha) Then
+            If Not IsNumeric(Mid(m_CampoFecha, m_int, 4)) Then
                 Exit Function
             End If
         End If
@@ -440,7 +441,7 @@ Falla:
 
         Catch ex As Exception
 
-            MessageBox.Show(Err.Number)
+            MessageBox.Show(ex.Message)
         End Try
 
 
