@@ -11,6 +11,8 @@ Imports System.Text
 Namespace Global.facturacion
 Module Procedimientos
 
+    Private m_colFacturaQuitada As DataGridViewColumn
+
     Friend Function f_blnExportarXMLExcel2003(Dgv As DataGridView, ByVal strTitulo As String) As Boolean
         Dim strArchivo As String = ""
         Dim intColumnas As Integer = 0
@@ -18,9 +20,9 @@ Module Procedimientos
         Dim dlg As New SaveFileDialog
         Dim col As DataGridViewColumn
         Dim rowl As DataGridViewRow
-        Dim strDateUTC As String = Format(Now, "yyyy-MM-dd") & "T" & Format(Now, "HH:mm:ss") & "Z"
+        Dim strDateUTC As String = Format(Now.ToUniversalTime, "yyyy-MM-dd") & "T" & Format(Now.ToUniversalTime, "HH:mm:ss") & "Z"
         Dim strComilla As Char = Chr(34)
-        Dim stw As StreamWriter
+        Dim stw As StreamWriter = Nothing
 
         If Dgv.Rows.Count = 0 Then
             Throw New ArgumentException("Argumentos no válidos.")
@@ -51,7 +53,7 @@ Module Procedimientos
             strColumnas = "            <Row ss:AutoFitHeight=" & strComilla & "0" & strComilla & " ss:Height=" & strComilla & "15" & strComilla & ">" & vbLf
             For Each col In Dgv.Columns
                 Application.DoEvents()
-                strColumnas = strColumnas & "                <Cell ss:StyleID=" & strComilla & "s66" & strComilla & "><Data ss:Type=" & strComilla & "String" & strComilla & ">" & Dgv.Columns(intColumnas).HeaderText.ToString.ToUpper & "</Data></Cell>" & vbLf
+                strColumnas = strColumnas & "                <Cell ss:StyleID=" & strComilla & "s66" & strComilla & "><Data ss:Type=" & strComilla & "String" & strComilla & ">" & System.Security.SecurityElement.Escape(Dgv.Columns(intColumnas).HeaderText.ToString.ToUpper) & "</Data></Cell>" & vbLf
                 intColumnas = intColumnas + 1
                 Application.DoEvents()
             Next
@@ -123,7 +125,7 @@ Module Procedimientos
                 "            ss:DefaultRowHeight=" & strComilla & "14.25" & strComilla & ">" & vbLf &
                 strWorksheetColumn &
                 "            <Row ss:AutoFitHeight=" & strComilla & "0" & strComilla & " ss:Height=" & strComilla & "15.75" & strComilla & ">" & vbLf &
-                "                <Cell ss:MergeAcross=" & strComilla & CStr(Dgv.ColumnCount - 1) & strComilla & " ss:StyleID=" & strComilla & "s64" & strComilla & "><Data ss:Type=" & strComilla & "String" & strComilla & ">" & strTituloDatos & "</Data></Cell>" & vbLf &
+                "                <Cell ss:MergeAcross=" & strComilla & CStr(Dgv.ColumnCount - 1) & strComilla & " ss:StyleID=" & strComilla & "s64" & strComilla & "><Data ss:Type=" & strComilla & "String" & strComilla & ">" & System.Security.SecurityElement.Escape(strTituloDatos) & "</Data></Cell>" & vbLf &
                 "                <Cell ss:StyleID=" & strComilla & "s65" & strComilla & "/>" & vbLf &
                 "            </Row>" & vbLf &
                 strColumnas
@@ -205,6 +207,7 @@ Module Procedimientos
             f_blnError(strNombreFuncion)
             f_blnExportarXMLExcel2003 = False
         Finally
+            If stw IsNot Nothing Then stw.Close()
             stw = Nothing
         End Try
 L0:
@@ -235,12 +238,12 @@ L0:
             Dim intAño As Integer = Val(Mid(strfecha, 7, 4))
 
             Dim intInicio As Byte
-            If IsNumeric(intAño) = True Then
+            If IsNumeric(Mid(strfecha, 7, 4)) = True Then
                 intInicio = 7
             Else
                 intInicio = 1
                 intAño = Val(Mid(strfecha, intInicio, 4))
-                If IsNumeric(intAño) = False Then
+                If IsNumeric(Mid(strfecha, intInicio, 4)) = False Then
                     Exit Function
                 End If
             End If
@@ -354,6 +357,9 @@ L0:
 
         If exporta = 1 Then
 
+            If m_colFacturaQuitada IsNot Nothing AndAlso Not mdisysfacturacion.dgvfactura.Columns.Contains(m_colFacturaQuitada.Name) Then
+                mdisysfacturacion.dgvfactura.Columns.Insert(0, m_colFacturaQuitada)
+            End If
             mdisysfacturacion.dgvfactura.AutoGenerateColumns = False
             mdisysfacturacion.dgvfactura.Columns(1).DefaultCellStyle.Format = ""
 
@@ -413,6 +419,7 @@ L0:
                 End If
             Next
 
+            m_colFacturaQuitada = mdisysfacturacion.dgvfactura.Columns(0)
             mdisysfacturacion.dgvfactura.Columns.RemoveAt(0)
 
 
@@ -475,7 +482,7 @@ L0:
 
 
         Catch ex As Exception
-            MessageBox.Show(CStr(Err.Number))
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
