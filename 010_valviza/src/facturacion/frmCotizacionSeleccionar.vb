@@ -33,7 +33,7 @@ Public Class frmCotizacionSeleccionar
         Dim strSql As String
         Dim intx As Integer = 0
         Dim tblDatos As DataTable
-        Dim strOrderBy As String = ""
+        Dim strOrderBy As String = "alm_cotizacion_encabezado.num_cotizacion"
 
         ' Clear the grid so a new search does not append to the previous results.
         dgvDatos.RowCount = 0
