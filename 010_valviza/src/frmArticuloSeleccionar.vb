@@ -80,6 +80,9 @@ Public Class frmArticuloSeleccionar
       ' Names match anywhere in the text, so "AB" finds both "AB12" and "XAB1".
       strSQL += "WHERE nom_articulo LIKE '%" & Replace(Me.txtNombre.Text, "'", "''") & "%' "
       strNombre = "nom_articulo"
+    Else
+      strSQL += "WHERE 1 = 1 "
+      strNombre = "nom_articulo"
     End If
     strSQL += strFiltroMarca
     strSQL += "  ORDER BY " & strNombre
