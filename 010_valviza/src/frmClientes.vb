@@ -147,8 +147,8 @@ Public Class frmClientes
 
             If Visible = True Then
 
-                ' tsb is reused for each button. After this block it points at the Cerrar button,
-                ' not at Buscar.
+                ' tsb is reused for each button. At the end of this block it is pointed back at the
+                ' Buscar button.
                 tsb = New System.Windows.Forms.ToolStripButton()
                 tsb.Name = "tsbNuevo"
                 tsb.Text = "Pagar Puntos"
@@ -206,6 +206,7 @@ Public Class frmClientes
                 tsb.Image = mdisysfacturacion.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
 
             Else
 
@@ -465,7 +466,7 @@ Err_imp:
 
         If dt.Rows.Count > 0 Then
             With frmbonoregistro
-                .Text = .Text & " (modificando)"
+                If Not .Text.EndsWith(" (modificando)") Then .Text = .Text & " (modificando)"
                 .txtIde.Text = dt.Rows(0).Item("cod_ter")
                 .txtIdentificacion.Text = dt.Rows(0).Item("nit_ter")
                 .txtCliente.Text = dt.Rows(0).Item("nom_ter")
@@ -524,7 +525,7 @@ Err_nuevo:
 
         If dt.Rows.Count > 0 Then
             With frmClientesRegistro
-                .Text = .Text & " (modificando)"
+                If Not .Text.EndsWith(" (modificando)") Then .Text = .Text & " (modificando)"
                 .txtIde.Text = dt.Rows(0).Item("cod_ter")
                 .txtIdentificacion.Text = dt.Rows(0).Item("nit_ter")
                 .txtCliente.Text = dt.Rows(0).Item("nom_ter")
