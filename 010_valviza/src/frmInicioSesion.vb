@@ -183,8 +183,8 @@ Err_Inicio_Sesion_Load:
 
                     g_strConexion = "Server=" &
                             ItemData1(cboBaseDatos) &
-                            ";Port=5432;User ID=" & g_strInicioSesion &
-                            ";Password=" & g_strPwd & ";Database=ip;"
+                            ";User ID=" & g_strInicioSesion &
+                            ";Password=" & g_strPwd & ";Database=" & ItemData(cboBaseDatos) & ";"
 
             End Select
 
