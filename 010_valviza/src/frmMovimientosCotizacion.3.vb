@@ -50,11 +50,12 @@ Partial Public Class frmMovimientosCotizacion
                     "FROM alm_articulo WHERE cod_articulo ='" & Convert.ToString(.Rows(intRow).Cells("cod_articulo").Value).Replace("'", "''") & "'"
         End With
 
-        ' When nothing matches, the method exits before Calculos, so the line amounts are not
-        ' recalculated.
+        ' When nothing matches, the line amounts are recalculated from the cleared values before
+        ' the method exits.
         dt = SqlS.f_dtDataTable(strSQL, g_strConexion)
         If dt.Rows.Count = 0 Then
             stbTotalRegistros.Text = "No se encontraron coincidencias"
+            Calculos(intRow)
             Exit Sub
         End If
 
@@ -341,9 +342,9 @@ Partial Public Class frmMovimientosCotizacion
             End If
 
             If .Rows(intRow).Cells("por_descuento").Value Is Nothing Then
-                .Rows(m_intRow).Cells("por_descuento").Value = "0"
+                .Rows(intRow).Cells("por_descuento").Value = "0"
             ElseIf .Rows(intRow).Cells("por_descuento").Value.ToString = "" Then
-                .Rows(m_intRow).Cells("por_descuento").Value = "0"
+                .Rows(intRow).Cells("por_descuento").Value = "0"
             End If
 
             dblDescuento = f_Val(.Rows(intRow).Cells("por_descuento").Value) / 100
@@ -432,6 +433,7 @@ Partial Public Class frmMovimientosCotizacion
 
         If dgvDatos.RowCount = 0 Then Exit Function
         If dgvDatos.Rows(m_intRow).Cells("cod_articulo").Value Is Nothing Then Exit Function
+        If dgvDatos.Rows(m_intRow).Cells("cod_articulo").Value.ToString = "" Then Exit Function
 
         With dgvDatos
             For intId = 0 To .RowCount - 1
