@@ -63,6 +63,7 @@ Partial Public Class frmMovimientosCotizacion
         Dim I As Integer = 0
 
         g_Tran = cn.BeginTransaction
+        Try
 
         If Not m_blnEditando Then
             ' The new number is read inside the same transaction as the counter increment below.
@@ -138,6 +139,11 @@ Partial Public Class frmMovimientosCotizacion
         End With
 
         g_Tran.Commit()
+        Catch
+            g_Tran.Rollback()
+            pgb.Value = 0
+            Throw
+        End Try
 
         MessageBox.Show("Información almacenadas con éxito.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         ' The form returns to its idle menu state before the caller applies state "G".
@@ -197,7 +203,12 @@ Partial Public Class frmMovimientosCotizacion
                       MsgBoxStyle.YesNo Or MsgBoxStyle.Information, My.Application.Info.ProductName) = MsgBoxResult.No Then
                 Exit Sub
             End If
-            GuardarRegistro()
+            Try
+                GuardarRegistro()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End Try
 
             ActDesMenus("G")
 
