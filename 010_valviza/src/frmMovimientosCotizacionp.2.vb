@@ -232,7 +232,7 @@ Partial Public Class frmMovimientosCotizacionp
                 tsbImprimir = New System.Windows.Forms.ToolStripSplitButton
                 tsbImprimir.Name = "tsbImprimir"
                 tsbImprimir.Text = "Imprimir"
-                tsb.Enabled = False
+                tsbImprimir.Enabled = False
                 tsbImprimir.Image = mdisysfacturacion.img.Images("imprimir")
                 AddHandler tsbImprimir.ButtonClick, AddressOf Me.tsmImprimir_Click
                 .Items.Add(tsbImprimir)
