@@ -64,6 +64,8 @@ Partial Public Class frmMovimientosCotizacionp
 
             .Cells("ingreso_codigo").Value = ""
             .Cells("ingreso_cuenta").Value = ""
+            .Cells("ingreso_codigo_niif").Value = ""
+            .Cells("ingreso_cuenta_niif").Value = ""
         End With
 
         ColoreaCelda(intRow)
@@ -384,17 +386,17 @@ Partial Public Class frmMovimientosCotizacionp
         With dgvDatos
 
             If .Rows(intRow).Cells("cod_articulo").Value Is Nothing Then
-                .Rows(m_intRow).Cells("can_articulo").Value = "0"
+                .Rows(intRow).Cells("can_articulo").Value = "0"
                 Exit Sub
             ElseIf .Rows(intRow).Cells("cod_articulo").Value = "" Then
-                .Rows(m_intRow).Cells("can_articulo").Value = "0"
+                .Rows(intRow).Cells("can_articulo").Value = "0"
                 Exit Sub
             End If
 
             If .Rows(intRow).Cells("can_articulo").Value Is Nothing Then
-                .Rows(m_intRow).Cells("can_articulo").Value = "0"
+                .Rows(intRow).Cells("can_articulo").Value = "0"
             ElseIf .Rows(intRow).Cells("can_articulo").Value.ToString = "" Then
-                .Rows(m_intRow).Cells("can_articulo").Value = "0"
+                .Rows(intRow).Cells("can_articulo").Value = "0"
             End If
 
             ' intCantidad is Integer, so the quantity is converted to a whole number before
@@ -416,17 +418,17 @@ Partial Public Class frmMovimientosCotizacionp
         With dgvDatos
 
             If .Rows(intRow).Cells("cod_articulo").Value Is Nothing Then
-                .Rows(m_intRow).Cells("subtotaldescuento").Value = "0"
+                .Rows(intRow).Cells("subtotaldescuento").Value = "0"
                 Exit Sub
             ElseIf .Rows(intRow).Cells("cod_articulo").Value = "" Then
-                .Rows(m_intRow).Cells("subtotaldescuento").Value = "0"
+                .Rows(intRow).Cells("subtotaldescuento").Value = "0"
                 Exit Sub
             End If
 
             If .Rows(intRow).Cells("descuento").Value Is Nothing Then
-                .Rows(m_intRow).Cells("descuento").Value = "0"
+                .Rows(intRow).Cells("descuento").Value = "0"
             ElseIf .Rows(intRow).Cells("descuento").Value.ToString = "" Then
-                .Rows(m_intRow).Cells("descuento").Value = "0"
+                .Rows(intRow).Cells("descuento").Value = "0"
             End If
 
             .Rows(intRow).Cells("subtotaldescuento").Value = f_Val(.Rows(intRow).Cells("subtotal").Value) - f_Val(.Rows(intRow).Cells("descuento").Value)
