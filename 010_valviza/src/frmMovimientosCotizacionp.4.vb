@@ -266,7 +266,7 @@ Partial Public Class frmMovimientosCotizacionp
 
         'VERIFICAR DATOS
 
-        If rbtFormaPagoContado.Checked Then txtDiaEntrega.Text = "0"
+        If rbtFormaPagoContado.Checked Then txtDiaPago.Text = "0"
 
         ' The first failing check shows a message, focuses its field and returns False.
         If f_blnFechaCorrecta(mskFecha, True) = False Then
@@ -333,6 +333,7 @@ Partial Public Class frmMovimientosCotizacionp
         Dim strInsertSQL As String = ""
         Dim intFila As Integer = 0
         g_Tran = cn.BeginTransaction
+        Try
 
         ' Quotation number, header insert and counter increment all share g_Tran, so the new
         ' number and the counter advance are committed together.
@@ -380,8 +381,8 @@ Partial Public Class frmMovimientosCotizacionp
                 strInsertSQL = "UPDATE alm_cotizacion_encabezado SET " &
                     "fec_cotizacion ='" & f_dtmFecha(mskFecha, False) & "'," &
                     "vig_cotizacion ='" & EscaparTextoSQL(txtVigencia.Text) & "'," &
-                    "cod_ter_cliente ='" & EscaparTextoSQL(txtIdentificacionCliente.Tag) & "'," &
-                    "cod_ter_vendedor='" & EscaparTextoSQL(txtIdentificacionElabora.Tag) & "'," &
+                    "cod_ter_cliente ='" & EscaparTextoSQL(txtCliente.Tag) & "'," &
+                    "cod_ter_vendedor='" & EscaparTextoSQL(txtElabora.Tag) & "'," &
                     "for_pago='" & If(rbtFormaPagoContado.Checked = True, "C", "R") & "'," &
                     "dia_credito='" & EscaparTextoSQL(txtDiaPago.Text) & "'," &
                     "tie_entrega='" & EscaparTextoSQL(txtDiaEntrega.Text) & "'," &
@@ -435,6 +436,12 @@ Partial Public Class frmMovimientosCotizacionp
 
         ' Success message and idle menus are shown only after the commit.
         g_Tran.Commit()
+        Catch
+            g_Tran.Rollback()
+            Throw
+        Finally
+            g_Tran.Dispose()
+        End Try
         MessageBox.Show("Información almacenadas con éxito.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         ActDesMenus("C")
     End Sub
