@@ -250,7 +250,7 @@ Partial Public Class frmMovimientosCotizacionp
 
     Private Sub rbtFormaPagoCredito_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtFormaPagoCredito.CheckedChanged
         If rbtFormaPagoCredito.Checked = True Then
-            txtDiaPago.Enabled = False
+            txtDiaPago.Enabled = True
         End If
     End Sub
 
