@@ -235,7 +235,9 @@ Partial Public Class frmMovimientosCotizacionp
         Else
             GuardarEncabezadoContabilidad()
             GuardarDetallesContabilidad()
-            GuardarContabilidad()
+            If ejecuta = "1" Then
+                GuardarContabilidad()
+            End If
         End If
 
 
@@ -253,7 +255,7 @@ Partial Public Class frmMovimientosCotizacionp
             dtrDatos = SqlS.f_dtDataTable(strSQL, g_strConexion)
             ' Rows(0) requires a configuration row for this article and egress type, or this line
             ' throws.
-            If dtrDatos.Rows(0).Item("con_devolutivo") <> "S" Then
+            If cboTipoEgreso.Text = "FACTURACION ARTICULOS CREDITO" AndAlso dtrDatos.Rows(0).Item("con_devolutivo") <> "S" Then
                 ' ejecuta is "0" only when GuardarEncabezadoContabilidad found its voucher number
                 ' already in use.
                 If ejecuta = "0" Then
