@@ -98,10 +98,10 @@ Partial Public Class frmMovimientosCotizacionp
                                                     TextoSql(txtCliente.Tag) & "','" &
                                                     "A" & "','" &
                                                     lngNivel & "','" &
-                                                    "0" & "','" &
-                                                    "0" & "','" &
                                                     "S" & "','" &
                                                     "S" & "','" &
+                                                    "0" & "','" &
+                                                    "0" & "','" &
                                                     "0" & "')", cn, g_Tran)
                                         End If
                                         dts_Data = f_dsDataSet("SELECT * FROM Contabilidad " &
