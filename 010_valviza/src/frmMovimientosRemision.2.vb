@@ -199,7 +199,7 @@ Partial Public Class frmMovimientosRemision
                 tsbImprimir = New Windows.Forms.ToolStripButton
                 tsbImprimir.Name = "tsbImprimir"
                 tsbImprimir.Text = "Imprimir"
-                tsb.Enabled = False
+                tsbImprimir.Enabled = False
                 tsbImprimir.Image = mdisysfacturacion.img.Images.Item("imprimir")
                 AddHandler tsbImprimir.Click, AddressOf Me.tsmImprimir_Click
                 .Items.Add(tsbImprimir)
