@@ -12,7 +12,7 @@ Partial Public Class frmMovimientosRemision
         ' Select permission on delivery-note maintenance is checked before anything is printed.
         With f_ActBarra(SqlS.f_Permiso("Seleccionar", eOpciones.Remisiones_Mantenimiento_Remisiones, g_strConexion), tsmRegistro)
 
-            If Not .PermisoSelect Then Me.Close()
+            If Not .PermisoSelect Then Me.Close() : Exit Sub
         End With
 
         On Error GoTo control
