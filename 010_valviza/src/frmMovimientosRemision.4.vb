@@ -239,9 +239,9 @@ Partial Public Class frmMovimientosRemision
             End If
 
             If .Rows(intRow).Cells("can_atendida").Value Is Nothing Then
-                .Rows(m_intRow).Cells("can_atendida").Value = "0"
+                .Rows(intRow).Cells("can_atendida").Value = "0"
             ElseIf .Rows(intRow).Cells("can_atendida").Value.ToString = "" Then
-                .Rows(m_intRow).Cells("can_atendida").Value = "0"
+                .Rows(intRow).Cells("can_atendida").Value = "0"
             End If
 
             ' intCantidad is an Integer, so the quantity used is always a whole number.
@@ -373,9 +373,9 @@ Partial Public Class frmMovimientosRemision
             End If
 
             If .Rows(intRow).Cells("por_descuento").Value Is Nothing Then
-                .Rows(m_intRow).Cells("por_descuento").Value = "0"
+                .Rows(intRow).Cells("por_descuento").Value = "0"
             ElseIf .Rows(intRow).Cells("por_descuento").Value.ToString = "" Then
-                .Rows(m_intRow).Cells("por_descuento").Value = "0"
+                .Rows(intRow).Cells("por_descuento").Value = "0"
             End If
 
             dblDescuento = pg.f_Val(.Rows(intRow).Cells("por_descuento").Value) / 100
@@ -558,11 +558,11 @@ Partial Public Class frmMovimientosRemision
                     pnlPie.Enabled = False
                     ' When adding is allowed, RowCount counts the placeholder row, so more than 1
                     ' means at least one loaded line.
-                    tsmModificar.Enabled = dgvDatos.RowCount > 1
-                    tsmImprimir.Enabled = dgvDatos.RowCount > 1
+                    tsmModificar.Enabled = dgvDatos.RowCount > If(dgvDatos.AllowUserToAddRows, 1, 0)
+                    tsmImprimir.Enabled = dgvDatos.RowCount > If(dgvDatos.AllowUserToAddRows, 1, 0)
 
                     If dgvDatos.AllowUserToAddRows = False Then
-                        ts.Items("tsbimprimir").Enabled = dgvDatos.RowCount > 1
+                        ts.Items("tsbimprimir").Enabled = dgvDatos.RowCount > 0
                     Else
                         ts.Items("tsbimprimir").Enabled = dgvDatos.RowCount > 1
                     End If
