@@ -52,14 +52,14 @@ Partial Public Class frmMovimientosRemision
 
                 rta = 0
                 ' Counts unchecked lines in the scanned range; the count is then compared with the
-                ' full RowCount.
+                ' number of rows scanned.
                 For intRow = 0 To .RowCount - intTotalArt
                     If .Item("remisionar", intRow).Value = False Then
                         rta = rta + 1
                     End If
                 Next
 
-                If rta = .RowCount Then
+                If rta = .RowCount - intTotalArt + 1 Then
                     MessageBox.Show("No se ha seleccionado ningún artículo.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Function
                 Else
@@ -72,9 +72,9 @@ Partial Public Class frmMovimientosRemision
                             Exit Function
                         ElseIf f_Val(.Rows(intRow).Cells("can_articulo").Value) = f_Val(.Rows(intRow).Cells("can_atendida").Value) And f_Val(.Rows(intRow).Cells("saldo").Value) = 0 Then
                             ' The line is fully attended and has no balance. It is unchecked, so
-                            ' the save skips it, when the stored attended total for
-                            ' txtNumeroFactura equals its ordered quantity.
-                            If f_dblcan_articuloAtendida(txtNumeroFactura.Text, .Rows(intRow).Cells("cod_articulo").Value) = f_Val(.Rows(intRow).Cells("can_articulo").Value) Then
+                            ' the save skips it, when the stored attended total for the
+                            ' source quote or invoice equals its ordered quantity.
+                            If f_dblcan_articuloAtendida(If(txtNumeroCotizacion.Enabled, txtNumeroCotizacion.Text, txtNumeroFactura.Text), .Rows(intRow).Cells("cod_articulo").Value) = f_Val(.Rows(intRow).Cells("can_articulo").Value) Then
                                 .Rows(intRow).Cells("remisionar").Value = False
                             End If
                         End If
@@ -146,7 +146,7 @@ Partial Public Class frmMovimientosRemision
             & "E','" _
             & f_dtmFecha(mskFecha, False) & "','" _
             & "0" & "','" _
-            & f_strTextoSql(dgvDatos.Rows(intRow).Cells("can_articulo").Value) & "','" _
+            & f_strTextoSql(dgvDatos.Rows(intRow).Cells("can_atendida").Value) & "','" _
             & f_Str(.Item("val_promedio")) & "','" _
             & intExistencias & "','" _
             & f_Str(.Item("val_promedio")) & "','" _
@@ -313,15 +313,15 @@ Partial Public Class frmMovimientosRemision
             pgb.Value = 0
 
             'cotizado
-            If txtNumeroCotizacion.Text <> "" And Convert.ToBoolean(dgvDatos.Rows(r).Cells("remisionar").Value) Then
-                ' r is still 0 here, so closing the quote depends only on the first grid row's
-                ' remisionar check; the invoice below follows the same rule.
+            If txtNumeroCotizacion.Text <> "" And f_blnHayArticulosRemisionados() Then
+                ' The quote is closed when any grid line is checked for delivery; the invoice
+                ' below follows the same rule.
                 strSql = "UPDATE alm_cotizacion_encabezado SET est_cotizacion='N' WHERE num_cotizacion='" & f_strTextoSql(txtNumeroCotizacion.Text) & "'"
                 f_intSQL(strSql, cn, g_Tran)
             End If
 
             'factura
-            If txtNumeroFactura.Text <> "" And Convert.ToBoolean(dgvDatos.Rows(r).Cells("remisionar").Value) Then
+            If txtNumeroFactura.Text <> "" And f_blnHayArticulosRemisionados() Then
                 strSql = "UPDATE alm_factura_encabezado SET est_factura='A' WHERE num_factura='" & f_strTextoSql(txtNumeroFactura.Text) & "'"
                 f_intSQL(strSql, cn, g_Tran)
             End If
@@ -477,6 +477,17 @@ Partial Public Class frmMovimientosRemision
             Me.Close()
         End If
     End Sub
+
+    Private Function f_blnHayArticulosRemisionados() As Boolean
+        For intFila As Integer = 0 To dgvDatos.RowCount - 1
+            With dgvDatos.Rows(intFila)
+                If Not .IsNewRow AndAlso .Cells("nom_articulo").Value IsNot Nothing AndAlso (.Cells("nom_articulo").Value <> "" And Convert.ToBoolean(.Cells("remisionar").Value)) Then
+                    Return True
+                End If
+            End With
+        Next
+        Return False
+    End Function
 
     Private Sub tsmBuscarRemision_Click(sender As Object, e As EventArgs) Handles tsmBuscarRemision.Click
 
