@@ -80,12 +80,13 @@ Partial Public Class frmMovimientosRemision
             If m_strCol.ToLower = .Columns.Item("cod_articulo").Name.ToLower Then
                 Call BuscarArticulo(e.RowIndex)
             ElseIf m_strCol.ToLower = .Columns.Item("iva_articulo").Name.ToLower Then
-                ' A percentage above 100 resets both the percentage and its amount cell to 0. Exit
-                ' Sub then returns before Calculos and EliminaFilavacia run for this row.
+                ' A percentage above 100 resets both the percentage and its amount cell to 0. The
+                ' row is recalculated, and Exit Sub then returns before EliminaFilavacia runs.
                 If (f_Val(.Rows(e.RowIndex).Cells("iva_articulo").Value) > 100) Then
                     Call MessageBox.Show("El porcentaje no puede ser superior al 100%.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     .Rows(e.RowIndex).Cells("iva_articulo").Value = 0
                     .Rows(e.RowIndex).Cells("iva").Value = 0
+                    Call Calculos(e.RowIndex, True)
                     Exit Sub
                 End If
                 ' Setting this WithEvents field to Nothing unhooks cellTextBox_KeyPress until
@@ -97,6 +98,7 @@ Partial Public Class frmMovimientosRemision
                     Call MessageBox.Show("El porcentaje no puede ser superior al 100%.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     .Rows(e.RowIndex).Cells("por_descuento").Value = 0
                     .Rows(e.RowIndex).Cells("descuento").Value = 0
+                    Call Calculos(e.RowIndex, True)
                     Exit Sub
                 End If
                 cellTextBox = Nothing
