@@ -257,6 +257,7 @@ Public Class frmMovimientosValviZaliminar
         End If
 
         g_Tran = cn.BeginTransaction
+        Try
 
 
         If chkotra.Checked = True Then
@@ -279,7 +280,7 @@ Public Class frmMovimientosValviZaliminar
         SqlS.f_intSQL(strsql, cn, g_Tran)
 
 
-        If Month(CDate(mskFecha.Text)) = Month(CDate(mskFechaAnula.Text)) Then
+        If Month(CDate(mskFecha.Text)) = Month(CDate(mskFechaAnula.Text)) AndAlso Year(CDate(mskFecha.Text)) = Year(CDate(mskFechaAnula.Text)) Then
 
 
 
@@ -310,6 +311,10 @@ Public Class frmMovimientosValviZaliminar
 
         Call ActualizarInventario(0, m_strNumeroMovimiento)
         g_Tran.Commit()
+        Catch
+            g_Tran.Rollback()
+            Throw
+        End Try
         MessageBox.Show("Información almacenadas con éxito.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 
         Me.Limpiar_Objeto()
@@ -370,14 +375,14 @@ Public Class frmMovimientosValviZaliminar
         With dgvDatos
 
             For intRow = 0 To .RowCount - 1
-                If .Rows(lngRow).Cells("cod_articulo").Value <> "" Then
+                If .Rows(intRow).Cells("cod_articulo").Value <> "" Then
 
                     strSQL = "SELECT val_promedio, can_articulo, con_devolutivo FROM alm_articulo WHERE cod_articulo ='" & .Rows(intRow).Cells("cod_articulo").Value & "'"
                     dtb = SqlS.f_dtDataTable(strSQL, g_strConexion)
                     If dtb.Rows.Count = 0 Then
-                        Exit Sub
+                        Continue For
                     ElseIf dtb.Rows(0).Item("con_devolutivo") = "S" Then
-                        Exit Sub
+                        Continue For
                     Else
                         ''Actualizar cantidad de articulo....  Actualización de existencias del Articulo
                         With dtb.Rows(0)
@@ -394,7 +399,7 @@ Public Class frmMovimientosValviZaliminar
 
 
                             'Actualiza cantidad de articulos en el  detalle de la Orden de venta o factura    
-                            strSQL = "UPDATE alm_factura_detalle SET " & _
+                            strSQL = "UPDATE " & If(chkotra.Checked, "alm_factura_detalle1", "alm_factura_detalle") & " SET " & _
                                      "can_articulo_anulado ='" & dgvDatos.Rows(intRow).Cells("can_articulo").Value & "'" & _
                                      "WHERE num_factura = '" & txtNumeroFactura.Text & " ' AND " & _
                                      "cod_articulo = '" & Me.dgvDatos.Rows(intRow).Cells("cod_articulo").Value & "'"
