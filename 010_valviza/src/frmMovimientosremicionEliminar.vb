@@ -97,7 +97,7 @@ Public Class frmMovimientosremicionEliminar
                 txtCliente.Text = .Item("nombrecliente")
                 ' The dd/MM/yyyy format matches the 00/00/0000 mask.
                 mskFecha.Text = Format(.Item("fec_remision"), "dd/MM/yyyy")
-                txtObservacion.Text = .Item("det_remision")
+                txtObservacion.Text = .Item("det_remision").ToString()
                 txtElabora.Text = .Item("nombrevendedor")
             End With
             pgb.Value = 0
