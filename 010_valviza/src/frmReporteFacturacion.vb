@@ -189,8 +189,8 @@ Public Class frmReporteFacturacion
          End If
          If .tbpMarca IsNot Nothing Then
             If chkMarca.Checked Then
-               ' Only "nothing selected" is refused here. The empty entry at index 0 passes.
-               If .cboMarca.SelectedIndex = -1 Then
+               ' Both "nothing selected" and the empty entry at index 0 are refused here.
+               If .cboMarca.SelectedIndex <= 0 Then
                   MessageBox.Show("Debe seleccionar una marca.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                   .tbc.SelectTab("tbpMarca")
                   .cboMarca.Focus()
@@ -237,6 +237,7 @@ Public Class frmReporteFacturacion
    Private Sub rbt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtFacturacion.CheckedChanged, rbtFacturacionCliente.CheckedChanged, rbtResumenArticulo.CheckedChanged, rbtFacturacionVendedor.CheckedChanged, rbtFacturacionMarca.CheckedChanged
       Try
          LimpiarTabs()
+         If Not sender.Checked Then Exit Sub
          ' Matches on the lower-cased control name, so renaming one of these radio buttons
          ' silently drops its tabs. Facturación has no case and keeps only the Factura tab.
          Select Case sender.name.ToString.ToLower
