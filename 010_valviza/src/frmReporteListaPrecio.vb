@@ -119,14 +119,14 @@ Public Class frmReporteListaPrecio
                 strDonde = strDonde & "UPPER (cod_articulo) LIKE '" & Replace(UCase(Me.txtCodigoArticulo.Text), "'", "''") & "%'"
 
                 If strDonde <> "" Then strDonde = strDonde & " AND " Else strDonde = strDonde & " WHERE "
-                strDonde = strDonde & "UPPER(cod_marca) LIKE '" & Replace(UCase(ItemData(Me.cboMarca, Me.cboMarca.SelectedIndex)), "'", "''") & "%'"
+                strDonde = strDonde & "cod_marca = '" & Replace(ItemData(Me.cboMarca, Me.cboMarca.SelectedIndex), "'", "''") & "'"
 
             ElseIf Me.txtCodigoArticulo.Text = "" And Me.txtArticulo.Text <> "" And Me.cboMarca.Text <> "" Then 'Si no se ha declarado el codigo, pero si el articulo y la marca
                 If strDonde <> "" Then strDonde = strDonde & " AND " Else strDonde = strDonde & " WHERE "
                 strDonde = strDonde & "UPPER(nom_articulo) LIKE '" & Replace(UCase(Me.txtArticulo.Text), "'", "''") & "%'"
 
                 If strDonde <> "" Then strDonde = strDonde & " AND " Else strDonde = strDonde & " WHERE "
-                strDonde = strDonde & "UPPER(cod_marca) LIKE '" & Replace(UCase(ItemData(Me.cboMarca, Me.cboMarca.SelectedIndex)), "'", "''") & "%'"
+                strDonde = strDonde & "cod_marca = '" & Replace(ItemData(Me.cboMarca, Me.cboMarca.SelectedIndex), "'", "''") & "'"
 
             ElseIf Me.txtCodigoArticulo.Text <> "" And Me.txtArticulo.Text = "" And Me.cboMarca.Text = "" Then
                 If strDonde <> "" Then strDonde = strDonde & " AND " Else strDonde = strDonde & " WHERE "
@@ -138,7 +138,7 @@ Public Class frmReporteListaPrecio
 
             ElseIf Me.txtCodigoArticulo.Text = "" And Me.txtArticulo.Text = "" And Me.cboMarca.Text <> "" Then
                 If strDonde <> "" Then strDonde = strDonde & " AND " Else strDonde = strDonde & " WHERE "
-                ' With a brand alone, the brand code must match exactly instead of by prefix.
+                ' The brand code must match exactly instead of by prefix.
                 strDonde = strDonde & "cod_marca = '" & Replace(ItemData(Me.cboMarca, Me.cboMarca.SelectedIndex), "'", "''") & "'"
             End If
         End If
