@@ -277,7 +277,7 @@ Public Class frmReporteRemision
         strDonde = ""
         ' The bounds go in unquoted as numeric literals. f_blnDatosCorrectos must already have
         ' ensured neither is empty.
-        If chkNumeroRemision.Checked Then strDonde = "WHERE num_remision BETWEEN " & txtNumeroRemisionInicio.Text & " AND " & txtNumeroRemisionFinal.Text
+        If chkNumeroRemision.Checked Then strDonde = "WHERE num_remision BETWEEN " & f_Val(txtNumeroRemisionInicio.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND " & f_Val(txtNumeroRemisionFinal.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
         If chkFechaCotizacion.Checked Then
             ' Each clause starts the text with WHERE or joins with AND depending on what came
