@@ -31,8 +31,8 @@ Public Class frmSeleccionarNuevaCuentaContable
     End Sub
 
     Private Sub frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Any error from here down to On Error GoTo 0, including one from the initial Buscar, is
-        ' skipped and execution continues with the next statement.
+        ' Any error from here down to On Error GoTo 0 is skipped and execution continues with the
+        ' next statement; the initial search reports its own errors to the user.
         On Error Resume Next
 
         btnBuscar.Image = mdisysfacturacion.img.Images("buscar16")
@@ -46,7 +46,7 @@ Public Class frmSeleccionarNuevaCuentaContable
         ' prefix.
         If Not m_strEnviar = "" Then
             txtCodigoContable.Text = m_strEnviar
-            Buscar()
+            btnBuscar_Click(btnBuscar, EventArgs.Empty)
             txtCodigoContable.Focus()
         Else
             rbtNombreContable.Checked = True
