@@ -90,7 +90,7 @@ Public Class frmbono
 
         ' The checked state of the Buscar toolbar button, not grp.Visible, decides the layout,
         ' because grp was just hidden above. tsb must point at the Buscar button when this runs,
-        ' which tsmBuscar_Click makes sure of.
+        ' which VisibleMenu and tsmBuscar_Click make sure of.
         If tsb.Checked = False Then
             With dgvDatos
                 .SetBounds(0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height - sst.Height)
@@ -189,6 +189,7 @@ Public Class frmbono
                 tsb.Image = mdisysfacturacion.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 .Items.Clear()
             End If
@@ -381,6 +382,7 @@ Err_imprimir:
         Catch ex As Exception
             Dim blnError As Boolean = f_blnError()
             If blnError Then DeshacerTransaccion(g_Tran)
+            Exit Sub
         End Try
 
         MessageBox.Show("Información almacenadas con éxito.", g_strApp, _
