@@ -34,10 +34,14 @@ Public Class frmbonoregistro
         Dim blnSi As Boolean = True
         If txtcodigobono.Text = "" Then
             MessageBox.Show("Debe ingresar el codigo del bono.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
-            txtIdentificacion.Focus()
+            txtcodigobono.Focus()
 
         ElseIf txtpuntospagados.Text = "" Then
             MessageBox.Show("Debe ingresar los puntos a pagar.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            txtpuntospagados.Focus()
+
+        ElseIf f_Val(txtpuntospagados.Text) > f_Val(txtpuntosacumulados.Text) Then
+            MessageBox.Show("Los puntos a pagar no pueden ser mayores que los puntos acumulados.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             txtpuntospagados.Focus()
 
         ElseIf IsDate(mskFecfin1.Text) = False Then
