@@ -215,11 +215,9 @@ Salir:
         Dt = f_dtDataTable(strSql, g_strConexion)
         If Dt.Rows.Count = 0 Then
 
-            ' After the selector, the code is copied into txtCodigoContable and the one-argument
-            ' overload fills that box and its name, whatever pair was passed in.
+            ' After the selector, the lookup runs again on the same code box and name box.
             SeleccionarNuevaCuentaContable(CodigoCuenta.Text, Naturaleza, True, 0)
-            txtCodigoContable.Text = CodigoCuenta.Text
-            BuscarCuentaContable("")
+            BuscarCuentaContable(CodigoCuenta, NombreCuenta, Naturaleza)
 
             Exit Sub
         End If
@@ -256,8 +254,7 @@ Salir:
         If Dt.Rows.Count = 0 Then
 
             SeleccionarNuevaCuentaContable(CodigoCuenta.Text, Naturaleza, True, 0)
-            txtCodigoContable.Text = CodigoCuenta.Text
-            BuscarCuentaContable("")
+            BuscarCuentaContableniif(CodigoCuenta, NombreCuenta, Naturaleza)
 
             Exit Sub
         End If
@@ -348,14 +345,14 @@ Salir:
     Private Sub btnSeleccionarCodigoContableniif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCodigoContableniif.Click
         txtNombreCuentaContableniif.Text = ""
         SeleccionarNuevaCuentaContable(txtCodigoContableniif.Text, "", True, g_intAñoProcesar)
-        BuscarCuentaContable(txtCodigoContableniif, txtNombreCuentaContableniif, "")
+        BuscarCuentaContableniif(txtCodigoContableniif, txtNombreCuentaContableniif, "")
 
     End Sub
 
     Private Sub btnSeleccionarCodigoContableiniif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCodigoContableiniif.Click
         txtNombreCuentaContableiniif.Text = ""
         SeleccionarNuevaCuentaContable(txtCodigoContableiniif.Text, "", True, g_intAñoProcesar)
-        BuscarCuentaContable(txtCodigoContableiniif, txtNombreCuentaContableiniif, "")
+        BuscarCuentaContableniif(txtCodigoContableiniif, txtNombreCuentaContableiniif, "")
 
     End Sub
 
