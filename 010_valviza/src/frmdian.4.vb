@@ -241,7 +241,7 @@ Partial Public Class frmdian
     ''' </summary>
     Public Async Function Mainfacturae(archivo As String, numfactura As String) As Task
         ' Crear una instancia de HttpClient
-        Dim httpClient As New HttpClient()
+        Using httpClient As New HttpClient()
 
 
         Dim vl_urldian, vl_archivoxml As String
@@ -258,7 +258,7 @@ Partial Public Class frmdian
             vl_archivoxml = g_strurlapi & "/storage/" & g_strnit & "/FES-" & g_strprefijo & numfactura & ".xml"
         End If
         ' Construir la solicitud HTTP POST
-        Dim request = New HttpRequestMessage(HttpMethod.Post, vl_urldian + "")
+        Using request = New HttpRequestMessage(HttpMethod.Post, vl_urldian + "")
 
         ' Agregar encabezados al envio
         request.Headers.Add("accept", "application/json")
@@ -278,7 +278,7 @@ Partial Public Class frmdian
         request.Content = New StringContent(content, System.Text.Encoding.UTF8, "application/json")
 
         ' Realizar la solicitud HTTP POST
-        Dim response As HttpResponseMessage = Await httpClient.SendAsync(request)
+        Using response As HttpResponseMessage = Await httpClient.SendAsync(request)
 
         ' Verificar si la respuesta indica éxito
         If response.IsSuccessStatusCode Then
@@ -326,6 +326,9 @@ Partial Public Class frmdian
         ' This is reached only on success. On failure, EnsureSuccessStatusCode throws after the
         ' error message, and the exception goes to the returned Task.
         Console.WriteLine(responseBody)
+        End Using
+        End Using
+        End Using
 
     End Function
 End Class
