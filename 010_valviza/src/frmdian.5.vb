@@ -16,9 +16,11 @@ Imports Newtonsoft.Json
 Partial Public Class frmdian
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly s_clienteSoporte As New HttpClient()
+
     Public Async Function Mainfacturasoporte(ByVal codigotercero As String, ByVal numeroegreso As String) As Task
 
-        Dim client As New HttpClient()
+        Dim client As HttpClient = s_clienteSoporte
 
         Dim idtipooperacion As String = ""
         Dim estandaradoc As String = ""
@@ -163,7 +165,7 @@ Partial Public Class frmdian
         ""type_document_identification_id"": ""{Medio_de_Pago}"",
         ""type_organization_id"": ""{Forma_dePago}"",
         ""type_liability_id"": ""{Unidad_de_Media}"",
-        ""municipality_id"": 716,
+        ""municipality_id"": {id_ciudad},
         ""type_regime_id"": ""{Tipo_Persona}""
     }},
         ""payment_form"": {{
@@ -267,6 +269,7 @@ Partial Public Class frmdian
             ' Leer y mostrar el contenido del error
             Dim errorContent = Await response.Content.ReadAsStringAsync()
             MessageBox.Show("La solicitud falló. Código de respuesta: " & response.StatusCode & vbCrLf & "Contenido del error: " & errorContent, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            response.Dispose()
         End If
         ' Whenever the status is not a success, this throws HttpRequestException after the error
         ' box has been shown, so the lines below run only for a successful reply.
@@ -277,6 +280,7 @@ Partial Public Class frmdian
 
         ' Hacer algo con el resultado, por ejemplo, imprimirlo
         Console.WriteLine(responseBody)
+        response.Dispose()
 
     End Function
 
