@@ -741,6 +741,7 @@ Fin:
             DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
+            If g_TranFb IsNot Nothing AndAlso g_TranFb.Connection IsNot Nothing Then g_TranFb.Rollback()
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & ControlChars.CrLf & "Origen: " & ex.Source & " " & ControlChars.CrLf & "Descripción: " & ControlChars.CrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
@@ -776,6 +777,7 @@ Fin:
             g_TranFb.Commit()
             Me.Close()
         Catch ex As Exception
+            If g_TranFb IsNot Nothing AndAlso g_TranFb.Connection IsNot Nothing Then g_TranFb.Rollback()
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & ControlChars.CrLf & "Origen: " & ex.Source & " " & ControlChars.CrLf & "Descripción: " & ControlChars.CrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
