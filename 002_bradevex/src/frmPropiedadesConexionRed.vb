@@ -748,6 +748,7 @@ Public Class frmPropiedadesConexionRed
             DialogResult = Windows.Forms.DialogResult.OK
             Close()
         Catch ex As Exception
+            If g_TranFb IsNot Nothing AndAlso g_TranFb.Connection IsNot Nothing Then g_TranFb.Rollback()
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbNewLine & "Origen: " & ex.Source & " " & vbNewLine & "Descripción: " & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
@@ -783,6 +784,7 @@ Public Class frmPropiedadesConexionRed
 
             Close()
         Catch ex As Exception
+            If g_TranFb IsNot Nothing AndAlso g_TranFb.Connection IsNot Nothing Then g_TranFb.Rollback()
             MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbNewLine & "Origen: " & ex.Source & " " & vbNewLine & "Descripción: " & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
