@@ -47,4 +47,36 @@ Public Class TrasladoSaldosTests
             Sql("DELETE FROM contabilidad WHERE anno_con = @p0", Nuevo)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TrasladoDeUnAñoSinComprobantesLlevaSusSaldosIniciales()
+        ' a year that holds only its opening balances: no voucher was posted in it
+        Const Anterior = 2030, Nuevo = 2031
+        Sql("DELETE FROM contabilidad WHERE anno_con IN (@p0, @p1)", Anterior, Nuevo)
+        Try
+            Dim a = Ui.Run(Sub(ans)
+                               Iniciar()
+                               For Each y In {Anterior, Nuevo}
+                                   Sql("INSERT INTO contabilidad (ide_contabilidad, anno_con, cod_cue, cod_depende, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, sal_0) " &
+                                       "SELECT @p2 + ROW_NUMBER() OVER (ORDER BY ide_contabilidad), @p0, cod_cue, cod_depende, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, 0 FROM contabilidad WHERE anno_con = @p1", y, Anno, CInt(Valor("SELECT MAX(ide_contabilidad) FROM contabilidad")))
+                               Next
+                               Sql("UPDATE contabilidad SET sal_0 = @p2 WHERE anno_con = @p0 AND cod_cue = @p1", Anterior, "110505", 500)
+                               ans.OnForm = Function(f)
+                                                If Not TypeOf f Is frmCrearPlanContable Then Return False
+                                                f.BeginInvoke(Sub()
+                                                                  Dim c = DirectCast(f, frmCrearPlanContable)
+                                                                  c.txtAñoAnterior.Text = CStr(Anterior) : c.txtAñoNuevo.Text = CStr(Nuevo)
+                                                                  Ui.Ctl(Of Button)(c, "btnAceptar").PerformClick()
+                                                                  If Not c.IsDisposed AndAlso c.Visible Then c.Close()
+                                                              End Sub)
+                                                Return True
+                                            End Function
+                               Ui.Item(Global.contabilidad.My.MyProject.Forms.mdiContabilidad, "tsmTrasladorSaldosCierre").PerformClick()
+                           End Sub, DialogResult.Yes)
+            Assert.Contains("El proceso terminó satisfactoriamente.", a.Messages)
+            Assert.Equal(500.0, CDbl(Valor("SELECT sal_0 FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1 AND cod_ter = ''", Nuevo, "110505")))
+        Finally
+            Sql("DELETE FROM contabilidad WHERE anno_con IN (@p0, @p1)", Anterior, Nuevo)
+        End Try
+    End Sub
 End Class
