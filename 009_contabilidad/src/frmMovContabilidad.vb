@@ -193,13 +193,14 @@ Public Class frmMovContabilidad
 
                 'Creadion de la variable para Cerrar
                 tsb = New ToolStripButton
-                ' After this block tsb refers to the Cerrar button. tsmBuscar_Click points it back
-                ' at tsbBuscar, and frm_Resize reads its Checked state.
+                ' After this block tsb is pointed back at tsbBuscar, whose Checked state
+                ' frm_Resize reads.
                 tsb.Name = "tsbCerrar"
                 tsb.Text = "Cerrar"
                 tsb.Image = frmImg.img.Images("cerrar")           'Esta en frmImg
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click 'Esta en este form
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 'Opciones para eliminar del toolstirp local
                 'Las mismas opciones que para el momento de creacion
@@ -287,8 +288,8 @@ Public Class frmMovContabilidad
             End If
             ' The dates are sent as yyyyMMdd text, which SQL Server reads the same way under any
             ' language setting. CDate parses the masked dd/mm/aaaa text with the current culture.
-            ' This branch filters by date only, with no type or year condition.
-            strSQL = strSQL & " WHERE Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & "' AND '" & Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
+            ' This branch filters by the number search's type and by date, with no year condition.
+            strSQL = strSQL & " WHERE COD_TMC='" & If(oculto = "1", "IDT", Me.Tag) & "' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & "' AND '" & Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
 
         End If
 
@@ -607,6 +608,7 @@ EventError:
 
                 dgv1.Rows(0).Cells(0).Value = Format(pg.f_Val(dgv1.Rows(0).Cells(0).Value) + pg.f_Val(dgv.Rows(dgv.RowCount - 1).Cells("debito").Value), "N2")
                 dgv1.Rows(0).Cells(1).Value = Format(pg.f_Val(dgv1.Rows(0).Cells(1).Value) + (pg.f_Val(dgv.Rows(dgv.RowCount - 1).Cells("credito").Value)), "N2")
+                dgv1.Rows(0).Cells(2).Value = Format(pg.f_Val(dgv1.Rows(0).Cells(0).Value) - pg.f_Val(dgv1.Rows(0).Cells(1).Value), "N2")
 
             Next
         End If
@@ -714,8 +716,8 @@ EventError:
 
             ' Each formula text is wrapped in single quotes so the report receives it as a string
             ' literal.
-            rpt.DataDefinition.FormulaFields("entidad").Text = "'" & g_strNombreEntidad & "'"
-            rpt.DataDefinition.FormulaFields("informacion").Text = "'" & g_strInformacion & "'"
+            rpt.DataDefinition.FormulaFields("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+            rpt.DataDefinition.FormulaFields("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
             rpt.DataDefinition.FormulaFields("saldo").Text = "'" & dbSaldo & "'"
 
             rpt.SetDataSource(SqlS.f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
