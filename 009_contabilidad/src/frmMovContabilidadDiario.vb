@@ -412,6 +412,7 @@ ErrHandler:
                 'Calculo los Totales en la grilla de Débitos y Créditos
                 dgv1.Rows(0).Cells(0).Value = Format(f_Val(dgv1.Rows(0).Cells(0).Value) + f_Val(dgv.Rows(dgv.RowCount - 1).Cells("debito").Value), "N2")
                 dgv1.Rows(0).Cells(1).Value = Format(f_Val(dgv1.Rows(0).Cells(1).Value) + f_Val(dgv.Rows(dgv.RowCount - 1).Cells("credito").Value), "N2")
+                dgv1.Rows(0).Cells(2).Value = Format(f_Val(dgv1.Rows(0).Cells(0).Value) - f_Val(dgv1.Rows(0).Cells(1).Value), "N2")
             Next
         End If
     End Sub
@@ -449,8 +450,8 @@ ErrHandler:
             With .g_Reporte
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\con_comprobante_movimiento.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 'Pasamos la fórmula de el Reporte
-                .DataDefinition.FormulaFields("entidad").Text = "'" & g_strNombreEntidad & "'"
-                .DataDefinition.FormulaFields("informacion").Text = "'" & g_strInformacion & "'"
+                .DataDefinition.FormulaFields("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+                .DataDefinition.FormulaFields("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
                 .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
             End With
             Cursor.Current = Cursors.Arrow : .ShowDialog()
