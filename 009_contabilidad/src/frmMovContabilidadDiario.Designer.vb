@@ -296,7 +296,7 @@ Private Sub InitializeComponent()
         '
         'obs_enc
         '
-        Me.obs_enc.DataPropertyName = "num_doc"
+        Me.obs_enc.DataPropertyName = "obs_enc"
         Me.obs_enc.HeaderText = "Observaciones"
         Me.obs_enc.Name = "obs_enc"
         Me.obs_enc.ReadOnly = True
