@@ -414,6 +414,7 @@ L0:
                 End With
                 Me.dgv1.Rows(0).Cells(0).Value = Format(f_Val(Me.dgv1.Rows(0).Cells(0).Value) + f_Val(Me.dgv.Rows(Me.dgv.RowCount - 1).Cells("debito").Value), "N2")
                 Me.dgv1.Rows(0).Cells(1).Value = Format(f_Val(Me.dgv1.Rows(0).Cells(1).Value) + f_Val(Me.dgv.Rows(Me.dgv.RowCount - 1).Cells("credito").Value), "N2")
+                Me.dgv1.Rows(0).Cells(2).Value = Format(f_Val(Me.dgv1.Rows(0).Cells(0).Value) - f_Val(Me.dgv1.Rows(0).Cells(1).Value), "N2")
             Next
         End If
     End Sub
@@ -458,8 +459,8 @@ L0:
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 ' Formula field text is Crystal formula syntax, so the value is wrapped in single
                 ' quotes to make a string literal.
-                .DataDefinition.FormulaFields.Item("entidad").Text = "'" & g_strNombreEntidad & "'"
-                .DataDefinition.FormulaFields.Item("informacion").Text = "'" & g_strInformacion & "'"
+                .DataDefinition.FormulaFields.Item("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+                .DataDefinition.FormulaFields.Item("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
                 .SetDataSource(f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
             End With
 
