@@ -28,6 +28,7 @@ Public Class frmMovContabilidadEgreso
     End Sub
 
     Private Sub tsmImprimirCheque_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimirCheque.Click
+        If dgvMovimiento.CurrentRow Is Nothing Then Exit Sub
         With frmChequeImprimir
             ' Uses the current row of dgvMovimiento, so a row must be selected.
             .m_strIdeEncabezado = dgvMovimiento.Rows(dgvMovimiento.CurrentRow.Index).Cells("id_enc").Value()
@@ -207,7 +208,7 @@ Public Class frmMovContabilidadEgreso
     ''' <summary>
     ''' Builds the voucher list query for the configured server, because SQL Server and Firebird use
     ''' different view names and year syntax. Searching by number filters on COD_TMC = Me.Tag and
-    ''' the current year. Searching by date filters only on the date range. If neither option is
+    ''' the current year. Searching by date filters on the type and date range. If neither option is
     ''' checked, no WHERE clause is added.
     ''' </summary>
     Private Sub BuscarComprobante()
@@ -240,10 +241,11 @@ Public Class frmMovContabilidadEgreso
                 mskFecha1.Focus()
                 Exit Sub
             End If
-            ' Both dates are sent as dd/MM/yyyy text, so the server must read them day-first.
-            strSql &= " WHERE Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "dd/MM/yyyy") & _
+            ' Both dates are sent as yyyyMMdd text, which the server reads the same under any
+            ' date setting.
+            strSql &= " WHERE COD_TMC='" & Me.Tag & "' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & _
                                            "' AND '" & _
-                                           Format(CDate(mskFecha1.Text), "dd/MM/yyyy") & "'"
+                                           Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
         End If
 
         With dgvMovimiento
@@ -563,12 +565,12 @@ HE:
                 ' The report file is loaded from the Reportes folder beside the executable.
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Egreso.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 'datos impresion
-                .DataDefinition.FormulaFields("Nombre_Gerente").Text = "'" & UCase(g_strNombreGerente) & "'"
-                .DataDefinition.FormulaFields("Cargo_Gerente").Text = "'" & UCase(g_strCargoGerente) & "'"
-                .DataDefinition.FormulaFields("Nombre_Tesorero").Text = "'" & UCase(g_strNombreTesorero) & "'"
-                .DataDefinition.FormulaFields("Cargo_Tesorero").Text = "'" & UCase(g_strCargoTesorero) & "'"
-                .DataDefinition.FormulaFields("entidad").Text = "'" & g_strNombreEntidad & "'"
-                .DataDefinition.FormulaFields("informacion").Text = "'" & g_strInformacion & "'"
+                .DataDefinition.FormulaFields("Nombre_Gerente").Text = "'" & Replace(UCase(g_strNombreGerente), "'", "''") & "'"
+                .DataDefinition.FormulaFields("Cargo_Gerente").Text = "'" & Replace(UCase(g_strCargoGerente), "'", "''") & "'"
+                .DataDefinition.FormulaFields("Nombre_Tesorero").Text = "'" & Replace(UCase(g_strNombreTesorero), "'", "''") & "'"
+                .DataDefinition.FormulaFields("Cargo_Tesorero").Text = "'" & Replace(UCase(g_strCargoTesorero), "'", "''") & "'"
+                .DataDefinition.FormulaFields("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+                .DataDefinition.FormulaFields("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
 
                 .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM con_imprimir_movimiento WHERE ID_ENC=" & dgvMovimiento.Item("id_enc", dgvMovimiento.CurrentRow.Index).Value, g_strConexion))
             End With
