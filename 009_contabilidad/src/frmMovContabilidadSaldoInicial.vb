@@ -22,6 +22,7 @@ Public Class frmMovContabilidadSaldoInicial
     Dim m_intRow As Integer
     Dim m_blnMostrado As Boolean
     Dim m_strSQL As String
+    Dim m_blnImpreso As Boolean
     Private WithEvents tsb As ToolStripButton
     Private tsbSep As ToolStripSeparator
 
@@ -222,10 +223,10 @@ Public Class frmMovContabilidadSaldoInicial
                 mskFecha1.Focus()
                 Exit Sub
             End If
-            ' The date search applies the inclusive date range, with both dates sent as dd/MM/yyyy
-            ' text.
-            strSQL &= " WHERE" & _
-               " Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "dd/MM/yyyy") & "' AND '" & Format(CDate(mskFecha1.Text), "dd/MM/yyyy") & "'"
+            ' The date search applies this screen's movement type and the inclusive date range,
+            ' with both dates sent as yyyyMMdd text.
+            strSQL &= " WHERE COD_TMC='" & Me.Tag & "' AND" & _
+               " Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & "' AND '" & Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
 
         End If
 
@@ -465,6 +466,7 @@ SubError:
                     .Cells("id_encabezado").Value = dtbD.Rows(intReg).Item("id_enc")
                     dgv1.Rows(0).Cells(0).Value = Format(f_Val(dgv1.Rows(0).Cells(0).Value) + f_Val(dgv.Rows(dgv.RowCount - 1).Cells("debito").Value), "N2")
                     dgv1.Rows(0).Cells(1).Value = Format(f_Val(dgv1.Rows(0).Cells(1).Value) + f_Val(dgv.Rows(dgv.RowCount - 1).Cells("credito").Value), "N2")
+                    dgv1.Rows(0).Cells(2).Value = Format(f_Val(dgv1.Rows(0).Cells(0).Value) - f_Val(dgv1.Rows(0).Cells(1).Value), "N2")
 
 
                 End With
@@ -504,21 +506,22 @@ SubError:
             .Text = "Listado de Terceros por Código"
             ' The staging table must be filled before SetDataSource reads it below.
             ImprimirComprobante()
+            If Not m_blnImpreso Then Cursor.Current = Cursors.Arrow : Exit Sub
             With .g_Reporte
                 ' Egress entries (Tag "EGR") use the egress report with signature names, and every
                 ' other type uses the general movement report. Formula values are wrapped in
                 ' single quotes as Crystal string literals.
                 If Me.Tag = "EGR" Then
                     .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Egreso.rpt")
-                    .DataDefinition.FormulaFields("Nombre_Gerente").Text = "'" & UCase(g_strNombreGerente) & "'"
-                    .DataDefinition.FormulaFields("Cargo_Gerente").Text = "'" & UCase(g_strCargoGerente) & "'"
-                    .DataDefinition.FormulaFields("Nombre_Tesorero").Text = "'" & UCase(g_strNombreTesorero) & "'"
-                    .DataDefinition.FormulaFields("Cargo_Tesorero").Text = "'" & UCase(g_strCargoTesorero) & "'"
+                    .DataDefinition.FormulaFields("Nombre_Gerente").Text = "'" & Replace(UCase(g_strNombreGerente), "'", "''") & "'"
+                    .DataDefinition.FormulaFields("Cargo_Gerente").Text = "'" & Replace(UCase(g_strCargoGerente), "'", "''") & "'"
+                    .DataDefinition.FormulaFields("Nombre_Tesorero").Text = "'" & Replace(UCase(g_strNombreTesorero), "'", "''") & "'"
+                    .DataDefinition.FormulaFields("Cargo_Tesorero").Text = "'" & Replace(UCase(g_strCargoTesorero), "'", "''") & "'"
                 Else
                     .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt")
                 End If
-                .DataDefinition.FormulaFields("entidad").Text = "'" & g_strNombreEntidad & "'"
-                .DataDefinition.FormulaFields("informacion").Text = "'" & g_strInformacion & "'"
+                .DataDefinition.FormulaFields("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+                .DataDefinition.FormulaFields("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
 
                 .SetDataSource(f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
             End With
@@ -533,6 +536,7 @@ SubError:
 
     Private Sub ImprimirComprobante()
         On Error GoTo SubError
+        m_blnImpreso = False
         g_Tran = cn.BeginTransaction
 
         ' CON_IMPRIMIR_MOVIMIENTO is a staging table. It is emptied of all rows, then refilled
@@ -554,6 +558,7 @@ SubError:
 
 
         g_Tran.Commit()
+        m_blnImpreso = True
 
 SubError:
         Dim strModulo As String = ""
