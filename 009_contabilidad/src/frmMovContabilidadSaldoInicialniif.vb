@@ -176,7 +176,7 @@ Public Class frmMovContabilidadSaldoInicialniif
 
     ''' <summary>
     ''' Number search is limited to the movement type in Me.Tag and to g_intAñoActual, and matches
-    ''' NUM_ENC by prefix with single quotes doubled. Date search filters on the date range alone.
+    ''' NUM_ENC by prefix with single quotes doubled. Date search filters on the type and date range.
     ''' </summary>
     Private Sub BuscarComprobante()
         Dim strSQL As String = ""
@@ -211,8 +211,8 @@ Public Class frmMovContabilidadSaldoInicialniif
                 mskFecha1.Focus()
                 Exit Sub
             End If
-            ' Dates are sent as dd/MM/yyyy literals, so the server must read that order.
-            strSQL &= " WHERE Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "dd/MM/yyyy") & "' AND '" & Format(CDate(mskFecha1.Text), "dd/MM/yyyy") & "'"
+            ' Dates are sent as yyyyMMdd literals, which the server reads the same under any setting.
+            strSQL &= " WHERE COD_TMC='" & Me.Tag & "' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & "' AND '" & Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
         End If
         With dgvMovimiento
             ' DataMember "t" must match the table name passed to f_dsDataSet.
@@ -441,6 +441,7 @@ CatchError:
                     ' line, so 1,000.00 plus 250.00 gives 1,250.00.
                     .Rows(0).Cells(0).Value = Format(f_Val(.Rows(0).Cells(0).Value) + f_Val(dgv.Rows(dgv.RowCount - 1).Cells("debito").Value), "N2")
                     .Rows(0).Cells(1).Value = Format(f_Val(.Rows(0).Cells(1).Value) + f_Val(dgv.Rows(dgv.RowCount - 1).Cells("credito").Value), "N2")
+                    .Rows(0).Cells(2).Value = Format(f_Val(.Rows(0).Cells(0).Value) - f_Val(.Rows(0).Cells(1).Value), "N2")
                 End With
             Next intI
         End If
@@ -495,17 +496,17 @@ CatchError:
                 ' names and titles.
                 If Me.Tag = "EGR" Then
                     .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Egreso.rpt", OpenReportMethod.OpenReportByDefault)
-                    .DataDefinition.FormulaFields("Nombre_Gerente").Text = "'" & UCase(g_strNombreGerente) & "'"
-                    .DataDefinition.FormulaFields("Cargo_Gerente").Text = "'" & UCase(g_strCargoGerente) & "'"
-                    .DataDefinition.FormulaFields("Nombre_Tesorero").Text = "'" & UCase(g_strNombreTesorero) & "'"
-                    .DataDefinition.FormulaFields("Cargo_Tesorero").Text = "'" & UCase(g_strCargoTesorero) & "'"
+                    .DataDefinition.FormulaFields("Nombre_Gerente").Text = "'" & Replace(UCase(g_strNombreGerente), "'", "''") & "'"
+                    .DataDefinition.FormulaFields("Cargo_Gerente").Text = "'" & Replace(UCase(g_strCargoGerente), "'", "''") & "'"
+                    .DataDefinition.FormulaFields("Nombre_Tesorero").Text = "'" & Replace(UCase(g_strNombreTesorero), "'", "''") & "'"
+                    .DataDefinition.FormulaFields("Cargo_Tesorero").Text = "'" & Replace(UCase(g_strCargoTesorero), "'", "''") & "'"
                 Else
                     .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt", OpenReportMethod.OpenReportByDefault)
                 End If
                 ' Formula field text is wrapped in single quotes so Crystal Reports reads it as a
                 ' string literal.
-                .DataDefinition.FormulaFields("entidad").Text = "'" & g_strNombreEntidad & "'"
-                .DataDefinition.FormulaFields("informacion").Text = "'" & g_strInformacion & "'"
+                .DataDefinition.FormulaFields("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+                .DataDefinition.FormulaFields("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
 
                 .SetDataSource(f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
             End With
