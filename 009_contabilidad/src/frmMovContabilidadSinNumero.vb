@@ -210,10 +210,10 @@ Public Class frmMovContabilidadSinNumero
                 Me.mskFecha1.Focus()
                 Exit Sub
             End If
-            ' Dates are sent as dd/MM/yyyy text however they were typed, e.g. 1/2/2024 becomes
-            ' 01/02/2024. BETWEEN includes both end dates.
-            strSQL = strSQL & " WHERE COD_TMC='" & Tag & "' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "dd/MM/yyyy") & _
-                                        "' AND '" & Format(CDate(mskFecha1.Text), "dd/MM/yyyy") & "'"
+            ' Dates are sent as yyyyMMdd text however they were typed, e.g. 1/2/2024 becomes
+            ' 20240201. BETWEEN includes both end dates.
+            strSQL = strSQL & " WHERE COD_TMC='" & Tag & "' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & _
+                                        "' AND '" & Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
         End If
         With dgvMovimiento
             ' The table name "t" must match the DataMember set next. ORDER BY is appended after
@@ -390,6 +390,7 @@ wcError:
     Private m_intRow As Integer
     Private m_blnMostrado As Boolean
     Private m_strSQL As String
+    Private m_blnImpreso As Boolean
     Private WithEvents tsb As ToolStripButton
     Private tsbSep As ToolStripSeparator
 
@@ -507,6 +508,7 @@ wcError:
             ' Fills the print table before the report loads; the report's data source is the whole
             ' table.
             Call ImprimirComprobante()
+            If Not m_blnImpreso Then Cursor.Current = Cursors.Arrow : Exit Sub
             With .g_Reporte
                 If Me.Tag = "EGR" Then
                     ' The EGR type uses the egress report, which also takes the manager's and
@@ -545,6 +547,7 @@ wcError:
     Private Sub ImprimirComprobante()
         On Error GoTo wcError
         Dim strSQL As String
+        m_blnImpreso = False
 
 
         'Se inicia la nueva transacción con un Begin Transaction
@@ -568,6 +571,7 @@ wcError:
         ' Must commit before tsmImprimir_Click reads the table through g_strConexion, a separate
         ' connection that sees only committed rows.
         g_Tran.Commit()
+        m_blnImpreso = True
         Exit Sub
 wcError:
         Dim strError As String = ""
