@@ -504,6 +504,7 @@ Err_Renamed:
                         ' 100.00/0.00 and 0.00/100.00 give 100.00 and 100.00.
                         .Rows(0).Cells(0).Value = Format(pg.f_Val(.Rows(0).Cells(0).Value) + pg.f_Val(dgv.Rows(dgv.RowCount - 1).Cells("debito").Value), "N2")
                         .Rows(0).Cells(1).Value = Format(pg.f_Val(.Rows(0).Cells(1).Value) + pg.f_Val(dgv.Rows(dgv.RowCount - 1).Cells("credito").Value), "N2")
+                        .Rows(0).Cells(2).Value = Format(pg.f_Val(.Rows(0).Cells(0).Value) - pg.f_Val(.Rows(0).Cells(1).Value), "N2")
                     End With
                 End With
             Next
@@ -564,8 +565,8 @@ Err_Renamed:
                 .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
                 ' The values are wrapped in single quotes so that Crystal reads them as string
                 ' literals.
-                .DataDefinition.FormulaFields("entidad").Text = "'" & g_strNombreEntidad & "'"
-                .DataDefinition.FormulaFields("informacion").Text = "'" & g_strInformacion & "'"
+                .DataDefinition.FormulaFields("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+                .DataDefinition.FormulaFields("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
 
                 .SetDataSource(SqlS.f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
             End With
@@ -611,6 +612,7 @@ Err_Renamed:
 
 #End Region
     Private Sub tsmEliminar_Click(sender As Object, e As EventArgs) Handles tsmEliminar.Click
+        If dgvMovimiento.CurrentRow Is Nothing Then Exit Sub
         ' Closed-period check. A False result stops the delete before borrar asks anything.
         If Procedimientos.f_dblPeriodoCerrado(dgvMovimiento.Item("fec_enc", dgvMovimiento.CurrentRow.Index).Value, 0) = False Then Exit Sub
         borrar()
