@@ -9,6 +9,7 @@ Public Class frmMovpresupuestoSaldoInicial
    Private m_intRow As Integer
    Private m_blnMostrado As Boolean
    Private m_strSQL As String
+   Private m_blnImpreso As Boolean
    Private WithEvents tsb As ToolStripButton
    Private tsbSep As ToolStripSeparator
 
@@ -200,9 +201,9 @@ Public Class frmMovpresupuestoSaldoInicial
             mskFecha1.Focus()
             Exit Sub
          End If
-         ' The date-range search has no SIP or year filter. Dates are sent as dd/MM/yyyy text
-         ' literals.
-         strSQL = strSQL & " WHERE Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "dd/MM/yyyy") & "' AND '" & Format(CDate(mskFecha1.Text), "dd/MM/yyyy") & "'"
+         ' The date-range search is limited to SIP, with no year filter. Dates are sent as
+         ' yyyyMMdd text literals.
+         strSQL = strSQL & " WHERE COD_TMC='SIP' AND Fec_Enc BETWEEN '" & Format(CDate(mskFecha0.Text), "yyyyMMdd") & "' AND '" & Format(CDate(mskFecha1.Text), "yyyyMMdd") & "'"
       End If
       With dgvMovimiento
          .DataSource = f_dsDataSet(strSQL & " ORDER BY Num_Enc", "t", cn, g_Tran)
@@ -471,6 +472,7 @@ Err_Renamed:
          .Text = "Listado de Terceros por Código"
 
          ImprimirComprobante()
+         If Not m_blnImpreso Then Cursor.Current = Cursors.Arrow : Exit Sub
 
          With .g_Reporte
             ' A Tag of "EGR" selects the egress layout, which also carries the signatory formulas.
@@ -478,17 +480,17 @@ Err_Renamed:
             ' literal.
             If Me.Tag = "EGR" Then
                .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Egreso.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
-               .DataDefinition.FormulaFields("Nombre_Gerente").Text = "'" & UCase(g_strNombreGerente) & "'"
-               .DataDefinition.FormulaFields("Cargo_Gerente").Text = "'" & UCase(g_strCargoGerente) & "'"
-               .DataDefinition.FormulaFields("Nombre_Tesorero").Text = "'" & UCase(g_strNombreTesorero) & "'"
-               .DataDefinition.FormulaFields("Cargo_Tesorero").Text = "'" & UCase(g_strCargoTesorero) & "'"
+               .DataDefinition.FormulaFields("Nombre_Gerente").Text = "'" & Replace(UCase(g_strNombreGerente), "'", "''") & "'"
+               .DataDefinition.FormulaFields("Cargo_Gerente").Text = "'" & Replace(UCase(g_strCargoGerente), "'", "''") & "'"
+               .DataDefinition.FormulaFields("Nombre_Tesorero").Text = "'" & Replace(UCase(g_strNombreTesorero), "'", "''") & "'"
+               .DataDefinition.FormulaFields("Cargo_Tesorero").Text = "'" & Replace(UCase(g_strCargoTesorero), "'", "''") & "'"
 
             Else
                .Load(My.Application.Info.DirectoryPath & "\Reportes\Con_Comprobante_Movimiento.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
             End If
 
-            .DataDefinition.FormulaFields("entidad").Text = "'" & g_strNombreEntidad & "'"
-            .DataDefinition.FormulaFields("informacion").Text = "'" & g_strInformacion & "'"
+            .DataDefinition.FormulaFields("entidad").Text = "'" & Replace(g_strNombreEntidad, "'", "''") & "'"
+            .DataDefinition.FormulaFields("informacion").Text = "'" & Replace(g_strInformacion, "'", "''") & "'"
 
             .SetDataSource(f_dtDataTable("SELECT * FROM con_imprimir_movimiento", g_strConexion))
          End With
@@ -506,6 +508,7 @@ Err_Renamed:
    ''' </summary>
    Private Sub ImprimirComprobante()
       On Error GoTo Err_Renamed
+      m_blnImpreso = False
       g_Tran = cn.BeginTransaction
       f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO;", cn, g_Tran)
       f_intSQL("INSERT INTO CON_IMPRIMIR_MOVIMIENTO (ID_ENC, NUM_ENC, FEC_ENC, DES_ENC, DEB_ENC, CRE_ENC, NUM_DOC, VLR_DOC, COD_RET, RET_ENC, IVA_ENC, " &
@@ -518,6 +521,7 @@ Err_Renamed:
       ' current entry.
       f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO SET TOT_LET='" & lblT.Text & "';", cn, g_Tran)
       g_Tran.Commit()
+      m_blnImpreso = True
       Exit Sub
 Err_Renamed:
       If f_blnError() Then DeshacerTransaccion(g_Tran)
