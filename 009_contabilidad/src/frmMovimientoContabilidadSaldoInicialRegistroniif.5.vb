@@ -45,7 +45,7 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
 
                 blnSumador = "N"
                 ds = f_dsDataSet("SELECT * FROM Contabilidad WHERE cod_cue_niif='" & f_strLiteral(dgv.Rows(i).Cells("codigo").Value) & "' AND anno_con=" & mdlVariable.g_intAñoActual & ";", "t", mdlVariable.cn, mdlVariable.g_Tran)
-                If ds.Tables(0).Rows.Count > 1 Then
+                If ds.Tables(0).Rows.Count > 0 Then
                     For i1 As Integer = 0 To ds.Tables(0).Rows.Count - 1
                         If ds.Tables(0).Rows(i1)("Aux_ter") = "S" Then
                             blnSumador = ds.Tables(0).Rows(i1)("Aux_ter")
