@@ -90,6 +90,36 @@ Public Class ReportesTests
     End Sub
 
     <Fact>
+    Public Sub PlanContableGuardaElNombreNuevoDeUnaClase()
+        Dim nombre = "CLASE DE PRUEBA " & Now.Ticks
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           ans.OnForm = MenuConfiguracionTests.Dialogo(Of frmSeleccionarAno)(Sub(s)
+                                                                                               s.txtAno.Text = CStr(Anno)
+                                                                                               Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
+                                                                                           End Sub)
+                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
+                               .blnBalanceGeneralVeri = False : .blnBalanceCuadre = False : .blnEstadoPG = False
+                               .blnplancontable = True : .blnpresupuesto = False
+                           End With
+                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
+                           Ui.Pump(300)
+                           Dim p = Global.contabilidad.My.MyProject.Forms.frmPlanContable
+                           p.btnBuscar_Click(Nothing, Nothing)
+                           ' Modificar on the one-character class 9: a new name, saved
+                           p.dgvPlanContable.CurrentCell = p.dgvPlanContable.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("cod_cue").Value) = "9").Cells("cod_cue")
+                           ans.OnForm = MenuConfiguracionTests.Dialogo(Of frmModificaCuentaConta)(Sub(m)
+                                                                                                    m.txtNombre.Text = nombre
+                                                                                                    m.btnAceptar.PerformClick()
+                                                                                                End Sub)
+                           Ui.Item(p, "tsmModificar").PerformClick()
+                           Ui.Pump(200)
+                       End Sub, DialogResult.Yes)
+        Assert.Equal(nombre, CStr(Valor("SELECT nom_cue FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "9")))
+    End Sub
+
+    <Fact>
     Public Sub BalanceGeneralResumenSubeLosMovimientosHastaLaClase()
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
