@@ -122,4 +122,20 @@ Public Class ImpresionTests
         Assert.NotEmpty(filas)
         Assert.All(filas, Sub(r) Assert.Equal(480.0, CDbl(r("vlr_doc"))))
     End Sub
+
+    <Fact>
+    Public Sub ChequeDelEgresoSinComprobanteEnLaListaNoFalla()
+        Dim a = Ui.Run(Sub()
+                           Iniciar()
+                           Dim f = Lista(Of frmMovContabilidadEgreso)(Principal(), "EGR", "Comprobante de Egreso")
+                           ' a number that no voucher has: the list is left empty
+                           Ui.Item(f, "tsmBuscar").PerformClick()
+                           Ui.Ctl(Of RadioButton)(f, "rbtBuscar_0").Checked = True
+                           Ui.Ctl(Of TextBox)(f, "txtNoComprobante").Text = "NINGUNO"
+                           Ui.Ctl(Of Button)(f, "btnBuscar").PerformClick()
+                           mdlVariable.ts.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Imprimir Cheque").PerformClick()
+                           Ui.Pump(200)
+                       End Sub)
+        Assert.Empty(a.Messages)
+    End Sub
 End Class
