@@ -231,6 +231,7 @@ Public Class frmPresupuesto
                 tsb.Image = frmImg.img.Images("cerrar")
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else
                 ' Disposing an item also removes it from the toolbar. Under On Error Resume Next,
                 ' a name that is not found is skipped and the rest are still removed.
@@ -504,9 +505,7 @@ SinDatos:
     ''' </summary>
     Private Sub tsmBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
         grp.Visible = Not grp.Visible
-        ' Point the shared tsb field back at the search button before calling Resize. Resize picks
-        ' the layout from tsb.Checked, and VisibleMenu leaves tsb on the last button it created
-        ' (Cerrar).
+        ' Point the shared tsb field back at the search button, whose Checked Resize reads.
         tsb = ts.Items("tsbBuscar")
         tsb.Checked = grp.Visible
         frmpresupuesto_Resize(Me, New System.EventArgs())
