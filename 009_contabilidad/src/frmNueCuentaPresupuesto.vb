@@ -85,7 +85,7 @@ Public Class frmNueCuentaPresupuesto
 
         ' The duplicate test matches code and year together, so the same code may already exist in
         ' other years without blocking the insert.
-        If f_blnEncontrado("presupuesto", "cod_cue='" & Replace(Trim(txtCla.Text + txtGru.Text + txtCue.Text + txtSub.Text + txtAux.Text + txtAux1.Text + txtAux2.Text), "'", "''") & "' and anno_pre='" & g_intAñoActual & "' ", "cod_cue, anno_pre", g_strConexion) Then
+        If f_blnEncontrado("presupuesto", "cod_cue='" & Replace(Trim(txtCla.Text + txtGru.Text + txtCue.Text + txtSub.Text + txtAux.Text + txtAux1.Text + txtAux2.Text + txtAux3.Text), "'", "''") & "' and anno_pre='" & g_intAñoActual & "' ", "cod_cue, anno_pre", g_strConexion) Then
             MsgBox("El código contable a ingresar ya se encuentra registrado.", MsgBoxStyle.Information, g_strApp)
             Exit Sub
         End If
@@ -104,13 +104,13 @@ Public Class frmNueCuentaPresupuesto
         g_Tran = cn.BeginTransaction
         Cursor.Current = Cursors.WaitCursor
 
-        ' The saved code is the trimmed concatenation of Clase through Subaux_2. Checking the box
+        ' The saved code is the trimmed concatenation of Clase through Subaux_3. Checking the box
         ' stores rec_mov "S" and tip_cuenta "A"; leaving it clear stores "N" and "M". Opening
         ' debit, credit and appropriation are zero, and both budget type columns are fixed to
         ' "Gastos". If Clase was outside 1–7, strNaturaleza keeps whatever it held before. On a
         ' fresh form that is Nothing, which concatenates as an empty string.
         Call f_intSQL("INSERT INTO presupuesto (anno_pre, cod_cue, cod_depende, nom_cue, rec_mov, tip_presupuesto, cla_presupuesto, nat_cue, tip_cuenta, niv_cuenta, deb_ini, cre_ini, apr_ini) " & _
-                      "VALUES('" & g_intAñoActual & "','" & Replace(Trim(txtCla.Text + txtGru.Text + txtCue.Text + txtSub.Text + txtAux.Text + txtAux1.Text + txtAux2.Text), "'", "''") & "','" & Replace(strCodigoDepende, "'", "''") & "','" & Replace(strNombreCuenta, "'", "''") & "','" & IIf(chkMovimiento.CheckState = CheckState.Checked, "S", "N") & "','" & "Gastos" & "','" & "Gastos" & "','" & strNaturaleza & "','" & IIf(chkMovimiento.CheckState = CheckState.Checked, "A", "M") & "','" & lngNivel & "','" & "0" & "','" & "0" & "','" & "0" & "');", cn, g_Tran)
+                      "VALUES('" & g_intAñoActual & "','" & Replace(Trim(txtCla.Text + txtGru.Text + txtCue.Text + txtSub.Text + txtAux.Text + txtAux1.Text + txtAux2.Text + txtAux3.Text), "'", "''") & "','" & Replace(strCodigoDepende, "'", "''") & "','" & Replace(strNombreCuenta, "'", "''") & "','" & IIf(chkMovimiento.CheckState = CheckState.Checked, "S", "N") & "','" & "Gastos" & "','" & "Gastos" & "','" & strNaturaleza & "','" & IIf(chkMovimiento.CheckState = CheckState.Checked, "A", "M") & "','" & lngNivel & "','" & "0" & "','" & "0" & "','" & "0" & "');", cn, g_Tran)
         Cursor.Current = Cursors.Arrow
         g_Tran.Commit()
         pgb.Value = 100
@@ -639,7 +639,7 @@ PError:
         Else
             txtAux3.Text = f_strCompletarCeros(txtAux3.Text, 2)
 
-            dtCodigo = f_dtDataTable("SELECT ANNO_PRE, COD_CUE, NOM_CUE, REC_MOV, NAT_CUE FROM PRESUPUESTO WHERE cod_cue='" & Replace(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text, "'", "''") & "' AND anno_pre=" & g_intAñoActual & ";", g_strConexion)
+            dtCodigo = f_dtDataTable("SELECT ANNO_PRE, COD_CUE, NOM_CUE, REC_MOV, NAT_CUE FROM PRESUPUESTO WHERE cod_cue='" & Replace(txtCla.Text & txtGru.Text & txtCue.Text & txtSub.Text & txtAux.Text & txtAux1.Text & txtAux2.Text & txtAux3.Text, "'", "''") & "' AND anno_pre=" & g_intAñoActual & ";", g_strConexion)
 
             If dtCodigo.Rows.Count = 0 Then
                 If MsgBox("No existe, desea crearlo?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, My.Application.Info.ProductName) = MsgBoxResult.No Then
