@@ -290,8 +290,8 @@ Public Class frmSaldosContabilidad
                 ' already have built the twelve rows. Months with no movement keep the zero set by
                 ' IniciarGrilla. The -2 arguments ask FormatNumber for the default leading-digit
                 ' and grouping behaviour.
-                dgvMovimiento.Item("debito", CInt(tbl.Rows(i).Item("mes") - 1)).Value = FormatNumber(f_dblNulo(tbl.Rows(i).Item("debito")), , -2, , -2)
-                dgvMovimiento.Item("credito", CInt(tbl.Rows(i).Item("mes") - 1)).Value = FormatNumber(f_dblNulo(tbl.Rows(i).Item("credito")), , -2, , -2)
+                dgvMovimiento.Item("debito", CInt(tbl.Rows(i).Item("mes") - 1)).Value = FormatNumber(f_Val(dgvMovimiento.Item("debito", CInt(tbl.Rows(i).Item("mes") - 1)).Value) + f_dblNulo(tbl.Rows(i).Item("debito")), , -2, , -2)
+                dgvMovimiento.Item("credito", CInt(tbl.Rows(i).Item("mes") - 1)).Value = FormatNumber(f_Val(dgvMovimiento.Item("credito", CInt(tbl.Rows(i).Item("mes") - 1)).Value) + f_dblNulo(tbl.Rows(i).Item("credito")), , -2, , -2)
             Next i
         End With
 
