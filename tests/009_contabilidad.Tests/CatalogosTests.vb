@@ -72,6 +72,31 @@ Public Class CatalogosTests
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM con_periodo_cierre WHERE fecha_inicial = @p0 AND ide_usuario = @p1", New Date(2026, 2, 1), 1)))
     End Sub
 
+    ''' <summary>CON-26: a start date already closed is refused, and the period entered next is still saved.</summary>
+    <Fact>
+    Public Sub PeriodoCerradoRepetidoNoImpideGuardarElSiguiente()
+        Dim octubre = New Date(2025, 10, 1), noviembre = New Date(2025, 11, 1)
+        Sql("DELETE FROM con_periodo_cierre WHERE fecha_inicial IN (@p0, @p1)", octubre, noviembre)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmPeriodoCierre)
+                           For Each desde In {octubre, octubre, noviembre}
+                               Dim d = desde
+                               ans.OnForm = Dialogo(Of frmPeriodoCierreRegistro)(
+                                   Sub(r)
+                                       r.mskFechaInicial.Text = Format(d, "dd/MM/yyyy") : r.mskFechaFinal.Text = Format(d.AddMonths(1).AddDays(-1), "dd/MM/yyyy")
+                                       r.btnGuardar.PerformClick()
+                                   End Sub)
+                               Ui.Item(f, "tsmNuevo").PerformClick()
+                               Ui.Pump(200)
+                           Next
+                       End Sub, DialogResult.Yes)
+        Dim guardados = CInt(Valor("SELECT COUNT(*) FROM con_periodo_cierre WHERE fecha_inicial = @p0", noviembre))
+        Sql("DELETE FROM con_periodo_cierre WHERE fecha_inicial IN (@p0, @p1)", octubre, noviembre)
+        Assert.Contains("La fecha inicial ya se encuentra registrada.", a.Messages)
+        Assert.Equal(1, guardados)
+    End Sub
+
     <Fact>
     Public Sub TipoNiifNuevoSeGuardaYNoSeRepite()
         Dim codigo = "N" & (Now.Ticks Mod 9999)
