@@ -89,6 +89,42 @@ Public Class ReportesTests
         Assert.Empty(a.Messages)
     End Sub
 
+    ''' <summary>CON-01: an account of the eighth level is saved under its own code, below the seventh-level account.</summary>
+    <Fact>
+    Public Sub CuentaDeOctavoNivelSeGuardaConSuCodigo()
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           ' levels 3 to 7 below 91, none taking postings: 9199 > 919901 > ... > 919901010101
+                           For Each c In {"9199", "919901", "91990101", "9199010101", "919901010101"}
+                               Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, tradicional, niif) " &
+                                   "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p4, @p4, @p7, @p4)", Anno, c, c.Substring(0, c.Length - 2), "NIVEL " & c, "N", (c.Length + 2) \ 2, "D", "S")
+                           Next
+                           ans.OnForm = Function(f)
+                                            If Not TypeOf f Is frmNueCuentaConta Then Return False
+                                            f.BeginInvoke(Sub()
+                                                              ' the user types each segment and leaves its box, then names the new account
+                                                              For Each s In {({"txtCla", "9"}), ({"txtGru", "1"}), ({"txtCue", "99"}), ({"txtSub", "01"}), ({"txtAux", "01"}),
+                                                                             ({"txtAux1", "01"}), ({"txtAux2", "01"}), ({"txtAux3", "01"})}
+                                                                  Ui.Ctl(Of Control)(f, s(0)).Text = s(1)
+                                                                  Ui.Invoke(f, s(0) & "_Leave", f, EventArgs.Empty)
+                                                              Next
+                                                              Ui.Ctl(Of Control)(f, "txtNom_7").Text = "CUENTA DE OCTAVO NIVEL"
+                                                              Ui.Invoke(f, "txtNom_7_Leave", f, EventArgs.Empty)
+                                                              Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                                                              If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           ' tsmNuevo_Click of the chart of accounts
+                           Global.contabilidad.My.MyProject.Forms.frmNueCuentaConta.ShowDialog()
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("Información almacenada con éxito.", a.Messages)
+        Dim cuenta = Tabla("SELECT niv_cuenta, cod_depende, nom_cue FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1", Anno, "91990101010101")
+        Assert.Equal("CUENTA DE OCTAVO NIVEL", CStr(cuenta.Rows.Cast(Of DataRow)().Single()("nom_cue")))
+        Assert.Equal({"8", "919901010101"}, {CStr(cuenta.Rows(0)("niv_cuenta")), CStr(cuenta.Rows(0)("cod_depende"))})
+    End Sub
+
     <Fact>
     Public Sub PlanContableGuardaElNombreNuevoDeUnaClase()
         Dim nombre = "CLASE DE PRUEBA " & Now.Ticks
