@@ -306,4 +306,27 @@ Public Class MenuInformesTests
         Assert.Equal("910505", CStr(mov("cod_cue")))
         Assert.Equal(250.0, CDbl(mov("deb_det")))
     End Sub
+
+    ''' <summary>
+    ''' The cash and bank statement opens an account with its year's opening balance (which holds the earlier years) plus that
+    ''' year's movements before the range.
+    ''' </summary>
+    <Fact>
+    Public Sub EstadoDeCajaYBancosNoSumaOtraVezElAñoAnterior()
+        Dim cuenta = "110595", desc = "CAJA AÑO ANTERIOR " & Now.Ticks
+        Sql("DELETE FROM contabilidad WHERE cod_cue = @p0", cuenta)
+        Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_cue_niif, cod_depende, cod_depende_niif, nom_cue, nom_cue_niif, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_ter, tradicional, niif, sal_0) " &
+            "VALUES (@p0, @p1, @p1, @p2, @p2, @p3, @p3, @p4, 4, @p5, @p6, @p6, @p7, @p4, @p4, @p8)", Anno, cuenta, "1105", "CAJA MENOR DE PRUEBA", "S", "D", "N", "", 1000)
+        Dim tipo = CInt(Valor("SELECT COUNT(*) FROM con_tipo_movimiento WHERE anno = @p0 AND cod_tmc = @p1", Anno - 1, "CON")) = 0
+        If tipo Then Sql("INSERT INTO con_tipo_movimiento (anno, cod_tmc, nom_tmc, con_tmc, tradicional, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", Anno - 1, "CON", "COMPROBANTE DE CONSIGNACION", "0", "S", "N")
+        InformesNiifTests.Movimiento("CON", New Date(Anno - 1, 6, 10), desc, "", {cuenta, 400, 0}, {"914105", 0, 400})
+        InformesNiifTests.Movimiento("CON", New Date(Anno, 2, 10), desc, "", {cuenta, 100, 0}, {"914105", 0, 100})
+        Dim v = Informe("tsmEstadoCajaBancos", desc)
+        Sql("DELETE FROM con_detalle_movimiento WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento WHERE des_enc = @p0)", desc)
+        Sql("DELETE FROM con_encabezado_movimiento WHERE des_enc = @p0", desc)
+        Sql("DELETE FROM contabilidad WHERE cod_cue = @p0", cuenta)
+        If tipo Then Sql("DELETE FROM con_tipo_movimiento WHERE anno = @p0 AND cod_tmc = @p1", Anno - 1, "CON")
+        ' 1,000 at the start of the year and 100 in February; the 400 of last June is already in the 1,000
+        Assert.Equal(1100.0, CDbl(v.Filas.Single().Single(Function(r) CStr(r("cod_cue")) = cuenta)("sal_ant")))
+    End Sub
 End Class
