@@ -94,10 +94,10 @@ Public Class frmSeleccionarAno
 
 
     ''' <summary>
-    ''' Adds the given debit and credit to deb_2 and cre_2 of the account named by strCod_Depende.
+    ''' Adds the given debit and credit to deb_1 and cre_1 of the account named by strCod_Depende.
     ''' It then repeats for each account above it, following cod_depende until it reaches a row
     ''' whose cod_depende is "-". Example: with the chain 110505, 1105, 11, 1, "-", a call with
-    ''' "1105", 100 and 0 adds 100 to deb_2 of 1105, 11 and 1. Nothing is added when no matching row
+    ''' "1105", 100 and 0 adds 100 to deb_1 of 1105, 11 and 1. Nothing is added when no matching row
     ''' has an empty cod_ter.
     ''' </summary>
     Private Sub Sumar_Valor_Anterior(strCod_Depende As String, strDeb_1 As String, strCre_1 As String)
@@ -122,11 +122,11 @@ Public Class frmSeleccionarAno
         Application.DoEvents()
         If dsAux.Tables(0).Rows.Count > 0 Then
             If rbtno.Checked = True Then
-                strSQL = "UPDATE contabilidad_aux SET deb_2 = deb_2 + " & Str(strDeb_1) & ", cre_2 = cre_2 + " & Str(strCre_1) & _
+                strSQL = "UPDATE contabilidad_aux SET deb_1 = deb_1 + " & Str(strDeb_1) & ", cre_1 = cre_1 + " & Str(strCre_1) & _
                  " WHERE cod_cue ='" & strCod_Depende & "'" & _
                  " AND tradicional = 'S' AND cod_ter ='" & "'"
             Else
-                strSQL = "UPDATE contabilidad_aux SET deb_2 = deb_2 + " & Str(strDeb_1) & ", cre_2 = cre_2 + " & Str(strCre_1) & _
+                strSQL = "UPDATE contabilidad_aux SET deb_1 = deb_1 + " & Str(strDeb_1) & ", cre_1 = cre_1 + " & Str(strCre_1) & _
                  " WHERE cod_cue_niif ='" & strCod_Depende & "'" & _
                  " AND tradicional = 'S' AND cod_ter ='" & "'"
             End If
@@ -143,14 +143,14 @@ Public Class frmSeleccionarAno
                 If rbtno.Checked = True Then
                     strSQL = "SELECT * FROM contabilidad_aux WHERE cod_cue ='" & strCod_Cue & "'" & " and tradicional = 'S'"
                     dsDepende1 = f_dsDataSet(strSQL, "t", cn, g_Tran)
-                    strSQL = "UPDATE contabilidad_aux SET deb_2 = deb_2 + " & Str(strDeb_1) & ", cre_2 = cre_2 + " & Str(strCre_1) & _
+                    strSQL = "UPDATE contabilidad_aux SET deb_1 = deb_1 + " & Str(strDeb_1) & ", cre_1 = cre_1 + " & Str(strCre_1) & _
                      " WHERE cod_cue ='" & strCod_Cue & "'" & _
                      " AND tradicional = 'S' AND cod_ter ='" & "'"
 
                 Else
                     strSQL = "SELECT * FROM contabilidad_aux WHERE cod_cue_niif ='" & strCod_Cue & "'" & " and tradicional = 'S'"
                     dsDepende1 = f_dsDataSet(strSQL, "t", cn, g_Tran)
-                    strSQL = "UPDATE contabilidad_aux SET deb_2 = deb_2 + " & Str(strDeb_1) & ", cre_2 = cre_2 + " & Str(strCre_1) & _
+                    strSQL = "UPDATE contabilidad_aux SET deb_1 = deb_1 + " & Str(strDeb_1) & ", cre_1 = cre_1 + " & Str(strCre_1) & _
                  " WHERE cod_cue_niif ='" & strCod_Cue & "'" & _
                  " AND tradicional = 'S' AND cod_ter ='" & "'"
                 End If
@@ -1674,15 +1674,15 @@ Err_diariomayorizado:
 
     End Sub
     ''' <summary>
-    ''' Uses dbo. table names, so the query is written for SQL Server. The year filter is
-    ''' g_intAñoTrabajo, not the year typed in this dialog.
+    ''' Uses dbo. table names, so the query is written for SQL Server. The year filter is the
+    ''' year typed in this dialog.
     ''' </summary>
     Private Sub notas()
 
         Dim strSQL As String
         Dim ds As DataTable
 
-        strSQL = "SELECT dbo.con_revelaciones_niif.cod_concepto, dbo.con_concepto_niif.nom_concepto, dbo.con_revelaciones_niif.cod_nota as cod_marca, dbo.con_revelaciones_niif.nota as nom_marca, dbo.CON_DETALLE_MOVIMIENTO.cod_cue, dbo.con_revelaciones_niif.anno, dbo.con_revelaciones_niif.mostrar FROM  dbo.con_revelaciones_niif INNER JOIN dbo.con_concepto_niif ON dbo.con_revelaciones_niif.cod_concepto = dbo.con_concepto_niif.cod_concepto INNER JOIN dbo.CON_DETALLE_MOVIMIENTO ON dbo.con_concepto_niif.cod_concepto = dbo.CON_DETALLE_MOVIMIENTO.cod_concepto WHERE dbo.con_revelaciones_niif.anno = '" & g_intAñoTrabajo & "' and dbo.con_revelaciones_niif.mostrar = 'S' "
+        strSQL = "SELECT dbo.con_revelaciones_niif.cod_concepto, dbo.con_concepto_niif.nom_concepto, dbo.con_revelaciones_niif.cod_nota as cod_marca, dbo.con_revelaciones_niif.nota as nom_marca, dbo.CON_DETALLE_MOVIMIENTO.cod_cue, dbo.con_revelaciones_niif.anno, dbo.con_revelaciones_niif.mostrar FROM  dbo.con_revelaciones_niif INNER JOIN dbo.con_concepto_niif ON dbo.con_revelaciones_niif.cod_concepto = dbo.con_concepto_niif.cod_concepto INNER JOIN dbo.CON_DETALLE_MOVIMIENTO ON dbo.con_concepto_niif.cod_concepto = dbo.CON_DETALLE_MOVIMIENTO.cod_concepto WHERE dbo.con_revelaciones_niif.anno = '" & g_intAñoActual & "' and dbo.con_revelaciones_niif.mostrar = 'S' "
         ds = f_dtDataTable("SELECT * FROM con_revelaciones_niif WHERE cod_tipo ='2' and principal = 'S' and mostrar = 'S' ", g_strConexion)
 
         On Error GoTo L0
