@@ -108,7 +108,7 @@ Public Class frmprogramaseleccionar
 
         With frmgraficasRegistro
 
-            .txtobjetivo.Text = dgvCentroCosto.Item("nom_objetivo", dgvCentroCosto.CurrentRow.Index).Value
+            .txtobjetivo.Text = dgvCentroCosto.Item("nom_estrategias", dgvCentroCosto.CurrentRow.Index).Value
 
         End With
 
@@ -222,8 +222,6 @@ Public Class frmprogramaseleccionar
 
         If dgvCentroCosto.RowCount <= 0 Then Exit Sub
 
-        ' This list has no "comprobante egreso1" case, so that caller receives data only through
-        ' Aceptar.
         Select Case m_strEnviar
 
             Case "comprobante_diario"
@@ -234,6 +232,9 @@ Public Class frmprogramaseleccionar
 
             Case "comprobante egreso"
                 Egreso()
+
+            Case "comprobante egreso1"
+                Egreso1()
 
             Case "comprobante factura"
                 factura()
