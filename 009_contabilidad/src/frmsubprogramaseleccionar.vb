@@ -87,7 +87,7 @@ Public Class frmsubprogramaseleccionar
 
     Private Sub OrdenEgreso()
         With frmgraficasRegistro
-            .txtobjetivo.Text = dgvCentroCosto.Item("nom_objetivo", dgvCentroCosto.CurrentRow.Index).Value
+            .txtobjetivo.Text = dgvCentroCosto.Item("nom_subprograma", dgvCentroCosto.CurrentRow.Index).Value
         End With
     End Sub
 
