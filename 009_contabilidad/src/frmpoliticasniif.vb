@@ -10,7 +10,7 @@ Public Class frmpoliticasniif
         Dim oPermiso As clsPermiso
 
         oPermiso = SqlS.f_Permiso("Actualizar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
-        If SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoInsert Then
+        If SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoUpdate Then
             g_blnEditando = True
             With frmpoliticasRegistro
                 ' Doubling single quotes keeps a code that contains an apostrophe inside the SQL
@@ -290,7 +290,7 @@ Err_tsbimprimir_Click:
         End If
         Dim oPermiso As clsPermiso
         oPermiso = SqlS.f_Permiso("delete", 1105, g_strConexion, dgvGrupo)
-        If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvGrupo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvGrupo).PermisoDelete Then
             Exit Sub
         End If
 
