@@ -14,7 +14,7 @@ Public Class frmSubgrupo
         Permiso = f_Permiso("Actualizar", 1412,
                             g_strConexion, dgvGrupo, dgvSubgrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
-        If Permiso.PermisoInsert = False Then
+        If Permiso.PermisoUpdate = False Then
             Exit Sub
         End If
         g_blnEditando = True
@@ -245,7 +245,7 @@ Err:    mdisysalmacen.Enabled = True
         Dim Permiso As clsPermiso = f_Permiso("delete", 1412,
                             g_strConexion, dgvGrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvGrupo)
-        If Permiso.PermisoSelect = False Then
+        If Permiso.PermisoDelete = False Then
             Exit Sub
         End If
         If MsgBox("Desea eliminar el registro seleccionado.", vbQuestion + vbYesNo + vbDefaultButton2, Me.Text) = vbNo Then Exit Sub
