@@ -37,6 +37,27 @@ Public Class CatalogosTests
         Assert.Equal("PRUEBA " & codigo, CStr(Valor("SELECT nom_tmc FROM con_tipo_movimiento WHERE cod_tmc = @p0", codigo)))
     End Sub
 
+    ''' <summary>A NIIF-only voucher type keeps its flags as checked, and the working year.</summary>
+    <Fact>
+    Public Sub TipoDeComprobanteNuevoGuardaSusMarcasYElAño()
+        Dim codigo = "F" & (Now.Ticks Mod 9999)
+        Sql("DELETE FROM con_tipo_movimiento WHERE cod_tmc = @p0", codigo)
+        Ui.Run(Sub(ans)
+                   Iniciar()
+                   Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmTipoMovimientoContable)
+                   ans.OnForm = Dialogo(Of frmTipoMovimientoContableRegistro)(
+                       Sub(r)
+                           r.txtCod.Text = codigo : r.txtNom.Text = "NIIF " & codigo : r.txtDes.Text = "SOLO NIIF" : r.txtCon.Text = "0"
+                           r.chktradicional.Checked = False
+                           r.btnGuardar.PerformClick()
+                       End Sub)
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Ui.Pump(300)
+               End Sub, DialogResult.Yes)
+        Dim t = Tabla("SELECT tradicional, mov_niif, anno FROM con_tipo_movimiento WHERE cod_tmc = @p0", codigo).Rows(0)
+        Assert.Equal({"N", "S", CStr(Anno)}, {CStr(t(0)), CStr(t(1)), CStr(t(2))})
+    End Sub
+
     <Fact>
     Public Sub PeriodoCerradoRechazaComprobantesConFechaEnEl()
         Sql("DELETE FROM con_periodo_cierre WHERE fecha_inicial = @p0", New Date(2026, 2, 1))
