@@ -141,6 +141,25 @@ Public Class CatalogosTests
         Assert.Equal("TIPO " & codigo, CStr(Valor("SELECT nom_tipo FROM con_tipo_niif WHERE cod_tipo = @p0", codigo)))
     End Sub
 
+    ''' <summary>CON-30: the policy picker of a disclosure, searched with a section but no policy chosen, asks for the policy.</summary>
+    <Fact>
+    Public Sub SelectorDePoliticasPideLaPoliticaAntesDeBuscar()
+        Dim cod = "S" & (Now.Ticks Mod 99999)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           Sql("INSERT INTO con_seccion_niif (cod_seccion, nom_seccion) VALUES (@p0, @p1)", cod, "SECCION " & cod)
+                           Dim r = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmrevelacionesRegistro)
+                           ans.OnForm = Dialogo(Of frmbscseleccionar)(
+                               Sub(b)
+                                   b.cbogrupo.SelectedIndex = Enumerable.Range(0, b.cbogrupo.Items.Count).First(Function(i) CStr(pg.ItemData(b.cbogrupo, i)) = cod)
+                                   b.Button1.PerformClick()
+                               End Sub)
+                           Ui.Ctl(Of Button)(r, "btnArt").PerformClick()
+                           r.Close()
+                       End Sub)
+        Assert.Equal({"Debe seleccionar una politica."}, a.Messages)
+    End Sub
+
     <Fact>
     Public Sub PeriodoDeDeterioroNuevoQuedaEnLaLista()
         Dim codigo = "P" & (Now.Ticks Mod 999)
