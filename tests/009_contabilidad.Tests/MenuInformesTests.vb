@@ -230,6 +230,28 @@ Public Class MenuInformesTests
         Assert.Equal("Balance General Consolidado", v.Titulos(4))
     End Sub
 
+    ''' <summary>The ledger of March takes a February posting up to the parents as their opening, not as March's movement.</summary>
+    <Fact>
+    Public Sub LibroMayorLlevaElMovimientoAnteriorDeLosPadresAlSaldoInicial()
+        Dim n = CStr(Now.Ticks Mod 90000 + 10000)
+        Dim padre = "86" & n, hija = "86" & n & "05"
+        Dim vistos As New Informes
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           For Each c In {({padre, "-", "N", "2"}), ({hija, padre, "S", "3"})}
+                               Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_depende_niif, nom_cue, rec_mov, niv_cuenta, nat_cue, cod_ter, cod_cue_niif, nom_cue_niif, tradicional, niif) " &
+                                   "VALUES (@p0, @p1, @p2, @p2, @p4, @p3, @p5, @p6, @p7, @p1, @p4, @p8, @p8)", Anno, c(0), c(1), c(2), "MAYOR DE PRUEBA", CInt(c(3)), "D", "", "S")
+                           Next
+                           InformesNiifTests.Movimiento("CON", New Date(2026, 2, 10), "MAYOR " & n, "", {hija, 300, 0}, {"914105", 0, 300})
+                           ans.OnForm = Responder(AddressOf Marzo, vistos)
+                           MenuComprobantesTests.Clic("tsmLibroMayoryBalances")
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Dim r = vistos.Filas.Single().Single(Function(x) CStr(x("cod_cuenta")) = padre)
+        Assert.Equal({300.0, 0.0}, {CDbl(r("deb_inicial")), CDbl(r("deb_movimiento"))})
+    End Sub
+
     ''' <summary>
     ''' The trial balance of a month holding one voucher of each of these types (receipts among them) counts each line once:
     ''' its movement is the hand count of the vouchers.
