@@ -211,7 +211,7 @@ Partial Public Class frmMovimientosCotizacion
                 tsbImprimir = New ToolStripSplitButton
                 tsbImprimir.Name = "tsbImprimir"
                 tsbImprimir.Text = "Imprimir"
-                tsb.Enabled = False
+                tsbImprimir.Enabled = False
                 tsbImprimir.Image = mdisysfacturacion.img.Images("imprimir")
                 ' ButtonClick fires only for the main part of the split button, not for its
                 ' drop-down items.
