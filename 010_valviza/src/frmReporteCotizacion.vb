@@ -284,8 +284,8 @@ Public Class frmReporteCotizacion
         If chkNumeroCotizacion.Checked Then
             ' The numbers go in unquoted. The boxes use IntegerData, and f_blnDatosCorrectos has
             ' already rejected empty values.
-            strDonde = "WHERE num_cotizacion BETWEEN " & txtNumeroCotizacionInicial.Text & _
-                        " AND " & txtNumeroCotizacionFinal.Text
+            strDonde = "WHERE num_cotizacion BETWEEN " & f_Val(txtNumeroCotizacionInicial.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & _
+                        " AND " & f_Val(txtNumeroCotizacionFinal.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
         End If
         If chkFechaCotizacion.Checked Then
             If strDonde <> "" Then
