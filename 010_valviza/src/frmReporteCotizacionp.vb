@@ -262,7 +262,7 @@ Public Class frmReporteCotizacionp
         With Me
             ' The numbers go in unquoted. The inputs are Number-typed boxes, and
             ' f_blnDatosCorrectos has already required both to be filled.
-            If .chkNumeroCotizacion.Checked = True Then strDonde = "WHERE num_cotizacion BETWEEN " & .txtNumeroCotizacionInicial.Text & " AND " & .txtNumeroCotizacionFinal.Text
+            If .chkNumeroCotizacion.Checked = True Then strDonde = "WHERE num_cotizacion BETWEEN " & f_Val(.txtNumeroCotizacionInicial.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND " & f_Val(.txtNumeroCotizacionFinal.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
             If .chkFechaCotizacion.Checked = True Then
                 If strDonde <> "" Then
