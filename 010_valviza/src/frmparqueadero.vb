@@ -87,8 +87,7 @@ Public Class frmparqueadero
             .Visible = False
         End With
 
-        ' tsb holds the Buscar button only after tsmBuscar_Click has looked it up by name. That
-        ' method sets it before calling here.
+        ' tsb holds the Buscar button, which VisibleMenu and tsmBuscar_Click look up by name.
         If tsb.Checked = False Then
             With dgvDatos
                 .SetBounds(0, 0, ClientRectangle.Width, ClientRectangle.Height - sst.Height)
@@ -172,6 +171,7 @@ Public Class frmparqueadero
                 'OPCION CERRAR
                 tsb = New ToolStripButton
                 tsb.Name = "tsbCerrar" : tsb.Text = "Cerrar" : tsb.Image = mdisysfacturacion.img.Images("cerrar") : AddHandler tsb.Click, AddressOf tsmCerrar_Click : .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
 
             Else
                 .Items.Clear()
