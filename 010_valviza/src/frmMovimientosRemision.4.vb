@@ -135,7 +135,7 @@ Partial Public Class frmMovimientosRemision
             txtIdentificacionElabora.Text = .Item("nitvendedor")
             BuscarTercero(.Item("nitvendedor"), txtElabora)
 
-            txtObservacion.Text = .Item("det_remision")
+            txtObservacion.Text = .Item("det_remision").ToString()
         End With
 
         For intFila = 0 To dttRemision.Rows.Count - 1
