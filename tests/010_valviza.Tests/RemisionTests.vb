@@ -60,4 +60,24 @@ Public Class RemisionTests
                End Sub, DialogResult.Yes)
         Assert.Equal("E", Valor("SELECT tip_remision FROM alm_remision_encabezado WHERE num_remision=@p0", numero))
     End Sub
+
+    <Fact>
+    Public Sub RemisionDirecta_ElKardexSacaLaCantidadAtendida()
+        Sesion.Iniciar()
+        Dim n = Unico(), cli = Cliente(n), ven = Cliente(n + 500000), art = Articulo(n, 50)
+        Dim numero As String = ""
+        Ui.Run(Sub(a)
+                   Menu("tsmRemision")
+                   Dim f = Frm.frmMovimientosRemision
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Tercero(f.txtIdentificacionCliente, "9" & n, f.txtIdentificacionElabora)
+                   Tercero(f.txtIdentificacionElabora, "9" & (n + 500000), f.txtObservacion)
+                   Celda(f.dgvDatos, 0, "cod_articulo", art)
+                   Celda(f.dgvDatos, 0, "can_atendida", "3")
+                   Ui.Item(f, "tsmGuardar").PerformClick()
+                   Ui.Pump()
+                   numero = f.txtNumeroRemision.Text
+               End Sub, DialogResult.Yes)
+        Assert.Equal("3.0000/47.0000", Valor("SELECT CONCAT(can_salida, '/', can_existencia) FROM alm_kardex WHERE cod_articulo=@p0 AND num_ingreso_egreso=@p1", art, numero))
+    End Sub
 End Class
