@@ -41,4 +41,17 @@ Public Class AnulacionFacturaTests
         Assert.Equal("S", Valor("SELECT est_factura FROM alm_factura_encabezado WHERE num_factura=@p0", CStr(n)))
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc='FVE' AND num_orden_egreso=@p0", CStr(n)))
     End Sub
+
+    <Fact>
+    Public Sub Factura_DeOtroAnoConservaSuComprobanteYDevuelveLasLineasTrasUnaDevolutiva()
+        Sesion.Iniciar()
+        Dim n = Unico(), cli = Cliente(n), ven = Cliente(n + 500000), art = Articulo(n, 10), art2 = Articulo(n + 500000, 10)
+        Ejecutar("UPDATE alm_articulo SET con_devolutivo='N' WHERE cod_articulo=@p0", art2)
+        Factura(n, cli, ven, art, Today.AddYears(-1))
+        Linea(n, art2, 3, "LINEA 2")
+        Anular(n)
+        Assert.Equal("E", Valor("SELECT est_factura FROM alm_factura_encabezado WHERE num_factura=@p0", CStr(n)))
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc='FVE' AND num_orden_egreso=@p0", CStr(n)))
+        Assert.Equal("13.0000", Valor("SELECT can_articulo FROM alm_articulo WHERE cod_articulo=@p0", art2))
+    End Sub
 End Class
