@@ -84,4 +84,40 @@ Public Class ParqueaderoConfiguracionTests
         Assert.Equal("LUNES A SABADO/5000.00/2500.00/301001/301002/CONSERVE SU TIQUETE",
                      Valor("SELECT CONCAT(horario, '/', valor, '/', valor_hora, '/', cod_contable_debito, '/', cod_contable_credito, '/', observacion) FROM alm_parqueadero_conf WHERE codigo='1'"))
     End Sub
+
+    <Fact>
+    Public Sub Configuracion_LaCuentaCreditoElegidaEnElSelectorQuedaEnElCredito()
+        Sesion.Iniciar()
+        Dim horario = "TURNO " & Unico()
+        ' The picker searches while it loads; the user picks 417005 once the list is there.
+        Dim selector = Function(f As Form)
+                           Dim s = TryCast(f, frmSeleccionarNuevaCuentaContable)
+                           If s Is Nothing Then Return False
+                           Dim t As New Timer With {.Interval = 50}
+                           AddHandler t.Tick, Sub()
+                                                  Dim fila = s.dgvDatos.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CStr(x.Cells("cod_").Value) = "417005")
+                                                  If fila Is Nothing Then Return
+                                                  t.Stop()
+                                                  s.dgvDatos.CurrentCell = fila.Cells("cod_")
+                                                  Ui.Ctl(Of Button)(s, "btnSeleccionar").PerformClick()
+                                              End Sub
+                           t.Start()
+                           Return True
+                       End Function
+        Dim configuracion = Dialogo(Of frmconfiguracion)(Sub(d)
+                                                             d.txthorario.Text = horario
+                                                             Tercero(d.txtCodigoContable, "110505", d.txtObservacion)
+                                                             Tercero(d.txtCodigoContablei, "4170", d.txtObservacion)
+                                                             d.txtvalor.Text = "5000"
+                                                             d.txtvalorhora.Text = "2500"
+                                                             d.txtObservacion.Text = "CONSERVE SU TIQUETE"
+                                                             Ui.Ctl(Of Button)(d, "btnAceptar").PerformClick()
+                                                             d.Close()
+                                                         End Sub)
+        Ui.Run(Sub(a)
+                   a.OnForm = Function(f) selector(f) OrElse configuracion(f)
+                   Menu("tsmConfiguracionParqueadero")
+               End Sub, DialogResult.Yes)
+        Assert.Equal(horario & "/301001/301002", Valor("SELECT CONCAT(horario, '/', cod_contable_debito, '/', cod_contable_credito) FROM alm_parqueadero_conf WHERE codigo='1'"))
+    End Sub
 End Class
