@@ -47,7 +47,7 @@ Public Class frmCotizacionSeleccionar
   Private Sub Buscar()
     Dim strSQL As String, dtDatos As DataTable
     Dim intPos As Integer = 0
-    Dim strOrderBy As String = ""
+    Dim strOrderBy As String = "alm_cotizacion_encabezado.num_cotizacion"
     '
     dgvDatos.RowCount = 0
     stbTotalRegistros.Text = ""
