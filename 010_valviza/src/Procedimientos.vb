@@ -12,7 +12,7 @@ Module Procedimientos
         Dim m_Fila As Integer = 0
         Dim m_Cm_row As DataGridViewRow
         Dim m_Cn_col As DataGridViewColumn
-        Dim m_strFechaCreacion As String = Format(Now, "yyyy-MM-dd") & "T" & Format(Now, "HH:mm:ss") & "Z"
+        Dim m_strFechaCreacion As String = Format(Now.ToUniversalTime, "yyyy-MM-dd") & "T" & Format(Now.ToUniversalTime, "HH:mm:ss") & "Z"
         Dim d As Char = Chr(34)
         If Dgv.Rows.Count = 0 Then
             Throw New ArgumentException("Argumentos no válidos.")
