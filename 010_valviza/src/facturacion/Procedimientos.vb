@@ -74,7 +74,7 @@ Module Procedimientos
                 "    xmlns:o=" & strComilla & "urn:schemas-microsoft-com:office:office" & strComilla & vbLf &
                 "    xmlns:x=" & strComilla & "urn:schemas-microsoft-com:office:excel" & strComilla & vbLf &
                 "    xmlns:ss=" & strComilla & "urn:schemas-microsoft-com:office:spreadsheet" & strComilla & vbLf &
-                "    xmlns:html=" & strComilla & "http://www.w3.org/TR/REC-html40" & strComilla & ">" & strComilla & vbLf &
+                "    xmlns:html=" & strComilla & "http://www.w3.org/TR/REC-html40" & strComilla & ">" & vbLf &
                 "    <DocumentProperties xmlns=" & strComilla & "urn:schemas-microsoft-com:office:office" & strComilla & ">" & vbLf &
                 "        <Author>UsuarioSistema</Author>" & vbLf &
                 "        <LastAuthor>UsuarioSistema</LastAuthor>" & vbLf &
