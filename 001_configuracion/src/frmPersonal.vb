@@ -139,6 +139,7 @@ Public Class frmPersonal
                 tsb.Image = My.Resources.Recurso.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
             Else
                 ' These names must match the ones given in the True branch. Under On Error Resume
                 ' Next, a missing item is skipped and the rest are still disposed.
@@ -156,8 +157,7 @@ Public Class frmPersonal
         End With
     End Sub
     Private Sub frmPersonal_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        ' Resize reads tsb.Checked, but after VisibleMenu tsb is left pointing at tsbCerrar, the
-        ' last button created. It is set back to tsbBuscar here before the layout is redone.
+        ' Resize reads tsb.Checked, so tsb is set to tsbBuscar here before the layout is redone.
         tsb = CType(ts.Items("tsbBuscar"), ToolStripButton)
         tsb.Checked = True
         frmPersonal_Resize(Me, New System.EventArgs)
