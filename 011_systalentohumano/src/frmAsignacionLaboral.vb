@@ -170,8 +170,8 @@ L0:
             ' Hidden first and shown again only while the Buscar toggle is checked.
             .Visible = False
         End With
-        ' The grid layout depends on tsb.Checked. tsmBuscar_Click points tsb at the tsbBuscar
-        ' button just before calling this, and On Error Resume Next covers the case where tsb is
+        ' The grid layout depends on tsb.Checked. VisibleMenu and tsmBuscar_Click point tsb at the
+        ' tsbBuscar button, and On Error Resume Next covers the case where tsb is
         ' still Nothing before the first activation.
         If tsb.Checked = False Then
             With dgvPersonal
@@ -280,6 +280,7 @@ L0:
                 tsb.Image = My.Resources.cerrar24
                 AddHandler tsb.Click, AddressOf Me.tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 ' The toolbar is shared, so these buttons are found by the names given in the True
                 ' branch. On Error Resume Next lets each Dispose run even if an item is not found.
