@@ -161,6 +161,7 @@ CtrlError:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
 
             Else
                 .Items("tsbNuevo").Dispose()
@@ -850,8 +851,8 @@ CtrlError:
 
     Private Sub tsmBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
         grp.Visible = Not grp.Visible
-        ' VisibleMenu leaves tsb pointing at the last button it created (Cerrar). The Buscar
-        ' button is fetched by name before its checked state is synced with the filter group.
+        ' The Buscar button is fetched by name before its checked state is synced with the
+        ' filter group.
         tsb = ts.Items("tsbBuscar")
         tsb.Checked = grp.Visible
         Call frm_Resize(Me, New System.EventArgs())
