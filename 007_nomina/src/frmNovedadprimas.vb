@@ -154,6 +154,7 @@ L0:
                 tsb.Image = My.Resources.Recursos.cerrar24
                 AddHandler tsb.Click, AddressOf Me.tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
 
             Else
                 .Items.Item("tsbNuevo").Dispose()
