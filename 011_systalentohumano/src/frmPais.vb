@@ -105,8 +105,8 @@ Public Class frmPais
             .Visible = False
         End With
 
-        ' tsb holds whichever button was assigned to it last; tsmBuscar_Click points it at the
-        ' search button just before calling here, and the layout follows its Checked state.
+        ' VisibleMenu and tsmBuscar_Click point tsb at the search button, and the layout follows
+        ' its Checked state.
         If tsb.Checked = False Then
             With dgvDatos
                 .SetBounds(0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height)
@@ -238,6 +238,7 @@ Public Class frmPais
                     AddHandler .Click, AddressOf tsmSalir_Click
                 End With
                 .Items.Add(tsb)
+                tsb = .Items("tsbBuscar")
             Else
                 ' Clear empties the whole shared strip, so every activation rebuilds the buttons
                 ' from scratch with fresh handlers.
