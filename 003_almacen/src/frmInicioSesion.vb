@@ -202,7 +202,7 @@ Err_Inicio_Sesion_Load:
                     'Licencias (f_licencia)
                     g_strConexion1 = "Data Source=" & System.Configuration.ConfigurationManager.AppSettings("ServidorLicencias") & ";Initial Catalog=gerencie;Persist Security Info=False;Integrated Security=false;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";"
                 Case "FIREBIRDSQL"
-                    g_strConexion = "Server=" & pg.ItemData1(cboBaseDatos) & ";Port=5432;User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";Database=ip;"
+                    g_strConexion = "Server=" & pg.ItemData1(cboBaseDatos) & ";User ID=" & g_strInicioSesion & ";Password=" & g_strPwd & ";Database=" & pg.ItemData(cboBaseDatos) & ";"
             End Select
 
             cn.ConnectionString = g_strConexion
