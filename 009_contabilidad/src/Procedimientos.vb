@@ -88,12 +88,12 @@ Module Procedimientos
 
             ano = Val(Mid(strFecha, 7, 4))
 
-            If IsNumeric(ano) Then
+            If IsNumeric(Mid(strFecha, 7, 4)) Then
                 posicionAño = 7
             Else
                 posicionAño = 1
                 ano = Val(Mid(strFecha, posicionAño, 4))
-                If Not IsNumeric(ano) Then
+                If Not IsNumeric(Mid(strFecha, posicionAño, 4)) Then
                     Return f_blnFechaCorrecta
                 End If
             End If
