@@ -203,7 +203,7 @@ err_Rep:
             ObjF.ShowDialog()
             ObjF = Nothing
         Catch ex As Exception
-            MessageBox.Show(Err.Number)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Friend Sub ImprimirReporteComando(ByVal strComandoSQL As String, ByVal strArchivoReporte As String, ByVal shoConstantePermiso As Short, ByVal strTitulos As String)
