@@ -219,17 +219,17 @@ Partial Public Class frmMovimientosCotizacion
         With dgvDatos
             ' Lines without an article code get no subtotal.
             If .Rows(intRow).Cells("cod_articulo").Value Is Nothing Then
-                .Rows(m_intRow).Cells("can_articulo").Value = "0"
+                .Rows(intRow).Cells("can_articulo").Value = "0"
                 Exit Sub
             ElseIf .Rows(intRow).Cells("cod_articulo").Value = "" Then
-                .Rows(m_intRow).Cells("can_articulo").Value = "0"
+                .Rows(intRow).Cells("can_articulo").Value = "0"
                 Exit Sub
             End If
 
             If .Rows(intRow).Cells("can_articulo").Value Is Nothing Then
-                .Rows(m_intRow).Cells("can_articulo").Value = "0"
+                .Rows(intRow).Cells("can_articulo").Value = "0"
             ElseIf .Rows(intRow).Cells("can_articulo").Value.ToString = "" Then
-                .Rows(m_intRow).Cells("can_articulo").Value = "0"
+                .Rows(intRow).Cells("can_articulo").Value = "0"
             End If
 
             intCantidad = f_Val(.Rows(intRow).Cells("can_articulo").Value)
@@ -242,17 +242,17 @@ Partial Public Class frmMovimientosCotizacion
     Private Sub CalculaSubtotalDescuentos(ByVal intRow As Integer)
         With dgvDatos
             If .Rows(intRow).Cells("cod_articulo").Value Is Nothing Then
-                .Rows(m_intRow).Cells("subtotaldescuento").Value = "0"
+                .Rows(intRow).Cells("subtotaldescuento").Value = "0"
                 Exit Sub
             ElseIf .Rows(intRow).Cells("cod_articulo").Value = "" Then
-                .Rows(m_intRow).Cells("subtotaldescuento").Value = "0"
+                .Rows(intRow).Cells("subtotaldescuento").Value = "0"
                 Exit Sub
             End If
 
             If .Rows(intRow).Cells("descuento").Value Is Nothing Then
-                .Rows(m_intRow).Cells("descuento").Value = "0"
+                .Rows(intRow).Cells("descuento").Value = "0"
             ElseIf .Rows(intRow).Cells("descuento").Value.ToString = "" Then
-                .Rows(m_intRow).Cells("descuento").Value = "0"
+                .Rows(intRow).Cells("descuento").Value = "0"
             End If
 
             .Rows(intRow).Cells("subtotaldescuento").Value = f_Val(.Rows(intRow).Cells("subtotal").Value) - f_Val(.Rows(intRow).Cells("descuento").Value)
