@@ -66,10 +66,10 @@ Partial Public Class frmMovimientosCotizacionp
             End If
 
             If .Rows(intRow).Cells("por_descuento").Value Is Nothing = True Then
-                .Rows(m_intRow).Cells("por_descuento").Value = "0"
+                .Rows(intRow).Cells("por_descuento").Value = "0"
             Else
                 If .Rows(intRow).Cells("por_descuento").Value.ToString = "" Then
-                    .Rows(m_intRow).Cells("por_descuento").Value = "0"
+                    .Rows(intRow).Cells("por_descuento").Value = "0"
                 End If
             End If
 
@@ -168,6 +168,7 @@ Partial Public Class frmMovimientosCotizacionp
 
             'BUSCAR ARTICULO EN LISTA
             If .Rows(m_intRow).Cells("cod_articulo").Value Is Nothing = True Then Exit Function
+            If .Rows(m_intRow).Cells("cod_articulo").Value.ToString = "" Then Exit Function
             For intFila = 0 To .RowCount - 1
                 If intFila <> m_intRow Then
                     If .Rows(intFila).Cells("cod_articulo").Value Is Nothing = False Then
