@@ -85,6 +85,7 @@ Partial Public Class frmMovimientosCotizacionp
             dtArticulo = f_dtDataTable(strSQL, g_strConexion)
             If dtArticulo.Rows.Count = 0 Then
                 stbTotalRegistros.Text = "No se encontraron coincidencias"
+                Calculos(intRow, True)
                 Exit Sub
             Else
                 stbTotalRegistros.Text = "Total registros: " & FormatNumber(dtArticulo.Rows.Count, 0)
@@ -124,6 +125,7 @@ Partial Public Class frmMovimientosCotizacionp
             dtArticulo = f_dtDataTable(strSQL, g_strConexion)
             If dtArticulo.Rows.Count = 0 Then
                 MsgBox("El articluo no tiene enlace contable al tipo de egreso")
+                Calculos(intRow, True)
                 Exit Sub
             End If
 
