@@ -10,8 +10,8 @@ Partial Public Class frmMovimientosCotizacion
     Private Function f_blnDatosCorrectos() As Boolean
 
         f_blnDatosCorrectos = False
-        ' A cash sale forces the delivery-days box to "0" before any check runs.
-        If rbtFormaPagoContado.Checked Then txtDiaEntrega.Text = "0"
+        ' A cash sale forces the payment-days box to "0" before any check runs.
+        If rbtFormaPagoContado.Checked Then txtDiaPago.Text = "0"
 
         ' If the date check fails, validation ends here with False and no message of its own.
         If Not Procedimientos.f_blnFechaCorrecta(Me.mskFecha, True) Then
@@ -96,8 +96,8 @@ Partial Public Class frmMovimientosCotizacion
             l_strSQL = "UPDATE alm_cotizacion_encabezado SET " &
                             "fec_cotizacion ='" & f_dtmFecha(mskFecha, False) & "'," &
                             "vig_cotizacion ='" & txtVigencia.Text.Replace("'", "''") & "'," &
-                            "cod_ter_cliente ='" & Convert.ToString(txtIdentificacionCliente.Tag).Replace("'", "''") & "'," &
-                            "cod_ter_vendedor='" & Convert.ToString(txtIdentificacionElabora.Tag).Replace("'", "''") & "'," &
+                            "cod_ter_cliente ='" & Convert.ToString(txtCliente.Tag).Replace("'", "''") & "'," &
+                            "cod_ter_vendedor='" & Convert.ToString(txtElabora.Tag).Replace("'", "''") & "'," &
                             "for_pago='" & If(Me.rbtFormaPagoContado.Checked, "C", "R") & "'," &
                             "dia_credito='" & txtDiaPago.Text.Replace("'", "''") & "'," &
                             "tie_entrega='" & txtDiaEntrega.Text.Replace("'", "''") & "'," &
