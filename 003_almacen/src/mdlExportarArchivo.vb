@@ -279,7 +279,7 @@ Module mdlExportarArchivo
         Dim Col As Int32 = 0
         Dim Row As Integer = 0
         Dim SfdFile As New SaveFileDialog
-        Dim strFormatoFecha As String = Format(Now, "yyyy-MM-dd") & "T" & Format(Now, "HH:mm:ss") & "Z" '2012-05-04T22:49:42Z
+        Dim strFormatoFecha As String = Format(Now.ToUniversalTime, "yyyy-MM-dd") & "T" & Format(Now.ToUniversalTime, "HH:mm:ss") & "Z" '2012-05-04T22:49:42Z
         Dim Q As Char = Chr(34)
         Dim strEstilos As String
         Dim strTotalRegistros As String
@@ -521,7 +521,7 @@ Module mdlExportarArchivo
         Dim Col As Int32 = 0
         Dim Row As Integer = 0
         Dim SfdFile As New SaveFileDialog
-        Dim strFormatoFecha As String = Format(Now, "yyyy-MM-dd") & "T" & Format(Now, "HH:mm:ss") & "Z" '2012-05-04T22:49:42Z
+        Dim strFormatoFecha As String = Format(Now.ToUniversalTime, "yyyy-MM-dd") & "T" & Format(Now.ToUniversalTime, "HH:mm:ss") & "Z" '2012-05-04T22:49:42Z
         Dim Q As Char = Chr(34)
         Dim strMensaje As String
         Dim strCelda As String
