@@ -271,7 +271,7 @@ Module mdlExportarArchivo
       Dim n As Integer = 0
       Dim i As Integer = 0
       Dim b As New SaveFileDialog
-      Dim fechaCreado As String = Format(Now, "yyyy-MM-dd") & "T" & Format(Now, "HH:mm:ss") & "Z"
+      Dim fechaCreado As String = Format(Now.ToUniversalTime, "yyyy-MM-dd") & "T" & Format(Now.ToUniversalTime, "HH:mm:ss") & "Z"
       Dim c As Char = Chr(34)
       Dim strTitulo2 As String
       Dim strColEncabezado As String = ""
@@ -501,7 +501,7 @@ Module mdlExportarArchivo
       Dim n As Integer = 0
       Dim i As Integer = 0
       Dim b As New SaveFileDialog
-      Dim fechaCreado As String = Format(Now, "yyyy-MM-dd") & "T" & Format(Now, "HH:mm:ss") & "Z"
+      Dim fechaCreado As String = Format(Now.ToUniversalTime, "yyyy-MM-dd") & "T" & Format(Now.ToUniversalTime, "HH:mm:ss") & "Z"
       Dim c As Char = Chr(34)
 
       Dim strTitulo2 As String
