@@ -311,7 +311,7 @@ retornar:
         Dim dlgSave As New SaveFileDialog()
         ' Created needs the yyyy-MM-ddTHH:mm:ssZ shape. The clock value is the local time from
         ' Now.
-        Dim FechaCreacion As String = Format(Now(), "yyyy-MM-dd") & "T" & Format(Now(), "HH:mm:ss") & "Z"
+        Dim FechaCreacion As String = Format(Now().ToUniversalTime, "yyyy-MM-dd") & "T" & Format(Now().ToUniversalTime, "HH:mm:ss") & "Z"
         ' c holds the double quote character and is used to build every attribute value below.
         Dim c As Char = Chr(34)
         Dim strColumnEx As String = ""
@@ -553,7 +553,7 @@ Salir:
         Dim dtbExportar As DataTable
         Dim intCantRows As Integer = 0
         Dim intCantColumns As Integer = 0
-        Dim FechaCreacion As String = Format(Now(), "yyyy-MM-dd") & "T" & Format(Now(), "HH:mm:ss") & "Z"
+        Dim FechaCreacion As String = Format(Now().ToUniversalTime, "yyyy-MM-dd") & "T" & Format(Now().ToUniversalTime, "HH:mm:ss") & "Z"
         Dim c As Char = Chr(34)
         Dim strMensaje As String
         Dim strArchivoDestino As String = ""
