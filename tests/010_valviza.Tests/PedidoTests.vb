@@ -38,4 +38,28 @@ Public Class PedidoTests
         Assert.Equal("3570.00/3570.00", Valor("SELECT CONCAT(ROUND(SUM(d.deb_det), 2), '/', ROUND(SUM(d.cre_det), 2)) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='FVE' AND e.num_enc=@p0", voucher))
         Assert.Equal("3000.00", Valor("SELECT ROUND(cre_det, 2) FROM con_detalle_movimiento d INNER JOIN con_encabezado_movimiento e ON d.id_enc = e.id_enc WHERE e.cod_tmc='FVE' AND e.num_enc=@p0 AND d.cod_cue='413505'", voucher))
     End Sub
+
+    ''' <summary>A customer without a sub-account under a third-party account gets one, kept in both books (the company keeps NIIF).</summary>
+    <Fact>
+    Public Sub Pedido_CreaLaSubcuentaDelClienteEnAmbasNormas()
+        Sesion.Iniciar()
+        Dim n = Unico(), cli = Cliente(n), vendedor = Cliente(n + 500000), art = Articulo(n)
+        ' the sale is debited to the customers' account 130505, which keeps a sub-account per customer
+        Ejecutar("INSERT INTO alm_articulo_orden_egreso_tipo_contabilidad (cod_articulo, cod_tipo_egreso, debito_codigo, debito_cuenta, credito_codigo, credito_cuenta, codigo_cuenta_iva, nombre_cuenta_iva, " &
+                 "codigo_cuenta_desc, nombre_cuenta_desc, codigo_cuenta_costo, nombre_cuenta_costo) " &
+                 "VALUES (@p0, 'FAC', '130505', 'CLIENTES NACIONALES', '413505', 'VENTA DE MERCANCIAS', '2408', 'IVA POR PAGAR', '', '', '', '')", art)
+        Ui.Run(Sub()
+                   Menu("tsmPedido")
+                   Dim f = Frm.frmMovimientosCotizacionp
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   f.cboTipoEgreso.SelectedIndex = f.cboTipoEgreso.FindStringExact("FACTURACION ARTICULOS CONTADO")
+                   f.txtVigencia.Text = "15"
+                   Tercero(f.txtIdentificacionCliente, "9" & n, f.txtObservacion)
+                   Tercero(f.txtIdentificacionElabora, "9" & (n + 500000), f.txtObservacion)
+                   Celda(f.dgvDatos, 0, "cod_articulo", art)
+                   Ui.Item(f, "tsmGuardar").PerformClick()
+                   Ui.Pump()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("CLIENTE " & n & "/S/S", Valor("SELECT CONCAT(nom_cue, '/', niif, '/', tradicional) FROM contabilidad WHERE cod_cue='130505' AND cod_ter=@p0 AND anno_con=@p1", cli, Anno))
+    End Sub
 End Class
