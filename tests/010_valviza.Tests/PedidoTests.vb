@@ -62,4 +62,27 @@ Public Class PedidoTests
                End Sub, DialogResult.Yes)
         Assert.Equal("CLIENTE " & n & "/S/S", Valor("SELECT CONCAT(nom_cue, '/', niif, '/', tradicional) FROM contabilidad WHERE cod_cue='130505' AND cod_ter=@p0 AND anno_con=@p1", cli, Anno))
     End Sub
+
+    ''' <summary>An order found again and modified with another customer is saved with that customer.</summary>
+    <Fact>
+    Public Sub Pedido_ModificadoConOtroClienteGuardaEseCliente()
+        Sesion.Iniciar()
+        Dim n = Unico(), cli = Cliente(n), otro = Cliente(n + 250000), vendedor = Cliente(n + 500000), art = Articulo(n)
+        Dim numero = CStr(n)
+        Ejecutar("INSERT INTO alm_cotizacion_encabezado (num_cotizacion, fec_cotizacion, vig_cotizacion, cod_ter_cliente, cod_ter_vendedor, for_pago, dia_credito, tie_entrega, det_cotizacion, ide_usuario, obs_tiempo_entrega, est_cotizacion) " &
+                 "VALUES (@p0, @p1, '15', @p2, @p3, 'C', '0', '0', @p4, 1, '', 'S')", numero, Today.ToString("yyyyMMdd"), cli, vendedor, "PEDIDO " & n)
+        Ejecutar("INSERT INTO alm_cotizacion_detalle (num_cotizacion, cod_articulo, can_articulo, val_articulo, iva_articulo, des_articulo, descripcion) VALUES (@p0, @p1, 2, 1500, 19, 0, '')", numero, art)
+        Ui.Run(Sub(a)
+                   Menu("tsmPedido")
+                   Dim f = Frm.frmMovimientosCotizacionp
+                   a.OnForm = Entrada(numero)
+                   Ui.Item(f, "tsmBuscar").PerformClick()
+                   Ui.Pump()
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Tercero(f.txtIdentificacionCliente, "9" & (n + 250000), f.txtObservacion)
+                   Ui.Item(f, "tsmGuardar").PerformClick()
+                   Ui.Pump()
+               End Sub, DialogResult.Yes)
+        Assert.Equal(otro, Valor("SELECT cod_ter_cliente FROM alm_cotizacion_encabezado WHERE num_cotizacion=@p0", numero))
+    End Sub
 End Class
