@@ -41,4 +41,22 @@ Public Class CotizacionTests
         Assert.EndsWith("\Reportes\Cotizacion.rpt", vistos.Single().FileName)
         Assert.Equal("CLIENTE " & n, vistos.Single().Rows(0)("nom_cliente"))
     End Sub
+
+    ''' <summary>A line whose code is changed to one no article has drops out of the quote's total.</summary>
+    <Fact>
+    Public Sub Cotizacion_CodigoInexistenteSaleDelTotal()
+        Sesion.Iniciar()
+        Dim art = Articulo(Unico())
+        Dim total As String = ""
+        Ui.Run(Sub()
+                   Menu("tsmCotizacion")
+                   Dim f = Frm.frmMovimientosCotizacion
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Celda(f.dgvDatos, 0, "cod_articulo", art)
+                   Celda(f.dgvDatos, 0, "can_articulo", "3")
+                   Celda(f.dgvDatos, 0, "cod_articulo", "X" & art)
+                   total = f.txtTotal.Text
+               End Sub, DialogResult.Yes)
+        Assert.Matches("^0[.,]00$", total)
+    End Sub
 End Class
