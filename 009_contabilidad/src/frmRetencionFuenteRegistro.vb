@@ -129,7 +129,7 @@ Public Class frmRetencionFuenteRegistro
         Else
             Select Case g_blnEditando
                 Case False
-                    If f_blnEncontrado("CON_RETENCION", "COD_RET='" & f_strSQL(txtCod.Text) & "' AND ANNO_RET=" & CStr(Year(Now())) & ";", "COD_RET", cn, Nothing) Then
+                    If f_blnEncontrado("CON_RETENCION", "COD_RET='" & f_strSQL(txtCod.Text.ToUpper) & "' AND ANNO_RET=" & CStr(Year(Now())) & ";", "COD_RET", cn, Nothing) Then
                         MsgBox("El código de la retención ya se encuentra registrada en la base de datos.", vbInformation, g_strApp)
                         txtCod.Focus()
                         Exit Function
