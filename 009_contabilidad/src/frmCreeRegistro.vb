@@ -46,11 +46,11 @@ Public Class frmCreeRegistro
         Else
             Select Case g_blnEditando
                 Case False
-                    If SqlS.f_blnEncontrado("CON_impuesto_cree_tabla", "cod_impuesto='" & f_strSql(txtCod.Text) & "'", "cod_impuesto", cn) Then
+                    If SqlS.f_blnEncontrado("CON_impuesto_cree_tabla", "cod_impuesto='" & f_strSql(txtCod.Text.ToUpper) & "'", "cod_impuesto", cn) Then
                         MsgBox("La cuenta ya se encuentra registrada en la base de datos.", MsgBoxStyle.Information, g_strApp)
                         txtCod.Focus()
                         Exit Function
-                    ElseIf SqlS.f_blnEncontrado("CON_impuesto_cree_tabla", "nom_impuesto='" & f_strSql(txtNom.Text) & "'", "nom_impuesto", cn) Then
+                    ElseIf SqlS.f_blnEncontrado("CON_impuesto_cree_tabla", "nom_impuesto='" & f_strSql(txtNom.Text.ToUpper) & "'", "nom_impuesto", cn) Then
                         MsgBox("EL nombre de la cuanta ya se encuentra registrada en la base de datos.", MsgBoxStyle.Information, g_strApp)
                         txtNom.Focus()
                         Exit Function
