@@ -360,13 +360,14 @@ Partial Public Class frmMovimientosCotizacion
             If m_strCol.ToLower = .Columns("cod_articulo").Name.ToLower Then
                 BuscarArticulo(e.RowIndex)
             ElseIf m_strCol.ToLower = .Columns("iva_articulo").Name.ToLower Then
-                ' Above 100% both the percentage and its amount are reset to 0. The handler then
-                ' returns before Calculos and EliminaFilavacia.
+                ' Above 100% both the percentage and its amount are reset to 0 and the row is
+                ' recalculated. The handler then returns before EliminaFilavacia.
                 If f_Val(.Rows(e.RowIndex).Cells("iva_articulo").Value) > 100 Then
                     MessageBox.Show("El porcentaje no puede ser superior al 100%.",
                                       g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     .Rows(e.RowIndex).Cells("iva_articulo").Value = 0
                     .Rows(e.RowIndex).Cells("iva").Value = 0
+                    Calculos(e.RowIndex, True)
                     Exit Sub
                 End If
                 cellTextBox = Nothing
@@ -378,6 +379,7 @@ Partial Public Class frmMovimientosCotizacion
                                       g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     .Rows(e.RowIndex).Cells("por_descuento").Value = 0
                     .Rows(e.RowIndex).Cells("descuento").Value = 0
+                    Calculos(e.RowIndex, True)
                     Exit Sub
                 End If
                 cellTextBox = Nothing
