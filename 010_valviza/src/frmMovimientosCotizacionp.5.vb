@@ -116,6 +116,7 @@ Partial Public Class frmMovimientosCotizacionp
                         MessageBox.Show("El porcentaje no puede ser superior al 100%.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         .Rows(e.RowIndex).Cells("iva_articulo").Value = 0
                         .Rows(e.RowIndex).Cells("iva").Value = 0
+                        Call Calculos(e.RowIndex, True)
                         Exit Sub
                     End If
                     cellTextBox = Nothing : Call Calculos(e.RowIndex, True)
@@ -124,6 +125,7 @@ Partial Public Class frmMovimientosCotizacionp
                         MessageBox.Show("El porcentaje no puede ser superior al 100%.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         .Rows(e.RowIndex).Cells("por_descuento").Value = 0
                         .Rows(e.RowIndex).Cells("descuento").Value = 0
+                        Call Calculos(e.RowIndex, True)
                         Exit Sub
                     End If
                     cellTextBox = Nothing : Call Calculos(e.RowIndex, True)
@@ -369,12 +371,13 @@ Partial Public Class frmMovimientosCotizacionp
                 Case .Columns("cod_articulo").Name.ToLower
                     Call BuscarArticulo(e.RowIndex)
                 Case .Columns("iva_articulo").Name.ToLower
-                    ' Above 100% both the percentage and its derived amount go back to 0 and the
-                    ' handler exits, so Calculos and EliminaFilavacia do not run for this edit.
+                    ' Above 100% both the percentage and its derived amount go back to 0, the row is
+                    ' recalculated and the handler exits, so EliminaFilavacia does not run for this edit.
                     If f_Val(.Rows(e.RowIndex).Cells("iva_articulo").Value) > 100 Then
                         MessageBox.Show("El porcentaje no puede ser superior al 100%.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         .Rows(e.RowIndex).Cells("iva_articulo").Value = 0
                         .Rows(e.RowIndex).Cells("iva").Value = 0
+                        Call Calculos(e.RowIndex, True)
                         Exit Sub
                     End If
                     ' Setting cellTextBox to Nothing detaches the KeyPress filter from the editing
@@ -386,6 +389,7 @@ Partial Public Class frmMovimientosCotizacionp
                         MessageBox.Show("El porcentaje no puede ser superior al 100%.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         .Rows(e.RowIndex).Cells("por_descuento").Value = 0
                         .Rows(e.RowIndex).Cells("descuento").Value = 0
+                        Call Calculos(e.RowIndex, True)
                         Exit Sub
                     End If
                     cellTextBox = Nothing : Call Calculos(e.RowIndex, True)
