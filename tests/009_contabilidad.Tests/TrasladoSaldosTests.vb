@@ -19,17 +19,7 @@ Public Class TrasladoSaldosTests
                                    Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, cod_ter, tradicional, niif) " &
                                        "SELECT @p0, @p1, @p0, cod_cue, nom_cue, cod_cue, nom_cue, @p2, @p3, @p4, @p7, @p8, @p8 FROM contabilidad WHERE anno_con = @p5 AND cod_cue = @p6", det, id, desc, CDbl(l(1)), CDbl(l(2)), Anno, l(0), "", "S")
                                Next
-                               ans.OnForm = Function(f)
-                                                If Not TypeOf f Is frmCrearPlanContable Then Return False
-                                                f.BeginInvoke(Sub()
-                                                                  Dim c = DirectCast(f, frmCrearPlanContable)
-                                                                  c.txtAñoAnterior.Text = CStr(Anno) : c.txtAñoNuevo.Text = CStr(Nuevo)
-                                                                  Ui.Ctl(Of Button)(c, "btnAceptar").PerformClick()
-                                                                  If Not c.IsDisposed AndAlso c.Visible Then c.Close()
-                                                              End Sub)
-                                                Return True
-                                            End Function
-                               Ui.Item(Global.contabilidad.My.MyProject.Forms.mdiContabilidad, "tsmTrasladorSaldosCierre").PerformClick()
+                               Trasladar(ans, Anno, Nuevo)
                            End Sub, DialogResult.Yes)
             Assert.Contains("El proceso terminó satisfactoriamente.", a.Messages)
             Dim saldo = Function(c As String) CDbl(Valor("SELECT sal_0 FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1", Nuevo, c))
@@ -61,22 +51,27 @@ Public Class TrasladoSaldosTests
                                        "SELECT @p2 + ROW_NUMBER() OVER (ORDER BY ide_contabilidad), @p0, cod_cue, cod_depende, nom_cue, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, cod_ter, cod_cue_niif, nom_cue_niif, tradicional, niif, 0 FROM contabilidad WHERE anno_con = @p1", y, Anno, CInt(Valor("SELECT MAX(ide_contabilidad) FROM contabilidad")))
                                Next
                                Sql("UPDATE contabilidad SET sal_0 = @p2 WHERE anno_con = @p0 AND cod_cue = @p1", Anterior, "110505", 500)
-                               ans.OnForm = Function(f)
-                                                If Not TypeOf f Is frmCrearPlanContable Then Return False
-                                                f.BeginInvoke(Sub()
-                                                                  Dim c = DirectCast(f, frmCrearPlanContable)
-                                                                  c.txtAñoAnterior.Text = CStr(Anterior) : c.txtAñoNuevo.Text = CStr(Nuevo)
-                                                                  Ui.Ctl(Of Button)(c, "btnAceptar").PerformClick()
-                                                                  If Not c.IsDisposed AndAlso c.Visible Then c.Close()
-                                                              End Sub)
-                                                Return True
-                                            End Function
-                               Ui.Item(Global.contabilidad.My.MyProject.Forms.mdiContabilidad, "tsmTrasladorSaldosCierre").PerformClick()
+                               Trasladar(ans, Anterior, Nuevo)
                            End Sub, DialogResult.Yes)
             Assert.Contains("El proceso terminó satisfactoriamente.", a.Messages)
             Assert.Equal(500.0, CDbl(Valor("SELECT sal_0 FROM contabilidad WHERE anno_con = @p0 AND cod_cue = @p1 AND cod_ter = ''", Nuevo, "110505")))
         Finally
             Sql("DELETE FROM contabilidad WHERE anno_con IN (@p0, @p1)", Anterior, Nuevo)
         End Try
+    End Sub
+
+    ''' <summary>Runs the transfer from the menu, answering its form with the two years.</summary>
+    Private Shared Sub Trasladar(ans As DialogAnswerer, anterior As Integer, nuevo As Integer)
+        ans.OnForm = Function(f)
+                         If Not TypeOf f Is frmCrearPlanContable Then Return False
+                         f.BeginInvoke(Sub()
+                                           Dim c = DirectCast(f, frmCrearPlanContable)
+                                           c.txtAñoAnterior.Text = CStr(anterior) : c.txtAñoNuevo.Text = CStr(nuevo)
+                                           Ui.Ctl(Of Button)(c, "btnAceptar").PerformClick()
+                                           If Not c.IsDisposed AndAlso c.Visible Then c.Close()
+                                       End Sub)
+                         Return True
+                     End Function
+        Ui.Item(Global.contabilidad.My.MyProject.Forms.mdiContabilidad, "tsmTrasladorSaldosCierre").PerformClick()
     End Sub
 End Class
