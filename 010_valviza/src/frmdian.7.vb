@@ -26,7 +26,7 @@ Partial Public Class frmdian
     ''' </summary>
     Public Async Function Mainfacturanominanota(consecutivonomina As String, cunen As String, diastrabajados As String, idenomina As String) As Task
 
-        Dim client As New HttpClient()
+        Using client As New HttpClient()
         Dim tiponota, conceptonota, tipodocumento, tipodocumentonomina As String
         If g_strtipodian = "13" Then
             tiponota = "2"
@@ -79,7 +79,7 @@ Partial Public Class frmdian
             urlApi = g_strurlapi & "/api/ubl2.1/payroll-adjust-note"
         End If
 
-        Dim request As New HttpRequestMessage(HttpMethod.Post, urlApi)
+        Using request As New HttpRequestMessage(HttpMethod.Post, urlApi)
         ' Agrega encabezados a la solicitud (opcional)
         request.Headers.Add("accept", "application/json")
         request.Headers.Add("Authorization", "Bearer " & g_strtoken & "")
@@ -89,28 +89,28 @@ Partial Public Class frmdian
         Dim requestBodyJson As String = $"
  {{
   ""type_document_id"": 10,
-  ""establishment_name"": ""{g_strNombreEntidad}"",
-  ""establishment_address"": ""{g_strdireccion}"",
-  ""establishment_phone"": ""{g_strtelefono}"",
+  ""establishment_name"": {JsonConvert.ToString(g_strNombreEntidad)},
+  ""establishment_address"": {JsonConvert.ToString(g_strdireccion)},
+  ""establishment_phone"": {JsonConvert.ToString(g_strtelefono)},
   ""establishment_municipality"": 716,
-  ""establishment_email"": ""{g_strcorreo}"",
+  ""establishment_email"": {JsonConvert.ToString(g_strcorreo)},
   ""head_note"": ""ELIMINACION PAGO DE NOMINA"",
   ""foot_note"": ""ELIMINACION PAGO DE NOMINA"",
    ""type_note"": 2,
   ""predecessor"": {{
-    ""predecessor_number"": ""{consecutivonomina}"",
-    ""predecessor_cune"": ""{cunen}"",
+    ""predecessor_number"": {JsonConvert.ToString(consecutivonomina)},
+    ""predecessor_cune"": {JsonConvert.ToString(cunen)},
   ""predecessor_issue_date"": ""{Format(Now(), "yyyy-MM-dd")}""
   }},
   ""period"": {{
     ""admision_date"": ""{formattedStartDate}"",
     ""settlement_start_date"": ""{formattedStartDate}"",
     ""settlement_end_date"": ""{formattedEndDate}"",
-    ""worked_time"": ""{diastrabajados}"",
+    ""worked_time"": {JsonConvert.ToString(diastrabajados)},
     ""issue_date"": ""{Format(Now(), "yyyy-MM-dd")}""
   }},
     ""prefix"": ""NA"",
-    ""consecutive"": ""{consecutivonom}"",
+    ""consecutive"": {JsonConvert.ToString(consecutivonom)},
     ""payroll_period_id"": 5,
     ""notes"": ""NOMINA DE AJUSTE ELECTRONICA - ELIMINAR"" 
 }}"
@@ -126,7 +126,7 @@ Partial Public Class frmdian
         request.Content = content
 
         ' Realiza la solicitud POST
-        Dim response As HttpResponseMessage = Await client.SendAsync(request)
+        Using response As HttpResponseMessage = Await client.SendAsync(request)
 
         ' Verifica si la respuesta fue exitosa
         If response.IsSuccessStatusCode Then
@@ -141,6 +141,7 @@ Partial Public Class frmdian
             If cn.State = 1 Then cn.Close()
             cn.Open()
             g_Tran = cn.BeginTransaction
+            Try
             Dim consql As String
 
             ' There is no WHERE clause, so every row of alm_configuracion gets the new number.
@@ -161,6 +162,10 @@ Partial Public Class frmdian
 
             ' Both updates share g_Tran, so they take effect together at this commit.
             g_Tran.Commit()
+            Catch
+                g_Tran.Rollback()
+                Throw
+            End Try
 
 
         Else
@@ -173,6 +178,9 @@ Partial Public Class frmdian
         response.EnsureSuccessStatusCode()
         Dim responseBody As String = Await response.Content.ReadAsStringAsync()
         Console.WriteLine(responseBody)
+        End Using
+        End Using
+        End Using
 
     End Function
 
