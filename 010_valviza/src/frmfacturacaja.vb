@@ -57,7 +57,7 @@ Public Class frmfacturacaja
         '------------------------------------------------------------
         stbTotalRegistros.Text = "Realizando búsqueda..."
         ' Lets the status label repaint before the query blocks the UI thread.
-        Application.DoEvents()
+        Me.Refresh()
 
         '------------------------------------------------------------
         '
@@ -183,6 +183,10 @@ Public Class frmfacturacaja
 
     Private Sub txtCodigo_Leave(sender As Object, e As EventArgs) Handles txtCodigo.Leave
         Buscar()
+        If dgvDatos.CurrentRow Is Nothing Then
+            g_strEnviar = Nothing
+            Exit Sub
+        End If
         Try
             ' Leaving the box searches again but refreshes only the code; the quantity keeps its
             ' last value.
@@ -194,6 +198,11 @@ Public Class frmfacturacaja
 
     Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
         Buscar()
+        If dgvDatos.CurrentRow Is Nothing Then
+            g_strEnviar = Nothing
+            g_strEnviar1 = Nothing
+            Exit Sub
+        End If
         Try
             ' This runs a query on every keystroke, and each result replaces the grid and both
             ' output values.
