@@ -24,7 +24,6 @@ Public Class frmmesasregistro
 
     Sub New()
         InitializeComponent()
-        txtnombre.Text = NumeroMaximo()
         On Error Resume Next
         On Error GoTo 0
     End Sub
