@@ -192,7 +192,7 @@ Public Class frmparqueadero
 
     Private Sub Imprimir()
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close() : Return
 
         On Error GoTo Err_Renamed
         '--Reportes
@@ -385,7 +385,7 @@ Err_Renamed:
                 strSQL = "DELETE FROM alm_parqueadero WHERE cod_ingreso ='" & Replace(.Rows(m_intRow).Cells("cod_ingreso").Value & "", "'", "''") & "' "
                 f_intSQL(strSQL, cn, g_Tran)
 
-                If .Rows(m_intRow).Cells("valor").Value > 0 Then
+                If .Rows(m_intRow).Cells("valor").Value & "" <> "" AndAlso .Rows(m_intRow).Cells("valor").Value > 0 Then
                     MessageBox.Show("el registro no puede ser eliminado por que ya fue pagado.",
                                     g_strApp,
                                     MessageBoxButtons.OK,
