@@ -96,12 +96,14 @@ Public Class frmparqueaderocobro
 
         strCodigoTercero = pg.f_strCompletarCeros(SqlS.f_strMaximoMas1("tercero", "Cod_Ter", g_strConexion), 5)
 
-        SqlS.f_intSQL("UPDATE alm_parqueadero SET " &
+        If SqlS.f_intSQL("UPDATE alm_parqueadero SET " &
          "hora_salida ='" & Replace(txthorasalida.Text, "'", "''") &
          "', fecha_salida ='" & pg.f_dtmFecha(mskfecsalida, False) &
          "', tiempo ='" & Replace(txttiempo.Text, "'", "''") &
          "', valor ='" & Str(txtvalor.Text) &
-         "' WHERE cod_ingreso = '" & Replace(txtcodigo.Text, "'", "''") & "'", cn, g_Tran)
+         "' WHERE cod_ingreso = '" & Replace(txtcodigo.Text, "'", "''") & "' AND valor = 0.00", cn, g_Tran) = 0 Then
+            Throw New Exception("el ticket ya fue descargado.")
+        End If
 
         ' Commits only after both the ledger and the parking row are written. On any exception,
         ' btnGuardar_Click undoes the whole transaction.
@@ -241,11 +243,11 @@ Public Class frmparqueaderocobro
             valor2 = 0
         End If
 
-        horas = pg.f_Val(dias * 12) + pg.f_Val(Me.horas)
+        horas = pg.f_Val(dias * 24) + pg.f_Val(Me.horas)
 
         txttiempo.Text = "H: " & horas & " M: " & minutos
-        If pg.f_Val(Me.horas) > 1 Then
-            txtvalor.Text = Math.Round((pg.f_Val(CDbl(Me.horas) - 1) * pg.f_Val(configuracion.Rows(0).Item("valor_hora")) + pg.f_Val(configuracion.Rows(0).Item("valor")) + valor2), 0)
+        If pg.f_Val(horas) > 1 Then
+            txtvalor.Text = Math.Round((pg.f_Val(CDbl(horas) - 1) * pg.f_Val(configuracion.Rows(0).Item("valor_hora")) + pg.f_Val(configuracion.Rows(0).Item("valor")) + valor2), 0)
         Else
             txtvalor.Text = Math.Round((configuracion.Rows(0).Item("valor")), 0)
         End If
@@ -275,7 +277,7 @@ Public Class frmparqueaderocobro
     End Function
     ''' <summary>
     ''' Runs on every keystroke. Each partial code queries the configuration and the tickets again,
-    ''' and leaves the fields untouched until the code matches an open ticket.
+    ''' and clears the fields while the code matches no open ticket.
     ''' </summary>
     Private Sub txtcodigo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodigo.TextChanged
         Dim hora As String = Format(DateTime.Now, "HH:mm")
@@ -289,6 +291,11 @@ Public Class frmparqueaderocobro
         strSQL = "SELECT * FROM alm_parqueadero WHERE cod_ingreso =" & "'" & Replace(txtcodigo.Text, "'", "''") & "'" & " AND valor = 0.00 "
         dtParqueadero = SqlS.f_dtDataTable(strSQL, g_strConexion)
         If dtParqueadero.Rows.Count = 0 Then
+            txtIdentificacion.Text = ""
+            txthora.Text = ""
+            txttiempo.Text = ""
+            txtvalor.Text = ""
+            lblvalor.Text = ""
             Exit Sub
         End If
         If dtParqueadero.Rows.Count > 0 Then
@@ -329,15 +336,15 @@ Public Class frmparqueaderocobro
         valor2 = pg.f_Val(configuracion.Rows(0).Item("valor_hora")) / 60
 
 
-        ' The displayed total counts each day as 12 hours, so 1 day 3 hours shows "H: 15". The fee
-        ' below uses Me.horas (hours within the day), not this total.
-        horas = pg.f_Val(dias * 12) + pg.f_Val(Me.horas)
+        ' The displayed total counts each day as 24 hours, so 1 day 3 hours shows "H: 27". The fee
+        ' below uses this total.
+        horas = pg.f_Val(dias * 24) + pg.f_Val(Me.horas)
         txttiempo.Text = "H: " & horas & " M: " & minutos
         ' Over one whole hour, the fee is base valor plus (hours - 1) times valor_hora plus the
         ' minute charge. For 3 h 40 min with valor 2000 and valor_hora 1000, that is 2*1000 + 2000
         ' + 1000/60*40, which rounds to 4667.
-        If pg.f_Val(Me.horas) > 1 Then
-            txtvalor.Text = Math.Round((pg.f_Val(CDbl(Me.horas) - 1) * pg.f_Val(configuracion.Rows(0).Item("valor_hora")) + pg.f_Val(configuracion.Rows(0).Item("valor")) + (valor2 * CDbl(minutos))), 0)
+        If pg.f_Val(horas) > 1 Then
+            txtvalor.Text = Math.Round((pg.f_Val(CDbl(horas) - 1) * pg.f_Val(configuracion.Rows(0).Item("valor_hora")) + pg.f_Val(configuracion.Rows(0).Item("valor")) + (valor2 * CDbl(minutos))), 0)
         Else
             ' At 0 or 1 whole hours, only the base valor is charged and the minutes are ignored.
             txtvalor.Text = Math.Round((configuracion.Rows(0).Item("valor")), 0)
@@ -346,7 +353,15 @@ Public Class frmparqueaderocobro
         lblvalor.Text = UCase(pg.f_strNumeroPalabra((pg.f_Val(txtvalor.Text)), " " & monedapais, monedapais1, 0))
         ' Moving focus away from txtcodigo also raises txtcodigo_Leave, which recomputes the fee
         ' with the half-hour rule. That result is what stays in txtvalor.
-        btnGuardar.Focus()
+        ' Focus stays while a longer open code starts with the typed one.
+        Dim daMasLargos As New SqlDataAdapter("SELECT cod_ingreso FROM alm_parqueadero WHERE cod_ingreso LIKE @p0 AND cod_ingreso <> @p1 AND valor = 0.00 ", g_strConexion)
+        daMasLargos.SelectCommand.Parameters.AddWithValue("@p0", Replace(Replace(Replace(txtcodigo.Text, "[", "[[]"), "%", "[%]"), "_", "[_]") & "%")
+        daMasLargos.SelectCommand.Parameters.AddWithValue("@p1", txtcodigo.Text)
+        Dim dtMasLargos As New DataTable
+        daMasLargos.Fill(dtMasLargos)
+        If dtMasLargos.Rows.Count = 0 Then
+            btnGuardar.Focus()
+        End If
 
     End Sub
  
@@ -406,7 +421,7 @@ Public Class frmparqueaderocobro
 
         ' Stores the new number back as the counter inside g_Tran, so a rollback also undoes the
         ' increment.
-        SqlS.f_intSQL("UPDATE " & "CON_TIPO_MOVIMIENTO" & " SET con_tmc='" & strNumeroMovimientoContable & "' WHERE cod_tmc='ING'", cn, g_Tran)
+        SqlS.f_intSQL("UPDATE " & "CON_TIPO_MOVIMIENTO" & " SET con_tmc='" & strNumeroMovimientoContable & "' WHERE cod_tmc='ING' and anno = " & g_intAñoTrabajo, cn, g_Tran)
 
         g_blnGuardarEncabezado = True
 
