@@ -43,7 +43,7 @@ Public Class frmparqueaderoregistro
         Else
             Select Case g_blnEditando
                 Case False
-                    If f_blnEncontrado("alm_parqueadero", "cod_ingreso='" & Replace(txtIdentificacion.Text, "'", "''") & "'", "cod_ingreso", Cn, g_Tran) Then
+                    If f_blnEncontrado("alm_parqueadero", "cod_ingreso='" & Replace(txtcodigo.Text, "'", "''") & "'", "cod_ingreso", Cn, g_Tran) Then
                         MessageBox.Show("El número del ingreso que intenta ingresar ya se encuentra almacenado en la base de datos.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                         txtcodigo.Focus()
                         Exit Function
@@ -172,5 +172,7 @@ Public Class frmparqueaderoregistro
 ' whether to roll back.
 L0:
         If f_blnError("") Then DeshacerTransaccion(g_Tran)
+        objrreporte.Close()
+        objrreporte.Dispose()
     End Sub
 End Class
