@@ -117,7 +117,7 @@ SysInfoErr:
         '------------------------------------------------------------
         ' Open RegKey Under KeyRoot {Key_Root}...
         '------------------------------------------------------------
-        rc = RegOpenKeyEx(KeyRoot, KeyName, 0, KEY_ALL_ACCESS, hKey) 'Open Registry Key...
+        rc = RegOpenKeyEx(KeyRoot, KeyName, 0, KEY_QUERY_VALUE, hKey) 'Open Registry Key...
 
         ' A failed open leaves hKey at 0. GetKeyError still passes it to RegCloseKey and ignores
         ' the result.
@@ -163,7 +163,7 @@ SysInfoErr:
                 For i = Len(tmpVal) To 1 Step -1 'Convert Each Bit
                     System.Windows.Forms.Application.DoEvents()
 
-                    KeyVal = KeyVal & Hex(Asc(Mid(tmpVal, i, 1)))
+                    KeyVal = KeyVal & Hex(Asc(Mid(tmpVal, i, 1))).PadLeft(2, "0"c)
                     'Build Value Char. By Char..
 
                     System.Windows.Forms.Application.DoEvents()
@@ -228,7 +228,7 @@ GetKeyError: 'Cleanup After An Error Has Occured...
     Async Function Mainresfa() As Task
         ' Crea una instancia de HttpClient
 
-        Dim clientrfa As New HttpClient()
+        Using clientrfa As New HttpClient()
 
         Dim dato As String = g_strnumeracion
         Dim da As String() = dato.Split("-")
@@ -245,7 +245,14 @@ GetKeyError: 'Cleanup After An Error Has Occured...
         request.Content = frfacocontent
 
         ' Envía la solicitud
-        Dim responserfa = Await clientrfa.SendAsync(request)
+        Dim responserfa As HttpResponseMessage = Nothing
+        Try
+            responserfa = Await clientrfa.SendAsync(request)
+        Catch ex As Exception
+            MessageBox.Show("La solicitud falló: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End Try
+        Using responserfa
         If responserfa.IsSuccessStatusCode Then
             MessageBox.Show("El Registro de Resolucion Facturacion fue exitosa. Código de respuesta: " & responserfa.StatusCode, "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -261,12 +268,14 @@ GetKeyError: 'Cleanup After An Error Has Occured...
 
         ' Muestra el contenido de la respuesta
         Console.WriteLine(responseContentt)
+        End Using
+        End Using
     End Function
 
 
     Async Function Mainrespos() As Task
         ' Crea una instancia de HttpClient
-        Dim clientpos As New HttpClient()
+        Using clientpos As New HttpClient()
 
 
         Dim dato As String = g_strnumeracion
@@ -284,7 +293,14 @@ GetKeyError: 'Cleanup After An Error Has Occured...
         ' Asigna el contenido a la solicitud
         requestpos.Content = poscontent
 
-        Dim responserpos = Await clientpos.SendAsync(requestpos)
+        Dim responserpos As HttpResponseMessage = Nothing
+        Try
+            responserpos = Await clientpos.SendAsync(requestpos)
+        Catch ex As Exception
+            MessageBox.Show("La solicitud falló: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End Try
+        Using responserpos
         If responserpos.IsSuccessStatusCode Then
             MessageBox.Show("El Registro de Resolucion POS fue exitosa. Código de respuesta: " & responserpos.StatusCode, "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -298,11 +314,13 @@ GetKeyError: 'Cleanup After An Error Has Occured...
 
         ' Muestra el contenido de la respuesta
         Console.WriteLine(responseContent)
+        End Using
+        End Using
     End Function
 
     Async Function Mainresdsp() As Task
         ' Crea una instancia de HttpClient
-        Dim clientdsp As New HttpClient()
+        Using clientdsp As New HttpClient()
 
         Dim dato As String = g_strnumeracion
         Dim da As String() = dato.Split("-")
@@ -321,7 +339,14 @@ GetKeyError: 'Cleanup After An Error Has Occured...
         requestdsp.Content = dspcontent
 
         ' Envía la solicitud
-        Dim response = Await clientdsp.SendAsync(requestdsp)
+        Dim response As HttpResponseMessage = Nothing
+        Try
+            response = Await clientdsp.SendAsync(requestdsp)
+        Catch ex As Exception
+            MessageBox.Show("La solicitud falló: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End Try
+        Using response
         If response.IsSuccessStatusCode Then
             MessageBox.Show("El Registro de Resolucion docuemnto soporte fue exitosa. Código de respuesta: " & response.StatusCode, "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -335,6 +360,8 @@ GetKeyError: 'Cleanup After An Error Has Occured...
 
         ' Muestra el contenido de la respuesta
         Console.WriteLine(responseContenter)
+        End Using
+        End Using
     End Function
     ''' <summary>
     ''' Asks for the numbering ranges of the software identified by g_strclavesoft and shows the
@@ -343,7 +370,7 @@ GetKeyError: 'Cleanup After An Error Has Occured...
     ''' </summary>
     Async Function consultarres() As Task
         ' Crea una instancia de HttpClient
-        Dim client As New HttpClient()
+        Using client As New HttpClient()
         ' Crea una solicitud POST
         Dim request = New HttpRequestMessage(HttpMethod.Post, g_strurlapi & "/api/ubl2.1/numbering-range")
         request.Headers.Add("accept", "application/json")
@@ -365,14 +392,27 @@ GetKeyError: 'Cleanup After An Error Has Occured...
         request.Content = requestContent
 
         ' Envía la solicitud
-        Dim response = Await client.SendAsync(request)
+        Dim response As HttpResponseMessage = Nothing
+        Try
+            response = Await client.SendAsync(request)
+        Catch ex As Exception
+            MessageBox.Show("La solicitud falló: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End Try
+        Using response
         ' On success the body must be a JSON object. An array or non-JSON text makes JObject.Parse
-        ' throw before any message or text is shown.
+        ' fail, and an error box is shown instead of the text.
         If response.IsSuccessStatusCode Then
             ' Obtener el contenido JSON de la respuesta
             Dim json As String = Await response.Content.ReadAsStringAsync()
             ' Parsear el JSON a un objeto
-            Dim jsonObj As JObject = JObject.Parse(json)
+            Dim jsonObj As JObject = Nothing
+            Try
+                jsonObj = JObject.Parse(json)
+            Catch ex As JsonException
+                MessageBox.Show("La respuesta no es un objeto JSON válido: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
+            End Try
 
             ' Mostrar el JSON en el TextBox txtdetalle
             Dim resultado As String = jsonObj.ToString(Formatting.Indented) ' Para mantener el formato JSON
@@ -390,5 +430,7 @@ GetKeyError: 'Cleanup After An Error Has Occured...
 
         ' Muestra el contenido de la respuesta
         Console.WriteLine(responseContent)
+        End Using
+        End Using
     End Function
 End Class
