@@ -379,10 +379,15 @@ Salir:
         ' Each date becomes a running month number, so the month gap is a plain subtraction.
         ' Example: 15/03/2020 gives 2019*12+3 = 24231 and 20/05/2021 gives 24245, a gap of 14
         ' months.
+        Dim Inicio As Date = If(Desde <= Hasta, Desde, Hasta)
+        Dim Fin As Date = If(Desde <= Hasta, Hasta, Desde)
         TotalMeses = (Desde.Year - 1) * 12 + Desde.Month
         Meses = Math.Abs((Hasta.Year - 1) * 12 + Hasta.Month - TotalMeses)
+        If Fin.Day < Inicio.Day Then
+            Meses -= 1
+        End If
         Años = Meses \ 12
-        Dias = Math.Abs(Hasta.Day - Desde.Day)
+        Dias = (Fin - Inicio.AddMonths(CInt(Meses))).Days
         Meses = Meses - (Meses \ 12) * 12
 
         ' The day gap is at most 30, so this carry only fires on a full 30 and leaves 0 days, as
@@ -623,7 +628,7 @@ Salir:
             Case FormatoEdad.Años
                 strTotalEdad = Edad.Años
                 If blnEtiqueta Then
-                    strTotalEdad = Edad.Años & "Año" & IIf(Edad.Años > 1, "s ", " ")
+                    strTotalEdad = Edad.Años & " Año" & IIf(Edad.Años > 1, "s ", " ")
                 End If
             Case FormatoEdad.TotalMeses
                 If Edad.TotalMeses <> 0 Then
@@ -967,7 +972,9 @@ Salir:
 
             ' The earlier checks do not exit, so this block makes the final choice. -1, or any
             ' value other than 1 and 0, selects rbtNoAplica.
-            If Val(Valor) = 1 Then
+            If IsNumeric(Valor) = False Then
+                rbtNoAplica.Checked = True
+            ElseIf Val(Valor) = 1 Then
                 rbtSi.Checked = True
             ElseIf Val(Valor) = 0 Then
                 rbtNo.Checked = True
@@ -1091,7 +1098,9 @@ Salir:
 
             ' Final choice: 1, 0 and -1 select Sí, No and No sabe, and any other value selects
             ' rbtNoAplica.
-            If Val(Valor) = 1 Then
+            If IsNumeric(Valor) = False Then
+                rbtNoAplica.Checked = True
+            ElseIf Val(Valor) = 1 Then
                 rbtSi.Checked = True
             ElseIf Val(Valor) = 0 Then
                 rbtNo.Checked = True
@@ -1200,8 +1209,10 @@ Salir:
                 rbtAlto.Checked = True
             ElseIf Valor.ToString.ToUpper = "NOR" Then
                 rbtNormal.Checked = True
-            Else
+            ElseIf Valor.ToString.ToUpper = "BAJ" Then
                 rbtBajo.Checked = True
+            Else
+                rbtNormal.Checked = True
             End If
 
             rbtAlto.Enabled = ActivarObj
@@ -1255,8 +1266,10 @@ Salir:
                 rbtIntenso.Checked = True
             ElseIf Valor.ToString.ToUpper = "NOR" Then
                 rbtNormal.Checked = True
-            Else
+            ElseIf Valor.ToString.ToUpper = "LEV" Then
                 rbtLeve.Checked = True
+            Else
+                rbtNormal.Checked = True
             End If
 
             rbtIntenso.Enabled = ActivarObj
@@ -1300,10 +1313,10 @@ Salir:
         Try
             ' The current row's value is compared with every other row, ignoring case and skipping
             ' empty cells. On a match the current cell is selected and emptied, and True is
-            ' returned. A grid with no current row, or a null cell in that row, ends in the catch.
+            ' returned. A grid with no current row ends in the catch.
             x = xDgv.CurrentRow.Index
             With xDgv
-                StrDatoBuscar = Convert.ToString(.Rows(x).Cells(NombreColumnaBuscar).Value.ToString.ToLower)
+                StrDatoBuscar = Convert.ToString(.Rows(x).Cells(NombreColumnaBuscar).Value).ToLower
                 If .RowCount = 0 Then
                     Exit Function
                 End If
@@ -1431,6 +1444,7 @@ Salir:
                             If strVal1 = ValorColumna2 Then
                                 If .Rows(Columna).IsNewRow = False Then
                                     .Rows.RemoveAt(Columna)
+                                    Exit For
                                 End If
                             End If
                         End If
@@ -1740,7 +1754,7 @@ Salir:
         If cantHora <= 0 Then
             lblHora = ""
         Else
-            lblHora = String.Format("{0:N0} hora" & IIf(cantHora > 1, "s", "") & " y ", (cantHora))
+            lblHora = String.Format("{0:N0} hora" & IIf(cantHora > 1, "s", "") & IIf(cantMinuto > 0, " y ", ""), (cantHora))
         End If
 
         If cantMinuto <= 0 Then
