@@ -115,8 +115,8 @@ L:      Dim strError As String = ""
         On Error Resume Next
         With ts
             If Visible = True Then
-                ' tsb is reused for each button, so after this block it refers to the last one
-                ' added.
+                ' tsb is reused for each button and pointed back at tsbBuscar at the end of this
+                ' block.
                 tsb = New ToolStripButton
                 tsb.Name = "tsbModificar"
                 tsb.Text = "Modificar"
@@ -149,6 +149,7 @@ L:      Dim strError As String = ""
                 tsb.Image = My.Resources.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
 
             Else
                 ' The toolbar is shared. Without clearing, each activation would add another copy
