@@ -494,6 +494,8 @@ errError:
 
             Close()
 
+            Exit Sub
+
         End If
 
         txtNITTercero.Text = ""
