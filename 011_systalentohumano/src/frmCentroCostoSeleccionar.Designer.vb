@@ -210,6 +210,7 @@ Partial Class frmCentroCostoSeleccionar
         'sst
         '
         Me.sst.AutoSize = False
+        Me.sst.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.pgb, Me.stbTotalRegistros, Me.stbRegistroXdeY})
         Me.sst.Location = New System.Drawing.Point(0, 454)
         Me.sst.Name = "sst"
         Me.sst.Size = New System.Drawing.Size(774, 20)
