@@ -23,7 +23,7 @@ Partial Public Class frmPersonal
         Dim strOrden As String = ""
 
 
-        m_strSQL = "SELECT * FROM view_tercero_nomina WHERE cod_tipo = 'T' AND cod_ter <> '00000' AND (est_tercero='1' OR est_tercero='2')"
+        m_strSQL = "SELECT * FROM view_tercero_nomina WHERE cod_tipo = 'T' AND cod_ter <> '00000'"
 
         If rbtPersonal.Checked = True Then
             ' Doubling single quotes keeps the typed text inside the SQL literal. The surrounding
@@ -44,13 +44,14 @@ Partial Public Class frmPersonal
 
         End If
         ' SelectedIndex 4 means no status filter. Any other index becomes the stored code, so
-        ' index 0 gives est_tercero='1'. This is added on top of the base filter that already
-        ' keeps only '1' or '2'.
+        ' index 0 gives est_tercero='1'. With no status chosen only '1' or '2' are kept.
         If cboEstado.SelectedIndex <> 4 Then
             m_strSQL += " AND est_tercero='" & cboEstado.SelectedIndex + 1 & "'"
             ' A chosen status replaces the name or ID ordering set above, so results are then
             ' ordered by status only.
             strOrden = "est_tercero"
+        Else
+            m_strSQL += " AND (est_tercero='1' OR est_tercero='2')"
         End If
 
         'Construir sql de la grilla y orden
