@@ -77,7 +77,7 @@ Partial Class frmPersonal
     Private Sub dgvExperienciaLaboral_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExperienciaLaboral.CellClick
         With dgvExperienciaLaboral
             ' CurrentRow is Nothing on an empty grid, hence the row-count guard.
-            If .RowCount <> 0 Then
+            If .RowCount <> 0 AndAlso e.RowIndex >= 0 Then
                 Dim indice As Integer = .CurrentRow.Index
                 ' Convert.ToString turns a DBNull cell into an empty string, so blank links are
                 ' skipped.
@@ -121,7 +121,7 @@ Partial Class frmPersonal
     ''' This handler is shared by several grids, so sender is used late-bound and must be a
     ''' DataGridView. The index is zero-based: row index 0 of 12 shows "Registro: 1 de 12".
     ''' </summary>
-    Private Sub dgvExperienciaLaboral_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExperienciaLaboral.CellEnter, dgvIdioma.CellEnter, dgvConocimientoAdicional.CellEnter, dgvReferencias.CellLeave, dgvEducacionSuperior.CellEnter, dgvProfesion.CellEnter, dgvEspecialidad.CellEnter
+    Private Sub dgvExperienciaLaboral_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExperienciaLaboral.CellEnter, dgvIdioma.CellEnter, dgvConocimientoAdicional.CellEnter, dgvReferencias.CellEnter, dgvEducacionSuperior.CellEnter, dgvProfesion.CellEnter, dgvEspecialidad.CellEnter
         stbRegistroXdeY2.Text = "Registro: " & FormatNumber(sender.CurrentRow.Index + 1, 0) & " de " & FormatNumber(sender.RowCount, 0)
     End Sub
 
