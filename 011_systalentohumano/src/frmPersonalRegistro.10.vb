@@ -369,7 +369,7 @@ Partial Public Class frmPersonalRegistro
                                 MessageBox.Show("Ingrese el año.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 e.Cancel = True
 
-                            Case CInt(e.FormattedValue) < 4
+                            Case e.FormattedValue.ToString.Length < 4
                                 MessageBox.Show("El año no puede tener menos de 4 dígitos.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 e.Cancel = True
 
