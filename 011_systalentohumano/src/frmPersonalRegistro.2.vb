@@ -75,6 +75,7 @@ Partial Public Class frmPersonalRegistro
         Dim strRet As String = ""
         If String.IsNullOrEmpty(Valor) Then
             rbtClaseNinguna.Checked = True
+            Return strRet
         End If
         ' The code is matched in upper case, so "p" also selects first class. Any code other than
         ' P or S checks Ninguna.
