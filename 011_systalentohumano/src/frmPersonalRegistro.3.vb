@@ -101,9 +101,9 @@ Partial Public Class frmPersonalRegistro
                 txtSegundoApellido.Text = pg.f_strNulo(dtTabla.Rows(0)("seg_apellido"))
 
                 If pg.f_strNulo(dtTabla.Rows(0)("nom_pais_nacimiento")) <> "" Then
-                    pg.f_intEncontrarObjetoLista(cboPaisNacionalidad, dtTabla.Rows(0)("nom_pais_nacimiento"))
+                    pg.f_intEncontrarObjetoLista(cboPaisNacimiento, dtTabla.Rows(0)("nom_pais_nacimiento"))
                 Else
-                    cboPaisNacionalidad.SelectedIndex = -1
+                    cboPaisNacimiento.SelectedIndex = -1
                 End If
 
                 ' Grupo sanguíneo
