@@ -42,7 +42,7 @@ Partial Public Class frmPersonalRegistro
                             .Cells("intensidad_horas_idioma").Value = dtbDatos.Rows(intRow).Item("intensidad_horas")
                             ' Only a value equal to "S" marks the language as graduated. Anything
                             ' else shows as unchecked.
-                            .Cells("graduado_idioma").Value = IIf(dtbDatos.Rows(intRow).Item("graduado") = "S", True, False)
+                            .Cells("graduado_idioma").Value = IIf(dtbDatos.Rows(intRow).Item("graduado").ToString = "S", True, False)
                             .Cells("habla").Value = dtbDatos.Rows(intRow).Item("habla")
                             .Cells("lee").Value = dtbDatos.Rows(intRow).Item("lee")
                             .Cells("escribe").Value = dtbDatos.Rows(intRow).Item("escribe")
