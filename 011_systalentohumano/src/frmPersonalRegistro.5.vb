@@ -114,8 +114,8 @@ Partial Public Class frmPersonalRegistro
             '************************************************************************
             '                    CREANDO EL ENCABEZADO
             '************************************************************************
+            miDataColumna = New DataColumn
             With miDataColumna
-                miDataColumna = New DataColumn
                 .AllowDBNull = False
                 .DataType = System.Type.GetType("System.String")
                 .ColumnName = "ide_"
@@ -127,8 +127,8 @@ Partial Public Class frmPersonalRegistro
             End With
             miTablaEncabezado.Columns.Add(miDataColumna)
 
+            miDataColumna = New DataColumn
             With miDataColumna
-                miDataColumna = New DataColumn
                 .AllowDBNull = False
                 .DataType = System.Type.GetType("System.String")
                 .ColumnName = "numero_mes"
@@ -140,8 +140,8 @@ Partial Public Class frmPersonalRegistro
             End With
             miTablaEncabezado.Columns.Add(miDataColumna)
 
+            miDataColumna = New DataColumn
             With miDataColumna
-                miDataColumna = New DataColumn
                 .AllowDBNull = False
                 .DataType = System.Type.GetType("System.String")
                 .ColumnName = "nombre_mes"
@@ -196,6 +196,7 @@ Partial Public Class frmPersonalRegistro
         Dim dr As DataRow
         For i As Int32 = 1 To 12
             dr = ds.Tables("mes").NewRow
+            dr("ide_") = i
             dr("numero_mes") = i
             dr("nombre_mes") = pg.f_strMes(i)
             ds.Tables("mes").Rows.Add(dr)
