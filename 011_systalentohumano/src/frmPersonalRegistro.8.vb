@@ -100,8 +100,8 @@ Partial Public Class frmPersonalRegistro
                     .Add("cod_ter", m_strCodigoTercero, True)
                     .Add("ide_tipo_identificacion", pg.ItemData(cboTipoIdentificacion), True)
                     .Add("nit_ter", strNitId, True)
-                    ' num_identificacion is written only on insert. The update branches change
-                    ' nit_ter and dig_verificacion but leave it as stored.
+                    ' num_identificacion is written on insert and by the edit update. The update
+                    ' of an already stored tercero changes nit_ter and dig_verificacion but leaves it as stored.
                     .Add("num_identificacion", txtIdentificacion.Text, True)
                     .Add("dig_verificacion", txtDigitoVerificacion.Text, True)
                     .Add("nom_ter", strNomTer, True)
@@ -175,6 +175,7 @@ Partial Public Class frmPersonalRegistro
 
                 If SqlS.f_blnEncontrado("tercero", strSQL & "='" & strNitIdSQL & "' AND cod_ter<>'" & m_strCodigoTercero & "'", "cod_ter", cn, g_Tran) = False Then
                     .Add("nit_ter", strNitId, True)
+                    .Add("num_identificacion", txtIdentificacion.Text, True)
                     .Add("dig_verificacion", txtDigitoVerificacion.Text, True)
                 Else
                     MessageBox.Show("El número del documento ya se encuentra almacenado en la base de datos.", g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -231,9 +232,9 @@ Partial Public Class frmPersonalRegistro
                     .Add("administrativo", CheckBoxValorSiNo(chkTipoLaborDesempeñarAdministrativo), True)
                     .Add("asistencial", CheckBoxValorSiNo(chkTipoLaborDesempeñarAsistencial), True)
                     .Add("imagen_tercero", "NULL", False)
-                    ' The update is filtered by cod_ter, not by ide_hoja_vida_tercero, so every
-                    ' résumé row of this tercero receives the same values.
-                    .WhereUpdate = "cod_ter='" & m_strCodigoTercero & "'"
+                    ' The update is filtered by ide_hoja_vida_tercero, so only the résumé row
+                    ' being edited receives these values.
+                    .WhereUpdate = "ide_hoja_vida_tercero='" & m_strIdeHojaVidaTercero & "'"
                 End With
 
             Else
