@@ -314,16 +314,16 @@ Partial Public Class frmPersonalRegistro
                         intEmpleoPrivado += 1
                         ' The cell values are converted to Integer on addition, so hand edits in
                         ' años or meses show up here.
-                        intAñosPrivado += .Rows(intFila).Cells("años").Value
-                        intMesesPrivado += .Rows(intFila).Cells("meses").Value
+                        intAñosPrivado += Val(Convert.ToString(.Rows(intFila).Cells("años").Value))
+                        intMesesPrivado += Val(Convert.ToString(.Rows(intFila).Cells("meses").Value))
                     Case "PUB"
                         intEmpleoPublico += 1
-                        intAñosPublico += .Rows(intFila).Cells("años").Value
-                        intMesesPublico += .Rows(intFila).Cells("meses").Value
+                        intAñosPublico += Val(Convert.ToString(.Rows(intFila).Cells("años").Value))
+                        intMesesPublico += Val(Convert.ToString(.Rows(intFila).Cells("meses").Value))
                     Case "IND"
                         intEmpleoIndependiente += 1
-                        intAñosIndependiente += .Rows(intFila).Cells("años").Value
-                        intMesesIndependiente += .Rows(intFila).Cells("meses").Value
+                        intAñosIndependiente += Val(Convert.ToString(.Rows(intFila).Cells("años").Value))
+                        intMesesIndependiente += Val(Convert.ToString(.Rows(intFila).Cells("meses").Value))
                 End Select
 
             Next
