@@ -363,8 +363,8 @@ Err_Handler:
             g_Tran = cn.BeginTransaction
             ' Single quotes in the path are doubled so the literal stays valid: "C:\App's" is
             ' written as 'C:\App''s'.
-            SqlS.f_intSQL("INSERT INTO version(ruta) " _
-                          & "VALUES('" & Replace(m_strVersion, "'", "''") & "')", cn, g_Tran)
+            SqlS.f_intSQL("INSERT INTO version(ide_programa, nom_programa, ruta) " _
+                          & "VALUES('" & enumProgramas.Talento_humano & "','Talento Humano','" & Replace(m_strVersion, "'", "''") & "')", cn, g_Tran)
             g_Tran.Commit()
 
         Else
