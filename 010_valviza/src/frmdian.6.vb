@@ -16,7 +16,7 @@ Partial Public Class frmdian
 
     Public Async Function Mainfacturanomina(codigotercero As String, diastrabajados As String, salud As String, pension As String, salario As String, devengado As String, transporte As String, idenomina As String) As Task
 
-        Dim httpClient As New HttpClient()
+        Using httpClient As New HttpClient()
         Dim strlinea As String
         Dim strcodigogrupogenerarfe As String
         Dim strcodigoarchivogenerarnomina As String
@@ -61,10 +61,8 @@ Partial Public Class frmdian
         Dim numeroenvio As String
         Dim digito As String
         Dim direccionapi As String
-        Dim request As HttpRequestMessage
         Dim requestBody As String
         Dim requestContent As StringContent
-        Dim response As HttpResponseMessage
 
         If g_strtipodian = "13" Then
             strlinea = "2"
@@ -203,21 +201,21 @@ Partial Public Class frmdian
         End If
 
         ' Crear el cuerpo de la solicitud utilizando el modelo de datos
-        request = New HttpRequestMessage(HttpMethod.Post, direccionapi)
+        Using request As New HttpRequestMessage(HttpMethod.Post, direccionapi)
         request.Headers.Add("accept", "application/json")
         request.Headers.Add("Authorization", "Bearer " & g_strtoken & "")
         request.Headers.Add("X-CSRF-TOKEN", " ")
-        ' Values are inserted as raw text. consecutive, municipality_id, identification_number and
-        ' worked_days are unquoted, so they must hold plain numeric text for the body to be valid
-        ' JSON.
+        ' Names, addresses, phones and e-mails are escaped as JSON strings. consecutive,
+        ' municipality_id, identification_number and worked_days are inserted unquoted, so they
+        ' must hold plain numeric text for the body to be valid JSON.
         requestBody = $"
  {{
   ""type_document_id"": 9,
-  ""establishment_name"": ""{g_strNombreEntidad}"",
-  ""establishment_address"": ""{g_strdireccion}"",
-  ""establishment_phone"": ""{g_strtelefono}"",
+  ""establishment_name"": {JsonConvert.ToString(g_strNombreEntidad)},
+  ""establishment_address"": {JsonConvert.ToString(g_strdireccion)},
+  ""establishment_phone"": {JsonConvert.ToString(g_strtelefono)},
   ""establishment_municipality"": 755,
-  ""establishment_email"": ""{g_strcorreo}"",
+  ""establishment_email"": {JsonConvert.ToString(g_strcorreo)},
   ""head_note"": ""PAGO DE NOMINA"",
   ""foot_note"": ""PAGO DE NOMINA"",
   ""novelty"": {{
@@ -246,14 +244,14 @@ Partial Public Class frmdian
     ""type_contract_id"": 1,
     ""high_risk_pension"": false,
     ""identification_number"": {nit_tercero},
-    ""surname"": ""{nom_tercero}"",
-    ""second_surname"": ""{nom_tercero}"",
-    ""first_name"": ""{nom_tercero}"",
+    ""surname"": {JsonConvert.ToString(nom_tercero)},
+    ""second_surname"": {JsonConvert.ToString(nom_tercero)},
+    ""first_name"": {JsonConvert.ToString(nom_tercero)},
     ""middle_name"": null,
-    ""address"": ""{dir_tercero}"",
+    ""address"": {JsonConvert.ToString(dir_tercero)},
     ""integral_salarary"": false,
     ""salary"": ""{pagoadicional}"",
-    ""email"": ""{correo_tercero}""
+    ""email"": {JsonConvert.ToString(correo_tercero)}
   }},
   ""payment"": {{
     ""payment_method_id"": 10,
@@ -292,7 +290,7 @@ Partial Public Class frmdian
         request.Content = requestContent
 
         ' Envía la solicitud de manera asíncrona
-        response = Await httpClient.SendAsync(request)
+        Using response As HttpResponseMessage = Await httpClient.SendAsync(request)
 
         ' Comprueba el código de estado de la respuesta
         If response.IsSuccessStatusCode Then
@@ -309,7 +307,7 @@ Partial Public Class frmdian
             If cn.State = ConnectionState.Open Then cn.Close()
             cn.Open()
             g_Tran = cn.BeginTransaction
-
+            Try
             Dim strsqlenvio As String = "UPDATE alm_configuracion SET num_nomina = '" & Replace(numeroenvio, "'", "''") & "'"
             SqlS.f_intSQL(strsqlenvio, cn, g_Tran)
 
@@ -319,6 +317,10 @@ Partial Public Class frmdian
           "nom_centro_utilidad = '" & Replace(tt, "'", "''") & "' WHERE ide_nomina='" & Replace(idenomina, "'", "''") & "'"
             SqlS.f_intSQL(strsqlenvio2, cn, g_Tran)
             g_Tran.Commit()
+            Catch
+                g_Tran.Rollback()
+                Throw
+            End Try
 
 
             '**********************************************************
@@ -336,7 +338,9 @@ Partial Public Class frmdian
         ' Lee y muestra la respuesta
         Dim responseString1 As String = Await response.Content.ReadAsStringAsync()
         Console.WriteLine(responseString1)
-
+        End Using
+        End Using
+        End Using
 
     End Function
 
