@@ -137,29 +137,29 @@ Partial Public Class frmdian
         ' Contenido JSON
         Dim bodyJson As String
 
-        ' Doubled braces produce literal braces. Values are inserted unescaped, so a double quote
-        ' or backslash in any of them makes the body invalid JSON.
+        ' Doubled braces produce literal braces. Names, addresses, phones, e-mails and the
+        ' description are escaped as JSON strings.
         bodyJson = $"
  {{ 
     ""number"": ""{number}"",
     ""type_document_id"": 11,
     ""date"": ""{Format(Now, "yyyy-MM-dd")}"",
     ""time"": ""{horaActual}"",
-    ""notes"": ""{DESCUENTO_GENERAL}"",
+    ""notes"": {JsonConvert.ToString(DESCUENTO_GENERAL)},
     ""sendmail"": true,
     ""sendmailtome"": true,
     ""resolution_number"": ""{g_strResolucionFacturaciond}"",
     ""prefix"": ""{g_strprefijodocs}"",
-    ""establishment_name"": ""{g_strNombreEntidad}"",
+    ""establishment_name"": {JsonConvert.ToString(g_strNombreEntidad)},
      ""tarifaica"": ""0"",
     ""actividadeconomica"": ""6201"",
     ""seller"": {{
         ""identification_number"": ""{nit}"",
         ""dv"": ""{nurcDian}"",
-        ""name"": ""{nom_usuario}"",
-        ""phone"": ""{tel1}"",
-        ""address"": ""{dir}"",
-        ""email"": ""{email}"",
+        ""name"": {JsonConvert.ToString(nom_usuario)},
+        ""phone"": {JsonConvert.ToString(tel1)},
+        ""address"": {JsonConvert.ToString(dir)},
+        ""email"": {JsonConvert.ToString(email)},
         ""merchant_registration"": ""0000000-00"",
         ""postal_zone_code"": 520001,
         ""type_document_identification_id"": ""{Medio_de_Pago}"",
@@ -220,8 +220,8 @@ Partial Public Class frmdian
 					""taxable_amount"": ""{VENTAS}""	
 				}}
 			],
-			""description"": ""{DESCUENTO_GENERAL}"",
-            ""notes"": ""{DESCUENTO_GENERAL}"",
+			""description"": {JsonConvert.ToString(DESCUENTO_GENERAL)},
+            ""notes"": {JsonConvert.ToString(DESCUENTO_GENERAL)},
 			""code"": ""SERVICIOS"",
 			""type_item_identification_id"": 4,
 			""price_amount"": ""{VENTAS}"",
@@ -258,6 +258,7 @@ Partial Public Class frmdian
             If cn.State = ConnectionState.Open Then cn.Close()
             cn.Open()
             g_Tran = cn.BeginTransaction
+            Try
             ' With no WHERE clause, every row of alm_configuracion receives the new number.
             Dim sqlUpdateDos As String = "UPDATE alm_configuracion SET num_soporte = '" & number & "'"
             SqlS.f_intSQL(sqlUpdateDos, cn, g_Tran)
@@ -265,6 +266,10 @@ Partial Public Class frmdian
             Dim sqlUpdate As String = "UPDATE CON_ENCABEZADO_MOVIMIENTO Set num_orden_ingreso = 'S',cargo_elabora = '" & number & "' WHERE num_enc='" & Replace(numeroegreso, "'", "''") & "'"
             SqlS.f_intSQL(sqlUpdate, cn, g_Tran)
             g_Tran.Commit()
+            Catch
+                g_Tran.Rollback()
+                Throw
+            End Try
         Else
             ' Leer y mostrar el contenido del error
             Dim errorContent = Await response.Content.ReadAsStringAsync()
