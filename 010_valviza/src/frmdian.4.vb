@@ -300,6 +300,7 @@ Partial Public Class frmdian
             cn.Open()
             ' abre la tranza
             g_Tran = cn.BeginTransaction
+            Try
             ' Both updates are keyed by archivodian and committed in one transaction. Single
             ' quotes are doubled so the values stay inside the SQL literals.
             vl_Strsql = "UPDATE alm_factura_encabezado SET cufe = '" & Replace(vl_strcufe, "'", "''") & "' WHERE archivodian='" & Replace(archivo, "'", "''") & "'"
@@ -309,6 +310,10 @@ Partial Public Class frmdian
 
             ' hace la tranza
             g_Tran.Commit()
+            Catch
+                g_Tran.Rollback()
+                Throw
+            End Try
         Else
             ' Leer y almacenar el contenido del error
             Dim errorContent As String = Await response.Content.ReadAsStringAsync()
