@@ -264,4 +264,26 @@ Public Class DianTests
         Assert.Equal(CStr(nota), Valor("SELECT num_nominanota FROM alm_configuracion"))
         Assert.Contains("NumeroPred=""7"" CUNEPred=""" & cune & """", Servidor("/api/download/" & g_strnit & "/NAS-NA" & nota & ".xml"))
     End Sub
+
+    <Fact>
+    Public Sub NotaDeEliminacion_SeEnviaConComillasEnLaDireccionDeLaEmpresa()
+        Empresa()
+        Dim n = Unico(), direccion = g_strdireccion
+        Nomina(n, "7", String.Concat(Enumerable.Repeat(n.ToString("x8"), 12)))
+        Dim nota = CInt(Valor("SELECT IFNULL(MAX(CAST(num_nominanota AS DECIMAL)), 0) + 1 FROM alm_configuracion"))
+        Try
+            Ui.Run(Sub(a)
+                       Menu("tsmDian")
+                       ComoEnLaAplicacion()
+                       g_strdireccion = "CALLE 5 # 10-20 LOCAL ""B"""
+                       Periodo(Frm.frmdian, n)
+                       Clic(Frm.frmdian, "dgvNomina", "eliminar", 0)
+                       Esperar(Function() a.Messages.Any(Function(m) m.StartsWith("La solicitud falló")) OrElse
+                                   Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n) = "")
+                   End Sub, DialogResult.Yes)
+        Finally
+            g_strdireccion = direccion
+        End Try
+        Assert.Equal(CStr(nota), Valor("SELECT num_nominanota FROM alm_configuracion"))
+    End Sub
 End Class
