@@ -210,7 +210,7 @@ Public Class frmbono
 
     Private Sub Imprimir()
         ''Configurar permisos
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close() : Return
         Dim strTercero As String
         Dim strIDTercero As String
         On Error GoTo Err_imprimir
