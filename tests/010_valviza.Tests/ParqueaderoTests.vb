@@ -61,6 +61,76 @@ Public Class ParqueaderoTests
         Assert.Contains("el registro no puede ser eliminado por que ya fue pagado.", r.Messages)
         Assert.Equal("T" & n & "1", Valor("SELECT GROUP_CONCAT(cod_ingreso) FROM alm_parqueadero WHERE cod_placa=@p0", placa))
     End Sub
+
+    ''' <summary>Charges a ticket of two days ago (at this minute): 48 hours, each whole hour after the first at the hourly
+    ''' rate, and only the working year's ING counter moves.</summary>
+    <Fact>
+    Public Sub Parqueadero_LaSalidaCobraLosDiasEnterosYSoloMueveElContadorDelAño()
+        Sesion.Iniciar()
+        Dim n = Unico(), ticket = "D" & n
+        If Now.Second > 45 Then Threading.Thread.Sleep((62 - Now.Second) * 1000)
+        Ejecutar("INSERT INTO alm_parqueadero (cod_ingreso, cod_placa, hora, fecha, valor) VALUES (@p0, @p1, @p2, @p3, 0)", ticket, "P" & n, Now.ToString("HH:mm:ss"), Today.AddDays(-2).ToString("yyyyMMdd"))
+        Ejecutar("INSERT INTO con_tipo_movimiento (id_tmc, cod_tmc, nom_tmc, con_tmc, anno) VALUES (@p0, 'ING', 'INGRESO', '77', @p1)", n, Anno + 1)
+        Dim inv = Globalization.CultureInfo.InvariantCulture
+        Dim esperado = (Decimal.Parse(Valor("SELECT valor FROM alm_parqueadero_conf WHERE codigo='1'"), inv) + 47 * Decimal.Parse(Valor("SELECT valor_hora FROM alm_parqueadero_conf WHERE codigo='1'"), inv)).ToString("0.00", inv)
+        Try
+            Ui.Run(Sub(a)
+                       Menu("tsmParqueadero")
+                       a.OnForm = Dialogo(Of frmparqueaderocobro)(Sub(d)
+                                                                      d.txtcodigo.Text = ticket
+                                                                      d.btnGuardar.PerformClick()
+                                                                  End Sub)
+                       Frm.frmparqueadero.btnBuscar.PerformClick()
+                       Ui.Item(Frm.frmparqueadero, "tsmModificar").PerformClick()
+                       Ui.Pump()
+                   End Sub, DialogResult.Yes)
+            Assert.Equal("H: 48 M:  0/" & esperado, Valor("SELECT CONCAT(tiempo, '/', valor) FROM alm_parqueadero WHERE cod_ingreso=@p0", ticket))
+            Assert.Equal("77", Valor("SELECT con_tmc FROM con_tipo_movimiento WHERE cod_tmc='ING' AND anno=@p0", Anno + 1))
+        Finally
+            Ejecutar("DELETE FROM con_tipo_movimiento WHERE cod_tmc='ING' AND anno=@p0", Anno + 1)
+        End Try
+    End Sub
+
+    ''' <summary>Another station charges the ticket while this one has it loaded: saving here writes no second charge.</summary>
+    <Fact>
+    Public Sub Parqueadero_UnTiqueteYaCobradoEnOtraEstacionNoSeCobraDosVeces()
+        Sesion.Iniciar()
+        Dim n = Unico(), ticket = "E" & n
+        Ejecutar("INSERT INTO alm_parqueadero (cod_ingreso, cod_placa, hora, fecha, valor) VALUES (@p0, @p1, '08:00', @p2, 0)", ticket, "P" & n, Today.ToString("yyyyMMdd"))
+        Dim ing = Valor("SELECT con_tmc FROM con_tipo_movimiento WHERE cod_tmc='ING' AND anno=@p0", Anno)
+        Ui.Run(Sub(a)
+                   Menu("tsmParqueadero")
+                   a.OnForm = Dialogo(Of frmparqueaderocobro)(Sub(d)
+                                                                  d.txtcodigo.Text = ticket
+                                                                  Ejecutar("UPDATE alm_parqueadero SET valor = 4000 WHERE cod_ingreso=@p0", ticket)
+                                                                  d.btnGuardar.PerformClick()
+                                                                  If Not d.IsDisposed Then d.Close()
+                                                              End Sub)
+                   Frm.frmparqueadero.btnBuscar.PerformClick()
+                   Ui.Item(Frm.frmparqueadero, "tsmModificar").PerformClick()
+                   Ui.Pump()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("4000.00", Valor("SELECT valor FROM alm_parqueadero WHERE cod_ingreso=@p0", ticket))
+        Assert.Equal(ing, Valor("SELECT con_tmc FROM con_tipo_movimiento WHERE cod_tmc='ING' AND anno=@p0", Anno))
+    End Sub
+
+    <Fact>
+    Public Sub Parqueadero_UnIngresoSinValorSeElimina()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO alm_parqueadero (cod_ingreso, cod_placa, hora, fecha) VALUES (@p0, @p1, '08:00', '20261201')", "N" & n, "P" & n)
+        Ui.Run(Sub(a)
+                   Menu("tsmParqueadero")
+                   Dim f = Frm.frmparqueadero
+                   Ui.Ctl(Of RadioButton)(f, "rbtNumDoc").Checked = True
+                   Ui.Ctl(Of TextBox)(f, "txtingreso").Text = "N" & n
+                   f.btnBuscar.PerformClick()
+                   Dim dgv = Ui.Ctl(Of DataGridView)(f, "dgvDatos")
+                   dgv.CurrentCell = dgv.Rows(0).Cells("cod_ingreso")
+                   Ui.Item(f, "tsmEliminar").PerformClick()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM alm_parqueadero WHERE cod_ingreso=@p0", "N" & n))
+    End Sub
 End Class
 
 Public Class ParqueaderoConfiguracionTests
