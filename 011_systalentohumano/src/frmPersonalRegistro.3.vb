@@ -314,7 +314,7 @@ Partial Public Class frmPersonalRegistro
                             .Cells("intensidad_horas").Value = dtEducacionSuperior.Rows(intFilas).Item("intensidad_horas")
                             ' Only "S" marks the row as graduated. Any other value leaves it
                             ' unchecked.
-                            .Cells("graduado").Value = IIf(dtEducacionSuperior.Rows(intFilas).Item("graduado") = "S", True, False)
+                            .Cells("graduado").Value = IIf(dtEducacionSuperior.Rows(intFilas).Item("graduado").ToString = "S", True, False)
                             .Cells("titulo_obtenido").Value = dtEducacionSuperior.Rows(intFilas).Item("titulo_obtenido")
                             .Cells("mes_termina").Value = dtEducacionSuperior.Rows(intFilas).Item("mes_termina")
                             .Cells("anno_termina").Value = dtEducacionSuperior.Rows(intFilas).Item("anno_termina")
