@@ -165,6 +165,7 @@ Partial Public Class frmPersonal '2202
                 tsb.Image = My.Resources.cerrar24
                 AddHandler tsb.Click, AddressOf tsmCerrar_Click
                 .Items.Add(tsb)
+                tsb = CType(.Items("tsbBuscar"), ToolStripButton)
 
             Else : .Items.Clear()
             End If
