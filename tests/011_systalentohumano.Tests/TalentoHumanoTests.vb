@@ -282,4 +282,39 @@ Public Class TalentoHumanoTests
             Environment.SetEnvironmentVariable("PATH", ruta)
         End Try
     End Sub
+
+    ''' <summary>TH-03: the status list's "3. Retirado" finds the retired staff.</summary>
+    <Fact>
+    Public Sub HojasDeVida_BuscaPersonalRetirado()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Persona(n)
+        Ejecutar("UPDATE tercero SET est_tercero='3' WHERE cod_ter=@p0", "P" & n)
+        Dim a = Ui.Run(Sub()
+                           Ui.Item(Ui.Show(Of mdiMenu)(Frm.mdiMenu), "tsmPersonal").PerformClick()
+                           Dim f = Frm.frmPersonal
+                           f.rbtPersonal.Checked = True
+                           f.txtNombre.Text = "PERSONA " & n
+                           f.cboEstado.SelectedIndex = 2                       ' 3. Retirado
+                           f.btnBuscar_Click(f.btnBuscar, EventArgs.Empty)
+                           Assert.Equal(1, f.dgvPersonal.RowCount)
+                       End Sub)
+        Assert.Empty(a.Messages)
+    End Sub
+
+    ''' <summary>TH-02: the opened search group stays open after the user goes to another window, comes back and resizes.</summary>
+    <Fact>
+    Public Sub ActivarTerceroNomina_ElBuscadorSigueAbiertoAlVolver()
+        Sesion.Iniciar()
+        Ui.Run(Sub()
+                   Dim m = Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                   Ui.Item(m, "tsmActivarTerceroNomina").PerformClick()
+                   Dim l = Frm.frmActivaTerceroNomina
+                   l.tsmBuscar.PerformClick()
+                   Ui.Item(m, "tsmPersonal").PerformClick()
+                   l.Activate() : Ui.Pump(200)
+                   l.WindowState = FormWindowState.Normal : Ui.Pump(100)
+                   Assert.True(l.grp.Visible)
+               End Sub)
+    End Sub
 End Class
