@@ -20,7 +20,7 @@ Module Procedimientos
         Dim strAsteriscos As String = ""
         Dim i As Byte
 
-        For i = 1 To CByte(lLongitud - Len(strCadena))
+        For i = 1 To CByte(Math.Max(0, lLongitud - Len(strCadena)))
             strAsteriscos = strAsteriscos & "*"
         Next i
         Return strCadena & strAsteriscos
@@ -203,6 +203,7 @@ err_Rep:
             ObjF.ShowDialog()
             ObjF = Nothing
         Catch ex As Exception
+            Cursor.Current = Cursors.Arrow
             MessageBox.Show(ex.Message)
         End Try
     End Sub
