@@ -914,7 +914,7 @@ GestErr:
             cm = New FirebirdSql.Data.FirebirdClient.FbCommand("UPDATE " & Tabla & " SET " & Campo & " = @" & Campo, cn, tran)
         End If
 
-        Dim pParam As New FirebirdSql.Data.FirebirdClient.FbParameter("@" & Campo, FirebirdSql.Data.FirebirdClient.FbDbType.Double, abImagen.Length)
+        Dim pParam As New FirebirdSql.Data.FirebirdClient.FbParameter("@" & Campo, FirebirdSql.Data.FirebirdClient.FbDbType.Binary, abImagen.Length)
         pParam.Value = abImagen
         cm.Parameters.Add(pParam)
         cm.ExecuteNonQuery()
@@ -948,7 +948,7 @@ GestErr:
             cm = New FirebirdSql.Data.FirebirdClient.FbCommand(strSQL, cn, tran)
         End If
 
-        Dim pParam As New FirebirdSql.Data.FirebirdClient.FbParameter("@" & Campo, FirebirdSql.Data.FirebirdClient.FbDbType.Double, abImagen.Length)
+        Dim pParam As New FirebirdSql.Data.FirebirdClient.FbParameter("@" & Campo, FirebirdSql.Data.FirebirdClient.FbDbType.Binary, abImagen.Length)
         pParam.Value = abImagen
         cm.Parameters.Add(pParam)
         cm.ExecuteNonQuery()
