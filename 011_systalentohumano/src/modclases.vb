@@ -103,7 +103,7 @@ Friend Class clsFecha
             End If
         End Get
         Set(ByVal vdata As String)
-            mvarTotalDiasEtiqueta = vdata
+            mvarTotalMesesEtiqueta = vdata
         End Set
     End Property
 
@@ -153,12 +153,13 @@ Friend Class clsFecha
         bolDiasBisiestos = Not IsDate((g_dtmFecha1.Day + 1) & _
                         "/" & Month(g_dtmFecha1) & "/" & Year(g_dtmFecha1))
 
+        TotalMeses = 0
+        Dias = 0
+
         ' Each pass steps one month from Fecha1, and dtmFecha keeps the last step not past Fecha2.
         Do While dtmTmp <= g_dtmFecha2
             dtmFecha = dtmTmp
             dtmTmp = DateAdd(DateInterval.Month, 1, dtmTmp)
-            ' Totals are never reset, so a second DiferenciaFecha call on the same instance adds
-            ' to the earlier results.
             TotalMeses = TotalMeses + 1
 
             If bolDiasBisiestos Then
