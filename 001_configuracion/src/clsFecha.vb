@@ -90,7 +90,7 @@ Class clsFecha
             End If
         End Get
         Set(ByVal Value As String)
-            mvarTotalDiasEtiqueta = Value
+            mvarTotalMesesEtiqueta = Value
         End Set
     End Property
 
@@ -137,6 +137,8 @@ Class clsFecha
         ' True when the next day does not parse as a date (day/month/year under the current
         ' culture), meaning Fecha1 is a month end.
         El_Día_Existe = Not IsDate(g_dtmFecha1.Day + 1 & "/" & Month(g_dtmFecha1) & "/" & Year(g_dtmFecha1))
+        TotalMeses = 0
+        Dias = 0
         Do While Fecha3 <= g_dtmFecha2
             Fecha3_Anterior = Fecha3
             Fecha3 = DateAdd(DateInterval.Month, 1, Fecha3)
