@@ -35,7 +35,7 @@ Module Procedimientos
 
         Dim strAsteriscos As String = ""
 
-        For i = 1 To (lLongitud - Len(strCadena))
+        For i = 1 To Math.Max(0, lLongitud - Len(strCadena))
             strAsteriscos = strAsteriscos & "*"
         Next
         CompletarAsteriscosFinal = strCadena & strAsteriscos
