@@ -317,4 +317,32 @@ Public Class TalentoHumanoTests
                    Assert.True(l.grp.Visible)
                End Sub)
     End Sub
+
+    ''' <summary>TH-07: editing an assignment shows the time in the position; mid-March to early May borrows a month.</summary>
+    <Fact>
+    Public Sub Asignacion_TiempoEnElCargoConMesIncompleto()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Persona(n)
+        Dim tiempo = ""
+        Ui.Run(Sub(r)
+                   Ui.Item(Ui.Show(Of mdiMenu)(Frm.mdiMenu), "tsmAsignacionLaboral").PerformClick()
+                   Dim l = Frm.frmAsignacionLaboral
+                   l.rbtNit.Checked = True : l.txtNit.Text = CStr(n)
+                   l.btnBuscar_Click(l.btnBuscar, EventArgs.Empty)
+                   r.OnForm = Function(d)
+                                  Dim f = TryCast(d, frmAsignacionLaboralRegistro)
+                                  If f Is Nothing Then Return False
+                                  d.BeginInvoke(Sub()
+                                                    f.mskFechaIngreso.Text = "15/03/2020" : f.mskFechaEgreso.Text = "10/05/2020"
+                                                    f.TiempoCargo()                                ' as leaving a date box does
+                                                    tiempo = f.lblTiempo.Text
+                                                    f.btnCancelar.PerformClick()
+                                                End Sub)
+                                  Return True
+                              End Function
+                   l.tsmModificar.PerformClick()
+               End Sub)
+        Assert.StartsWith("1 Mes y 25 Días.", tiempo)
+    End Sub
 End Class
