@@ -9,7 +9,7 @@ Public Class HojaVidaTests
                  "'F', '1990-03-15', @p4, @p5, '')", "H" & n, "8" & n, "HV" & n & " ANA", "HV" & n, "CALLE " & n, CStr(n))
         Ejecutar("INSERT INTO thu_hoja_vida_tercero(ide_hoja_vida_tercero, cod_ter, ide_pais_nacionalidad, ide_mun_expedida, ide_mun_nacimiento, " &
                  "ide_mun_correspondencia, administrativo, asistencial, grupo_sanguineo, num_libreta_militar, dim_libreta_militar, clase_libreta_militar, categoria) " &
-                 "VALUES(@p0, @p1, 57, @p2, @p2, @p2, 'S', 'N', 'O+', '', '', '', '')", n, "H" & n, CStr(n))
+                 "SELECT COALESCE(MAX(ide_hoja_vida_tercero), 0) + 1, @p0, 57, @p1, @p1, @p1, 'S', 'N', 'O+', '', '', '', '' FROM thu_hoja_vida_tercero", "H" & n, CStr(n))
     End Sub
 
     Private Shared Sub Pueblo(n As Integer)
