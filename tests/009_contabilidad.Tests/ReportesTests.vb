@@ -57,28 +57,32 @@ Public Class ReportesTests
         Assert.Equal(250.0, mias.Where(Function(r) CStr(r("cod_cuenta")) = "910505").Sum(Function(r) CDbl(r("deb_detalle"))))
     End Sub
 
+    ''' <summary>tsmPlanContable_Click: the flags of the main form, then the year selector answered with the working year; returns the chart.</summary>
+    Private Shared Function AbrirPlanContable(ans As DialogAnswerer) As frmPlanContable
+        ans.OnForm = Function(f)
+                         If Not TypeOf f Is frmSeleccionarAno Then Return False
+                         f.BeginInvoke(Sub()
+                                           Dim s = DirectCast(f, frmSeleccionarAno)
+                                           s.txtAno.Text = CStr(Anno)
+                                           Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
+                                       End Sub)
+                         Return True
+                     End Function
+        With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
+            .blnBalanceGeneralVeri = False : .blnBalanceCuadre = False : .blnEstadoPG = False
+            .blnplancontable = True : .blnpresupuesto = False
+        End With
+        Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
+        Ui.Pump(300)
+        Return Global.contabilidad.My.MyProject.Forms.frmPlanContable
+    End Function
+
     <Fact>
     Public Sub PlanContableSeAbreConLasCuentasDelAño()
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           ans.OnForm = Function(f)
-                                            If Not TypeOf f Is frmSeleccionarAno Then Return False
-                                            f.BeginInvoke(Sub()
-                                                              Dim s = DirectCast(f, frmSeleccionarAno)
-                                                              s.txtAno.Text = CStr(Anno)
-                                                              Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
-                                                          End Sub)
-                                            Return True
-                                        End Function
-                           ' tsmPlanContable_Click: the flags of the main form, then the year selector
-                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
-                               .blnBalanceGeneralVeri = False : .blnBalanceCuadre = False : .blnEstadoPG = False
-                               .blnplancontable = True : .blnpresupuesto = False
-                           End With
-                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
-                           Ui.Pump(300)
-                           Dim p = Global.contabilidad.My.MyProject.Forms.frmPlanContable
+                           Dim p = AbrirPlanContable(ans)
                            Assert.Same(Global.contabilidad.My.MyProject.Forms.mdiContabilidad, p.MdiParent)
                            p.btnBuscar_Click(Nothing, Nothing)
                            Ui.Pump(200)
@@ -131,17 +135,7 @@ Public Class ReportesTests
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           ans.OnForm = MenuConfiguracionTests.Dialogo(Of frmSeleccionarAno)(Sub(s)
-                                                                                               s.txtAno.Text = CStr(Anno)
-                                                                                               Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
-                                                                                           End Sub)
-                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
-                               .blnBalanceGeneralVeri = False : .blnBalanceCuadre = False : .blnEstadoPG = False
-                               .blnplancontable = True : .blnpresupuesto = False
-                           End With
-                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
-                           Ui.Pump(300)
-                           Dim p = Global.contabilidad.My.MyProject.Forms.frmPlanContable
+                           Dim p = AbrirPlanContable(ans)
                            p.btnBuscar_Click(Nothing, Nothing)
                            ' Modificar on the one-character class 9: a new name, saved
                            p.dgvPlanContable.CurrentCell = p.dgvPlanContable.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("cod_cue").Value) = "9").Cells("cod_cue")

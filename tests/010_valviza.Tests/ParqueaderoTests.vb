@@ -134,20 +134,25 @@ Public Class ParqueaderoTests
 End Class
 
 Public Class ParqueaderoConfiguracionTests
+    ''' <summary>The parking configuration as the user fills it: the schedule, debit 110505, the credit account typed, the rates and the note; then Aceptar.</summary>
+    Private Shared Function Configuracion(horario As String, credito As String) As Func(Of Form, Boolean)
+        Return Dialogo(Of frmconfiguracion)(Sub(d)
+                                                d.txthorario.Text = horario
+                                                Tercero(d.txtCodigoContable, "110505", d.txtObservacion)
+                                                Tercero(d.txtCodigoContablei, credito, d.txtObservacion)
+                                                d.txtvalor.Text = "5000"
+                                                d.txtvalorhora.Text = "2500"
+                                                d.txtObservacion.Text = "CONSERVE SU TIQUETE"
+                                                Ui.Ctl(Of Button)(d, "btnAceptar").PerformClick()
+                                                d.Close()
+                                            End Sub)
+    End Function
+
     <Fact>
     Public Sub Configuracion_GuardaTarifasYCuentasEnLaFilaUno()
         Sesion.Iniciar()
         Dim r = Ui.Run(Sub(a)
-                           a.OnForm = Dialogo(Of frmconfiguracion)(Sub(d)
-                                                                       d.txthorario.Text = "LUNES A SABADO"
-                                                                       Tercero(d.txtCodigoContable, "110505", d.txtObservacion)
-                                                                       Tercero(d.txtCodigoContablei, "417005", d.txtObservacion)
-                                                                       d.txtvalor.Text = "5000"
-                                                                       d.txtvalorhora.Text = "2500"
-                                                                       d.txtObservacion.Text = "CONSERVE SU TIQUETE"
-                                                                       Ui.Ctl(Of Button)(d, "btnAceptar").PerformClick()
-                                                                       d.Close()
-                                                                   End Sub)
+                           a.OnForm = Configuracion("LUNES A SABADO", "417005")
                            Menu("tsmConfiguracionParqueadero")
                        End Sub, DialogResult.Yes)
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM alm_parqueadero_conf"))
@@ -174,18 +179,9 @@ Public Class ParqueaderoConfiguracionTests
                            t.Start()
                            Return True
                        End Function
-        Dim configuracion = Dialogo(Of frmconfiguracion)(Sub(d)
-                                                             d.txthorario.Text = horario
-                                                             Tercero(d.txtCodigoContable, "110505", d.txtObservacion)
-                                                             Tercero(d.txtCodigoContablei, "4170", d.txtObservacion)
-                                                             d.txtvalor.Text = "5000"
-                                                             d.txtvalorhora.Text = "2500"
-                                                             d.txtObservacion.Text = "CONSERVE SU TIQUETE"
-                                                             Ui.Ctl(Of Button)(d, "btnAceptar").PerformClick()
-                                                             d.Close()
-                                                         End Sub)
+        Dim configurar = Configuracion(horario, "4170")
         Ui.Run(Sub(a)
-                   a.OnForm = Function(f) selector(f) OrElse configuracion(f)
+                   a.OnForm = Function(f) selector(f) OrElse configurar(f)
                    Menu("tsmConfiguracionParqueadero")
                End Sub, DialogResult.Yes)
         Assert.Equal(horario & "/301001/301002", Valor("SELECT CONCAT(horario, '/', cod_contable_debito, '/', cod_contable_credito) FROM alm_parqueadero_conf WHERE codigo='1'"))

@@ -1,5 +1,17 @@
 ''' <summary>VAL-05: a sales order of a cash invoicing type is saved, posts its FVE voucher (debits = credits) and is printed.</summary>
 Public Class PedidoTests
+    ''' <summary>A new cash-invoicing order valid 15 days, for customer 9n and seller 9(n+500000), as the user opens and heads it.</summary>
+    Private Shared Function NuevoPedido(n As Integer) As frmMovimientosCotizacionp
+        Menu("tsmPedido")
+        Dim f = Frm.frmMovimientosCotizacionp
+        Ui.Item(f, "tsmNuevo").PerformClick()
+        f.cboTipoEgreso.SelectedIndex = f.cboTipoEgreso.FindStringExact("FACTURACION ARTICULOS CONTADO")
+        f.txtVigencia.Text = "15"
+        Tercero(f.txtIdentificacionCliente, "9" & n, f.txtObservacion)
+        Tercero(f.txtIdentificacionElabora, "9" & (n + 500000), f.txtObservacion)
+        Return f
+    End Function
+
     <Fact>
     Public Sub Pedido_SeGuardaYAfectaLaContabilidadFVE()
         Sesion.Iniciar()
@@ -12,13 +24,7 @@ Public Class PedidoTests
         Dim numero As String = ""
         Dim vistos As New List(Of ReportDocument)
         Ui.Run(Sub(a)
-                   Menu("tsmPedido")
-                   Dim f = Frm.frmMovimientosCotizacionp
-                   Ui.Item(f, "tsmNuevo").PerformClick()
-                   f.cboTipoEgreso.SelectedIndex = f.cboTipoEgreso.FindStringExact("FACTURACION ARTICULOS CONTADO")
-                   f.txtVigencia.Text = "15"
-                   Tercero(f.txtIdentificacionCliente, "9" & n, f.txtObservacion)
-                   Tercero(f.txtIdentificacionElabora, "9" & (n + 500000), f.txtObservacion)
+                   Dim f = NuevoPedido(n)
                    f.txtObservacion.Text = "PEDIDO " & n
                    Celda(f.dgvDatos, 0, "cod_articulo", art)
                    Celda(f.dgvDatos, 0, "can_articulo", "2")
@@ -49,13 +55,7 @@ Public Class PedidoTests
                  "codigo_cuenta_desc, nombre_cuenta_desc, codigo_cuenta_costo, nombre_cuenta_costo) " &
                  "VALUES (@p0, 'FAC', '130505', 'CLIENTES NACIONALES', '413505', 'VENTA DE MERCANCIAS', '2408', 'IVA POR PAGAR', '', '', '', '')", art)
         Ui.Run(Sub()
-                   Menu("tsmPedido")
-                   Dim f = Frm.frmMovimientosCotizacionp
-                   Ui.Item(f, "tsmNuevo").PerformClick()
-                   f.cboTipoEgreso.SelectedIndex = f.cboTipoEgreso.FindStringExact("FACTURACION ARTICULOS CONTADO")
-                   f.txtVigencia.Text = "15"
-                   Tercero(f.txtIdentificacionCliente, "9" & n, f.txtObservacion)
-                   Tercero(f.txtIdentificacionElabora, "9" & (n + 500000), f.txtObservacion)
+                   Dim f = NuevoPedido(n)
                    Celda(f.dgvDatos, 0, "cod_articulo", art)
                    Ui.Item(f, "tsmGuardar").PerformClick()
                    Ui.Pump()
