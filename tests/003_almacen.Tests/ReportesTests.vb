@@ -107,8 +107,8 @@ Public Class ReportesTests
         ArticulosTests.Catalogos(n)
         Ejecutar("INSERT INTO alm_articulo (cod_articulo, nom_articulo, cod_subgrupo, con_devolutivo) VALUES (@p0, @p1, @p2, 'C')", "P" & n, "ARTICULO P" & n, "A" & n & "01")
         Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter) VALUES (@p0, @p1, @p2)", CStr(n), n & "7", "PROVEEDOR " & n)
-        Ejecutar("INSERT INTO alm_orden_compra_encabezado (num_orden_compra, fec_orden_compra, cod_ter, det_orden_compra) VALUES (@p0, '20260302', @p1, @p2)", CStr(n), CStr(n), "PEDIDO " & n)
-        Ejecutar("INSERT INTO alm_orden_compra_detalle (num_orden_compra, cod_articulo, can_articulo, val_articulo) VALUES (@p0, @p1, 4, 300)", CStr(n), "P" & n)
+        Ejecutar("INSERT INTO alm_orden_compra_encabezado (num_orden_compra, fec_orden_compra, cod_ter, det_orden_compra) VALUES (@p0, '20260302', @p1, @p2)", "OC" & n, CStr(n), "PEDIDO " & n)
+        Ejecutar("INSERT INTO alm_orden_compra_detalle (num_orden_compra, cod_articulo, can_articulo, val_articulo) VALUES (@p0, @p1, 4, 300)", "OC" & n, "P" & n)
         Dim rep = Informe(Of frmOrdenCompraImprimir)(Sub(f)
                                                          f.rbtOrdenCompra.Checked = True
                                                          f.chkFechaOrden.Checked = True
