@@ -62,8 +62,8 @@ Public Class ConciliacionTests
                                                 Case Not TypeOf f Is frmChequesConciliacion
                                                     Return False
                                             End Select
-                                            ' the account's movements up to the month's end are listed when the window is shown
-                                            AlEstarListo(f, Function(x) x.Text.StartsWith("Cuenta"),
+                                            ' the account's movements up to the month's end are listed when the window is shown; the fill ends with its count
+                                            AlEstarListo(f, Function(x) DirectCast(x, frmChequesConciliacion).stbTotal.Text.StartsWith("Se encontraron"),
                                                          Sub(x)
                                                              Dim c = DirectCast(x, frmChequesConciliacion)
                                                              titulo = x.Text
