@@ -13,12 +13,12 @@ Public Class frmCentroCosto
     ''' Hides the shared toolbar ts and removes this form's buttons. This must stay paired with
     ''' Activated, which adds them again each time, or the buttons pile up.
     ''' </summary>
-    Private Sub frmCentroUtilidad_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmCentroCosto_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         ts.Visible = False
         VisibleMenu(False)
     End Sub
 
-    Private Sub frmCentroUtilidad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCentroCosto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         With dgvCentroUtilidad
 
@@ -51,7 +51,7 @@ L0:
         Call f_blnError()
     End Sub
 
-    Private Sub frmCentroUtilidad_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmCentroCosto_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado Then
@@ -170,7 +170,7 @@ L0:
         End With
     End Sub
 
-    Private Sub frmCentroUtilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmCentroCosto_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' This is the first permission check. Without Select permission the form is disposed
         ' before being marked as shown.
@@ -343,7 +343,7 @@ L0:
         End With
     End Sub
 
-    Private Sub frmCentroUtilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCentroCosto_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' The shared toolbar is hidden here as well, because Deactivate may not run after the
         ' close.

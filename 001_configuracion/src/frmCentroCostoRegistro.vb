@@ -73,12 +73,12 @@ Public Class frmCentroCostoRegistro
 
     End Function
 
-    Private Sub frmCentroUtilidadRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmCentroCostoRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
 
         Me.Dispose()
     End Sub
 
-    Public Sub frmCentroSaludRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Public Sub frmCentroCostoRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Missing button images must not stop the form from loading.
         On Error Resume Next

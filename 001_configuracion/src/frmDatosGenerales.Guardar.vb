@@ -72,7 +72,7 @@ Partial Public Class frmDatosGenerales
         Dispose()
     End Sub
 
-    Private Sub frmMiEntidad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDatosGenerales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A missing icon resource must not stop the form from loading; GoTo 0 then restores normal
         ' error raising.
         On Error Resume Next

@@ -95,7 +95,7 @@ Public Class frmMunicipioRegistro
         Dispose()
     End Sub
 
-    Sub frmClienteRegistro_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Sub frmMunicipioRegistro_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' A missing button image must not stop the form from loading; On Error GoTo 0 restores
         ' normal error handling.
         On Error Resume Next

@@ -140,7 +140,7 @@ Public Class frmPersonalRegistro
     ''' <summary>
     ''' Evento que se dispara al cargr el formulario
     ''' </summary>
-    Private Sub frmDiagnosticoRegistro_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmPersonalRegistro_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
         ' Missing button images must not stop the form from loading. GoTo 0 restores normal error
         ' handling.

@@ -106,7 +106,7 @@ Public Class frmfactura
         End If
     End Sub
 
-    Private Sub frmniif_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmfactura_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         ts.Visible = False
         VisibleMenu(False)
     End Sub

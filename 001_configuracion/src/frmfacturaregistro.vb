@@ -62,11 +62,11 @@ DeshacerCambios:
         End If
     End Sub
 
-    Private Sub frmpuntosRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmfacturaregistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         Dispose()
     End Sub
 
-    Public Sub frmpuntosRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Public Sub frmfacturaregistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' A missing image resource must not stop the form from loading.
         On Error Resume Next
         btnAceptar.Image = My.Resources.Recurso.guardar16

@@ -50,7 +50,7 @@ L0:
         End If
     End Sub
 
-    Private Sub frmmonedagistro_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmmonedaRegistro_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

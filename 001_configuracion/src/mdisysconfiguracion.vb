@@ -36,7 +36,7 @@ Public Class mdisysconfiguracion
         Me.Close()
     End Sub
 
-    Private Sub mdiConfiguracion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub mdisysconfiguracion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
         ' Each cleanup step runs even if an earlier one raises an error.
         On Error Resume Next
@@ -44,7 +44,7 @@ Public Class mdisysconfiguracion
         cn.Close()
     End Sub
 
-    Private Sub mdiConfiguracion_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub mdisysconfiguracion_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' This fires for every close, including Salir. Answering No cancels it, and FormClosed
         ' cleanup does not run.
@@ -63,7 +63,7 @@ Public Class mdisysconfiguracion
     ''' ide_programa 18, so the path step then takes its UPDATE branch. Both steps overwrite
     ''' m_strVersion, so after load it holds the install path, not the version.
     ''' </summary>
-    Private Sub mdiConfiguracion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub mdisysconfiguracion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         EstablecerCulturaRegionalColombia()
         stsNombreCompleto.Text = g_strNombreCompleto
         stsUsuario.Text = g_strNombreUsuario
