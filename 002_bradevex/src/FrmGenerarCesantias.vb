@@ -907,7 +907,7 @@ L0:
         f_blnError(varError)
     End Sub
 
-    Private Sub frmGenerarcesantiasNomina_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmGenerarcesantias_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim dtbl As DataTable
         Dim strPeriodoTemp As String = ""
         dtbl = f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE per_cerrado_cesantias ='N' AND per_cerrado ='S' " & "", g_strConexion)

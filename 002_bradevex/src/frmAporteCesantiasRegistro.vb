@@ -154,7 +154,7 @@ L0:     If pg.f_blnError("") Then : DeshacerTransaccion(g_Tran) : End If
     ''' <summary>
     ''' The form disposes itself on close, so each use needs a new instance.
     ''' </summary>
-    Private Sub frmAporteParafiscalRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmAporteCesantiasRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         Me.Dispose()
 

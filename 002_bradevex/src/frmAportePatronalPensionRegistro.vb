@@ -140,7 +140,7 @@ Err_btnAceptar:
     ''' <summary>
     ''' The form is disposed on close, so an instance cannot be shown again.
     ''' </summary>
-    Private Sub frmAportePatronalRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmAportePatronalPensionRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

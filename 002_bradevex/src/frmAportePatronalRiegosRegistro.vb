@@ -108,7 +108,7 @@ Error1:
     ''' <summary>
     ''' Each instance is disposed on close and is used for a single edit.
     ''' </summary>
-    Private Sub frmAportePatronalRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmAportePatronalRiegosRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -141,7 +141,7 @@ L0:
 
   End Sub
 
-  Private Sub frmAportePatronalRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+  Private Sub frmAportePatronalSaludRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     Me.Dispose()
 

@@ -93,7 +93,7 @@ ControlError:
 
 #Region "Eventos"
 
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCopiarNovedadAuxilio_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

@@ -100,7 +100,7 @@ ErrHandler:
 
     End Sub
 
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(ByVal sender As Object, _
+    Private Sub frmCopiarNovedadBonificacion_FormClosed(ByVal sender As Object, _
                                               ByVal e As System.Windows.Forms.FormClosedEventArgs) _
                                               Handles Me.FormClosed
         Dispose()

@@ -94,7 +94,7 @@ Err_:
 
     End Sub
 
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmCopiarNovedadDeduccion_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
         Me.Dispose()
 

@@ -56,7 +56,7 @@ fin:
         pg.f_blnError(strerror)
     End Sub
 
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCopiarNovedadDescuento_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

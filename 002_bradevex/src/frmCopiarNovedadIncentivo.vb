@@ -65,7 +65,7 @@ L0:
 #End Region
 
 #Region "Evento FormClosed"
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCopiarNovedadIncentivo_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 #End Region

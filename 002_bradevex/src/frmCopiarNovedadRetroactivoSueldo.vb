@@ -85,7 +85,7 @@ Err:
         pg.f_blnError(strError)
     End Sub
 
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCopiarNovedadRetroactivoSueldo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
 

@@ -57,7 +57,7 @@ L0:
         f_blnError("")
     End Sub
 
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCopiarNovedadprimas_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The form is disposed on close, so an instance cannot be shown twice.
         Me.Dispose()
     End Sub

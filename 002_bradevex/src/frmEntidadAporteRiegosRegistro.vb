@@ -94,7 +94,7 @@ L0:
 
 #Region "Eventos Varios"
 
-    Private Sub frmEntidadAporteSaludRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmEntidadAporteRiegosRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

@@ -171,7 +171,7 @@ PError:
 
     End Sub
 
-    Private Sub frmGenerarDocumentos_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmGenerarDocumentosPatronalesParafiscales_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Dim dtDatos As DataTable
         Dim i As Integer
         Dim strNombreIcono As String

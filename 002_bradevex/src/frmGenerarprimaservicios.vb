@@ -950,7 +950,7 @@ ErrorHandler:
         If f_blnError(S) Then Exit Sub
     End Sub
 
-    Private Sub frmGenerarprimaserviciosNomina_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmGenerarprimaservicios_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim dtPeriodos As DataTable
         Dim L As Integer
         Dim strPeriodo As String = ""

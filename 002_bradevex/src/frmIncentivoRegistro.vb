@@ -143,7 +143,7 @@ L0:
     ''' <summary>
     ''' Disposing on close means this instance cannot be shown again.
     ''' </summary>
-    Private Sub frmBonificacionRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmIncentivoRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

@@ -132,7 +132,7 @@ Public Class frmOperadorPlanillaIntegrada
         m_blnMostrado = True
     End Sub
 
-    Private Sub frmPeriodo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmOperadorPlanillaIntegrada_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         'Ocultar visibilidad de botones de barra
         ts.Visible = False
         Me.Dispose()

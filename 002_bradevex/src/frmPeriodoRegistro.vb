@@ -91,7 +91,7 @@ L0:
         Me.Dispose()
     End Sub
 
-    Private Sub frmfrmPeriodoRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPeriodoRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A missing button image must not stop the form loading; GoTo 0 restores normal error
         ' handling.
         On Error Resume Next

@@ -11,7 +11,7 @@ Public Class frmReporteNet
     Friend g_lngZoom2 As Integer
     Friend g_blnMostrarCajaDialogoImprimir As Boolean
 
-    Private Sub frmReporte_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmReporteNet_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         With crv
             'Asignar los datos a los controles de la ventana
 
@@ -56,7 +56,7 @@ Public Class frmReporteNet
         End If
     End Sub
 
-    Private Sub frmReporte_Resize(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReporteNet_Resize(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Errors are ignored here, such as a splitter distance outside the range the container
         ' accepts.
         On Error Resume Next
@@ -86,7 +86,7 @@ Public Class frmReporteNet
 
     End Sub
 
-    Private Sub frmReporte_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmReporteNet_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         g_Reporte.Close()
         g_Reporte.Dispose()
         g_Reporte = Nothing
@@ -123,14 +123,14 @@ L0:
         tsmVertical.Checked = False
 
         ' Reapplies the split at once instead of waiting for the next resize.
-        frmReporte_Resize(Me, New System.EventArgs)
+        frmReporteNet_Resize(Me, New System.EventArgs)
     End Sub
 
     Sub tsmVertical_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles tsmVertical.Click
         tsmVertical.Checked = True
         tsmHorizontal.Checked = False
 
-        frmReporte_Resize(Me, New System.EventArgs)
+        frmReporteNet_Resize(Me, New System.EventArgs)
     End Sub
 
     Private Sub spc_SplitterMoving(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterCancelEventArgs) Handles spc.SplitterMoving

@@ -171,7 +171,7 @@ ERR_Renamed:
     ''' <summary>
     ''' The form disposes itself on close, so an instance cannot be shown again after it closes.
     ''' </summary>
-    Private Sub frmAuxilioRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmRetroactivoSueldoRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

@@ -80,11 +80,11 @@ Salir_:
     ''' <summary>
     ''' The form disposes itself on close, so an instance cannot be shown again.
     ''' </summary>
-    Private Sub frmPeriodoRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmSeccionRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmfrmPeriodoRegistro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSeccionRegistro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error Resume Next
         btnAceptar.Image = My.Resources.Recursos.guardar16
         btnCancelar.Image = My.Resources.Recursos.cancelar16

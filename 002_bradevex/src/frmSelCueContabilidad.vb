@@ -844,11 +844,11 @@ Err_Renamed:
     ''' The instance is disposed as soon as it closes, whether by Seleccionar, Cancelar or Esc. It
     ''' cannot be shown again, so each opener needs a new instance.
     ''' </summary>
-    Private Sub frmSeleccionarCuentaDisponibilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmSelCueContabilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmCuentaSeleccionar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSelCueContabilidad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A missing icon resource leaves that button without an image instead of stopping the
         ' load.
         On Error Resume Next
@@ -876,7 +876,7 @@ Err_Renamed:
     ''' Focus is set in Shown rather than Load, because a control does not take focus before the
     ''' form is visible.
     ''' </summary>
-    Private Sub frmTerceroSeleccionar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSelCueContabilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         txtCuenta.Focus()
     End Sub
 

@@ -346,7 +346,7 @@ f_Error:
     ''' <summary>
     ''' Focus goes to the name box because rbtCuenta is the mode checked by default.
     ''' </summary>
-    Private Sub frmTerceroSeleccionar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmSelCuePresupuesto_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         txtCuenta.Focus()
     End Sub
     ''' <summary>

@@ -129,7 +129,7 @@ Public Class frmporcentaje
         m_blnMostrado = True
     End Sub
 
-    Private Sub frmPeriodo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmporcentaje_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Me.Dispose()
     End Sub

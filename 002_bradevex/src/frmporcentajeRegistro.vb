@@ -97,7 +97,7 @@ L0:
 
     End Sub
 
-    Private Sub frmfrmporcentajeRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmporcentajeRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error Resume Next
         '/////////// BOTONES ////////////////
         btnAceptar.Image = My.Resources.Recursos.guardar16

@@ -12,7 +12,7 @@ Public Class mdinomina
     ''' This runs only when FormClosing was not cancelled. It closes the shared connection cn, which
     ''' every form uses, and then frmInicioSesion2.
     ''' </summary>
-    Private Sub mdibradevex_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub mdinomina_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' On Error Resume Next
         cn.Close()
         frmInicioSesion2.Close()
@@ -71,7 +71,7 @@ L0:
     ''' The culture is set first, then the currency, company data, install path and version rows are
     ''' read. A failure in any of these stops the rest of Load.
     ''' </summary>
-    Private Sub mdibradevex_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub mdinomina_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) _
      Handles Me.Load
         '  	        | Objetivo | Cargar el formulario del Menú        | Call VisibleMenu En la programación de la sesión
 
@@ -112,7 +112,7 @@ L0:
     ''' The status bar is filled here rather than in Load, after all Load steps have set the globals
     ''' and the version text.
     ''' </summary>
-    Private Sub mdibradevex_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    Private Sub mdinomina_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         '  	      | Observacion | Llama las variables creadas para informar la  |   |
         'labores realizadas por el usuario; además carga una plantilla predefinida | 
         Me.stb.Items.Item("Entidad").Text = g_strNombreEntidad
@@ -141,7 +141,7 @@ L0:
     ''' <summary>
     ''' Answering No cancels the close and the application keeps running. Yes lets FormClosed run.
     ''' </summary>
-    Private Sub mdibradevex_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub mdinomina_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'EVENTO CLOSING DEL FORMULARIO
         '       | Objetivo    | Cerrar el Menú Principal
         '       | Observació  | Mensaje de finalidad del sistema
@@ -153,7 +153,7 @@ L0:
             Case MsgBoxResult.No
                 e.Cancel = True
         End Select
-    End Sub 'mdibradevex_FormClosing
+    End Sub 'mdinomina_FormClosing
 
     Private Sub mnuModificarUsuario_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuModificarUsuario.Click
         '       | Objetivo    | Abrir el formulario para actualizar datos del usuario
