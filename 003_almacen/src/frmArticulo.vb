@@ -39,7 +39,7 @@ Public Class frmArticulo
         Return Replace(Convert.ToString(valor), "'", "''")
     End Function
 
-    Private Sub frmCubs_Deactivate(sender As Object, e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmArticulo_Deactivate(sender As Object, e As System.EventArgs) Handles Me.Deactivate
         VisibleMenu(False)
     End Sub
 
@@ -48,7 +48,7 @@ Public Class frmArticulo
     ''' keep alternating or duplicates appear. Permission is re-checked here only after Shown, which
     ''' runs its own check first.
     ''' </summary>
-    Private Sub frmCubs_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub frmArticulo_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         mdlVariable.ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado Then
@@ -58,7 +58,7 @@ Public Class frmArticulo
         End If
     End Sub
 
-    Private Sub frmCubs_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmArticulo_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         On Error Resume Next
         ' A missing "Buscar" image does not stop the form from loading.
         Me.btnBuscar.Image = frmImg.img.Images.Item("Buscar")
@@ -169,7 +169,7 @@ Public Class frmArticulo
     ''' fills the client area less a 4-pixel margin. Errors, such as tsb not yet being set, are
     ''' skipped.
     ''' </summary>
-    Public Sub frmCubs_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Public Sub frmArticulo_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         On Error Resume Next
         With Me.grp
             .Top = 4
@@ -309,11 +309,11 @@ L0:
     ''' Points tsb at tsbBuscar and checks it so the search panel starts visible; the Resize call
     ''' then lays out the panel and grid.
     ''' </summary>
-    Public Sub frmCubs_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Public Sub frmArticulo_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         tsb = CType(mdlVariable.ts.Items.Item("tsbBuscar"), ToolStripButton)
         tsb.Checked = True
 
-        frmCubs_Resize(Me, New EventArgs())
+        frmArticulo_Resize(Me, New EventArgs())
         Me.txtArticulo.Focus()
 
         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
@@ -548,7 +548,7 @@ L0:
     Private Sub tsmBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
         Me.grp.Visible = Not Me.grp.Visible
         tsb.Checked = Me.grp.Visible
-        frmCubs_Resize(Me, New EventArgs())
+        frmArticulo_Resize(Me, New EventArgs())
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
@@ -586,7 +586,7 @@ L0:
     ''' <summary>
     ''' Hides the shared strip that this form's Activated made visible.
     ''' </summary>
-    Private Sub frmCubs_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmArticulo_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         mdlVariable.ts.Visible = False
         Me.Dispose()
     End Sub

@@ -80,12 +80,12 @@ L0:     Dim l_strError As String = ""
         End If
     End Sub
 
-    Private Sub frmFormaContratacionCambioCodigo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmArticuloActualizarCodigo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' The form is disposed on close, so an instance cannot be shown again.
         Me.Dispose()
     End Sub
 
-    Private Sub frmRadicacionRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmArticuloActualizarCodigo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error Resume Next
         btnAceptar.Image = frmImg.img.Images("Ok")
         btnCancelar.Image = frmImg.img.Images("Prohibido")

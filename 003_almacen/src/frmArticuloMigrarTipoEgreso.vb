@@ -204,14 +204,14 @@ siguiente:
     ''' The shared toolbar is rebuilt each time the form is activated and torn down on Deactivate.
     ''' Both must stay paired, or buttons pile up.
     ''' </summary>
-    Private Sub frmRecaudoTipoMigrarAño_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmArticuloMigrarTipoEgreso_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ts.Visible = True : VisibleMenu()
         ' The first permission check happens in Shown, so this one only runs on later activations.
         If Not m_blnMostrado Then Exit Sub
         If Not f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect Then Me.Close()
     End Sub
 
-    Private Sub frmExamenAsignarRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmArticuloMigrarTipoEgreso_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Me.Dispose()
     End Sub
@@ -258,13 +258,13 @@ siguiente:
         Return Replace(Convert.ToString(valor), "'", "''")
     End Function
 
-    Private Sub frmExamenAsignarRegistro_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmArticuloMigrarTipoEgreso_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If Not f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
 
-    Private Sub frmRecaudoTipoMigrarAño_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmArticuloMigrarTipoEgreso_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' If the shared image list lacks "buscar", the buttons simply stay without an icon.
         On Error Resume Next
         btnBuscarAsignar.Image = frmImg.img.Images("buscar")
@@ -282,11 +282,11 @@ siguiente:
         LlenarArticuloMigrar()
     End Sub
 
-    Private Sub frmRecaudoTipoMigrarAño_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmArticuloMigrarTipoEgreso_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         VisibleMenu(False)
     End Sub
 
-    Private Sub frmRecaudoTipoMigrarAño_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmArticuloMigrarTipoEgreso_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub VisibleMenu(Optional ByVal Visible As Boolean = True)

@@ -223,7 +223,7 @@ Public Class frmArticuloMigrarTipoIngreso
         Next
         TituloExamen()
     End Sub
-    Private Sub frmRecaudoTipoMigrarAño_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmArticuloMigrarTipoIngreso_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ts.Visible = True
         ' Toolbar buttons are added on every activation and disposed by name on Deactivate, so the
         ' shared strip holds this form's buttons only while it is active.
@@ -236,7 +236,7 @@ Public Class frmArticuloMigrarTipoIngreso
             End If
         End If
     End Sub
-    Private Sub frmExamenAsignarRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmArticuloMigrarTipoIngreso_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         ' Disposing here releases the form as soon as it closes.
         Dispose()
@@ -289,14 +289,14 @@ Public Class frmArticuloMigrarTipoIngreso
         ' Commit comes only after the last row, so a partial list is never stored.
         g_Transaccion.Commit()
     End Sub
-    Private Sub frmExamenAsignarRegistro_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmArticuloMigrarTipoIngreso_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If Not f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect Then
             Close()
         End If
         WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
-    Private Sub frmRecaudoTipoMigrarAño_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmArticuloMigrarTipoIngreso_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A missing image in frmImg must not stop the form from loading.
         On Error Resume Next
         btnBuscarAsignar.Image = frmImg.img.Images("buscar")
@@ -312,10 +312,10 @@ Public Class frmArticuloMigrarTipoIngreso
     Private Sub btnBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarMigrar.Click
         LlenarArticuloMigrar()
     End Sub
-    Private Sub frmRecaudoTipoMigrarAño_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmArticuloMigrarTipoIngreso_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         VisibleMenu(False)
     End Sub
-    Private Sub frmRecaudoTipoMigrarAño_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmArticuloMigrarTipoIngreso_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
     Private Sub VisibleMenu(Optional ByVal Visible As Boolean = True)

@@ -196,7 +196,7 @@ L0:     Dim strError As String = ""
 
     End Sub
 
-    Private Sub frmCubsSeleccionar_FormClosed(ByVal sender As Object, _
+    Private Sub frmArticuloSeleccionar_FormClosed(ByVal sender As Object, _
     ByVal e As System.Windows.Forms.FormClosedEventArgs) _
     Handles Me.FormClosed
 
@@ -205,7 +205,7 @@ L0:     Dim strError As String = ""
 
     End Sub
 
-    Private Sub frmTerceroSeleccionar_Load(ByVal sender As Object, _
+    Private Sub frmArticuloSeleccionar_Load(ByVal sender As Object, _
                                            ByVal e As System.EventArgs) _
     Handles MyBase.Load
 
@@ -247,7 +247,7 @@ L0:     Dim strError As String = ""
 
     End Sub
 
-    Private Sub frmTerceroSeleccionar_Shown(ByVal sender As Object, _
+    Private Sub frmArticuloSeleccionar_Shown(ByVal sender As Object, _
                                             ByVal e As System.EventArgs) _
     Handles MyBase.Shown
 

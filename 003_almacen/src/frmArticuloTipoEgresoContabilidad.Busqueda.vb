@@ -98,7 +98,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
     ''' Deactivate and Activated are a pair. Buttons added on activation are disposed by name here,
     ''' so switching windows does not pile up duplicate toolbar items.
     ''' </summary>
-    Private Sub frmProcedimientoActualizarValor_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmArticuloTipoEgresoContabilidad_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
 
         VisibleMenu(False)
 
@@ -109,7 +109,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
     ''' Shown does the first check itself. Each later reactivation checks again and closes the form
     ''' if select permission is gone.
     ''' </summary>
-    Public Sub frmProcedimientoActualizarValor_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Public Sub frmArticuloTipoEgresoContabilidad_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         ts.Visible = True
         VisibleMenu(True)
@@ -284,7 +284,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
 
     End Sub
 
-    Private Sub frmProcedimientoActualizarValor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmArticuloTipoEgresoContabilidad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' A missing image key must not stop the form from loading. Errors are ignored only for
         ' these two lines.
@@ -370,7 +370,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
 
     End Sub
 
-    Private Sub frmProcedimientoActualizarValor_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmArticuloTipoEgresoContabilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' This is the first permission check. Activated repeats it only after m_blnMostrado is set
         ' below.
@@ -384,7 +384,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
 
     End Sub
 
-    Private Sub frmProcedimientoActualizarValor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmArticuloTipoEgresoContabilidad_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 

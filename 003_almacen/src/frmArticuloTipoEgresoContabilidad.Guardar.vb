@@ -96,7 +96,7 @@ ErrTrap:
     ''' The shared toolbar ts is hidden before disposing so it does not stay visible for the next
     ''' form.
     ''' </summary>
-    Private Sub frmProcedimientoActualizarValor_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmArticuloTipoEgresoContabilidad_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Me.Dispose()
     End Sub

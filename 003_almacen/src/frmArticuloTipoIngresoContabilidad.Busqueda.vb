@@ -118,13 +118,13 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
     ''' Deactivate disposes the toolbar items that Activated adds, so buttons do not pile up when
     ''' the user switches back to this form.
     ''' </summary>
-    Private Sub frmProcedimientoActualizarValor_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmArticuloTipoIngresoContabilidad_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
 
         VisibleMenu(False)
 
     End Sub
 
-    Public Sub frmProcedimientoActualizarValor_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Public Sub frmArticuloTipoIngresoContabilidad_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
 
         ts.Visible = True
@@ -255,7 +255,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
         ActivarObjetos()
     End Sub
 
-    Private Sub frmProcedimientoActualizarValor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmArticuloTipoIngresoContabilidad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Missing image keys must not stop the load. GoTo 0 restores normal error handling before
         ' the grid is set up.
         On Error Resume Next
@@ -322,7 +322,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
         End With
     End Sub
 
-    Private Sub frmProcedimientoActualizarValor_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmArticuloTipoIngresoContabilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If Not f_Permiso("Seleccionar", CStr(1404), g_strConexion).PermisoSelect Then
             Me.Close()
         End If
@@ -331,7 +331,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
 
     End Sub
 
-    Private Sub frmProcedimientoActualizarValor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmArticuloTipoIngresoContabilidad_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
     Private Sub dgvEntidadAdministradora_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter

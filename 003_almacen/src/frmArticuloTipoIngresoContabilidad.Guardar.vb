@@ -149,7 +149,7 @@ L0:
     ''' <summary>
     ''' Hiding ts here keeps the toolbar from staying visible after the form is disposed.
     ''' </summary>
-    Private Sub frmProcedimientoActualizarValor_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmArticuloTipoIngresoContabilidad_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Me.Dispose()
     End Sub

@@ -305,7 +305,7 @@ L0:
     End Sub
     Private Sub tsmBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
-    Private Sub frmProcedimientoActualizarValor_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmArticulovnrContabilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         MyBase.Dispose()
     End Sub

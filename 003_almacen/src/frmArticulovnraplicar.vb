@@ -371,7 +371,7 @@ Err_TsmGuardar:
   End Sub
 
 
-  Private Sub frmProcedimientoActualizarValor_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+  Private Sub frmArticulovnraplicar_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     ' The shared toolbar is hidden when this form closes.
     ts.Visible = False
     MyBase.Dispose()

@@ -33,7 +33,7 @@ Partial Public Class frmDatosGenerales
     Private Sub frmDatosGenerales_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
-    Private Sub frmMiEntidad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDatosGenerales_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Missing images in the shared list must not stop the form from loading; GoTo 0 right
         ' after restores normal error handling.
         On Error Resume Next

@@ -77,10 +77,10 @@ Public Class frmExistenciaGrupoImprimir
         End If
         Return True
     End Function
-    Private Sub frmCuentaPresupuestalImprimir_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmExistenciaGrupoImprimir_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         MyBase.Dispose()
     End Sub
-    Private Sub frmRadicacionImprimir_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmExistenciaGrupoImprimir_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Load runs after InitializeComponent, whose Checked = True on rbtResumenMovimiento
         ' already fired its handler and set "Contrato resumen". This line must stay here or the
         ' report option would not match.

@@ -4,11 +4,11 @@ Public Class frmGrupo
     Private WithEvents tsb As ToolStripButton
     Dim tsbSep As ToolStripSeparator
 
-    Private Sub frmTipoIngreso_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub frmGrupo_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         VisibleMenu(False)
     End Sub
 
-    Private Sub frmTipoIngreso_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmGrupo_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ts.Visible = True
         VisibleMenu(True)
 
@@ -37,7 +37,7 @@ L0:
 
     End Sub
 
-    Private Sub frmTipoIngreso_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmGrupo_Load(sender As Object, e As EventArgs) Handles Me.Load
         With dgvGrupo
             .AutoGenerateColumns = False
         End With
@@ -129,7 +129,7 @@ L0:
         End With
     End Sub
 
-    Sub frmTipoIngreso_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Sub frmGrupo_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect Then Me.Close()
         With Me
@@ -237,7 +237,7 @@ L0:
         Me.Close()
     End Sub
 
-    Private Sub frmTipoIngreso_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmGrupo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Me.Dispose()
 

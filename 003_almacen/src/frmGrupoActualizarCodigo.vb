@@ -54,11 +54,11 @@ Err_Renamed:
         GoTo Salir
     End Sub
 
-    Private Sub frmFormaContratacionCambioCodigo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmGrupoActualizarCodigo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmRadicacionRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGrupoActualizarCodigo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         btnAceptar.Image = frmImg.img.Images("Ok")
         btnCancelar.Image = frmImg.img.Images("Prohibido")

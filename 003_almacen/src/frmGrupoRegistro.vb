@@ -85,11 +85,11 @@ L0:
         If f_blnError(g_strMsg) = True Then DeshacerTransaccion(g_Transaccion)
     End Sub
 
-    Private Sub frmTipoIngresoRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmGrupoRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmTipoIngresoRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmGrupoRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' An image lookup error leaves the button without its image instead of stopping the load.
         On Error Resume Next

@@ -175,7 +175,7 @@ L0:
         Close()
     End Sub
 
-    Private Sub frmUnidadMedida_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmLinea_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Dispose()
     End Sub

@@ -111,7 +111,7 @@ Salir:
             DeshacerTransaccion(g_Transaccion)
         End If
     End Sub
-    Private Sub frmUnidadMedidaRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmLineaRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         'Para asegurarse que el formulario se cierre bien
         Me.Dispose()
     End Sub

@@ -162,7 +162,7 @@ Public Class frmOrdenCompra
 
     End Sub
 
-    Public Sub frmTercero_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Public Sub frmOrdenCompra_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -329,7 +329,7 @@ Err_Renamed:
         End If
     End Sub
 
-    Private Sub frmTercero_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmOrdenCompra_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ts.Visible = False
         Dispose()
     End Sub

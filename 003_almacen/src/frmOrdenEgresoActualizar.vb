@@ -37,7 +37,7 @@ L0:
         MyBase.Dispose()
     End Sub
 
-    Private Sub frmRadicacionRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmOrdenEgresoActualizar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' A missing image is ignored, and the buttons keep only their text.
         On Error Resume Next
         btnAceptar.Image = My.Forms.frmImg.img.Images("Ok")

@@ -96,7 +96,7 @@ Partial Public Class frmOrdenfabricacion
     End Sub
 
 
-    Private Sub frmOrdenEgreso_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmOrdenfabricacion_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ts.Visible = True
         VisibleMenu(True)
         ' The permission check here runs only after the first Shown, which makes its own check.
@@ -108,18 +108,18 @@ Partial Public Class frmOrdenfabricacion
         End If
     End Sub
 
-    Private Sub frmOrdenEgreso_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub frmOrdenfabricacion_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         VisibleMenu(False)
     End Sub
 
-    Private Sub frmOrdenEgreso_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmOrdenfabricacion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         ' The form is disposed when closed, so a closed instance cannot be shown again.
         Me.Dispose()
     End Sub
 
 
-    Private Sub frmOrdenEgreso_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmOrdenfabricacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         mskFechaEgreso.Text = Format(Now, "dd/MM/yyyy")
         tabEgreso.SelectedIndex = 0
         ' Tab page index 3 is disabled, so the tab control needs at least four pages.
@@ -130,7 +130,7 @@ Partial Public Class frmOrdenfabricacion
         End With
     End Sub
 
-    Private Sub frmOrdenEgreso_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmOrdenfabricacion_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If f_ActivarBarra(f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True

@@ -111,7 +111,7 @@ L0:
         MyBase.Dispose()
     End Sub
 
-    Private Sub frmPacienteSeleccionar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPlanContableSeleccionar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         If g_strNormaniif = "N" Then
             rbtsi.Checked = False

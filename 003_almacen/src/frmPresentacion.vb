@@ -58,7 +58,7 @@ L0:
     ''' Must be False before binding so only the two designer columns show, matched by
     ''' DataPropertyName.
     ''' </summary>
-    Private Sub frmfrmPresentacion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPresentacion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Configurando el control
         dgvPresentacion.AutoGenerateColumns = False
         'Llenado de los controles

@@ -66,11 +66,11 @@ Err:    mdisysalmacen.Enabled = True
         f_blnError(strErrores)
     End Sub
 
-    Private Sub frmContratoAgregarPoliza_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
+    Private Sub frmSubgrupo_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
         Call VisibleMenu(False)
     End Sub
 
-    Private Sub frmContratoAgregarPoliza_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSubgrupo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         With dgvGrupo
             .AutoGenerateColumns = False
         End With
@@ -78,7 +78,7 @@ Err:    mdisysalmacen.Enabled = True
         Call LlenarGrupo()
     End Sub
 
-    Private Sub frmContratoAgregarPoliza_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+    Private Sub frmSubgrupo_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         Call VisibleMenu()
         ts.Visible = True
         Dim Permiso As clsPermiso
@@ -93,7 +93,7 @@ Err:    mdisysalmacen.Enabled = True
         End If
     End Sub
 
-    Private Sub frmContratoAgregarPoliza_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub frmSubgrupo_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Dim Permiso As clsPermiso
         ''------------Permiso acceso--------------
         Permiso = f_Permiso("Seleccionar", 1412,
@@ -186,7 +186,7 @@ Err:    mdisysalmacen.Enabled = True
         End With
     End Sub
 
-    Private Sub frmContratoAgregarPoliza_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmSubgrupo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         mdlVariable.ts.Visible = False
         Me.Dispose()
     End Sub

@@ -49,11 +49,11 @@ RecuperarError:
         End If
     End Sub
 
-    Private Sub frmFormaContratacionCambioCodigo_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmSubgrupoActualizarCodigo_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmRadicacionRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSubgrupoActualizarCodigo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         btnAceptar.Image = frmImg.img.Images.Item("Ok")
         btnCancelar.Image = frmImg.img.Images.Item("Prohibido")

@@ -98,7 +98,7 @@ NotificaError:
         Me.Dispose()
     End Sub
 
-    Private Sub frmCitaRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSubgrupoRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' If an image cannot be loaded, the form still opens and the button has no icon.
         On Error Resume Next
         btnAceptar.Image = frmImg.img.Images("Ok")

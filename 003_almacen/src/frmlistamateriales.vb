@@ -182,7 +182,7 @@ Public Class frmlistamateriales
         End With
     End Sub
 
-    Public Sub frmTercero_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Public Sub frmlistamateriales_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then Me.Close()
 
         ' m_blnMostrado is set only after the first check, so Activated does not repeat the check
@@ -423,7 +423,7 @@ L0:
         End If
     End Sub
 
-    Private Sub frmTercero_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmlistamateriales_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' The shared toolbar is hidden once this form is gone. Activated shows it again for the
         ' next opening.

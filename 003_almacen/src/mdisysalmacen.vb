@@ -42,7 +42,7 @@ Public Class mdisysalmacen
     Private Sub tsmCascada_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmCascada.Click
         LayoutMdi(MdiLayout.Cascade)
     End Sub
-    Private Sub MDIParent1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub mdisysalmacen_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Errors are ignored so that a failure while closing the connection does not stop the
         ' login form from being closed.
         On Error Resume Next
@@ -56,7 +56,7 @@ Public Class mdisysalmacen
     ''' fills the status bar, because both read the globals it sets. Actualizar_Version has to run
     ''' after Actualizalugarinstalacion, since both write the same version row.
     ''' </summary>
-    Private Sub MDIParent1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub mdisysalmacen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The global ts is pointed at this bar before VisibleMenu hides it.
         ts = tsBarra
@@ -85,7 +85,7 @@ Public Class mdisysalmacen
     ''' labels are found by their Name, so renaming one in the designer makes Items return Nothing
     ''' and this code throws.
     ''' </summary>
-    Private Sub MDIParent1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub mdisysalmacen_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         With stb
             .Items("usuario").Text = g_strNombreUsuario
             .Items("nom_completo").Text = g_strNombreCompleto
@@ -107,7 +107,7 @@ Public Class mdisysalmacen
     ''' Every way of closing, including both Salir items, goes through this Yes/No prompt. Answering
     ''' No cancels the close.
     ''' </summary>
-    Private Sub MDIParent1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub mdisysalmacen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim m_intRespuesta As MsgBoxResult
 
         m_intRespuesta = MsgBox("Desea salir de la aplicación?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, g_strApp)
