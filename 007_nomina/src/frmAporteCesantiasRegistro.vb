@@ -146,7 +146,7 @@ ErrorAceptar:
     ''' Disposing on close means the same instance cannot be shown again. A new instance is needed
     ''' each time.
     ''' </summary>
-    Private Sub frmAporteParafiscalRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmAporteCesantiasRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         MyBase.Dispose()
     End Sub
 

@@ -132,7 +132,7 @@ Problema:
     ''' <summary>
     ''' Disposing on close means this instance cannot be shown again once it has closed.
     ''' </summary>
-    Private Sub frmAportePatronalRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmAportePatronalPensionRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         Me.Dispose()
 

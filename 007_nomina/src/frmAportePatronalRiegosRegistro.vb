@@ -175,7 +175,7 @@ error_handler:
     ''' Disposing on close means the next use of the default instance of this form creates a fresh
     ''' one. Fields, combo contents and text boxes then start over.
     ''' </summary>
-    Private Sub frmAportePatronalRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmAportePatronalRiegosRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

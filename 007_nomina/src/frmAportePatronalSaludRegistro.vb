@@ -127,7 +127,7 @@ Mostrar:
         End If
     End Sub
 
-    Private Sub frmAportePatronalRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmAportePatronalSaludRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Once disposed, this instance cannot be shown again, and each use needs a new form.
         Me.Dispose()
     End Sub

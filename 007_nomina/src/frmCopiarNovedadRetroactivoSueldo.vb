@@ -66,7 +66,7 @@ L0:
         f_blnError(strError)
     End Sub
 
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmCopiarNovedadRetroactivoSueldo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Dispose()
     End Sub
 

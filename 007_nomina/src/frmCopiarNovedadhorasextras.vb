@@ -104,7 +104,7 @@ error_llenar_origen:
 #End Region
 
 #Region "EVENTOS DEL FORMULARIO"
-    Private Sub frmNovedadAuxilioRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCopiarNovedadhorasextras_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Call Me.Dispose()
     End Sub
 

@@ -49,7 +49,7 @@ L0:
         End If
     End Sub
 
-    Private Sub frmEntidadAporteSaludRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmEntidadAporteRiegosRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The form is disposed on close, so each use needs a new instance.
         Me.Dispose()
     End Sub

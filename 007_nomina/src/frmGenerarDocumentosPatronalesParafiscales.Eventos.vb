@@ -85,7 +85,7 @@ Err_Renamed:
         Procedimientos.f_dblPeriodoCerrado(txtFechaDisponibilidad.Text)
 
     End Sub
-    Private Sub frmGenerarDocumentos_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmGenerarDocumentosPatronalesParafiscales_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Year and day get defaults only outside edit mode; the month always comes from its combo.
         If Not Variables.g_blnEditando Then
             txtAñoDisponibilidad.Text = g_intAño

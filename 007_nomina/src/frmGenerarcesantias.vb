@@ -1532,7 +1532,7 @@ NombreError:
     ''' mes_periodo equals the row just before it, so which duplicates disappear depends on row
     ''' order.
     ''' </summary>
-    Private Sub frmGenerarcesantiasNomina_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmGenerarcesantias_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim dtsPeriodo As DataTable
         Dim i As Integer
         Dim strPeriodoAnterior As String = ""

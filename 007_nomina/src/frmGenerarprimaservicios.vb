@@ -980,7 +980,7 @@ Errores:
         End If
     End Sub
 
-    Private Sub frmGenerarprimaserviciosNomina_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmGenerarprimaservicios_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim dtPeriodo As DataTable
         Dim i As Integer
         Dim strMesActual As String = ""

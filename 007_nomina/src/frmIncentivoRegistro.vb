@@ -173,7 +173,7 @@ mControlError:
     ''' The form disposes itself as soon as it closes, so an instance cannot be shown again
     ''' afterwards.
     ''' </summary>
-    Private Sub frmBonificacionRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmIncentivoRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
         Me.Dispose()
 

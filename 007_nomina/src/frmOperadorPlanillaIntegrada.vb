@@ -135,7 +135,7 @@ Public Class frmOperadorPlanillaIntegrada
         m_blnMostrado = True
     End Sub
 
-    Private Sub frmPeriodo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmOperadorPlanillaIntegrada_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Me.Dispose()
 

@@ -90,7 +90,7 @@ Err1:
         Me.Dispose()
     End Sub
 
-    Private Sub frmfrmPeriodoRegistro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPeriodoRegistro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' If an image resource is missing, the form still loads without it.
         On Error Resume Next
         btnAceptar.Image = My.Resources.Recursos.guardar16

@@ -12,7 +12,7 @@ Public Class frmReporteNet
     Friend g_lngZoom2 As Integer
     Friend g_blnMostrarCajaDialogoImprimir As Boolean
 
-    Private Sub frmReporte_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmReporteNet_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         With crv
             ' Logon is applied before the report is bound to the viewer.
             g_Reporte.SetDatabaseLogon(g_strInicioSesion, g_strPWD)
@@ -46,7 +46,7 @@ Public Class frmReporteNet
         If g_blnMostrarCajaDialogoImprimir Then crv.PrintReport()
     End Sub
 
-    Private Sub frmReporte_Resize(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReporteNet_Resize(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         'Si no hay segunda ventana que ajuste el primer informe
         'Si hay segunda ventana que ajuste tanto el primero como el otro
         On Error Resume Next
@@ -71,7 +71,7 @@ Public Class frmReporteNet
         On Error GoTo 0
     End Sub
 
-    Private Sub frmReporte_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmReporteNet_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         g_Reporte = Nothing
         g_Reporte1 = Nothing
         g_lngZoom1 = 0
@@ -98,13 +98,13 @@ L0:
         tsmHorizontal.Checked = True
         tsmVertical.Checked = False
         ' Reapplies the split for the new mode.
-        frmReporte_Resize(Me, New System.EventArgs)
+        frmReporteNet_Resize(Me, New System.EventArgs)
     End Sub
 
     Public Sub tsmVertical_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles tsmVertical.Click
         tsmVertical.Checked = True
         tsmHorizontal.Checked = False
-        frmReporte_Resize(Me, New System.EventArgs)
+        frmReporteNet_Resize(Me, New System.EventArgs)
     End Sub
 
     Private Sub spc_SplitterMoving(sender As Object, e As SplitterCancelEventArgs) Handles spc.SplitterMoving

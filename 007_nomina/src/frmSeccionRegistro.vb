@@ -45,11 +45,11 @@ L0:
 
     End Sub
 
-    Private Sub frmPeriodoRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmSeccionRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmfrmPeriodoRegistro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSeccionRegistro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' If the button images fail to load, the form still opens, just without icons.
         On Error Resume Next
         btnAceptar.Image = My.Resources.Recursos.guardar16

@@ -1482,7 +1482,7 @@ L1:
     ''' Disposing here means a closed instance must not be shown again. This also covers dialogs
     ''' shown with ShowDialog, which Close alone does not dispose.
     ''' </summary>
-    Private Sub frmSeleccionarCuentaDisponibilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmSelCueContabilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
@@ -1492,7 +1492,7 @@ L1:
     ''' tradicional "S". The code in m_strCodigo is copied into txtCodigo but does not filter that
     ''' first list.
     ''' </summary>
-    Private Sub frmCuentaSeleccionar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSelCueContabilidad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A failing query on load is ignored, and the form opens with an empty grid.
         On Error Resume Next
         btnCancelar.Image = My.Resources.Recursos.prohibido16
@@ -1513,7 +1513,7 @@ L1:
     ''' Focus goes to the name box because rbtCuenta is the criterion checked at start. Focus has no
     ''' effect until the form is visible, which is why this runs on Shown rather than Load.
     ''' </summary>
-    Private Sub frmTerceroSeleccionar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSelCueContabilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         txtCuenta.Focus()
     End Sub
 

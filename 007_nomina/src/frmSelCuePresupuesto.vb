@@ -359,7 +359,7 @@ ERR_frmSelCuePresupuesto_Load:
     ''' Focus is set here rather than in Load because a control cannot take focus before the form is
     ''' visible.
     ''' </summary>
-    Private Sub frmTerceroSeleccionar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSelCuePresupuesto_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         txtCuenta.Focus()
     End Sub
 

@@ -114,7 +114,7 @@ Public Class frmporcentaje
         m_blnMostrado = True
     End Sub
 
-    Private Sub frmPeriodo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmporcentaje_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Dispose()
     End Sub

@@ -72,7 +72,7 @@ ERR_cmdAceptar:
     Private Sub frmporcentajeRegistro_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
-    Private Sub frmfrmporcentajeRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmporcentajeRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error Resume Next
         Me.btnAceptar.Image = My.Resources.Recursos.guardar16
         Me.btnCancelar.Image = My.Resources.Recursos.cancelar16

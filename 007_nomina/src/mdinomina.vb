@@ -17,7 +17,7 @@ Public Class mdinomina
     ''' Errors are ignored so shutdown continues even if the connection or the login form is already
     ''' closed.
     ''' </summary>
-    Private Sub mdibradevex_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub mdinomina_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         On Error Resume Next
         Cn.Close()
         frmInicioSesion2.Close()
@@ -48,7 +48,7 @@ L0:
             DeshacerTransaccion(g_Tran)
         End If
     End Sub
-    Private Sub mdibradevex_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub mdinomina_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Applies only to the UI thread. Every later format and parse on this thread uses these
         ' settings, e.g. 1234567.5 with "N2" becomes "1.234.567,50" and dates read as dd/MM/yyyy.
@@ -91,7 +91,7 @@ L0:
     ''' Runs after Load, so m_strVersion already holds the version number. Items are looked up
     ''' by the names the designer gives them.
     ''' </summary>
-    Private Sub mdibradevex_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub mdinomina_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         With stb
             .Items.Item("Entidad").Text = g_strNombreEntidad
             .Items.Item("año").Text = "Año: " & g_intAño
@@ -111,7 +111,7 @@ L0:
     ''' Every close of the main window passes through this prompt, including Salir. Answering No
     ''' cancels the close, so FormClosed never runs.
     ''' </summary>
-    Private Sub mdibradevex_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub mdinomina_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim L_intResultado As Integer = MsgBox("Desea salir de la aplicación?", vbQuestion + vbYesNo, g_strApp)
         If L_intResultado = vbNo Then
             e.Cancel = True
