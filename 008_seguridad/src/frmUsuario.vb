@@ -109,7 +109,7 @@ Public Class frmUsuario
         ' The form is disposed once it closes, so it cannot be shown again.
         MyBase.Dispose()
     End Sub
-    Private Sub frmUsuarios_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmUsuario_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim Inst As DataGridView
         Inst = dgvPermiso
         Inst.Columns("ide_opcion").Visible = False

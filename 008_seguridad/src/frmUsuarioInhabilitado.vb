@@ -7,10 +7,10 @@ Public Class frmUsuarioInhabilitado
     Dim m_IndexDelete As Integer = 6
 
 
-    Private Sub frmUsuario_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmUsuarioInhabilitado_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Dispose()
     End Sub
-    Private Sub frmUsuarios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmUsuarioInhabilitado_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Missing button images must not stop the form from loading.
         On Error Resume Next
         btnRefrescar.Image = My.Resources.refrescar
