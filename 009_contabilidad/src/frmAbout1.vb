@@ -47,7 +47,7 @@ Friend Class frmAbout1
         Me.Close()
     End Sub
 
-    Private Sub frmAbout_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAbout1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         On Error Resume Next
 

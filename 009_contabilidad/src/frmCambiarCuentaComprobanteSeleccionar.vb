@@ -22,7 +22,7 @@ Public Class frmCambiarCuentaComprobanteSeleccionar
         MyBase.Dispose()
     End Sub
 
-    Private Sub frmPresupuestoSeleccionar_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmCambiarCuentaComprobanteSeleccionar_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         ' A missing button image does not stop the form from loading.
         On Error Resume Next
         btnBuscar.Image = My.Resources.buscar16
@@ -97,7 +97,7 @@ err_Renamed:
         ActivarObjetos()
     End Sub
 
-    Private Sub frmBarrioSeleccionar_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frmCambiarCuentaComprobanteSeleccionar_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         ' Nombre is the option checked at start, so its box gets the focus.
         txtNombre.Focus()
     End Sub

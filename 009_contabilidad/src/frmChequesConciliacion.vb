@@ -333,7 +333,7 @@ LblError:
 
     End Sub
 
-    Private Sub frmVerMovConta_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frmChequesConciliacion_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         Buscar_Cheques()
 
     End Sub

@@ -62,7 +62,7 @@ Public Class frmCrearpresupuesto
     ''' <summary>
     ''' Both mode flags are reset, so the next opening does not inherit this mode.
     ''' </summary>
-    Private Sub frmCrearPlanContable_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCrearpresupuesto_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         mdiContabilidad.blnCrearPlanContable = False
         mdiContabilidad.blnTrasladarSaldos = False
@@ -566,7 +566,7 @@ Public Class frmCrearpresupuesto
 
     End Sub
 
-    Private Sub frmCrearPlanContable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCrearpresupuesto_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' A missing image must not stop the form from loading.
         On Error Resume Next

@@ -115,7 +115,7 @@ L0:     pg.f_blnError("")
         InitializeComponent()
     End Sub
 
-    Public Sub frmUnidadMedida_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Public Sub frmMarca_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -191,7 +191,7 @@ L0:         mdiContabilidad.Enabled = True
         Me.Close()
     End Sub
 
-    Private Sub frmUMarca_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmMarca_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         Me.Dispose()
     End Sub

@@ -169,7 +169,7 @@ pdiError:
             End If
         End If
     End Sub
-    Private Sub frmModificaCuentaConta_Shown(sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmModificaCuentapresupuesto_Shown(sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Any error in this handler is ignored, so the previous values can stay at zero.
         On Error Resume Next
         If frmPresupuesto.dgvPlanContable.Rows(frmPresupuesto.dgvPlanContable.CurrentRow.Index).Cells("deb_ini").Value > 0 Then

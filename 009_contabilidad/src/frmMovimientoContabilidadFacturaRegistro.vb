@@ -6,7 +6,7 @@
 ''' </summary>
 Partial Public Class frmMovimientoContabilidadFacturaRegistro
 
-    Private Sub frmFactura_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMovimientoContabilidadFacturaRegistro_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         If Me.DialogResult <> DialogResult.OK Then Exit Sub
         Dim strTipo As String = Convert.ToString(Tag)
         Dim strTabla As String = IIf(strTipo = FACTURA_COMPRA, "con_acreedor", "con_cartera")

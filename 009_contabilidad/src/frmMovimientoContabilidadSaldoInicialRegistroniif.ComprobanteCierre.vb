@@ -18,7 +18,7 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
         End If
     End Sub
 
-    Private Sub frmEntMovContabilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmMovimientoContabilidadSaldoInicialRegistroniif_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Resets the shared editing state so the next form opened starts as a new entry.
         g_blnEditando = False
         g_blnGuardarEncabezado = False
@@ -30,7 +30,7 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
         On Error Resume Next
     End Sub
 
-    Private Sub frmEntMovContabilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmMovimientoContabilidadSaldoInicialRegistroniif_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.Text = g_strText
         On Error Resume Next
         If g_blnEditando Then

@@ -1,7 +1,7 @@
 Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmEntMovContabilidad_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMovimientoContabilidadSaldoInicialRegistroniif_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         On Error GoTo ErrPrincipal
         ' The title is strCadena with only its first letter in upper case. For example, "SALDO
         ' INICIAL" becomes "Saldo inicial".

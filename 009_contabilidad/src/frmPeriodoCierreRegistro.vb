@@ -1,7 +1,7 @@
 Public Class frmPeriodoCierreRegistro
     Private strCodigoContableInteres As String
 
-    Private Sub frmTipoMovimientoContableRegistro_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmPeriodoCierreRegistro_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
@@ -96,7 +96,7 @@ Err_Renamed:
         End If
     End Sub
 
-    Private Sub frmTipoMovimientoContableRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPeriodoCierreRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strNombre As String = Net.Dns.GetHostName()
         ' Only the first address that DNS returns for the host name is recorded.
         Dim datosHost As Net.IPHostEntry = Net.Dns.GetHostByName(strNombre)

@@ -154,7 +154,7 @@ Public Class frmSelCueConciliacion
     Private Sub rbt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtOpcion_1.CheckedChanged, rbtOpcion_0.CheckedChanged
         ActivarObjetos()
     End Sub
-    Private Sub frmBarrioSeleccionar_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    Private Sub frmSelCueConciliacion_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         ' Name search is the default option, so its box gets focus.
         txtNombre.Focus()
     End Sub

@@ -22,7 +22,7 @@ Public Class frmSelCueContabilidad
         Me.Dispose()
     End Sub
 
-    Private Sub frmDiagnosticoSeleccionar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSelCueContabilidad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' With g_strnormaniif 'N' only the SI option is disabled; rbtno starts checked, so
         ' searches filter on tradicional = 'S'.
@@ -418,7 +418,7 @@ Err_Enviar:
     Private Sub rbt_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtOpcion_0.CheckedChanged, rbtOpcion_1.CheckedChanged
         ActivarObjetos()
     End Sub
-    Private Sub frmBarrioSeleccionar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSelCueContabilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         txtCodigo.Focus()
 

@@ -136,7 +136,7 @@ Err_Renamed:
         ActivarObjetos()
     End Sub
 
-    Private Sub frmBarrioSeleccionar_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmSeleccionarComprobanteCuentaCambiar_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Loading happens in Shown rather than Load, so the window is already visible while the
         ' query runs.
         CargarCuentas()

@@ -146,7 +146,7 @@ f_Err:
         Me.Dispose()
     End Sub
 
-    Private Sub frmCuentaSeleccionar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSeleccionarCuenta_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' A missing image resource only leaves a button without an icon and does not stop the
         ' load.
         On Error Resume Next
@@ -172,7 +172,7 @@ f_Err:
     ''' <summary>
     ''' Account name is the default search mode, so its box gets the focus first.
     ''' </summary>
-    Private Sub frmTerceroSeleccionar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSeleccionarCuenta_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         txtCuenta.Focus()
 

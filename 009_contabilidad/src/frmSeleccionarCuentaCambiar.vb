@@ -162,7 +162,7 @@ L0:
     ''' <summary>
     ''' The name search is the default option, so its box gets focus first.
     ''' </summary>
-    Private Sub frmBarrioSeleccionar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSeleccionarCuentaCambiar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         txtNombre.Focus()
     End Sub
 

@@ -122,14 +122,14 @@ Err_Rep:
 
     End Sub
 
-    Private Sub frmContratoAgregarPoliza_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
+    Private Sub frmSubgrupo_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
         ' This pairs with VisibleMenu() in Activated. Buttons are disposed by name here so
         ' repeated activations do not pile duplicates onto ts.
         Call VisibleMenu(False)
     End Sub
 
     'Cargar el formulario
-    Private Sub frmContratoAgregarPoliza_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSubgrupo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Establecer las propiedades para el formulario
         With dgvGrupo
             ' Only the designer columns appear, bound through DataPropertyName. This must be set
@@ -141,7 +141,7 @@ Err_Rep:
     End Sub
 
     'Activar el formulario
-    Private Sub frmContratoAgregarPoliza_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmSubgrupo_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         'Mostrar el menu
         Call VisibleMenu()
 
@@ -156,7 +156,7 @@ Err_Rep:
     End Sub
 
     'Se muestra el formulario
-    Private Sub frmContratoAgregarPoliza_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmSubgrupo_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         ' Without select permission the form is disposed as soon as it is shown.
         If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Dispose()
@@ -237,7 +237,7 @@ Err_Rep:
     End Sub
 
     'Cerrar el formulario
-    Private Sub frmContratoAgregarPoliza_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmSubgrupo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' The shared toolbar is hidden when this form goes away.
         ts.Visible = False
         Me.Dispose()

@@ -81,13 +81,13 @@ L0:
         End If
     End Sub
 
-    Private Sub frmVerMovTercero_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmVerMovConta_Load(sender As Object, e As EventArgs) Handles Me.Load
         With dgvMovimiento
             .AutoGenerateColumns = False
         End With
     End Sub
 
-    Private Sub frmVerMovTercero_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmVerMovConta_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         MyBase.Dispose()
     End Sub
 

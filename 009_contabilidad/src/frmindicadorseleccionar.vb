@@ -11,13 +11,13 @@ Public Class frmindicadorseleccionar
 
     End Sub
 
-    Private Sub frmCentroUtilidadSeleccionar_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmindicadorseleccionar_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The form is disposed on close, so each opening builds a new instance and reloads the
         ' sector list.
         Me.Dispose()
     End Sub
 
-    Private Sub frmCentroUtilidadSeleccionar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmindicadorseleccionar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' If an image is missing, the button simply has no icon and the form still loads.
         On Error Resume Next

@@ -155,6 +155,6 @@ Partial Public Class mdiContabilidad
     ''' (g_intAñoActual) after Shown wrote it.
     ''' </summary>
     Private Sub stb_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles stb.ItemClicked
-        mdiFarmacia_Shown(Me, EventArgs.Empty)
+        mdiContabilidad_Shown(Me, EventArgs.Empty)
     End Sub
 End Class

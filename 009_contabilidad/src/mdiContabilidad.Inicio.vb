@@ -9,7 +9,7 @@ Partial Public Class mdiContabilidad
 
         Me.tsmSalir.Image = Me.tsmSalir.Image
     End Sub
-    Private Sub mdiFarmacia_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub mdiContabilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Errors are ignored so that an already closed connection does not stop the login form
         ' from closing.
         On Error Resume Next
@@ -23,7 +23,7 @@ Partial Public Class mdiContabilidad
     ''' The order matters: DatosEntidad fills g_strNombreEntidad before the check below, and Shown
     ''' runs after Load, so the status bar sees every value set here.
     ''' </summary>
-    Private Sub mdiFarmacia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub mdiContabilidad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         EstablecerCulturaRegionalColombia()
         ts = tsBarra
         VisibleMenu()
@@ -87,7 +87,7 @@ fin:
         f_blnError(strMsgError)
     End Sub
 
-    Private Sub mdiFarmacia_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub mdiContabilidad_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         With Me.stb
             .Items("usuario").Text = g_strNombreUsuario
             .Items("nom_completo").Text = g_strNombreCompleto
@@ -106,7 +106,7 @@ fin:
     ''' Every close path passes through here, including tsmSalir, so answering No keeps the whole
     ''' application open.
     ''' </summary>
-    Private Sub mdiFarmacia_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub mdiContabilidad_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If MsgBox("Desea salir de la aplicación?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, g_strApp) = MsgBoxResult.No Then
             e.Cancel = True
         End If

@@ -114,7 +114,7 @@ Public Class UtilidadesTests
                            ' Salir: the main window asks first; No keeps the program open
                            ans.Answers.Enqueue(DialogResult.No)
                            Dim e As New FormClosingEventArgs(CloseReason.UserClosing, False)
-                           Ui.Invoke(Mdi, "mdiFarmacia_FormClosing", Mdi, e)
+                           Ui.Invoke(Mdi, "mdiContabilidad_FormClosing", Mdi, e)
                            Assert.True(e.Cancel, "Salir answered No")
                        End Sub)
         Assert.Equal({"Conexión reestablecida. ", "Desea salir de la aplicación?"}, a.Messages)
