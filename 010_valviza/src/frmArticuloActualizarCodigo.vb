@@ -58,11 +58,11 @@ Err_btnAceptar_Click:
         If f_blnError() Then DeshacerTransaccion(g_Transaccion)
     End Sub
 
-    Private Sub frmFormaContratacionCambioCodigo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmArticuloActualizarCodigo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmRadicacionRegistro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmArticuloActualizarCodigo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Any error while loading button images is ignored so the form still opens.
         On Error Resume Next
         Me.btnAceptar.Image = frmImg.img.Images("Ok")

@@ -107,7 +107,7 @@ L0:
         Me.Dispose()
     End Sub
 
-    Private Sub frmPacienteSeleccionar_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPlanContableSeleccionar_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' A missing image only leaves the button without an icon.
         On Error Resume Next

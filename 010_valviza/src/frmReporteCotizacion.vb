@@ -30,7 +30,7 @@ Public Class frmReporteCotizacion
         tbpVendedor.Parent = Nothing
         On Error GoTo 0
     End Sub
-    Private Sub frmReporteFormulario_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+    Private Sub frmReporteCotizacion_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
     Private Sub BuscarArticulo(ByVal strCodigo As String, ByVal sender As Object)

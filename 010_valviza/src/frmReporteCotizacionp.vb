@@ -5,7 +5,7 @@
 Public Class frmReporteCotizacionp
     Friend g_strReporte As String
 
-    Private Sub frmReporteCotizacion_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmReporteCotizacionp_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
@@ -25,7 +25,7 @@ Public Class frmReporteCotizacionp
         On Error GoTo 0
     End Sub
 
-    Private Sub frmReporteFormulario_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+    Private Sub frmReporteCotizacionp_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

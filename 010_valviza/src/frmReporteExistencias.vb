@@ -3,7 +3,7 @@ Public Class frmReporteExistencias
     Public Sub New()
         InitializeComponent()
     End Sub
-    Private Sub frmReporteCotizacion_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmReporteExistencias_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
     Private Sub frm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -16,7 +16,7 @@ Public Class frmReporteExistencias
         End With
         On Error GoTo 0
     End Sub
-    Private Sub frmReporteFormulario_closed(sender As Object, e As EventArgs) Handles Me.FormClosed
+    Private Sub frmReporteExistencias_closed(sender As Object, e As EventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
     Private Sub BuscarArticulo(strCodigo As String, sender As Object)

@@ -29,7 +29,7 @@ Public Class frmReporteFacturacion
 #End Region
 
 #Region " Eventos del Formulario "
-   Private Sub frmReporteCotizacion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+   Private Sub frmReporteFacturacion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
       Me.Dispose()
    End Sub
 
@@ -56,7 +56,7 @@ Public Class frmReporteFacturacion
       On Error GoTo 0
    End Sub
 
-   Private Sub frmReporteFormulario_closed(sender As Object, e As EventArgs) Handles Me.FormClosed
+   Private Sub frmReporteFacturacion_closed(sender As Object, e As EventArgs) Handles Me.FormClosed
       Me.Dispose()
    End Sub
 #End Region

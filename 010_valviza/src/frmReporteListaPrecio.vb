@@ -42,7 +42,7 @@ Public Class frmReporteListaPrecio
 
 #Region " Eventos "
 
-    Private Sub frmReporteCotizacion_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmReporteListaPrecio_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         MyBase.Dispose()
     End Sub
 
@@ -56,7 +56,7 @@ Public Class frmReporteListaPrecio
         On Error GoTo 0
     End Sub
 
-    Private Sub frmReporteFormulario_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
+    Private Sub frmReporteListaPrecio_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         MyBase.Dispose()
     End Sub
 

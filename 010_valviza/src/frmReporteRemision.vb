@@ -7,7 +7,7 @@ Public Class frmReporteRemision
 
 #Region "FORMULARIO"
 
-    Private Sub frmReporteCotizacion_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmReporteRemision_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
 
@@ -30,7 +30,7 @@ Public Class frmReporteRemision
         On Error GoTo 0
     End Sub
 
-    Private Sub frmReporteFormulario_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+    Private Sub frmReporteRemision_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         Dispose()
     End Sub
 

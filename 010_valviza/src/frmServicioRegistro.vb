@@ -144,11 +144,11 @@ L0:
     End Sub
 
 
-    Private Sub frmCubsRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmServicioRegistro_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmConceptoRegistro_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmServicioRegistro_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         On Error Resume Next
         btnAceptar.Image = frmImg.img.Images("ok")

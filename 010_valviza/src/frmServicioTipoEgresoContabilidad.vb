@@ -84,11 +84,11 @@ Public Class frmServicioTipoEgresoContabilidad
         End With
     End Function
 
-    Private Sub frmProcedimientoActualizarValor_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmServicioTipoEgresoContabilidad_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         VisibleMenu(False)
     End Sub
 
-    Public Sub frmProcedimientoActualizarValor_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Public Sub frmServicioTipoEgresoContabilidad_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ts.Visible = True
         VisibleMenu(True)
         ' The first permission check runs in Shown, which sets m_blnMostrado. After that, every
@@ -178,7 +178,7 @@ Public Class frmServicioTipoEgresoContabilidad
         ActivarObjetos()
     End Sub
 
-    Private Sub frmProcedimientoActualizarValor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmServicioTipoEgresoContabilidad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Missing images in frmImg must not stop the form from loading.
         On Error Resume Next
         btnBuscar.Image = frmImg.img.Images.Item("Buscar")
@@ -252,7 +252,7 @@ Public Class frmServicioTipoEgresoContabilidad
 
     End Sub
 
-    Private Sub frmProcedimientoActualizarValor_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmServicioTipoEgresoContabilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         If f_Permiso("Seleccionar", "1307", g_strConexion).PermisoSelect = False Then
             Me.Close()
         End If
@@ -366,7 +366,7 @@ L0:
     ''' <summary>
     ''' The shared toolbar is hidden when this form closes.
     ''' </summary>
-    Private Sub frmProcedimientoActualizarValor_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmServicioTipoEgresoContabilidad_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ts.Visible = False
         MyBase.Dispose()
     End Sub

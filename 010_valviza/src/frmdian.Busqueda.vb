@@ -77,7 +77,7 @@ Partial Public Class frmdian
             tsmSalir.Image = frmImg.img.Images("salir")
         End With
     End Sub
-    Private Sub frmmesas_Resize(ByVal sender As Object,
+    Private Sub frmdian_Resize(ByVal sender As Object,
             ByVal e As System.EventArgs) Handles Me.Resize
         On Error Resume Next
         With grp
@@ -229,7 +229,7 @@ L0:
             rbtBuscar_1.CheckedChanged
         ActivarObjetos()
     End Sub
-    Private Sub frmmesas_Shown(ByVal sender As Object,
+    Private Sub frmdian_Shown(ByVal sender As Object,
             ByVal e As System.EventArgs) Handles Me.Shown
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -241,14 +241,14 @@ L0:
         grp.Visible = Not grp.Visible
         tsb = mdlVariable.ts.Items("tsbBuscar")
         tsb.Checked = grp.Visible
-        frmmesas_Resize(Me, New System.EventArgs)
+        frmdian_Resize(Me, New System.EventArgs)
         txtNombre.Focus()
     End Sub
     Private Sub tsmCerrar_Click(ByVal sender As System.Object,
             ByVal e As System.EventArgs)
         Me.Close()
     End Sub
-    Private Sub frmcree_FormClosed(ByVal sender As Object,
+    Private Sub frmdian_FormClosed(ByVal sender As Object,
             ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
         ' The toolbar in mdlVariable is shared and is only hidden here, not cleared.
         mdlVariable.ts.Visible = False

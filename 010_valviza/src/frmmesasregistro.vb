@@ -114,7 +114,7 @@ Public Class frmmesasregistro
         Me.Close()
     End Sub
 
-    Private Sub frmbonoregistro_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmmesasregistro_Shown(sender As Object, e As EventArgs) Handles Me.Shown
     End Sub
 
     Private Sub txtpuntospagados_Enter(sender As Object, e As EventArgs)

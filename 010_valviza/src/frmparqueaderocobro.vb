@@ -151,7 +151,7 @@ Public Class frmparqueaderocobro
         Close()
     End Sub
 
-    Private Sub frmbonoregistro_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frmparqueaderocobro_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
 
     End Sub
 

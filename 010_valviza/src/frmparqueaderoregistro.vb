@@ -123,7 +123,7 @@ Public Class frmparqueaderoregistro
         Me.Close()
     End Sub
 
-    Private Sub frmbonoregistro_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmparqueaderoregistro_Shown(sender As Object, e As EventArgs) Handles Me.Shown
     End Sub
 
     Private Sub txtpuntospagados_Enter(sender As Object, e As EventArgs)

@@ -25,7 +25,7 @@ Friend Class frmresolucion
 
     End Sub
 
-    Private Sub frmAbout_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
+    Private Sub frmresolucion_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 
         On Error Resume Next
 
@@ -188,7 +188,7 @@ GetKeyError: 'Cleanup After An Error Has Occured...
 
     End Sub
 
-    Private Sub frmAbout_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmresolucion_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' The instance cannot be shown again after closing; a new one is needed to reopen the
         ' dialog.
