@@ -30,7 +30,6 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
 
             If ds_1.Tables(0).Rows.Count <> 0 Then
 
-                ''ISSUE 75 Contabilidad --Indicador-
                 If ds_1.Tables(0).Rows(0)("nat_cue") = "D" Then
 
                     If dgv.Rows(intIndice).Cells("debito").Value <> 0 Then
@@ -69,7 +68,6 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
 
             ds_1 = SqlS.f_dsDataSet("SELECT * FROM contabilidad WHERE cod_cue_niif ='" & TextoSql(dgv.Rows(intIndice).Cells("codigo").Value) & "'", "t", cn, g_Tran)
 
-            ''ISSUE 75 Contabilidad --Indicador-
             If ds_1.Tables(0).Rows(0)("nat_cue") = "D" Then
 
                 If dgv.Rows(intIndice).Cells("debito").Value <> 0 Then
