@@ -71,7 +71,7 @@ L0:
     ''' Records the row index on each row entry. Modificar and Eliminar act on this row, not on the
     ''' grid's current selection.
     ''' </summary>
-    Private Sub dgvCentroSalud_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCentroUtilidad.RowEnter
+    Private Sub dgvCentroUtilidad_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCentroUtilidad.RowEnter
         m_intRow = e.RowIndex
 
     End Sub

@@ -133,7 +133,7 @@ L0:
     ''' <summary>
     ''' Handles double-click on the left header picture, despite the method name.
     ''' </summary>
-    Private Sub picEncabezadoDerecho_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles picEncabezadoIzquierdo.DoubleClick
+    Private Sub picEncabezadoIzquierdo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles picEncabezadoIzquierdo.DoubleClick
         ofdDataBase.Filter = "Imagenes|*.jpg;*.gif;*.bmp"
         If ofdDataBase.ShowDialog(Me) = DialogResult.OK Then
 

@@ -170,7 +170,7 @@ Public Class frmPersonal
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
-    Private Sub dgvDiagnostico_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTercero.RowEnter
+    Private Sub dgvTercero_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTercero.RowEnter
         ' Modificar and Eliminar act on the row stored here.
         m_intRow = e.RowIndex
     End Sub

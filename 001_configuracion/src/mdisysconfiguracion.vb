@@ -26,7 +26,7 @@ Public Class mdisysconfiguracion
         Me.LayoutMdi(MdiLayout.ArrangeIcons)
     End Sub
 
-    Private Sub CloseAllToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles tsmCerrar.Click
+    Private Sub tsmCerrar_Click(sender As Object, e As EventArgs) Handles tsmCerrar.Click
         For Each ChildForm As Form In Me.MdiChildren
             ChildForm.Close()
         Next
@@ -138,7 +138,7 @@ L0:
         frmDatosGenerales.ShowDialog()
     End Sub
 
-    Private Sub tsmCentroUtilidad_Click(sender As Object, e As EventArgs) Handles CentroCosto.Click
+    Private Sub CentroCosto_Click(sender As Object, e As EventArgs) Handles CentroCosto.Click
         With frmCentroCosto
             .MdiParent = Me
             .Show()
