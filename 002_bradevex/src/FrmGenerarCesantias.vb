@@ -397,7 +397,7 @@ Public Class frmGenerarcesantias
     ''' Handles the Aceptar button: it validates, asks for confirmation, saves, then closes the
     ''' form.
     ''' </summary>
-    Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+    Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         '******************************************************************************************
         'Procedimiento que sirve para guardar la provisión de cesantías por tercero por cargo
         '******************************************************************************************

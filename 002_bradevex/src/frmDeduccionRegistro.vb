@@ -123,7 +123,7 @@ L0:
         Me.Close()
     End Sub
 
-    Private Sub btnbtnSeleccionarCuenta_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeleccionarCuenta.Click
+    Private Sub btnSeleccionarCuenta_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeleccionarCuenta.Click
         g_strEnviar = UCase("Codigo Cuenta Contable Deduccion")
         frmSelCueContabilidad.ShowDialog()
         btnAceptar.Focus()

@@ -109,7 +109,7 @@ L0:
         Me.Close()
     End Sub
 
-    Private Sub btnbtnSeleccionarCuenta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCuenta.Click
+    Private Sub btnSeleccionarCuenta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCuenta.Click
 
         g_strEnviar = UCase("Codigo Cuenta Contable Descuento")
         frmSelCueContabilidad.ShowDialog()

@@ -466,7 +466,7 @@ Public Class frmGenerarDocumentoNomina
         Return True
     End Function
 
-    Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+    Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         Dim dtbError As DataTable
         Dim eA As New pg.Expiracion : Dim dofecha As pg.Expiracion
         On Error GoTo ErrorHandler

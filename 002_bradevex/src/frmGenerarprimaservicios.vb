@@ -402,7 +402,7 @@ Saltar:
     '*****************************************************************************
     'Leyenda: Boton q permite guardar datos y liquidar pagos
     '*****************************************************************************
-    Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+    Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         Dim dsDatos As DataTable
 
         On Error GoTo ErrorHandler

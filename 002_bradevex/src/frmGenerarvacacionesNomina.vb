@@ -704,7 +704,7 @@ Public Class frmGenerarvacacionesNomina
 
     End Function
 
-    Private Sub btnExportar_Click(sender As System.Object, e As System.EventArgs) Handles btnAceptar.Click
+    Private Sub btnAceptar_Click(sender As System.Object, e As System.EventArgs) Handles btnAceptar.Click
         Dim dtEncontrarConfiguracion As DataTable
         Dim FechaExpira As New pg.Expiracion
         On Error GoTo ML

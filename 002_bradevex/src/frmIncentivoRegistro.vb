@@ -228,12 +228,12 @@ L0:
         frmSelCueContabilidad.ShowDialog()
         btnAceptar.Focus()
     End Sub
-    Private Sub txtValorBonificacion_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValorIncentivo.Leave
+    Private Sub txtValorIncentivo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValorIncentivo.Leave
         ' N0 rounds to whole units. For example, 1234.6 shows as 1,235 with the current culture's
         ' separators.
         txtValorIncentivo.Text = Format(f_Val(txtValorIncentivo.Text), "N0")
     End Sub
-    Private Sub txtPorcentajeBonificacion_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPorcentajeIncentivo.Leave
+    Private Sub txtPorcentajeIncentivo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPorcentajeIncentivo.Leave
         ' N4 keeps four decimals. For example, 2.5 shows as 2.5000.
         txtPorcentajeIncentivo.Text = Format(f_Val(txtPorcentajeIncentivo.Text), "N4")
     End Sub

@@ -312,7 +312,7 @@ HayError:
         Me.cboAuxilio.Focus()
     End Sub
 
-    Private Sub cboPeriodo_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboSeccion.SelectedIndexChanged
+    Private Sub cboSeccion_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboSeccion.SelectedIndexChanged
         'Seleccionar el periodo de pago de la sección.
         If Me.cboSeccion.SelectedIndex <> -1 Then
             ' Only the open period is used; if there are several, the first row is taken. Tag

@@ -851,7 +851,7 @@ Public Class frmPropiedadesConexionRed
         End If
     End Sub
 
-    Private Sub rbtInstanciaSQLExresPorDefecto_CheckedChanged(myObjectSender As System.Object, myEventArgs As System.EventArgs) Handles rbtInstanciaSQLExressPorDefecto.CheckedChanged
+    Private Sub rbtInstanciaSQLExressPorDefecto_CheckedChanged(myObjectSender As System.Object, myEventArgs As System.EventArgs) Handles rbtInstanciaSQLExressPorDefecto.CheckedChanged
         If rbtInstanciaSQLExressPorDefecto.Checked Then
             txtNombreInstanciaSQLExress.Enabled = False
         Else
@@ -885,7 +885,7 @@ Public Class frmPropiedadesConexionRed
         End Select
     End Sub
 
-    Private Sub trwEquipos_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvwEquipos.AfterSelect
+    Private Sub tvwEquipos_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvwEquipos.AfterSelect
         Try
             btnProbarConexion.Enabled = True
             txtIP.Text = ""

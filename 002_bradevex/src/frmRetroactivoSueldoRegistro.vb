@@ -258,13 +258,13 @@ MostrarError:    'Requerida porque es un sub
         Me.btnAceptar.Focus()
     End Sub
 
-    Private Sub txtValorAuxilio_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtValorRetroactivo.Leave
+    Private Sub txtValorRetroactivo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtValorRetroactivo.Leave
         ' Amounts are shown with no decimals and with group separators, so 1500000 shows as
         ' 1,500,000 under a comma-grouping culture.
         Me.txtValorRetroactivo.Text = Format(pg.f_Val(Me.txtValorRetroactivo.Text), "N0")
     End Sub
 
-    Private Sub txtPorcentajeAuxilio_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPorcentajeRetroactivo.Leave
+    Private Sub txtPorcentajeRetroactivo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPorcentajeRetroactivo.Leave
         ' The format uses the current culture. The percentage keeps four decimals, so 12.5 shows
         ' as 12.5000.
         Me.txtPorcentajeRetroactivo.Text = Format(pg.f_Val(Me.txtPorcentajeRetroactivo.Text), "N4")
