@@ -518,7 +518,7 @@ Salir:
     ''' Choosing another type reloads the right grid, which drops any rows moved there and not yet
     ''' saved.
     ''' </summary>
-    Private Sub cboAñoMigrarAsignar_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTipoEgresoAsignar.SelectedIndexChanged
+    Private Sub cboTipoEgresoAsignar_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTipoEgresoAsignar.SelectedIndexChanged
         If cboTipoEgresoAsignar.Text <> "" Then LlenarArticuloAsignar()
     End Sub
 

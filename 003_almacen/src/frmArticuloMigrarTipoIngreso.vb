@@ -523,7 +523,7 @@ Err_Guardar:
     ''' Picking another target type reloads the right grid from the database, so rows moved there
     ''' but not yet saved are dropped.
     ''' </summary>
-    Private Sub cboAñoMigrarAsignar_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTipoIngresoAsignar.SelectedIndexChanged
+    Private Sub cboTipoIngresoAsignar_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTipoIngresoAsignar.SelectedIndexChanged
         If cboTipoIngresoAsignar.Text = "" Then
             Exit Sub
         End If

@@ -233,14 +233,14 @@ L0:     Dim strError As String = ""
 
     End Sub
 
-    Private Sub rbtIdentificacion_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub rbtCodigo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles rbtCodigo.CheckedChanged
 
         ActivarObjetos()
 
     End Sub
 
-    Private Sub rbtTercero_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub rbtArticulo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles rbtArticulo.CheckedChanged
 
         ActivarObjetos()

@@ -278,7 +278,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
 
     End Sub
 
-    Private Sub rbtProcedimiento_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtArticulo.CheckedChanged
+    Private Sub rbtArticulo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtArticulo.CheckedChanged
 
         Call ActivarObjetos()
 
@@ -388,7 +388,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
 
     End Sub
 
-    Private Sub dgvEntidadAdministradora_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
+    Private Sub dgvArticulo_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
         ' Keeps the index of the row the user last entered.
         m_intRow = e.RowIndex
     End Sub
@@ -412,7 +412,7 @@ ControlError:
     ''' Copies the same account set from the input boxes into every listed row, overwriting what
     ''' each row had. This runs only after f_blnDatosCorrectosAsignar accepts the inputs.
     ''' </summary>
-    Private Sub btnSumar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAsignar.Click
+    Private Sub btnAsignar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAsignar.Click
 
         Dim lngIndice As Integer
         Dim l_Datagrid2 As System.Windows.Forms.DataGridView

@@ -250,7 +250,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
         ActivarObjetos()
     End Sub
 
-    Private Sub rbtProcedimiento_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtArticulo.CheckedChanged
+    Private Sub rbtArticulo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtArticulo.CheckedChanged
 
         ActivarObjetos()
     End Sub
@@ -334,7 +334,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
     Private Sub frmArticuloTipoIngresoContabilidad_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
-    Private Sub dgvEntidadAdministradora_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
+    Private Sub dgvArticulo_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
         ' Keeps the index of the current grid row for later use by the form.
         m_intRow = e.RowIndex
     End Sub

@@ -11,7 +11,7 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmArticuloTipoIngresoContabilidad
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnSumar_Click(sender As Object, e As EventArgs) Handles btnAsignar.Click
+    Private Sub btnAsignar_Click(sender As Object, e As EventArgs) Handles btnAsignar.Click
         Dim intIndice As Integer
 
         If f_blnDatosCorrectosAsignar() = False Then

@@ -112,7 +112,7 @@ Public Class frmArticulovnrContabilidad
     Private Sub rbtCodigo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtCodigo.CheckedChanged
         ActivarObjetos()
     End Sub
-    Private Sub rbtProcedimiento_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtArticulo.CheckedChanged
+    Private Sub rbtArticulo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtArticulo.CheckedChanged
         ActivarObjetos()
     End Sub
     ''' <summary>
@@ -186,7 +186,7 @@ Public Class frmArticulovnrContabilidad
     Private Sub frmArticulovnrContabilidad_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
-    Private Sub dgvEntidadAdministradora_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
+    Private Sub dgvArticulo_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
         m_intRow = e.RowIndex
     End Sub
     Private Sub btnBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
@@ -199,7 +199,7 @@ L0:
     ''' Copies the debit account, price method and expense inputs to every row in the grid. It then
     ''' looks up each article's credit account.
     ''' </summary>
-    Private Sub btnSumar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAsignar.Click
+    Private Sub btnAsignar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAsignar.Click
         Dim i As Integer
         Dim dtDatos As DataTable
         If f_blnDatosCorrectosAsignar() = False Then Exit Sub

@@ -136,7 +136,7 @@ Public Class frmArticulovnraplicar
     ActivarObjetos()
   End Sub
 
-  Private Sub rbtProcedimiento_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtArticulo.CheckedChanged
+  Private Sub rbtArticulo_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtArticulo.CheckedChanged
     ActivarObjetos()
   End Sub
 
@@ -229,7 +229,7 @@ Public Class frmArticulovnraplicar
 
   End Sub
 
-  Private Sub dgvEntidadAdministradora_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
+  Private Sub dgvArticulo_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
     m_intRow = e.RowIndex
   End Sub
 
@@ -243,7 +243,7 @@ Err_btnBuscar_Click:
 
   End Sub
 
-  Private Sub btnSumar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAsignar.Click
+  Private Sub btnAsignar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAsignar.Click
 
     Dim intPos As Integer
     Dim Hora As Double
@@ -451,7 +451,7 @@ Err_TsmGuardar:
     End With
 
   End Sub
-  Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnsalir.Click
+  Private Sub btnsalir_Click(sender As Object, e As EventArgs) Handles btnsalir.Click
 
     Me.Close()
 
@@ -620,7 +620,7 @@ Err_TsmGuardar:
 
   End Sub
 
-  Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles btnguardar.Click
+  Private Sub btnguardar_Click(sender As Object, e As EventArgs) Handles btnguardar.Click
 
     On Error GoTo ERR_btnSumar_Click
 

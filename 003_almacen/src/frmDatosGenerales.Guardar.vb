@@ -71,7 +71,7 @@ Error_Renamed:
 
     End Sub
 
-    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cotizacion.Click
+    Private Sub Cotizacion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cotizacion.Click
 
     End Sub
 
@@ -95,7 +95,7 @@ Error_Renamed:
 
     End Sub
 
-    Private Sub SySTextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNumeroFacturae.TextChanged
+    Private Sub txtNumeroFacturae_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNumeroFacturae.TextChanged
 
     End Sub
 

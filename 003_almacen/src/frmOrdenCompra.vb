@@ -355,7 +355,7 @@ Err_Renamed:
 
     End Sub
 
-    Private Sub txtIdentificacionTercero_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtIdentificacion.TextChanged
+    Private Sub txtIdentificacion_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtIdentificacion.TextChanged
         txtTercero.Text = ""
         If txtIdentificacion.Text <> "" Then BuscarTercero()
     End Sub
@@ -377,7 +377,7 @@ Err_Renamed:
         End With
     End Sub
 
-    Private Sub txtIdentificacionTercero_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIdentificacion.KeyPress
+    Private Sub txtIdentificacion_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIdentificacion.KeyPress
         If e.KeyChar = Chr(13) Then
             If txtTercero.Text = "" Then
                 btnSeleccionarTercero.Focus()

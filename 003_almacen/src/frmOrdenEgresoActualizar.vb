@@ -110,7 +110,7 @@ L0:
 
     End Sub
 
-    Private Sub cboTipo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTipoEgreso.SelectedIndexChanged
+    Private Sub cboTipoEgreso_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTipoEgreso.SelectedIndexChanged
         If cboTipoEgreso.Text <> "" Then
             Interno_Externo()
         End If

@@ -27,7 +27,7 @@ Public Class frmOrdenEgresoImprimir
     btnSeleccionarArticulo.Enabled = (chkArticulo.CheckState = CheckState.Checked)
   End Sub
 
-  Private Sub chkProveedor_CheckedChanged(sender As Object, e As EventArgs) Handles chkTodosProveedores.CheckedChanged
+  Private Sub chkTodosProveedores_CheckedChanged(sender As Object, e As EventArgs) Handles chkTodosProveedores.CheckedChanged
     ActDes(txtIdentificacionTercero, chkTodosProveedores.CheckState = CheckState.Unchecked, Nothing, "Vacio", "Vacio")
     btnSeleccionarTercero.Enabled = (chkTodosProveedores.CheckState = CheckState.Unchecked)
   End Sub
@@ -526,7 +526,7 @@ L0:
   ''' Each report type switches tab pages on or off. A disabled page turns off the checks and
   ''' filters that test that page's Enabled flag, while its controls keep their values.
   ''' </summary>
-  Private Sub rbtOrdenCompra_CheckedChanged(sender As Object, e As EventArgs) Handles rbtOrdenEgreso.CheckedChanged
+  Private Sub rbtOrdenEgreso_CheckedChanged(sender As Object, e As EventArgs) Handles rbtOrdenEgreso.CheckedChanged
     tbpOrdenEgreso.Enabled = True
     tbpArticulo.Enabled = False
     tbpProveedor.Enabled = True
@@ -607,7 +607,7 @@ L0:
     ActDes(cboTipoMovimiento, chkTipoMovimiento.CheckState = CheckState.Checked, Nothing, -2, -2)
   End Sub
 
-  Private Sub txtCodigoCentroUtilidad_TextChanged(sender As Object, e As EventArgs) Handles txtCodigoCentroCosto.TextChanged
+  Private Sub txtCodigoCentroCosto_TextChanged(sender As Object, e As EventArgs) Handles txtCodigoCentroCosto.TextChanged
     txtCentroCosto.Text = ""
     If txtCodigoCentroCosto.Text <> "" Then
       BuscarCentroCosto()

@@ -154,7 +154,7 @@ Partial Public Class frmOrdenIngreso
     Private Sub tsmImprimir_Click(sender As Object, e As EventArgs) Handles tsmImprimir.Click
 
     End Sub
-    Private Sub tsmImprimirContratoSuministro_Click(sender As Object, e As EventArgs) Handles tsmContratoSuministro.Click
+    Private Sub tsmContratoSuministro_Click(sender As Object, e As EventArgs) Handles tsmContratoSuministro.Click
         Dim lngNumeroIngreso As Long
         ' Only a number that parses as Long goes into the selection formula. Anything else prints
         ' nothing.

@@ -17,7 +17,7 @@ Public Class frmOrdenIngresoContratoImprimir
         ActDes(mskFechaDesde, chkFechaOrden.CheckState = CheckState.Checked, Nothing, "Vacio", "Vacio")
         ActDes(mskFechaHasta, chkFechaOrden.CheckState = CheckState.Checked, Nothing, "Vacio", "Vacio")
     End Sub
-    Private Sub chkProveedor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTodosProveedores.CheckedChanged
+    Private Sub chkTodosProveedores_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTodosProveedores.CheckedChanged
         ActDes(txtIdentificacionTercero, chkTodosProveedores.CheckState = CheckState.Unchecked, Nothing, "Vacio", "Vacio")
         btnSeleccionarTercero.Enabled = chkTodosProveedores.CheckState = CheckState.Unchecked
     End Sub

@@ -63,7 +63,7 @@ Public Class frmOrdenIngresoImprimir
         btnSeleccionarArticulo.Enabled = chkArticulo.CheckState = CheckState.Checked
     End Sub
 
-    Private Sub chkProveedor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTodosProveedores.CheckedChanged
+    Private Sub chkTodosProveedores_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTodosProveedores.CheckedChanged
         pg.ActDes(txtIdentificacionTercero, chkTodosProveedores.CheckState = CheckState.Unchecked, Nothing, "Vacio", "Vacio")
         btnSeleccionarTercero.Enabled = chkTodosProveedores.CheckState = CheckState.Unchecked
     End Sub
@@ -697,7 +697,7 @@ L0:
     ''' six pages. The sibling being unchecked raises its event before the newly checked radio does,
     ''' so the new type's settings are the ones that remain.
     ''' </summary>
-    Private Sub rbtOrdenCompra_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtOrdenIngreso.CheckedChanged
+    Private Sub rbtOrdenIngreso_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtOrdenIngreso.CheckedChanged
         tbpOrdenIngreso.Enabled = True
         tbpArticulo.Enabled = False
         tbpProveedor.Enabled = True
@@ -770,7 +770,7 @@ L0:
         btnSeleccionarTercero.Enabled = chkIncluirProveedores.CheckState = CheckState.Checked
     End Sub
 
-    Private Sub chkIncluirCentroUtilidad_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIncluirCentroCosto.CheckedChanged
+    Private Sub chkIncluirCentroCosto_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIncluirCentroCosto.CheckedChanged
         chkTodosCentroUtilidad.Enabled = chkIncluirCentroCosto.CheckState = CheckState.Checked
         pg.ActDes(txtCodigoCentroCosto, chkIncluirCentroCosto.CheckState = CheckState.Checked, Nothing, "Vacio", "Vacio")
         btnSeleccionarCentroCosto.Enabled = chkIncluirCentroCosto.CheckState = CheckState.Checked
@@ -789,7 +789,7 @@ L0:
     ''' Same pattern as the article and supplier codes. An empty cost-centre name fails validation
     ''' as unregistered.
     ''' </summary>
-    Private Sub txtCodigoCentroUtilidad_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoCentroCosto.TextChanged
+    Private Sub txtCodigoCentroCosto_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoCentroCosto.TextChanged
         txtCentroCosto.Text = ""
         If txtCodigoCentroCosto.Text <> "" Then
             BuscarCentroCosto()
@@ -816,7 +816,7 @@ L0:
 
     End Sub
 
-    Private Sub btnSeleccionarCentroUtilidad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeleccionarCentroCosto.Click
+    Private Sub btnSeleccionarCentroCosto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeleccionarCentroCosto.Click
         Dim f As frmCentroCostoSeleccionar = My.Forms.frmCentroCostoSeleccionar
         f.g_strEnviar = txtCodigoCentroCosto.Text
         f.ShowDialog()

@@ -241,7 +241,7 @@ Public Class frmRecalcularKardex
         On Error Resume Next
         With Me.dgvKardex
             If .RowCount > 0 Then
-                ' m_intRow is the last row entered, as set by dgvArticulo_RowEnter.
+                ' m_intRow is the last row entered, as set by dgvKardex_RowEnter.
                 .Rows.RemoveAt(m_intRow)
                 ' When one row is left, delete is disabled, so this path never empties the grid.
                 ' tsmInsertarfila_Click enables it again once there is more than one row.
@@ -262,11 +262,11 @@ Public Class frmRecalcularKardex
         End If
     End Sub
 
-    Private Sub dgvArticulo_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvKardex.CellBeginEdit
+    Private Sub dgvKardex_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvKardex.CellBeginEdit
         m_strCol = Me.dgvKardex.Columns(e.ColumnIndex).Name
     End Sub
 
-    Private Sub dgvArticulo_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvKardex.CellClick
+    Private Sub dgvKardex_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvKardex.CellClick
         On Error Resume Next
         With frmArticuloSeleccionar
             ' The "..." button column opens the item selector. A read-only grid does not open it.
@@ -282,7 +282,7 @@ Public Class frmRecalcularKardex
         End With
     End Sub
 
-    Private Sub dgvArticulo_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvKardex.RowEnter
+    Private Sub dgvKardex_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvKardex.RowEnter
         On Error Resume Next
         m_intRow = e.RowIndex
     End Sub

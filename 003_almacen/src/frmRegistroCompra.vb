@@ -169,7 +169,7 @@ Public Class frmRegistroCompra
     Private Sub frmRegistroCompra_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         CuadrarObjetos()
     End Sub
-    Private Sub dgvDetalles_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSubgrupo.RowEnter
+    Private Sub grdSubgrupo_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSubgrupo.RowEnter
         ' btnEliminarFila removes the row stored here, which is the last grdSubgrupo row entered.
         m_intRow = e.RowIndex
     End Sub

@@ -293,7 +293,7 @@ Err:    Dim strErrores As String = ""
         End If
     End Sub
 
-    Private Sub dgvPoliza_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSubgrupo.RowEnter
+    Private Sub dgvSubgrupo_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSubgrupo.RowEnter
         m_intRow = e.RowIndex
     End Sub
 

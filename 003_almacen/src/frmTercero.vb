@@ -185,7 +185,7 @@ L0:
         m_blnMostrado = True
     End Sub
 
-    Private Sub dgvProfesional_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTercero.RowEnter
+    Private Sub dgvTercero_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTercero.RowEnter
         ' The last entered row is used by Modificar and Eliminar.
         m_intRow = e.RowIndex
     End Sub

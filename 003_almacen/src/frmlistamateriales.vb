@@ -462,7 +462,7 @@ L0:
         End If
     End Sub
 
-    Private Sub btnSeleccionarTercero_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeleccionararticulo.Click
+    Private Sub btnSeleccionararticulo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSeleccionararticulo.Click
         With frmArticuloSeleccionar
             .g_strEnviar = "Listado de Materiales"
             .m_strCodigoArticulo = txtcodigoproducto.Text

@@ -297,7 +297,7 @@ Public Class mdisysalmacen
         End With
     End Sub
 
-    Private Sub Articulo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmArticulo.Click
+    Private Sub tsmArticulo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmArticulo.Click
 
         With frmArticulo
             .MdiParent = Me
