@@ -328,7 +328,7 @@ Err_CodCue:
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCodigoCreditoniif.Click
+    Private Sub btnSeleccionarCodigoCreditoniif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCodigoCreditoniif.Click
         g_strEnviar = UCase("Codigo Credito Causacion Bonificacion niif")
         frmSelCueContabilidad.rbtsi.Checked = True
         frmSelCueContabilidad.rbtno.Enabled = False

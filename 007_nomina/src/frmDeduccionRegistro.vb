@@ -146,7 +146,7 @@ error1:
         ' Boton cancelar
         Me.Close()
     End Sub
-    Private Sub btnbtnSeleccionarCuenta_Click(sender As Object, e As EventArgs) Handles btnSeleccionarCuenta.Click
+    Private Sub btnSeleccionarCuenta_Click(sender As Object, e As EventArgs) Handles btnSeleccionarCuenta.Click
         ' Boton para seleccionar la cuenta contable
 
         g_strEnviar = UCase("Codigo Cuenta Contable Deduccion")

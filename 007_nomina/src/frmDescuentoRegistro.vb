@@ -106,7 +106,7 @@ f_blnError:
         Me.Close()
     End Sub
 
-    Private Sub btnbtnSeleccionarCuenta_Click(sender As Object, e As EventArgs) Handles btnSeleccionarCuenta.Click
+    Private Sub btnSeleccionarCuenta_Click(sender As Object, e As EventArgs) Handles btnSeleccionarCuenta.Click
         g_strEnviar = UCase("Codigo Cuenta Contable Descuento")
 
         frmSelCueContabilidad.m_strCodigo = txtCodigoContable.Text

@@ -822,7 +822,7 @@ Public Class frmGenerarDocumentoNomina
 
 #Region "Eventos de los controles"
 
-  Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+  Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
                                 Handles btnAceptar.Click
     Dim FchProgramacion As New Expiracion
     On Error GoTo ControlError

@@ -841,7 +841,7 @@ Public Class frmGenerarcesantias
     ''' Handles btnAceptar, despite its name. It runs the configuration check, requires a searched
     ''' grid and a confirmation, then saves and closes.
     ''' </summary>
-    Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+    Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         Dim objFechaValida As New Expiracion
         On Error GoTo NombreError
 

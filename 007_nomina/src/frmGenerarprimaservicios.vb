@@ -382,7 +382,7 @@ Public Class frmGenerarprimaservicios
 
     End Function
 #Region " EXPORTAR A EXCEL - CSV "
-    Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+    Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         '--- VALIDAR SALIDA ---
 
         Dim exp As New pg.Expiracion

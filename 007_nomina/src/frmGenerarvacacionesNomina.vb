@@ -469,7 +469,7 @@ Public Class frmGenerarvacacionesNomina
         dtCerrar(dtSaldoDinamico)
 
     End Function
-    Private Sub btnExportar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
+    Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
 
         Dim mo As New Expiracion
 

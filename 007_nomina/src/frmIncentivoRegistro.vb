@@ -283,7 +283,7 @@ mError:
 		btnAceptar.Focus()
 	End Sub
 
-	Private Sub txtValorBonificacion_Leave(sender As Object, e As EventArgs) Handles txtValorIncentivo.Leave
+	Private Sub txtValorIncentivo_Leave(sender As Object, e As EventArgs) Handles txtValorIncentivo.Leave
 
 		' N0 rounds to a whole number, and the formatted text is what gets saved. For example,
 		' 1234567.6 becomes 1,234,568, with separators taken from the current culture.
@@ -291,7 +291,7 @@ mError:
 
 	End Sub
 
-	Private Sub txtPorcentajeBonificacion_Leave(sender As Object, e As EventArgs) Handles txtPorcentajeIncentivo.Leave
+	Private Sub txtPorcentajeIncentivo_Leave(sender As Object, e As EventArgs) Handles txtPorcentajeIncentivo.Leave
 
 		' Keeps four decimals. For example, 2.5 becomes 2.5000.
 		txtPorcentajeIncentivo.Text = Format(pg.f_Val(txtPorcentajeIncentivo.Text), "N4")

@@ -270,7 +270,7 @@ Err:
 
     End Sub
 
-    Private Sub cboAuxilio_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRetroactivo.SelectedIndexChanged
+    Private Sub cboRetroactivo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRetroactivo.SelectedIndexChanged
         'Llena los datos del auxilio y realiza los cálculos para cargar los campos.
 
         On Error GoTo Err
@@ -364,7 +364,7 @@ Err:
         pg.dtCerrar(dtDatos)
 
         If Not g_blnEditando AndAlso Me.cboRetroactivo.SelectedIndex <> -1 AndAlso Me.txtSalario.Text & "|" & Me.txtValorHora.Text <> strSalarioAnterior Then
-            cboAuxilio_SelectedIndexChanged(Nothing, Nothing)
+            cboRetroactivo_SelectedIndexChanged(Nothing, Nothing)
         End If
 
         ' Focus goes to the type so it is chosen after the salary is known.
@@ -442,7 +442,7 @@ Err:
 
     End Sub
 
-    Private Sub txtValorBonificacion_Leave(sender As Object, e As EventArgs) Handles txtValorRetroactivo.Leave
+    Private Sub txtValorRetroactivo_Leave(sender As Object, e As EventArgs) Handles txtValorRetroactivo.Leave
 
         ' The total is taken before the box is reformatted. Both end up with two decimals, for
         ' example 1500 becomes 1,500.00.

@@ -248,7 +248,7 @@ Err_Renamed:
 
     End Sub
 
-    Private Sub cboPeriodo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSeccion.SelectedIndexChanged
+    Private Sub cboSeccion_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSeccion.SelectedIndexChanged
         Dim dt As DataTable
 
         If cboSeccion.SelectedIndex <> -1 Then

@@ -339,7 +339,7 @@ Err_Renamed:
         cboBonificacion.Focus()
     End Sub
 
-    Private Sub cboPeriodo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSeccion.SelectedIndexChanged
+    Private Sub cboSeccion_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSeccion.SelectedIndexChanged
         Dim dtsNomina As DataTable
 
         If cboSeccion.SelectedIndex <> -1 Then

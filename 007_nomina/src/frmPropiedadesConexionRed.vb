@@ -840,7 +840,7 @@ Fin:
 
     End Sub
 
-    Private Sub rbtInstanciaSQLExresPorDefecto_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbtInstanciaSQLExressPorDefecto.CheckedChanged
+    Private Sub rbtInstanciaSQLExressPorDefecto_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbtInstanciaSQLExressPorDefecto.CheckedChanged
         If rbtInstanciaSQLExressPorDefecto.Checked Then
             txtNombreInstanciaSQLExress.Enabled = False
         Else
@@ -873,7 +873,7 @@ Fin:
         End Select
     End Sub
 
-    Private Sub trwEquipos_AfterSelect(sender As System.Object, e As System.Windows.Forms.TreeViewEventArgs) Handles tvwEquipos.AfterSelect
+    Private Sub tvwEquipos_AfterSelect(sender As System.Object, e As System.Windows.Forms.TreeViewEventArgs) Handles tvwEquipos.AfterSelect
         Try
             btnProbarConexion.Enabled = True
             txtIP.Text = ""

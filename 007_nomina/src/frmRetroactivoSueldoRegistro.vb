@@ -126,10 +126,10 @@ ErrorG:
         frmSelCueContabilidad.ShowDialog()
         btnAceptar.Focus()
     End Sub
-    Private Sub txtValorAuxilio_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValorRetroactivo.Leave
+    Private Sub txtValorRetroactivo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValorRetroactivo.Leave
         txtValorRetroactivo.Text = Format(f_Val(txtValorRetroactivo.Text), "N0")
     End Sub
-    Private Sub txtPorcentajeAuxilio_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPorcentajeRetroactivo.Leave
+    Private Sub txtPorcentajeRetroactivo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPorcentajeRetroactivo.Leave
         txtPorcentajeRetroactivo.Text = Format(f_Val(txtPorcentajeRetroactivo.Text), "N4")
     End Sub
     Private Sub txtSalarioDesde_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSalarioDesde.Leave
