@@ -117,7 +117,7 @@ L0:     If pg.f_blnError("") = True Then Exit Sub
     ''' Handles row entry on the program grid. It clears the options grid first so options from the
     ''' previously selected program never stay visible when the new row has no program ID.
     ''' </summary>
-    Private Sub dgvOpcion_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPrograma.RowEnter
+    Private Sub dgvPrograma_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPrograma.RowEnter
         Cursor.Current = Cursors.WaitCursor
         On Error GoTo L0
         Me.dgvOpcion.DataSource = Nothing

@@ -1072,7 +1072,7 @@ Public Class frmPropiedadesConexionRed
         End If
     End Sub
 
-    Private Sub rbtInstanciaSQLExresPorDefecto_CheckedChanged(sender As Object, e As EventArgs) Handles rbtInstanciaSQLExressPorDefecto.CheckedChanged
+    Private Sub rbtInstanciaSQLExressPorDefecto_CheckedChanged(sender As Object, e As EventArgs) Handles rbtInstanciaSQLExressPorDefecto.CheckedChanged
 
         If rbtInstanciaSQLExressPorDefecto.Checked Then
             txtNombreInstanciaSQLExress.Enabled = False
@@ -1110,7 +1110,7 @@ Public Class frmPropiedadesConexionRed
 
     End Sub
 
-    Private Sub trwEquipos_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles tvwEquipos.AfterSelect
+    Private Sub tvwEquipos_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles tvwEquipos.AfterSelect
 
         Try
 

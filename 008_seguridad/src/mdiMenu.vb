@@ -118,7 +118,7 @@ Public Class mdiMenu
         Me.Text = Me.Text + " - " + "Versión: " + m_strVersion
 
         ' The user screen opens at start without a menu click.
-        tsmUsuario_Click(tsmUsuarios, New EventArgs())
+        tsmUsuarios_Click(tsmUsuarios, New EventArgs())
 
     End Sub
 
@@ -144,7 +144,7 @@ Public Class mdiMenu
         End With
     End Sub
 
-    Private Sub tsmUsuario_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmUsuarios.Click
+    Private Sub tsmUsuarios_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmUsuarios.Click
         With frmUsuario
             If .Visible = False Then
                 .MdiParent = Me
