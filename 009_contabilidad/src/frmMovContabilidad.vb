@@ -348,7 +348,7 @@ EventError:
     End Sub
 
     ''' <summary>
-    ''' Changes to rbtBuscar_1 also reach rbtEstado_CheckedChanged, so ActivarObjetos runs twice for
+    ''' Changes to rbtBuscar_1 also reach rbtBuscar_1_CheckedChanged, so ActivarObjetos runs twice for
     ''' them.
     ''' </summary>
     Private Sub rbt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtBuscar_0.CheckedChanged, rbtBuscar_0.CheckedChanged, rbtBuscar_1.CheckedChanged
@@ -523,7 +523,7 @@ EventError:
         mdiContabilidad.Close()
     End Sub
 
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtBuscar_1.CheckedChanged
         ActivarObjetos()
     End Sub
 

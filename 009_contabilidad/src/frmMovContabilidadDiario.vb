@@ -358,7 +358,7 @@ ErrHandler:
         mdiContabilidad.Close()
     End Sub
 
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
         Call ActivarObjetos()
     End Sub
     Public Sub New()

@@ -427,7 +427,7 @@ HE:
     ''' <summary>
     ''' rbtBuscar_1 changes also reach ActivarObjetos through rbt_CheckedChanged.
     ''' </summary>
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
         ActivarObjetos()
     End Sub
 
@@ -441,7 +441,7 @@ HE:
     ''' Clears both detail grids on every row change, so lines from the previous voucher never
     ''' remain. They are reloaded only when the row's first cell (id_enc) has a value.
     ''' </summary>
-    Private Sub dgvProcedimiento_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
+    Private Sub dgvMovimiento_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
         m_intRow = e.RowIndex
         dgv.RowCount = 0
         dgv1.RowCount = 0

@@ -341,7 +341,7 @@ L0:
         mdiContabilidad.Close()
     End Sub
 
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
 
         ActivarObjetos()
     End Sub
@@ -356,7 +356,7 @@ L0:
     End Sub
 
 
-    Private Sub dgvProcedimiento_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
+    Private Sub dgvMovimiento_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
         Me.m_intRow = e.RowIndex
         Me.dgv.RowCount = 0
         Me.dgv1.RowCount = 0

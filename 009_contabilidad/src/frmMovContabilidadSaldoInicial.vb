@@ -276,7 +276,7 @@ SubError:
     End Sub
 
     ''' <summary>
-    ''' rbtBuscar_1 is also handled by rbtEstado_CheckedChanged, so ActivarObjetos can run more than
+    ''' rbtBuscar_1 is also handled by rbtBuscar_1_CheckedChanged, so ActivarObjetos can run more than
     ''' once per toggle.
     ''' </summary>
     Private Sub rbt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtBuscar_0.CheckedChanged, rbtBuscar_1.CheckedChanged, rbtBuscar_0.CheckedChanged
@@ -403,7 +403,7 @@ SubError:
         mdiContabilidad.Close()
     End Sub
 
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtBuscar_1.CheckedChanged
         ActivarObjetos()
     End Sub
 
@@ -418,7 +418,7 @@ SubError:
     ''' <summary>
     ''' A row whose first cell (id_enc) is empty leaves both detail grids empty.
     ''' </summary>
-    Private Sub dgvProcedimiento_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
+    Private Sub dgvMovimiento_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
         m_intRow = e.RowIndex
 
         dgv.RowCount = 0

@@ -376,7 +376,7 @@ CatchError:
         mdiContabilidad.Close()
     End Sub
 
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
         ActivarObjetos()
     End Sub
 
@@ -392,7 +392,7 @@ CatchError:
     ''' Both detail grids are cleared before the row check, so a row whose first cell (id_enc) is
     ''' empty leaves them empty.
     ''' </summary>
-    Private Sub dgvProcedimiento_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
+    Private Sub dgvMovimiento_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
         m_intRow = e.RowIndex
         dgv.RowCount = 0
         dgv1.RowCount = 0

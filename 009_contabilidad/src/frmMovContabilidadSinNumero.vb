@@ -378,7 +378,7 @@ wcError:
     Private Sub tsmSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSalir.Click
         mdiContabilidad.Close()
     End Sub
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
         ActivarObjetos()
     End Sub
 #End Region
@@ -407,7 +407,7 @@ wcError:
     ''' Both detail grids are emptied before reloading. Cells(0) is id_enc, and a row without it
     ''' loads nothing.
     ''' </summary>
-    Private Sub dgvProcedimiento_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
+    Private Sub dgvMovimiento_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
         m_intRow = e.RowIndex
         dgv.RowCount = 0
         dgv1.RowCount = 0

@@ -244,7 +244,7 @@ Err_Renamed:
    End Sub
 
    ''' <summary>
-   ''' This and rbtEstado_CheckedChanged both handle the same radio events. ActivarObjetos only
+   ''' This and rbtBuscar_1_CheckedChanged both handle the same radio events. ActivarObjetos only
    ''' copies the Checked states, so repeated calls give the same result.
    ''' </summary>
    Private Sub rbt_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbtBuscar_1.CheckedChanged, rbtBuscar_0.CheckedChanged, rbtBuscar_0.CheckedChanged
@@ -363,7 +363,7 @@ Err_Renamed:
       mdiContabilidad.Close()
    End Sub
 
-   Private Sub rbtEstado_CheckedChanged(sender As Object, e As EventArgs) Handles rbtBuscar_1.CheckedChanged
+   Private Sub rbtBuscar_1_CheckedChanged(sender As Object, e As EventArgs) Handles rbtBuscar_1.CheckedChanged
       ActivarObjetos()
    End Sub
 
@@ -372,7 +372,7 @@ Err_Renamed:
 
    End Sub
 
-   Private Sub dgvProcedimiento_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
+   Private Sub dgvMovimiento_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvMovimiento.RowEnter
       m_intRow = e.RowIndex
       dgv.RowCount = 0
       dgv1.RowCount = 0

@@ -708,7 +708,7 @@ L0:
 #End Region
 
 #Region "Nueva forma de menu"
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
         ActivarObjetos()
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
@@ -739,7 +739,7 @@ L0:
         ImprimirPlanCuentasniif()
     End Sub
 
-    Private Sub dgvProcedimiento_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPlanContable.RowEnter
+    Private Sub dgvPlanContable_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPlanContable.RowEnter
         ' This row index is the one that modify and delete act on.
         m_intRow = e.RowIndex
     End Sub

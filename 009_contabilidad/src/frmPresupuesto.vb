@@ -531,7 +531,7 @@ SinDatos:
         mdiContabilidad.Close()
     End Sub
 
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
+    Private Sub rbtBuscar_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtBuscar_1.CheckedChanged
         ActivarObjetos()
     End Sub
 
@@ -566,7 +566,7 @@ SinDatos:
     ''' m_intRow records the row last entered. Modificar and Eliminar act on that row, not on
     ''' CurrentRow.
     ''' </summary>
-    Private Sub dgvProcedimiento_RowEnter(ByVal sender As Object _
+    Private Sub dgvPlanContable_RowEnter(ByVal sender As Object _
         , ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) _
         Handles dgvPlanContable.RowEnter
 

@@ -357,7 +357,7 @@ Err_Dev:
 
     End Sub
 
-    Private Sub dgvPoliza_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSubgrupo.RowEnter
+    Private Sub dgvSubgrupo_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSubgrupo.RowEnter
 
         ' Llenarcuentas only appends rows, so the account grid is emptied before it is refilled.
         Me.dgvcuentas.RowCount = 0

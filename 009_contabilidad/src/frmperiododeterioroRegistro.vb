@@ -150,11 +150,11 @@ Public Class frmperiododeteriororegistro
 
     End Sub
 
-    Friend Sub txtCue_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtdiainicial.Leave
+    Friend Sub txtdiainicial_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtdiainicial.Leave
 
     End Sub
 
-    Private Sub txtCue_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtdiainicial.TextChanged
+    Private Sub txtdiainicial_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtdiainicial.TextChanged
 
     End Sub
 

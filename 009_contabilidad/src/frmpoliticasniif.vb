@@ -344,7 +344,7 @@ Err_tsbEliminar_Click:
         End If
     End Sub
 
-    Private Sub dgvPoliza_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSubgrupo.RowEnter
+    Private Sub dgvSubgrupo_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSubgrupo.RowEnter
         ' The grid is cleared first because Llenarcuentas only appends rows.
         dgvcuentas.RowCount = 0
         If dgvSubgrupo.Rows(e.RowIndex).Cells("cod_politica_seccion").Value IsNot Nothing And dgvSubgrupo.RowCount > 0 Then
