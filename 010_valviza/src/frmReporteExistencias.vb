@@ -220,12 +220,12 @@ Public Class frmReporteExistencias
         End Try
     End Sub
 
-    Private Sub chkNumeroCotizacion_CheckedChanged(sender As Object, e As EventArgs) Handles chkNumeroMovimiento.CheckedChanged
+    Private Sub chkNumeroMovimiento_CheckedChanged(sender As Object, e As EventArgs) Handles chkNumeroMovimiento.CheckedChanged
         pg.ActDes(txtNumeroMovimientoInicial, chkNumeroMovimiento.Checked, txtNumeroMovimientoInicial, "Vacio", "Vacio")
         pg.ActDes(txtNumeroMovimientoFinal, chkNumeroMovimiento.Checked, Nothing, "Vacio", "Vacio")
     End Sub
 
-    Private Sub chkFechaCotizacion_CheckedChanged(sender As Object, e As EventArgs) Handles chkFechaMovimiento.CheckedChanged
+    Private Sub chkFechaMovimiento_CheckedChanged(sender As Object, e As EventArgs) Handles chkFechaMovimiento.CheckedChanged
         pg.ActDes(mskFechaInicial, chkFechaMovimiento.Checked, mskFechaInicial, "Vacio", "Vacio")
         pg.ActDes(mskFechaFinal, chkFechaMovimiento.Checked, Nothing, "Vacio", "Vacio")
     End Sub
@@ -351,11 +351,11 @@ Public Class frmReporteExistencias
         End If
     End Sub
 
-    Private Sub txtCodigoArticulo_Leave(sender As Object, e As EventArgs) Handles txtCodigoArticuloIncial.Leave
+    Private Sub txtCodigoArticuloIncial_Leave(sender As Object, e As EventArgs) Handles txtCodigoArticuloIncial.Leave
         BuscarArticulo(txtCodigoArticuloIncial.Text, txtArticuloInicial)
     End Sub
 
-    Private Sub btnSeleccionarArticulo_Click(sender As Object, e As EventArgs) Handles btnSeleccionarArticuloInicial.Click
+    Private Sub btnSeleccionarArticuloInicial_Click(sender As Object, e As EventArgs) Handles btnSeleccionarArticuloInicial.Click
         SeleccionarArticulo(txtCodigoArticuloIncial.Text)
 
         ' The name is looked up again from whatever code the box holds once SeleccionarArticulo

@@ -262,7 +262,7 @@ Public Class frmReporteFacturacion
 #End Region
 
 #Region " Eventos de CheckBox "
-   Private Sub chkNumeroCotizacion_CheckedChanged(sender As Object, e As EventArgs) Handles chkNumeroFactura.CheckedChanged
+   Private Sub chkNumeroFactura_CheckedChanged(sender As Object, e As EventArgs) Handles chkNumeroFactura.CheckedChanged
       pg.ActDes(txtNumeroCotizacionInicial, chkNumeroFactura.Checked, txtNumeroCotizacionInicial, "Vacio", "Vacio")
       pg.ActDes(txtNumeroCotizacionFinal, chkNumeroFactura.Checked, Nothing, "Vacio", "Vacio")
    End Sub

@@ -238,7 +238,7 @@ Public Class frmReporteRemision
 
 #Region "CHECKBOX"
 
-    Private Sub chkNumeroCotizacion_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNumeroRemision.CheckedChanged
+    Private Sub chkNumeroRemision_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNumeroRemision.CheckedChanged
         ActDes(txtNumeroRemisionInicio, chkNumeroRemision.Checked, txtNumeroRemisionInicio, "Vacio", "Vacio")
         ActDes(txtNumeroRemisionFinal, chkNumeroRemision.Checked, Nothing, "Vacio", "Vacio")
     End Sub

@@ -166,7 +166,7 @@ L0:
         Me.Close()
     End Sub
 
-    Private Sub txtElemento_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtArticuloServicio.KeyPress
+    Private Sub txtArticuloServicio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtArticuloServicio.KeyPress
         If e.KeyChar = Chr(13) Then e.KeyChar = Chr(0)
     End Sub
 
@@ -176,7 +176,7 @@ L0:
         End If
     End Sub
 
-    Private Sub chkSeleccionarTodoEgreso_CheckedChanged(sender As Object, e As EventArgs) Handles chkSeleccionarTodoFacturacion.CheckedChanged
+    Private Sub chkSeleccionarTodoFacturacion_CheckedChanged(sender As Object, e As EventArgs) Handles chkSeleccionarTodoFacturacion.CheckedChanged
         Dim i As Integer
 
         On Error Resume Next

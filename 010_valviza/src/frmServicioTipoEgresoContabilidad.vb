@@ -174,7 +174,7 @@ Public Class frmServicioTipoEgresoContabilidad
         ActivarObjetos()
     End Sub
 
-    Private Sub rbtProcedimiento_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtArticulo.CheckedChanged
+    Private Sub rbtArticulo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtArticulo.CheckedChanged
         ActivarObjetos()
     End Sub
 
@@ -260,7 +260,7 @@ Public Class frmServicioTipoEgresoContabilidad
         m_blnMostrado = True
     End Sub
 
-    Private Sub dgvEntidadAdministradora_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
+    Private Sub dgvArticulo_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArticulo.RowEnter
         m_intRow = e.RowIndex
     End Sub
 
@@ -273,7 +273,7 @@ L0:
         f_blnError("")
     End Sub
 
-    Private Sub btnSumar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAsignar.Click
+    Private Sub btnAsignar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAsignar.Click
         ' Debit, credit and IVA must be filled in before assigning. The discount account is
         ' checked only at save, by f_blnDatosCorrectos.
         If Not f_blnDatosCorrectosAsignar() Then Exit Sub
@@ -606,7 +606,7 @@ L0:
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCodigoiva.Click
+    Private Sub btnSeleccionarCodigoiva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeleccionarCodigoiva.Click
         With frmPlanContableSeleccionar
             .g_strEnviar = "Codigo iva enlace egreso"
             .g_strNaturalezaCuenta = "C' Or nat_cue='D"

@@ -258,7 +258,7 @@ L0:
             ByVal e As System.EventArgs) Handles tsmSalir.Click
         mdisysfacturacion.Close()
     End Sub
-    Private Sub rbtEstado_CheckedChanged(ByVal sender As System.Object,
+    Private Sub rbtBuscar_0_CheckedChanged(ByVal sender As System.Object,
             ByVal e As System.EventArgs) Handles rbtBuscar_0.CheckedChanged
         ActivarObjetos()
     End Sub

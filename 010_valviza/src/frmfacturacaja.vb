@@ -137,7 +137,7 @@ Public Class frmfacturacaja
         pg.ActDes(txtCodigo, rbtCodigo.Checked, Nothing, "Vacio", "Vacio")
     End Sub
 
-    Private Sub rbt_CheckedChanged(sender As Object, e As EventArgs) Handles rbtCodigo.CheckedChanged
+    Private Sub rbtCodigo_CheckedChanged(sender As Object, e As EventArgs) Handles rbtCodigo.CheckedChanged
         ActivarObjetos()
     End Sub
 
