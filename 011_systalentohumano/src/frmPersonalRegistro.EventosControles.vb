@@ -49,7 +49,7 @@ Partial Public Class frmPersonalRegistro
         LlenarObjeto("departamento", "nom_dep", "cod_dep", "ide_pais ='" & Replace(cboPaisNacimiento.ItemData, "'", "''") & "'", "nom_dep", cboDepartamentoNacimiento, g_strConexion, -1)
     End Sub
 
-    Private Sub cboPaisCorrespondencia_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPaisCorrespondenciaResidencia.SelectedIndexChanged
+    Private Sub cboPaisCorrespondenciaResidencia_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPaisCorrespondenciaResidencia.SelectedIndexChanged
         cboDepartamentoCorrespondenciaResidencia.Items.Clear()
         cboCiudadCorrespondenciaResidencia.Items.Clear()
 

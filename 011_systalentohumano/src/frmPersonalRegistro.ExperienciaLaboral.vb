@@ -6,13 +6,13 @@ Partial Public Class frmPersonalRegistro
     Inherits Form
 
     '---------------------------------------------------------------------------------------
-    ' Procedimiento : btnAsignarFila_Click
+    ' Procedimiento : btnAsignarFilaExperiencia_Click
     ' DateTime      : 24/09/2010 07:42
     ' Purpose       : Asigna una nueva fila con una experiencia Laboral
     '---------------------------------------------------------------------------------------
     '
 
-    Private Sub btnAsignarFila_Click(sender As Object, e As EventArgs) Handles btnAsignarFilaExperiencia.Click
+    Private Sub btnAsignarFilaExperiencia_Click(sender As Object, e As EventArgs) Handles btnAsignarFilaExperiencia.Click
         Dim strTipoEmpresa As String = ""
         Dim strhorario As String = ""
         Dim strCausaRetiro As String = ""
@@ -24,7 +24,7 @@ Partial Public Class frmPersonalRegistro
 
             With dgvExperienciaLaboral
                 ' Each index-to-code mapping must follow the item order of its combo and mirror
-                ' the reverse mapping in btnModificarFila_Click. An index with no case, such as
+                ' the reverse mapping in btnModificarFilaExperiencia_Click. An index with no case, such as
                 ' -1, stores an empty code.
                 Select Case cboTipoEmpresa.SelectedIndex
                     Case 0
@@ -128,12 +128,12 @@ Partial Public Class frmPersonalRegistro
     End Sub
 
     '---------------------------------------------------------------------------------------
-    ' Procedimiento : btnModificarFila_Click
+    ' Procedimiento : btnModificarFilaExperiencia_Click
     ' DateTime      : 24/09/2010 10:54
     ' Purpose       : Modifica los detalles de la fila seleccionada
     '---------------------------------------------------------------------------------------
     '
-    Private Sub btnModificarFila_Click(sender As Object, e As EventArgs) Handles btnModificarFilaExperiencia.Click
+    Private Sub btnModificarFilaExperiencia_Click(sender As Object, e As EventArgs) Handles btnModificarFilaExperiencia.Click
 
         ' The inputs are cleared first, so fields the row doesn't set don't keep values from an
         ' earlier entry.

@@ -397,7 +397,7 @@ Salir_Con_Error:
         End If
 
     End Sub
-    Private Sub cboDepartamentoCorrespondencia_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboDepartamentoCorrespondenciaResidencia.SelectedIndexChanged
+    Private Sub cboDepartamentoCorrespondenciaResidencia_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboDepartamentoCorrespondenciaResidencia.SelectedIndexChanged
 
         cboCiudadCorrespondenciaResidencia.Items.Clear()
         cboCiudadCorrespondenciaResidencia.Text = ""
@@ -409,7 +409,7 @@ Salir_Con_Error:
         End If
 
     End Sub
-    Private Sub cboEducacion_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboNivelEducacionBasica.SelectedIndexChanged
+    Private Sub cboNivelEducacionBasica_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboNivelEducacionBasica.SelectedIndexChanged
 
         ' Entries 0, 6 and 11 cannot remain selected. Setting the index to -1 raises this handler
         ' again, and that call matches no case.
