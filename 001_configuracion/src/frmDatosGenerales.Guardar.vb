@@ -131,7 +131,7 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Handles double-click on the left header picture, despite the method name.
+    ''' Handles double-click on the left header picture.
     ''' </summary>
     Private Sub picEncabezadoIzquierdo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles picEncabezadoIzquierdo.DoubleClick
         ofdDataBase.Filter = "Imagenes|*.jpg;*.gif;*.bmp"

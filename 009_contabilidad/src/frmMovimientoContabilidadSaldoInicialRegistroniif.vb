@@ -67,9 +67,6 @@ Partial Public Class frmMovimientoContabilidadSaldoInicialRegistroniif
     Dim dSal11, dSal9, dSal7, dSal5, dSal3, dSal1, dSal2, dSal4, dSal6, dSal8, dSal10, dSal12 As Object, dSal13 As Double
     Dim strRevisarCuenta_x_Pagar As String
     Dim strRevisarRegistroPresupuestal As String
-    ''' <summary>
-    ''' The single As clause covers the whole list, so both of these are String.
-    ''' </summary>
     Dim sTMCAfe As String
     ''' <summary>
     ''' All three are Double, not only dSaldo.

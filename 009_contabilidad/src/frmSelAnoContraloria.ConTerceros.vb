@@ -189,7 +189,7 @@ Partial Public Class frmSelAnoContraloria
 
         End If
 
-        ' Any g_strTipoServidor other than SQL_SERVER or FIREBIRD leaves strSQL empty here.
+        ' Any g_strTipoServidor other than "SQL SERVER" or "FIREBIRDSQL" leaves strSQL empty here.
         ds = SqlS.f_dsDataSet(strSQL, "t", cn, g_Tran)
 
         With ds.Tables(0)

@@ -269,7 +269,7 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Each non-summing, non-current row adds its value to the rows whose codes are its first 4, 2
+    ''' Each row with Sum_Valor = 'S' and Sal_Corriente = 'N' adds its value to the rows whose codes are its first 4, 2
     ''' and 1 characters. For example, "19051001" feeds "1905", "19" and "1".
     ''' </summary>
     Private Sub Saldo_No_Corriente()

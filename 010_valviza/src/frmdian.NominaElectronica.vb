@@ -104,7 +104,7 @@ Partial Public Class frmdian
         pagodeduccion = "0.00"
         pagootro = "0.00"
 
-        ' Paso 3: Calcular las deducciones
+        ' Calcular las deducciones
         rigeeps = Decimal.Parse(salud.Replace(",", ""))
         porEps = CStr(rigeeps)
 
