@@ -130,10 +130,10 @@ L0:
                                                    " cod_tmp ='DPL'", "t", Variables.cn, Variables.g_Tran)
         ' For example, 1000 initial - 200 availability + 100 addition - 50 reduction + 300 credit
         ' - 300 contracredit - 40 deferral + 10 reversal gives 820.
-        Dim dblDesplazamiento_Gasto As Double = pg.f_dblNulo(ds.Tables(0).Rows(0)("val_desaplazamiento_gasto"))
+        Dim dblDesaplazamiento_Gasto As Double = pg.f_dblNulo(ds.Tables(0).Rows(0)("val_desaplazamiento_gasto"))
 
         'Suma de todos los capos
-        f_dblSaldo_Disponible = dblAproInic - dblDisponibilidad + dblAdicion - dblReducion + dblCredito - dblContracredito - dblAplazamiento_Gasto + dblDesplazamiento_Gasto
+        f_dblSaldo_Disponible = dblAproInic - dblDisponibilidad + dblAdicion - dblReducion + dblCredito - dblContracredito - dblAplazamiento_Gasto + dblDesaplazamiento_Gasto
 
         'Cerrar dataset´s
         pg.dsCerrar(ds)

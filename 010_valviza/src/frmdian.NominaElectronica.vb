@@ -52,7 +52,7 @@ Partial Public Class frmdian
         Dim desfe As String
         Dim admission_date As DateTime
         Dim settlement_end_date As DateTime
-        Dim s_end_date As String
+        Dim s_admission_date As String
         Dim ad_date As String
         Dim workerprefix_id As String
         Dim workercontracttype_id As String
@@ -170,7 +170,7 @@ Partial Public Class frmdian
         settlement_end_date = DateTime.ParseExact(desfe, "dd MMM yyyy", Globalization.CultureInfo.CurrentCulture)
 
         ' Obtener las fechas en formato ISO
-        s_end_date = admission_date.ToString("yyyy-MM-dd")
+        s_admission_date = admission_date.ToString("yyyy-MM-dd")
         ad_date = settlement_end_date.ToString("yyyy-MM-dd")
 
         ' The worker codes depend on TIPO_PERSONA; any value other than "1" takes the second set.
@@ -223,8 +223,8 @@ Partial Public Class frmdian
     ""uuidnov"": """"
   }},
   ""period"": {{
-    ""admision_date"": ""{s_end_date}"",
-    ""settlement_start_date"": ""{s_end_date}"",
+    ""admision_date"": ""{s_admission_date}"",
+    ""settlement_start_date"": ""{s_admission_date}"",
     ""settlement_end_date"": ""{ad_date}"",
     ""worked_time"": ""{diastrabajados}"",
     ""issue_date"": ""{Format(Now(), "yyyy-MM-dd")}""
