@@ -372,8 +372,6 @@ control:
         Dim strFiltroTercero As String = ""
         Dim intFormaPago As Integer = 0
 
-        Dim strObtePagoObtPago As String = ""
-
         dgvDatos.RowCount = 0
         stbTotalRegistros.Text = ""
         stbRegistroXdeY.Text = ""

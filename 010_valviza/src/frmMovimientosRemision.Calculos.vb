@@ -12,7 +12,6 @@ Partial Public Class frmMovimientosRemision
         Dim strSQL As String
         Dim dttRemision As Data.DataTable
         Dim mstrCodArticulo As String = ""
-        Dim mstrCantidadAsignada As Double = 0
         ' Offset from the end of the grid to the row just added. With 2, the row just before the
         ' new-row placeholder is filled, because the placeholder stays last while the grid allows
         ' adding rows.
