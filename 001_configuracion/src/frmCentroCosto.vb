@@ -57,7 +57,7 @@ L0:
         If m_blnMostrado Then
             ' On later activations, Select permission is checked again and the form closes if it
             ' has been lost.
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
                 If Not .PermisoSelect Then
                     Me.Close()
                 End If
@@ -174,7 +174,7 @@ L0:
 
         ' This is the first permission check. Without Select permission the form is disposed
         ' before being marked as shown.
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
 
             If Not .PermisoSelect Then
                 Me.Dispose()
@@ -190,7 +190,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        With f_ActBarraGeneral(f_Permiso("Insertar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+        With f_ActBarraGeneral(f_Permiso("Insertar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
 
             If Not .PermisoInsert Then
                 Me.Dispose()
@@ -204,7 +204,7 @@ L0:
         frmCentroCostoRegistro.ShowDialog()
         ' After the dialog closes, the Select permission is checked again and the toolbar state is
         ' reapplied.
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
             If Not .PermisoSelect Then
                 Me.Dispose()
             End If
@@ -214,7 +214,7 @@ L0:
 
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
-        With f_ActBarraGeneral(f_Permiso("Eliminar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+        With f_ActBarraGeneral(f_Permiso("Eliminar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
 
             If Not .PermisoDelete Then
 
@@ -238,7 +238,7 @@ L0:
             .Rows.RemoveAt(m_intRow)
             .DataSource = f_dsDataSet("SELECT * FROM centro_costo WHERE cod_centro_costo <> '0' ORDER BY nom_centro_costo", "centro_costo", cn)
             .DataMember = "centro_costo"
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
                 If Not .PermisoSelect Then
                     Me.Dispose()
                 End If
@@ -256,7 +256,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
             If Not .PermisoSelect Then
                 Me.Dispose()
                 Exit Sub
@@ -294,7 +294,7 @@ L0:
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmModificar.Click
 
-        With f_ActBarraGeneral(f_Permiso("Actualizar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+        With f_ActBarraGeneral(f_Permiso("Actualizar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
 
             If Not .PermisoUpdate Then
 
@@ -324,7 +324,7 @@ L0:
 
         End With
 
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
             If Not .PermisoSelect Then Me.Dispose()
         End With
     End Sub
@@ -336,7 +336,7 @@ L0:
 
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         LlenarCentroUtilidad()
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1803, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CENTRO_UTILIDAD, g_strConexion, dgvCentroUtilidad), ts, tsmRegistro, dgvCentroUtilidad)
             If Not .PermisoSelect Then
                 Me.Close()
             End If

@@ -30,7 +30,7 @@ Public Class frmDepartamento
         'Para controlar form modal
         If m_blnMostrado Then
             'Para ver si el usuario actual tiene permiso
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -203,7 +203,7 @@ L0:
     ''' </summary>
     Private Sub frmDepartamento_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
 
         'Para controlar form modal
         m_blnMostrado = True
@@ -220,7 +220,7 @@ L0:
         On Error GoTo L0
         ' Permission is checked before the empty-grid test, so an unauthorised user gets the
         ' permission response even when the grid is empty.
-        If Not f_ActBarraGeneral(f_Permiso("Eliminar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoDelete Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Eliminar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoDelete Then Exit Sub
         If dgvDepartamento.RowCount = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado? ", vbQuestion + vbYesNo + vbDefaultButton2, My.Application.Info.ProductName) = vbNo Then Exit Sub
 
@@ -234,7 +234,7 @@ L0:
         g_Tran.Commit()
         dgvDepartamento.Rows.RemoveAt(m_intRow)
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
 
 L0:
         Dim strMsgError As String = ""
@@ -249,7 +249,7 @@ L0:
         'Para modificar Departamento
         If dgvDepartamento.RowCount = 0 Then Exit Sub
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Actualizar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoUpdate Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Actualizar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoUpdate Then Exit Sub
 
         ' The record is re-read from the database, so the dialog shows stored values, not the
         ' grid's possibly stale copy.
@@ -271,20 +271,20 @@ L0:
         End With
 
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Actualizar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoUpdate Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Actualizar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoUpdate Then Me.Close()
 
     End Sub
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
         'Para un Departamento Nuevo
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoInsert Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoInsert Then Exit Sub
         ' Cleared before the dialog opens, so an earlier edit does not carry over into a new
         ' record.
         g_blnEditando = False
         frmDepartamentoRegistro.ShowDialog()
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
 
 
     End Sub
@@ -293,7 +293,7 @@ L0:
         On Error GoTo L0
         'Para Imprimir
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Exit Sub
 
         With frmReporteNet
             Cursor.Current = Cursors.WaitCursor
@@ -323,7 +323,7 @@ L0:
         'Para refrescar el datagrid
         LlenarDepartamento()
         'Para ver si el usuario actual tiene permiso
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1804, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEPARTAMENTO, g_strConexion, dgvDepartamento), ts, tsmRegistro, dgvDepartamento).PermisoSelect Then Me.Close()
 
     End Sub
 

@@ -26,14 +26,14 @@ Public Class frmMunicipio
         ' check, so this flag keeps the check from running twice. Later activations recheck and
         ' close the form if Select permission is gone.
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then Me.Close()
         End If
 
     End Sub
 
     Private Sub frmMunicipio_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1805, g_strConexion, dgvDepartamento.DataMember, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento.DataMember, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
             Me.Close()
         Else
             ' The form is maximised only after the Select permission check passes.
@@ -144,7 +144,7 @@ Public Class frmMunicipio
             LlenarGrillaMunicipio()
         End If
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1805, g_strConexion, dgvDepartamento.DataMember, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento.DataMember, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
             Me.Dispose()
         End If
 
@@ -182,7 +182,7 @@ Public Class frmMunicipio
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1805, g_strConexion, dgvDepartamento.DataMember, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoInsert Then
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento.DataMember, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoInsert Then
             Me.Dispose()
             Exit Sub
         End If
@@ -206,7 +206,7 @@ Public Class frmMunicipio
 
         ' The dialog may run for a long time, so permissions and the toolbar are checked again
         ' once it closes.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
             Me.Dispose()
         End If
 
@@ -214,7 +214,7 @@ Public Class frmMunicipio
 
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
-        If Not f_ActBarraGeneral(f_Permiso("Actualizar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoUpdate Then
+        If Not f_ActBarraGeneral(f_Permiso("Actualizar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoUpdate Then
             Me.Dispose()
             Exit Sub
         End If
@@ -239,14 +239,14 @@ Public Class frmMunicipio
             .ShowDialog()
         End With
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
             Me.Dispose()
         End If
     End Sub
 
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo Termina
-        If Not f_ActBarraGeneral(f_Permiso("Eliminar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoDelete OrElse dgvMunicipio.RowCount < 1 Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Eliminar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoDelete OrElse dgvMunicipio.RowCount < 1 Then Exit Sub
         ' DefaultButton2 makes No the default, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, My.Application.Info.ProductName) = MsgBoxResult.No Then Exit Sub
         g_Tran = cn.BeginTransaction()
@@ -261,7 +261,7 @@ Public Class frmMunicipio
 ' and the permission refresh runs on both paths.
 Termina:
         If f_blnError("") Then DeshacerTransaccion(g_Tran)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -269,7 +269,7 @@ Termina:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo Termina
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then Exit Sub
 
         With frmReporteNet
             Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -297,7 +297,7 @@ Termina:
             .DataSource = f_dsDataSet("SELECT * FROM DEPARTAMENTO ", "DEPARTAMENTO", cn, Nothing)
             .DataMember = "DEPARTAMENTO"
         End With
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1805, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.MUNICIPIO, g_strConexion, dgvDepartamento, dgvMunicipio), ts, tsmRegistro, dgvMunicipio).PermisoSelect Then
             Me.Close()
         End If
     End Sub

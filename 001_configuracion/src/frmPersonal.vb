@@ -23,7 +23,7 @@ Public Class frmPersonal
         ts.Visible = True
         VisibleMenu()
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
             Me.Close()
         End If
     End Sub
@@ -164,7 +164,7 @@ Public Class frmPersonal
         txtIdentificacion.Focus()
         ' Evaluar permisos de seleccion para el usuario
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -213,7 +213,7 @@ Public Class frmPersonal
         BuscarPersonal()
 
         ' Actualizar barra
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
             Me.Close()
         End If
 Fin:
@@ -223,7 +223,7 @@ Fin:
         g_blnEditando = False
         frmPersonalRegistro.ShowDialog()
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
             Me.Close()
         End If
     End Sub
@@ -232,7 +232,7 @@ Fin:
         Dim dtb As DataTable
 
         ' Evaluar permisos de actualización para el usuario
-        If f_ActBarraGeneral(f_Permiso("Actualizar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoUpdate = False Then
+        If f_ActBarraGeneral(f_Permiso("Actualizar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoUpdate = False Then
             Me.Close()
             Exit Sub
         End If
@@ -290,7 +290,7 @@ Fin:
         End With
 
         ' Actualizar barra
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
             Me.Close()
         End If
     End Sub
@@ -300,7 +300,7 @@ Fin:
         On Error GoTo Fin
 
         ' Evaluar permisos de eliminación para el usuario
-        If f_ActBarraGeneral(f_Permiso("Eliminar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoDelete = False Then
+        If f_ActBarraGeneral(f_Permiso("Eliminar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoDelete = False Then
             Me.Close()
             Exit Sub
         End If
@@ -326,7 +326,7 @@ Fin:
         End With
 
         ' Actualizar barra
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
             Me.Close()
         End If
 Fin:
@@ -349,7 +349,7 @@ Fin:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         ' Imprimir la situación de los funcionarios.
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1806, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERSONAL, g_strConexion, dgvTercero), ts, tsmRegistro, dgvTercero).PermisoSelect = False Then
             Me.Close()
         End If
         On Error GoTo Fin

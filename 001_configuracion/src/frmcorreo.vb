@@ -88,9 +88,9 @@ Public Class frmcorreo
    Public Sub Refrescar()
       ' f_ActBarraGeneral receives the toolbar, the menu and the grid along with the permission
       ' result.
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect Then
          Me.LLenarsalario()
-         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect Then
+         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect Then
          End If
       End If
    End Sub
@@ -127,7 +127,7 @@ L0:   f_blnError()
       ' False until Shown has done the first permission check. Later activations check again and
       ' close the form if the right was withdrawn.
       If Me.m_blnMostrado Then
-         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+         If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
             Me.Close()
          End If
       End If
@@ -139,7 +139,7 @@ L0:   f_blnError()
    End Sub
 
    Private Sub frmcorreo_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
          Me.Dispose()
       End If
       Me.m_blnMostrado = True
@@ -152,7 +152,7 @@ L0:   f_blnError()
    End Sub
 
    Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoInsert = False Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoInsert = False Then
          Me.Dispose()
          Exit Sub
       End If
@@ -160,14 +160,14 @@ L0:   f_blnError()
       ' opens.
       Variables.g_blnEditando = False
       frmcorreoregistro.ShowDialog()
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
          Me.Dispose()
       End If
    End Sub
 
    Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
       On Error GoTo L0
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoDelete = False Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoDelete = False Then
          Me.Dispose()
          Exit Sub
       End If
@@ -180,7 +180,7 @@ L0:   f_blnError()
       g_Tran.Commit()
       Me.dgvsalario.Rows.RemoveAt(Me.m_intRow)
       LLenarsalario()
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
          Me.Dispose()
       End If
 ' L0 is reached after a successful commit too. Rollback happens only when f_blnError returns True.
@@ -191,7 +191,7 @@ L0:   If f_blnError() Then
 
    Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
       ' Checked before On Error, so a missing permission leaves quietly.
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then Exit Sub
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then Exit Sub
       On Error GoTo L0
       With frmReporteNet
          System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -211,7 +211,7 @@ L0:   f_blnError()
 
    Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
       Dim dta As DataTable
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoUpdate = False Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoUpdate = False Then
          Me.Dispose()
          Exit Sub
       End If
@@ -237,7 +237,7 @@ L0:   f_blnError()
       End With
       ' The grid is reloaded after the dialog closes.
       Call Me.LLenarsalario()
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
          Me.Dispose()
       End If
    End Sub
@@ -256,7 +256,7 @@ L0:   f_blnError()
 
    Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
       Call LLenarsalario()
-      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+      If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
          Me.Close()
       End If
    End Sub

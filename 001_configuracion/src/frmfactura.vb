@@ -98,10 +98,10 @@ Public Class frmfactura
 
     Public Sub Refrescar()
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = True Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = True Then
             LLenarsalario()
 
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             End If
         End If
     End Sub
@@ -144,7 +144,7 @@ L0:
         ' this recheck applies only to later activations.
         If m_blnMostrado = True Then
 
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
                 Me.Close()
             End If
 
@@ -159,7 +159,7 @@ L0:
 
     Private Sub frmfactura_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
         ' Set even when the form has just been disposed for lack of permission.
@@ -173,7 +173,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoInsert = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoInsert = False Then
             Me.Dispose()
             Exit Sub
         End If
@@ -182,7 +182,7 @@ L0:
 
         frmfacturaregistro.ShowDialog()
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
 
@@ -191,7 +191,7 @@ L0:
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         Dim strResultado As String
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoDelete = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoDelete = False Then
             Me.Dispose()
             Exit Sub
         End If
@@ -217,7 +217,7 @@ MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, My.Appl
 
         LLenarsalario()
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
 L0:
@@ -226,7 +226,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Exit Sub
         End If
 
@@ -265,7 +265,7 @@ L0:
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoUpdate = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoUpdate = False Then
             Me.Dispose()
             Exit Sub
         End If
@@ -301,7 +301,7 @@ L0:
         ' Reloads after the dialog closes so saved changes show in the grid.
         LLenarsalario()
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
 
@@ -323,7 +323,7 @@ L0:
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         LLenarsalario()
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Close()
         End If
 

@@ -120,14 +120,14 @@ Public Class frmniif
         '------------------------------------------------------------------------------
         ' Se valida si puede Consultar
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then Exit Sub
 
         LLenarsalario()
 
         '------------------------------------------------------------------------------
         ' Se valida si puede Consultar
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
         End If
 
     End Sub
@@ -181,7 +181,7 @@ Err_SQL_LLenarMotivo:
         ' Se valida si puede Consultar
         '------------------------------------------------------------------------------
         If m_blnMostrado Then
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -195,7 +195,7 @@ Err_SQL_LLenarMotivo:
         '------------------------------------------------------------------------------
         ' Se carga el CallBack para validar si puede Consultar
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             ' Runs before m_blnMostrado is set and the window is maximized below.
             Me.Dispose()
         End If
@@ -222,7 +222,7 @@ Err_SQL_LLenarMotivo:
         '------------------------------------------------------------------------------
         ' Se valida si puede Insertar
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoInsert = False Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoInsert = False Then
             Me.Dispose()
             Exit Sub
         End If
@@ -233,7 +233,7 @@ Err_SQL_LLenarMotivo:
         '------------------------------------------------------------------------------
         ' Se valida si puede Consultar, se actualiza la barra de Menu
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
     End Sub
@@ -246,7 +246,7 @@ Err_SQL_LLenarMotivo:
         '------------------------------------------------------------------------------
         ' Se valida si puede Eliminar
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Eliminar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoDelete = False Then
+        If f_ActBarraGeneral(f_Permiso("Eliminar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoDelete = False Then
             ' Without the permission the whole form is disposed, not just the action refused; the
             ' same applies in Nuevo and Modificar.
             Me.Dispose()
@@ -284,7 +284,7 @@ Err_SQL_LLenarMotivo:
         '------------------------------------------------------------------------------
         ' Se valida si puede Consultar, aqui se actualiza la barra del menu
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
 
@@ -301,7 +301,7 @@ Err_eliminar_motivo:
         '--------------------------------------------------------------------------------
         ' Se valida si puede Consultar
         '-------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then Exit Sub
 
         On Error GoTo Err_tsmImprimirRetiro
         With frmReporteNet
@@ -337,7 +337,7 @@ Err_tsmImprimirRetiro:
         '------------------------------------------------------------------------------
         ' Se valida si puede Actualizar
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Actualizar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoUpdate = False Then
+        If f_ActBarraGeneral(f_Permiso("Actualizar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoUpdate = False Then
             Me.Dispose()
             Exit Sub
         End If
@@ -382,7 +382,7 @@ Err_tsmImprimirRetiro:
         '------------------------------------------------------------------------------
         ' Se valida si puede Consultar, aqui se actualiza la barra del menu
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
 
@@ -416,7 +416,7 @@ Err_tsmImprimirRetiro:
         '------------------------------------------------------------------------------
         ' Se valida si puede Consultar
         '------------------------------------------------------------------------------
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario), Variables.ts, tsmRegistro, dgvsalario).PermisoSelect = False Then
             Me.Close()
         End If
 

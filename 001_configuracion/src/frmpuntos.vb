@@ -82,9 +82,9 @@ Public Class frmpuntos
 
         ' The permission result also refreshes the shared toolbar and menu before PermisoSelect is
         ' read.
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = True Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = True Then
             LLenarsalario()
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
             End If
         End If
     End Sub
@@ -131,7 +131,7 @@ L0:
         ' The first Activated comes before Shown, and Shown does its own check. This flag limits
         ' the recheck to later activations.
         If m_blnMostrado Then
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
                 Me.Close()
                 Exit Sub
             End If
@@ -145,7 +145,7 @@ L0:
     End Sub
 
     Private Sub frmpuntos_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
         m_blnMostrado = True
@@ -158,21 +158,21 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoInsert = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoInsert = False Then
             Me.Dispose()
             Exit Sub
         End If
         ' The flag is False for Nuevo and True for Modificar, and it is set before ShowDialog.
         Variables.g_blnEditando = False
         frmpuntosRegistro.ShowDialog()
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
     End Sub
 
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoDelete = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoDelete = False Then
             Me.Dispose()
             Exit Sub
         End If
@@ -193,7 +193,7 @@ L0:
         Variables.g_Tran.Commit()
         Me.dgvsalario.Rows.RemoveAt(m_intRow)
         LLenarsalario()
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
 L0:
@@ -206,7 +206,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         ' This check runs before the error handler is set, so a missing permission just returns.
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then Exit Sub
         On Error GoTo L0
         With frmReporteNet
             Cursor.Current = Cursors.WaitCursor
@@ -230,7 +230,7 @@ L0:
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoUpdate = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoUpdate = False Then
             Me.Dispose()
             Exit Sub
         End If
@@ -261,7 +261,7 @@ L0:
 
         ' The grid is reloaded after the dialog closes so saved changes appear.
         LLenarsalario()
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
             Me.Dispose()
         End If
     End Sub
@@ -280,7 +280,7 @@ L0:
 
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         LLenarsalario()
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, Variables.g_strConexion, Me.dgvsalario), Variables.ts, Me.tsmRegistro, Me.dgvsalario).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

@@ -109,12 +109,12 @@ Public Class frmsalario
     Sub Refrescar()
         Dim l_Permiso As clsPermiso
 
-        l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoSelect = False Then Exit Sub
         LLenarsalario()
 
-        l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoSelect = False Then
         End If
@@ -160,7 +160,7 @@ l0:
             .Visible = True
             Call VisibleMenu()
             If m_blnMostrado = True Then
-                l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+                l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
                 l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
                 If l_Permiso.PermisoSelect = False Then Me.Close()
             End If
@@ -177,7 +177,7 @@ l0:
     Private Sub frmsalario_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim l_Permiso As clsPermiso
 
-        l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoSelect = False Then Me.Dispose()
 
@@ -193,7 +193,7 @@ l0:
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim l_Permiso As clsPermiso
 
-        l_Permiso = SqlS.f_Permiso("Insertar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Insertar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoInsert = False Then
             Me.Dispose()
@@ -205,7 +205,7 @@ l0:
         g_blnEditando = False
         frmsalarioRegistro.ShowDialog()
 
-        l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoSelect = False Then Me.Dispose()
     End Sub
@@ -214,7 +214,7 @@ l0:
         On Error GoTo l0
         Dim l_Permiso As clsPermiso
 
-        l_Permiso = SqlS.f_Permiso("Eliminar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Eliminar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoDelete = False Then
             Me.Dispose()
@@ -240,7 +240,7 @@ l0:
             .DataMember = "nom_salario_minimo"
         End With
 
-        l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoSelect = False Then Me.Dispose()
 l0:
@@ -254,7 +254,7 @@ l0:
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim l_Permiso As clsPermiso
 
-        l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoSelect = False Then Exit Sub
         On Error GoTo l0
@@ -283,7 +283,7 @@ l0:
         Dim ldt_Cargo As DataTable
         Dim l_Permiso As clsPermiso
 
-        l_Permiso = SqlS.f_Permiso("Actualizar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Actualizar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoUpdate = False Then
             Me.Dispose()
@@ -308,7 +308,7 @@ l0:
         ' The grid is reloaded after the dialog closes so edits made there are shown.
         LLenarsalario()
 
-        l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoSelect = False Then Me.Dispose()
     End Sub
@@ -323,7 +323,7 @@ l0:
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         LLenarsalario()
         Dim l_Permiso As clsPermiso
-        l_Permiso = SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvsalario)
+        l_Permiso = SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvsalario)
         l_Permiso = SqlS.f_ActBarraGeneral(l_Permiso, ts, tsmRegistro, dgvsalario)
         If l_Permiso.PermisoSelect = False Then Me.Close()
     End Sub

@@ -123,12 +123,12 @@ Public Class frmvendedor
 
 	Sub Refrescar()
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
             Exit Sub
         End If
 
         LLenarCargo()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
         End If
 
 	End Sub
@@ -187,7 +187,7 @@ L0:
 		' to Shown. Later activations recheck it here.
 		If m_blnMostrado Then
 
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
                 Me.Close()
                 Exit Sub
             End If
@@ -204,7 +204,7 @@ L0:
 
 	Private Sub frmvendedor_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
             ' When select permission is missing, the form is disposed before it is marked as
             ' shown.
             Me.Dispose()
@@ -225,7 +225,7 @@ L0:
     Private Sub tsmNuevo_Click(sender As Object, e As System.EventArgs) Handles tsmNuevo.Click
 
         ' Without insert permission the whole form is disposed, not just the action.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoInsert Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoInsert Then
             Me.Dispose()
             Exit Sub
         End If
@@ -236,7 +236,7 @@ L0:
         ' After the dialog closes, the permission check runs again and the toolbar state is
         ' refreshed.
         frmvendedorregistro.ShowDialog()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
             Me.Dispose()
         End If
 
@@ -246,7 +246,7 @@ L0:
 
 		On Error GoTo L0
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoDelete Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Eliminar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoDelete Then
             Me.Dispose()
             Exit Sub
         End If
@@ -279,7 +279,7 @@ L0:
             .DataMember = "vendedor"
         End With
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
             Me.Dispose()
         End If
 
@@ -292,7 +292,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
             Exit Sub
         End If
 
@@ -326,7 +326,7 @@ L0:
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoUpdate Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Actualizar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoUpdate Then
             Me.Dispose()
             Exit Sub
         End If
@@ -356,7 +356,7 @@ L0:
 
         End With
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
             Me.Dispose()
         End If
 
@@ -379,7 +379,7 @@ L0:
 
         LLenarCargo()
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1802, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.CARGO, g_strConexion, dgvCargo), ts, tsmRegistro, dgvCargo).PermisoSelect Then
             Me.Close()
         End If
 
