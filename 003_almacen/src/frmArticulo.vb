@@ -52,7 +52,7 @@ Public Class frmArticulo
         mdlVariable.ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado Then
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -279,7 +279,7 @@ Public Class frmArticulo
             Mes = 0 : año = 0 : dias = 0
         Next
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
             Me.Close()
         End If
 ' Reached by normal fall-through as well as by errors.
@@ -316,7 +316,7 @@ L0:
         frmArticulo_Resize(Me, New EventArgs())
         Me.txtArticulo.Focus()
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
             Me.Close()
         End If
 
@@ -327,7 +327,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoInsert = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoInsert = False Then
             Return
         End If
 
@@ -340,7 +340,7 @@ L0:
             .ShowDialog()
         End With
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
             Me.Dispose()
         End If
     End Sub
@@ -349,7 +349,7 @@ L0:
         mdlVariable.g_blnEditando = True
 
         On Error GoTo L0
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
             Return
         End If
 
@@ -499,7 +499,7 @@ L0:
             .ShowDialog()
         End With
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
             Me.Dispose()
         End If
 L0:
@@ -512,7 +512,7 @@ L0:
         ' There is nothing to delete on an empty grid.
         If (Me.dgvArticulo.RowCount = 0) Then Return
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
             Return
         End If
 
@@ -529,7 +529,7 @@ L0:
         mdlVariable.g_Transaccion.Commit()
         Me.dgvArticulo.Rows.RemoveAt(m_intRow)
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
             Me.Close()
             Return
         End If
@@ -552,7 +552,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1404, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo), mdlVariable.ts, Me.tsmRegistro, Me.dgvArticulo).PermisoSelect = False Then
             Me.Close()
             Return
         End If

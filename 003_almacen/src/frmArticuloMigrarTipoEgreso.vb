@@ -208,7 +208,7 @@ siguiente:
         ts.Visible = True : VisibleMenu()
         ' The first permission check happens in Shown, so this one only runs on later activations.
         If Not m_blnMostrado Then Exit Sub
-        If Not f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect Then Me.Close()
+        If Not f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then Me.Close()
     End Sub
 
     Private Sub frmArticuloMigrarTipoEgreso_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -259,7 +259,7 @@ siguiente:
     End Function
 
     Private Sub frmArticuloMigrarTipoEgreso_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect Then Me.Close()
+        If Not f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub

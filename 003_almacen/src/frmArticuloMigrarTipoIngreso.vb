@@ -231,7 +231,7 @@ Public Class frmArticuloMigrarTipoIngreso
         ' The flag keeps this check off until Shown has run once. The first Activated comes before
         ' Shown, and Shown does the initial check itself.
         If m_blnMostrado Then
-            If Not f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect Then
+            If Not f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then
                 Close()
             End If
         End If
@@ -290,7 +290,7 @@ Public Class frmArticuloMigrarTipoIngreso
         g_Transaccion.Commit()
     End Sub
     Private Sub frmArticuloMigrarTipoIngreso_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then
             Close()
         End If
         WindowState = FormWindowState.Maximized

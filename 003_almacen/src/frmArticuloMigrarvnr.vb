@@ -227,7 +227,7 @@ Public Class frmArticuloMigrarvnr
         ' Activated fires before Shown, and Shown does the first permission check. m_blnMostrado
         ' skips the check on that first activation, and every later activation checks again.
         If m_blnMostrado Then
-            If Not SqlS.f_Permiso("Seleccionar", CStr(1404), g_strConexion).PermisoSelect Then Me.Close()
+            If Not SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -271,7 +271,7 @@ Public Class frmArticuloMigrarvnr
     End Sub
 
     Private Sub frmArticuloMigrarvnr_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        If Not SqlS.f_Permiso("Seleccionar", CStr(1404), g_strConexion).PermisoSelect Then Me.Close()
+        If Not SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then Me.Close()
         WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub

@@ -117,7 +117,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
         If m_blnMostrado = True Then
 
 
-            If SqlS.f_Permiso("Seleccionar", CInt(CStr(1404)), g_strConexion).PermisoSelect = False Then
+            If SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect = False Then
                 Me.Close()
                 Exit Sub
             End If
@@ -374,7 +374,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
 
         ' This is the first permission check. Activated repeats it only after m_blnMostrado is set
         ' below.
-        If SqlS.f_Permiso("Seleccionar", CInt(CStr(1404)), g_strConexion).PermisoSelect = False Then
+        If SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect = False Then
             Me.Close()
         End If
 

@@ -6,7 +6,7 @@ Partial Public Class frmArticuloTipoEgresoContabilidad
         Dim clsP As clsPermiso
         ' The Actualizar permission for this screen is checked first. The save stops unless the
         ' toolbar update grants insert permission.
-        clsP = SqlS.f_Permiso("Actualizar", 1404, g_strConexion, dgvArticulo)
+        clsP = SqlS.f_Permiso("Actualizar", mdlVariable.ARTICULO, g_strConexion, dgvArticulo)
         With clsP
             If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvArticulo).PermisoInsert Then Exit Sub
         End With

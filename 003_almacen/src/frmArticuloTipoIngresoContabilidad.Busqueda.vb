@@ -132,7 +132,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
         ' m_blnMostrado is set only in Shown, so the first activation skips this recheck; Shown
         ' checks permission 1404 itself. Later activations check it again.
         If m_blnMostrado Then
-            If Not f_Permiso("Seleccionar", CStr(1404), g_strConexion).PermisoSelect Then
+            If Not f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -323,7 +323,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
     End Sub
 
     Private Sub frmArticuloTipoIngresoContabilidad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_Permiso("Seleccionar", CStr(1404), g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized

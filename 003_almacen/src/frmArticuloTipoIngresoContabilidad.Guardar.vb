@@ -71,7 +71,7 @@ Partial Public Class frmArticuloTipoIngresoContabilidad
         Dim intIndice As Integer
         Dim tppermiso As clsPermiso
 
-        tppermiso = f_Permiso("Actualizar", 1404, g_strConexion, dgvArticulo)
+        tppermiso = f_Permiso("Actualizar", mdlVariable.ARTICULO, g_strConexion, dgvArticulo)
         If f_ActBarraGeneral(tppermiso, ts, tsmRegistro, dgvArticulo).PermisoInsert = False Then
             Exit Sub
         End If

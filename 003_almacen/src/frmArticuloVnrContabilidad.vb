@@ -260,7 +260,7 @@ L0:
         Dim i As Integer
         Dim poPermisos As clsPermiso
 
-        poPermisos = f_Permiso("Actualizar", 1404, g_strConexion, dgvArticulo)
+        poPermisos = f_Permiso("Actualizar", mdlVariable.ARTICULO, g_strConexion, dgvArticulo)
         f_ActBarraGeneral(poPermisos, ts, tsmRegistro, dgvArticulo)
 
         If poPermisos.PermisoInsert = False Then Exit Sub

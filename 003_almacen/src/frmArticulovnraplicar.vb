@@ -65,7 +65,7 @@ Public Class frmArticulovnraplicar
     ' Permission is rechecked on every activation after the first show; Shown makes the first
     ' check.
     If m_blnMostrado Then
-      objPermisos = f_Permiso("Seleccionar", CStr(1404), g_strConexion)
+      objPermisos = f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion)
 
       If Not objPermisos.PermisoSelect Then
         Me.Close()
@@ -208,7 +208,7 @@ Public Class frmArticulovnraplicar
 
     ' If the user lacks select permission for screen 1404, the form closes before being marked as
     ' shown.
-    objPermisos = f_Permiso("Seleccionar", CStr(1404), g_strConexion)
+    objPermisos = f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion)
 
     If Not objPermisos.PermisoSelect Then
       Me.Close()
@@ -312,7 +312,7 @@ Err_btnSumar_Click:
     Dim intPos As Integer
 
     ' Update permission is checked against the grid, and the general toolbar must grant insert.
-    objPermisos = f_Permiso("Actualizar", 1404, g_strConexion, Me.dgvArticulo)
+    objPermisos = f_Permiso("Actualizar", mdlVariable.ARTICULO, g_strConexion, Me.dgvArticulo)
 
     If Not f_ActBarraGeneral(objPermisos, ts, Me.tsmRegistro, dgvArticulo).PermisoInsert Then Exit Sub
 

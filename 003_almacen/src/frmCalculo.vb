@@ -395,7 +395,7 @@ Public Class frmCalculo
     End Sub
 
     Private Sub frmCalculo_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If SqlS.f_Permiso("actualizar", 1410, g_strConexion).PermisoSelect = False Then
+        If SqlS.f_Permiso("actualizar", mdlVariable.RECALCULAR_KARDEX, g_strConexion).PermisoSelect = False Then
             Exit Sub
         End If
 

@@ -22,11 +22,11 @@ Public Class frmExistenciaGrupoImprimir
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         Cursor.Current = Cursors.WaitCursor
         ' Both permissions are required. Missing either one closes the form.
-        If Not f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion).PermisoSelect Then
             Me.Close()
             Return
         End If
-        If Not f_Permiso("Seleccionar", 1403, g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion).PermisoSelect Then
             Me.Close()
             Return
         End If

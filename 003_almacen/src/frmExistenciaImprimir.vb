@@ -25,8 +25,8 @@ Public Class frmExistenciaImprimir
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         Cursor.Current = Cursors.WaitCursor
         'Permisos
-        If SqlS.f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect = False Then Me.Close() : Exit Sub
-        If SqlS.f_Permiso("Seleccionar", 1403, g_strConexion).PermisoSelect = False Then Me.Close() : Exit Sub
+        If SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion).PermisoSelect = False Then Me.Close() : Exit Sub
+        If SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion).PermisoSelect = False Then Me.Close() : Exit Sub
 
 
         ' Verificacion de la integridad de los datos

@@ -13,7 +13,7 @@ Public Class frmGrupo
         VisibleMenu(True)
 
         If (m_blnMostrado) Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect Then Me.Close()
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect Then Me.Close()
         End If
 
     End Sub
@@ -131,7 +131,7 @@ L0:
 
     Sub frmGrupo_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect Then Me.Close()
         With Me
             .WindowState = FormWindowState.Maximized
             m_blnMostrado = True
@@ -140,12 +140,12 @@ L0:
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoInsert) Then Return
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoInsert) Then Return
 
         g_blnEditando = False
         frmGrupoRegistro.ShowDialog()
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then _
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then _
                 Me.Dispose()
 
     End Sub
@@ -155,7 +155,7 @@ L0:
         g_blnEditando = True
         On Error GoTo L0
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoUpdate) Then Exit Sub
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoUpdate) Then Exit Sub
 
         Dim dtGrupoPadre As DataTable = SqlS.f_dtDataTable("SELECT * FROM alm_grupo WHERE cod_grupo ='" & Replace(Convert.ToString(dgvGrupo("cod_grupo", dgvGrupo.CurrentRow.Index).Value), "'", "''") & "'", g_strConexion)
         With frmGrupoRegistro
@@ -170,7 +170,7 @@ L0:
             .ShowDialog()
         End With
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then _
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then _
            Me.Dispose()
 
 L0:
@@ -181,7 +181,7 @@ L0:
 
         On Error GoTo L0
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoDelete) Then Exit Sub
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoDelete) Then Exit Sub
 
         If dgvGrupo("cod_grupo", dgvGrupo.CurrentRow.Index).Value = "0" Then Exit Sub
 
@@ -196,7 +196,7 @@ L0:
         dgvGrupo.Rows.RemoveAt(dgvGrupo.CurrentRow.Index)
         LlenarGrupo()
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then
 
             Me.Close()
             Exit Sub
@@ -207,7 +207,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(sender As Object, e As EventArgs) Handles tsmImprimir.Click
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then
             Me.Close()
         Else
 
@@ -249,11 +249,11 @@ L0:
 
     Private Sub tsmRefrescar_Click(sender As Object, e As EventArgs) Handles tsmRefrescar.Click
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then Return
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then Return
 
         LlenarGrupo()
 
-        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1411, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then _
+        If (Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.GRUPO, g_strConexion, dgvGrupo), ts, Me.tsmRegistro, dgvGrupo).PermisoSelect) Then _
               Me.Dispose()
     End Sub
 

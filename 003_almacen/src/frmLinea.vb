@@ -13,7 +13,7 @@ Public Class frmLinea
         ts.Visible = True : VisibleMenu(True)
         If m_blnMostrado = True Then
             With Me
-                If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Close()
+                If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Close()
             End With
         End If
     End Sub
@@ -69,21 +69,21 @@ L0:
     End Sub
     Public Sub frmLinea_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         With Me
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Close()
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Close()
             .WindowState = FormWindowState.Maximized
             m_blnMostrado = True
         End With
     End Sub
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
         With Me
-            If f_ActBarraGeneral(f_Permiso("Insertar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoInsert = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("Insertar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoInsert = False Then Exit Sub
         End With
         g_blnEditando = False
         frmLineaRegistro.ShowDialog()
 
         'Barra de Menu
         With Me
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Dispose()
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Dispose()
         End With
     End Sub
 
@@ -91,7 +91,7 @@ L0:
         g_blnEditando = True
         On Error GoTo L0
         With Me
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoUpdate = False Then
+            If f_ActBarraGeneral(f_Permiso("actualizar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoUpdate = False Then
                 Exit Sub
             End If
         End With
@@ -111,7 +111,7 @@ L0:
 
         'BarraMenu
         With Me
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then
                 .Dispose()
             End If
         End With
@@ -122,7 +122,7 @@ L0:
     Private Sub tsmEliminar_Click(sender As Object, e As EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         With Me
-            If f_ActBarraGeneral(f_Permiso("delete", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoDelete = False Then
+            If f_ActBarraGeneral(f_Permiso("delete", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoDelete = False Then
                 Exit Sub
             End If
         End With
@@ -139,7 +139,7 @@ L0:
 
         'Barra de Menu
         With Me
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then
                 .Close()
                 Exit Sub
             End If
@@ -152,7 +152,7 @@ L0:
 
     Private Sub tsmImprimir_Click(sender As Object, e As EventArgs) Handles tsmImprimir.Click
         With Me
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Close() : Exit Sub
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Close() : Exit Sub
         End With
         On Error GoTo L0
         mdisysalmacen.Enabled = False
@@ -186,13 +186,13 @@ L0:
 
     Private Sub tsmRefrescar_Click(sender As Object, e As EventArgs) Handles tsmRefrescar.Click
         With Me
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then Exit Sub
         End With
         Call LlenarLinea()
 
         'Barra de Menu
         With Me
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1415, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Dispose()
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.LINEA, g_strConexion, .dgvLinea), ts, .tsmRegistro, .dgvLinea).PermisoSelect = False Then .Dispose()
         End With
     End Sub
 

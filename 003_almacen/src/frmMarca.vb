@@ -32,7 +32,7 @@ Public Class frmMarca
         ' On first display Activated fires before Shown, and Shown runs its own permission check.
         ' This flag skips the check until Shown has finished.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MARCA, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -197,7 +197,7 @@ L0:     Dim strError As String = ""
     ''' <param name="e">Argumentos del evento</param>
     Public Sub frmMarca_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Configurar barra de herramientas y verificar permisos de selección
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MARCA, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
             Me.Close()
         End If
 
@@ -213,13 +213,13 @@ L0:     Dim strError As String = ""
     ''' <param name="e">Argumentos del evento</param>
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' Solo continuar si tiene permiso de inserción
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.MARCA, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoInsert Then Exit Sub
 
         g_blnEditando = False
         frmMarcaRegistro.ShowDialog()
 
         ' Verificar permisos al regresar del formulario de registro
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MARCA, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
     End Sub
 
     ''' <summary>
@@ -238,7 +238,7 @@ L0:     Dim strError As String = ""
         On Error GoTo L0
 
         ' Verificar permisos y continuar solo si tiene acceso
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1413, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoUpdate Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.MARCA, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoUpdate Then Exit Sub
 
         ' No hacer nada si no hay registros
         If dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value = 0 Then
@@ -265,7 +265,7 @@ L0:     Dim strError As String = ""
             End With
 
             ' Verificar si ya no tiene permisos después de regresar del formulario de registro
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MARCA, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
                 Me.Dispose()
             End If
         End If
@@ -284,7 +284,7 @@ L0:     Dim strError As String = ""
         On Error GoTo L0
 
         ' Verificar permiso de eliminación
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.MARCA, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoDelete Then Exit Sub
 
         ' No hacer nada si no hay registros
         If dgvMarca("cod_marca", Me.dgvMarca.CurrentRow.Index).Value = 0 Then Exit Sub
@@ -306,7 +306,7 @@ L0:     Dim strError As String = ""
         dgvMarca.Rows.RemoveAt(Me.dgvMarca.CurrentRow.Index)
 
         ' Verificar permisos después de eliminar
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MARCA, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
             Me.Close()
             ' Exit Sub skips the error check at L0 once the form is closing.
             Exit Sub
@@ -327,7 +327,7 @@ L0:     Dim strError As String = ""
     ''' <param name="e">Argumentos del evento</param>
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         ' Verificar permisos de selección para imprimir
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MARCA, g_strConexion, Me.dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -397,13 +397,13 @@ L0:     mdisysalmacen.Enabled = True
     ''' <param name="e">Argumentos del evento</param>
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         ' Verificar permiso para refrescar
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MARCA, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
 
         ' Recargar datos
         LlenarMarca()
 
         ' Verificar permisos después de recargar
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1413, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MARCA, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
     End Sub
 
 End Class

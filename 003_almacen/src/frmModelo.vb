@@ -32,7 +32,7 @@ Public Class frmModelo
         ' On first display Activated fires before Shown, and Shown runs its own permission check.
         ' This flag skips the check until Shown has finished.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1414, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MODELO, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -197,7 +197,7 @@ L0:     Dim strError As String = ""
     ''' <param name="e">Argumentos del evento</param>
     Public Sub frmModelo_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Configurar barra de herramientas y verificar permisos de selección
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1414, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MODELO, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
             Me.Close()
         End If
 
@@ -213,13 +213,13 @@ L0:     Dim strError As String = ""
     ''' <param name="e">Argumentos del evento</param>
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' Solo continuar si tiene permiso de inserción
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.MODELO, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoInsert Then Exit Sub
 
         g_blnEditando = False
         frmModeloRegistro.ShowDialog()
 
         ' Verificar permisos al regresar del formulario de registro
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MODELO, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then Me.Dispose()
     End Sub
 
     ''' <summary>
@@ -238,7 +238,7 @@ L0:     Dim strError As String = ""
         On Error GoTo L0
 
         ' Verificar permisos y continuar solo si tiene acceso
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1414, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoUpdate Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.MODELO, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoUpdate Then Exit Sub
 
         ' No hacer nada si no hay registros
         If dgvModelo("cod_modelo", Me.dgvModelo.CurrentRow.Index).Value = 0 Then
@@ -262,7 +262,7 @@ L0:     Dim strError As String = ""
             End With
 
             ' Verificar si ya no tiene permisos después de regresar del formulario de registro
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MODELO, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
                 Me.Dispose()
             End If
         End If
@@ -281,7 +281,7 @@ L0:     Dim strError As String = ""
         On Error GoTo L0
 
         ' Verificar permiso de eliminación
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.MODELO, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoDelete Then Exit Sub
 
         ' No hacer nada si no hay registros
         If dgvModelo("cod_modelo", Me.dgvModelo.CurrentRow.Index).Value = 0 Then Exit Sub
@@ -300,7 +300,7 @@ L0:     Dim strError As String = ""
         dgvModelo.Rows.RemoveAt(Me.dgvModelo.CurrentRow.Index)
 
         ' Verificar permisos después de eliminar
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MODELO, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
             Me.Close()
             ' Exit Sub skips the error check at L0 once the form is closing.
             Exit Sub
@@ -321,7 +321,7 @@ L0:     Dim strError As String = ""
     ''' <param name="e">Argumentos del evento</param>
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         ' Verificar permisos de selección para imprimir
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1414, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MODELO, g_strConexion, Me.dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -391,13 +391,13 @@ L0:     mdisysalmacen.Enabled = True
     ''' <param name="e">Argumentos del evento</param>
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         ' Verificar permiso para refrescar
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MODELO, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then Exit Sub
 
         ' Recargar datos
         LlenarModelo()
 
         ' Verificar permisos después de recargar
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1414, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MODELO, g_strConexion, dgvModelo), ts, tsmRegistro, dgvModelo).PermisoSelect Then Me.Dispose()
     End Sub
 
 End Class

@@ -36,7 +36,7 @@ Public Class frmOrdenCompra
         ts.Visible = True
         Call VisibleMenu()
         If m_blnMostrado = True Then
-            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -163,13 +163,13 @@ Public Class frmOrdenCompra
     End Sub
 
     Public Sub frmOrdenCompra_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then Me.Close()
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmNuevo.Click
-        If f_ActivarBarra(SqlS.f_Permiso("Insertar", 1401, g_strConexion)).PermisoInsert = False Then Exit Sub
+        If f_ActivarBarra(SqlS.f_Permiso("Insertar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoInsert = False Then Exit Sub
         m_blnEditando = False
         mskFecha.Text = Format(Now, "dd/MM/yyyy")
         mskFecha.Focus()
@@ -257,7 +257,7 @@ Public Class frmOrdenCompra
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmModificar.Click
-        If f_ActivarBarra(SqlS.f_Permiso("Actualizar", 1401, g_strConexion)).PermisoUpdate = False Then Exit Sub
+        If f_ActivarBarra(SqlS.f_Permiso("Actualizar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoUpdate = False Then Exit Sub
         m_blnEditando = True
         pg.Des(txtNumOrden)
         mskFecha.Focus()
@@ -267,7 +267,7 @@ Public Class frmOrdenCompra
     Private Sub tsmBuscar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmBuscar.Click
         Dim blnEnc As Byte
         Dim strCodigoOrden As String
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -282,7 +282,7 @@ Public Class frmOrdenCompra
                 MsgBox("La orden de compra no se encuentra registrada.", MsgBoxStyle.Information, g_strApp)
             End If
         End If
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
             Me.Close()
         End If
 Err_Renamed:
@@ -292,7 +292,7 @@ Err_Renamed:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmImprimir.Click
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -321,7 +321,7 @@ Err_Renamed:
         If mskFecha.Enabled = True Then
             ActDesObjeto(False)
             LimpiarObjetos()
-            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
                 Me.Close()
             End If
         Else
@@ -345,7 +345,7 @@ Err_Renamed:
         On Error GoTo Err_Renamed
         GuardarOrdenCompra()
         ActDesObjeto(False)
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
             Me.Close()
         End If
 Err_Renamed:

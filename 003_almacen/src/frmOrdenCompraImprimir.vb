@@ -102,7 +102,7 @@ L0:
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         Cursor.Current = Cursors.WaitCursor
         ' Without select permission the dialog closes instead of showing a message.
-        If f_Permiso("Seleccionar", 1401, g_strConexion).PermisoSelect = False Then
+        If f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion).PermisoSelect = False Then
             Me.Close()
         Else
             ' Every failed check leaves with Exit Function, which returns the Boolean default

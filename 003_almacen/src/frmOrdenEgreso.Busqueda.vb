@@ -9,7 +9,7 @@ Partial Public Class frmOrdenEgreso
         dgvContabilidad.RowCount = 0
         ' Without the 1403 "Seleccionar" permission the form closes before the order number is
         ' asked for, so nothing is read.
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -54,7 +54,7 @@ Partial Public Class frmOrdenEgreso
         ActDesObjeto(False)
         ' The permission is checked again after the search, so the form still closes if the right
         ' is gone.
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
             Me.Close()
         End If
 Error1:
@@ -138,7 +138,7 @@ Error1:
         ' The flag is set only at the end of Shown, so the permission is rechecked on reactivation
         ' and not on the first activation.
         If m_blnMostrado = True Then
-            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then
+            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -166,7 +166,7 @@ Error1:
 
     Private Sub frmOrdenEgreso_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'Forzando el permiso de lectura al usuario 
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized

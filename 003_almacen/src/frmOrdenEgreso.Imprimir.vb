@@ -95,7 +95,7 @@ Partial Public Class frmOrdenEgreso
 #End Region
 
     Private Sub tsmImprimirOrdenEgreso_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimirOrdenEgreso.Click, tsmOrdenEgreso.Click
-        If f_ActivarBarra(f_Permiso("Seleccionar", CStr(1403), g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
             Close()
             Exit Sub
         End If

@@ -114,7 +114,7 @@ L0:
   Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
     ' The permission check runs before validation. Without select permission the dialog closes and
     ' no report is built.
-    If SqlS.f_Permiso("Seleccionar", 1401, g_strConexion).PermisoSelect = False Then Me.Close() : Exit Sub
+    If SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion).PermisoSelect = False Then Me.Close() : Exit Sub
     ' A Boolean function that leaves through Exit Function returns False. So every failed check
     ' below stops the print, and only reaching Return True lets it continue.
     If f_blnDatosCorrectos() = False Then Exit Sub

@@ -6,7 +6,7 @@ Partial Public Class frmOrdenIngreso
 
    Private Sub tsmBuscar_Click(sender As Object, e As EventArgs) Handles tsmBuscar.Click
 
-      If f_ActivarBarra(f_Permiso("Seleccionar", 1402, g_strConexion)).PermisoSelect = False Then
+      If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoSelect = False Then
          Me.Close()
          Exit Sub
       End If
@@ -70,7 +70,7 @@ Partial Public Class frmOrdenIngreso
       ActDesObjeto(False)
       ' Permission 1402 is checked again after the search, and the form closes if it is no longer
       ' granted.
-      If f_ActivarBarra(f_Permiso("Seleccionar", 1402, g_strConexion)).PermisoSelect = False Then
+      If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoSelect = False Then
          Me.Close()
          Exit Sub
       End If
@@ -214,7 +214,7 @@ Error_ubicarEncabezado_Click:
       ' On the first activation m_blnMostrado is still False, so Shown performs the permission
       ' check instead.
       If m_blnMostrado Then
-         If f_ActivarBarra(f_Permiso("Seleccionar", CStr(1402), g_strConexion)).PermisoSelect = False Then
+         If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoSelect = False Then
             Me.Close()
          End If
       End If
@@ -232,7 +232,7 @@ Error_ubicarEncabezado_Click:
 
    Private Sub frmOrdenIngreso_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
-      If f_ActivarBarra(f_Permiso("Seleccionar", CStr(1402), g_strConexion)).PermisoSelect = False Then
+      If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoSelect = False Then
          Me.Close()
       End If
 

@@ -244,7 +244,7 @@ L0:
     End Sub
     Private Sub tsmOrdenIngreso_Click(sender As Object, e As EventArgs) Handles tsmImprimirOrdenIngreso.Click, tsmOrdenIngreso.Click
         ' Without select permission the whole form closes, not just the print action.
-        If f_ActivarBarra(f_Permiso("Seleccionar", 1402, g_strConexion)).PermisoSelect = False Then Me.Close() : Exit Sub
+        If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoSelect = False Then Me.Close() : Exit Sub
         On Error GoTo L0
         mdisysalmacen.Enabled = False
         Dim f As New frmReporteNet

@@ -242,7 +242,7 @@ Partial Public Class frmOrdenIngreso
             LimpiarObjetos()
             ' While editing, Cerrar cancels the edit and returns to browse mode. The form closes
             ' only if the user may not browse.
-            If Not f_ActivarBarra(f_Permiso("Seleccionar", 1402, g_strConexion)).PermisoSelect Then Me.Close()
+            If Not f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoSelect Then Me.Close()
         Else
             Me.Close()
         End If
@@ -250,7 +250,7 @@ Partial Public Class frmOrdenIngreso
 
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not f_ActivarBarra(f_Permiso("Insertar", 1402, g_strConexion)).PermisoInsert Then Exit Sub
+        If Not f_ActivarBarra(f_Permiso("Insertar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoInsert Then Exit Sub
         ' Cleared so that a "0" left by a previous save is not read as a failure by
         ' tsmGuardar_Click.
         ejecuta = " "
@@ -267,7 +267,7 @@ Partial Public Class frmOrdenIngreso
 
     Private Sub tsmmodificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         MsgBox("Recuerde que solo puede editar datos del Encabezado como tercerero fecha.", MsgBoxStyle.Information, "Importante")
-        If Not f_ActivarBarra(f_Permiso("Actualizar", 1402, g_strConexion)).PermisoUpdate Then Exit Sub
+        If Not f_ActivarBarra(f_Permiso("Actualizar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoUpdate Then Exit Sub
         ActDesObjeto(True)
         ' Marks the save as a change to an existing receipt rather than a new one.
         m_blnEditando = True
@@ -287,7 +287,7 @@ Partial Public Class frmOrdenIngreso
         On Error GoTo L0
         GuardarOrdenIngreso()
         ActDesObjeto(False)
-        If Not f_ActivarBarra(f_Permiso("Seleccionar", 1402, g_strConexion)).PermisoSelect Then Me.Close()
+        If Not f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoSelect Then Me.Close()
         ' "0" marks a save that did not complete, so the transaction is undone.
         If ejecuta = "0" Then DeshacerTransaccion(g_Transaccion)
         If ejecuta = "0" Then MsgBox("la Orden de ingreso no se guardo. verifique el consecutivo del comprobante contable en el modulo de contabilidad")

@@ -67,7 +67,7 @@ L0:
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         Cursor.Current = Cursors.WaitCursor
         ' Without select permission the dialog closes and no report is opened.
-        If SqlS.f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect Then
+        If SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion).PermisoSelect Then
             If f_blnDatosCorrectos() Then
                 Select Case LCase(m_strReporte)
                     Case LCase("Contrato Suministro")

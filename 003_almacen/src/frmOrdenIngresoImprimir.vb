@@ -173,7 +173,7 @@ L0:
     ''' </summary>
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-        If f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect = False Then
+        If f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion).PermisoSelect = False Then
             Me.Close()
         Else
             ' When the filters are invalid the dialog stays open, with the focus on the field to

@@ -102,7 +102,7 @@ Partial Public Class frmOrdenfabricacion
         ' The permission check here runs only after the first Shown, which makes its own check.
         ' Re-activating the form then re-checks permission 1403.
         If m_blnMostrado = True Then
-            If f_ActivarBarra(f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then
+            If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -131,7 +131,7 @@ Partial Public Class frmOrdenfabricacion
     End Sub
 
     Private Sub frmOrdenfabricacion_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        If f_ActivarBarra(f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then Me.Close()
+        If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub

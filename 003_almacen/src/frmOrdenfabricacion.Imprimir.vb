@@ -63,7 +63,7 @@ Partial Public Class frmOrdenfabricacion
     End Sub
 
     Private Sub tsmImprimirOrdenEgreso_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimirOrdenEgreso.Click, tsmOrdenEgreso.Click
-        If Not (f_ActivarBarra(SqlS.f_Permiso("Seleccionar", CStr(1403), g_strConexion)).PermisoSelect) Then
+        If Not (f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect) Then
             Me.Close()
             Exit Sub
         End If

@@ -186,7 +186,7 @@ Partial Public Class frmOrdenfabricacion
         If mskFechaEgreso.Enabled = True Then
             ActDesObjeto(False)
             LimpiarObjetos()
-            If f_ActivarBarra(f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then
+            If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
                 Me.Close()
             End If
         Else
@@ -287,7 +287,7 @@ Partial Public Class frmOrdenfabricacion
     ''' </summary>
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        If f_ActivarBarra(f_Permiso("Insertar", 1402, g_strConexion)).PermisoInsert = False Then
+        If f_ActivarBarra(f_Permiso("Insertar", mdlVariable.ORDEN_INGRESO, g_strConexion)).PermisoInsert = False Then
             Exit Sub
         End If
 
@@ -501,7 +501,7 @@ Partial Public Class frmOrdenfabricacion
 
         ActDesObjeto(False)
 
-        If f_ActivarBarra(f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
             Me.Close()
         End If
 
@@ -614,7 +614,7 @@ f:
         dgvDetalle.RowCount = 0
         dgvContabilidad.RowCount = 0
 
-        If f_ActivarBarra(f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -667,7 +667,7 @@ f:
 
         ' Permission 1403 is checked again after the lookup, and the form closes without select
         ' rights.
-        If f_ActivarBarra(f_Permiso("Seleccionar", 1403, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion)).PermisoSelect = False Then
             Me.Close()
         End If
 

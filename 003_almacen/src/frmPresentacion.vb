@@ -37,7 +37,7 @@ Public Class frmPresentacion
         ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Close()
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -167,17 +167,17 @@ L0:
     End Sub
 
     Sub frmPresentacion_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoInsert Then Exit Sub
         'Es nuevo registro
         g_blnEditando = False
         frmPresentacionRegistro.ShowDialog()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Dispose()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
@@ -185,7 +185,7 @@ L0:
         g_blnEditando = True
         Err.Clear() : On Error GoTo L0
         Dim dt As DataTable
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoUpdate Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoUpdate Then Exit Sub
         ' With an empty grid CurrentRow is Nothing, and the error goes to L0.
         If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
         ' Single quotes are doubled so the code stays inside the SQL literal.
@@ -202,7 +202,7 @@ L0:
             dtCerrar(dt)
             .ShowDialog()
         End With
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Dispose()
 L0:
         Call f_blnError()
     End Sub
@@ -210,7 +210,7 @@ L0:
 
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         Err.Clear() : On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoDelete Then Exit Sub
         If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", vbQuestion + vbYesNo + vbDefaultButton2, Me.Text) = vbNo Then Exit Sub
         ' The commit comes before the grid row is removed, so a failed delete leaves the row in
@@ -219,13 +219,13 @@ L0:
         ' Removes the row from the grid without reloading it from the database.
         dgvPresentacion.Rows.RemoveAt(dgvPresentacion.CurrentRow.Index)
         'Refrescar Permisos
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Close() : Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Close() : Exit Sub
 L0:
         If f_blnError() Then Call SqlS.DeshacerTransaccion(g_Transaccion)
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Close() : Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Close() : Exit Sub
         'Seleccionar e ir a la ventana de preparar impresión
         Err.Clear() : On Error GoTo L0 : mdisysalmacen.Enabled = False
         With frmReporteNet
@@ -256,7 +256,7 @@ L0: mdisysalmacen.Enabled = True : If f_blnError() Then Exit Sub
     End Sub
 
     Private Sub tsmRefrescar_Click(sender As Object, e As EventArgs) Handles tsmRefrescar.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then LlenarPresentacion() Else Exit Sub
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1406, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Dispose()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then LlenarPresentacion() Else Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoSelect Then Me.Dispose()
     End Sub
 End Class

@@ -68,7 +68,7 @@ Public Class frmRecalcularKardex
         ' The flag keeps that first pass from checking twice. Later reactivations check the
         ' permission again and close the form if it is lost.
         If m_blnMostrado = True Then
-            If f_Permiso("Seleccionar", 1410, g_strConexion, Me.dgvKardex,
+            If f_Permiso("Seleccionar", mdlVariable.RECALCULAR_KARDEX, g_strConexion, Me.dgvKardex,
                          ts, Me.tsmRegistro,
                          Me.dgvKardex).PermisoSelect = False Then
                 Me.Close()
@@ -162,7 +162,7 @@ Public Class frmRecalcularKardex
 
     Private Sub frmRecalcularKardex_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim clsPer As clsPermiso
-        clsPer = f_Permiso("Seleccionar", 1410, g_strConexion,
+        clsPer = f_Permiso("Seleccionar", mdlVariable.RECALCULAR_KARDEX, g_strConexion,
                        Me.dgvKardex)
         With clsPer
             clsPer = f_ActBarraGeneral(clsPer, ts, Me.tsmRegistro, Me.dgvKardex)
@@ -218,7 +218,7 @@ Public Class frmRecalcularKardex
     Private Sub tsmRecalcularKardex_Click(sender As Object, e As EventArgs) Handles tsmRecalcularKardex.Click
         Dim objPermisos As clsPermiso
         Dim strSQL As String
-        objPermisos = f_Permiso("actualizar", 1410, g_strConexion, Me.dgvKardex)
+        objPermisos = f_Permiso("actualizar", mdlVariable.RECALCULAR_KARDEX, g_strConexion, Me.dgvKardex)
         With objPermisos
             objPermisos = f_ActBarraGeneral(objPermisos, ts, Me.tsmRegistro, Me.dgvKardex)
             If objPermisos.PermisoSelect = False Then

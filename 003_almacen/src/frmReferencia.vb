@@ -19,7 +19,7 @@ Public Class frmReferencia
         ' frmReferencia_Shown. Later activations check again and close the form once select
         ' permission is gone.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
                 Me.Close()
                 Exit Sub
             End If
@@ -154,7 +154,7 @@ L0:
     End Sub
 
     Public Sub frmReferencia_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
             Me.Close()
         End If
         WindowState = FormWindowState.Maximized
@@ -162,7 +162,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoInsert Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoInsert Then
             Exit Sub
         End If
         ' False marks the dialog as adding. tsmModificar_Click sets True before editing.
@@ -170,7 +170,7 @@ L0:
         ' After the dialog closes, permissions are checked again, and the form is disposed if
         ' select is no longer allowed.
         frmReferenciaRegistro.ShowDialog()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
             Dispose()
         End If
     End Sub
@@ -181,7 +181,7 @@ L0:
         Dim dtDataTable As DataTable
 
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoUpdate Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoUpdate Then
             Exit Sub
         End If
         ' A row whose code is 0 is skipped. With no current row, this line raises an error, which
@@ -199,7 +199,7 @@ L0:
             dtCerrar(dtDataTable)
             .ShowDialog()
         End With
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
             Dispose()
         End If
 L0:
@@ -208,7 +208,7 @@ L0:
 
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoDelete Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoDelete Then
             Exit Sub
         End If
         If dgvReferencia.Item("cod_referencia", dgvReferencia.CurrentRow.Index).Value = 0 Then Exit Sub
@@ -225,7 +225,7 @@ L0:
         g_Transaccion.Commit()
         ' The row is removed locally instead of re-running the query.
         dgvReferencia.Rows.RemoveAt(dgvReferencia.CurrentRow.Index)
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -236,7 +236,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -275,12 +275,12 @@ L0:
     End Sub
 
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
             Exit Sub
         End If
 
         LlenarReferencia()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1416, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.REFERENCIA, g_strConexion, dgvReferencia), ts, tsmRegistro, dgvReferencia).PermisoSelect Then
             Dispose()
         End If
     End Sub

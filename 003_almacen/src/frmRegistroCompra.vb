@@ -88,7 +88,7 @@ Public Class frmRegistroCompra
         ' The first permission check is done in Shown. After that, it is repeated every time the
         ' form is reactivated.
         If m_blnMostrado Then
-            If Not SqlS.f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect Then
+            If Not SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -128,7 +128,7 @@ Public Class frmRegistroCompra
     Private Sub frmRegistroCompra_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         'Permiso
-        If Not (SqlS.f_Permiso("Seleccionar", 1404, g_strConexion).PermisoSelect) Then
+        If Not (SqlS.f_Permiso("Seleccionar", mdlVariable.ARTICULO, g_strConexion).PermisoSelect) Then
             Me.Close()
         End If
 

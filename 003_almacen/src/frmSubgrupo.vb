@@ -11,7 +11,7 @@ Public Class frmSubgrupo
         Dim dt As DataTable
         Dim Permiso As clsPermiso
         ''------------Permiso acceso--------------
-        Permiso = f_Permiso("Actualizar", 1412,
+        Permiso = f_Permiso("Actualizar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo, dgvSubgrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
         If Permiso.PermisoUpdate = False Then
@@ -28,7 +28,7 @@ Public Class frmSubgrupo
             .ShowDialog()
         End With
         ''----------Permiso acceso --------------- 
-        Permiso = f_Permiso("Seleccionar", 1412,
+        Permiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo, dgvSubgrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
         If Permiso.PermisoSelect = False Then
@@ -39,7 +39,7 @@ Public Class frmSubgrupo
     Private Sub tsmImprimir_Click(sender As Object, e As EventArgs) Handles tsmImprimir.Click
         Dim Permiso As clsPermiso
         ''------------Permiso acceso--------------
-        Permiso = f_Permiso("Seleccionar", 1412,
+        Permiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo, dgvSubgrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
         If Permiso.PermisoSelect = False Then
@@ -84,7 +84,7 @@ Err:    mdisysalmacen.Enabled = True
         Dim Permiso As clsPermiso
         ''------------Permiso acceso--------------
         If m_blnMostrado Then
-            Permiso = f_Permiso("Seleccionar", 1412,
+            Permiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
           g_strConexion, dgvGrupo, dgvSubgrupo)
             Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
             If Permiso.PermisoSelect = False Then
@@ -96,7 +96,7 @@ Err:    mdisysalmacen.Enabled = True
     Private Sub frmSubgrupo_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Dim Permiso As clsPermiso
         ''------------Permiso acceso--------------
-        Permiso = f_Permiso("Seleccionar", 1412,
+        Permiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo, dgvSubgrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
         If Permiso.PermisoSelect = False Then
@@ -209,7 +209,7 @@ Err:    mdisysalmacen.Enabled = True
         End If
 
         ''----------Permiso acceso --------------
-        Dim Permiso As clsPermiso = f_Permiso("Seleccionar", 1412,
+        Dim Permiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvGrupo)
         If Permiso.PermisoSelect = False Then
@@ -224,7 +224,7 @@ Err:    mdisysalmacen.Enabled = True
             Call LlenarSubgrupo(e.RowIndex)
         End If
         ''----------Permiso acceso --------------
-        Dim Permiso As clsPermiso = f_Permiso("Seleccionar", 1412,
+        Dim Permiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                              g_strConexion, dgvGrupo, dgvSubgrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
         If Permiso.PermisoSelect = False Then
@@ -242,7 +242,7 @@ Err:    mdisysalmacen.Enabled = True
             Exit Sub
         End If
         ''----------Permiso acceso --------------
-        Dim Permiso As clsPermiso = f_Permiso("delete", 1412,
+        Dim Permiso As clsPermiso = f_Permiso("delete", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvGrupo)
         If Permiso.PermisoDelete = False Then
@@ -254,7 +254,7 @@ Err:    mdisysalmacen.Enabled = True
         g_Transaccion.Commit()
         dgvSubgrupo.Rows.RemoveAt(m_intRow)
         ''----------Permiso acceso --------------
-        Permiso = f_Permiso("Seleccionar", 1412,
+        Permiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvGrupo)
         If Permiso.PermisoSelect = False Then
@@ -271,7 +271,7 @@ Err:    Dim strErrores As String = ""
         Dim dt As DataTable
 
         ''------------Permiso acceso--------------
-        Dim Permiso As clsPermiso = f_Permiso("Insertar", 1412,
+        Dim Permiso As clsPermiso = f_Permiso("Insertar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo, dgvSubgrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
         If Permiso.PermisoInsert = False Then
@@ -285,7 +285,7 @@ Err:    Dim strErrores As String = ""
             .ShowDialog()
         End With
         ''----------Permiso acceso --------------
-        Permiso = f_Permiso("Seleccionar", 1412,
+        Permiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo, dgvSubgrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvSubgrupo)
         If Permiso.PermisoSelect = False Then
@@ -312,7 +312,7 @@ Err:
         f_blnError(strErrores)
     End Sub
     Private Sub tsmRefrescar_Click(sender As Object, e As EventArgs) Handles tsmRefrescar.Click
-        Dim Permiso As clsPermiso = f_Permiso("Seleccionar", 1412,
+        Dim Permiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvGrupo)
         If Permiso.PermisoInsert = False Then
@@ -320,7 +320,7 @@ Err:
         End If
         Call LlenarGrupo()
         ''----------Permiso acceso --------------
-        Permiso = f_Permiso("Seleccionar", 1412,
+        Permiso = f_Permiso("Seleccionar", mdlVariable.SUBGRUPO,
                             g_strConexion, dgvGrupo)
         Permiso = f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvGrupo)
         If Permiso.PermisoSelect = False Then

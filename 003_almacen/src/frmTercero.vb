@@ -32,7 +32,7 @@ Public Class frmTercero
         ' On the first activation the permission check is left to Shown, and later activations
         ' recheck it.
         If m_blnMostrado = True Then
-            pm = f_Permiso("Seleccionar", 1405, g_strConexion, dgvTercero)
+            pm = f_Permiso("Seleccionar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
             pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
             If pm.PermisoSelect = False Then
                 Me.Close()
@@ -82,7 +82,7 @@ Public Class frmTercero
         Dim pm As clsPermiso
         On Error GoTo L0
         BuscarTercero()
-        pm = f_Permiso("Seleccionar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Seleccionar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoSelect = False Then
             Me.Dispose()
@@ -175,7 +175,7 @@ L0:
         tsb = ts.Items("tsbBuscar") : tsb.Checked = True : frmTercero_Resize(Me, New System.EventArgs)
         txtNit.Focus()
 
-        pm = f_Permiso("Seleccionar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Seleccionar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoSelect = False Then
             Me.Dispose()
@@ -227,14 +227,14 @@ L0:
     Public Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim pm As clsPermiso
 
-        pm = f_Permiso("Insertar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Insertar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoSelect = False Then Exit Sub
 
         g_blnEditando = False
         frmTerceroRegistro.ShowDialog()
 
-        pm = f_Permiso("Seleccionar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Seleccionar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoSelect = False Then
             Me.Close()
@@ -248,7 +248,7 @@ L0:
         ' An empty grid has no row to edit.
         If dgvTercero.RowCount = 0 Then Exit Sub
 
-        pm = f_Permiso("Actualizar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Actualizar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoUpdate = False Then Exit Sub
 
@@ -268,7 +268,7 @@ L0:
             .ShowDialog()
         End With
 
-        pm = f_Permiso("Seleccionar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Seleccionar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoUpdate = False Then
             Me.Close()
@@ -280,7 +280,7 @@ L0:
         Dim pm As clsPermiso
         Dim dt As DataTable
         On Error GoTo L0
-        pm = f_Permiso("Eliminar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Eliminar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoDelete = False Then Exit Sub
 
@@ -317,7 +317,7 @@ L0:
         ' unchanged.
         dgvTercero.Rows.RemoveAt(m_intRow)
 
-        pm = f_Permiso("Seleccionar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Seleccionar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoSelect = False Then
             Me.Close()
@@ -341,7 +341,7 @@ L0:
     Public Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim pm As clsPermiso
 
-        pm = f_Permiso("Seleccionar", 1405, g_strConexion, dgvTercero)
+        pm = f_Permiso("Seleccionar", mdlVariable.TERCERO, g_strConexion, dgvTercero)
         pm = f_ActBarraGeneral(pm, ts, tsmRegistro, dgvTercero)
         If pm.PermisoSelect = False Then Exit Sub
 

@@ -12,7 +12,7 @@ Public Class frmTipoEgreso
         ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado = True Then
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -129,7 +129,7 @@ L0:
     End Sub
 
     Public Sub frmTipoEgreso_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso).PermisoSelect = False Then
             Me.Close()
         End If
         WindowState = FormWindowState.Maximized
@@ -137,12 +137,12 @@ L0:
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim objPermiso As clsPermiso
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoInsert = False Then Exit Sub
 
         g_blnEditando = False
         frmTipoEgresoRegistro.ShowDialog()
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoSelect = False Then Me.Dispose()
     End Sub
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
@@ -151,7 +151,7 @@ L0:
         On Error GoTo L0
         Dim objPermiso As clsPermiso
         Dim dt As DataTable
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoSelect = False Then Exit Sub
         dt = SqlS.f_dtDataTable("SELECT * FROM alm_orden_egreso_tipo WHERE cod_tipo_egreso ='" & Replace(Convert.ToString(dgvTipoEgreso.Item("cod_tipo_egreso", dgvTipoEgreso.CurrentRow.Index).Value), "'", "''") & "'", g_strConexion)
         With frmTipoEgresoRegistro
@@ -182,7 +182,7 @@ L0:
 
             .ShowDialog()
         End With
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoSelect = False Then Me.Dispose()
 L0:
         f_blnError("")
@@ -190,7 +190,7 @@ L0:
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         Dim objPermiso As clsPermiso
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoSelect = False Then Exit Sub
 
         If dgvTipoEgreso.Item("Nom_Tipo_Egreso", dgvTipoEgreso.CurrentRow.Index).Value = "REMISION" Then
@@ -230,7 +230,7 @@ L0:
         g_Transaccion.Commit()
         dgvTipoEgreso.Rows.RemoveAt(dgvTipoEgreso.CurrentRow.Index)
 
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoSelect = False Then Me.Close() : Exit Sub
 L0:
         If f_blnError("") = True Then
@@ -239,7 +239,7 @@ L0:
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim objPermiso As clsPermiso
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoSelect = False Then Me.Close() : Exit Sub
         On Error GoTo L0
         mdisysalmacen.Enabled = False
@@ -270,10 +270,10 @@ L0:
     End Sub
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         Dim objPermiso As clsPermiso
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoInsert = False Then Exit Sub
         LlenarTipoEgreso()
-        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1409, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
+        objPermiso = SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_EGRESO, g_strConexion, dgvTipoEgreso), ts, tsmRegistro, dgvTipoEgreso)
         If objPermiso.PermisoSelect = False Then Me.Dispose()
     End Sub
 

@@ -20,7 +20,7 @@ Public Class frmTipoIngreso
         ' m_blnMostrado is set only at the end of Shown, so on the first activation the permission
         ' check is left to Shown.
         If m_blnMostrado = True Then
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -136,7 +136,7 @@ L0:
     Sub frmTipoIngreso_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Closes before maximizing if the user cannot select; otherwise marks the form as shown so
         ' Activated starts checking.
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Me.Close()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
@@ -144,13 +144,13 @@ L0:
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
         'Control de permisos sobre el datagridview
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoInsert = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoInsert = False Then Exit Sub
         ' The edit flag is set before the dialog opens; tsmModificar_Click sets it True.
         g_blnEditando = False
         frmTipoIngresoRegistro.ShowDialog()
         ' Permissions are read again after the dialog closes, and the form goes away if select was
         ' lost.
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Me.Dispose()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Me.Dispose()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
@@ -158,7 +158,7 @@ L0:
         'Validar permisos
         On Error GoTo L0
         Dim dt As DataTable
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoUpdate = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoUpdate = False Then
             Exit Sub
         End If
 
@@ -198,7 +198,7 @@ L0:
             .ShowDialog()
         End With
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
             Me.Dispose()
         End If
         Exit Sub
@@ -210,7 +210,7 @@ L0:
 
         'Eliminar registro
         On Error GoTo L0
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoDelete = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoDelete = False Then
             Exit Sub
         End If
         ' Code 0 is never deleted.
@@ -237,7 +237,7 @@ L0:
         g_Transaccion.Commit()
         ' The row is removed from the grid instead of reloading the list.
         dgvTipoIngreso.Rows.RemoveAt(dgvTipoIngreso.CurrentRow.Index)
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
             Me.Close()
         End If
         Exit Sub
@@ -246,7 +246,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then
             Me.Close()
         Else
             On Error GoTo L0
@@ -291,10 +291,10 @@ L0:
 
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         'control permisos 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Exit Sub
 
         Call LlenarTipoIngreso()
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1408, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Me.Dispose()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.TIPO_INGRESO, g_strConexion, dgvTipoIngreso), ts, tsmRegistro, dgvTipoIngreso).PermisoSelect = False Then Me.Dispose()
     End Sub
 
     Private Sub dgvTipoIngreso_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTipoIngreso.CellContentClick

@@ -22,7 +22,7 @@ Public Class frmUnidadMedida
         VisibleMenu()
         '*Controles de acceso si ya esta mostrado el formulario
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Close()
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -173,7 +173,7 @@ L0:
     End Sub
 
     Public Sub frmUnidadMedida_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Close()
 
         Me.WindowState = FormWindowState.Maximized
         'Indicamos que ya se Mostró el formulario
@@ -181,7 +181,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoInsert Then Exit Sub
 
         ' g_blnEditando is False here and True in tsmModificar_Click. The same register form
         ' serves both cases.
@@ -189,7 +189,7 @@ L0:
         frmUnidadMedidaRegistro.ShowDialog()
 
         ' The check is repeated after the dialog closes. If it fails, this form is disposed.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Dispose()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
@@ -200,7 +200,7 @@ L0:
         Dim dtUnidadMedida As DataTable
         Dim frm As frmUnidadMedidaRegistro
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoUpdate Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoUpdate Then Exit Sub
         ' A row whose code equals 0 is not opened for editing.
         If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
 
@@ -228,7 +228,7 @@ L0:
 
         frm = Nothing
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Dispose()
 
 L0:
         pg.f_blnError()
@@ -237,7 +237,7 @@ L0:
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoDelete Then Exit Sub
 
         If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, Me.Text) = _
@@ -253,7 +253,7 @@ L0:
         ' first.
         dgvUnidadMedida.Rows.RemoveAt(dgvUnidadMedida.CurrentRow.Index)
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Close() : Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Close() : Exit Sub
 
 L0:
         ' L0 is also reached after a successful delete. The rollback runs only when pg.f_blnError
@@ -266,7 +266,7 @@ L0:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim frm As frmReporteNet
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Close() : Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoSelect Then Me.Close() : Exit Sub
 
         On Error GoTo L0
         ' L0 is reached after success and after an error alike, so the main window is always
@@ -309,10 +309,10 @@ L0:
     End Sub
 
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, Me.dgvUnidadMedida), ts, tsmRegistro, Me.dgvUnidadMedida).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, Me.dgvUnidadMedida), ts, tsmRegistro, Me.dgvUnidadMedida).PermisoSelect Then Exit Sub
 
         LlenarUnidadMedida()
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1407, g_strConexion, Me.dgvUnidadMedida), ts, tsmRegistro, Me.dgvUnidadMedida).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, Me.dgvUnidadMedida), ts, tsmRegistro, Me.dgvUnidadMedida).PermisoSelect Then Me.Dispose()
     End Sub
 End Class

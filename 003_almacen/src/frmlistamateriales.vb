@@ -51,7 +51,7 @@ Public Class frmlistamateriales
         ' The first permission check happens in Shown. After that, every return to this form
         ' checks the permission again and closes the form if it was withdrawn.
         If m_blnMostrado = True Then
-            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then Me.Close()
+            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then Me.Close()
         End If
     End Sub
 
@@ -183,7 +183,7 @@ Public Class frmlistamateriales
     End Sub
 
     Public Sub frmlistamateriales_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then Me.Close()
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then Me.Close()
 
         ' m_blnMostrado is set only after the first check, so Activated does not repeat the check
         ' during the first showing.
@@ -195,7 +195,7 @@ Public Class frmlistamateriales
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' Permission 1401 guards every action on this screen. An allowed "Insertar" already
         ' enables and clears the fields, so the date is filled after that clearing.
-        If f_ActivarBarra(SqlS.f_Permiso("Insertar", 1401, g_strConexion)).PermisoInsert = False Then Exit Sub
+        If f_ActivarBarra(SqlS.f_Permiso("Insertar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoInsert = False Then Exit Sub
         ' False makes Guardar insert a new header instead of updating one.
         m_blnEditando = False
         mskFecha.Text = Format(Now, "dd/MM/yyyy")
@@ -311,7 +311,7 @@ Public Class frmlistamateriales
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
-        If f_ActivarBarra(SqlS.f_Permiso("Actualizar", 1401, g_strConexion)).PermisoUpdate = False Then Exit Sub
+        If f_ActivarBarra(SqlS.f_Permiso("Actualizar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoUpdate = False Then Exit Sub
 
         ' True makes Guardar update the header and replace its lines.
         m_blnEditando = True
@@ -323,7 +323,7 @@ Public Class frmlistamateriales
     End Sub
 
     Private Sub tsmBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -343,7 +343,7 @@ Public Class frmlistamateriales
             End If
         End If
         ' Refreshes the menu so Print and Modify follow whether a product is now loaded.
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
             Me.Close()
         End If
 
@@ -356,7 +356,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
 
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -417,7 +417,7 @@ L0:
             ActDesObjeto(False)
             LimpiarObjetos()
 
-            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then Me.Close()
+            If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then Me.Close()
         Else
             Me.Close()
         End If
@@ -452,7 +452,7 @@ L0:
         ' Print and Modify again.
         ActDesObjeto(False)
 
-        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", 1401, g_strConexion)).PermisoSelect = False Then Me.Close()
+        If f_ActivarBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion)).PermisoSelect = False Then Me.Close()
 
 L0:
         Dim strerror As String = ""

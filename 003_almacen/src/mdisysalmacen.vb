@@ -259,25 +259,25 @@ Public Class mdisysalmacen
     Private Sub tsmReporteOrdenCompra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmReporteOrdenCompra.Click
         ' If permission is denied, the handler returns with no message. Report screens open
         ' modally rather than as MDI children.
-        If Not f_Permiso("Seleccionar", 1401, g_strConexion).PermisoSelect Then Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_COMPRA, g_strConexion).PermisoSelect Then Exit Sub
 
         frmOrdenCompraImprimir.ShowDialog()
     End Sub
 
     Private Sub tsmReporteOrdenIngreso_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmReporteOrdenIngreso.Click
-        If Not f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect Then Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion).PermisoSelect Then Exit Sub
 
         frmOrdenIngresoImprimir.ShowDialog()
 
     End Sub
 
     Private Sub tsmReporteOrdenEgreso_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmReporteOrdenEgreso.Click
-        If Not f_Permiso("Seleccionar", 1403, g_strConexion).PermisoSelect Then Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion).PermisoSelect Then Exit Sub
 
         frmOrdenEgresoImprimir.ShowDialog()
     End Sub
     Private Sub tsmReporteContratoSuministro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmReporteContratoSuministro.Click
-        If Not f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect Then Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion).PermisoSelect Then Exit Sub
         frmOrdenIngresoContratoImprimir.ShowDialog()
     End Sub
 
@@ -340,7 +340,7 @@ Public Class mdisysalmacen
     End Sub
 
     Private Sub OrdenEgresoActualizar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrdenEgresoActualizar.Click
-        If Not f_Permiso("Actualizar", 1403, g_strConexion).PermisoUpdate Then Exit Sub
+        If Not f_Permiso("Actualizar", mdlVariable.ORDEN_EGRESO, g_strConexion).PermisoUpdate Then Exit Sub
 
         frmOrdenEgresoActualizar.ShowDialog()
     End Sub
@@ -367,16 +367,16 @@ Public Class mdisysalmacen
 
     Private Sub Existencia_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Existencia.Click
         ' The stock reports need select permission on both 1402 and 1403.
-        If Not f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect Then Exit Sub
-        If Not f_Permiso("Seleccionar", 1403, g_strConexion).PermisoSelect Then Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion).PermisoSelect Then Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion).PermisoSelect Then Exit Sub
 
         frmExistenciaImprimir.ShowDialog()
 
     End Sub
 
     Private Sub ExistenciaGrupoSubgrupo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExistenciaGrupoSubgrupo.Click
-        If Not f_Permiso("Seleccionar", 1402, g_strConexion).PermisoSelect Then Exit Sub
-        If Not f_Permiso("Seleccionar", 1403, g_strConexion).PermisoSelect Then Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_INGRESO, g_strConexion).PermisoSelect Then Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.ORDEN_EGRESO, g_strConexion).PermisoSelect Then Exit Sub
 
         frmExistenciaGrupoImprimir.ShowDialog()
     End Sub
@@ -400,20 +400,20 @@ Public Class mdisysalmacen
 
     Private Sub ActualizarCodigoArticulo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizarCodigoArticulo.Click
         ' All three code-update dialogs are guarded by the same update permission, 1404.
-        If Not f_Permiso("Actualizar", 1404, g_strConexion).PermisoUpdate Then Exit Sub
+        If Not f_Permiso("Actualizar", mdlVariable.ARTICULO, g_strConexion).PermisoUpdate Then Exit Sub
 
         frmArticuloActualizarCodigo.ShowDialog()
 
     End Sub
 
     Private Sub ActualizarCodigoSubgrupo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizarCodigoSubgrupo.Click
-        If Not f_Permiso("Actualizar", 1404, g_strConexion).PermisoUpdate Then Exit Sub
+        If Not f_Permiso("Actualizar", mdlVariable.ARTICULO, g_strConexion).PermisoUpdate Then Exit Sub
 
         frmSubgrupoActualizarCodigo.ShowDialog()
     End Sub
 
     Private Sub ActualizarCodigosGrupo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizarCodigosGrupo.Click
-        If Not f_Permiso("Actualizar", 1404, g_strConexion).PermisoUpdate Then Exit Sub
+        If Not f_Permiso("Actualizar", mdlVariable.ARTICULO, g_strConexion).PermisoUpdate Then Exit Sub
 
         frmGrupoActualizarCodigo.ShowDialog()
 
