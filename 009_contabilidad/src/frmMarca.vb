@@ -15,7 +15,7 @@ Public Class frmMarca
         ts.Visible = True
         VisibleMenu()
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Close()
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -116,23 +116,23 @@ L0:     pg.f_blnError("")
     End Sub
 
     Public Sub frmMarca_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoInsert Then Exit Sub
         g_blnEditando = False
         frmMarcaRegistro.ShowDialog()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         Dim dtm As DataTable
         g_blnEditando = True
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoUpdate Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoUpdate Then Exit Sub
         If dgvMarca.Item("cod_tipo", dgvMarca.CurrentRow.Index).Value = 0 Then Exit Sub
         dtm = SqlS.f_dtDataTable("SELECT * FROM con_tipo_niif WHERE cod_tipo ='" & dgvMarca.Item("cod_tipo", dgvMarca.CurrentRow.Index).Value & "'", g_strConexion)
         With frmMarcaRegistro
@@ -144,14 +144,14 @@ L0:     pg.f_blnError("")
             pg.dtCerrar(dtm)
             .ShowDialog()
         End With
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
 L0:     pg.f_blnError("")
     End Sub
 
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         Dim intResp As Integer
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoDelete Then Exit Sub
         If dgvMarca.Item("cod_tipo", dgvMarca.CurrentRow.Index).Value = 0 Then Exit Sub
         intResp = MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, Me.Text)
         If intResp = vbNo Then Exit Sub
@@ -159,7 +159,7 @@ L0:     pg.f_blnError("")
         SqlS.f_intSQL("DELETE FROM con_tipo_niif WHERE cod_tipo = '" & dgvMarca.Item("cod_tipo", dgvMarca.CurrentRow.Index).Value & "'", cn, g_Transaccion)
         g_Transaccion.Commit()
         dgvMarca.Rows.RemoveAt(dgvMarca.CurrentRow.Index)
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -167,7 +167,7 @@ L0:     If pg.f_blnError("") Then SqlS.DeshacerTransaccion(g_Transaccion)
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then
             Me.Close()
         Else
             m_strSQL = "SELECT cod_tipo as cod_marca, nom_tipo as nom_marca FROM con_tipo_niif ORDER BY cod_marca, nom_marca"
@@ -201,9 +201,9 @@ L0:         mdiContabilidad.Enabled = True
     End Sub
 
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Exit Sub
         LlenarMarca()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvMarca), ts, tsmRegistro, dgvMarca).PermisoSelect Then Me.Dispose()
     End Sub
 
 End Class

@@ -39,7 +39,7 @@ Public Class frmMovContabilidad
         If m_blnMostrado Then
             'actualiza permisos del formulario
             Dim oPermiso As clsPermiso
-            oPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+            oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
             If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
                 Me.Close()
             End If
@@ -323,7 +323,7 @@ Public Class frmMovContabilidad
 
         'Actualiza permisos de barra y verifica permisos del registro activo
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Close()
         End If
@@ -363,7 +363,7 @@ EventError:
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
         'Actualiza permisos de barra y verifica permisos del registro activo
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Close()
         End If
@@ -384,7 +384,7 @@ Handles tsmModificar.Click
 
         'Actualiza permisos de barra y verifica permisos del registro activo
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("modificar", 1104, g_strConexion, dgvMovimiento)
+        oPermiso = SqlS.f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoUpdate Then
             Exit Sub
         End If
@@ -479,7 +479,7 @@ Handles tsmModificar.Click
             End If
         End With
         'Actualiza permisos de barra y verifica permisos del registro activo
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Dispose()
         End If
@@ -624,7 +624,7 @@ EventError:
 
         'Actualiza permisos de barra y verifica permisos del registro activo
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Insertar", 1104, g_strConexion, dgvMovimiento)
+        oPermiso = SqlS.f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoInsert Then
             Exit Sub
         End If
@@ -643,7 +643,7 @@ EventError:
             If frmMovimientoContabilidadRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then
                 BuscarComprobante()
             End If
-            oPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+            oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
             If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
                 Dispose()
             End If
@@ -663,7 +663,7 @@ EventError:
 
         'Actualiza permisos de barra y verifica permisos del registro activo
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Exit Sub
         End If
@@ -816,7 +816,7 @@ EventError:
 
         'Actualiza permisos de barra y verifica permisos del registro activo
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("delete", 1104, g_strConexion, dgvMovimiento)
+        oPermiso = SqlS.f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoDelete Then
             Exit Sub
         End If
@@ -947,7 +947,7 @@ EventError:
         btnBuscar_Click(btnBuscar, New EventArgs)
 
         'Actualiza permisos de barra y verifica permisos del registro activo
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Exit Sub
         End If

@@ -24,7 +24,7 @@ Public Class frmMovContabilidadDiario
         ' m_blnMostrado is set only at the end of frm_Shown, which does its own permission check.
         ' So this repeat check applies only to later activations.
         If m_blnMostrado Then
-            Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, {dgvMovimiento})
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento})
             With Permiso
                 If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect = False Then
                     Me.Close()
@@ -229,7 +229,7 @@ Public Class frmMovContabilidadDiario
         ' new result, including when date validation stops the search.
         dgv.RowCount = 0 : dgv1.RowCount = 0
         Call BuscarComprobante()
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, {dgvMovimiento})
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect = False Then
                 Me.Close()
@@ -250,7 +250,7 @@ ErrHandler:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, {dgvMovimiento})
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect = False Then
                 Me.Close()
@@ -264,7 +264,7 @@ ErrHandler:
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmModificar.Click
         Dim dtEncabezado As DataTable = Nothing
         On Error GoTo ErrHandler
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("modificar", 1104, g_strConexion, {dgvMovimiento})
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoUpdate = False Then Exit Sub
         End With
@@ -324,7 +324,7 @@ ErrHandler:
         End With
         ' Permissions are read again after the modal dialog closes, and the toolbar and menu are
         ' refreshed from them. Without select permission the form is disposed.
-        Permiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, {dgvMovimiento})
+        Permiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect = False Then Me.Dispose()
         End With
@@ -418,7 +418,7 @@ ErrHandler:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("Insertar", 1104, g_strConexion, {dgvMovimiento})
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoInsert = False Then Exit Sub
         End With
@@ -428,14 +428,14 @@ ErrHandler:
         If frmMovimientoContabilidadDiarioRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then
             Call BuscarComprobante()
         End If
-        Permiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, {dgvMovimiento})
+        Permiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect = False Then Me.Dispose()
         End With
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, {dgvMovimiento})
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect = False Then Exit Sub
         End With
@@ -487,7 +487,7 @@ ErrHandler:
 
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmEliminar.Click
         'Borra el comprobante seleccionado si no hace parte de una factura
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("delete", 1104, g_strConexion, {dgvMovimiento, dgv})
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento, dgv})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoDelete = False Then Exit Sub
         End With
@@ -529,7 +529,7 @@ ErrHandler:
         End With
 
         Call btnBuscar_Click(btnBuscar, New System.EventArgs)
-        Permiso = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, {dgvMovimiento, dgv})
+        Permiso = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, {dgvMovimiento, dgv})
         With Permiso
             If SqlS.f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvMovimiento).PermisoSelect = False Then
                 Me.Close()

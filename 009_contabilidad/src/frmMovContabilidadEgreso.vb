@@ -20,7 +20,7 @@ Public Class frmMovContabilidadEgreso
         ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado Then
-            clsP = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+            clsP = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
             If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
                 Me.Close()
             End If
@@ -271,7 +271,7 @@ Public Class frmMovContabilidadEgreso
         dgv.RowCount = 0
         dgv1.RowCount = 0
         BuscarComprobante()
-        clsP = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Close()
         End If
@@ -296,7 +296,7 @@ HE:
     ''' </summary>
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim clsP As clsPermiso
-        clsP = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Close()
         End If
@@ -314,7 +314,7 @@ HE:
         Dim clsP As clsPermiso
         Dim dtb As DataTable
         On Error GoTo HE
-        clsP = SqlS.f_Permiso("modificar", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoUpdate Then Exit Sub
         dtb = SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE cod_tmc ='CCA' " & _
             " AND " & If(g_strTipoServidor = "FIREBIRDSQL", "extract (YEAR from FEC_ENC)", "YEAR(FEC_ENC)") & "=" & g_intAñoActual, g_strConexion)
@@ -388,7 +388,7 @@ HE:
         End With
         ' Permissions are checked again after the dialog closes; without select permission the
         ' form is disposed.
-        clsP = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Dispose()
         End If
@@ -522,7 +522,7 @@ HE:
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim dtt As DataTable
         Dim clsP As clsPermiso
-        clsP = SqlS.f_Permiso("Insertar", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoInsert Then Exit Sub
         dtt = SqlS.f_dtDataTable("SELECT * FROM view_con_encabezado_detalle WHERE cod_tmc ='CCA' " & _
             " AND " & If(g_strTipoServidor = "FIREBIRDSQL", "extract (YEAR from FEC_ENC)", "YEAR(FEC_ENC)") & "=" & g_intAñoActual, g_strConexion)
@@ -537,7 +537,7 @@ HE:
         Else
             MsgBox("Ya existe un comprobante de cierre para el periodo. ", vbInformation, g_strApp)
         End If
-        clsP = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Dispose()
         End If
@@ -545,7 +545,7 @@ HE:
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim clsP As clsPermiso
-        clsP = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Exit Sub
         End If
@@ -632,7 +632,7 @@ HE:
         Dim dt1 As DataTable
         Dim clsP As clsPermiso
 
-        clsP = SqlS.f_Permiso("delete", 1104, g_strConexion, dgvMovimiento, dgv)
+        clsP = SqlS.f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento, dgv)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoDelete Then Exit Sub
 
         On Error GoTo HE
@@ -645,7 +645,7 @@ HE:
             Exit Sub
         End If
 
-        clsP = SqlS.f_Permiso("delete", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoDelete Then Exit Sub
 
         If MsgBox("Desea eliminar el registro seleccionado?", vbYesNo + vbQuestion + vbDefaultButton2, g_strApp) = vbNo Then Exit Sub
@@ -693,7 +693,7 @@ HE:
         ' Reruns the search so the deleted voucher disappears and the last remaining row becomes
         ' current.
         Call btnBuscar_Click(btnBuscar, New System.EventArgs)
-        clsP = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        clsP = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         If Not SqlS.f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Exit Sub
 ' Reached on success as well as on error.
 HE:

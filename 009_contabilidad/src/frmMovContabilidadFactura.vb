@@ -21,7 +21,7 @@ Public Class frmMovContabilidadFactura
         ' m_blnMostrado is set in Shown, which already checks permission. Activated fires before
         ' Shown the first time, so the flag makes only later activations re-check.
         If Me.m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -214,7 +214,7 @@ Public Class frmMovContabilidadFactura
 
         Call BuscarComprobante()
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
             Me.Close()
         End If
 L0:
@@ -230,7 +230,7 @@ L0:
         Call ActivarObjetos()
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
             Me.Close()
         End If
 
@@ -240,7 +240,7 @@ L0:
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         Dim dtbMovimiento As DataTable = Nothing
         On Error GoTo L0
-        If Not f_ActBarraGeneral(f_Permiso("modificar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoUpdate Then
+        If Not f_ActBarraGeneral(f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoUpdate Then
             Exit Sub
         ElseIf Not f_dblPeriodoCerrado(Me.dgvMovimiento.Item("fec_enc", Me.dgvMovimiento.CurrentRow.Index).Value, 0) Then
             Exit Sub
@@ -309,7 +309,7 @@ L0:
 
             End With
 
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
                 Me.Dispose()
             End If
         End If
@@ -420,7 +420,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoInsert Then
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoInsert Then
             Exit Sub
         Else
             g_blnEditando = False
@@ -432,14 +432,14 @@ L0:
                 End If
 
             End With
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
                 Me.Dispose()
             End If
         End If
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
             Exit Sub
         End If
 
@@ -502,14 +502,14 @@ L0:
         Dim dtbCartera As DataTable
         Dim dtbDetalle As DataTable
         Dim strTipoMovimiento As String
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1104, g_strConexion, Me.dgvMovimiento, Me.dgv), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoDelete Then
+        If Not f_ActBarraGeneral(f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento, Me.dgv), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoDelete Then
             Exit Sub
         End If
         On Error GoTo L0
         If Me.dgvMovimiento.RowCount = 0 Then
             Exit Sub
         End If
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoDelete Then
+        If Not f_ActBarraGeneral(f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoDelete Then
             Exit Sub
         End If
         If Not f_dblPeriodoCerrado(Me.dgvMovimiento.Item("fec_enc", Me.dgvMovimiento.CurrentRow.Index).Value, 0) Then
@@ -593,7 +593,7 @@ L0:
         ' deleted voucher.
         g_Tran.Commit()
         Call btnBuscar_Click(btnBuscar, New System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, Me.dgvMovimiento), ts, Me.tsmRegistro, Me.dgvMovimiento).PermisoSelect Then
             Exit Sub
         End If
 L0:

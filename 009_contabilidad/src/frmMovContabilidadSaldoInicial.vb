@@ -44,7 +44,7 @@ Public Class frmMovContabilidadSaldoInicial
         ts.Visible = True
         VisibleMenu()
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -255,8 +255,8 @@ Public Class frmMovContabilidadSaldoInicial
 
         ' Permissions are re-read after every search, and the form closes if select rights are
         ' gone.
-        f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
-        If f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento).PermisoSelect = False Then
+        f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        If f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -292,7 +292,7 @@ SubError:
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Me.Shown
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Me.Close()
 
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -305,8 +305,8 @@ SubError:
     ''' </summary>
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo SubError
-        If Not f_Permiso("modificar", 1104, g_strConexion, dgvMovimiento).PermisoUpdate Then
-            f_ActBarraGeneral(f_Permiso("Modificar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        If Not f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento).PermisoUpdate Then
+            f_ActBarraGeneral(f_Permiso("Modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             Exit Sub
         End If
         g_blnEditando = True
@@ -359,8 +359,8 @@ SubError:
             End If
 
         End With
-        f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
-        If Not f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento).PermisoSelect Then
+        f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        If Not f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento).PermisoSelect Then
             Me.Dispose()
             Exit Sub
         End If
@@ -476,7 +476,7 @@ SubError:
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim dtbD As DataTable
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoInsert Then
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoInsert Then
             Exit Sub
         End If
         ' Only one opening-balance entry may exist. Any header with cod_tmc 'SIN', in any year,
@@ -493,13 +493,13 @@ SubError:
         If frmMovimientoContabilidadSaldoInicialRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then
             BuscarComprobante()
         End If
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Me.Dispose()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Me.Dispose()
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) _
     Handles tsmImprimir.Click
-        f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
-        If Not f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento).PermisoSelect Then Exit Sub
+        f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        If Not f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento).PermisoSelect Then Exit Sub
         On Error GoTo SubError
         With frmReporteNet
             Cursor.Current = Cursors.WaitCursor
@@ -570,8 +570,8 @@ SubError:
 
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmEliminar.Click
         Dim dtbD As DataTable
-        If Not f_Permiso("delete", 1104, g_strConexion, dgvMovimiento, dgv).PermisoDelete Then
-            f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        If Not f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento, dgv).PermisoDelete Then
+            f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             Exit Sub
         End If
         On Error GoTo SubError
@@ -625,8 +625,8 @@ SubError:
         ' Reloads the header list, which also clears the detail grids and re-checks permissions.
         btnBuscar_Click(btnBuscar, New EventArgs)
 
-        f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
-        If f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento, dgv).PermisoSelect = False Then
+        f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
+        If f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento, dgv).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

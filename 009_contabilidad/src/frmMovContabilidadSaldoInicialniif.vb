@@ -31,7 +31,7 @@ Public Class frmMovContabilidadSaldoInicialniif
         ' m_blnMostrado is set only in frm_Shown, which runs its own permission check, so this
         ' check covers later re-activations only.
         If m_blnMostrado Then
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
                 If Not .PermisoSelect Then
                     Me.Close()
                     Exit Sub
@@ -242,7 +242,7 @@ Public Class frmMovContabilidadSaldoInicialniif
             .RowCount = 0
         End With
         BuscarComprobante()
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoSelect Then
                 Me.Close()
             End If
@@ -271,7 +271,7 @@ CatchError:
     ''' done.
     ''' </summary>
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoSelect Then Me.Close()
         End With
         Me.WindowState = FormWindowState.Maximized
@@ -286,7 +286,7 @@ CatchError:
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo CatchError
         Dim dtTemporal As DataTable
-        With f_ActBarraGeneral(f_Permiso("modificar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        With f_ActBarraGeneral(f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoUpdate Then Exit Sub
         End With
 
@@ -338,7 +338,7 @@ CatchError:
             End If
         End With
 
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoSelect Then Me.Dispose()
         End With
 CatchError:
@@ -453,7 +453,7 @@ CatchError:
     ''' </summary>
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim dtTemporal As DataTable
-        With f_ActBarraGeneral(f_Permiso("Insertar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        With f_ActBarraGeneral(f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoInsert Then Exit Sub
         End With
         dtTemporal = f_dtDataTable("SELECT * FROM con_encabezado_movimiento_sal_ini WHERE cod_tmc ='NIF' ", g_strConexion)
@@ -468,7 +468,7 @@ CatchError:
                 BuscarComprobante()
             End If
 
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
                 If Not .PermisoSelect Then Me.Dispose()
             End With
         End If
@@ -479,7 +479,7 @@ CatchError:
     ''' CON_IMPRIMIR_MOVIMIENTO table.
     ''' </summary>
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmImprimir.Click
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoSelect Then Exit Sub
         End With
 
@@ -557,7 +557,7 @@ CatchError:
     ''' </summary>
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmEliminar.Click
         Dim dtTemporal As DataTable
-        With f_ActBarraGeneral(f_Permiso("delete", 1104, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
+        With f_ActBarraGeneral(f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoDelete Then Exit Sub
         End With
         On Error GoTo CatchError
@@ -594,7 +594,7 @@ CatchError:
         ' Refreshes the list and clears the detail grids after the commit.
         btnBuscar_Click(btnBuscar, New System.EventArgs)
 
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoSelect Then Me.Close() : Exit Sub
         End With
 CatchError:

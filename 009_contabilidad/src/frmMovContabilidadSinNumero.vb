@@ -23,7 +23,7 @@ Public Class frmMovContabilidadSinNumero
         VisibleMenu()
         ' Permissions are checked here only after Shown has run its own check.
         If m_blnMostrado Then
-            objPer = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+            objPer = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
             With SqlS.f_ActBarraGeneral(objPer, ts, tsmRegistro, dgvMovimiento)
                 If .PermisoSelect = False Then Me.Close()
             End With
@@ -238,7 +238,7 @@ Public Class frmMovContabilidadSinNumero
         On Error GoTo wcError
         Dim objPer As clsPermiso
         Call BuscarComprobante()
-        objPer = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        objPer = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         With SqlS.f_ActBarraGeneral(objPer, ts, tsmRegistro, dgvMovimiento)
             If .PermisoSelect = False Then Me.Close()
         End With
@@ -267,7 +267,7 @@ wcError:
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim objPer As clsPermiso
 
-        objPer = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        objPer = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         With SqlS.f_ActBarraGeneral(objPer, ts, tsmRegistro, dgvMovimiento)
             If .PermisoSelect = False Then Me.Close()
         End With
@@ -283,7 +283,7 @@ wcError:
         On Error GoTo wcError
         Dim tpla As DataTable
         Dim objPer As clsPermiso
-        objPer = SqlS.f_Permiso("modificar", 1104, g_strConexion, dgvMovimiento)
+        objPer = SqlS.f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         With SqlS.f_ActBarraGeneral(objPer, ts, tsmRegistro, dgvMovimiento)
             If .PermisoUpdate = False Then
                 Exit Sub
@@ -477,7 +477,7 @@ wcError:
     ''' </summary>
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim objPer As clsPermiso
-        objPer = SqlS.f_Permiso("Insertar", 1104, g_strConexion, dgvMovimiento)
+        objPer = SqlS.f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         With SqlS.f_ActBarraGeneral(objPer, ts, tsmRegistro, dgvMovimiento)
             If .PermisoInsert = False Then Exit Sub
         End With
@@ -486,7 +486,7 @@ wcError:
         frmMovimientoContabilidadRegistro.Tag = Me.Tag
         frmMovimientoContabilidadRegistro.Text = Me.Text
         frmMovimientoContabilidadRegistro.ShowDialog()
-        objPer = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        objPer = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         With SqlS.f_ActBarraGeneral(objPer, ts, tsmRegistro, dgvMovimiento)
             If .PermisoSelect = False Then Me.Dispose()
         End With
@@ -497,7 +497,7 @@ wcError:
     ''' </summary>
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim objPer As clsPermiso
-        objPer = SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento)
+        objPer = SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento)
         With SqlS.f_ActBarraGeneral(objPer, ts, tsmRegistro, dgvMovimiento)
             If .PermisoSelect = False Then Exit Sub
         End With

@@ -31,7 +31,7 @@ Public Class frmMovContabilidadniif
         VisibleMenu()
         ' Skipped until Shown has run, since Shown does the same permission check itself.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -260,7 +260,7 @@ Public Class frmMovContabilidadniif
 
         BuscarComprobante()
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Close()
         End If
 
@@ -281,7 +281,7 @@ Err_Renamed:
 
     Private Sub frm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Close()
         End If
 
@@ -298,7 +298,7 @@ Err_Renamed:
         ' Cargar los datos en el formulario de registro
         Dim dt As DataTable = Nothing
         On Error GoTo Err_Renamed
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("modificar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoUpdate = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoUpdate = False Then Exit Sub
 
         If Procedimientos.f_dblPeriodoCerrado(dgvMovimiento.Item("fec_enc", dgvMovimiento.CurrentRow.Index).Value, 0) = False Then Exit Sub
 
@@ -383,7 +383,7 @@ Err_Renamed:
             End If
         End With
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Me.Dispose()
         End If
 
@@ -520,7 +520,7 @@ Err_Renamed:
         Dim dt As DataTable
         Dim resp As String
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoInsert = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoInsert = False Then Exit Sub
 
         g_blnEditando = False
         resp = "SELECT * FROM view_con_encabezado_detalle WHERE cod_tmc ='" & "ICC" & "' " & " AND YEAR(FEC_ENC)=" & g_intAñoActual
@@ -534,7 +534,7 @@ Err_Renamed:
                 BuscarComprobante()
             End If
 
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
                 Me.Dispose()
             End If
         End If
@@ -548,7 +548,7 @@ Err_Renamed:
     ''' </summary>
     Private Sub tsmImprimir_Click(sender As Object, e As EventArgs) Handles tsmImprimir.Click
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then Exit Sub
 
         ' Personalizar el informe
 
@@ -647,7 +647,7 @@ Err_Renamed:
 
         Dim dtComprobante As DataTable
         On Error GoTo Err_Renamed
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoDelete = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoDelete = False Then Exit Sub
 
         If MsgBox("Desea eliminar el registro seleccionado?", MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo, g_strApp) = MsgBoxResult.No Then
             Exit Sub
@@ -731,7 +731,7 @@ Err_Renamed:
         ' Reloads the list so the deleted voucher disappears and the toolbar state is recomputed.
         btnBuscar_Click(btnBuscar, New EventArgs)
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento).PermisoSelect Then
             Exit Sub
         End If
 

@@ -27,7 +27,7 @@ Public Class frmMovpresupuestoSaldoInicial
       ' m_blnMostrado turns true only in Shown, so the first activation leaves the permission
       ' check to Shown.
       If m_blnMostrado Then
-         With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+         With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
             If Not .PermisoSelect Then Me.Close()
          End With
       End If
@@ -227,7 +227,7 @@ Public Class frmMovpresupuestoSaldoInicial
       dgv.RowCount = 0
       dgv1.RowCount = 0
       BuscarComprobante()
-      With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoSelect Then
             Me.Close()
          End If
@@ -252,7 +252,7 @@ Err_Renamed:
    End Sub
 
    Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-      With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoSelect Then Me.Close()
       End With
       Me.WindowState = FormWindowState.Maximized
@@ -268,7 +268,7 @@ Err_Renamed:
       On Error GoTo Err_Renamed
       Dim dt As DataTable
 
-      With f_ActBarraGeneral(f_Permiso("modificar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("modificar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoUpdate Then
             Exit Sub
          End If
@@ -324,7 +324,7 @@ Err_Renamed:
          End If
       End With
 
-      With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoSelect Then
             Me.Dispose()
          End If
@@ -434,7 +434,7 @@ Err_Renamed:
 
    Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
       Dim dt As DataTable
-      With f_ActBarraGeneral(f_Permiso("Insertar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("Insertar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoInsert Then Exit Sub
       End With
       ' Only one SIP header is allowed per fiscal year. The check runs before the registration
@@ -453,7 +453,7 @@ Err_Renamed:
             BuscarComprobante()
          End If
       End With
-      With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoSelect Then
             Me.Dispose()
          End If
@@ -461,7 +461,7 @@ Err_Renamed:
    End Sub
 
    Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
-      With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoSelect Then
             Exit Sub
          End If
@@ -534,7 +534,7 @@ Err_Renamed:
    ''' </summary>
    Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
       Dim dt As DataTable
-      With f_ActBarraGeneral(f_Permiso("delete", 1104, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("delete", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoDelete Then
             Exit Sub
          End If
@@ -572,7 +572,7 @@ Err_Renamed:
 
       g_Tran.Commit()
       btnBuscar_Click(btnBuscar, New EventArgs)
-      With f_ActBarraGeneral(f_Permiso("Seleccionar", 1104, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
+      With f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.MOVIMIENTO_CONTABLE, g_strConexion, dgvMovimiento, dgv), ts, tsmRegistro, dgvMovimiento)
          If Not .PermisoSelect Then
             Me.Close()
             Exit Sub

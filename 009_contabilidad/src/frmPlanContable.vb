@@ -60,7 +60,7 @@ Public Class frmPlanContable
 
         strSQL = ""
 
-        pr = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable, dgvPlanContable)
+        pr = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Exit Sub
 
         Try
@@ -102,7 +102,7 @@ Public Class frmPlanContable
 
         strSQL = ""
 
-        pr = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable, dgvPlanContable)
+        pr = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Exit Sub
 
         Try
@@ -158,7 +158,7 @@ Public Class frmPlanContable
         ' The first permission check is done in Shown. This flag lets later activations repeat it
         ' without doubling the first one.
         If m_blnMostrado Then
-            pr = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+            pr = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
             If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Me.Close()
         End If
     End Sub
@@ -459,7 +459,7 @@ Public Class frmPlanContable
         BuscarMovimientos()
         BotonVerMovimientosEnabled()
 
-        pr = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        pr = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Me.Close()
 
 L0:
@@ -498,7 +498,7 @@ L0:
     Private Sub frmPlanContable_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim pr As clsPermiso
 
-        pr = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        pr = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Me.Close()
 
         BotonVerMovimientosEnabled()
@@ -511,13 +511,13 @@ L0:
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim pr As clsPermiso
 
-        pr = f_Permiso("Insertar", 1105, g_strConexion, dgvPlanContable)
+        pr = f_Permiso("Insertar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoInsert Then Exit Sub
 
         g_blnEditando = False
         frmNueCuentaConta.ShowDialog()
 
-        pr = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        pr = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         ' The dialog may change permissions. If selecting is no longer allowed, the form is
         ' disposed.
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Me.Dispose()
@@ -536,7 +536,7 @@ L0:
         ' False for a new account.
         g_blnEditando = True
 
-        pr = f_Permiso("actualizar", 1105, g_strConexion, dgvPlanContable)
+        pr = f_Permiso("actualizar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoUpdate Then Exit Sub
 
 
@@ -583,7 +583,7 @@ L0:
 
         End With
 
-        pr = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        pr = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Me.Dispose()
 
 L0:
@@ -599,7 +599,7 @@ L0:
         ' An empty grid has no row at m_intRow, so nothing is done.
         If dgvPlanContable.RowCount = 0 Then Exit Sub
 
-        pr = f_Permiso("delete", 1105, g_strConexion, dgvPlanContable)
+        pr = f_Permiso("delete", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoDelete Then Exit Sub
 
         If MsgBox("Desea eliminar el registro seleccionado?. ", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MyBase.Text) = MsgBoxResult.No Then
@@ -674,7 +674,7 @@ L0:
         ' points at the deleted account.
         Me.dgvPlanContable.Rows.RemoveAt(m_intRow)
 
-        pr = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        pr = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If Not f_ActBarraGeneral(pr, ts, tsmRegistro, dgvPlanContable).PermisoSelect Then Me.Close() : Exit Sub
 
 L0:

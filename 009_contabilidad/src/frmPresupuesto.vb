@@ -46,7 +46,7 @@ Public Class frmPresupuesto
         Dim strSQL As String = ""
 
         Dim Permisos As clsPermiso
-        Permisos = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable, dgvPlanContable)
+        Permisos = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable, dgvPlanContable)
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
             Exit Sub
         End If
@@ -102,7 +102,7 @@ Public Class frmPresupuesto
         If m_blnMostrado = True Then
 
             Dim Permisos As clsPermiso
-            Permisos = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+            Permisos = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
             If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
                 Me.Close()
                 Exit Sub
@@ -320,7 +320,7 @@ Public Class frmPresupuesto
         BuscarMovimientos()
         BotonVerMovimientosEnabled()
         Dim Permisos As clsPermiso
-        Permisos = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        Permisos = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
             Me.Close()
         End If
@@ -350,7 +350,7 @@ SinDatos:
     ''' </summary>
     Private Sub frmpresupuesto_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Dim Permisos As clsPermiso
-        Permisos = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        Permisos = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
             Me.Close()
         End If
@@ -361,7 +361,7 @@ SinDatos:
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim Permisos As clsPermiso
-        Permisos = f_Permiso("Insertar", 1105, g_strConexion, dgvPlanContable)
+        Permisos = f_Permiso("Insertar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoInsert = False Then 'Verificar si tiene permiso de insert
             Exit Sub
         End If
@@ -372,7 +372,7 @@ SinDatos:
 
         ' Permissions are checked again after the dialog closes. If select rights are gone, the
         ' form is disposed.
-        Permisos = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        Permisos = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
             Me.Dispose()
         End If
@@ -385,7 +385,7 @@ SinDatos:
         g_blnEditando = True
 
         Dim Permisos As clsPermiso
-        Permisos = f_Permiso("actualizar", 1105, g_strConexion, dgvPlanContable)
+        Permisos = f_Permiso("actualizar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoUpdate = False Then 'Verificar si tiene permiso de actualizar
             Exit Sub
         End If
@@ -411,7 +411,7 @@ SinDatos:
             .ShowDialog()
         End With
 
-        Permisos = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        Permisos = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
             Me.Dispose()
         End If
@@ -435,7 +435,7 @@ SinDatos:
         End If
 
         Dim Permisos As clsPermiso
-        Permisos = f_Permiso("delete", 1105, g_strConexion, dgvPlanContable)
+        Permisos = f_Permiso("delete", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         ' The delete permission is requested, and the check reads PermisoDelete from the returned
         ' flags.
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoDelete = False Then 'Verificar si tiene permiso de eliminar
@@ -485,7 +485,7 @@ SinDatos:
         '-Elimina el grid
         Me.dgvPlanContable.Rows.RemoveAt(m_intRow)
 
-        Permisos = f_Permiso("Seleccionar", 1105, g_strConexion, dgvPlanContable)
+        Permisos = f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvPlanContable)
         If f_ActBarraGeneral(Permisos, mdlVariable.ts, tsmRegistro, dgvPlanContable).PermisoSelect = False Then 'Verificar si tiene permiso de Seleccionar
             Me.Close()
             Exit Sub

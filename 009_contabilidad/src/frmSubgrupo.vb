@@ -32,7 +32,7 @@ Public Class frmSubgrupo
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
 
-        If f_ActBarraGeneral(f_Permiso("Actualizar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoUpdate = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Actualizar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoUpdate = False Then Exit Sub
 
         ' Marks an edit, as opposed to the False set by Nuevo, before the dialog opens.
         g_blnEditando = True
@@ -77,7 +77,7 @@ Public Class frmSubgrupo
 
         ' Permissions are evaluated again after the dialog. The form closes if select permission
         ' is no longer granted.
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Close()
 
     End Sub
 
@@ -85,7 +85,7 @@ Public Class frmSubgrupo
 
         ' In a single-line If, every statement after Then joined by a colon is conditional, so
         ' Exit Sub runs only together with Close.
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Close() : Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Close() : Exit Sub
 
         ' Any error jumps to Err_Rep. The normal path falls through to it as well, so the main
         ' window is re-enabled in both cases.
@@ -149,7 +149,7 @@ Err_Rep:
 
         'Mostrado
         If m_blnMostrado Then
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Close()
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Close()
         End If
 
 
@@ -159,7 +159,7 @@ Err_Rep:
     Private Sub frmSubgrupo_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         ' Without select permission the form is disposed as soon as it is shown.
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Dispose()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Dispose()
         Me.WindowState = FormWindowState.Maximized
 
         m_blnMostrado = True
@@ -273,7 +273,7 @@ Err_Rep:
             Next
         End If
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoSelect = False Then Me.Close()
 
     End Sub
 
@@ -283,7 +283,7 @@ Err_Rep:
         Me.dgvSubgrupo.RowCount = 0
         If Me.dgvGrupo.Rows(e.RowIndex).Cells("cod_tipo").Value IsNot Nothing And Me.dgvGrupo.RowCount > 0 Then Call LlenarSubgrupo(e.RowIndex)
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Dispose()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Dispose()
 
     End Sub
 
@@ -296,7 +296,7 @@ Err_Rep:
         'Eliminar el registro del d.gb
         If Me.dgvSubgrupo.RowCount = 0 Then Exit Sub
 
-        If f_ActBarraGeneral(f_Permiso("delete", 1105, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoDelete = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("delete", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoDelete = False Then Exit Sub
 
         'Permiso
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.No Then Exit Sub
@@ -320,7 +320,7 @@ Err_Rep:
         'Terminar la sentencia
         g_Transaccion.Commit()
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoSelect = False Then Me.Close() : Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoSelect = False Then Me.Close() : Exit Sub
 
 ' The success path also falls into this label. The rollback runs only when f_blnError reports
 ' True.
@@ -335,7 +335,7 @@ Err_Dev:
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoInsert = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Insertar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoInsert = False Then Exit Sub
 
         g_blnEditando = False
 
@@ -353,7 +353,7 @@ Err_Dev:
 
         End With
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Close()
 
     End Sub
 
@@ -363,7 +363,7 @@ Err_Dev:
         Me.dgvcuentas.RowCount = 0
         If Me.dgvSubgrupo.Rows(e.RowIndex).Cells("cod_concepto").Value IsNot Nothing And Me.dgvSubgrupo.RowCount > 0 Then Call Llenarcuentas(e.RowIndex)
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Dispose()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo, Me.dgvSubgrupo), ts, Me.tsmRegistro, Me.dgvSubgrupo).PermisoSelect = False Then Me.Dispose()
 
     End Sub
 
@@ -385,11 +385,11 @@ Err_Carga:
 
     Private Sub tsmRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoInsert = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoInsert = False Then Exit Sub
 
         Call LlenarGrupo()
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoSelect = False Then Me.Dispose()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvGrupo), ts, Me.tsmRegistro, Me.dgvGrupo).PermisoSelect = False Then Me.Dispose()
 
     End Sub
 
@@ -428,7 +428,7 @@ Err_Carga:
             Next
         End If
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1105, g_strConexion, Me.dgvcuentas), ts, Me.tsmRegistro, Me.dgvcuentas).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, Me.dgvcuentas), ts, Me.tsmRegistro, Me.dgvcuentas).PermisoSelect = False Then Me.Close()
 
     End Sub
 

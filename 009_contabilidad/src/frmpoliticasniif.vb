@@ -9,7 +9,7 @@ Public Class frmpoliticasniif
         Dim dtq As DataTable
         Dim oPermiso As clsPermiso
 
-        oPermiso = SqlS.f_Permiso("Actualizar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+        oPermiso = SqlS.f_Permiso("Actualizar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
         If SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoUpdate Then
             g_blnEditando = True
             With frmpoliticasRegistro
@@ -44,7 +44,7 @@ Public Class frmpoliticasniif
 
             ' Permissions are read again after the dialog closes, and the form closes if select
             ' access has been lost meanwhile.
-            oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+            oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
             If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoSelect Then
                 Me.Close()
             End If
@@ -52,7 +52,7 @@ Public Class frmpoliticasniif
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoSelect Then
             Me.Close()
         Else
@@ -118,7 +118,7 @@ Err_tsbimprimir_Click:
         VisibleMenu()
         ts.Visible = True
         If m_blnMostrado Then
-            oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+            oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
             If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoSelect Then
                 Me.Close()
             End If
@@ -127,7 +127,7 @@ Err_tsbimprimir_Click:
 
     Private Sub frmpoliticasniif_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoSelect Then
             Me.Dispose()
         End If
@@ -259,7 +259,7 @@ Err_tsbimprimir_Click:
         End If
 
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvGrupo).PermisoSelect Then
             Me.Close()
         End If
@@ -273,7 +273,7 @@ Err_tsbimprimir_Click:
         End If
 
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoSelect Then
             Me.Dispose()
         End If
@@ -289,7 +289,7 @@ Err_tsbimprimir_Click:
             Exit Sub
         End If
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("delete", 1105, g_strConexion, dgvGrupo)
+        oPermiso = SqlS.f_Permiso("delete", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvGrupo).PermisoDelete Then
             Exit Sub
         End If
@@ -311,7 +311,7 @@ Err_tsbimprimir_Click:
         g_Transaccion.Commit()
         dgvSubgrupo.Rows.RemoveAt(m_intRow)
 
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvGrupo).PermisoSelect Then
             Me.Close()
             Exit Sub
@@ -325,7 +325,7 @@ Err_tsbEliminar_Click:
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim dtq As DataTable
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Insertar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+        oPermiso = SqlS.f_Permiso("Insertar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
         If SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoInsert Then
             ' This shared flag marks the registration form as a new entry. tsmModificar sets it
             ' True for an edit.
@@ -337,7 +337,7 @@ Err_tsbEliminar_Click:
                 .ShowDialog()
             End With
 
-            oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+            oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
             If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoSelect Then
                 Me.Close()
             End If
@@ -352,7 +352,7 @@ Err_tsbEliminar_Click:
         End If
 
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo, dgvSubgrupo)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo, dgvSubgrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvSubgrupo).PermisoSelect Then
             Me.Dispose()
         End If
@@ -375,12 +375,12 @@ Err_LlenarCombo:
 
     Private Sub tsmRefrescar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmRefrescar.Click
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvGrupo).PermisoInsert Then
             Exit Sub
         End If
         LlenarGrupo()
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvGrupo)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvGrupo).PermisoSelect Then
             Me.Dispose()
         End If
@@ -418,7 +418,7 @@ Err_LlenarCombo:
             Next
         End If
         Dim oPermiso As clsPermiso
-        oPermiso = SqlS.f_Permiso("Seleccionar", 1105, g_strConexion, dgvcuentas)
+        oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvcuentas)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvcuentas).PermisoSelect Then
             Me.Close()
         End If
