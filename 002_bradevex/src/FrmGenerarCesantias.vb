@@ -842,7 +842,7 @@ L0:
             End If
         End If
         ' Each mode has its own permission gate. Failing a gate exits without a message.
-        If Not (f_Permiso("Seleccionar", 1724, g_strConexion).PermisoSelect = True) Then Exit Sub
+        If Not (f_Permiso("Seleccionar", Variables.GENERAR_DISPONIBILIDAD, g_strConexion).PermisoSelect = True) Then Exit Sub
         If g_blnGenerarRegistro = True Then
             dtblNomina = f_dtDataTable("SELECT * FROM nom_generar_nomina WHERE ide_seccion = '" & ItemData(cboSeccion) & "' AND ide_periodo ='" & ItemData(cboPeriodo) & "' AND gen_registro ='S'", g_strConexion)
             If dtblNomina.Rows.Count > 0 Then
@@ -850,7 +850,7 @@ L0:
                 Exit Sub
             End If
         End If
-        If Not (f_Permiso("Seleccionar", 1725, g_strConexion).PermisoSelect = True) Then Exit Sub
+        If Not (f_Permiso("Seleccionar", Variables.GENERAR_REGISTRO, g_strConexion).PermisoSelect = True) Then Exit Sub
         If g_blnGenerarCausacion = True Then
             ' In causation mode the check reads the period's severance flag, which is the flag set
             ' at the end of Guardar_Liquidar_Nomina.
@@ -860,7 +860,7 @@ L0:
                 Exit Sub
             End If
         End If
-        If Not (f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect = True) Then Exit Sub
+        If Not (f_Permiso("Seleccionar", Variables.GENERAR_CAUSACION, g_strConexion).PermisoSelect = True) Then Exit Sub
         'Crear la estructura de la grilla dependiendo del tercerocargo
         If m_intColumnasFijas = -1 Then m_intColumnasFijas = dgvNomina.Columns.Count
         Do While dgvNomina.Columns.Count > m_intColumnasFijas

@@ -49,7 +49,7 @@ Public Class frmAporteCesantias
         'Verificar si se mostrar el formulario la primera ves
         If m_blnMostrado Then
             'carga los permisos para el formulario
-            Permiso = f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias)
+            Permiso = f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
             'asigna la barra de herramientas y verifica si tiene permiso para leer la tabla
             If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
                 'permiso de leer la tabla
@@ -92,7 +92,7 @@ Public Class frmAporteCesantias
         End With
 
         'carga los permisos para el formulario
-        Permiso = f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
         'asigna la barra de herramientas y verifica si tiene permiso para leer la tabla
         If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'permiso de leer la tabla
@@ -221,7 +221,7 @@ L0:
         Dim Permiso As clsPermiso 'almacena los permisos del formulario
 
         'carga los permisos para el formulario
-        Permiso = f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
         'asigna la barra de herramientas y verifica si tiene permiso para leer la tabla
         If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'permiso de leer la tabla
@@ -264,7 +264,7 @@ L0:
         Dim Permiso As clsPermiso 'almacena los permisos del formulario
 
         'carga los permisos para el formulario
-        Permiso = f_Permiso("Insertar", 1728, g_strConexion, dgvAporteCesantias)
+        Permiso = f_Permiso("Insertar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
         'asigna la barra de herramientas y verifica si tiene permiso para insertar en la tabla
         If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoInsert Then Exit Sub
         'envia la condicion para insertar un registro en la tabla
@@ -277,7 +277,7 @@ L0:
         End With
 
         'carga los permisos para el formulario 
-        Permiso = f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
         'asigna la barra de herramientas y verifica si tiene permiso para leer la tabla
         If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'permiso de leer la tabla
@@ -304,7 +304,7 @@ L0:
 
         With frmAporteCesantiasRegistro
             'carga los permisos para el formulario
-            Permiso = f_Permiso("actualizar", 1728, g_strConexion, dgvAporteCesantias)
+            Permiso = f_Permiso("actualizar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
             'asigna la barra de herramientas y verifica si tiene permiso para Actualizar la tabla
             If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate Then Exit Sub
 
@@ -353,7 +353,7 @@ L0:
         Call Llenar_Aporte_Cesantias()
 
         'carga los permisos para el formulario
-        Permiso = f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
         'asigna la barra de herramientas y verifica si tiene permiso para seleccionar la tabla
         If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'permiso de Seleccion en la tabla
@@ -384,7 +384,7 @@ L0:
         End If
 
         'carga los permisos para el formulario
-        Permiso = f_Permiso("delete", 1728, g_strConexion, dgvAporteCesantias)
+        Permiso = f_Permiso("delete", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
         'asigna la barra de herramientas y verifica si tiene permiso para eliminar el registro de la tabla
         If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoDelete Then Exit Sub
 
@@ -402,7 +402,7 @@ L0:
         dgvAporteCesantias.Rows.RemoveAt(dgvAporteCesantias.CurrentRow.Index)
 
         'carga los permisos para el formulario
-        Permiso = f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
         'asigna la barra de herramientas y verifica si tiene permiso para leer la tabla
         If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'permiso de leer la tabla
@@ -458,7 +458,7 @@ L0:
         Dim Permiso As clsPermiso 'almacena los permisos del formulario
 
         'carga los permisos para el formulario
-        Permiso = f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias)
         'asigna la barra de herramientas y verifica si tiene permiso para leer la tabla
         If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'permiso de leer la tabla

@@ -24,7 +24,7 @@ Public Class frmAporteParafiscal
         ' check on first display.
         If m_blnMostrado Then
             Dim myPer As clsPermiso
-            myPer = SqlS.f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+            myPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
             SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
             If Not myPer.PermisoSelect Then Me.Close()
         End If
@@ -44,7 +44,7 @@ Public Class frmAporteParafiscal
             .Refresh()
         End With
         Dim myPer As clsPermiso
-        myPer = SqlS.f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        myPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
         If Not myPer.PermisoSelect Then Me.Close()
 ' Both the normal path and the error path end here.
@@ -124,7 +124,7 @@ L0:
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim myPer As clsPermiso
-        myPer = SqlS.f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        myPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
         If Not myPer.PermisoSelect Then Me.Close()
         ' The form is maximized only after the permission check, which may already have closed it.
@@ -137,7 +137,7 @@ L0:
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim myPer As clsPermiso
-        myPer = SqlS.f_Permiso("Insertar", 1708, g_strConexion, dgvAporteParafiscal)
+        myPer = SqlS.f_Permiso("Insertar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
         If Not myPer.PermisoInsert Then Exit Sub
         ' This flag must be set before ShowDialog so that frmAporteParafiscalRegistro opens as a
@@ -148,7 +148,7 @@ L0:
                 Llenar_Aporte_Parafiscal()
             End If
         End With
-        myPer = SqlS.f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        myPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
         If Not myPer.PermisoSelect Then Me.Close()
     End Sub
@@ -157,7 +157,7 @@ L0:
         Dim dtDatos As DataTable
         With frmAporteParafiscalRegistro
             Dim myPer As clsPermiso
-            myPer = SqlS.f_Permiso("actualizar", 1708, g_strConexion, dgvAporteParafiscal)
+            myPer = SqlS.f_Permiso("actualizar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
             SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
             If Not myPer.PermisoUpdate Then Exit Sub
             ' The record is taken from the current row's hidden id.
@@ -193,7 +193,7 @@ L0:
         ' The grid is reloaded even when the dialog was cancelled.
         Llenar_Aporte_Parafiscal()
         Dim myPerSel As clsPermiso
-        myPerSel = SqlS.f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        myPerSel = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         SqlS.f_ActBarraGeneral(myPerSel, ts, tsmRegistro, dgvAporteParafiscal)
         If Not myPerSel.PermisoSelect Then Me.Close()
 L0:
@@ -204,7 +204,7 @@ L0:
         ' With no rows there is no CurrentRow to delete.
         If dgvAporteParafiscal.RowCount = 0 Then Exit Sub
         Dim myPer As clsPermiso
-        myPer = SqlS.f_Permiso("delete", 1708, g_strConexion, dgvAporteParafiscal)
+        myPer = SqlS.f_Permiso("delete", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
         If Not myPer.PermisoDelete Then Exit Sub
         ' DefaultButton2 makes No the default answer.
@@ -216,7 +216,7 @@ L0:
         g_Tran.Commit()
         ' The row is removed from the grid only after the commit, and the grid is not requeried.
         dgvAporteParafiscal.Rows.RemoveAt(dgvAporteParafiscal.CurrentRow.Index)
-        myPer = SqlS.f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        myPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
         If Not myPer.PermisoSelect Then Me.Close() : Exit Sub
 L0:
@@ -231,7 +231,7 @@ L0:
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim myPer As clsPermiso
-        myPer = SqlS.f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        myPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         SqlS.f_ActBarraGeneral(myPer, ts, tsmRegistro, dgvAporteParafiscal)
         If Not myPer.PermisoSelect Then Me.Close() : Exit Sub
         On Error GoTo L0

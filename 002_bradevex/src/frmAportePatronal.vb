@@ -38,7 +38,7 @@ Public Class frmAportePatronal
         If m_blnMostrado Then
             ' Permissions are checked again on every reactivation, so the form closes if select
             ' rights are withdrawn while it is open.
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -128,7 +128,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -140,7 +140,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoInsert Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoInsert Then Exit Sub
         ' The dialog reads this global to choose between insert and update, so it must be set
         ' before ShowDialog.
         g_blnEditando = False
@@ -149,7 +149,7 @@ L0:
                 Call Llenar_Aporte_Patronal()
             End If
         End With
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -158,7 +158,7 @@ L0:
         On Error GoTo L0
         Dim dtRst As DataTable
         With frmAportePatronalRegistro
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoUpdate Then Exit Sub
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoUpdate Then Exit Sub
             ' Single quotes are doubled so the id stays a literal, e.g. O'B becomes 'O''B'.
             ' CurrentRow is Nothing on an empty grid, which sends control to L0.
             dtRst = f_dtDataTable("SELECT * FROM nom_aporte_patronal WHERE ide_patronal ='" & Replace(Convert.ToString(dgvAportePatronal("ide_patronal", dgvAportePatronal.CurrentRow.Index).Value), "'", "''") & "'", g_strConexion)
@@ -172,7 +172,7 @@ L0:
         End With
         ' Runs whatever the dialog returns, so the grid is reloaded even after a cancel.
         Call Llenar_Aporte_Patronal()
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
             Me.Close()
         End If
         Exit Sub
@@ -185,7 +185,7 @@ L0:
         On Error GoTo L0
         ' Guards the CurrentRow access below.
         If dgvAportePatronal.RowCount = 0 Then Exit Sub
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoDelete Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoDelete Then Exit Sub
         ' DefaultButton2 makes No the default, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
         g_Tran = cn.BeginTransaction
@@ -193,7 +193,7 @@ L0:
         g_Tran.Commit()
         ' The row is dropped locally instead of reloading, and only after the commit succeeds.
         dgvAportePatronal.Rows.RemoveAt(dgvAportePatronal.CurrentRow.Index)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -214,7 +214,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

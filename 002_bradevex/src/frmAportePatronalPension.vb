@@ -22,7 +22,7 @@ Public Class frmAportePatronalPension
         ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado Then
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -42,7 +42,7 @@ Public Class frmAportePatronalPension
         End With
         ' Reloading also refreshes the toolbar and menu state from the permission check. The form
         ' closes if it may not select.
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         End If
 ' This label is also reached on normal completion, since no Exit Sub comes before it.
@@ -128,7 +128,7 @@ L0:         'Inicia proceso de recuperación de errores
     ''' not repeat it.
     ''' </summary>
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -140,14 +140,14 @@ L0:         'Inicia proceso de recuperación de errores
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' False tells the entry form that this is a new record.
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoInsert = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoInsert = False Then Exit Sub
         g_blnEditando = False
         With frmAportePatronalPensionRegistro
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 Llenar_Aporte_Patronal()
             End If
         End With
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         End If
     End Sub
@@ -155,7 +155,7 @@ L0:         'Inicia proceso de recuperación de errores
         On Error GoTo L0
         With frmAportePatronalPensionRegistro
             'Si tiene permiso para modificar
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoUpdate = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("actualizar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoUpdate = False Then Exit Sub
             ' The full record is read from the view by the ide of the current row. With no current
             ' row, control goes to L0.
             Dim dtAportePatronal As DataTable = f_dtDataTable("SELECT * FROM view_nom_aporte_patronal_pension WHERE ide_patronal_pension ='" & dgvAportePatronal("ide_patronal_pension", dgvAportePatronal.CurrentRow.Index).Value & "'", g_strConexion)
@@ -192,7 +192,7 @@ L0:         'Inicia proceso de recuperación de errores
             End If
             Llenar_Aporte_Patronal()
         End With
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         End If
 L0:
@@ -202,7 +202,7 @@ L0:
         On Error GoTo L0
         ' An empty grid exits before CurrentRow is touched.
         If dgvAportePatronal.RowCount = 0 Then Exit Sub
-        If f_ActBarraGeneral(f_Permiso("delete", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoDelete = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoDelete = False Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
         ' If anything fails before Commit, L0 rolls back the transaction when f_blnError returns
         ' True.
@@ -211,7 +211,7 @@ L0:
         g_Tran.Commit()
         ' After the commit, the row is removed from the grid directly instead of reloading.
         dgvAportePatronal.Rows.RemoveAt(dgvAportePatronal.CurrentRow.Index)
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -229,7 +229,7 @@ L0:     'Inicia proceso de recuperación de errores
         Me.Close()
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

@@ -24,7 +24,7 @@ Public Class frmAportePatronalSalud
     If m_blnMostrado = True Then
       ' Permissions are rechecked on each later activation, and the form closes if select
       ' permission is gone. The first activation is skipped because Shown does the same check.
-      clsPer = SqlS.f_Permiso("Seleccionar", 1707, g_strConexion, Me.dgvAportePatronal)
+      clsPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
       clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
       If clsPer.PermisoSelect = False Then Me.Close()
     End If
@@ -44,7 +44,7 @@ Public Class frmAportePatronalSalud
       .DataMember = "nom_aporte_patronal"
       .Refresh()
     End With
-    clsPer = SqlS.f_Permiso("Seleccionar", 1707, g_strConexion, Me.dgvAportePatronal)
+    clsPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
     clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
     If clsPer.PermisoSelect = False Then Me.Close()
 
@@ -126,7 +126,7 @@ L0:
   Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
     '--------------------------------------------------------------------------------------------------------------------------
     Dim clsPer As clsPermiso
-    clsPer = SqlS.f_Permiso("Seleccionar", 1707, g_strConexion, Me.dgvAportePatronal)
+    clsPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
     clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
     If clsPer.PermisoSelect = False Then Me.Close()
     Me.WindowState = FormWindowState.Maximized
@@ -141,7 +141,7 @@ L0:
   Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
     Dim clsPer As clsPermiso
 
-    clsPer = SqlS.f_Permiso("Insertar", 1707, g_strConexion, Me.dgvAportePatronal)
+    clsPer = SqlS.f_Permiso("Insertar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
     clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
     If clsPer.PermisoInsert = False Then Exit Sub
 
@@ -154,7 +154,7 @@ L0:
       End If
 
     End With
-    clsPer = SqlS.f_Permiso("Seleccionar", 1707, g_strConexion, Me.dgvAportePatronal)
+    clsPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
     clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
     If clsPer.PermisoSelect = False Then Me.Close()
 
@@ -170,7 +170,7 @@ L0:
     With frmAportePatronalSaludRegistro
       '--------------------------------------------------------------------------------------------------------------------------
 
-      clsPer = SqlS.f_Permiso("actualizar", 1707, g_strConexion, Me.dgvAportePatronal)
+      clsPer = SqlS.f_Permiso("actualizar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
       clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
       If clsPer.PermisoUpdate = False Then Exit Sub
 
@@ -219,7 +219,7 @@ L0:
     ' The grid is refilled whatever the dialog returns.
     Llenar_Aporte_Patronal()
 
-    clsPer = SqlS.f_Permiso("Seleccionar", 1707, g_strConexion, Me.dgvAportePatronal)
+    clsPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
     clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
     If clsPer.PermisoSelect = False Then Me.Close()
 
@@ -236,7 +236,7 @@ L0:
     ' An empty grid exits before any permission query or prompt.
     If dgvAportePatronal.RowCount = 0 Then Exit Sub
 
-    clsPer = SqlS.f_Permiso("delete", 1707, g_strConexion, Me.dgvAportePatronal)
+    clsPer = SqlS.f_Permiso("delete", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
     clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
     If clsPer.PermisoDelete = False Then Exit Sub
 
@@ -254,7 +254,7 @@ L0:
 
       dgvAportePatronal.Rows.RemoveAt(dgvAportePatronal.CurrentRow.Index)
 
-      clsPer = SqlS.f_Permiso("Seleccionar", 1707, g_strConexion, Me.dgvAportePatronal)
+      clsPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
       clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
       If clsPer.PermisoSelect = False Then Me.Close() : Exit Sub
 
@@ -279,7 +279,7 @@ L0:
   Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     Dim clsPer As clsPermiso
 
-    clsPer = SqlS.f_Permiso("Seleccionar", 1707, g_strConexion, Me.dgvAportePatronal)
+    clsPer = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, Me.dgvAportePatronal)
     clsPer = SqlS.f_ActBarraGeneral(clsPer, ts, tsmRegistro, dgvAportePatronal)
     If clsPer.PermisoSelect = False Then Me.Close() : Exit Sub
 

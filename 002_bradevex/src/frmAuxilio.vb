@@ -26,7 +26,7 @@ Public Class frmAuxilio
         ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -116,7 +116,7 @@ L0:     f_blnError("")
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -130,7 +130,7 @@ L0:     f_blnError("")
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoInsert Then
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoInsert Then
             Exit Sub
         End If
         ' Must be set before ShowDialog so the registration form starts a new allowance; 445 sets
@@ -141,7 +141,7 @@ L0:     f_blnError("")
         End If
         ' Permissions are read again after the dialog closes, and the form closes if select access
         ' is gone.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -151,7 +151,7 @@ L0:     f_blnError("")
         On Error GoTo L0
         Dim dt1 As DataTable
         With frmAuxilioRegistro
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoUpdate Then
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoUpdate Then
                 Exit Sub
             End If
             ' CurrentRow is Nothing when the grid is empty, which sends the error to L0. Single
@@ -178,7 +178,7 @@ L0:     f_blnError("")
             End If
         End With
         Llenar_Auxilio()
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
             Me.Close()
         End If
 L0:     f_blnError("")
@@ -188,7 +188,7 @@ L0:     f_blnError("")
         On Error GoTo L0
         ' An empty grid returns before permissions are checked or anything is asked.
         If dgvAuxilio.RowCount = 0 Then Exit Sub
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoDelete Then
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoDelete Then
             Exit Sub
         End If
         If MsgBox("Desea eliminar el registro seleccionado.", vbQuestion + vbYesNo + vbDefaultButton2, g_strApp) = vbNo Then
@@ -201,7 +201,7 @@ L0:     f_blnError("")
             g_Tran.Commit()
             dgvAuxilio.Rows.RemoveAt(dgvAuxilio.CurrentRow.Index)
         End If
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -221,7 +221,7 @@ L0:     If f_blnError("") Then DeshacerTransaccion(g_Tran)
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1702, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.AUXILIO, g_strConexion, dgvAuxilio), ts, tsmRegistro, dgvAuxilio).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

@@ -28,7 +28,7 @@ Public Class frmBonificacion
         ' has been shown.
         If m_blnMostrado Then
             If Not f_ActBarraGeneral( _
-                f_Permiso("Seleccionar", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
+                f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
                 Me.Close()
         End If
     End Sub
@@ -129,7 +129,7 @@ L0:
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If Not f_ActBarraGeneral( _
-            f_Permiso("Seleccionar", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
+            f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
              Me.Close()
         Me.WindowState = FormWindowState.Maximized
         ' Set after the first check so frm_Activated does not repeat it while the form is first
@@ -144,7 +144,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         If Not f_ActBarraGeneral( _
-            f_Permiso("Insertar", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoInsert Then Exit Sub
+            f_Permiso("Insertar", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoInsert Then Exit Sub
         ' g_blnEditando is False for a new entry and True before an existing one is edited.
         g_blnEditando = False
         With frmBonificacionRegistro
@@ -155,7 +155,7 @@ L0:
         ' The bar is refreshed after the dialog closes, and the form closes if select permission
         ' is gone.
         If Not f_ActBarraGeneral( _
-             f_Permiso("Seleccionar", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
+             f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
           Me.Close()
     End Sub
 
@@ -164,7 +164,7 @@ L0:
         Dim dt As DataTable
         With frmBonificacionRegistro
             If Not f_ActBarraGeneral( _
-               f_Permiso("actualizar", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoUpdate Then Exit Sub
+               f_Permiso("actualizar", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoUpdate Then Exit Sub
 
             ' With no current row this raises an error and control jumps to L0.
             dt = f_dtDataTable("SELECT * FROM nom_bonificacion WHERE ide_bonificacion ='" & Me.dgvBonificacion.Item("ide_bonificacion", Me.dgvBonificacion.CurrentRow.Index).Value & "'", g_strConexion)
@@ -192,7 +192,7 @@ L0:
         End With
         Call Llenar_Bonificacion()
         If Not f_ActBarraGeneral( _
-            f_Permiso("Seleccionar", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
+            f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
              Me.Close()
 L0:
         f_blnError("")
@@ -203,7 +203,7 @@ L0:
         ' An empty grid exits before the permission check and the prompt.
         If Me.dgvBonificacion.RowCount = 0 Then Exit Sub
         If Not f_ActBarraGeneral( _
-            f_Permiso("delete", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoDelete Then Exit Sub
+            f_Permiso("delete", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoDelete Then Exit Sub
         ' DefaultButton2 makes No the default answer.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
         g_Tran = cn.BeginTransaction
@@ -212,7 +212,7 @@ L0:
         ' The row is removed from the grid only after the commit, so the list is not reloaded.
         Me.dgvBonificacion.Rows.RemoveAt(dgvBonificacion.CurrentRow.Index)
         If Not f_ActBarraGeneral( _
-             f_Permiso("Seleccionar", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
+             f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
            Me.Close() : Exit Sub
 
 ' Also reached after a successful delete; the rollback runs only when f_blnError returns True.
@@ -232,7 +232,7 @@ L0:
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If Not _
              f_ActBarraGeneral( _
-                f_Permiso("Seleccionar", 1704, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
+                f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, Me.dgvBonificacion), ts, tsmRegistro, Me.dgvBonificacion).PermisoSelect Then _
              Me.Close() : Exit Sub
         On Error GoTo L0
         With frmReporteNet

@@ -31,7 +31,7 @@ Public Class frmDeduccion
         ' Activated fires once before Shown. Shown does the first permission check itself, so this
         ' block only re-checks when the user returns to an already shown form.
         If m_blnMostrado Then
-            pr = f_Permiso("Seleccionar", 1703, g_strConexion, dgvDeduccion)
+            pr = f_Permiso("Seleccionar", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
             pr = f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
 
             If Not pr.PermisoSelect Then Me.Close()
@@ -137,7 +137,7 @@ L0:
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim pr As clsPermiso
 
-        pr = f_Permiso("Seleccionar", 1703, g_strConexion, dgvDeduccion)
+        pr = f_Permiso("Seleccionar", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
         pr = f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
 
         ' Closing here on a missing select permission comes before maximizing, so a refused form
@@ -158,7 +158,7 @@ L0:
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim pr As clsPermiso
 
-        pr = f_Permiso("Insertar", 1703, g_strConexion, dgvDeduccion)
+        pr = f_Permiso("Insertar", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
         pr = f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
 
         If Not pr.PermisoInsert Then Exit Sub
@@ -173,7 +173,7 @@ L0:
             End If
         End With
 
-        pr = f_Permiso("Seleccionar", 1703, g_strConexion, dgvDeduccion)
+        pr = f_Permiso("Seleccionar", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
         pr = f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
 
         If Not pr.PermisoSelect Then Me.Close()
@@ -187,7 +187,7 @@ L0:
         Dim rs As DataTable
 
         With frmDeduccionRegistro
-            pr = f_Permiso("actualizar", 1703, g_strConexion, dgvDeduccion)
+            pr = f_Permiso("actualizar", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
             f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
 
             If Not pr.PermisoUpdate Then Exit Sub
@@ -217,7 +217,7 @@ L0:
 
         Call Llenar_Deduccion()
 
-        pr = f_Permiso("Seleccionar", 1703, g_strConexion, dgvDeduccion)
+        pr = f_Permiso("Seleccionar", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
         f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
 
         If Not pr.PermisoSelect Then Me.Close()
@@ -233,7 +233,7 @@ L0:
         ' An empty grid has no current row to delete.
         If dgvDeduccion.RowCount = 0 Then Exit Sub
 
-        pr = f_Permiso("delete", 1703, g_strConexion, dgvDeduccion)
+        pr = f_Permiso("delete", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
         f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
         If Not pr.PermisoDelete Then Exit Sub
 
@@ -252,7 +252,7 @@ L0:
         ' The row is taken out of the grid only after the commit, without reloading the data.
         dgvDeduccion.Rows.RemoveAt(dgvDeduccion.CurrentRow.Index)
 
-        pr = f_Permiso("Seleccionar", 1703, g_strConexion, dgvDeduccion)
+        pr = f_Permiso("Seleccionar", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
         f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
         If Not pr.PermisoSelect Then
             Me.Close()
@@ -276,7 +276,7 @@ L0:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim pr As clsPermiso
 
-        pr = f_Permiso("Seleccionar", 1703, g_strConexion, dgvDeduccion)
+        pr = f_Permiso("Seleccionar", Variables.DEDUCCION, g_strConexion, dgvDeduccion)
         f_ActBarraGeneral(pr, ts, tsmRegistro, dgvDeduccion)
 
         If Not pr.PermisoSelect Then

@@ -28,7 +28,7 @@ Public Class frmDescuento
         ' Shown does the first permission check. Activated checks again only after that, so the
         ' check does not run twice when the form first opens.
         If m_blnMostrado = True Then
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close()
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close()
         End If
     End Sub
 
@@ -129,7 +129,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         ' Set last so that Activated skips its permission check until this first check has run.
         m_blnMostrado = True
@@ -141,18 +141,18 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoInsert = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoInsert = False Then Exit Sub
         g_blnEditando = False
         If frmDescuentoRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then
             Llenar_Descuento()
         End If
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoUpdate = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoUpdate = False Then Exit Sub
 
         ' The id is embedded as a quoted literal with single quotes doubled, so O'B becomes O''B.
         ' Appending "" turns a Nothing value into an empty string.
@@ -175,7 +175,7 @@ L0:
         End If
 
         Llenar_Descuento()
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close()
 L0:
         pg.f_blnError()
     End Sub
@@ -184,7 +184,7 @@ L0:
         On Error GoTo L0
         ' An empty grid has no CurrentRow, so the method leaves before any database work.
         If dgvDescuento.RowCount = 0 Then Exit Sub
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoDelete = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoDelete = False Then Exit Sub
         ' DefaultButton2 makes No the default answer.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
         g_Tran = cn.BeginTransaction
@@ -192,7 +192,7 @@ L0:
         g_Tran.Commit()
         ' The row leaves the grid only after the commit succeeds.
         dgvDescuento.Rows.RemoveAt(dgvDescuento.CurrentRow.Index)
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close() : Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close() : Exit Sub
 
 L0:
         ' The rollback runs only when pg.f_blnError returns True.
@@ -210,7 +210,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' This check sits before On Error, so an error here is not routed to L0.
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close() : Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento), ts, tsmRegistro, dgvDescuento).PermisoSelect = False Then Me.Close() : Exit Sub
 
         On Error GoTo L0
 

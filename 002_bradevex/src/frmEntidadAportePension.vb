@@ -36,7 +36,7 @@ Public Class frmEntidadAportePension
         End If
 
         ' Actualiza los datos del registro actual
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect = False Then Me.Close()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect = False Then Me.Close()
 
     End Sub
     Private Sub Llenar_Entidad_Pension()
@@ -170,7 +170,7 @@ L0:
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         '--- Actualiza datos ----
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect = False Then Me.Close()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect = False Then Me.Close()
 
         ' Ubica y redimensiona el formulario
         Me.WindowState = FormWindowState.Maximized
@@ -199,7 +199,7 @@ L0:
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
         '--- Verifica si tiene permisos de inserción ------
-        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
+        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
             ' Returns before g_blnEditando is changed or the dialog opens.
             If .PermisoInsert = False Then Exit Sub
         End With
@@ -212,7 +212,7 @@ L0:
         End With
 
         '--- Actualiza datos ----
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect = False Then Me.Close()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect = False Then Me.Close()
     End Sub
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
 
@@ -220,7 +220,7 @@ L0:
         Dim dt As DataTable
         With frmEntidadAportePensionRegistro
             ' Verifica permisos de actualización
-            With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
+            With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
                 If .PermisoUpdate = False Then Exit Sub
             End With
 
@@ -243,7 +243,7 @@ L0:
         Llenar_Entidad_Pension()
 
         '--- Verifica si tiene permisos de Seleccion ------
-        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
+        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
             If .PermisoSelect = False Then
                 Me.Close()
             End If
@@ -257,7 +257,7 @@ L0:
         ' An empty grid has no CurrentRow, so leave before the delete reads it.
         If dgvEntidad.RowCount = 0 Then Exit Sub
         ' Verifica permisos de eliminación
-        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
+        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
             If .PermisoDelete = False Then Exit Sub
         End With
 
@@ -273,7 +273,7 @@ L0:
         dgvEntidad.Rows.RemoveAt(dgvEntidad.CurrentRow.Index)
 
         '--- Verifica si tiene permisos de Seleccion ------
-        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
+        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
             If .PermisoSelect = False Then
                 Me.Close()
                 Exit Sub
@@ -300,7 +300,7 @@ L0:
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         '--- Verifica si tiene permisos de Seleccion ------
-        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1710, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
+        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad)
             If .PermisoSelect = False Then
                 Me.Close()
                 Exit Sub

@@ -14,7 +14,7 @@ Public Class frmEntidadAporteRiegos
         VisibleMenu(True)
         'Verifica si ya se ha mostrado
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -106,7 +106,7 @@ L0: pg.f_blnError()
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'Permisos
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -122,7 +122,7 @@ L0: pg.f_blnError()
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' Without insert permission the click ends quietly, with no message.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoInsert Then Exit Sub
         g_blnEditando = False
         With frmEntidadAporteRiegosRegistro
             If .ShowDialog = DialogResult.OK Then
@@ -131,14 +131,14 @@ L0: pg.f_blnError()
         End With
         ' Select permission is checked again after the dialog, and the window closes if it is
         ' gone.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
             Me.Close()
         End If
     End Sub
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
         With frmEntidadAporteRiegosRegistro
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoUpdate Then Exit Sub
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoUpdate Then Exit Sub
             Dim dt As DataTable = SqlS.f_dtDataTable("SELECT * FROM nom_entidad_aporte_arp WHERE ide_entidad ='" & Convert.ToString(Me.dgvEntidad.Item("ide_entidad", Me.dgvEntidad.CurrentRow.Index).Value).Replace("'", "''") & "'", g_strConexion)
             ' With no matching row the text boxes keep whatever they held before.
             If dt.Rows.Count > 0 Then
@@ -152,7 +152,7 @@ L0: pg.f_blnError()
             End If
         End With
         Me.Llenar_Entidad_Riesgos()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
             Me.Close()
         End If
 L0: pg.f_blnError()
@@ -162,7 +162,7 @@ L0: pg.f_blnError()
         On Error GoTo L0
         ' CurrentRow is read below, so an empty grid must stop here.
         If Me.dgvEntidad.RowCount = 0 Then Exit Sub
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoDelete Then Exit Sub
 
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = vbNo Then Exit Sub
         g_Tran = cn.BeginTransaction
@@ -171,7 +171,7 @@ L0: pg.f_blnError()
         g_Tran.Commit()
         ' The grid row is dropped only after the commit, so a failed delete leaves it listed.
         Me.dgvEntidad.Rows.RemoveAt(Me.dgvEntidad.CurrentRow.Index)
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -192,7 +192,7 @@ L0:     If pg.f_blnError Then
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1717, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, Me.dgvEntidad), ts, Me.tsmRegistro, Me.dgvEntidad).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

@@ -20,7 +20,7 @@ Public Class frmEntidadAporteSalud
         ' Until frm_Shown has run, the permission check is left to it, so the first display does
         ' not check twice. After that, every reactivation checks again and closes the form if
         ' Select permission is gone.
-        If m_blnMostrado Then If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If m_blnMostrado Then If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
     End Sub
     Private Sub Llenar_Entidad_Salud()
         On Error GoTo L0
@@ -112,7 +112,7 @@ L0:     Dim p_Error As String = ""
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         ' Set only after the first check has passed, so later Activated events repeat it.
         m_blnMostrado = True
@@ -126,7 +126,7 @@ L0:     Dim p_Error As String = ""
 
 #Region "MenuRegistro"
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoInsert Then Exit Sub
         ' Shared flag read by the registration form: False for a new entity, True in
         ' tsmModificar_Click.
         g_blnEditando = False
@@ -135,14 +135,14 @@ L0:     Dim p_Error As String = ""
             Call Llenar_Entidad_Salud()
         End If
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
         Dim dtDatos As DataTable
         With frmEntidadAporteSaludRegistro
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoUpdate Then Exit Sub
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoUpdate Then Exit Sub
             ' The id is compared as a quoted literal; single quotes are doubled so the value
             ' cannot end the literal.
             dtDatos = SqlS.f_dtDataTable("SELECT * FROM nom_entidad_aporte_salud WHERE ide_entidad ='" & Replace(dgvEntidad("ide_entidad", dgvEntidad.CurrentRow.Index).Value & "", "'", "''") & "'", g_strConexion)
@@ -159,7 +159,7 @@ L0:     Dim p_Error As String = ""
         End With
         Call Llenar_Entidad_Salud()
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
 
 L0:     Dim p_Error As String = ""
         f_blnError(p_Error)
@@ -170,7 +170,7 @@ L0:     Dim p_Error As String = ""
         On Error GoTo L0
         ' Exits before CurrentRow is used on an empty grid.
         If dgvEntidad.RowCount = 0 Then Exit Sub
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoDelete Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, g_strApp) = MsgBoxResult.No Then Exit Sub
         ' If any later step fails, L0 rolls this transaction back when f_blnError returns True.
         g_Tran = cn.BeginTransaction
@@ -180,7 +180,7 @@ L0:     Dim p_Error As String = ""
 
         dgvEntidad.Rows.RemoveAt(dgvEntidad.CurrentRow.Index)
         ' Exit Sub after closing skips the error handler.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close() : Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close() : Exit Sub
 L0:     Dim p_Error As String = ""
         If f_blnError(p_Error) Then SqlS.DeshacerTransaccion(g_Tran)
 
@@ -196,7 +196,7 @@ L0:     Dim p_Error As String = ""
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close() : Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close() : Exit Sub
 
         On Error GoTo L0
         With frmReporteNet

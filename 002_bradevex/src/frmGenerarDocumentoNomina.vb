@@ -921,19 +921,19 @@ ErrorHandler:
             dtbError = SqlS.f_dtDataTable("SELECT * FROM nom_generar_nomina WHERE ide_seccion = '" & pg.ItemData(Me.cboSeccion) & "' AND ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "' AND gen_disponibilidad ='S'", g_strConexion)
             If dtbError.Rows.Count > 0 Then MsgBox("Los certificados de disponibilidad presupuestal para esta sección y periodo de pago ya fueron generados.", MsgBoxStyle.Information, g_strApp) : Exit Sub
         End If
-        If Not SqlS.f_Permiso("Seleccionar", 1724, g_strConexion).PermisoSelect Then Exit Sub
+        If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_DISPONIBILIDAD, g_strConexion).PermisoSelect Then Exit Sub
 
         If g_blnGenerarRegistro Then
             dtbError = SqlS.f_dtDataTable("SELECT * FROM nom_generar_nomina WHERE ide_seccion = '" & pg.ItemData(Me.cboSeccion) & "' AND ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "' AND gen_registro ='S'", g_strConexion)
             If dtbError.Rows.Count > 0 Then MsgBox("Los certificados de registro presupuestal para esta sección y periodo de pago ya fueron generados.", MsgBoxStyle.Information, g_strApp) : Exit Sub
         End If
-        If Not SqlS.f_Permiso("Seleccionar", 1725, g_strConexion).PermisoSelect Then Exit Sub
+        If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_REGISTRO, g_strConexion).PermisoSelect Then Exit Sub
 
         If g_blnGenerarCausacion Then
             dtbError = SqlS.f_dtDataTable("SELECT * FROM nom_generar_nomina WHERE ide_seccion = '" & pg.ItemData(Me.cboSeccion) & "' AND ide_periodo ='" & pg.ItemData(Me.cboPeriodo) & "' AND gen_causacion ='S'", g_strConexion)
             If dtbError.Rows.Count > 0 Then MsgBox("Los causaciones contables para esta sección y periodo de pago ya fueron generadas.", MsgBoxStyle.Information, g_strApp) : Exit Sub
         End If
-        If Not SqlS.f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect Then Exit Sub
+        If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_CAUSACION, g_strConexion).PermisoSelect Then Exit Sub
 
         Call Quitar_Columnas_Novedades(dgvNomina)
         Call Crear_Estructura_Grilla(dgvNomina)

@@ -55,7 +55,7 @@ Public Class frmGenerarNomina
         Call Buscar_Nomina_Generada()
 
         ' If select permission has been lost, the form closes even after a successful search.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
             Close()
         End If
 
@@ -212,7 +212,7 @@ E_Err:
         Call VisibleMenu(True)
 
         If m_blnMostrado = True Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
                 Close()
             End If
         End If
@@ -244,7 +244,7 @@ E_Err:
 
         ' Layout is applied before the permission check, which may close the form.
         Call frm_Resize(Me, New System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
             Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -274,7 +274,7 @@ E_Err:
     ''' </summary>
     Public Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoInsert Then
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoInsert Then
             Exit Sub
         End If
 
@@ -287,7 +287,7 @@ E_Err:
             End If
         End With
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
             Me.Close()
         End If
 
@@ -307,7 +307,7 @@ E_Err:
 
         If dgvNomina.RowCount = 0 Then Exit Sub
 
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoDelete Then
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoDelete Then
             Exit Sub
         End If
 
@@ -334,7 +334,7 @@ E_Err:
 
         Call Buscar_Nomina_Generada()
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
             Close()
             Exit Sub
         End If
@@ -357,7 +357,7 @@ E_Err:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
 
         On Error GoTo E_Err
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect Then
             Close()
             Exit Sub
         End If

@@ -885,7 +885,7 @@ ErrorHandler:
             If dt.Rows.Count > 0 Then
                 MsgBox("Los certificados de disponibilidad presupuestal para esta sección y periodo de pago ya fueron generados.", MsgBoxStyle.Information, g_strApp) : Exit Sub
             End If
-            If f_Permiso("Seleccionar", 1724, g_strConexion).PermisoSelect = False Then
+            If f_Permiso("Seleccionar", Variables.GENERAR_DISPONIBILIDAD, g_strConexion).PermisoSelect = False Then
                 Exit Sub
             End If
         End If
@@ -895,7 +895,7 @@ ErrorHandler:
             If dt.Rows.Count > 0 Then
                 MsgBox("Los certificados de registro presupuestal para esta sección y periodo de pago ya fueron generados.", MsgBoxStyle.Information, g_strApp) : Exit Sub
             End If
-            If f_Permiso("Seleccionar", 1725, g_strConexion).PermisoSelect = False Then
+            If f_Permiso("Seleccionar", Variables.GENERAR_REGISTRO, g_strConexion).PermisoSelect = False Then
                 Exit Sub
             End If
         End If
@@ -906,7 +906,7 @@ ErrorHandler:
             If dt.Rows.Count > 0 Then
                 MsgBox("Las PROVISIONes contables para esta sección y periodo de pago ya fueron generadas.", MsgBoxStyle.Information, g_strApp) : Exit Sub
             End If
-            If f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect = False Then Exit Sub
+            If f_Permiso("Seleccionar", Variables.GENERAR_CAUSACION, g_strConexion).PermisoSelect = False Then Exit Sub
         End If
 
         Call Crear_Estructura_Grilla(dgvNomina)

@@ -1222,7 +1222,7 @@ ML:
                 Exit Sub
             End If
         End If
-        If SqlS.f_Permiso("Seleccionar", 1724, g_strConexion).PermisoSelect = False Then Exit Sub
+        If SqlS.f_Permiso("Seleccionar", Variables.GENERAR_DISPONIBILIDAD, g_strConexion).PermisoSelect = False Then Exit Sub
 
         If g_blnGenerarRegistro Then
             dtGeneracionNomina = SqlS.f_dtDataTable("SELECT * FROM nom_generar_nomina WHERE ide_seccion = '" & cboSeccion.ItemData & "' AND ide_periodo ='" & cboPeriodo.ItemData & "' AND gen_registro ='S'", g_strConexion)
@@ -1231,7 +1231,7 @@ ML:
                 Exit Sub
             End If
         End If
-        If SqlS.f_Permiso("Seleccionar", 1725, g_strConexion).PermisoSelect = False Then Exit Sub
+        If SqlS.f_Permiso("Seleccionar", Variables.GENERAR_REGISTRO, g_strConexion).PermisoSelect = False Then Exit Sub
 
         If g_blnGenerarCausacion Then
             dtGeneracionNomina = SqlS.f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE ide_seccion = '" & cboSeccion.ItemData & "' AND ide_periodo ='" & cboPeriodo.ItemData & "' AND per_cerrado_vacaciones ='S'", g_strConexion)
@@ -1240,7 +1240,7 @@ ML:
                 Exit Sub
             End If
         End If
-        If SqlS.f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect = False Then Exit Sub
+        If SqlS.f_Permiso("Seleccionar", Variables.GENERAR_CAUSACION, g_strConexion).PermisoSelect = False Then Exit Sub
 
         ' The dynamic columns must exist before rows are filled, because cells are set by column
         ' name.

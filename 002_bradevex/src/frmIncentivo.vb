@@ -20,7 +20,7 @@ Public Class frmIncentivo
         ' Shown runs the first permission check. Activated only repeats it after that, because
         ' m_blnMostrado is set at the end of Shown.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -118,7 +118,7 @@ L0:
 
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -136,7 +136,7 @@ L0:
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' The same 1722 is passed to every permission check in this form. A failed check leaves
         ' the grid unchanged.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoInsert Then Exit Sub
 
         ' The flag must be set before ShowDialog; Modificar sets it to True.
         g_blnEditando = False
@@ -148,7 +148,7 @@ L0:
 
         ' The permission bar is refreshed after each dialog. If read access is lost, the screen
         ' closes.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -156,7 +156,7 @@ L0:
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
         With frmIncentivoRegistro
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoUpdate Then Exit Sub
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoUpdate Then Exit Sub
             ' Single quotes in the id are doubled before it goes into the text. With no current
             ' row, CurrentRow raises and control jumps to L0.
             Dim dt As DataTable = SqlS.f_dtDataTable("SELECT * FROM nom_incentivo WHERE ide_incentivo ='" & Replace(dgvIncentivo.Item("ide_incentivo", dgvIncentivo.CurrentRow.Index).Value & "", "'", "''") & "'", g_strConexion)
@@ -184,7 +184,7 @@ L0:
         End With
         Llenar_Incentivo()
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
         End If
 L0:
@@ -196,7 +196,7 @@ L0:
         ' This guard stops CurrentRow from being used on an empty grid.
         If dgvIncentivo.RowCount = 0 Then Exit Sub
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoDelete Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
 
         ' The delete is committed before the grid row is removed, so the row disappears only after
@@ -207,7 +207,7 @@ L0:
 
         dgvIncentivo.Rows.RemoveAt(dgvIncentivo.CurrentRow.Index)
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -225,7 +225,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

@@ -50,7 +50,7 @@ Public Class frmLiquidarNomina
         Call Buscar_Nomina_Luquidar()
         ' Permission 1716 is read again after each search, and the form closes if select rights
         ' are gone.
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
             Close()
         End If
 ' Execution reaches this label on success as well as on error, so f_blnError runs in both cases.
@@ -220,7 +220,7 @@ terror:
         ' m_blnMostrado skips the permission check on the first activation, because frm_Shown runs
         ' it once the form is first displayed.
         If m_blnMostrado Then
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -252,7 +252,7 @@ terror:
         ' Shows the toolbar and lays out the controls before the first permission check.
         ts.Visible = True
         Call frm_Resize(Me, New System.EventArgs)
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -283,7 +283,7 @@ terror:
     Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' Insert permission is required. g_blnEditando is set False before the registration dialog
         ' opens.
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1716, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoInsert = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.LIQUIDAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoInsert = False Then Exit Sub
         g_blnEditando = False
         With frmLiquidarNominaRegistro
             ' The grid is refreshed only when the registration dialog returns OK.
@@ -291,7 +291,7 @@ terror:
                 Call Buscar_Nomina_Luquidar()
             End If
         End With
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
             Me.Close()
         End If
     End Sub
@@ -304,7 +304,7 @@ terror:
         On Error GoTo terror
         With dgvNomina
             If .RowCount = 0 Then Exit Sub
-            If f_ActBarraGeneral(f_Permiso("delete", 1716, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoDelete = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("delete", Variables.LIQUIDAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoDelete = False Then Exit Sub
             ' A settlement marked "S" in per_cerrado has already been paid and cannot be deleted.
             If dgvNomina.Item("per_cerrado", dgvNomina.CurrentRow.Index).Value = "S" Then
                 MsgBox("La nómina no se puede eliminar, por que ya fue cancelada.", MsgBoxStyle.Information, g_strApp)
@@ -322,7 +322,7 @@ terror:
             f_intSQL("DELETE FROM nom_liquidar_nomina WHERE ide_periodo ='" & SqlTexto(dgvNomina.Item("ide_periodo", dgvNomina.CurrentRow.Index).Value) & "'", cn, g_Tran)
             g_Tran.Commit()
             Call Buscar_Nomina_Luquidar()
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
                 Me.Close()
                 Exit Sub
             End If
@@ -676,7 +676,7 @@ terror:
         Dim m_intDiasPeriodo As Integer
         Dim dt As DataTable
         ' Printing checks permission 1715, while every other action on this form checks 1716.
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1715, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, dgvNomina), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

@@ -77,7 +77,7 @@ Err:
 
         ' Permissions are checked again after the search, and the form closes if the user lost
         ' select rights.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
 
 Err:
         Dim strMessage As String = ""
@@ -227,7 +227,7 @@ Err:
         ' Activated also fires before Shown on the first display, and Shown already checks
         ' permission then, so this check runs only on later activations.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -259,7 +259,7 @@ Err:
         '------------------------------------------------------------
         'Determiana si tiene permiso en la Aplicación
         '------------------------------------------------------------
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
@@ -270,7 +270,7 @@ Err:
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoInsert Then Exit Sub
 
         ' Cleared for a new record. It is set again only after the form holds the row being
         ' edited.
@@ -286,7 +286,7 @@ Err:
         End If
         frmNovedadRetroactivoSueldoRegistro = Nothing
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
@@ -294,7 +294,7 @@ Err:
 
         Dim frmNovedadRetroactivoSueldoRegistro As frmNovedadRetroactivoSueldoRegistro = My.Forms.frmNovedadRetroactivoSueldoRegistro
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoUpdate Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoUpdate Then Exit Sub
 
         ' "S" in per_cerrado marks a closed period. No changes are allowed there, and the check
         ' runs before the record is read.
@@ -354,7 +354,7 @@ Err:
         End With
         frmNovedadRetroactivoSueldoRegistro = Nothing
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close()
 
 Err:
         Dim strMessage As String = ""
@@ -366,7 +366,7 @@ Err:
 
         If dgvNovedadSueldoRetroactivo.RowCount = 0 Then Exit Sub
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoDelete Then Exit Sub
         ' DefaultButton2 makes No the default answer, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, g_strApp) = vbNo Then Exit Sub
 
@@ -387,7 +387,7 @@ Err:
         ' other rows and scroll position.
         dgvNovedadSueldoRetroactivo.Rows.RemoveAt(dgvNovedadSueldoRetroactivo.CurrentRow.Index)
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close() : Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close() : Exit Sub
 
 Err:
         Dim strMessage As String = ""
@@ -407,7 +407,7 @@ Err:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo Err
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close() : Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then Me.Close() : Exit Sub
 
         '--------------------------------------------------------------------------
         'Carga los encabezados que se imprimiran en el reporte y visualización

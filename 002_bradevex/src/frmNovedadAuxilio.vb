@@ -61,7 +61,7 @@ L0:     Call f_blnError("")
 
         Call Buscar_Novedad_Auxilio()
         ' Permissions are checked again after each search. Losing select rights closes the form.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
             Me.Close()
         End If
 L0:     Call f_blnError("")
@@ -230,7 +230,7 @@ L0:     Call f_blnError("")
         ' The first Activated comes before Shown, so permissions are rechecked here only after
         ' frm_Shown has run its own check.
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
                 Me.Close()
             End If
         End If
@@ -261,7 +261,7 @@ L0:     Call f_blnError("")
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -274,12 +274,12 @@ L0:     Call f_blnError("")
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoInsert() Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoInsert() Then Exit Sub
         g_blnEditando = False
 
         ' The list is reloaded only when the dialog returns OK.
         If frmNovedadAuxilioRegistro.ShowDialog() = Windows.Forms.DialogResult.OK Then Call btnBuscar_Click(btnBuscar, New System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then Me.Close()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
@@ -287,7 +287,7 @@ L0:     Call f_blnError("")
 
         With frmNovedadAuxilioRegistro
             'validar permisos usuario
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoUpdate Then Exit Sub
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoUpdate Then Exit Sub
 
             ' Closed periods ("S") cannot be edited. With an empty grid CurrentRow is Nothing, and
             ' the resulting error goes to L0.
@@ -330,7 +330,7 @@ L0:     Call f_blnError("")
             ' False.
             g_blnEditando = True 'Variable para diferenciar si se edita o ingresa datos
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then Call btnBuscar_Click(btnBuscar, New System.EventArgs) 'Sí DialogResult = Ok, entonces se hizo change a los datos y se requiere volver a cargar los datos
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then Me.Close()
         End With
 L0:     Call f_blnError("")
     End Sub
@@ -340,7 +340,7 @@ L0:     Call f_blnError("")
         ' An empty grid exits before the permission check and the confirmation.
         If dgvNovedadAuxilio.RowCount = 0 Then Exit Sub
         'validar permisos usuario
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoDelete Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoDelete Then Exit Sub
         'Verificación
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
 
@@ -362,7 +362,7 @@ L0:     Call f_blnError("")
 
         dgvNovedadAuxilio.Rows.RemoveAt(dgvNovedadAuxilio.CurrentRow.Index)
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
             Me.Close()
             ' Exit Sub skips L0 once the form has closed.
             Exit Sub
@@ -387,7 +387,7 @@ L0:     If f_blnError("") Then
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect() Then
             Me.Close()
             Exit Sub
         End If

@@ -70,7 +70,7 @@ EH:
 
         Buscar_Novedad_Bonificacion()
         ' The search runs before the permission check, and the form closes if selecting is denied.
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, Me.dgvNovedadBonificacion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then Me.Close()
 EH:
         If f_blnError() Then
         End If
@@ -245,7 +245,7 @@ EH:
         ' frm_Shown has run its own.
         If m_blnMostrado = True Then
             'PERMISO SELECCIONAR
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, Me.dgvNovedadBonificacion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -271,7 +271,7 @@ EH:
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'PERMISO SELECCIONAR
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, Me.dgvNovedadBonificacion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
         End If
 
@@ -282,7 +282,7 @@ EH:
         Me.Close()
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1712, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoInsert = False Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoInsert = False Then
             Exit Sub
         End If
 
@@ -294,7 +294,7 @@ EH:
             End If
         End With
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then Me.Close()
     End Sub
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo EH
@@ -302,7 +302,7 @@ EH:
         Dim dtsBonificacion As DataTable
 
         With frmNovedadBonificacionRegistro
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1712, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoUpdate = False Then
+            If f_ActBarraGeneral(f_Permiso("actualizar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoUpdate = False Then
                 Exit Sub
             End If
 
@@ -343,7 +343,7 @@ EH:
                 Me.btnBuscar_Click(Me.btnBuscar, New System.EventArgs)
             End If
         End With
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then Me.Close()
 EH:
         If f_blnError() Then
         End If
@@ -353,7 +353,7 @@ EH:
         On Error GoTo EH
 
         If dgvNovedadBonificacion.RowCount = 0 Then Exit Sub
-        If f_ActBarraGeneral(f_Permiso("delete", 1712, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoDelete = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoDelete = False Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", _
           MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or _
           MsgBoxStyle.YesNo, g_strApp) = MsgBoxResult.No Then
@@ -374,7 +374,7 @@ EH:
 
         Me.dgvNovedadBonificacion.Rows.RemoveAt(Me.dgvNovedadBonificacion.CurrentRow.Index)
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -395,7 +395,7 @@ EH:
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo EH
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, Me.dgvNovedadBonificacion), ts, tsmRegistro, Me.dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

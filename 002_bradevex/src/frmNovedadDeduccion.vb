@@ -43,7 +43,7 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
         If cboPeriodo.SelectedIndex = -1 Then cboPeriodo.SelectedIndex = 0
 
         Call Buscar_Novedad_Deduccion()
-        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion)
+        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion)
         If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoSelect Then Me.Close()
 L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
     End Sub
@@ -115,7 +115,7 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
         VisibleMenu(True) : ts.Visible = True
 
         If m_blnMostrado Then
-            Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion)
+            Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion)
             If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoSelect Then Me.Close()
         End If
     End Sub
@@ -137,7 +137,7 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion)
+        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion)
         If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -148,13 +148,13 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Insertar", 1713, g_strConexion, dgvNovedadDeduccion)
+        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Insertar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion)
         If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoInsert Then Exit Sub
         g_blnEditando = False
         With frmNovedadDeduccionRegistro
             If .ShowDialog = Windows.Forms.DialogResult.OK Then Call btnBuscar_Click(btnBuscar, New System.EventArgs)
         End With
-        m_Permiso = SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion)
+        m_Permiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion)
         If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoSelect Then Me.Close()
     End Sub
 
@@ -163,7 +163,7 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
         Dim dt_ded As DataTable
         Dim m_Permiso As clsPermiso
         With frmNovedadDeduccionRegistro
-            m_Permiso = SqlS.f_Permiso("actualizar", 1713, g_strConexion, dgvNovedadDeduccion)
+            m_Permiso = SqlS.f_Permiso("actualizar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion)
             If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoUpdate Then Exit Sub
 
             'Está Cerrado?
@@ -197,7 +197,7 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
             g_blnEditando = True
             If .ShowDialog = Windows.Forms.DialogResult.OK Then Call btnBuscar_Click(btnBuscar, New System.EventArgs)
         End With
-        m_Permiso = SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion)
+        m_Permiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion)
         If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoSelect Then
             Me.Close()
         End If
@@ -207,7 +207,7 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         If dgvNovedadDeduccion.RowCount = 0 Then Exit Sub
-        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("delete", 1713, g_strConexion, dgvNovedadDeduccion)
+        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("delete", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion)
         If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoDelete Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
         'esta cerrado
@@ -225,7 +225,7 @@ L0:     Dim m_nom_sub As String = "" : f_blnError(m_nom_sub)
 
         'elimina de la grilla
         dgvNovedadDeduccion.Rows.RemoveAt(dgvNovedadDeduccion.CurrentRow.Index)
-        m_Permiso = SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion)
+        m_Permiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion)
         If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoSelect Then Me.Close() : Exit Sub
 L0:     Dim m_nom_sub As String = "" : If f_blnError(m_nom_sub) Then DeshacerTransaccion(g_Tran)
     End Sub
@@ -239,7 +239,7 @@ L0:     Dim m_nom_sub As String = "" : If f_blnError(m_nom_sub) Then DeshacerTra
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
-        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion)
+        Dim m_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion)
         If Not f_ActBarraGeneral(m_Permiso, ts, tsmRegistro, dgvNovedadDeduccion).PermisoSelect Then Me.Close() : Exit Sub
 
         With frmReporteNet

@@ -65,7 +65,7 @@ L0:
         Call Buscar_Novedad_Descuento()
         ' Permission is checked again after every search, and the form closes if select permission
         ' is missing.
-        p = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
+        p = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
         If Not f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento).PermisoSelect Then Me.Close()
 L0:
         f_blnError()
@@ -218,7 +218,7 @@ L0:
         ' Activated also fires before the first Shown. frm_Shown does that first check itself, so
         ' it is skipped here until m_blnMostrado is set.
         If m_blnMostrado Then
-            p = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
+            p = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
             If Not f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento).PermisoSelect Then Me.Close()
         End If
     End Sub
@@ -245,7 +245,7 @@ L0:
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim p As clsPermiso
-        p = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
+        p = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
         If Not f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -257,7 +257,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim p As clsPermiso
-        p = f_Permiso("Insertar", 1714, g_strConexion, dgvNovedadDescuento)
+        p = f_Permiso("Insertar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
         With f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento)
             If Not .PermisoInsert Then Exit Sub
         End With
@@ -267,7 +267,7 @@ L0:
                 btnBuscar_Click(btnBuscar, New System.EventArgs)
             End If
         End With
-        p = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento)
+        p = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
 
         If Not f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento).PermisoSelect Then Me.Close()
     End Sub
@@ -277,7 +277,7 @@ L0:
         Dim dt As DataTable
         On Error GoTo L0
         With frmNovedadDescuentoRegistro
-            p = f_Permiso("actualizar", 1714, g_strConexion, dgvNovedadDescuento)
+            p = f_Permiso("actualizar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
             With f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento)
                 If Not .PermisoUpdate Then Exit Sub
             End With
@@ -317,7 +317,7 @@ L0:
                 btnBuscar_Click(btnBuscar, New System.EventArgs)
             End If
         End With
-        p = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento)
+        p = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
         If Not f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento).PermisoSelect Then Me.Close()
 L0:
         f_blnError()
@@ -327,7 +327,7 @@ L0:
         Dim p As clsPermiso
         On Error GoTo L0
         If dgvNovedadDescuento.RowCount = 0 Then Exit Sub
-        p = f_Permiso("delete", 1714, g_strConexion, dgvNovedadDescuento)
+        p = f_Permiso("delete", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
         With f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento)
             If Not .PermisoDelete Then Exit Sub
         End With
@@ -345,7 +345,7 @@ L0:
         ' The row is removed from the grid only after the commit, so a failed delete leaves it
         ' listed. No new query is run.
         dgvNovedadDescuento.Rows.RemoveAt(dgvNovedadDescuento.CurrentRow.Index)
-        p = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento)
+        p = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
         If Not f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento).PermisoSelect Then
             Me.Close()
             Exit Sub
@@ -367,7 +367,7 @@ L0:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim p As clsPermiso
         On Error GoTo L0
-        p = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento)
+        p = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
         If Not f_ActBarraGeneral(p, ts, tsmRegistro, dgvNovedadDescuento).PermisoSelect Then
             Me.Close()
             Exit Sub

@@ -65,7 +65,7 @@ L0:
         Buscar_Novedad_Incentivo()
         ' Each search also re-reads the select permission and closes the form if it is no longer
         ' granted.
-        Dim intResultPermiso As clsPermiso = f_Permiso("Seleccionar", 1723, g_strConexion, dgvNovedadIncentivo, dgvNovedadIncentivo)
+        Dim intResultPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo, dgvNovedadIncentivo)
         If f_ActBarraGeneral(intResultPermiso, ts, tsmRegistro, dgvNovedadIncentivo).PermisoSelect = False Then
             Me.Close()
         End If
@@ -205,7 +205,7 @@ L0:
         ' Shown already checks the permission on first display. After that, each activation checks
         ' it again.
         If m_blnMostrado = True Then
-            Dim intResultPermiso As clsPermiso = f_Permiso("Seleccionar", 1723, g_strConexion, dgvNovedadIncentivo, dgvNovedadIncentivo)
+            Dim intResultPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo, dgvNovedadIncentivo)
             If f_ActBarraGeneral(intResultPermiso, ts, tsmRegistro, dgvNovedadIncentivo).PermisoSelect = False Then
                 Me.Close()
             End If
@@ -231,7 +231,7 @@ L0:
 
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim intResultPermiso As clsPermiso = f_Permiso("Seleccionar", 1723, g_strConexion, dgvNovedadIncentivo, dgvNovedadIncentivo)
+        Dim intResultPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo, dgvNovedadIncentivo)
         If f_ActBarraGeneral(intResultPermiso, ts, tsmRegistro, dgvNovedadIncentivo).PermisoSelect = False Then
             Me.Close()
         End If
@@ -243,7 +243,7 @@ L0:
     End Sub
 #Region "Menu"
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        Dim intResultPermiso As clsPermiso = f_Permiso("Insertar", 1723, g_strConexion, dgvNovedadIncentivo)
+        Dim intResultPermiso As clsPermiso = f_Permiso("Insertar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo)
         If f_ActBarraGeneral(intResultPermiso, ts, tsmRegistro, dgvNovedadIncentivo).PermisoInsert = False Then
             Exit Sub
         End If
@@ -255,7 +255,7 @@ L0:
                 btnBuscar_Click(btnBuscar, New System.EventArgs())
             End If
         End With
-        intResultPermiso = f_Permiso("Seleccionar", 1723, g_strConexion, dgvNovedadIncentivo)
+        intResultPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo)
         If f_ActBarraGeneral(intResultPermiso, ts, tsmRegistro, dgvNovedadIncentivo).PermisoSelect = False Then
             Me.Close()
         End If
@@ -265,7 +265,7 @@ L0:
 
 
         With frmNovedadIncentivoRegistro
-            Dim intResultPermiso As clsPermiso = f_Permiso("actualizar", 1723, g_strConexion, dgvNovedadIncentivo)
+            Dim intResultPermiso As clsPermiso = f_Permiso("actualizar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo)
             If f_ActBarraGeneral(intResultPermiso, ts, tsmRegistro, dgvNovedadIncentivo).PermisoUpdate = False Then
                 Exit Sub
             End If
@@ -313,7 +313,7 @@ L0:
             End If
         End With
 
-        Dim intResultPermiso1 As clsPermiso = f_Permiso("Seleccionar", 1723, g_strConexion, dgvNovedadIncentivo)
+        Dim intResultPermiso1 As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo)
         If f_ActBarraGeneral(intResultPermiso1, ts, tsmRegistro, dgvNovedadIncentivo).PermisoSelect = False Then
             Me.Close()
         End If
@@ -326,7 +326,7 @@ L0:
         If dgvNovedadIncentivo.RowCount = 0 Then
             Exit Sub
         End If
-        Dim intResultPermiso As clsPermiso = f_Permiso("delete", 1723, g_strConexion, dgvNovedadIncentivo)
+        Dim intResultPermiso As clsPermiso = f_Permiso("delete", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo)
         If f_ActBarraGeneral(intResultPermiso, ts, tsmRegistro, dgvNovedadIncentivo).PermisoDelete = False Then
             Exit Sub
         End If
@@ -351,7 +351,7 @@ L0:
         ' The row leaves the grid only after the commit, so a failed delete leaves the grid
         ' showing it.
         dgvNovedadIncentivo.Rows.RemoveAt(dgvNovedadIncentivo.CurrentRow.Index)
-        Dim intResultPermiso1 As clsPermiso = f_Permiso("Seleccionar", 1723, g_strConexion, dgvNovedadIncentivo)
+        Dim intResultPermiso1 As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo)
         If f_ActBarraGeneral(intResultPermiso1, ts, tsmRegistro, dgvNovedadIncentivo).PermisoSelect = False Then
             Me.Close()
             Exit Sub
@@ -373,7 +373,7 @@ L0:
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
-        Dim intResultPermiso As clsPermiso = f_Permiso("Seleccionar", 1723, g_strConexion, dgvNovedadIncentivo)
+        Dim intResultPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_INCENTIVO, g_strConexion, dgvNovedadIncentivo)
         If f_ActBarraGeneral(intResultPermiso, ts, tsmRegistro, dgvNovedadIncentivo).PermisoSelect = False Then
             Me.Close()
             Exit Sub

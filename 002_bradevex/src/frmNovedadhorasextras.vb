@@ -65,7 +65,7 @@ L0:
         If (cboPeriodo.SelectedIndex = -1) Then cboPeriodo.SelectedIndex = 0
 
         Buscar_Novedad_Bonificacion()
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not (.PermisoSelect) Then
                 Me.Close()
             End If
@@ -219,7 +219,7 @@ L0:
         ' On the first activation the permission check is left to frm_Shown, which sets
         ' m_blnMostrado.
         If (m_blnMostrado = True) Then
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
                 If Not (.PermisoSelect) Then
                     Me.Close()
                 End If
@@ -247,7 +247,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not (.PermisoSelect) Then
                 Me.Close()
             End If
@@ -264,7 +264,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        With f_ActBarraGeneral(f_Permiso("Insertar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Insertar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not (.PermisoInsert) Then
                 Exit Sub
             End If
@@ -277,7 +277,7 @@ L0:
             If .ShowDialog = Windows.Forms.DialogResult.OK Then btnBuscar_Click(btnBuscar, New EventArgs)
         End With
 
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not (.PermisoSelect) Then
                 Me.Close()
             End If
@@ -288,7 +288,7 @@ L0:
         On Error GoTo L0
         Dim rsDatos, rsHoras As DataTable
         With frmNovedadhorasextrasRegistro
-            With f_ActBarraGeneral(f_Permiso("actualizar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+            With f_ActBarraGeneral(f_Permiso("actualizar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
                 If Not (.PermisoUpdate) Then
                     Exit Sub
                 End If
@@ -341,7 +341,7 @@ L0:
             g_blnEditando = True
             If .ShowDialog = Windows.Forms.DialogResult.OK Then btnBuscar_Click(btnBuscar, New EventArgs)
         End With
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not (.PermisoSelect) Then
                 Me.Close()
             End If
@@ -356,7 +356,7 @@ L0:
 
         If (dgvNovedadBonificacion.RowCount = 0) Then Exit Sub
 
-        With f_ActBarraGeneral(f_Permiso("delete", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("delete", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not (.PermisoDelete) Then
                 Exit Sub
             End If
@@ -383,7 +383,7 @@ L0:
         ' without another query.
         dgvNovedadBonificacion.Rows.RemoveAt(dgvNovedadBonificacion.CurrentRow.Index)
 
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not (.PermisoSelect) Then
                 Me.Close()
                 Exit Sub
@@ -410,7 +410,7 @@ L0:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
 
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not (.PermisoSelect) Then
                 Me.Close()
                 Exit Sub

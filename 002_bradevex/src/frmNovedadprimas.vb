@@ -66,7 +66,7 @@ L0: Dim strError As String = ""
         Buscar_Novedad_Bonificacion()
         ' Refreshes the toolbar for the new rows and closes the form when select permission is
         ' denied.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
 L0: Dim strError As String = ""
@@ -190,7 +190,7 @@ L0: Dim strError As String = ""
         VisibleMenu(True)
         ts.Visible = True
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -215,7 +215,7 @@ L0: Dim strError As String = ""
         End With
     End Sub
     Private Sub frm_Shown(ByVal Sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
 
@@ -227,7 +227,7 @@ L0: Dim strError As String = ""
         Me.Close()
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoInsert Then
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoInsert Then
             Exit Sub
         End If
 
@@ -240,7 +240,7 @@ L0: Dim strError As String = ""
             End If
         End With
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -249,7 +249,7 @@ L0: Dim strError As String = ""
         Dim dtTercero As DataTable, dtPrimas As DataTable
 
         With My.Forms.frmNovedadprimasRegistro
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate Then Exit Sub
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate Then Exit Sub
 
             ' A closed period ("S") blocks editing; with no current row this line raises and jumps
             ' to L0.
@@ -293,7 +293,7 @@ L0: Dim strError As String = ""
             End If
         End With
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
 L0: Dim strError As String = ""
@@ -303,7 +303,7 @@ L0: Dim strError As String = ""
         On Error GoTo L0
         ' An empty grid exits before any permission check or prompt.
         If dgvNovedadBonificacion.RowCount = 0 Then Exit Sub
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoDelete Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoDelete Then Exit Sub
 
         ' DefaultButton2 makes No the default answer, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
@@ -320,7 +320,7 @@ L0: Dim strError As String = ""
         ' The row is removed from the grid rather than re-running the search.
         dgvNovedadBonificacion.Rows.RemoveAt(dgvNovedadBonificacion.CurrentRow.Index)
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -339,7 +339,7 @@ L0: Dim strError As String = ""
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

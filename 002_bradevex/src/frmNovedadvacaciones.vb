@@ -73,7 +73,7 @@ L0: f_blnError("")
         Buscar_Novedad_Bonificacion()
         ' The menu and toolbar are refreshed after every search, and the form closes if select
         ' permission is gone.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
 L0: f_blnError("")
@@ -211,7 +211,7 @@ L0: f_blnError("")
         Variables.ts.Visible = True
         ' The first activation skips the check because Shown performs it.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -237,7 +237,7 @@ L0: f_blnError("")
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -249,7 +249,7 @@ L0: f_blnError("")
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1712, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoInsert Then Exit Sub
         ' This is cleared before the dialog opens; tsmModificar sets it to True.
         Variables.g_blnEditando = False
         With bradevex.frmNovedadvacacionesRegistro
@@ -257,7 +257,7 @@ L0: f_blnError("")
                 btnBuscar_Click(btnBuscar, New System.EventArgs())
             End If
         End With
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -266,7 +266,7 @@ L0: f_blnError("")
         On Error GoTo L0
         Dim dt, dtVacaciones As DataTable
         With bradevex.frmNovedadvacacionesRegistro
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1712, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate Then Exit Sub
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate Then Exit Sub
             ' Entries whose period is marked "S" are never edited. An empty grid has no
             ' CurrentRow, which raises an error and goes to L0.
             If dgvNovedadBonificacion.Item("per_cerrado", dgvNovedadBonificacion.CurrentRow.Index).Value = "S" Then
@@ -305,7 +305,7 @@ L0: f_blnError("")
                 btnBuscar_Click(btnBuscar, New System.EventArgs())
             End If
         End With
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
 L0: f_blnError("")
@@ -314,7 +314,7 @@ L0: f_blnError("")
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         If dgvNovedadBonificacion.RowCount = 0 Then Exit Sub
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1712, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoDelete Then Exit Sub
         ' DefaultButton2 makes No the default, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, Variables.g_strApp) = MsgBoxResult.No Then Exit Sub
         ' This check comes after the confirmation, so the user may confirm and then be refused.
@@ -330,7 +330,7 @@ L0: f_blnError("")
         ' The row is removed from the grid without re-running the search.
         dgvNovedadBonificacion.Rows.RemoveAt(dgvNovedadBonificacion.CurrentRow.Index)
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -348,7 +348,7 @@ L0: If f_blnError("") Then SqlS.DeshacerTransaccion(Variables.g_Tran)
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         Dim r As bradevex.frmReporteNet
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion), Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

@@ -22,7 +22,7 @@ Public Class frmOperadorPlanillaIntegrada
         ' Activated fires before Shown on first display, and Shown does the first permission
         ' check, so this re-check only runs on later activations.
         If m_blnMostrado Then
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1727, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -124,7 +124,7 @@ Public Class frmOperadorPlanillaIntegrada
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1727, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -144,7 +144,7 @@ Public Class frmOperadorPlanillaIntegrada
 #Region "Menu"
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1727, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoInsert = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoInsert = False Then Exit Sub
 
         ' The registration form reads g_blnEditando, so it must be set before ShowDialog: False
         ' means a new record.
@@ -152,7 +152,7 @@ Public Class frmOperadorPlanillaIntegrada
         If frmOperadorPlanillaIntegradaRegistro.ShowDialog = DialogResult.OK Then
             Call Llenar_Operador_Planilla()
         End If
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1727, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
             Me.Close()
         End If
     End Sub
@@ -160,7 +160,7 @@ Public Class frmOperadorPlanillaIntegrada
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo Error_Sistema
         Dim dt As DataTable
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1727, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoUpdate = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoUpdate = False Then Exit Sub
 
         ' Quotes are doubled so the id stays inside the SQL literal, for example a'b becomes a''b.
         dt = SqlS.f_dtDataTable("SELECT * FROM nom_operador_planilla WHERE ide_operador ='" & Replace(Convert.ToString(Me.dgvOperador.Rows(Me.dgvOperador.CurrentRow.Index).Cells("ide_operador").Value), "'", "''") & "'", g_strConexion)
@@ -181,7 +181,7 @@ Public Class frmOperadorPlanillaIntegrada
             Call Llenar_Operador_Planilla()
         End If
         Call Llenar_Operador_Planilla()
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1727, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
             Me.Close()
         End If
 ' Reached both on error and by falling through, so pg.f_blnError runs after every call.
@@ -195,7 +195,7 @@ Error_Sistema:
         ' An empty grid has no CurrentRow to read.
         If Me.dgvOperador.RowCount = 0 Then Exit Sub
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1727, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoDelete = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoDelete = False Then Exit Sub
 
         ' DefaultButton2 makes No the default, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo, g_strApp) = MsgBoxResult.No Then Exit Sub
@@ -210,7 +210,7 @@ Error_Sistema:
         ' The grid row is removed only after the commit, so no reload is needed.
         Me.dgvOperador.Rows.RemoveAt(Me.dgvOperador.CurrentRow.Index)
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1727, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, Me.dgvOperador), ts, Me.tsmRegistro, Me.dgvOperador).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

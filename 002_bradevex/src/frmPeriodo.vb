@@ -102,7 +102,7 @@ Public Class frmPeriodo
         ' sets m_blnMostrado.
         If m_blnMostrado Then
             Dim Permiso As clsPermiso
-            Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo), _
+            Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo), _
                         ts, tsmRegistro, dgvPeriodo)
             If Permiso.PermisoSelect = False Then Me.Close()
         End If
@@ -124,7 +124,7 @@ Public Class frmPeriodo
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim Permiso As clsPermiso
-        Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo), _
+        Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo), _
                     ts, tsmRegistro, dgvPeriodo)
         If Permiso.PermisoSelect = False Then Me.Close()
         ' The form is maximized only after the permission check; Load forces Normal first.
@@ -141,7 +141,7 @@ Public Class frmPeriodo
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim Permiso As clsPermiso
-        Permiso = f_ActBarraGeneral(f_Permiso("Insertar", 1706, g_strConexion, dgvPeriodo), _
+        Permiso = f_ActBarraGeneral(f_Permiso("Insertar", Variables.PERIODO, g_strConexion, dgvPeriodo), _
                    ts, tsmRegistro, dgvPeriodo)
         If Permiso.PermisoInsert = False Then Exit Sub
 
@@ -151,7 +151,7 @@ Public Class frmPeriodo
         If frmPeriodoRegistro.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Llenar_Periodo()
         End If
-        Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo), _
+        Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo), _
                    ts, tsmRegistro, dgvPeriodo)
         If Permiso.PermisoSelect = False Then Me.Close()
     End Sub
@@ -160,7 +160,7 @@ Public Class frmPeriodo
         On Error GoTo L0
         Dim Permiso As clsPermiso
         With frmPeriodoRegistro
-            Permiso = f_ActBarraGeneral(f_Permiso("actualizar", 1706, g_strConexion, dgvPeriodo), _
+            Permiso = f_ActBarraGeneral(f_Permiso("actualizar", Variables.PERIODO, g_strConexion, dgvPeriodo), _
                        ts, tsmRegistro, dgvPeriodo)
             If Permiso.PermisoUpdate = False Then Exit Sub
             Dim dt As DataTable
@@ -184,7 +184,7 @@ Public Class frmPeriodo
             End If
         End With
         Llenar_Periodo()
-        Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo), _
+        Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo), _
                    ts, tsmRegistro, dgvPeriodo)
         If Permiso.PermisoSelect = False Then Me.Close()
 ' Reached on success too, so f_blnError runs on every path except Exit Sub.
@@ -197,7 +197,7 @@ L0:
         ' An empty grid exits before the permission check and the prompt.
         If dgvPeriodo.RowCount = 0 Then Exit Sub
         Dim Permiso As clsPermiso
-        Permiso = f_ActBarraGeneral(f_Permiso("delete", 1706, g_strConexion, dgvPeriodo), _
+        Permiso = f_ActBarraGeneral(f_Permiso("delete", Variables.PERIODO, g_strConexion, dgvPeriodo), _
                    ts, tsmRegistro, dgvPeriodo)
 
         If Permiso.PermisoDelete = False Then Exit Sub
@@ -210,7 +210,7 @@ L0:
         ' The grid row is removed only after the delete commits. An error before that leaves the
         ' row in place.
         dgvPeriodo.Rows.RemoveAt(dgvPeriodo.CurrentRow.Index)
-        Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo), _
+        Permiso = f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo), _
                            ts, tsmRegistro, dgvPeriodo)
         If Permiso.PermisoSelect = False Then Me.Close() : Exit Sub
 L0:

@@ -25,7 +25,7 @@ Public Class frmprimaservicios
         End With 'presenta  los valores   
 
         'Verifica si existe algun registro
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
 
 ' No Exit Sub precedes this label, so f_blnError also runs after a successful load.
 controlError:
@@ -133,7 +133,7 @@ controlError:
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         'Verifica si existe algun registro
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
 
         Me.WindowState = FormWindowState.Maximized
         ' Set only after the first Shown, so Activated, which fires before Shown on first display,
@@ -164,13 +164,13 @@ controlError:
         ts.Visible = True
         VisibleMenu()
         'Verifica si existe algun registro
-        If m_blnMostrado = True AndAlso f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
+        If m_blnMostrado = True AndAlso f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
 
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' Without insert permission the dialog never opens.
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoInsert = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoInsert = False Then Exit Sub
 
         g_blnEditando = False
 
@@ -180,14 +180,14 @@ controlError:
         End With
 
         'Verifica si existe algun registro
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
 
         On Error GoTo Controlerror
 
-        If f_ActBarraGeneral(f_Permiso("actualizar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("actualizar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate = False Then Exit Sub
 
         Dim dt As DataTable
         ' The record is read again from the database by its id rather than taken from the grid
@@ -234,7 +234,7 @@ controlError:
         Llenar_Aporte_Cesantias()
 
         'Verifica si existe algun registro
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close()
 
 Controlerror:
         f_blnError()
@@ -247,7 +247,7 @@ Controlerror:
         ' An empty grid exits before the permission check and the confirmation, since CurrentRow
         ' is used below.
         If dgvAporteCesantias.RowCount = 0 Then Exit Sub
-        If f_ActBarraGeneral(f_Permiso("delete", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoDelete = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoDelete = False Then Exit Sub
 
         ' DefaultButton2 makes No the default, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
@@ -265,7 +265,7 @@ Controlerror:
         dgvAporteCesantias.Rows.RemoveAt(dgvAporteCesantias.CurrentRow.Index)
 
         'Verifica si existe algun registro
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close() : Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close() : Exit Sub
 ' Reached after a successful commit too; the rollback runs only when f_blnError returns True.
 Controlerror:
         If f_blnError() Then DeshacerTransaccion(g_Tran)
@@ -287,7 +287,7 @@ Controlerror:
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Verifica si existe algun registro
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close() : Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect = False Then Me.Close() : Exit Sub
 
         On Error GoTo Controlerror
 

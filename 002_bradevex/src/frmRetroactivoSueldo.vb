@@ -25,7 +25,7 @@ Public Class frmRetroactivoSueldo
         Call VisibleMenu(True)
         If m_blnMostrado Then
             'Funcion para asignar permisos a los botones
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -136,7 +136,7 @@ L0:
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'Funcion para asignar permisos a los botones
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
             Me.Close()
         End If
         ' Reached even after Me.Close() above, because Close does not leave this handler.
@@ -151,7 +151,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         'Funcion para asignar permisos a los botones
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoInsert = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoInsert = False Then
             Exit Sub
         End If
         ' Cleared before ShowDialog so the registration dialog opens in insert mode;
@@ -165,7 +165,7 @@ L0:
 
         End With
         'Funcion para asignar permisos a los botones
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
             Me.Close()
         End If
     End Sub
@@ -175,7 +175,7 @@ L0:
 
         With My.Forms.frmRetroactivoSueldoRegistro
             'Funcion para asignar permisos a los botones
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoUpdate = False Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoUpdate = False Then
                 Exit Sub
             End If
             ' The id comes from the current grid row with single quotes doubled, so a quote in the
@@ -207,7 +207,7 @@ L0:
         End With
         Call Llenar_Retroactivo()
         'Funcion para asignar permisos a los botones
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
             Me.Close()
         End If
 L0:
@@ -221,7 +221,7 @@ L0:
             Exit Sub
         End If
         'Funcion para asignar permisos a los botones
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoDelete = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoDelete = False Then
             Exit Sub
         End If
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, Variables.g_strApp) = MsgBoxResult.No Then
@@ -236,7 +236,7 @@ L0:
         ' Removing it locally avoids a full reload.
         Me.dgvRetroactivo.Rows.RemoveAt(Me.dgvRetroactivo.CurrentRow.Index)
         'Funcion para asignar permisos a los botones
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -264,7 +264,7 @@ L0:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         'Funcion para asignar permisos a los botones
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1718, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, Me.dgvRetroactivo), Variables.ts, Me.tsmRegistro, Me.dgvRetroactivo).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

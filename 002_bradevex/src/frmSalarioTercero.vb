@@ -61,7 +61,7 @@ Public Class frmSalarioTercero
         Buscar_Salario_Personal()
         ' Select permission is checked again after every search, and the form closes if it is
         ' missing.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
             Me.Close()
         End If
 ' This label is also reached when there is no error, so f_blnError runs after every search.
@@ -257,7 +257,7 @@ ErrTrap:
         ' The first activation comes before Shown, which does the permission check itself. After
         ' that, each activation checks again.
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -295,7 +295,7 @@ ErrTrap:
         ' Lays out the grid and group once the toolbar is visible.
         frm_Resize(Me, New System.EventArgs)
         Me.txtIdentificacion.Focus()
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
             Me.Close()
         End If
 
@@ -343,7 +343,7 @@ ErrTrap:
         '************************************************************
 
         'tsmNuevo
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoInsert Then
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoInsert Then
             Exit Sub
         End If
 
@@ -359,7 +359,7 @@ ErrTrap:
         End With
 
         'tsmSeccion
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -378,7 +378,7 @@ ErrTrap:
         With frmSalarioTerceroRegistro
 
             '*** Verificar Permiso de acceso a este modulo
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoUpdate Then
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoUpdate Then
                 Exit Sub
             End If
 
@@ -461,7 +461,7 @@ ErrTrap:
         End With
 
         'tsmSeccion
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
             Me.Close()
         End If
 
@@ -489,7 +489,7 @@ ErrTrap:
         ' An empty grid has no current row to delete.
         If dgvSalarioPersonal.RowCount = 0 Then Exit Sub
         'tsmEliminar
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoDelete Then
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoDelete Then
             Exit Sub
         End If
 
@@ -507,7 +507,7 @@ ErrTrap:
         dgvSalarioPersonal.Rows.RemoveAt(dgvSalarioPersonal.CurrentRow.Index)
 
         'tsmSeccion
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -527,7 +527,7 @@ errTrap:
         On Error GoTo ErrTrap
 
         'tsmSeccion
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

@@ -14,7 +14,7 @@ Public Class frmSeccion
         ' The first activation comes before Shown, which does its own permission check, so this
         ' flag limits the recheck to later activations.
         If m_blnMostrado Then
-            Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1720, g_strConexion, dgvSeccion)
+            Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, dgvSeccion)
             If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoSelect Then
                 Me.Close()
             End If
@@ -106,7 +106,7 @@ Public Class frmSeccion
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1720, g_strConexion, dgvSeccion)
+        Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, dgvSeccion)
         If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoSelect Then
             Me.Close()
         End If
@@ -123,7 +123,7 @@ Public Class frmSeccion
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("Insertar", 1720, g_strConexion, dgvSeccion)
+        Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("Insertar", Variables.SECCION_NOMINA, g_strConexion, dgvSeccion)
         If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoInsert Then
             Exit Sub
         End If
@@ -138,7 +138,7 @@ Public Class frmSeccion
 
         ' Permissions are checked again after the dialog, and the form closes if select access is
         ' gone.
-        lng_Permiso = SqlS.f_Permiso("Seleccionar", 1720, g_strConexion, dgvSeccion)
+        lng_Permiso = SqlS.f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, dgvSeccion)
         If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoSelect Then
             Me.Close()
         End If
@@ -149,7 +149,7 @@ Public Class frmSeccion
         Dim lng_Permiso As clsPermiso
         If dgvSeccion.RowCount = 0 Then Exit Sub
         With frmSeccionRegistro
-            lng_Permiso = SqlS.f_Permiso("actualizar", 1720, g_strConexion, dgvSeccion)
+            lng_Permiso = SqlS.f_Permiso("actualizar", Variables.SECCION_NOMINA, g_strConexion, dgvSeccion)
             If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoUpdate Then
                 Exit Sub
             End If
@@ -178,7 +178,7 @@ Public Class frmSeccion
 
         End With
         Llenar_Seccion()
-        lng_Permiso = SqlS.f_Permiso("Seleccionar", 1720, g_strConexion, dgvSeccion)
+        lng_Permiso = SqlS.f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, dgvSeccion)
         If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoSelect Then
             Me.Close()
         End If
@@ -192,7 +192,7 @@ Err_Main:
         On Error GoTo Err_Main
         ' With no rows CurrentRow is Nothing, so the key below could not be read.
         If dgvSeccion.RowCount = 0 Then Exit Sub
-        Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("delete", 1720, g_strConexion, dgvSeccion)
+        Dim lng_Permiso As clsPermiso = SqlS.f_Permiso("delete", Variables.SECCION_NOMINA, g_strConexion, dgvSeccion)
         If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoDelete Then
             Exit Sub
         End If
@@ -208,7 +208,7 @@ Err_Main:
         ' The grid row is removed only after the commit, which avoids reloading the whole list.
         dgvSeccion.Rows.RemoveAt(dgvSeccion.CurrentRow.Index)
 
-        lng_Permiso = SqlS.f_Permiso("Seleccionar", 1720, g_strConexion, dgvSeccion)
+        lng_Permiso = SqlS.f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, dgvSeccion)
         If Not SqlS.f_ActBarraGeneral(lng_Permiso, ts, tsmRegistro, dgvSeccion).PermisoSelect Then
             Me.Close()
             Exit Sub

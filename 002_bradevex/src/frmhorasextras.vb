@@ -25,7 +25,7 @@ Public Class frmhorasextras
         ' m_blnMostrado is set only in frm_Shown, so the first activation skips this check and
         ' frm_Shown runs it instead.
         If m_blnMostrado = True Then
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close() 'Establece la configuración de la BD y barra de botones
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close() 'Establece la configuración de la BD y barra de botones
         End If
     End Sub
 
@@ -127,7 +127,7 @@ L0: pg.f_blnError()
     Private Sub frm_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Closes the form when the user lacks select permission. The call also sets up the
         ' toolbar.
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close() 'Establece la configuración de la BD y barra de botones
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close() 'Establece la configuración de la BD y barra de botones
         Me.WindowState = FormWindowState.Maximized                                          'Establece el estado de la ventana
         m_blnMostrado = True
     End Sub
@@ -139,14 +139,14 @@ L0: pg.f_blnError()
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoInsert = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoInsert = False Then Exit Sub
 
         ' g_blnEditando tells frmhorasextrasRegistro whether it opens a new record (False) or an
         ' edit (True).
         g_blnEditando = False
         If frmhorasextrasRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then Llenar_Bonificacion()
         ' Re-runs the select check to restore the toolbar after the insert check.
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
     End Sub
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
@@ -154,7 +154,7 @@ L0: pg.f_blnError()
         Dim dt As DataTable, sSQL As String
 
         With frmhorasextrasRegistro
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoUpdate = False Then Exit Sub
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoUpdate = False Then Exit Sub
             ' With no current row this raises an error, and control jumps to L0.
             sSQL = "SELECT * FROM nom_horasextras WHERE ide_horasextras ='" & dgvBonificacion.Item("ide_horasextras", dgvBonificacion.CurrentRow.Index).Value & "'"
             dt = SqlS.f_dtDataTable(sSQL, g_strConexion)
@@ -182,7 +182,7 @@ L0: pg.f_blnError()
         End With
 
         Llenar_Bonificacion()
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close() 'Vuelve habilitar la barra de botones
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close() 'Vuelve habilitar la barra de botones
 
 L0:     pg.f_blnError()
     End Sub
@@ -194,7 +194,7 @@ L0:     pg.f_blnError()
 
         ' An empty grid exits before any permission query.
         If dgvBonificacion.RowCount = 0 Then Exit Sub
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoDelete = False Then Exit Sub
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoDelete = False Then Exit Sub
         ' DefaultButton2 makes No the default answer.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question + MsgBoxStyle.YesNo, g_strApp) = MsgBoxResult.No Then Exit Sub
 
@@ -209,7 +209,7 @@ L0:     pg.f_blnError()
         ' The row is removed locally after the commit, without reloading from the database.
         dgvBonificacion.Rows.RemoveAt(dgvBonificacion.CurrentRow.Index)
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -227,7 +227,7 @@ L0:     If pg.f_blnError() = True Then SqlS.DeshacerTransaccion(g_Tran)
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

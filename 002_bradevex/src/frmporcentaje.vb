@@ -30,7 +30,7 @@ Public Class frmporcentaje
         Call VisibleMenu()
         If m_blnMostrado Then
 
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -122,7 +122,7 @@ Public Class frmporcentaje
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Closes at once when the user lacks select permission 1706.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -140,7 +140,7 @@ Public Class frmporcentaje
 
 #Region "Barra"
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1706, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoInsert Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.PERIODO, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoInsert Then Exit Sub
 
         ' False tells frmporcentajeRegistro to insert a new year; Modificar sets True to edit.
         g_blnEditando = False
@@ -151,7 +151,7 @@ Public Class frmporcentaje
             End Select
         End With
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -159,7 +159,7 @@ Public Class frmporcentaje
 
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo Err_Renamed
-        If Not f_ActBarraGeneral(f_Permiso("actualizar", 1706, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoUpdate Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.PERIODO, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoUpdate Then Exit Sub
         Dim dt As DataTable
         Dim str As String
         ' CurrentRow is Nothing on an empty grid; the resulting error jumps to Err_Renamed.
@@ -191,7 +191,7 @@ Public Class frmporcentaje
         ' Reloads the grid whatever the dialog returned.
         Call Llenar_Periodo()
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
             Me.Close()
         End If
 
@@ -204,7 +204,7 @@ Err_Renamed:
         On Error GoTo Err_Renamed
         ' An empty grid returns before any permission query or confirmation.
         If Me.dgvPeriodo.RowCount = 0 Then Exit Sub
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1706, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoDelete Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.PERIODO, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoDelete Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
 
         ' The delete runs in its own transaction on cn; DeshacerTransaccion rolls it back only
@@ -216,7 +216,7 @@ Err_Renamed:
         ' Drops the row from the grid after the commit instead of reloading the whole table.
         Me.dgvPeriodo.Rows.RemoveAt(Me.dgvPeriodo.CurrentRow.Index)
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1706, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, Me.dgvPeriodo), ts, Me.tsmRegistro, Me.dgvPeriodo).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

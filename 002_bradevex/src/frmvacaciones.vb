@@ -21,7 +21,7 @@ Public Class frmvacaciones
         ' Activated fires once before Shown, and Shown does the first permission check. After
         ' that, each activation checks again and closes the form if Select permission is gone.
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -46,7 +46,7 @@ Public Class frmvacaciones
         End With
 
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             Me.Close()
         End If
 ' Also reached on the normal path, so f_blnError runs on every call.
@@ -146,7 +146,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -163,7 +163,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        If Not f_ActBarraGeneral(f_Permiso("Insertar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoInsert Then
+        If Not f_ActBarraGeneral(f_Permiso("Insertar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoInsert Then
 
             Exit Sub
         End If
@@ -178,7 +178,7 @@ L0:
 
         End With
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             Me.Close()
         End If
 
@@ -190,7 +190,7 @@ L0:
         Dim dtTable As DataTable
 
         With frmvacacionesregistro
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate Then
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate Then
                 Exit Sub
             End If
 
@@ -233,7 +233,7 @@ L0:
 
         ' Reloads whatever the dialog returned, so a Cancel also refreshes the grid.
         Llenar_Aporte_Cesantias()
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             Me.Close()
 
         End If
@@ -251,7 +251,7 @@ L0:
 
         End If
 
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoDelete Then
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoDelete Then
             Exit Sub
 
         End If
@@ -272,7 +272,7 @@ L0:
         'Borrar de la grilla
         dgvAporteCesantias.Rows.RemoveAt(dgvAporteCesantias.CurrentRow.Index)
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -294,7 +294,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             Me.Close()
 
             Exit Sub

@@ -422,7 +422,7 @@ L0:
 
     Private Sub tsmGenerarDocumentos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmGenerarDocumentos.Click
         ' Without select permission on 1721 the handler returns with no message.
-        If Not f_Permiso("Seleccionar", 1721, g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", Variables.GENERAR_DOCUMENTOS, g_strConexion).PermisoSelect Then
             Exit Sub
         End If
         frmGenerarDocumentosPatronalesParafiscales.ShowDialog()
@@ -442,7 +442,7 @@ L0:
     Private Sub tsmGenerarDocumentosCesantias_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmGenerarDocumentosCesantias.Click
         ' The cesantías, prima de servicios and vacaciones provisions share permission 1729, and
         ' each sets g_blnGenerarCausacion before opening its dialog.
-        If Not f_Permiso("Seleccionar", 1729, g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", Variables.GENERAR_CESANTIAS, g_strConexion).PermisoSelect Then
             Exit Sub
         End If
         g_blnGenerarCausacion = True
@@ -475,7 +475,7 @@ L0:
     End Sub
 
     Private Sub CausarPrimaDeServiciosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CausarPrimaDeServiciosToolStripMenuItem.Click
-        If Not f_Permiso("Seleccionar", 1729, g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", Variables.GENERAR_CESANTIAS, g_strConexion).PermisoSelect Then
             Exit Sub
         End If
         g_blnGenerarCausacion = True
@@ -561,7 +561,7 @@ L0:
     End Sub
 
     Private Sub CausarVacacionesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CausarVacacionesToolStripMenuItem.Click
-        If Not f_Permiso("Seleccionar", 1729, g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", Variables.GENERAR_CESANTIAS, g_strConexion).PermisoSelect Then
             Exit Sub
         End If
         g_blnGenerarCausacion = True

@@ -13,7 +13,7 @@ Public Class frmAporteCesantias
         ts.Visible = True
         VisibleMenu()
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
         End If
     End Sub
     Private Sub Llenar_Aporte_Cesantias()
@@ -25,7 +25,7 @@ Public Class frmAporteCesantias
             .DataMember = "nom_aporte_cesantias"
             .Refresh()
         End With
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
 L0:
         f_blnError("")
     End Sub
@@ -90,7 +90,7 @@ L0:
         End With
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
@@ -99,17 +99,17 @@ L0:
         Me.Dispose()
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoInsert Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoInsert Then
             g_blnEditando = False
             If frmAporteCesantiasRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then Llenar_Aporte_Cesantias()
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
         End If
     End Sub
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
         Dim l_dtDataTable As DataTable
         With frmAporteCesantiasRegistro
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate Then Exit Sub
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate Then Exit Sub
             l_dtDataTable = f_dtDataTable("SELECT * FROM nom_aporte_cesantias WHERE ide_aporte_cesantias ='" & dgvAporteCesantias("ide_aporte_cesantias", dgvAporteCesantias.CurrentRow.Index).Value & "'", g_strConexion)
             If l_dtDataTable.Rows.Count > 0 Then
                 f_intEncontrarObjetoLista(.cboSeccion, f_strCampo("nom_nomina_seccion", "nom_seccion", "ide_seccion ='" & l_dtDataTable.Rows(0).Item("ide_seccion") & "'", g_strConexion))
@@ -141,20 +141,20 @@ L0:
             If .ShowDialog = Windows.Forms.DialogResult.OK Then Llenar_Aporte_Cesantias()
         End With
         Llenar_Aporte_Cesantias()
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close()
 L0:
         f_blnError("")
     End Sub
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         If dgvAporteCesantias.RowCount = 0 Then Exit Sub
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoDelete Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoDelete Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, g_strApp) = vbNo Then Exit Sub
         g_Tran = cn.BeginTransaction
         f_intSQL("DELETE FROM nom_aporte_cesantias WHERE ide_aporte_cesantias ='" & dgvAporteCesantias("ide_aporte_cesantias", dgvAporteCesantias.CurrentRow.Index).Value & "'", cn, g_Tran)
         g_Tran.Commit()
         dgvAporteCesantias.Rows.RemoveAt(dgvAporteCesantias.CurrentRow.Index)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close() : Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close() : Exit Sub
 L0:
         If f_blnError("") Then
             DeshacerTransaccion(g_Tran)
@@ -167,7 +167,7 @@ L0:
         Me.Close()
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close() : Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then Me.Close() : Exit Sub
         On Error GoTo L0
         With frmReporteNet
             .g_Reporte.Load(My.Application.Info.DirectoryPath & "\Reportes\APORTE_CESANTIAS.rpt")

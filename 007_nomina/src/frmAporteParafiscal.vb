@@ -24,7 +24,7 @@ Public Class frmAporteParafiscal
         If m_blnMostrado Then
             Dim Permiso As clsPermiso
 
-            Permiso = f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+            Permiso = f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
             With Permiso
                 If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoSelect Then Me.Close()
             End With
@@ -54,7 +54,7 @@ Public Class frmAporteParafiscal
 
         ' Rechecked after each reload so the toolbar matches the user's rights; without select
         ' rights the form closes.
-        Permiso = f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         With Permiso
             If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoSelect Then Me.Close()
         End With
@@ -152,7 +152,7 @@ MANEJADOR_ERRORES:
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim Permiso As clsPermiso
 
-        Permiso = f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         With Permiso
             If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoSelect Then Me.Close()
         End With
@@ -173,14 +173,14 @@ MANEJADOR_ERRORES:
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim Permiso As clsPermiso
 
-        Permiso = f_Permiso("Insertar", 1708, g_strConexion, dgvAporteParafiscal)
+        Permiso = f_Permiso("Insertar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         With Permiso
             If f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoInsert Then
                 ' False tells the entry dialog this is a new record; editing sets True before
                 ' showing it.
                 g_blnEditando = False
                 If frmAporteParafiscalRegistro.ShowDialog() = Windows.Forms.DialogResult.OK Then Llenar_Aporte_Parafiscal()
-                Permiso = f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+                Permiso = f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
                 With Permiso
                     If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoSelect Then Me.Close()
                 End With
@@ -197,7 +197,7 @@ MANEJADOR_ERRORES:
 
         With frmAporteParafiscalRegistro
 
-            Permiso = f_Permiso("actualizar", 1708, g_strConexion, dgvAporteParafiscal)
+            Permiso = f_Permiso("actualizar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
 
             With Permiso
                 If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoUpdate Then Exit Sub
@@ -244,7 +244,7 @@ MANEJADOR_ERRORES:
 
         Llenar_Aporte_Parafiscal()
 
-        Permiso = f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         With Permiso
             If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoSelect Then Me.Close()
         End With
@@ -262,7 +262,7 @@ MANEJADOR_ERRORES:
 
         If dgvAporteParafiscal.RowCount = 0 Then Exit Sub
 
-        Permiso = f_Permiso("delete", 1708, g_strConexion, dgvAporteParafiscal)
+        Permiso = f_Permiso("delete", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         With Permiso
             If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoDelete Then Exit Sub
         End With
@@ -279,7 +279,7 @@ MANEJADOR_ERRORES:
         ' changes only once the delete is stored.
         dgvAporteParafiscal.Rows.RemoveAt(dgvAporteParafiscal.CurrentRow.Index)
 
-        Permiso = f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         With Permiso
             If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoSelect Then Me.Close() : Exit Sub
         End With
@@ -306,7 +306,7 @@ MANEJADOR_ERRORES:
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Permiso As clsPermiso
 
-        Permiso = f_Permiso("Seleccionar", 1708, g_strConexion, dgvAporteParafiscal)
+        Permiso = f_Permiso("Seleccionar", Variables.APORTE_PARAFISCAL, g_strConexion, dgvAporteParafiscal)
         With Permiso
             If Not f_ActBarraGeneral(Permiso, ts, tsmRegistro, dgvAporteParafiscal).PermisoSelect Then Me.Close() : Exit Sub
         End With

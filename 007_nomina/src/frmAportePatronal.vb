@@ -53,7 +53,7 @@ Public Class frmAportePatronal
             Dim objPerMenu As clsPermiso
             ' Every permission check on this screen uses 1707, so changing it in one place makes
             ' the checks disagree.
-            objPerSelect = SqlS.f_Permiso("Seleccionar", 1707, Variables.g_strConexion, New Object() {.dgvAportePatronal})
+            objPerSelect = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerSelect, Variables.ts, .tsmRegistro, .dgvAportePatronal)
             If objPerMenu.PermisoSelect = False Then
                 .Close()
@@ -189,7 +189,7 @@ Err_frmExtension_0_Llenar_Aporte:
         With Me
             Dim objPerSelect As clsPermiso
             Dim objPerMenu As clsPermiso
-            objPerSelect = SqlS.f_Permiso("Seleccionar", 1707, Variables.g_strConexion, New Object() {.dgvAportePatronal})
+            objPerSelect = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerSelect, Variables.ts, .tsmRegistro, .dgvAportePatronal)
             If objPerMenu.PermisoSelect = False Then
                 .Close()
@@ -224,7 +224,7 @@ Err_frmExtension_0_Llenar_Aporte:
         With Me
             Dim objPerInsert As clsPermiso
             Dim objPerMenu As clsPermiso
-            objPerInsert = SqlS.f_Permiso("Insertar", 1707, Variables.g_strConexion, New Object() {.dgvAportePatronal})
+            objPerInsert = SqlS.f_Permiso("Insertar", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerInsert, Variables.ts, .tsmRegistro, .dgvAportePatronal)
             If objPerMenu.PermisoInsert = False Then
                 Exit Sub
@@ -242,7 +242,7 @@ Err_frmExtension_0_Llenar_Aporte:
         With Me
             Dim objPerSelect As clsPermiso
             Dim objPerMenu As clsPermiso
-            objPerSelect = SqlS.f_Permiso("Seleccionar", 1707, Variables.g_strConexion, New Object() {.dgvAportePatronal})
+            objPerSelect = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerSelect, Variables.ts, .tsmRegistro, .dgvAportePatronal)
             If objPerMenu.PermisoSelect = False Then
                 ' The form closes if the select right was lost while the dialog was open.
@@ -263,7 +263,7 @@ Err_frmExtension_0_Llenar_Aporte:
             '----------------------------------------------------------------------------------------------
             Dim objPerUpdate As clsPermiso
             Dim objPerMenu As clsPermiso
-            objPerUpdate = SqlS.f_Permiso("actualizar", 1707, Variables.g_strConexion, New Object() {Me.dgvAportePatronal})
+            objPerUpdate = SqlS.f_Permiso("actualizar", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {Me.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerUpdate, Variables.ts, tsmRegistro, Me.dgvAportePatronal)
             If objPerMenu.PermisoUpdate = False Then Exit Sub
 
@@ -294,7 +294,7 @@ Err_frmExtension_0_Llenar_Aporte:
         With Me
             Dim objPerSelect As clsPermiso
             Dim objPerMenu As clsPermiso
-            objPerSelect = SqlS.f_Permiso("Seleccionar", 1707, Variables.g_strConexion, New Object() {.dgvAportePatronal})
+            objPerSelect = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerSelect, Variables.ts, .tsmRegistro, .dgvAportePatronal)
             If objPerMenu.PermisoSelect = False Then
                 .Close()
@@ -321,7 +321,7 @@ Err_tsmModificar_Click:
             Dim objPerMenu As clsPermiso
             ' The delete right is checked before the confirmation, so a user without it is never
             ' asked.
-            objPerDelete = SqlS.f_Permiso("delete", 1707, Variables.g_strConexion, New Object() {.dgvAportePatronal})
+            objPerDelete = SqlS.f_Permiso("delete", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerDelete, Variables.ts, .tsmRegistro, .dgvAportePatronal)
             If objPerMenu.PermisoDelete = False Then Exit Sub
         End With
@@ -346,7 +346,7 @@ Err_tsmModificar_Click:
         With Me
             Dim objPerSelect As clsPermiso
             Dim objPerMenu As clsPermiso
-            objPerSelect = SqlS.f_Permiso("Seleccionar", 1707, Variables.g_strConexion, New Object() {.dgvAportePatronal})
+            objPerSelect = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerSelect, Variables.ts, .tsmRegistro, .dgvAportePatronal)
             If objPerMenu.PermisoSelect = False Then
                 .Close()
@@ -396,7 +396,7 @@ Err_tsmEliminar_Click:
         With Me
             Dim objPerSelect As clsPermiso
             Dim objPerMenu As clsPermiso
-            objPerSelect = SqlS.f_Permiso("Seleccionar", 1707, Variables.g_strConexion, New Object() {.dgvAportePatronal})
+            objPerSelect = SqlS.f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, Variables.g_strConexion, New Object() {.dgvAportePatronal})
             objPerMenu = SqlS.f_ActBarraGeneral(objPerSelect, Variables.ts, .tsmRegistro, .dgvAportePatronal)
             If objPerMenu.PermisoSelect = False Then
                 .Close()

@@ -33,7 +33,7 @@ Public Class frmAportePatronalPension
         VisibleMenu()
         ' Skipped until Shown has run its own check, so the first activation does not check twice.
         If m_blnMostrado Then ' Validar permisos de consulta
-            Dim objPermiso As clsPermiso = f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal)
+            Dim objPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
             With objPermiso
 
                 If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
@@ -62,7 +62,7 @@ Public Class frmAportePatronalPension
             .Refresh()
         End With
 
-        Dim objPermiso As clsPermiso = f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal)
+        Dim objPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
         With objPermiso
             If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
                 Close()
@@ -151,7 +151,7 @@ L0:
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
-        Dim objPermiso As clsPermiso = f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal)
+        Dim objPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
         With objPermiso
 
             If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
@@ -171,7 +171,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        Dim objPermiso As clsPermiso = f_Permiso("Insertar", 1707, g_strConexion, dgvAportePatronal)
+        Dim objPermiso As clsPermiso = f_Permiso("Insertar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
         With objPermiso
             If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoInsert = True Then
                 ' Shared flag read before the registration dialog opens: False means a new record.
@@ -180,7 +180,7 @@ L0:
                     Llenar_Aporte_Patronal()
                 End If
 
-                objPermiso = f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal)
+                objPermiso = f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
                 With objPermiso
                     If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
                         Close()
@@ -197,7 +197,7 @@ L0:
         ' The registration form's fields are filled before ShowDialog, so it opens showing the
         ' selected record.
         With frmAportePatronalPensionRegistro
-            objPermiso = f_Permiso("actualizar", 1707, g_strConexion, dgvAportePatronal)
+            objPermiso = f_Permiso("actualizar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
             With objPermiso
                 If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoUpdate = False Then
                     Exit Sub
@@ -250,7 +250,7 @@ L0:
         ' This runs whatever the dialog result, so after OK the grid loads twice.
         Llenar_Aporte_Patronal()
 
-        objPermiso = f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal)
+        objPermiso = f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
         With objPermiso
             If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
                 Close()
@@ -269,7 +269,7 @@ L0:
         If dgvAportePatronal.RowCount = 0 Then Exit Sub
 
 
-        Dim objPermiso As clsPermiso = f_Permiso("delete", 1707, g_strConexion, dgvAportePatronal)
+        Dim objPermiso As clsPermiso = f_Permiso("delete", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
         With objPermiso
 
             If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoDelete = False Then
@@ -294,7 +294,7 @@ L0:
         ' Only the grid row is removed here, with no reload; the database row was deleted above.
         dgvAportePatronal.Rows.RemoveAt(dgvAportePatronal.CurrentRow.Index)
 
-        objPermiso = f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal)
+        objPermiso = f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
         With objPermiso
             If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
                 Close()
@@ -321,7 +321,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Dim objPermiso As clsPermiso = f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal)
+        Dim objPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal)
         With objPermiso
 
             If f_ActBarraGeneral(objPermiso, ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then

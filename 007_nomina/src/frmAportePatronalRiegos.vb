@@ -38,7 +38,7 @@ Public Class frmAportePatronalRiegos
         If m_blnMostrado Then
             ' This refreshes the toolbar and menu for object 1707. The form closes as soon as
             ' select permission is gone.
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -68,7 +68,7 @@ Public Class frmAportePatronalRiegos
             .Refresh()
         End With
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         End If
 
@@ -175,7 +175,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         End If
 
@@ -190,7 +190,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoInsert Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoInsert Then
             ' Insert mode is marked by clearing this shared flag, and modify sets it to True. The
             ' default dialog instance is used here.
             Variables.g_blnEditando = False
@@ -199,7 +199,7 @@ L0:
                 Llenar_Aporte_Patronal()
             End If
 
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -213,7 +213,7 @@ L0:
         Dim dtDatos As DataTable
         Dim i As Integer
 
-        If f_ActBarraGeneral(f_Permiso("actualizar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoUpdate = False Then
+        If f_ActBarraGeneral(f_Permiso("actualizar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoUpdate = False Then
             Exit Sub
         End If
         ' With no current row, CurrentRow is Nothing. This access then raises and jumps to L0.
@@ -277,7 +277,7 @@ L0:
 
         Call Llenar_Aporte_Patronal()
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         End If
 
@@ -292,7 +292,7 @@ L0:
         ' This guard is needed because CurrentRow is read below.
         If dgvAportePatronal.RowCount = 0 Then Exit Sub
 
-        If f_ActBarraGeneral(f_Permiso("delete", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoDelete = False Then
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoDelete = False Then
             Exit Sub
         End If
 
@@ -310,7 +310,7 @@ L0:
 
         dgvAportePatronal.Rows.RemoveAt(Me.dgvAportePatronal.CurrentRow.Index)
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         End If
 
@@ -339,7 +339,7 @@ L0:
 
     Private Sub tsmImprimir_Click(sender As System.Object, e As System.EventArgs)
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1707, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_PATRONAL, g_strConexion, dgvAportePatronal), ts, tsmRegistro, dgvAportePatronal).PermisoSelect = False Then
             Me.Close()
         Else
 

@@ -30,7 +30,7 @@ Public Class frmBonificacion
         ts.Visible = True
         VisibleMenu(True)
         If m_blnMostrado = True Then
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
         End If
     End Sub
 
@@ -131,7 +131,7 @@ Err_Renamed:
     ''' marked as shown.
     ''' </summary>
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True    ' Formulario cargado
     End Sub
@@ -142,7 +142,7 @@ Err_Renamed:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoInsert Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoInsert Then
             ' Modificar sets this same flag to True. It has to be set before the modal ShowDialog
             ' call.
             g_blnEditando = False
@@ -150,7 +150,7 @@ Err_Renamed:
                 Call Llenar_Bonificacion()
             End If
 
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
         End If
     End Sub
 
@@ -159,7 +159,7 @@ Err_Renamed:
         Dim dtBonificacion As DataTable
         With frmBonificacionRegistro
 
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoUpdate = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("actualizar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoUpdate = False Then Exit Sub
             ' Single quotes are doubled so that an id containing an apostrophe stays inside the
             ' SQL literal. With no current row, CurrentRow is Nothing and execution jumps to
             ' Err_Renamed.
@@ -194,7 +194,7 @@ Err_Renamed:
         End With
         Call Llenar_Bonificacion()
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then Me.Close()
 Err_Renamed:
         f_blnError("")
     End Sub
@@ -204,7 +204,7 @@ Err_Renamed:
         Dim strSQL As String = ""
         ' An empty grid exits before the permission query and the confirmation prompt.
         If dgvBonificacion.RowCount = 0 Then Exit Sub
-        If f_ActBarraGeneral(f_Permiso("delete", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoDelete = False Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoDelete = False Then Exit Sub
         ' DefaultButton2 makes No the default answer, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
 
@@ -220,7 +220,7 @@ Err_Renamed:
         ' still holds. No reload is done here.
         dgvBonificacion.Rows.RemoveAt(dgvBonificacion.CurrentRow.Index)
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -240,7 +240,7 @@ Err_Renamed:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion), ts, tsmRegistro, dgvBonificacion).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

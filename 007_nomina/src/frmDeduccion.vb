@@ -29,7 +29,7 @@ Public Class frmDeduccion
         If m_blnMostrado = True Then
             ' Permission 1703 is the id used for every check on this screen. Losing select rights
             ' while another window had focus closes the form on return.
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -142,7 +142,7 @@ L0:         Call f_blnError()
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -155,14 +155,14 @@ L0:         Call f_blnError()
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoInsert = True Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoInsert = True Then
             Variables.g_blnEditando = False
             If frmDeduccionRegistro.ShowDialog = DialogResult.OK Then
                 Call Llenar_Deduccion()
             End If
             ' Select permission is checked again after the dialog closes, and the form closes if
             ' it is no longer granted.
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -174,7 +174,7 @@ L0:         Call f_blnError()
             '***************************************************************************
             On Error GoTo L0
             '***************************************************************************
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoUpdate = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("actualizar", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoUpdate = False Then Exit Sub
             '   Entrar a los datos:
             If True Then
                 ' The key comes from the hidden Ide column of the current row. With no current row
@@ -204,7 +204,7 @@ L0:         Call f_blnError()
         End With
         ' The list is reloaded even when the dialog was cancelled.
         Call Llenar_Deduccion()
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
             Me.Close()
         End If
         '***************************************************************************
@@ -218,7 +218,7 @@ L0:     Call f_blnError()
             On Error GoTo L0
             '***************************************************************************
             If .RowCount = 0 Then Exit Sub
-            If f_ActBarraGeneral(f_Permiso("delete", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoDelete = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("delete", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoDelete = False Then Exit Sub
             ' DefaultButton2 makes No the default, so pressing Enter does not delete.
             If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, Variables.g_strApp) = MsgBoxResult.No Then Exit Sub
 
@@ -234,7 +234,7 @@ L0:     Call f_blnError()
                 ' queried again.
                 dgvDeduccion.Rows.RemoveAt(.CurrentRow.Index)
             End If
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then
                 Me.Close()
                 Exit Sub
             End If
@@ -254,7 +254,7 @@ L0:         If f_blnError() = True Then DeshacerTransaccion(Variables.g_Tran)
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1703, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then Me.Close() : Exit Sub
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.DEDUCCION, Variables.g_strConexion, dgvDeduccion), Variables.ts, tsmRegistro, dgvDeduccion).PermisoSelect = False Then Me.Close() : Exit Sub
         With frmReporteNet
             '***************************************************************************
             On Error GoTo L0

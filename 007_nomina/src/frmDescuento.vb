@@ -21,7 +21,7 @@ Public Class frmDescuento
         ' The first permission check happens in frm_Shown, so this repeat only runs on later
         ' activations, once m_blnMostrado is set.
         If m_blnMostrado Then
-            clsP = f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento)
+            clsP = f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento)
             If Not f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoSelect Then
                 Me.Close()
             End If
@@ -120,7 +120,7 @@ L0:
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim clsP As clsPermiso
-        clsP = f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento)
+        clsP = f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento)
         If Not f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoSelect Then
             Me.Close()
         End If
@@ -138,7 +138,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim clsP As clsPermiso
-        clsP = f_Permiso("Insertar", 1705, g_strConexion, dgvDescuento)
+        clsP = f_Permiso("Insertar", Variables.DESCUENTO, g_strConexion, dgvDescuento)
         If f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoInsert Then
 
             g_blnEditando = False
@@ -146,7 +146,7 @@ L0:
                 Llenar_Descuento()
             End If
 
-            clsP = f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento)
+            clsP = f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento)
             If Not f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoSelect Then
                 Me.Close()
             End If
@@ -162,7 +162,7 @@ L0:
 
         frm = frmDescuentoRegistro
 
-        clsP = f_Permiso("actualizar", 1705, g_strConexion, dgvDescuento)
+        clsP = f_Permiso("actualizar", Variables.DESCUENTO, g_strConexion, dgvDescuento)
 
         If Not f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoUpdate Then Exit Sub
 
@@ -189,7 +189,7 @@ L0:
 
         ' Permissions are checked again after the dialog, and the form closes if Select is no
         ' longer allowed.
-        clsP = f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento)
+        clsP = f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento)
         If Not f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoSelect Then
             Me.Close()
         End If
@@ -208,7 +208,7 @@ L0:
         ' failing.
         If dgvDescuento.RowCount = 0 Then Exit Sub
 
-        clsP = f_Permiso("delete", 1705, g_strConexion, dgvDescuento)
+        clsP = f_Permiso("delete", Variables.DESCUENTO, g_strConexion, dgvDescuento)
         If Not f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoDelete Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", vbQuestion + vbYesNo + vbDefaultButton2, g_strApp) = vbNo Then Exit Sub
 
@@ -224,7 +224,7 @@ L0:
         ' still exists in the database.
         dgvDescuento.Rows.RemoveAt(dgvDescuento.CurrentRow.Index)
 
-        clsP = f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento)
+        clsP = f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento)
         If Not f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoSelect Then
             Me.Close()
             ' Exit Sub skips the L0 handler, so f_blnError is reached only by falling through or
@@ -249,7 +249,7 @@ L0:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim clsP As clsPermiso
 
-        clsP = f_Permiso("Seleccionar", 1705, g_strConexion, dgvDescuento)
+        clsP = f_Permiso("Seleccionar", Variables.DESCUENTO, g_strConexion, dgvDescuento)
         If Not f_ActBarraGeneral(clsP, ts, tsmRegistro, dgvDescuento).PermisoSelect Then
             Me.Close()
             Exit Sub

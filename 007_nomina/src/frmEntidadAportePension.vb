@@ -24,7 +24,7 @@ Public Class frmEntidadAportePension
         If m_blnMostrado Then
             ' The first permission check runs in Shown, so Activated only re-checks after the
             ' screen has been shown once.
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -115,7 +115,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
     End Sub
@@ -130,7 +130,7 @@ L0:
 
 #Region "Menu Nuevo"
     Private Sub tsmNuevo_Click(sender As System.Object, e As System.EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoInsert Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoInsert Then
             ' This flag is False before the new-record dialog and True before the edit dialog,
             ' which share the same form.
             g_blnEditando = False
@@ -139,7 +139,7 @@ L0:
             End If
             ' Permission is checked again after the dialog closes, and the screen closes if select
             ' permission is gone.
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
         End If
     End Sub
 #End Region
@@ -149,7 +149,7 @@ L0:
         On Error GoTo L0
         Dim m_dt As DataTable
         With frmEntidadAportePensionRegistro
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoUpdate Then Exit Sub
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoUpdate Then Exit Sub
             ' Single quotes are doubled so the key fits inside the SQL literal. With no current
             ' row, the error jumps to L0.
             m_dt = f_dtDataTable("SELECT * FROM nom_entidad_aporte_pension WHERE ide_entidad ='" & Convert.ToString(dgvEntidad.Item("ide_entidad", dgvEntidad.CurrentRow.Index).Value).Replace("'", "''") & "'", g_strConexion)
@@ -165,7 +165,7 @@ L0:
         End With
 
         Llenar_Entidad_Pension()
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
 L0:
         Dim m_ae As String = ""
         f_blnError(m_ae)
@@ -177,7 +177,7 @@ L0:
         On Error GoTo L0
         ' An empty grid returns before any permission lookup or prompt.
         If dgvEntidad.RowCount = 0 Then Exit Sub
-        If f_ActBarraGeneral(f_Permiso("delete", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoDelete Then
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoDelete Then
             ' Adding 256 (MsgBoxStyle.DefaultButton2) makes No the default answer.
             If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + 256, g_strApp) = MsgBoxResult.No Then Exit Sub
             ' The row is removed from the grid only after Commit succeeds. If the DELETE fails, L0
@@ -186,7 +186,7 @@ L0:
             f_intSQL("DELETE FROM nom_entidad_aporte_pension WHERE ide_entidad ='" & Convert.ToString(dgvEntidad.Item("ide_entidad", dgvEntidad.CurrentRow.Index).Value).Replace("'", "''") & "'", cn, g_Tran)
             g_Tran.Commit()
             dgvEntidad.Rows.RemoveAt(dgvEntidad.CurrentRow.Index)
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then
                 Me.Close()
                 Exit Sub
             End If
@@ -212,7 +212,7 @@ L0:
 
 #Region "Menú Imprimir"
     Private Sub tsmImprimir_Click(sender As System.Object, e As System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1710, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_PENSION, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

@@ -32,7 +32,7 @@ Public Class frmEntidadAporteRiegos
         ' The first activation skips this check because frm_Shown does it; m_blnMostrado is set
         ' only after that.
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -127,7 +127,7 @@ Err_Llenar_Entidad_Riesgos:
     Private Sub frm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Runs after the form is on screen. Setting m_blnMostrado afterwards makes later
         ' activations repeat the check.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
 
@@ -140,7 +140,7 @@ Err_Llenar_Entidad_Riesgos:
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
 
-        With f_ActBarraGeneral(f_Permiso("Insertar", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad)
+        With f_ActBarraGeneral(f_Permiso("Insertar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad)
             If Not .PermisoInsert Then Exit Sub
         End With
 
@@ -155,7 +155,7 @@ Err_Llenar_Entidad_Riesgos:
 
         ' Refreshes the toolbar state after the dialog and closes the form if read permission is
         ' gone.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
 
     End Sub
 
@@ -164,7 +164,7 @@ Err_Llenar_Entidad_Riesgos:
         On Error GoTo Err_tsmModificar_Click
         With frmEntidadAporteRiegosRegistro
 
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoUpdate Then Exit Sub
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoUpdate Then Exit Sub
 
 
             Dim objDta As DataTable
@@ -197,7 +197,7 @@ Err_Llenar_Entidad_Riesgos:
 
         Llenar_Entidad_Riesgos()
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close()
 
 Err_tsmModificar_Click:
         Dim strError As String = "" : If f_blnError(strError) Then Exit Sub
@@ -211,7 +211,7 @@ Err_tsmModificar_Click:
         ' Stops before CurrentRow is used on an empty grid.
         If dgvEntidad.RowCount = 0 Then Exit Sub
 
-        With f_ActBarraGeneral(f_Permiso("delete", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad)
+        With f_ActBarraGeneral(f_Permiso("delete", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad)
             If Not .PermisoDelete Then Exit Sub
         End With
 
@@ -226,7 +226,7 @@ Err_tsmModificar_Click:
         dgvEntidad.Rows.RemoveAt(dgvEntidad.CurrentRow.Index)
 
         ' Exit Sub after Close skips the error block below.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close() : Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close() : Exit Sub
 
 Err_tsmEliminar_Click:
         Dim strError As String = "" : If f_blnError(strError) Then f_Pausar(strError)
@@ -249,7 +249,7 @@ Err_tsmEliminar_Click:
 
     Private Sub tsmImprimir_Click(sender As Object, e As EventArgs)
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1717, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close() : Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_RIESGOS, g_strConexion, dgvEntidad), ts, tsmRegistro, dgvEntidad).PermisoSelect Then Me.Close() : Exit Sub
 
         On Error GoTo Err_tsmImprimir_Click
         With frmReporteNet

@@ -30,7 +30,7 @@ Public Class frmEntidadAporteSalud
         If m_blnMostrado Then
             ' Rechecks select permission on every later activation and closes the form if it has
             ' been withdrawn.
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -133,7 +133,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
             Me.Close()
         End If
 
@@ -152,7 +152,7 @@ L0:
 
     'Insertar un nuevo registro.
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoInsert Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoInsert Then Exit Sub
         ' The flag is cleared here and set in tsmModificar_Click, each time before the same dialog
         ' is shown.
         Variables.g_blnEditando = False
@@ -160,7 +160,7 @@ L0:
         If frmEntidadAporteSaludRegistro.ShowDialog() = DialogResult.OK Then
             Call Llenar_Entidad_Salud()
         End If
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
             Me.Close()
         End If
     End Sub
@@ -172,7 +172,7 @@ L0:
         Dim dtbRegistro As DataTable
         With frmEntidadAporteSaludRegistro
 
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoUpdate Then Exit Sub
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoUpdate Then Exit Sub
             ' The key is quoted with single quotes doubled. If no row is current, the error goes
             ' to L0.
             dtbRegistro = SqlS.f_dtDataTable("SELECT * FROM nom_entidad_aporte_salud WHERE ide_entidad ='" & Replace(dgvEntidad.Item("ide_entidad", dgvEntidad.CurrentRow.Index).Value & "", "'", "''") & "'", Variables.g_strConexion)
@@ -192,7 +192,7 @@ L0:
         End With
         ' The grid is reloaded even when the dialog was cancelled.
         Call Llenar_Entidad_Salud()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
             Me.Close()
         End If
         Exit Sub
@@ -207,7 +207,7 @@ L0:
         ' confirmation.
         If dgvEntidad.RowCount = 0 Then Exit Sub
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoDelete Then Exit Sub
 
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, Variables.g_strApp) = MsgBoxResult.Yes Then
 
@@ -218,7 +218,7 @@ L0:
 
             ' The row is removed locally instead of reloading the table.
             dgvEntidad.Rows.RemoveAt(dgvEntidad.CurrentRow.Index)
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
                 Me.Close()
             End If
 
@@ -238,7 +238,7 @@ L0:
     End Sub
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1709, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.ENTIDAD_APORTE_SALUD, Variables.g_strConexion, dgvEntidad), Variables.ts, tsmRegistro, dgvEntidad).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

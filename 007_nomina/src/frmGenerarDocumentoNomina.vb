@@ -1301,7 +1301,7 @@ ControlError:
       End If
     End If
 
-    If Not SqlS.f_Permiso("Seleccionar", 1724, g_strConexion).PermisoSelect Then Exit Sub
+    If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_DISPONIBILIDAD, g_strConexion).PermisoSelect Then Exit Sub
 
     If g_blnGenerarRegistro Then
       If SqlS.f_dtDataTable("SELECT * FROM nom_generar_nomina" & _
@@ -1313,7 +1313,7 @@ ControlError:
       End If
     End If
 
-    If Not SqlS.f_Permiso("Seleccionar", 1725, g_strConexion).PermisoSelect Then Exit Sub
+    If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_REGISTRO, g_strConexion).PermisoSelect Then Exit Sub
 
     If g_blnGenerarCausacion Then
       If SqlS.f_dtDataTable("SELECT * FROM nom_generar_nomina" & _
@@ -1325,7 +1325,7 @@ ControlError:
       End If
     End If
 
-    If Not SqlS.f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect Then Exit Sub
+    If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_CAUSACION, g_strConexion).PermisoSelect Then Exit Sub
 
     Dim dt As DataTable
     Dim m_intDiasPeriodo As Integer

@@ -50,7 +50,7 @@ Public Class frmGenerarNomina
 
         ' Selection permission is rechecked after loading. The form closes if it is denied. Normal
         ' flow then falls through to CtrlError.
-        If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
 
 CtrlError:
         f_blnError("")
@@ -197,7 +197,7 @@ CtrlError:
         ' Shown does its own permission check. Later activations recheck permission and close the
         ' form if selection is no longer allowed.
         If Me.m_blnMostrado Then
-            If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
+            If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
         End If
     End Sub
 
@@ -232,7 +232,7 @@ CtrlError:
         ts.Visible = True
         Call frm_Resize(Me, New System.EventArgs())
 
-        If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
 
         Me.WindowState = FormWindowState.Maximized
         ' Once set, every later activation rechecks permission.
@@ -257,7 +257,7 @@ CtrlError:
     Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' A new payroll needs insert permission. The list is reloaded only when the generation
         ' dialog returns OK, and selection permission is checked again afterwards.
-        If f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoInsert Then
+        If f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoInsert Then
             ' The generation dialog is opened in create mode, not edit mode.
             g_blnEditando = False
 
@@ -265,7 +265,7 @@ CtrlError:
                 Call Buscar_Nomina_Generada()
             End If
 
-            If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
+            If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
         End If
 
     End Sub
@@ -283,7 +283,7 @@ CtrlError:
         End If
 
         ' Delete permission is checked before any row data is touched.
-        If f_ActBarraGeneral(SqlS.f_Permiso("delete", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoDelete = False Then Exit Sub
+        If f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoDelete = False Then Exit Sub
 
         ' A payroll already marked paid ("S") cannot be deleted. This column is hidden but still
         ' bound, which is why Load keeps it in the grid.
@@ -307,7 +307,7 @@ CtrlError:
         g_Tran.Commit()
         Call Buscar_Nomina_Generada()
 
-        If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then Me.Close()
 
 CtrlError:
         If f_blnError("") Then
@@ -321,7 +321,7 @@ CtrlError:
         Dim dtTable As DataTable
         Dim intDias As Integer
 
-        If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
+        If f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If

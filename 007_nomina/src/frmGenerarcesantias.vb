@@ -1457,7 +1457,7 @@ NombreError:
             End If
         End If
 
-        If f_Permiso("Seleccionar", 1724, g_strConexion).PermisoSelect = False Then Exit Sub
+        If f_Permiso("Seleccionar", Variables.GENERAR_DISPONIBILIDAD, g_strConexion).PermisoSelect = False Then Exit Sub
         'Verificar que no se haya generado el registro presupuestal
         If g_blnGenerarRegistro Then
             If f_dtDataTable("SELECT * FROM nom_generar_nomina WHERE " & _
@@ -1469,7 +1469,7 @@ NombreError:
             End If
         End If
 
-        If f_Permiso("Seleccionar", 1725, g_strConexion).PermisoSelect = False Then Exit Sub
+        If f_Permiso("Seleccionar", Variables.GENERAR_REGISTRO, g_strConexion).PermisoSelect = False Then Exit Sub
         'Verificar que no se haya causado la nomina
         If g_blnGenerarCausacion Then
             If f_dtDataTable("SELECT * FROM nom_periodo_liquidacion_pago WHERE " & _
@@ -1480,7 +1480,7 @@ NombreError:
                 Exit Sub
             End If
         End If
-        If f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect = False Then Exit Sub
+        If f_Permiso("Seleccionar", Variables.GENERAR_CAUSACION, g_strConexion).PermisoSelect = False Then Exit Sub
         Crear_Estructura_Grilla(dgvNomina)
 
         ' Clears previous results before the new search.

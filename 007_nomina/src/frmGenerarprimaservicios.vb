@@ -908,7 +908,7 @@ Errores:
                 End If
             End If
 
-            If Not f_Permiso("Seleccionar", 1724, g_strConexion).PermisoSelect Then Exit Sub
+            If Not f_Permiso("Seleccionar", Variables.GENERAR_DISPONIBILIDAD, g_strConexion).PermisoSelect Then Exit Sub
 
             'VERIFICA SI YA SE HAN GENERADO LOS CERTIFICADOS DE REGISTROS PRESUPUESTALES PARA ESTA PERIODO DE PAGO
             If g_blnGenerarRegistro Then
@@ -919,7 +919,7 @@ Errores:
             End If
 
             'VERIFICA EXISTENCIA DE PERMISOS PARA SEGURIDAD DE MODULO NOMINA
-            If Not f_Permiso("Seleccionar", 1725, g_strConexion).PermisoSelect Then Exit Sub
+            If Not f_Permiso("Seleccionar", Variables.GENERAR_REGISTRO, g_strConexion).PermisoSelect Then Exit Sub
 
             'VERIFICA SI YA SE HAN GENERADO LAS CAUSACIONES CONTABLES PARA ESTA PERIODO DE PAGO
             If g_blnGenerarCausacion Then
@@ -930,7 +930,7 @@ Errores:
             End If
 
             'VERIFICA EXISTENCIA DE PERMISOS PARA SEGURIDAD DE MODULO NOMINA
-            If Not f_Permiso("Seleccionar", 1726, g_strConexion).PermisoSelect Then Exit Sub
+            If Not f_Permiso("Seleccionar", Variables.GENERAR_CAUSACION, g_strConexion).PermisoSelect Then Exit Sub
 
             'ALMACENA DIAS DEL PERIODO DE PAGO
             ' The six designer columns stay; the columns of an earlier search are removed first.

@@ -952,7 +952,7 @@ Error_:
             End If
         End If
 
-        If Not SqlS.f_Permiso("Seleccionar", CInt(1724), g_strConexion).PermisoSelect Then Exit Sub
+        If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_DISPONIBILIDAD, g_strConexion).PermisoSelect Then Exit Sub
 
         If g_blnGenerarRegistro Then
 
@@ -962,7 +962,7 @@ Error_:
             End If
 
         End If
-        If Not SqlS.f_Permiso("Seleccionar", CInt(1725), g_strConexion).PermisoSelect Then Exit Sub
+        If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_REGISTRO, g_strConexion).PermisoSelect Then Exit Sub
 
         If g_blnGenerarCausacion Then
 
@@ -974,7 +974,7 @@ Error_:
 
         End If
 
-        If Not SqlS.f_Permiso("Seleccionar", CInt(1726), g_strConexion).PermisoSelect Then Exit Sub
+        If Not SqlS.f_Permiso("Seleccionar", Variables.GENERAR_CAUSACION, g_strConexion).PermisoSelect Then Exit Sub
 
         ' The six designer columns stay; the columns of an earlier search are removed first.
         Do While Me.dgvNomina.Columns.Count > 6

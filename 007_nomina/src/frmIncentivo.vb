@@ -25,7 +25,7 @@ Public Class frmIncentivo
         ' check. Later activations re-check select permission and close the form if it is not
         ' granted.
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then Close()
         End If
     End Sub
     Private Sub Llenar_Incentivo()
@@ -112,7 +112,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
         End If
         WindowState = FormWindowState.Maximized
@@ -126,7 +126,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoInsert Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoInsert Then
             ' False marks a new record. tsmModificar_Click sets True before opening the same
             ' dialog.
             g_blnEditando = False
@@ -135,7 +135,7 @@ L0:
             End If
             ' Select permission is checked again after the dialog, and the form closes if it is no
             ' longer granted.
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -144,7 +144,7 @@ L0:
     Private Sub tsmModificar_Click(sender As Object, e As EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
         With frmIncentivoRegistro
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoUpdate Then
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoUpdate Then
                 Exit Sub
             End If
             ' Key comes from the current row with quotes doubled. With no current row the error
@@ -176,7 +176,7 @@ L0:
         End With
         ' The grid is reloaded whatever the dialog returned.
         Llenar_Incentivo()
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
         End If
 L0:
@@ -187,7 +187,7 @@ L0:
         On Error GoTo L0
         If dgvIncentivo.RowCount = 0 Then Exit Sub
         Dim strError As String = ""
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoDelete Then
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoDelete Then
             Exit Sub
         End If
         ' DefaultButton2 makes No the default answer.
@@ -200,7 +200,7 @@ L0:
         f_intSQL("DELETE FROM nom_incentivo WHERE ide_incentivo ='" & Replace(Convert.ToString(dgvIncentivo.Item("ide_incentivo", dgvIncentivo.CurrentRow.Index).Value), "'", "''") & "'", cn, g_Tran)
         g_Tran.Commit()
         dgvIncentivo.Rows.RemoveAt(dgvIncentivo.CurrentRow.Index)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -217,7 +217,7 @@ L0:
         Me.Close()
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1722, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.INCENTIVO, g_strConexion, dgvIncentivo), ts, tsmRegistro, dgvIncentivo).PermisoSelect Then
             Me.Close()
         Else
             On Error GoTo L0

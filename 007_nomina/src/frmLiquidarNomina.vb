@@ -67,7 +67,7 @@ Salir:
 
         ' Permission is checked again after each search. The form closes if select permission is
         ' gone.
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
             If Not .PermisoSelect Then Me.Close()
         End With
 ERR_btnBuscar:
@@ -219,7 +219,7 @@ ERR_btnBuscar:
         ' On the first activation, which comes before Shown, the permission check is left to
         ' frm_Shown. After that, every activation checks again.
         If m_blnMostrado Then
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
                 If Not .PermisoSelect Then Me.Close()
             End With
 
@@ -251,7 +251,7 @@ ERR_btnBuscar:
         ' By now tsb exists, so the layout can run for real.
         frm_Resize(Me, New System.EventArgs)
 
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
             If Not .PermisoSelect Then Me.Close()
         End With
         Me.WindowState = FormWindowState.Maximized
@@ -275,7 +275,7 @@ ERR_btnBuscar:
     Public Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
         ' The registration dialog is modal. The list is refreshed only when it returns OK.
-        With f_ActBarraGeneral(f_Permiso("Insertar", 1716, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
+        With f_ActBarraGeneral(f_Permiso("Insertar", Variables.LIQUIDAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
 
             If .PermisoInsert Then
                 g_blnEditando = False
@@ -283,7 +283,7 @@ ERR_btnBuscar:
                     Me.Buscar_Nomina_Luquidar()
                 End If
 
-                With f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
+                With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
 
                     If Not .PermisoSelect Then Me.Close()
                 End With
@@ -303,7 +303,7 @@ ERR_btnBuscar:
 
         If dgvNomina.RowCount = 0 Then Exit Sub
 
-        With f_ActBarraGeneral(f_Permiso("delete", 1716, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
+        With f_ActBarraGeneral(f_Permiso("delete", Variables.LIQUIDAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
 
             If Not .PermisoDelete Then Exit Sub
 
@@ -328,7 +328,7 @@ ERR_btnBuscar:
 
             Buscar_Nomina_Luquidar()
 
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1716, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.LIQUIDAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
 
                 If Not .PermisoSelect Then Me.Close()
             End With
@@ -770,7 +770,7 @@ ErrorTSM:
 
         ' Printing asks for a different permission entry than the rest of the form. Without select
         ' permission on it, the whole form closes.
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1715, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.GENERAR_NOMINA, g_strConexion, New Object() {dgvNomina}), ts, tsmRegistro, dgvNomina)
 
             If Not .PermisoSelect Then
                 Me.Close()

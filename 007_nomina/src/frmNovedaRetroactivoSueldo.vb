@@ -83,7 +83,7 @@ L0:
 
         ' Permissions are re-read after every search, and the form closes once select permission
         ' is gone.
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
             Close()
         End If
 L0:
@@ -238,7 +238,7 @@ L0:
         ' The first activation is skipped because frm_Shown does the same permission check.
         ' m_blnMostrado is only set at the end of frm_Shown.
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
                 Close()
                 Exit Sub
             End If
@@ -267,7 +267,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
             Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -280,7 +280,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
 
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoInsert Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoInsert Then
             ' False marks a new record for frmNovedadRetroactivoSueldoRegistro.
             g_blnEditando = False
             ' The list is refreshed only when the dialog returns OK.
@@ -288,7 +288,7 @@ L0:
                 btnBuscar_Click(btnBuscar, New System.EventArgs)
             End If
             'Reelimite de los permisos, cuando los cambiaron en esta sesión
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -301,7 +301,7 @@ L0:
 
         Dim dtsNovedades As DataTable
         With frmNovedadRetroactivoSueldoRegistro
-            If Not f_ActBarraGeneral(f_Permiso("actualizar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoUpdate Then Exit Sub
+            If Not f_ActBarraGeneral(f_Permiso("actualizar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoUpdate Then Exit Sub
 
             ' A closed period is flagged with "S" in per_cerrado. With no current row this line
             ' raises an error that jumps to L0.
@@ -353,7 +353,7 @@ L0:
         End With
 
         'Reelimite de los permisos, cuando los cambiaron en esta sesión
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
             Me.Close()
         End If
 L0:
@@ -369,7 +369,7 @@ L0:
 
         ' OrElse shows the confirmation only when delete permission is granted. DefaultButton2
         ' makes No the default answer.
-        If Not f_ActBarraGeneral(f_Permiso("delete", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoDelete OrElse
+        If Not f_ActBarraGeneral(f_Permiso("delete", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoDelete OrElse
         MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
 
         If dgvNovedadSueldoRetroactivo("per_cerrado", dgvNovedadSueldoRetroactivo.CurrentRow.Index).Value = "S" Then
@@ -385,7 +385,7 @@ L0:
 
         dgvNovedadSueldoRetroactivo.Rows.RemoveAt(dgvNovedadSueldoRetroactivo.CurrentRow.Index)
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -409,7 +409,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1719, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_RETROACTIVO_SUELDO, g_strConexion, dgvNovedadSueldoRetroactivo), ts, tsmRegistro, dgvNovedadSueldoRetroactivo).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

@@ -42,7 +42,7 @@ Err_Renamed:
             Me.cboPeriodo.SelectedIndex = 0
         End If
         Buscar_Novedad_Auxilio()
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
             Me.Close()
         End If
 Err_Renamed:
@@ -165,7 +165,7 @@ Err_Renamed:
         VisibleMenu(True)
         ts.Visible = True
         If m_blnMostrado Then
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -184,7 +184,7 @@ Err_Renamed:
         End With
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -194,12 +194,12 @@ Err_Renamed:
         Me.Close()
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoInsert = True Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoInsert = True Then
             g_blnEditando = False
             If frmNovedadAuxilioRegistro.ShowDialog() = DialogResult.OK Then
                 btnBuscar_Click(btnBuscar, New EventArgs())
             End If
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -209,7 +209,7 @@ Err_Renamed:
         With frmNovedadAuxilioRegistro
             Dim dtt As DataTable
             Dim dttAuxilio As DataTable
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoUpdate = False Then
+            If f_ActBarraGeneral(f_Permiso("actualizar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoUpdate = False Then
                 Exit Sub
             End If
             If dgvNovedadAuxilio.Item("per_cerrado", dgvNovedadAuxilio.CurrentRow.Index).Value = "S" Then
@@ -240,7 +240,7 @@ Err_Renamed:
                 btnBuscar_Click(btnBuscar, New EventArgs())
             End If
         End With
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
             Me.Close()
         End If
 Err_Renamed:
@@ -249,7 +249,7 @@ Err_Renamed:
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo Err_Renamed
         If dgvNovedadAuxilio.RowCount = 0 Then Exit Sub
-        If f_ActBarraGeneral(f_Permiso("delete", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoDelete = False OrElse MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoDelete = False OrElse MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then
             Exit Sub
         End If
         If dgvNovedadAuxilio.Item("per_cerrado", dgvNovedadAuxilio.CurrentRow.Index).Value = "S" Then
@@ -260,7 +260,7 @@ Err_Renamed:
         f_intSQL("DELETE FROM nom_novedad_auxilio WHERE ide_novedad_auxilio ='" & dgvNovedadAuxilio.Item("ide_novedad_auxilio", dgvNovedadAuxilio.CurrentRow.Index).Value & "'", cn, g_Tran)
         g_Tran.Commit()
         dgvNovedadAuxilio.Rows.RemoveAt(dgvNovedadAuxilio.CurrentRow.Index)
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -277,7 +277,7 @@ Err_Renamed:
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo Err_Renamed
         With frmReporteNet
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1711, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_AUXILIO, g_strConexion, dgvNovedadAuxilio), ts, tsmRegistro, dgvNovedadAuxilio).PermisoSelect = False Then
                 Me.Close()
                 Exit Sub
             End If

@@ -57,7 +57,7 @@ L0:
         Buscar_Novedad_Bonificacion()
 
         'Valida los permisos del menú contextual
-        objPermiso = SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
+        objPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
         If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
         End If
@@ -202,7 +202,7 @@ L0:
 
         If m_blnMostrado = True Then
             'Valida los permisos del menú contextual
-            objPermiso = SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
+            objPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
             If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect = False Then
                 Me.Close()
             End If
@@ -232,7 +232,7 @@ L0:
         Dim objPermiso As clsPermiso
 
         'Valida los permisos del menú contextual
-        objPermiso = SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
+        objPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
         If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
         End If
@@ -251,7 +251,7 @@ L0:
         Dim objPermiso As clsPermiso
 
         'Valida los permisos del menú contextual
-        objPermiso = SqlS.f_Permiso("Insertar", 1712, Variables.g_strConexion, dgvNovedadBonificacion)
+        objPermiso = SqlS.f_Permiso("Insertar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion)
         If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoInsert = False Then Exit Sub
 
         Variables.g_blnEditando = False
@@ -260,7 +260,7 @@ L0:
         End If
 
         '//////////////////////////////////////////////////////////////////////////
-        objPermiso = SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion)
+        objPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion)
 
         If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
@@ -273,7 +273,7 @@ L0:
         On Error GoTo L0
 
         With frmNovedadBonificacionRegistro
-            objPermiso = SqlS.f_Permiso("actualizar", 1712, Variables.g_strConexion, dgvNovedadBonificacion)
+            objPermiso = SqlS.f_Permiso("actualizar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion)
             If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate = False Then Exit Sub
 
             If dgvNovedadBonificacion("per_cerrado", dgvNovedadBonificacion.CurrentRow.Index).Value = "S" Then
@@ -311,7 +311,7 @@ L0:
             End If
         End With
         '//////////////////////////////////////////////////////////////////////////
-        objPermiso = SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion)
+        objPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion)
         If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
         End If
@@ -325,7 +325,7 @@ L0:
 
         If dgvNovedadBonificacion.RowCount = 0 Then Exit Sub
 
-        objPermiso = SqlS.f_Permiso("delete", 1712, Variables.g_strConexion, dgvNovedadBonificacion)
+        objPermiso = SqlS.f_Permiso("delete", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion)
         If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoDelete = False Then Exit Sub
 
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, Variables.g_strApp) = MsgBoxResult.No Then Exit Sub
@@ -346,7 +346,7 @@ L0:
 
         'Valida si hay registros en el DataGridView para actualizar barra general
         '//////////////////////////////////////////////////////////////////////////
-        objPermiso = SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion)
+        objPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion)
         If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
             Exit Sub
@@ -370,7 +370,7 @@ L0:
 
         On Error GoTo L0
         'Valida los permisos del menú contextual
-        objPermiso = SqlS.f_Permiso("Seleccionar", 1712, Variables.g_strConexion, dgvNovedadBonificacion)
+        objPermiso = SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, Variables.g_strConexion, dgvNovedadBonificacion)
         If SqlS.f_ActBarraGeneral(objPermiso, Variables.ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect = False Then
             Me.Close()
             Exit Sub

@@ -69,7 +69,7 @@ Err_Renamed:
 
     ' After each search the toolbar is refreshed from the select permission, and the form closes
     ' if that permission is missing.
-    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
       If Not .PermisoSelect Then
         Me.Close()
       End If
@@ -214,7 +214,7 @@ Err_Renamed:
 
     ' On the first activation the permission check is skipped because frm_Shown runs it.
     If m_blnMostrado Then
-      With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+      With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
         If Not .PermisoSelect Then
           Me.Close()
         End If
@@ -239,7 +239,7 @@ Err_Renamed:
     End With
   End Sub
   Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
       If Not .PermisoSelect Then
         Me.Close()
       End If
@@ -252,7 +252,7 @@ Err_Renamed:
     Me.Close()
   End Sub
   Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1713, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
       If .PermisoInsert Then
         ' g_blnEditando tells the registration form whether it is adding a new entry or editing
         ' one.
@@ -260,7 +260,7 @@ Err_Renamed:
         If frmNovedadDeduccionRegistro.ShowDialog() = Windows.Forms.DialogResult.OK Then
           Call btnBuscar_Click(btnBuscar, New System.EventArgs)
         End If
-        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+        With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
           If Not .PermisoSelect Then
             Me.Close()
           End If
@@ -273,7 +273,7 @@ Err_Renamed:
     Dim rsData As DataTable
 
     With frmNovedadDeduccionRegistro
-      With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1713, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+      With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
         If Not .PermisoUpdate Then Exit Sub
       End With
 
@@ -317,7 +317,7 @@ Err_Renamed:
         Call btnBuscar_Click(btnBuscar, New System.EventArgs)
       End If
     End With
-    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
       If Not .PermisoSelect Then
         Me.Close()
       End If
@@ -331,7 +331,7 @@ Err_Renamed:
 
     If dgvNovedadDeduccion.RowCount = 0 Then Exit Sub
 
-    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1713, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
       If Not .PermisoDelete Then Exit Sub
     End With
 
@@ -352,7 +352,7 @@ Err_Renamed:
     ' queried again.
     dgvNovedadDeduccion.Rows.RemoveAt(dgvNovedadDeduccion.CurrentRow.Index)
 
-    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
       If Not .PermisoSelect Then
         Me.Close()
         Exit Sub
@@ -375,7 +375,7 @@ Err_Renamed:
   Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
 
     On Error GoTo Err_Renamed
-    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1713, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
+    With SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_DEDUCCION, g_strConexion, dgvNovedadDeduccion), ts, tsmRegistro, dgvNovedadDeduccion)
       If Not .PermisoSelect Then
         Me.Close()
         Exit Sub

@@ -65,7 +65,7 @@ L0:
         With dgvNovedadDescuento
             ' Permissions are read again after each search; without the select right the form
             ' closes.
-            Dim clsPermiso As clsPermiso = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
+            Dim clsPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
             clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
             If Not clsPermiso.PermisoSelect Then
                 Me.Close()
@@ -216,7 +216,7 @@ L0:
         ' because Shown performs it.
         If m_blnMostrado Then
             With dgvNovedadDescuento
-                Dim clsPermiso As clsPermiso = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
+                Dim clsPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
                 clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
                 If Not clsPermiso.PermisoSelect Then
                     Me.Close()
@@ -246,7 +246,7 @@ L0:
     ''' </summary>
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         With dgvNovedadDescuento
-            Dim clsPermiso As clsPermiso = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
+            Dim clsPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento, dgvNovedadDescuento)
             clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
             If Not clsPermiso.PermisoSelect Then
                 Me.Close()
@@ -265,7 +265,7 @@ L0:
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         'validar permisos para insertar
         With dgvNovedadDescuento
-            Dim clsPermiso As clsPermiso = f_Permiso("Insertar", 1714, g_strConexion, dgvNovedadDescuento)
+            Dim clsPermiso As clsPermiso = f_Permiso("Insertar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
             clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
             If clsPermiso.PermisoInsert Then
                 g_blnEditando = False
@@ -274,7 +274,7 @@ L0:
                 End If
                 ' The select right is checked again after the dialog closes, and the form closes
                 ' if it is gone.
-                clsPermiso = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento)
+                clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
                 clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
                 If Not clsPermiso.PermisoSelect Then
                     Me.Close()
@@ -289,7 +289,7 @@ L0:
         Dim DT As DataTable 'variable para traer los registros de la consulta preparada
         With frmNovedadDescuentoRegistro 'variable para guardar el nombre del formulario y acceder a sus controles
             'Validar permiso para modificar
-            Dim clsPermiso As clsPermiso = f_Permiso("actualizar", 1714, g_strConexion, dgvNovedadDescuento)
+            Dim clsPermiso As clsPermiso = f_Permiso("actualizar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
             clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
             If clsPermiso.PermisoUpdate Then 'si tiene permisos para modificar
                 ' A per_cerrado value of "S" marks a closed period, and the entry is refused
@@ -335,7 +335,7 @@ L0:
                     btnBuscar_Click(btnBuscar, New System.EventArgs)
                 End If
 
-                clsPermiso = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento)
+                clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
                 clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
                 If Not clsPermiso.PermisoSelect Then
                     Me.Close()
@@ -351,7 +351,7 @@ L0:
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         If dgvNovedadDescuento.RowCount = 0 Then Exit Sub
-        Dim clsPermiso As clsPermiso = f_Permiso("delete", 1714, g_strConexion, dgvNovedadDescuento)
+        Dim clsPermiso As clsPermiso = f_Permiso("delete", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
         clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
         'Validar permiso para eliminar
         If Not clsPermiso.PermisoDelete Then Exit Sub
@@ -369,7 +369,7 @@ L0:
         ' The grid row is removed only after the commit, so a failed delete leaves the grid
         ' showing the row.
         dgvNovedadDescuento.Rows.RemoveAt(dgvNovedadDescuento.CurrentRow.Index)
-        clsPermiso = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento)
+        clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
         clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
         If Not clsPermiso.PermisoSelect Then
             Me.Close()
@@ -393,7 +393,7 @@ L0:
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
         With dgvNovedadDescuento
-            Dim clsPermiso As clsPermiso = f_Permiso("Seleccionar", 1714, g_strConexion, dgvNovedadDescuento)
+            Dim clsPermiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_DESCUENTO, g_strConexion, dgvNovedadDescuento)
             clsPermiso = f_ActBarraGeneral(clsPermiso, ts, tsmRegistro, dgvNovedadDescuento)
             If Not clsPermiso.PermisoSelect Then
                 Me.Close()

@@ -62,7 +62,7 @@ L0:
         End If
         Buscar_Novedad_Bonificacion()
         ' Permission is checked after the search. Without select permission the form closes.
-        Dim permiso As clsPermiso = f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
+        Dim permiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
         With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then Me.Close()
         End With
@@ -208,7 +208,7 @@ L0:
         ' Activated fires before Shown, so the first permission check is left to frm_Shown, which
         ' sets m_blnMostrado.
         If m_blnMostrado Then
-            Dim permiso As clsPermiso = f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
+            Dim permiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
             With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
                 If Not .PermisoSelect Then Me.Close()
             End With
@@ -233,7 +233,7 @@ L0:
     End Sub
     Private Sub frm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
-        Dim permiso As clsPermiso = f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
+        Dim permiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion)
         With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then Me.Close()
         End With
@@ -245,7 +245,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
-        Dim permiso As clsPermiso = f_Permiso("Insertar", 1712, g_strConexion, dgvNovedadBonificacion)
+        Dim permiso As clsPermiso = f_Permiso("Insertar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion)
         With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
             If .PermisoInsert Then
                 ' g_blnEditando False opens the entry form for a new entry. Modificar sets it
@@ -255,7 +255,7 @@ L0:
                 If frmNovedadhorasextrasRegistro.ShowDialog = DialogResult.OK Then
                     btnBuscar_Click(btnBuscar, New System.EventArgs)
                 End If
-                permiso = f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion)
+                permiso = f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion)
                 With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
                     If Not .PermisoSelect Then Me.Close()
                 End With
@@ -268,7 +268,7 @@ L0:
         Dim dtHorasExtras As DataTable
         Dim permiso As clsPermiso
         With frmNovedadhorasextrasRegistro
-            permiso = f_Permiso("actualizar", 1712, g_strConexion, dgvNovedadBonificacion)
+            permiso = f_Permiso("actualizar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion)
             With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
                 If Not .PermisoUpdate Then Exit Sub
             End With
@@ -307,7 +307,7 @@ L0:
                 btnBuscar_Click(btnBuscar, New System.EventArgs)
             End If
         End With
-        permiso = f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion)
+        permiso = f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion)
         With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then Me.Close()
         End With
@@ -319,7 +319,7 @@ L0:
     Private Sub tsmEliminar_Click(sender As Object, e As EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         If dgvNovedadBonificacion.RowCount = 0 Then Exit Sub
-        Dim permiso As clsPermiso = f_Permiso("delete", 1712, g_strConexion, dgvNovedadBonificacion)
+        Dim permiso As clsPermiso = f_Permiso("delete", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion)
         With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoDelete Then Exit Sub
         End With
@@ -336,7 +336,7 @@ L0:
         g_Tran.Commit()
         dgvNovedadBonificacion.Rows.RemoveAt(dgvNovedadBonificacion.CurrentRow.Index)
 
-        permiso = f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion)
+        permiso = f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion)
         With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then
                 Me.Close()
@@ -359,7 +359,7 @@ L0:
     End Sub
     Private Sub tsmImprimir_Click(sender As Object, e As EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
-        Dim permiso As clsPermiso = f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion)
+        Dim permiso As clsPermiso = f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion)
         With f_ActBarraGeneral(permiso, ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then
                 Me.Close()

@@ -49,7 +49,7 @@ L0:
         End If
         Buscar_Novedad_Bonificacion()
 
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then
                 Me.Close()
             End If
@@ -183,7 +183,7 @@ L0:
         VisibleMenu(True)
         ts.Visible = True
         If m_blnMostrado Then
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
                 If Not .PermisoSelect Then
                     Me.Close()
                 End If
@@ -208,7 +208,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then
                 Me.Close()
             End If
@@ -222,14 +222,14 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        With f_ActBarraGeneral(f_Permiso("Insertar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Insertar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If .PermisoInsert Then
                 g_blnEditando = False
                 If frmNovedadprimasRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then
                     btnBuscar_Click(btnBuscar, New System.EventArgs)
                 End If
 
-                With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+                With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
                     If Not .PermisoSelect Then
                         Me.Close()
                     End If
@@ -241,7 +241,7 @@ L0:
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
         With frmNovedadprimasRegistro
-            With f_ActBarraGeneral(f_Permiso("actualizar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+            With f_ActBarraGeneral(f_Permiso("actualizar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
                 If Not .PermisoUpdate Then
                     Exit Sub
                 End If
@@ -279,7 +279,7 @@ L0:
                 Exit Sub
             End If
         End With
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then
                 Me.Close()
             End If
@@ -295,7 +295,7 @@ L0:
         If Me.dgvNovedadBonificacion.RowCount = 0 Then
             Exit Sub
         End If
-        With f_ActBarraGeneral(f_Permiso("delete", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("delete", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoDelete Then
                 Exit Sub
             End If
@@ -311,7 +311,7 @@ L0:
             f_intSQL("DELETE FROM nom_novedad_primas WHERE ide_novedad_primas ='" & Me.dgvNovedadBonificacion.Item("ide_novedad_primas", Me.dgvNovedadBonificacion.CurrentRow.Index).Value & "'", cn, g_Tran)
             g_Tran.Commit()
             dgvNovedadBonificacion.Rows.RemoveAt(dgvNovedadBonificacion.CurrentRow.Index)
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
                 If Not .PermisoSelect Then
                     Me.Close()
                     Exit Sub
@@ -340,7 +340,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion)
             If Not .PermisoSelect Then
                 Me.Close()
                 Exit Sub

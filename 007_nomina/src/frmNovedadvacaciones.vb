@@ -55,7 +55,7 @@ L0:
         End If
 
         Buscar_Novedad_Bonificacion()
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
 
@@ -184,7 +184,7 @@ L0:
         ts.Visible = True
         If m_blnMostrado Then
 
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -209,7 +209,7 @@ L0:
 
     Private Sub frm_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
         End If
 
@@ -224,7 +224,7 @@ L0:
     End Sub
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoInsert Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoInsert Then
             g_blnEditando = False
 
             If frmNovedadvacacionesRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -232,7 +232,7 @@ L0:
             End If
 
             'actualizar privilegios seleccionar 
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
                 Me.Close()
             End If
 
@@ -241,7 +241,7 @@ L0:
 
     Private Sub tsmModificar_Click(sender As Object, e As EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoUpdate Then Exit Sub
 
 
         If dgvNovedadBonificacion.Item("per_cerrado", dgvNovedadBonificacion.CurrentRow.Index).Value = "S" Then
@@ -288,7 +288,7 @@ L0:
 
 
             'actualizar privilegios seleccionar 
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
                 Me.Close()
             End If
 
@@ -304,7 +304,7 @@ L0:
     Private Sub tsmEliminar_Click(sender As Object, e As EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         If dgvNovedadBonificacion.RowCount = 0 Then Exit Sub
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoDelete Then Exit Sub
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoDelete Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
 
         If dgvNovedadBonificacion.Item("per_cerrado", dgvNovedadBonificacion.CurrentRow.Index).Value = "S" Then
@@ -321,7 +321,7 @@ L0:
         dgvNovedadBonificacion.Rows.RemoveAt(dgvNovedadBonificacion.CurrentRow.Index)
 
         'actualizar privilegios seleccionar 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -343,7 +343,7 @@ L0:
         On Error GoTo L0
 
         'actualizar privilegios seleccionar 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1712, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.NOVEDAD_BONIFICACION, g_strConexion, dgvNovedadBonificacion), ts, tsmRegistro, dgvNovedadBonificacion).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If

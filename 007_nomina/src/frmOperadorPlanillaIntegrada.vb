@@ -27,7 +27,7 @@ Public Class frmOperadorPlanillaIntegrada
 
             'permisos
             Dim p As clsPermiso
-            p = f_Permiso("Seleccionar", 1727, g_strConexion, dgvOperador)
+            p = f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, dgvOperador)
             p = f_ActBarraGeneral(p, ts, tsmRegistro, dgvOperador)
             If p.PermisoSelect = False Then
                 Me.Close()
@@ -124,7 +124,7 @@ Public Class frmOperadorPlanillaIntegrada
 
     Private Sub frm_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim p As clsPermiso
-        p = f_Permiso("Seleccionar", 1727, g_strConexion, dgvOperador)
+        p = f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, dgvOperador)
         p = f_ActBarraGeneral(p, ts, tsmRegistro, dgvOperador)
 
         If p.PermisoSelect = False Then
@@ -144,7 +144,7 @@ Public Class frmOperadorPlanillaIntegrada
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         'permisos
         Dim p As clsPermiso
-        p = f_Permiso("Insertar", 1727, g_strConexion, dgvOperador)
+        p = f_Permiso("Insertar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, dgvOperador)
         p = f_ActBarraGeneral(p, ts, tsmRegistro, dgvOperador)
 
         If p.PermisoInsert = True Then
@@ -157,7 +157,7 @@ Public Class frmOperadorPlanillaIntegrada
             End If
 
             'permisos
-            p = f_Permiso("Seleccionar", 1727, g_strConexion, dgvOperador)
+            p = f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, dgvOperador)
             p = f_ActBarraGeneral(p, ts, tsmRegistro, dgvOperador)
             If p.PermisoSelect = False Then
                 Me.Close()
@@ -171,7 +171,7 @@ Public Class frmOperadorPlanillaIntegrada
         Dim dt As DataTable
 
         With frmOperadorPlanillaIntegradaRegistro
-            p = f_Permiso("actualizar", 1727, g_strConexion, dgvOperador)
+            p = f_Permiso("actualizar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, dgvOperador)
             p = f_ActBarraGeneral(p, ts, tsmRegistro, dgvOperador)
 
             If p.PermisoUpdate = False Then
@@ -202,7 +202,7 @@ Public Class frmOperadorPlanillaIntegrada
         Llenar_Operador_Planilla()
 
         'permisos
-        p = f_Permiso("Seleccionar", 1727, g_strConexion, dgvOperador)
+        p = f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, dgvOperador)
         p = f_ActBarraGeneral(p, ts, tsmRegistro, dgvOperador)
         If p.PermisoSelect = False Then
             Me.Close()
@@ -224,7 +224,7 @@ error_Renamed:
         End If
         'permisos
         Dim p As clsPermiso
-        p = f_Permiso("delete", 1727, g_strConexion, dgvOperador)
+        p = f_Permiso("delete", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, dgvOperador)
         p = f_ActBarraGeneral(p, ts, tsmRegistro, dgvOperador)
         If Not p.PermisoDelete Then Exit Sub
 
@@ -239,7 +239,7 @@ error_Renamed:
         dgvOperador.Rows.RemoveAt(dgvOperador.CurrentRow.Index)
 
         'permisos
-        p = f_Permiso("Seleccionar", 1727, g_strConexion, dgvOperador)
+        p = f_Permiso("Seleccionar", Variables.OPERADOR_PLANILLA_INTEGRADA, g_strConexion, dgvOperador)
         p = f_ActBarraGeneral(p, ts, tsmRegistro, dgvOperador)
         If p.PermisoSelect = False Then
             Me.Close()

@@ -25,7 +25,7 @@ Public Class frmPeriodo
         ' that comes before Shown, so it runs only on later reactivations.
         If m_blnMostrado Then
             Dim bar As clsPermiso
-            bar = f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo)
+            bar = f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo)
             ' Closes the form if the user loses select permission while it is open.
             If Not f_ActBarraGeneral(bar, ts, tsmRegistro, dgvPeriodo).PermisoSelect Then Me.Close()
         End If
@@ -115,7 +115,7 @@ Public Class frmPeriodo
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim bar As clsPermiso
-        bar = f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo)
+        bar = f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo)
         If Not f_ActBarraGeneral(bar, ts, tsmRegistro, dgvPeriodo).PermisoSelect Then Me.Close()
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -128,7 +128,7 @@ Public Class frmPeriodo
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim bar As clsPermiso
-        bar = f_Permiso("Insertar", 1706, g_strConexion, dgvPeriodo)
+        bar = f_Permiso("Insertar", Variables.PERIODO, g_strConexion, dgvPeriodo)
         If f_ActBarraGeneral(bar, ts, tsmRegistro, dgvPeriodo).PermisoInsert Then
             ' The dialog is the shared default instance, and Modificar sets this global to True,
             ' so it must be reset before every new entry.
@@ -136,7 +136,7 @@ Public Class frmPeriodo
             If frmPeriodoRegistro.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Call Llenar_Periodo()
             End If
-            bar = f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo)
+            bar = f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo)
             If Not f_ActBarraGeneral(bar, ts, tsmRegistro, dgvPeriodo).PermisoSelect Then Me.Close()
         End If
     End Sub
@@ -149,7 +149,7 @@ Public Class frmPeriodo
         Dim codigo As String
 
         f = frmPeriodoRegistro
-        bar = f_Permiso("actualizar", 1706, g_strConexion, dgvPeriodo)
+        bar = f_Permiso("actualizar", Variables.PERIODO, g_strConexion, dgvPeriodo)
         f_ActBarraGeneral(bar, ts, tsmRegistro, dgvPeriodo)
         If Not bar.PermisoUpdate Then Exit Sub
 
@@ -176,7 +176,7 @@ Public Class frmPeriodo
         End If
         f = Nothing
         Call Llenar_Periodo()
-        bar = f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo)
+        bar = f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo)
         f_ActBarraGeneral(bar, ts, tsmRegistro, dgvPeriodo)
         If Not bar.PermisoSelect Then Me.Close()
 
@@ -191,7 +191,7 @@ Err_Renamed:
         ' With an empty grid there is no current row to delete.
         If dgvPeriodo.RowCount = 0 Then Exit Sub
         Dim bar As clsPermiso
-        bar = f_Permiso("delete", 1706, g_strConexion, dgvPeriodo)
+        bar = f_Permiso("delete", Variables.PERIODO, g_strConexion, dgvPeriodo)
         f_ActBarraGeneral(bar, ts, tsmRegistro, dgvPeriodo)
         If Not bar.PermisoDelete Then Exit Sub
 
@@ -205,7 +205,7 @@ Err_Renamed:
         g_Tran.Commit()
         ' The grid row is removed locally after the commit instead of reloading the query.
         dgvPeriodo.Rows.RemoveAt(dgvPeriodo.CurrentRow.Index)
-        bar = f_Permiso("Seleccionar", 1706, g_strConexion, dgvPeriodo)
+        bar = f_Permiso("Seleccionar", Variables.PERIODO, g_strConexion, dgvPeriodo)
         f_ActBarraGeneral(bar, ts, tsmRegistro, dgvPeriodo)
         If Not bar.PermisoSelect Then Me.Close() : Exit Sub
         Exit Sub

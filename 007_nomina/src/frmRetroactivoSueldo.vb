@@ -23,7 +23,7 @@ Public Class frmRetroactivoSueldo
         If Not m_blnMostrado Then Exit Sub
 
         ' Permissions are rechecked on every return to the form; losing select rights closes it.
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then Me.Close()
     End Sub
 
     Private Sub Llenar_Retroactivo()
@@ -123,7 +123,7 @@ L0:
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then Me.Close()
 
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -136,7 +136,7 @@ L0:
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim lPermiso As clsPermiso
-        lPermiso = f_ActBarraGeneral(f_Permiso("Insertar", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo)
+        lPermiso = f_ActBarraGeneral(f_Permiso("Insertar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo)
 
         If lPermiso.PermisoInsert Then
             ' Tells the shared entry form to insert; 454 sets it to edit.
@@ -145,7 +145,7 @@ L0:
                 Call Llenar_Retroactivo()
             End If
 
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then Me.Close()
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then Me.Close()
         End If
     End Sub
 
@@ -156,7 +156,7 @@ L0:
 
         Dim dtDatos As DataTable
         With frmRetroactivoSueldoRegistro
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoUpdate = False Then Exit Sub
+            If f_ActBarraGeneral(f_Permiso("actualizar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoUpdate = False Then Exit Sub
 
             ' Single quotes are doubled for the SQL literal, and appending "" turns a null cell
             ' value into an empty string.
@@ -187,7 +187,7 @@ L0:
 
         Llenar_Retroactivo()
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then Me.Close()
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then Me.Close()
 L0:
         f_blnError("")
     End Sub
@@ -198,7 +198,7 @@ L0:
         If Me.dgvRetroactivo.RowCount = 0 Then Exit Sub
 
         ' OrElse asks for confirmation only when delete is allowed; the default button is No.
-        If f_ActBarraGeneral(f_Permiso("delete", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoDelete = False OrElse _
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoDelete = False OrElse _
             MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + vbYesNo + vbDefaultButton2, Variables.g_strApp) = vbNo Then Exit Sub
 
         g_Tran = cn.BeginTransaction
@@ -210,7 +210,7 @@ L0:
         ' the delete fails.
         Me.dgvRetroactivo.Rows.RemoveAt(Me.dgvRetroactivo.CurrentRow.Index)
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -230,7 +230,7 @@ L0:
 
     Private Sub tsmImprimir_Click(sender As Object, e As EventArgs)
         Dim lPermiso As clsPermiso
-        lPermiso = f_ActBarraGeneral(f_Permiso("Seleccionar", 1718, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo)
+        lPermiso = f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.RETROACTIVO_SUELDO, Variables.g_strConexion, dgvRetroactivo), Variables.ts, tsmRegistro, dgvRetroactivo)
 
         If Not lPermiso.PermisoSelect Then
             Me.Close()

@@ -38,7 +38,7 @@ Public Class frmSalarioTercero
         Buscar_Salario_Personal()
         ' Permission is checked again after each search; without select permission the form
         ' closes.
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
             If Not .PermisoSelect Then Me.Close()
         End With
 L0:
@@ -195,7 +195,7 @@ L0:
         ' On the first activation frm_Shown does the permission check; later activations repeat it
         ' so a revoked permission closes the form.
         If m_blnMostrado Then
-            With f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+            With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
                 If Not .PermisoSelect Then Me.Close()
             End With
         End If
@@ -215,7 +215,7 @@ L0:
         ts.Visible = True
         frm_Resize(Me, New System.EventArgs)
         txtIdentificacion.Focus()
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
             If Not .PermisoSelect Then Me.Close()
         End With
         Me.WindowState = FormWindowState.Maximized
@@ -236,11 +236,11 @@ L0:
     End Sub
 
     Public Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        With f_ActBarraGeneral(f_Permiso("Insertar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+        With f_ActBarraGeneral(f_Permiso("Insertar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
             If .PermisoInsert Then
                 g_blnEditando = False
                 If frmSalarioTerceroRegistro.ShowDialog = DialogResult.OK Then Buscar_Salario_Personal()
-                With f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+                With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
                     If Not .PermisoSelect Then Me.Close()
                 End With
             End If
@@ -250,7 +250,7 @@ L0:
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
         On Error GoTo L0
         With frmSalarioTerceroRegistro
-            With f_ActBarraGeneral(f_Permiso("actualizar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+            With f_ActBarraGeneral(f_Permiso("actualizar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
                 If Not .PermisoUpdate Then Exit Sub
             End With
 
@@ -314,7 +314,7 @@ L0:
                 Me.Buscar_Salario_Personal()
             End If
         End With
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
             If Not .PermisoSelect Then Me.Close()
         End With
 
@@ -329,7 +329,7 @@ L0:
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         On Error GoTo L0
         If dgvSalarioPersonal.RowCount = 0 Then Exit Sub
-        With f_ActBarraGeneral(f_Permiso("delete", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+        With f_ActBarraGeneral(f_Permiso("delete", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
             If Not .PermisoDelete Then Exit Sub
         End With
         ' vbDefaultButton2 makes No the default answer.
@@ -343,7 +343,7 @@ L0:
         g_Tran.Commit()
         ' The row is removed locally instead of reloading the query.
         dgvSalarioPersonal.Rows.RemoveAt(dgvSalarioPersonal.CurrentRow.Index)
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
             If Not .PermisoSelect Then
                 Me.Close()
                 Exit Sub
@@ -356,7 +356,7 @@ L0:
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click
         On Error GoTo L0
-        With f_ActBarraGeneral(f_Permiso("Seleccionar", 1701, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
+        With f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.SALARIO_PERSONAL, g_strConexion, dgvSalarioPersonal), ts, tsmRegistro, dgvSalarioPersonal)
             If Not .PermisoSelect Then
                 Me.Close()
                 Exit Sub

@@ -24,7 +24,7 @@ Public Class frmSeccion
         'Si se activa el form y esta mostrado entonces habilita la barra
         If m_blnMostrado Then
             Dim objPermiso As clsPermiso
-            objPermiso = f_Permiso("Seleccionar", 1720, g_strConexion, Me.dgvSeccion)
+            objPermiso = f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, Me.dgvSeccion)
             objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
             If objPermiso.PermisoSelect = False Then
                 Me.Close()
@@ -111,7 +111,7 @@ Public Class frmSeccion
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim objPermiso As clsPermiso
-        objPermiso = f_Permiso("Seleccionar", 1720, g_strConexion, Me.dgvSeccion)
+        objPermiso = f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, Me.dgvSeccion)
         objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
         If objPermiso.PermisoSelect = False Then
             Me.Close()
@@ -128,7 +128,7 @@ Public Class frmSeccion
 
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         Dim objPermiso As clsPermiso
-        objPermiso = f_Permiso("Insertar", 1720, g_strConexion, Me.dgvSeccion)
+        objPermiso = f_Permiso("Insertar", Variables.SECCION_NOMINA, g_strConexion, Me.dgvSeccion)
         objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
         If Not objPermiso.PermisoInsert Then Exit Sub
 
@@ -139,7 +139,7 @@ Public Class frmSeccion
 
         ' Permissions are checked again after the dialog closes, and the screen closes if the user
         ' may no longer view it.
-        objPermiso = f_Permiso("Seleccionar", 1720, g_strConexion, Me.dgvSeccion)
+        objPermiso = f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, Me.dgvSeccion)
         objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
         If objPermiso.PermisoSelect = False Then
             Me.Close()
@@ -153,7 +153,7 @@ Public Class frmSeccion
         Dim dt As DataTable
         If Me.dgvSeccion.RowCount = 0 Then Exit Sub
         With frmSeccionRegistro
-            objPermiso = f_Permiso("actualizar", 1720, g_strConexion, Me.dgvSeccion)
+            objPermiso = f_Permiso("actualizar", Variables.SECCION_NOMINA, g_strConexion, Me.dgvSeccion)
             objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
             If Not objPermiso.PermisoUpdate Then Exit Sub
 
@@ -178,7 +178,7 @@ Public Class frmSeccion
         End With
         Llenar_Seccion()
 
-        objPermiso = f_Permiso("Seleccionar", 1720, g_strConexion, Me.dgvSeccion)
+        objPermiso = f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, Me.dgvSeccion)
         objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
         If objPermiso.PermisoSelect = False Then
             Me.Close()
@@ -196,7 +196,7 @@ ErrFuncion:
         ' Checked before anything reads CurrentRow, which has no row when the grid is empty.
         If Me.dgvSeccion.RowCount = 0 Then Exit Sub
 
-        objPermiso = f_Permiso("delete", 1720, g_strConexion, Me.dgvSeccion)
+        objPermiso = f_Permiso("delete", Variables.SECCION_NOMINA, g_strConexion, Me.dgvSeccion)
         objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
         If Not objPermiso.PermisoDelete Then Exit Sub
 
@@ -208,7 +208,7 @@ ErrFuncion:
         g_Tran.Commit()
         Me.dgvSeccion.Rows.RemoveAt(Me.dgvSeccion.CurrentRow.Index)
 
-        objPermiso = f_Permiso("Seleccionar", 1720, g_strConexion, Me.dgvSeccion)
+        objPermiso = f_Permiso("Seleccionar", Variables.SECCION_NOMINA, g_strConexion, Me.dgvSeccion)
         objPermiso = f_ActBarraGeneral(objPermiso, ts, Me.tsmRegistro, Me.dgvSeccion)
         If objPermiso.PermisoSelect = False Then
             Me.Close()

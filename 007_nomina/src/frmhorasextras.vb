@@ -25,7 +25,7 @@ Public Class frmhorasextras
         ' Shown runs the first permission check and fires after the first Activated. Until it sets
         ' m_blnMostrado, this check is skipped so it does not run twice on open.
         If m_blnMostrado Then
-                Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
+                Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion,
                                                        dgvBonificacion)
                     Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
                 ' Permissions are read again on every return to the form; losing select rights
@@ -129,7 +129,7 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
 
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-            Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion,
                                                    dgvBonificacion)
                 Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
             If Permiso.PermisoSelect = False Then Close()
@@ -142,7 +142,7 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
         MyBase.Dispose()
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-            Dim Permiso As clsPermiso = SqlS.f_Permiso("Insertar", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("Insertar", Variables.BONIFICACION, g_strConexion,
                                                    dgvBonificacion)
 
                 Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
@@ -155,7 +155,7 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
                 If frmhorasextrasRegistro.ShowDialog = Windows.Forms.DialogResult.OK Then Llenar_Bonificacion()
 
                 ' Re-reading "Seleccionar" sets the toolbar back to browse mode after the dialog.
-                Permiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
+                Permiso = SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion,
                                          dgvBonificacion)
                     Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
                 If Permiso.PermisoSelect Then
@@ -169,7 +169,7 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
 
         ' Uses the default instance, so the fields filled below are the ones shown by ShowDialog.
         Dim frm As frmhorasextrasRegistro = frmhorasextrasRegistro
-            Dim Permiso As clsPermiso = SqlS.f_Permiso("actualizar", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("actualizar", Variables.BONIFICACION, g_strConexion,
                                                     dgvBonificacion)
                 Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
             If Permiso.PermisoUpdate = False Then Exit Sub
@@ -213,7 +213,7 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
 
 
             Llenar_Bonificacion()
-            Permiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion, dgvBonificacion)
+            Permiso = SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion, dgvBonificacion)
                 Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
 
             If Permiso.PermisoSelect = False Then Close()
@@ -227,7 +227,7 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
         ' An empty grid has no CurrentRow to delete.
         If dgvBonificacion.RowCount = 0 Then Exit Sub
 
-            Dim Permiso As clsPermiso = SqlS.f_Permiso("delete", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("delete", Variables.BONIFICACION, g_strConexion,
                                                    dgvBonificacion)
 
                 Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
@@ -244,7 +244,7 @@ L0: Dim strError As String = "" : pg.f_blnError(strError)
             'actualizamos grilla
             dgvBonificacion.Rows.RemoveAt(dgvBonificacion.CurrentRow.Index)
 
-            Permiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
+            Permiso = SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion,
                                      dgvBonificacion)
                 Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
 
@@ -263,7 +263,7 @@ L0: Dim strError As String = ""
         Close()
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-            Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 1704, g_strConexion,
+            Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", Variables.BONIFICACION, g_strConexion,
                                                    dgvBonificacion)
                 Permiso = SqlS.f_ActBarraGeneral(Permiso, Variables.ts, tsmRegistro, dgvBonificacion)
             If Permiso.PermisoSelect = False Then Close() : Exit Sub

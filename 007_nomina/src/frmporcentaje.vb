@@ -18,7 +18,7 @@ Public Class frmporcentaje
         ' The first Activated fires before Shown, which does the first permission check, so this
         ' check runs only once the form has been shown.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1706, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.PERIODO, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
                 Close()
             End If
         End If
@@ -105,7 +105,7 @@ Public Class frmporcentaje
     Private Sub frm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         ' Closes the form when the user lacks select permission for this screen.
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1706, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.PERIODO, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
             Close()
         End If
 
@@ -121,7 +121,7 @@ Public Class frmporcentaje
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1706, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoInsert Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.PERIODO, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoInsert Then
 
             g_blnEditando = False
             If frmporcentajeRegistro.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -130,7 +130,7 @@ Public Class frmporcentaje
 
 
             'Seleccionar
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1706, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.PERIODO, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
                 Close()
             End If
 
@@ -143,7 +143,7 @@ Public Class frmporcentaje
         Dim frmPor As frmporcentajeRegistro = frmporcentajeRegistro
         Dim dtPorcentaje As DataTable
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1706, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoUpdate Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.PERIODO, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoUpdate Then
             Exit Sub
         End If
 
@@ -179,7 +179,7 @@ Public Class frmporcentaje
         frmPor = Nothing
         Llenar_Periodo()
         'Seleccionar
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1706, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.PERIODO, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
             Close()
         End If
 ' Reached on normal completion as well as on error, so the error check always runs.
@@ -194,7 +194,7 @@ L0:
         ' With no rows CurrentRow is Nothing, so the later row lookups would fail.
         If dgvPeriodo.RowCount = 0 Then Exit Sub
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1706, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoDelete Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.PERIODO, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoDelete Then
             Exit Sub
         End If
 
@@ -212,7 +212,7 @@ L0:
 
         dgvPeriodo.Rows.RemoveAt(dgvPeriodo.CurrentRow.Index)
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1706, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.PERIODO, Variables.g_strConexion, dgvPeriodo), Variables.ts, tsmRegistro, dgvPeriodo).PermisoSelect Then
             Close()
             Exit Sub
         End If

@@ -26,7 +26,7 @@ Public Class frmprimaservicios
         ' On the first activation the permission check is left to frm_Shown, which sets
         ' m_blnMostrado.
         If m_blnMostrado Then
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
                 'Se cierra si le han quitado el permiso mientra la opcion estaba abierta
                 Me.Close()
             End If
@@ -55,7 +55,7 @@ Public Class frmprimaservicios
         End With
 
         'Verifica en que modo trabajará
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'Se cierra si le han quitado el permiso mientra la opcion estaba abierta
             Me.Close()
         End If
@@ -153,7 +153,7 @@ Err_Renamed:
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'Verifica en que modo trabajará
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'Se cierra si le han quitado el permiso mientra la opcion estaba abierta
             Me.Close()
         End If
@@ -173,7 +173,7 @@ Err_Renamed:
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         'Cargar opcion
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoInsert Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Insertar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoInsert Then
 
             ' The dialog is one shared instance; False marks a new record, and Modificar sets it
             ' True before reusing it.
@@ -183,7 +183,7 @@ Err_Renamed:
             End If
 
             'Verifica en que modo trabajará
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
                 Me.Close()
             End If
 
@@ -199,7 +199,7 @@ Err_Renamed:
 
         With frmprimaserviciosregistro
 
-            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate Then
+            If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoUpdate Then
 
                 ' With no current row this raises an error that goes to Err_Renamed.
                 Dim Dt As DataTable = SqlS.f_dtDataTable("SELECT * FROM nom_aporte_primaservicios WHERE ide_aporte_primaservicios ='" & dgvAporteCesantias.Item("ide_aporte_primaservicios", dgvAporteCesantias.CurrentRow.Index).Value & "'", g_strConexion)
@@ -252,7 +252,7 @@ Err_Renamed:
         Llenar_Aporte_Cesantias()
 
         'Verifica en que modo trabajará
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'Se cierra si le han quitado el permiso mientra la opcion estaba abierta
             Me.Close()
         End If
@@ -270,7 +270,7 @@ Err_Renamed:
         ' Stops here because the delete below reads CurrentRow, which needs at least one row.
         If dgvAporteCesantias.RowCount = 0 Then Exit Sub
 
-        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoDelete Then
+        If SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoDelete Then
             'elimina el registro
             If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
 
@@ -286,7 +286,7 @@ Err_Renamed:
             dgvAporteCesantias.Rows.RemoveAt(dgvAporteCesantias.CurrentRow.Index)
 
             'Verifica en que modo trabajará
-            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+            If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
                 'Se cierra si le han quitado el permiso mientra la opcion estaba abierta
                 Me.Close()
                 ' Exits so the error handler is not reached after the form closes.
@@ -317,7 +317,7 @@ Err_Renamed:
 
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", 1728, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
+        If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, dgvAporteCesantias), ts, tsmRegistro, dgvAporteCesantias).PermisoSelect Then
             'Se cierra si le han quitado el permiso mientra la opcion estaba abierta
             Me.Close()
             Exit Sub

@@ -22,7 +22,7 @@ Public Class frmvacaciones
         ' The first permission check happens in Shown. This repeats it only on later activations.
         If m_blnMostrado = True Then
             ' Every permission check on this form uses the same code, 1728.
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -41,7 +41,7 @@ Public Class frmvacaciones
             .DataMember = "nom_aporte_vacaciones"
             .Refresh()
         End With
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
             Me.Close()
         End If
 ' Success also falls through to L0, so f_blnError runs on every call.
@@ -88,7 +88,7 @@ L0:
         End With
     End Sub
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
             Me.Close()
         End If
         Me.WindowState = FormWindowState.Maximized
@@ -99,13 +99,13 @@ L0:
         Me.Dispose()
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        If f_ActBarraGeneral(f_Permiso("Insertar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoInsert Then
+        If f_ActBarraGeneral(f_Permiso("Insertar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoInsert Then
             ' Marks the dialog as a new entry; Modificar sets this True.
             g_blnEditando = False
             If frmvacacionesregistro.ShowDialog = DialogResult.OK Then
                 Call Llenar_Aporte_Cesantias()
             End If
-            If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
+            If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
                 Me.Close()
             End If
         End If
@@ -114,7 +114,7 @@ L0:
         On Error GoTo L0
         Dim dtAporte As DataTable
         With frmvacacionesregistro
-            If f_ActBarraGeneral(f_Permiso("actualizar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoUpdate = False Then
+            If f_ActBarraGeneral(f_Permiso("actualizar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoUpdate = False Then
                 Exit Sub
             End If
             ' With no current row, CurrentRow is Nothing and the error jumps to L0.
@@ -150,7 +150,7 @@ L0:
             End If
         End With
         Call Llenar_Aporte_Cesantias()
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
             Me.Close()
         End If
 L0:
@@ -162,14 +162,14 @@ L0:
         ' An empty grid exits before any permission check or prompt.
         If Me.dgvAporteCesantias.RowCount = 0 Then Exit Sub
         ' Needs delete permission and a Yes answer. DefaultButton2 makes No the default.
-        If f_ActBarraGeneral(f_Permiso("delete", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoDelete = False OrElse MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
+        If f_ActBarraGeneral(f_Permiso("delete", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoDelete = False OrElse MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
         g_Tran = cn.BeginTransaction
         f_intSQL("DELETE FROM nom_aporte_vacaciones WHERE ide_aporte_vacaciones =" & LiteralSql(dgvAporteCesantias.Item("ide_aporte_primaservicios", dgvAporteCesantias.CurrentRow.Index).Value), cn, g_Tran)
         g_Tran.Commit()
         ' The grid row is removed only after the delete is committed.
         Me.dgvAporteCesantias.Rows.RemoveAt(Me.dgvAporteCesantias.CurrentRow.Index)
 
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
             Me.Close()
             Exit Sub
         End If
@@ -190,7 +190,7 @@ L0:
         Me.Close()
     End Sub
     Private Sub tsmImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If f_ActBarraGeneral(f_Permiso("Seleccionar", 1728, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
+        If f_ActBarraGeneral(f_Permiso("Seleccionar", Variables.APORTE_CESANTIAS, g_strConexion, Me.dgvAporteCesantias), ts, Me.tsmRegistro, Me.dgvAporteCesantias).PermisoSelect = False Then
             Me.Close()
         Else
             On Error GoTo L0

@@ -396,7 +396,7 @@ L0:
     Private Sub tsmGenerarDocumentos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmGenerarDocumentos.Click
 
         ' When the permission is missing, nothing opens and no message is shown from here.
-        If f_Permiso("Seleccionar", 1721, g_strConexion).PermisoSelect = True Then
+        If f_Permiso("Seleccionar", Variables.GENERAR_DOCUMENTOS, g_strConexion).PermisoSelect = True Then
 
 
             frmGenerarDocumentosPatronalesParafiscales.ShowDialog()
@@ -421,7 +421,7 @@ L0:
 
         ' Cesantías, prima de servicios and vacaciones provisioning all check permission 1729, so
         ' granting it enables all three menu items.
-        If f_Permiso("Seleccionar", 1729, g_strConexion).PermisoSelect = True Then
+        If f_Permiso("Seleccionar", Variables.GENERAR_CESANTIAS, g_strConexion).PermisoSelect = True Then
             g_blnGenerarCausacion = True
             frmGenerarcesantias.ShowDialog()
 
@@ -461,7 +461,7 @@ L0:
 
     Private Sub CausarPrimaDeServiciosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CausarPrimaDeServiciosToolStripMenuItem.Click
 
-        If f_Permiso("Seleccionar", 1729, g_strConexion).PermisoSelect = True Then
+        If f_Permiso("Seleccionar", Variables.GENERAR_CESANTIAS, g_strConexion).PermisoSelect = True Then
             g_blnGenerarCausacion = True
             frmGenerarprimaservicios.ShowDialog()
 
@@ -531,7 +531,7 @@ L0:
     End Sub
 
     Private Sub CausarVacacionesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CausarVacacionesToolStripMenuItem.Click
-        If f_Permiso("Seleccionar", 1729, g_strConexion).PermisoSelect = True Then
+        If f_Permiso("Seleccionar", Variables.GENERAR_CESANTIAS, g_strConexion).PermisoSelect = True Then
             g_blnGenerarCausacion = True
             frmGenerarvacacionesNomina.ShowDialog()
 
