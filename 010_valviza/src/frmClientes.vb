@@ -20,7 +20,7 @@ Public Class frmClientes
         ' repeat check to later activations.
         If m_blnMostrado = True Then
 
-            Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", 1306, g_strConexion, Me.dgvDatos)
+            Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
             udtPermiso = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 
@@ -40,7 +40,7 @@ Public Class frmClientes
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
-        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", 1306, g_strConexion, Me.dgvDatos)
+        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
         udtPermiso = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 
@@ -243,7 +243,7 @@ Public Class frmClientes
         Dim udtPermiso As clsPermiso
         Dim strSQL As String
 
-        udtPermiso = f_Permiso("Seleccionar", 1306, g_strConexion, Me.dgvDatos)
+        udtPermiso = f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
         udtPermiso = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 
@@ -388,7 +388,7 @@ Err_imp:
 
         ' Permissions are checked again after the rows change, because the grid is passed in with
         ' its new contents.
-        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", 1306, g_strConexion, Me.dgvDatos)
+        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
         udtPermiso = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 
@@ -416,7 +416,7 @@ Err_imp:
         End Try
 
         ' This check runs even when the search raised an error.
-        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", 1306, g_strConexion, Me.dgvDatos)
+        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
         udtPermiso = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 
@@ -443,7 +443,7 @@ Err_imp:
 
         On Error GoTo Err_nuevo
 
-        Dim udtPermiso As clsPermiso = f_Permiso("modificar", 1306, g_strConexion, Me.dgvDatos)
+        Dim udtPermiso As clsPermiso = f_Permiso("modificar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
         udtPermiso = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 
@@ -508,7 +508,7 @@ Err_nuevo:
 
         On Error GoTo Err_modificar
 
-        Dim udtPermiso As clsPermiso = f_Permiso("modificar", 1306, g_strConexion, Me.dgvDatos)
+        Dim udtPermiso As clsPermiso = f_Permiso("modificar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
         udtPermiso = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 
@@ -558,7 +558,7 @@ Err_modificar:
 
     Private Sub tsmEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
 
-        Dim udtPermiso As clsPermiso = f_Permiso("eliminar", 1306, g_strConexion, Me.dgvDatos)
+        Dim udtPermiso As clsPermiso = f_Permiso("eliminar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
         Dim udtResultado As clsPermiso = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 
@@ -602,7 +602,7 @@ Err_modificar:
 
         End Try
 
-        udtPermiso = f_Permiso("seleccionar", 1306, g_strConexion, Me.dgvDatos)
+        udtPermiso = f_Permiso("seleccionar", mdlVariable.CLIENTE, g_strConexion, Me.dgvDatos)
 
         udtResultado = f_ActBarraGeneral(udtPermiso, ts, Me.tsmRegistro, Me.dgvDatos)
 

@@ -108,14 +108,14 @@ Partial Public Class frmMovimientosCotizacion
         ' The first permission check runs in Shown, so this recheck applies only to later
         ' activations.
         If m_blnMostrado = True Then
-            If f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro).PermisoSelect = False Then Me.Close()
+            If f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro).PermisoSelect = False Then Me.Close()
         End If
     End Sub
     Private Sub frm_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         VisibleMenu(False)
     End Sub
     Private Sub frm_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
-        If f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro).PermisoSelect = False Then Me.Close()
+        If f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro).PermisoSelect = False Then Me.Close()
         On Error Resume Next
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -255,7 +255,7 @@ Partial Public Class frmMovimientosCotizacion
     End Sub
     Private Sub Imprimir()
         Dim strsql As String
-        If f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro).PermisoSelect = False Then Me.Close()
+        If f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro).PermisoSelect = False Then Me.Close()
         On Error GoTo Fallo
         With frmReporteNet
             Cursor.Current = Cursors.WaitCursor
@@ -284,7 +284,7 @@ Fallo:
     End Sub
     Private Sub ImprimirCotizacionGrafico()
         Dim strsql As String
-        If f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro).PermisoSelect = False Then Me.Close()
+        If f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro).PermisoSelect = False Then Me.Close()
         On Error GoTo Fallo
         With frmReporteNet
             Cursor.Current = Cursors.WaitCursor

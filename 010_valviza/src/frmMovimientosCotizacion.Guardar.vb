@@ -155,7 +155,7 @@ Partial Public Class frmMovimientosCotizacion
     Handles tsmNuevo.Click
 
         ' The option code 1301 and the action name select which permission f_ActBarra checks.
-        If f_ActBarra(SqlS.f_Permiso("Insertar", 1301, g_strConexion), Me.tsmRegistro).PermisoInsert Then
+        If f_ActBarra(SqlS.f_Permiso("Insertar", mdlVariable.COTIZACION, g_strConexion), Me.tsmRegistro).PermisoInsert Then
 
             m_blnEditando = False
             Me.mskFecha.Text = Format(Now, "dd/MM/yyyy")
@@ -168,7 +168,7 @@ Partial Public Class frmMovimientosCotizacion
             Me.mskFecha.Focus()
             ' After a new entry starts, a user without the Select permission loses the form
             ' entirely.
-            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), Me.tsmRegistro).PermisoSelect Then
+            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), Me.tsmRegistro).PermisoSelect Then
                 Me.Dispose()
             End If
 
@@ -216,7 +216,7 @@ Partial Public Class frmMovimientosCotizacion
             ts.Items("tsbcerrar").Text = "Cerrar"
             ts.Items("tsbcerrar").Image = mdisysfacturacion.img.Images("cerrar")
 
-            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), Me.tsmRegistro).PermisoSelect Then
+            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), Me.tsmRegistro).PermisoSelect Then
                 Me.Close()
             End If
 
@@ -226,7 +226,7 @@ Partial Public Class frmMovimientosCotizacion
     Private Sub tsmModificar_Click(sender As Object, e As EventArgs) _
     Handles tsmModificar.Click
 
-        If f_ActBarra(SqlS.f_Permiso("Actualizar", 1301, g_strConexion), Me.tsmRegistro).PermisoUpdate Then
+        If f_ActBarra(SqlS.f_Permiso("Actualizar", mdlVariable.COTIZACION, g_strConexion), Me.tsmRegistro).PermisoUpdate Then
 
             m_blnEditando = True
             ActDesMenus("M")
@@ -246,13 +246,13 @@ Partial Public Class frmMovimientosCotizacion
     Handles tsmBuscar.Click
 
         Dim l_strArticulo As String
-        If f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), Me.tsmRegistro).PermisoSelect Then
+        If f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), Me.tsmRegistro).PermisoSelect Then
             ' InputBox returns "" on Cancel, and that value is passed on unchanged.
             l_strArticulo = InputBox("Ingrese el número de la cotización.", "Cotización")
             BuscarCotizacion(l_strArticulo)
             ActDesMenus("B")
 
-            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), Me.tsmRegistro).PermisoSelect Then
+            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), Me.tsmRegistro).PermisoSelect Then
                 Me.Close()
             End If
 

@@ -118,7 +118,7 @@ Partial Public Class frmMovimientosCotizacionp
         ' Until Shown has run, the permission check is left to frm_Shown. After that it is
         ' repeated on each activation, and the form closes if option 1301 no longer grants Select.
         If m_blnMostrado Then
-            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro).PermisoSelect Then
+            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro).PermisoSelect Then
                 Close()
             End If
         End If
@@ -129,7 +129,7 @@ Partial Public Class frmMovimientosCotizacionp
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro).PermisoSelect Then Close()
+        If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro).PermisoSelect Then Close()
         On Error Resume Next
         WindowState = FormWindowState.Maximized
         ' Marks the first display as done, so later activations repeat the permission check.
@@ -276,7 +276,7 @@ Partial Public Class frmMovimientosCotizacionp
     ''' </summary>
     Private Sub Imprimir()
         Dim strSql As String
-        If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro).PermisoSelect Then Close()
+        If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro).PermisoSelect Then Close()
         ' Both an error and the normal path end at NoError, so f_blnError runs after every print
         ' attempt.
         On Error GoTo NoError
@@ -309,7 +309,7 @@ NoError:
     ''' </summary>
     Private Sub ImprimirCotizacionGrafico()
         Dim strSql As String
-        If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro).PermisoSelect Then Close()
+        If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro).PermisoSelect Then Close()
         On Error GoTo NoError
         Dim f As frmReporteNet = My.Forms.frmReporteNet
         Cursor.Current = Cursors.WaitCursor

@@ -268,7 +268,7 @@ Partial Public Class frmMovimientosCotizacionp
 
         ' The permission check comes after all posting, so a user without the permission still has
         ' the voucher saved before the form closes.
-        With f_ActBarra(SqlS.f_Permiso("Seleccionar", 1302, g_strConexion), tsmRegistro)
+        With f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.FACTURACION, g_strConexion), tsmRegistro)
             If Not .PermisoSelect Then
                 Me.Close()
             End If

@@ -448,7 +448,7 @@ Partial Public Class frmMovimientosCotizacionp
     End Sub
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
         ' Permission module 1301 governs every action of this form.
-        Dim clsPermiso As clsPermiso = f_ActBarra(f_Permiso("Insertar", 1301, g_strConexion), tsmRegistro)
+        Dim clsPermiso As clsPermiso = f_ActBarra(f_Permiso("Insertar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro)
         If clsPermiso.PermisoInsert = True Then
             m_blnEditando = False
             ' Date is written in MM/dd/yyyy regardless of culture.
@@ -462,7 +462,7 @@ Partial Public Class frmMovimientosCotizacionp
             mskFecha.Focus()
 
             'PERMISO AL SELECCIONAR
-            clsPermiso = f_ActBarra(f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro)
+            clsPermiso = f_ActBarra(f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro)
             ' After setup, a user without select permission loses the form.
             If clsPermiso.PermisoSelect = False Then Dispose()
         End If
@@ -497,12 +497,12 @@ Partial Public Class frmMovimientosCotizacionp
             ts.Items("tsbcerrar").Image = mdisysfacturacion.img.Images("cerrar")
 
             'PERMISO AL SELECCIONAR
-            Dim clsPermiso As clsPermiso = f_ActBarra(f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro)
+            Dim clsPermiso As clsPermiso = f_ActBarra(f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro)
             If clsPermiso.PermisoSelect = False Then Me.Close()
         End If
     End Sub
     Private Sub tsmModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
-        Dim clsPermiso As clsPermiso = f_ActBarra(f_Permiso("Actualizar", CInt(1301), g_strConexion), tsmRegistro)
+        Dim clsPermiso As clsPermiso = f_ActBarra(f_Permiso("Actualizar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro)
         If clsPermiso.PermisoUpdate = True Then
 
             m_blnEditando = True
@@ -514,7 +514,7 @@ Partial Public Class frmMovimientosCotizacionp
         End If
     End Sub
     Private Sub tsmBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmBuscar.Click
-        Dim clsPermiso As clsPermiso = f_ActBarra(f_Permiso("Seleccionar", CInt(1301), g_strConexion), tsmRegistro)
+        Dim clsPermiso As clsPermiso = f_ActBarra(f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro)
         If clsPermiso.PermisoSelect = False Then Exit Sub
 
         Dim strNumero As String = ""
@@ -526,7 +526,7 @@ Partial Public Class frmMovimientosCotizacionp
         ActDesMenus("B")
 
         'PERMISO AL SELECCIONAR
-        clsPermiso = f_ActBarra(f_Permiso("Seleccionar", 1301, g_strConexion), tsmRegistro)
+        clsPermiso = f_ActBarra(f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion), tsmRegistro)
         If clsPermiso.PermisoSelect = False Then Me.Close()
 
     End Sub

@@ -36,7 +36,7 @@ Partial Public Class frmMovimientosRemision
         ' Activated fires before Shown. Shown makes the first permission check, so this one runs
         ' only on later activations. The form closes if the user can no longer select records.
         If Me.m_blnMostrado Then
-            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1303, g_strConexion), tsmRegistro).PermisoSelect Then Me.Close()
+            If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.REMISION, g_strConexion), tsmRegistro).PermisoSelect Then Me.Close()
         End If
     End Sub
 
@@ -45,7 +45,7 @@ Partial Public Class frmMovimientosRemision
     End Sub
 
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", 1303, g_strConexion), tsmRegistro).PermisoSelect Then Me.Close()
+        If Not f_ActBarra(SqlS.f_Permiso("Seleccionar", mdlVariable.REMISION, g_strConexion), tsmRegistro).PermisoSelect Then Me.Close()
         On Error Resume Next
         Me.WindowState = FormWindowState.Maximized
         Me.m_blnMostrado = True

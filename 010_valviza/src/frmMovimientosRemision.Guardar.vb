@@ -360,7 +360,7 @@ Partial Public Class frmMovimientosRemision
 
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
         ' Permission 1303 must allow inserting before the form is cleared for a new note.
-        Dim udtPermiso As clsPermiso = f_Permiso("Insertar", 1303, g_strConexion)
+        Dim udtPermiso As clsPermiso = f_Permiso("Insertar", mdlVariable.REMISION, g_strConexion)
 
         If f_ActBarra(udtPermiso, tsmRegistro).PermisoInsert = False Then
             Exit Sub
@@ -389,7 +389,7 @@ Partial Public Class frmMovimientosRemision
         mskFecha.Focus()
 
         ' Without select permission the form is disposed after being set up.
-        udtPermiso = f_Permiso("Seleccionar", 1303, g_strConexion)
+        udtPermiso = f_Permiso("Seleccionar", mdlVariable.REMISION, g_strConexion)
 
         If f_ActBarra(udtPermiso, tsmRegistro).PermisoSelect = False Then
             Me.Dispose()
@@ -427,7 +427,7 @@ Partial Public Class frmMovimientosRemision
         ts.Items("tsbcerrar").Text = "Cerrar"
         ts.Items("tsbcerrar").Image = My.Forms.mdisysfacturacion.img.Images("cerrar")
 
-        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", 1303, g_strConexion)
+        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.REMISION, g_strConexion)
 
         If f_ActBarra(udtPermiso, tsmRegistro).PermisoSelect = False Then
             Me.Close()
@@ -435,7 +435,7 @@ Partial Public Class frmMovimientosRemision
     End Sub
 
     Private Sub tsmModificar_Click(sender As Object, e As EventArgs) Handles tsmModificar.Click
-        Dim udtPermiso As clsPermiso = f_Permiso("Actualizar", 1303, g_strConexion)
+        Dim udtPermiso As clsPermiso = f_Permiso("Actualizar", mdlVariable.REMISION, g_strConexion)
 
         If f_ActBarra(udtPermiso, tsmRegistro).PermisoUpdate = False Then
             Exit Sub
@@ -455,7 +455,7 @@ Partial Public Class frmMovimientosRemision
     End Sub
 
     Private Sub tsmBuscar_Click(sender As Object, e As EventArgs) Handles tsmBuscar.Click
-        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", 1303, g_strConexion)
+        Dim udtPermiso As clsPermiso = f_Permiso("Seleccionar", mdlVariable.REMISION, g_strConexion)
 
         If f_ActBarra(udtPermiso, tsmRegistro).PermisoSelect = False Then
             Exit Sub
@@ -471,7 +471,7 @@ Partial Public Class frmMovimientosRemision
 
         ActDesMenus("B")
 
-        udtPermiso = f_Permiso("Seleccionar", 1303, g_strConexion)
+        udtPermiso = f_Permiso("Seleccionar", mdlVariable.REMISION, g_strConexion)
 
         If f_ActBarra(udtPermiso, tsmRegistro).PermisoSelect = False Then
             Me.Close()

@@ -16,7 +16,7 @@ Public Class frmMovimientosValviZaliminar
             btnCancelar.Image = .img.Images("cerrar")
         End With
 
-        If SqlS.f_Permiso("Actualizar", 1309, g_strConexion).PermisoUpdate = False Then
+        If SqlS.f_Permiso("Actualizar", mdlVariable.VALVIZA, g_strConexion).PermisoUpdate = False Then
             Me.Close()
         End If
         On Error GoTo 0
@@ -340,7 +340,7 @@ Public Class frmMovimientosValviZaliminar
 
     Private Sub btnGuardar_Click(sender As Object, e As System.EventArgs) Handles btnGuardar.Click
 
-        If SqlS.f_Permiso("Actualizar", 1309, g_strConexion).PermisoUpdate = False Then
+        If SqlS.f_Permiso("Actualizar", mdlVariable.VALVIZA, g_strConexion).PermisoUpdate = False Then
             Me.Close()
         End If
 

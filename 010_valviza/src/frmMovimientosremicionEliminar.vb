@@ -152,7 +152,7 @@ Public Class frmMovimientosremicionEliminar
 
     Private Sub btnGuardar_Click(sender As System.Object, e As System.EventArgs) Handles btnGuardar.Click
         ' Without update permission, the form closes instead of only refusing the save.
-        If SqlS.f_Permiso("Actualizar", 1302, g_strConexion).PermisoUpdate = False Then
+        If SqlS.f_Permiso("Actualizar", mdlVariable.FACTURACION, g_strConexion).PermisoUpdate = False Then
             Me.Close()
             Exit Sub
         End If

@@ -328,7 +328,7 @@ Public Class frmReporteCotizacionp
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
         ' The permission check runs before any validation. Without select permission the dialog
         ' closes instead of staying open.
-        If Not f_Permiso("Seleccionar", 1301, g_strConexion).PermisoSelect Then Me.Close() : Exit Sub
+        If Not f_Permiso("Seleccionar", mdlVariable.COTIZACION, g_strConexion).PermisoSelect Then Me.Close() : Exit Sub
 
         Dim strRango As String = "", strFechas As String = ""
 
@@ -340,15 +340,15 @@ Public Class frmReporteCotizacionp
 
         If Me.rbtCotizacion.Checked Then
             ' The plain orders report takes no range or date captions, only the WHERE clause.
-            Call ImprimirReporte("view_alm_cotizacion", "Cotizacionp.rpt", 1301, "", f_strDonde, True)
+            Call ImprimirReporte("view_alm_cotizacion", "Cotizacionp.rpt", mdlVariable.COTIZACION, "", f_strDonde, True)
         ElseIf Me.rbtCotizacionCliente.Checked Then
-            Call ImprimirReporte("view_alm_cotizacion", "Cotizacion_Cliente.rpt", 1301, "Cotización por Cliente", strRango, strFechas, f_strDonde, True)
+            Call ImprimirReporte("view_alm_cotizacion", "Cotizacion_Cliente.rpt", mdlVariable.COTIZACION, "Cotización por Cliente", strRango, strFechas, f_strDonde, True)
         ElseIf Me.rbtResumenArticulo.Checked Then
-            Call ImprimirReporte("view_alm_cotizacion", "Cotizacion_Articulo.rpt", 1301, "Cotización por Artículo", strRango, strFechas, f_strDonde, True)
+            Call ImprimirReporte("view_alm_cotizacion", "Cotizacion_Articulo.rpt", mdlVariable.COTIZACION, "Cotización por Artículo", strRango, strFechas, f_strDonde, True)
         ElseIf Me.rbtArticuloCotizacion.Checked Then
-            Call ImprimirReporte("view_alm_cotizacion", "Articulo_Cotizacion.rpt", 1301, "Artículos en Cotización", strRango, strFechas, f_strDonde, True)
+            Call ImprimirReporte("view_alm_cotizacion", "Articulo_Cotizacion.rpt", mdlVariable.COTIZACION, "Artículos en Cotización", strRango, strFechas, f_strDonde, True)
         ElseIf Me.rbtCotizacionVendedor.Checked Then
-            Call ImprimirReporte("view_alm_cotizacion", "Cotizacion_Vendedor_Resumen.rpt", 1301, "Cotización por Vendedor", strRango, strFechas, f_strDonde, True)
+            Call ImprimirReporte("view_alm_cotizacion", "Cotizacion_Vendedor_Resumen.rpt", mdlVariable.COTIZACION, "Cotización por Vendedor", strRango, strFechas, f_strDonde, True)
         End If
     End Sub
 

@@ -320,7 +320,7 @@ Public Class frmReporteExistencias
     Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
         ' Permission is checked before validation. Without it, the dialog closes instead of
         ' printing.
-        If SqlS.f_Permiso("Seleccionar", 1308, g_strConexion).PermisoSelect = False Then
+        If SqlS.f_Permiso("Seleccionar", mdlVariable.EXISTENCIAS, g_strConexion).PermisoSelect = False Then
             Close()
             Exit Sub
         End If
@@ -341,13 +341,13 @@ Public Class frmReporteExistencias
         If rbtTarjetaKardex.Checked = True Then
             ' f_strDonde is evaluated as an argument, so the clause reflects the filters at the
             ' moment of printing.
-            ImprimirReporte("view_alm_kardex", "Tarjeta_Kardex.rpt", 1308, "Tarjeta de Krdex", numeroMovimiento, fecha, f_strDonde, True)
+            ImprimirReporte("view_alm_kardex", "Tarjeta_Kardex.rpt", mdlVariable.EXISTENCIAS, "Tarjeta de Krdex", numeroMovimiento, fecha, f_strDonde, True)
         ElseIf rbtExistencias.Checked = True Then
-            ImprimirReporte("view_alm_articulo", "Existencia_Consumo.rpt", 1308, "Existencias de Elementos", numeroMovimiento, fecha, f_strDonde, True)
+            ImprimirReporte("view_alm_articulo", "Existencia_Consumo.rpt", mdlVariable.EXISTENCIAS, "Existencias de Elementos", numeroMovimiento, fecha, f_strDonde, True)
         ElseIf rbtArticuloMaximo.Checked Then
-            ImprimirReporte("view_alm_articulo", "Articulo_Tope_Maximo.rpt", 1308, "Artículo Tope Máximo", numeroMovimiento, fecha, f_strDonde, True)
+            ImprimirReporte("view_alm_articulo", "Articulo_Tope_Maximo.rpt", mdlVariable.EXISTENCIAS, "Artículo Tope Máximo", numeroMovimiento, fecha, f_strDonde, True)
         ElseIf rbtArticuloMinimo.Checked Then
-            ImprimirReporte("view_alm_articulo", "Articulo_Tope_Minimo.rpt", 1308, "Artículo Tope Mínimo", numeroMovimiento, fecha, f_strDonde, True)
+            ImprimirReporte("view_alm_articulo", "Articulo_Tope_Minimo.rpt", mdlVariable.EXISTENCIAS, "Artículo Tope Mínimo", numeroMovimiento, fecha, f_strDonde, True)
         End If
     End Sub
 

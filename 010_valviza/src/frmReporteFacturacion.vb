@@ -424,7 +424,7 @@ Public Class frmReporteFacturacion
    Private Sub btnImprimir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnImprimir.Click
       ' Without the select permission for 1305, the dialog closes instead of only refusing the
       ' print.
-      If Not (SqlS.f_Permiso("Seleccionar", 1305, g_strConexion)).PermisoSelect Then
+      If Not (SqlS.f_Permiso("Seleccionar", mdlVariable.REPORTES, g_strConexion)).PermisoSelect Then
          Me.Close()
          Exit Sub
       End If
@@ -448,31 +448,31 @@ Public Class frmReporteFacturacion
          If rbtFacturacion.Checked Then
             ' The plain Facturación layout uses the shorter call with no title and no number or
             ' date header text.
-            ImprimirReporte("view_alm_factura1", "factura.rpt", 1305, "", f_strDonde(), True)
+            ImprimirReporte("view_alm_factura1", "factura.rpt", mdlVariable.REPORTES, "", f_strDonde(), True)
          ElseIf rbtFacturacionCliente.Checked Then
-            ImprimirReporte("view_alm_factura1", "Factura_Cliente.rpt", 1305, "Facturación por Cliente", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura1", "Factura_Cliente.rpt", mdlVariable.REPORTES, "Facturación por Cliente", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtResumenArticulo.Checked Then
-            ImprimirReporte("view_alm_factura1", "Factura_Articulo.rpt", 1305, "Facturación por Artículo", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura1", "Factura_Articulo.rpt", mdlVariable.REPORTES, "Facturación por Artículo", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtFacturacionVendedor.Checked Then
-            ImprimirReporte("view_alm_factura1", "Factura_Vendedor_Resumen.rpt", 1305, "Facturación por Vendedor", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura1", "Factura_Vendedor_Resumen.rpt", mdlVariable.REPORTES, "Facturación por Vendedor", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtFacturacionMarca.Checked Then
-            Call ImprimirReporte("view_alm_factura1", "Factura_Marca.rpt", 1305, "Facturación por Marca", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            Call ImprimirReporte("view_alm_factura1", "Factura_Marca.rpt", mdlVariable.REPORTES, "Facturación por Marca", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtfacturaciondiaria.Checked Then
-            ImprimirReporte("view_alm_factura1", "Factura_diario.rpt", 1305, "Facturación diario", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura1", "Factura_diario.rpt", mdlVariable.REPORTES, "Facturación diario", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          End If
       Else
          If rbtFacturacion.Checked Then
-            ImprimirReporte("view_alm_factura", "factura.rpt", 1305, "", f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "factura.rpt", mdlVariable.REPORTES, "", f_strDonde(), True)
          ElseIf rbtFacturacionCliente.Checked Then
-            ImprimirReporte("view_alm_factura", "Factura_Cliente.rpt", 1305, "Facturación por Cliente", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "Factura_Cliente.rpt", mdlVariable.REPORTES, "Facturación por Cliente", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtResumenArticulo.Checked Then
-            ImprimirReporte("view_alm_factura", "Factura_Articulo.rpt", 1305, "Facturación por Artículo", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "Factura_Articulo.rpt", mdlVariable.REPORTES, "Facturación por Artículo", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtFacturacionVendedor.Checked Then
-            ImprimirReporte("view_alm_factura", "Factura_Vendedor_Resumen.rpt", 1305, "Facturación por Vendedor", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "Factura_Vendedor_Resumen.rpt", mdlVariable.REPORTES, "Facturación por Vendedor", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtfacturaciondiaria.Checked Then
-            ImprimirReporte("view_alm_factura", "Factura_diario.rpt", 1305, "Facturación diario", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "Factura_diario.rpt", mdlVariable.REPORTES, "Facturación diario", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtFacturacionMarca.Checked Then
-            Call ImprimirReporte("view_alm_factura", "Factura_Marca.rpt", 1305, "Facturación por Marca", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            Call ImprimirReporte("view_alm_factura", "Factura_Marca.rpt", mdlVariable.REPORTES, "Facturación por Marca", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          End If
       End If
    End Sub
@@ -530,7 +530,7 @@ Public Class frmReporteFacturacion
         ' exporta is set before the permission check. The export path always reads
         ' view_alm_factura, whatever chkotra holds.
         exporta = 1
-        If Not (SqlS.f_Permiso("Seleccionar", 1305, g_strConexion)).PermisoSelect Then
+        If Not (SqlS.f_Permiso("Seleccionar", mdlVariable.REPORTES, g_strConexion)).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
@@ -545,17 +545,17 @@ Public Class frmReporteFacturacion
             strFechaReporte = "Desde: " & mskFechainicial.Text & "   -   Hasta: " & mskFechafinal.Text
         End If
         If rbtFacturacion.Checked Then
-            ImprimirReporte("view_alm_factura", "factura.rpt", 1305, "", f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "factura.rpt", mdlVariable.REPORTES, "", f_strDonde(), True)
         ElseIf rbtFacturacionCliente.Checked Then
-            ImprimirReporte("view_alm_factura", "Factura_Cliente.rpt", 1305, "Facturación por Cliente", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "Factura_Cliente.rpt", mdlVariable.REPORTES, "Facturación por Cliente", strNumeroReporte, strFechaReporte, f_strDonde(), True)
         ElseIf rbtResumenArticulo.Checked Then
-            ImprimirReporte("view_alm_factura", "Factura_Articulo.rpt", 1305, "Facturación por Artículo", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "Factura_Articulo.rpt", mdlVariable.REPORTES, "Facturación por Artículo", strNumeroReporte, strFechaReporte, f_strDonde(), True)
         ElseIf rbtFacturacionVendedor.Checked Then
-            ImprimirReporte("view_alm_factura", "Factura_Vendedor_Resumen.rpt", 1305, "Facturación por Vendedor", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "Factura_Vendedor_Resumen.rpt", mdlVariable.REPORTES, "Facturación por Vendedor", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtfacturaciondiaria.Checked Then
-            ImprimirReporte("view_alm_factura", "Factura_diario.rpt", 1305, "Facturación diario", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            ImprimirReporte("view_alm_factura", "Factura_diario.rpt", mdlVariable.REPORTES, "Facturación diario", strNumeroReporte, strFechaReporte, f_strDonde(), True)
          ElseIf rbtFacturacionMarca.Checked Then
-            Call ImprimirReporte("view_alm_factura", "Factura_Marca.rpt", 1305, "Facturación por Marca", strNumeroReporte, strFechaReporte, f_strDonde(), True)
+            Call ImprimirReporte("view_alm_factura", "Factura_Marca.rpt", mdlVariable.REPORTES, "Facturación por Marca", strNumeroReporte, strFechaReporte, f_strDonde(), True)
         End If
         exporta = 0
 

@@ -161,14 +161,14 @@ Public Class frmReporteListaPrecio
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
 
         ' Lacking permission closes the dialog instead of only cancelling the print.
-        If Not f_Permiso("Seleccionar", 1304, g_strConexion).PermisoSelect Then
+        If Not f_Permiso("Seleccionar", mdlVariable.PRECIO_ARTICULO, g_strConexion).PermisoSelect Then
             Me.Close()
             Exit Sub
         End If
 
         If Not f_blnDatosCorrectos() Then Exit Sub
 
-        ImprimirReporte("view_alm_articulo", "Lista_Precio.rpt", 1304, "Lista de Precios", f_strDonde(), True)
+        ImprimirReporte("view_alm_articulo", "Lista_Precio.rpt", mdlVariable.PRECIO_ARTICULO, "Lista de Precios", f_strDonde(), True)
 
     End Sub
 

@@ -336,7 +336,7 @@ Public Class frmReporteRemision
 
         ' Permission is checked before any validation. Without read permission the dialog closes
         ' instead of only skipping the print.
-        p_udtPermisos = f_Permiso("Seleccionar", 1305, g_strConexion)
+        p_udtPermisos = f_Permiso("Seleccionar", mdlVariable.REPORTES, g_strConexion)
         If Not p_udtPermisos.PermisoSelect Then
             Close()
             Exit Sub
@@ -353,13 +353,13 @@ Public Class frmReporteRemision
         If rbtRemisiones.Checked Then
             ' The plain note report gets no title and no range captions, unlike the other three
             ' report types.
-            ImprimirReporte("view_alm_remision", "Remision.rpt", 1305, "", f_strDonde, True)
+            ImprimirReporte("view_alm_remision", "Remision.rpt", mdlVariable.REPORTES, "", f_strDonde, True)
         ElseIf rbtRemisionCliente.Checked Then
-            ImprimirReporte("view_alm_remision", "Remision_Cliente.rpt", 1305, "Remisión por Cliente", strNumero, strFecha, f_strDonde, True)
+            ImprimirReporte("view_alm_remision", "Remision_Cliente.rpt", mdlVariable.REPORTES, "Remisión por Cliente", strNumero, strFecha, f_strDonde, True)
         ElseIf rbtResumenArticulo.Checked Then
-            ImprimirReporte("view_alm_remision", "Remision_Articulo.rpt", 1305, "Remisión por Artículo", strNumero, strFecha, f_strDonde, True)
+            ImprimirReporte("view_alm_remision", "Remision_Articulo.rpt", mdlVariable.REPORTES, "Remisión por Artículo", strNumero, strFecha, f_strDonde, True)
         ElseIf rbtRemisionVendedor.Checked Then
-            ImprimirReporte("view_alm_remision", "Remision_Vendedor_Resumen.rpt", 1305, "Remisión por Vendedor", strNumero, strFecha, f_strDonde, True)
+            ImprimirReporte("view_alm_remision", "Remision_Vendedor_Resumen.rpt", mdlVariable.REPORTES, "Remisión por Vendedor", strNumero, strFecha, f_strDonde, True)
         End If
     End Sub
 

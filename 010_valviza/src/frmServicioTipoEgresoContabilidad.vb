@@ -313,7 +313,7 @@ L0:
 
         ' The update permission is checked before validation and the confirmation prompt. Without
         ' PermisoInsert nothing is validated or saved.
-        If Not f_ActBarraGeneral(f_Permiso("Actualizar", 1307, g_strConexion, dgvArticulo), ts, tsmRegistro, dgvArticulo).PermisoInsert Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("Actualizar", mdlVariable.SERVICIO, g_strConexion, dgvArticulo), ts, tsmRegistro, dgvArticulo).PermisoInsert Then Exit Sub
         If Not f_blnDatosCorrectos() Then Exit Sub
         If MsgBox("Desea guardar los cambios realizados?.", vbQuestion + vbYesNo, My.Application.Info.ProductName) = vbNo Then Exit Sub
 

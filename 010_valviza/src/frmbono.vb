@@ -34,7 +34,7 @@ Public Class frmbono
         VisibleMenu() 'Mostrar los controles del menu
         ''Configurar permisos
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then
                 Me.Close()
             End If
         End If
@@ -50,7 +50,7 @@ Public Class frmbono
     Private Sub frm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         ''Configurar permisos
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close()
         On Error Resume Next
         Me.WindowState = FormWindowState.Maximized
         m_blnMostrado = True
@@ -210,7 +210,7 @@ Public Class frmbono
 
     Private Sub Imprimir()
         ''Configurar permisos
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close() : Return
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close() : Return
         Dim strTercero As String
         Dim strIDTercero As String
         On Error GoTo Err_imprimir
@@ -310,7 +310,7 @@ Err_imprimir:
             If dgvDatos.Rows.Count > 0 Then dgvDatos.Focus()
 
             ''Cargar permisos
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close()
         End If
 
     End Sub
@@ -323,7 +323,7 @@ Err_imprimir:
             Dim blnError As Boolean = f_blnError()
         End Try
         ''Cargar permisos
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Me.Close()
 
     End Sub
 
@@ -350,7 +350,7 @@ Err_imprimir:
     Private Sub tsmModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmModificar.Click
 
         ''Configurar permisos
-        If Not f_ActBarraGeneral(f_Permiso("eliminar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoDelete Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("eliminar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoDelete Then Exit Sub
 
 
         If MessageBox.Show("Desea descargar el bono seleccionado?", _
@@ -396,7 +396,7 @@ Err_imprimir:
 
 
         ''Configurar permisos
-        If Not f_ActBarraGeneral(f_Permiso("eliminar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoDelete Then Exit Sub
+        If Not f_ActBarraGeneral(f_Permiso("eliminar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoDelete Then Exit Sub
 
         Dim strSQL As String
         Dim ds As DataSet
@@ -443,7 +443,7 @@ Err_imprimir:
         End Try
 
         ''Configurar permisos
-        If Not f_ActBarraGeneral(f_Permiso("seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then
 
         End If
 

@@ -24,7 +24,7 @@ Public Class frmparqueadero
         VisibleMenu(True)
 
         If m_blnMostrado Then
-            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
+            If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
         End If
 
     End Sub
@@ -39,7 +39,7 @@ Public Class frmparqueadero
 
     Private Sub frm_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
 
         On Error Resume Next
         Me.WindowState = FormWindowState.Maximized
@@ -192,7 +192,7 @@ Public Class frmparqueadero
 
     Private Sub Imprimir()
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close() : Return
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close() : Return
 
         On Error GoTo Err_Renamed
         '--Reportes
@@ -309,7 +309,7 @@ Err_Renamed:
 
         '--Activar permisos nuevamente y panel de acciones
 
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
 
 
     End Sub
@@ -328,7 +328,7 @@ Err_Renamed:
         End Try
 
         '--Activar permisos nuevamente y panel de acciones
-        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
+        If Not f_ActBarraGeneral(f_Permiso("Seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then Close()
 
     End Sub
 
@@ -345,7 +345,7 @@ Err_Renamed:
     Private Sub tsmNuevo_Click(sender As Object, e As EventArgs) Handles tsmNuevo.Click
 
         ' Registering an entry requires the update permission.
-        If Not f_ActBarraGeneral(f_Permiso("seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoUpdate Then Return
+        If Not f_ActBarraGeneral(f_Permiso("seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoUpdate Then Return
         With frmparqueaderoregistro
             .ShowDialog()
         End With
@@ -359,7 +359,7 @@ Err_Renamed:
     Private Sub tsmModificar_Click(sender As Object, e As EventArgs) Handles tsmModificar.Click
 
         ' Recording a payment is gated by the delete permission.
-        If Not f_ActBarraGeneral(f_Permiso("eliminar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoDelete Then Return
+        If Not f_ActBarraGeneral(f_Permiso("eliminar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoDelete Then Return
         With frmparqueaderocobro
             .ShowDialog()
         End With
@@ -368,7 +368,7 @@ Err_Renamed:
 
     Private Sub tsmEliminar_Click(sender As Object, e As EventArgs) Handles tsmEliminar.Click
 
-        If Not f_ActBarraGeneral(f_Permiso("eliminar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoDelete Then Return
+        If Not f_ActBarraGeneral(f_Permiso("eliminar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoDelete Then Return
 
         '--Rutina que guarda los datos en la tabla
         Try
@@ -411,7 +411,7 @@ Err_Renamed:
         End Try
 
         '--Activar permisos nuevamente y panel de acciones (++++ NO BORRAR ++++)
-        If Not f_ActBarraGeneral(f_Permiso("seleccionar", 1306, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then
+        If Not f_ActBarraGeneral(f_Permiso("seleccionar", mdlVariable.CLIENTE, g_strConexion, dgvDatos), ts, tsmRegistro, dgvDatos).PermisoSelect Then
         End If
 
     End Sub
