@@ -357,7 +357,7 @@ Partial Public Class frmPersonal
 
         Buscar_Personal()
         'Actualizar la barra de herramientas y menús
-        Dim SelectPermiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 2202, Variables.g_strConexion, dgvPersonal)
+        Dim SelectPermiso As clsPermiso = SqlS.f_Permiso("Seleccionar", PERMISOS, Variables.g_strConexion, dgvPersonal)
         ' The toolbar and menus are refreshed from the grid just filled, so the permission state
         ' follows the new result set.
         Dim permisoBarra As clsPermiso = SqlS.f_ActBarraGeneral(SelectPermiso, Variables.ts, tsmRegistro, dgvPersonal)

@@ -224,9 +224,9 @@ Partial Public Class frmPersonal '2202
         ts.Visible = True
         frm_Resize(Me, New EventArgs)
         txtIdentificacion.Focus()
-        ' 2202 is the permission code for this form. Without select permission the form closes as
+        ' PERMISOS is the permission code for this form. Without select permission the form closes as
         ' soon as it is shown.
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 2202, g_strConexion, Me.dgvPersonal)
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", PERMISOS, g_strConexion, Me.dgvPersonal)
         If Not SqlS.f_ActBarraGeneral(Permiso, ts, Me.tsmRegistro, Me.dgvPersonal).PermisoSelect Then
             Me.Close()
         End If
@@ -234,7 +234,7 @@ Partial Public Class frmPersonal '2202
     End Sub
 
     Private Sub tsmNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmNuevo.Click
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("Insertar", 2202, g_strConexion, Me.dgvPersonal)
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("Insertar", PERMISOS, g_strConexion, Me.dgvPersonal)
         If SqlS.f_ActBarraGeneral(Permiso, ts, Me.tsmRegistro, Me.dgvPersonal).PermisoInsert Then
             ' The registration dialog is opened in insert mode here and in edit mode from
             ' tsmModificar.
@@ -243,7 +243,7 @@ Partial Public Class frmPersonal '2202
 
             ' Permissions are read again after the dialog closes, and the form closes if select
             ' has been withdrawn meanwhile.
-            Permiso = SqlS.f_Permiso("Seleccionar", 2202, g_strConexion, Me.dgvPersonal)
+            Permiso = SqlS.f_Permiso("Seleccionar", PERMISOS, g_strConexion, Me.dgvPersonal)
             If Not SqlS.f_ActBarraGeneral(Permiso, ts, Me.tsmRegistro, Me.dgvPersonal).PermisoSelect Then
                 Me.Close()
             End If
@@ -254,7 +254,7 @@ Partial Public Class frmPersonal '2202
         ' Execution also reaches Salir after a normal run, so pg.f_blnError is called in both
         ' cases. A missing current row raises an error and jumps there.
         On Error GoTo Salir
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("actualizar", 2202, g_strConexion, Me.dgvPersonal)
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("actualizar", PERMISOS, g_strConexion, Me.dgvPersonal)
         If Not SqlS.f_ActBarraGeneral(Permiso, ts, Me.tsmRegistro, Me.dgvPersonal).PermisoUpdate Then
             Exit Sub
         End If
@@ -265,7 +265,7 @@ Partial Public Class frmPersonal '2202
             .CargarTerceroNomina(CStr(dgvPersonal.Rows(dgvPersonal.CurrentRow.Index).Cells("cod_ter").Value), True)
             Application.DoEvents()
             .ShowDialog()
-            Permiso = SqlS.f_Permiso("Seleccionar", 2202, g_strConexion, Me.dgvPersonal)
+            Permiso = SqlS.f_Permiso("Seleccionar", PERMISOS, g_strConexion, Me.dgvPersonal)
             If Not SqlS.f_ActBarraGeneral(Permiso, ts, Me.tsmRegistro, Me.dgvPersonal).PermisoSelect Then
                 Me.Close()
             End If
@@ -340,7 +340,7 @@ Salir:
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         Dim SelTer As String
         On Error GoTo Salir
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("delete", 2202, g_strConexion, Me.dgvPersonal)
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("delete", PERMISOS, g_strConexion, Me.dgvPersonal)
         If Not SqlS.f_ActBarraGeneral(Permiso, ts, Me.tsmRegistro, Me.dgvPersonal).PermisoDelete Then
             Exit Sub
         End If
@@ -362,7 +362,7 @@ Salir:
             Case "HV" : EliminarTerceroHojaVida(IncluyeTercero:=False)
             Case Else : Exit Sub
         End Select
-        Permiso = SqlS.f_Permiso("Seleccionar", 2202, g_strConexion, Me.dgvPersonal)
+        Permiso = SqlS.f_Permiso("Seleccionar", PERMISOS, g_strConexion, Me.dgvPersonal)
         If Not SqlS.f_ActBarraGeneral(Permiso, ts, Me.tsmRegistro, Me.dgvPersonal).PermisoSelect Then
             Me.Close()
             Exit Sub
@@ -380,7 +380,7 @@ Salir:
         Dim strSQL_Idioma As String
         Dim strSQL_ExperienciaLaboral As String
         On Error GoTo Salir
-        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", 2202, g_strConexion, Me.dgvPersonal)
+        Dim Permiso As clsPermiso = SqlS.f_Permiso("Seleccionar", PERMISOS, g_strConexion, Me.dgvPersonal)
         If Not SqlS.f_ActBarraGeneral(Permiso, ts, Me.tsmRegistro, Me.dgvPersonal).PermisoSelect Then
             Exit Sub
         End If
@@ -488,27 +488,27 @@ Salir:
     Private Sub tsmListaTerceroNomina_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmListaTerceroNomina.Click
         ' Each list report takes the statement currently held in m_strSQL. The list items differ
         ' only in report file and title.
-        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalista.rpt", 2202, "Listado de Hojas de Vida")
+        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalista.rpt", PERMISOS, "Listado de Hojas de Vida")
     End Sub
 
     Private Sub tsmListaTerceroNominaFechaNacimiento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmListaTerceroNominaFechaNacimiento.Click
-        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistafechanacimiento.rpt", 2202, "Listado Hojas de Vida por Fecha Nacimiento")
+        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistafechanacimiento.rpt", PERMISOS, "Listado Hojas de Vida por Fecha Nacimiento")
     End Sub
 
     Private Sub tsmListaTerceroNominaTiempoLaboral_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmListaTerceroNominaTiempoLaboral.Click
-        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistatiempolaboral.rpt", 2202, "Listado Hojas de vida Tiempo Laboral")
+        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistatiempolaboral.rpt", PERMISOS, "Listado Hojas de vida Tiempo Laboral")
     End Sub
 
     Private Sub tsmListaTerceroNominaNacionalidad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmListaTerceroNominaNacionalidad.Click
-        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistanacionalidad.rpt", 2202, "Listado hojas de vida Nacionalidad")
+        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistanacionalidad.rpt", PERMISOS, "Listado hojas de vida Nacionalidad")
     End Sub
 
     Private Sub tsmListaTerceroNominaPaisNacimiento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmListaTerceroNominaPaisNacimiento.Click
-        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistapaisnacimiento.rpt", 2202, "Listado hojas de vida País Nacimiento")
+        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistapaisnacimiento.rpt", PERMISOS, "Listado hojas de vida País Nacimiento")
     End Sub
 
     Private Sub tsmListaTerceroNominaGrupoSanguineo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmListaTerceroNominaGrupoSanguineo.Click
-        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistagruposanguineo.rpt", 2202, "Listado hojas de vida grupo Sanguíneo")
+        Procedimientos.ImprimirReporteComando(m_strSQL, "terceronominalistagruposanguineo.rpt", PERMISOS, "Listado hojas de vida grupo Sanguíneo")
     End Sub
 
 End Class
