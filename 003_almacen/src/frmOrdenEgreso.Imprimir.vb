@@ -192,8 +192,8 @@ L0:
     Private Sub tsmImprimirComprobanteContabilidad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimirComprobanteContabilidad.Click, tsmMovimientoContable.Click
         Dim dtsPresupuesto As DataSet
 
-        Dim strNuevaCiudad As String = ""
-        Dim strObservacionCiudad As String = ""
+        Dim strCuentas As String = ""
+        Dim strCuentasAfectan As String = ""
 
         On Error GoTo L0
         g_Transaccion = cn.BeginTransaction
@@ -204,12 +204,12 @@ L0:
         'Consulta BD de contabilidad
         Dim lngI, intConsulta As Byte
         intConsulta = 0
-        If strObservacionCiudad <> "" Then
+        If strCuentasAfectan <> "" Then
             For lngI = 1 To 4
-                If intConsulta <= Len(strObservacionCiudad) Then
-                    strNuevaCiudad = Mid(strObservacionCiudad, 1, Len(strObservacionCiudad) - intConsulta)
+                If intConsulta <= Len(strCuentasAfectan) Then
+                    strCuentas = Mid(strCuentasAfectan, 1, Len(strCuentasAfectan) - intConsulta)
                 End If
-                dtsPresupuesto = f_dsDataSet("SELECT Cod_Cue, Cod_Equivalente, Nom_Cue FROM PRESUPUESTO WHERE Anno_Pre = '" & g_intAñoProcesar & "' AND Cod_Cue = '" & strNuevaCiudad & "'", "presupuesto", cn, g_Transaccion)
+                dtsPresupuesto = f_dsDataSet("SELECT Cod_Cue, Cod_Equivalente, Nom_Cue FROM PRESUPUESTO WHERE Anno_Pre = '" & g_intAñoProcesar & "' AND Cod_Cue = '" & strCuentas & "'", "presupuesto", cn, g_Transaccion)
                 If dtsPresupuesto.Tables(0).Rows.Count > 0 Then
                     f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO_CUENTAS SET Id_Encabezado =" & lngIdeEncabezadoContabilidad & ",Cod_Cuenta" & lngI & "='" & _
                              dtsPresupuesto.Tables(0).Rows(0).Item("Cod_Cue") & "'," & _
