@@ -680,7 +680,7 @@ ErrorRutina:
         End If
         With ds
             If IsDBNull(.Tables("maximo").Rows(0).Item("maximo")) Then
-                f_strMaximoMas1 = CStr(1)
+                f_strMaximoMas1 = "1"
             Else
                 f_strMaximoMas1 = CStr((.Tables("maximo").Rows(0).Item("Maximo") + 1))
             End If
@@ -702,7 +702,7 @@ ErrorRutina:
         End If
         With ds
             If IsDBNull(.Tables("maximo").Rows(0).Item("maximo")) Then
-                f_strMaximoMas1 = CStr(1)
+                f_strMaximoMas1 = "1"
             Else
                 f_strMaximoMas1 = CStr((.Tables("maximo").Rows(0).Item("Maximo") + 1))
             End If
@@ -943,7 +943,7 @@ ErrorRutina:
         End If
         With ds
             If IsDBNull(.Tables("maximo").Rows(0).Item("maximo")) Then
-                f_strMaximoMas1 = CStr(1)
+                f_strMaximoMas1 = "1"
             Else
                 f_strMaximoMas1 = CStr((.Tables("maximo").Rows(0).Item("Maximo") + 1))
             End If
@@ -966,7 +966,7 @@ ErrorRutina:
         End If
         With ds
             If IsDBNull(.Tables("maximo").Rows(0).Item("maximo")) Then
-                f_strMaximoMas1 = CStr(1)
+                f_strMaximoMas1 = "1"
             Else
                 f_strMaximoMas1 = CStr((.Tables("maximo").Rows(0).Item("Maximo") + 1))
             End If

@@ -410,7 +410,7 @@ error_Renamed:
             End Select
 
             If Ide_Version = 0 Then
-                .Add("ide_programa", CStr(17), True)
+                .Add("ide_programa", "17", True)
                 .Add("nom_programa", "Nómina", True)
             End If
 

@@ -287,8 +287,8 @@ Error1:
                 txtArticulo.Text = ""
                 ' When the item is not found, the value and quantity are reset to 0 and the
                 ' account boxes are cleared. txtExistencias keeps its previous text.
-                txtValor.Text = CStr(0)
-                txtcan_articulo.Text = CStr(0)
+                txtValor.Text = "0"
+                txtcan_articulo.Text = "0"
                 txtCodigoDebito.Text = ""
                 txtCuentaDebito.Text = ""
                 txtCodigoCredito.Text = ""
@@ -320,8 +320,8 @@ Error1:
                 End With
             Else
                 txtArticulo.Text = ""
-                txtValor.Text = CStr(0)
-                txtcan_articulo.Text = CStr(0)
+                txtValor.Text = "0"
+                txtcan_articulo.Text = "0"
                 txtCodigoDebito.Text = ""
                 txtCuentaDebito.Text = ""
                 txtCuentaCredito.Text = ""

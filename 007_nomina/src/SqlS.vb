@@ -151,7 +151,7 @@ Module SqlS
         ByVal Condicion As String, ByVal OrdenarPor As String, ByRef ComboBox As System.Windows.Forms.ComboBox, ByVal Conexion As String, Optional ByVal SelectedIndex As Integer = -1)
         Dim Tbl As DataTable
         Dim I As Integer
-        Dim arrDatos() As String = CampoItemData.Split(CStr(","))
+        Dim arrDatos() As String = CampoItemData.Split(",")
         On Error GoTo Err_Renamed
         Cursor.Current = Cursors.WaitCursor
 
@@ -186,7 +186,7 @@ Err_Renamed:
     ByVal Condicion As String, ByVal OrdenarPor As String, ByRef ListBox As System.Windows.Forms.ListBox, ByVal Conexion As String)
         Dim Tbl As DataTable
         Dim I As Integer
-        Dim arrDatos() As String = CampoItemData.Split(CStr(","))
+        Dim arrDatos() As String = CampoItemData.Split(",")
         On Error GoTo Err_Renamed
         Cursor.Current = Cursors.WaitCursor
 
@@ -222,7 +222,7 @@ Err_Renamed:
     ByVal Condicion As String, ByVal OrdenarPor As String, ByRef CheckedListBox As SySObjects.SySCheckedListBox, ByVal Conexion As String, Optional ByVal SelectedIndex As Integer = -1)
         Dim Tbl As DataTable
         Dim I As Integer
-        Dim arrDatos() As String = CampoItemData.Split(CStr(","))
+        Dim arrDatos() As String = CampoItemData.Split(",")
         On Error GoTo Err_Renamed
         Cursor.Current = Cursors.WaitCursor
 
@@ -258,7 +258,7 @@ Err_Renamed:
     ByVal Condicion As String, ByVal OrdenarPor As String, ByRef CheckedListBox As System.Windows.Forms.CheckedListBox, ByVal Conexion As String, Optional ByVal SelectedIndex As Integer = -1)
         Dim Tbl As DataTable
         Dim I As Integer
-        Dim arrDatos() As String = CampoItemData.Split(CStr(","))
+        Dim arrDatos() As String = CampoItemData.Split(",")
         On Error GoTo Err_Renamed
         Cursor.Current = Cursors.WaitCursor
 

@@ -288,7 +288,7 @@ ErrValidar:
             ' The key and the program name are written only on insert, so an update leaves them
             ' unchanged.
             If intFilas = 0 Then
-                .Add("ide_programa", CStr(17), True)
+                .Add("ide_programa", "17", True)
                 .Add("nom_programa", "Nómina", True)
             End If
             ' VerificarTablaVersion never creates this column, so the date is written only where

@@ -270,7 +270,7 @@ ErrHandler:
         End With
         ' Checked before the editing flags are set, so a voucher in a closed period leaves
         ' g_blnEditando and g_blnGuardarEncabezado unchanged.
-        If Procedimientos.f_dblPeriodoCerrado(CStr(dgvMovimiento.Item("fec_enc", dgvMovimiento.CurrentRow.Index).Value), CStr(0)) = False Then Exit Sub
+        If Procedimientos.f_dblPeriodoCerrado(CStr(dgvMovimiento.Item("fec_enc", dgvMovimiento.CurrentRow.Index).Value), "0") = False Then Exit Sub
         g_blnEditando = True : g_blnGuardarEncabezado = True
         If g_strTipoServidor = "SQL SERVER" Then
             ' The header is read again by id. The day, month, year and document value below come
@@ -493,7 +493,7 @@ ErrHandler:
         End With
         Dim dt As DataTable
         On Error GoTo ErrHandler
-        If Procedimientos.f_dblPeriodoCerrado(CStr(dgvMovimiento.Item("fec_enc", dgvMovimiento.CurrentRow.Index).Value), CStr(0)) = False Then Exit Sub
+        If Procedimientos.f_dblPeriodoCerrado(CStr(dgvMovimiento.Item("fec_enc", dgvMovimiento.CurrentRow.Index).Value), "0") = False Then Exit Sub
         ' DefaultButton2 makes No the default, so pressing Enter does not delete.
         If MsgBox("Desea eliminar el registro seleccionado?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, g_strApp) = MsgBoxResult.No Then Exit Sub
         ' Both deletes below run in this one transaction and commit only after the last of them. A

@@ -225,7 +225,7 @@ Public Class ItemData
     Private strID1 As String
     Sub New()
         strName = ""
-        strID = CStr(0)
+        strID = "0"
     End Sub
     Sub New(ByVal Name As String, ByVal ID As String)
         strName = Name
