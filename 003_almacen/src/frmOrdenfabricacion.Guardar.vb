@@ -139,8 +139,14 @@ Partial Public Class frmOrdenfabricacion
                           "WHERE num_egreso ='" & TextoSql(txtNumeroEgreso.Text) & "'", _
                           cn, g_Transaccion)
             ' Detail and kardex lines for this order are removed and then inserted again from the
-            ' grid by the loop below.
+            ' grid by the loop below. The stock they moved is given back first, so the loop moves
+            ' it only once.
             SqlS.f_intSQL("DELETE FROM alm_orden_egreso_detalle WHERE num_egreso ='" & TextoSql(txtNumeroEgreso.Text) & "'", cn, g_Transaccion)
+            Using cmd As New SqlClient.SqlCommand("UPDATE alm_articulo SET can_articulo = can_articulo + (SELECT SUM(can_salida - can_entrada) FROM alm_kardex WHERE alm_kardex.cod_articulo = alm_articulo.cod_articulo AND num_movimiento = @mov) " &
+                                                  "WHERE cod_articulo IN (SELECT cod_articulo FROM alm_kardex WHERE num_movimiento = @mov)", cn, g_Transaccion)
+                cmd.Parameters.AddWithValue("@mov", m_strNumeroMovimiento)
+                cmd.ExecuteNonQuery()
+            End Using
             SqlS.f_intSQL("DELETE FROM alm_kardex WHERE num_movimiento = '" & TextoSql(m_strNumeroMovimiento) & "'", cn, g_Transaccion)
         End If
 
