@@ -28,7 +28,7 @@ Namespace My.Resources
         Friend Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("bradevex.Recursos", GetType(Recursos).Assembly)
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("almacen.Recursos", GetType(Recursos).Assembly)
                     resourceMan = temp
                 End If
                 Return resourceMan
