@@ -87,8 +87,8 @@ errGuardar:
     End Sub
 
     ''' <summary>
-    ''' The balance read is the initial appropriation apr_ini of the account for g_intAño, queried
-    ''' on cn inside g_Tran.
+    ''' The balance left is the initial appropriation apr_ini of the account for g_intAño with the
+    ''' year's budget movements, queried on cn inside g_Tran.
     ''' </summary>
     Private Function f_dblSaldo_Disponible(ByVal strCodigoCuenta As String) As Double
         Dim dblSaldo As Double = 0
@@ -97,6 +97,15 @@ errGuardar:
         dblSaldo = f_strCampo("presupuesto", "apr_ini",
                               "cod_cue ='" & Replace(strCodigoCuenta, "'", "''") & "' AND anno_pre ='" & g_intAño & "'",
                               cn, g_Tran)
+        ' Availabilities, reductions, counter-credits and deferrals of the year are taken off;
+        ' additions, credits, un-deferrals and changes up to the period's last month are added.
+        Using cmd As New SqlClient.SqlCommand("SELECT SUM(CASE WHEN cod_tmp IN ('ADI', 'TRA', 'DPL') AND MONTH(fec_enc) <= @mes THEN deb_det ELSE 0 END + CASE WHEN cod_tmp = 'XDI' AND MONTH(fec_enc) <= @mes THEN cre_det ELSE 0 END " &
+                                              "- CASE WHEN cod_tmp = 'DIS' THEN deb_det WHEN cod_tmp IN ('DSM', 'TRA', 'APL') THEN cre_det ELSE 0 END) FROM view_pre_encabezado_detalle WHERE cod_cue = @cuenta AND YEAR(fec_enc) = @anno", cn, g_Tran)
+            cmd.Parameters.AddWithValue("@mes", m_bytMesFinalPeriodo)
+            cmd.Parameters.AddWithValue("@cuenta", strCodigoCuenta)
+            cmd.Parameters.AddWithValue("@anno", g_intAño)
+            dblSaldo = Math.Round(dblSaldo + pg.f_dblNulo(cmd.ExecuteScalar()), 2)
+        End Using
         dsCerrar(rsSaldo)
         Return dblSaldo
     End Function

@@ -89,8 +89,8 @@ pg_err:
     End Sub
 
     ''' <summary>
-    ''' The available amount is the apr_ini value of the account for year g_intAño. Single quotes in
-    ''' the code are doubled so the SQL literal stays valid.
+    ''' The available amount is the apr_ini value of the account for year g_intAño with the year's
+    ''' budget movements. Single quotes in the code are doubled so the SQL literal stays valid.
     ''' </summary>
     Private Function f_dblSaldo_Disponible(ByVal strCodigoCuenta As String) As Double
 
@@ -101,6 +101,15 @@ pg_err:
         Dim strTabla As String = "presupuesto"
         Dim strCriterio As String = "cod_cue ='" & Replace(strCodigoCuenta, "'", "''") & "' AND anno_pre ='" & g_intAño & "'"
         dblValor = f_strCampo(strTabla, strCampo, strCriterio, cn, g_Tran)
+        ' Availabilities, reductions, counter-credits and deferrals of the year are taken off;
+        ' additions, credits, un-deferrals and changes up to the period's last month are added.
+        Using cmd As New SqlClient.SqlCommand("SELECT SUM(CASE WHEN cod_tmp IN ('ADI', 'TRA', 'DPL') AND MONTH(fec_enc) <= @mes THEN deb_det ELSE 0 END + CASE WHEN cod_tmp = 'XDI' AND MONTH(fec_enc) <= @mes THEN cre_det ELSE 0 END " &
+                                              "- CASE WHEN cod_tmp = 'DIS' THEN deb_det WHEN cod_tmp IN ('DSM', 'TRA', 'APL') THEN cre_det ELSE 0 END) FROM view_pre_encabezado_detalle WHERE cod_cue = @cuenta AND YEAR(fec_enc) = @anno", cn, g_Tran)
+            cmd.Parameters.AddWithValue("@mes", m_bytMesFinalPeriodo)
+            cmd.Parameters.AddWithValue("@cuenta", strCodigoCuenta)
+            cmd.Parameters.AddWithValue("@anno", g_intAño)
+            dblValor = Math.Round(dblValor + pg.f_dblNulo(cmd.ExecuteScalar()), 2)
+        End Using
 
         Call dsCerrar(rstDatos)
 
@@ -118,7 +127,7 @@ pg_err:
             With dgvPresupuesto.Rows(intRow)
                 Dim dblPresupuesto As Double = f_dblSaldo_Disponible(.Cells("cod_presupuesto").Value)
                 Dim dblValor As Double = f_Val(.Cells("val_presupuesto").Value)
-                ' A negative result blocks the process. For example, apr_ini of 1,000,000 against
+                ' A negative result blocks the process. For example, a balance of 1,000,000 against
                 ' a row value of 1,200,000 leaves -200,000.
                 Dim dblSaldo As Double = dblPresupuesto - dblValor
 
