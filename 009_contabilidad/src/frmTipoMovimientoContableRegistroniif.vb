@@ -95,17 +95,17 @@ Public Class frmTipoMovimientoContableRegistroniif
             pgb.Value = 40
             Select Case g_blnEditando
                 Case False
-                    SqlS.f_intSQL("INSERT INTO CON_TIPO_MOVIMIENTO (cod_tmc, nom_tmc, des_tmc, con_tmc) " &
+                    SqlS.f_intSQL("INSERT INTO CON_TIPO_MOVIMIENTO (cod_tmc, nom_tmc, des_tmc, con_tmc, anno) " &
                                      "VALUES('" & f_strTexto(txtCod.Text) & "','" &
                                                   f_strTexto(txtNom.Text) & "','" &
                                                   f_strTexto(txtDes.Text) & "','" &
-                                                  f_strTexto(txtCon.Text) & "');", cn, g_Tran)
+                                                  f_strTexto(txtCon.Text) & "'," & g_intAñoTrabajo & ");", cn, g_Tran)
                 Case True
                     SqlS.f_intSQL("UPDATE CON_TIPO_MOVIMIENTO SET " &
                                      "nom_tmc='" & f_strTexto(txtNom.Text) & "'," &
                                      "con_tmc='" & f_strTexto(txtCon.Text) & "'," &
                                      "des_tmc='" & f_strTexto(txtDes.Text) & "' " &
-                                     "WHERE cod_tmc='" & f_strTexto(txtCod.Text) & "' and " & g_intAñoTrabajo & ";", cn, g_Tran)
+                                     "WHERE cod_tmc='" & f_strTexto(txtCod.Text) & "' and anno = " & g_intAñoTrabajo & ";", cn, g_Tran)
             End Select
             pgb.Value = 100
 

@@ -58,6 +58,51 @@ Public Class CatalogosTests
         Assert.Equal({"N", "S", CStr(Anno)}, {CStr(t(0)), CStr(t(1)), CStr(t(2))})
     End Sub
 
+    ''' <summary>A NIIF voucher type edited from its list is renamed in the working year; the same code of another year keeps its name.</summary>
+    <Fact>
+    Public Sub TipoDeComprobanteNiifModificadoCambiaSoloElDelAño()
+        Dim codigo = "M" & (Now.Ticks Mod 9999)
+        Sql("DELETE FROM con_tipo_movimiento WHERE cod_tmc = @p0", codigo)
+        For Each y In {Anno - 1, Anno}
+            Sql("INSERT INTO con_tipo_movimiento (cod_tmc, nom_tmc, des_tmc, con_tmc, anno) VALUES (@p0, @p1, @p1, 0, @p2)", codigo, "ANTES " & y, y)
+        Next
+        Ui.Run(Sub(ans)
+                   Iniciar()
+                   ' TipoDeMovimientoContableNIIFToolStripMenuItem_Click: the default instance, shown; Modificar on the working year's row
+                   Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmTipoMovimientoContableniif)
+                   Dim dgv = Ui.Ctl(Of DataGridView)(f, "dgvLista")
+                   dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("cod_tmc").Value) = codigo AndAlso CInt(r.Cells("anno").Value) = Anno).Cells("cod_tmc")
+                   ans.OnForm = Dialogo(Of frmTipoMovimientoContableRegistroniif)(
+                       Sub(r)
+                           r.txtNom.Text = "DESPUES " & codigo
+                           r.btnGuardar.PerformClick()
+                       End Sub)
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Ui.Pump(300)
+               End Sub, DialogResult.Yes)
+        Dim nombres = Tabla("SELECT nom_tmc FROM con_tipo_movimiento WHERE cod_tmc = @p0 ORDER BY anno", codigo).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)))
+        Assert.Equal({"ANTES " & (Anno - 1), "DESPUES " & codigo}, nombres)
+    End Sub
+
+    ''' <summary>A NIIF voucher type made from its list belongs to the working year, as the vouchers look it up.</summary>
+    <Fact>
+    Public Sub TipoDeComprobanteNiifNuevoGuardaElAño()
+        Dim codigo = "N" & (Now.Ticks Mod 9999)
+        Sql("DELETE FROM con_tipo_movimiento WHERE cod_tmc = @p0", codigo)
+        Ui.Run(Sub(ans)
+                   Iniciar()
+                   Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmTipoMovimientoContableniif)
+                   ans.OnForm = Dialogo(Of frmTipoMovimientoContableRegistroniif)(
+                       Sub(r)
+                           r.txtCod.Text = codigo : r.txtNom.Text = "NIIF " & codigo : r.txtDes.Text = "NUEVO NIIF" : r.txtCon.Text = "0"
+                           r.btnGuardar.PerformClick()
+                       End Sub)
+                   Ui.Item(f, "tsmNuevo").PerformClick()
+                   Ui.Pump(300)
+               End Sub, DialogResult.Yes)
+        Assert.Equal(CStr(Anno), Convert.ToString(Valor("SELECT anno FROM con_tipo_movimiento WHERE cod_tmc = @p0", codigo)))
+    End Sub
+
     <Fact>
     Public Sub PeriodoCerradoRechazaComprobantesConFechaEnEl()
         Sql("DELETE FROM con_periodo_cierre WHERE fecha_inicial = @p0", New Date(2026, 2, 1))
