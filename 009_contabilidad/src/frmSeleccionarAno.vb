@@ -95,8 +95,8 @@ Public Class frmSeleccionarAno
 
     ''' <summary>
     ''' Adds the given debit and credit to deb_1 and cre_1 of the account named by strCod_Depende.
-    ''' It then repeats for each account above it, following cod_depende until it reaches a row
-    ''' whose cod_depende is "-". Example: with the chain 110505, 1105, 11, 1, "-", a call with
+    ''' It then repeats for each account above it, following cod_depende (cod_depende_niif for the
+    ''' IFRS chart) until it reaches "-". Example: with the chain 110505, 1105, 11, 1, "-", a call with
     ''' "1105", 100 and 0 adds 100 to deb_1 of 1105, 11 and 1. Nothing is added when no matching row
     ''' has an empty cod_ter.
     ''' </summary>
@@ -133,12 +133,12 @@ Public Class frmSeleccionarAno
 
             f_intSQL(strSQL, cn, g_Tran)
 
-            strCod_Cue = dsAux.Tables(0).Rows(0)("cod_depende")
+            strCod_Cue = dsAux.Tables(0).Rows(0)(IIf(rbtno.Checked, "cod_depende", "cod_depende_niif"))
 
             ' Every account on the chain must exist with tradicional = 'S'. A missing parent
             ' leaves the table empty, Rows(0) throws, and the whole rebuild ends in the caller's
             ' error handler. A chain that loops back on itself never reaches "-", so this loop
-            ' does not end. Here the next parent is always read from cod_depende, in both charts.
+            ' does not end.
             While strCod_Cue <> "-"
                 If rbtno.Checked = True Then
                     strSQL = "SELECT * FROM contabilidad_aux WHERE cod_cue ='" & strCod_Cue & "'" & " and tradicional = 'S'"
@@ -156,7 +156,7 @@ Public Class frmSeleccionarAno
                 End If
 
                 f_intSQL(strSQL, cn, g_Tran)
-                strCod_Cue = dsDepende1.Tables(0).Rows(0)("cod_depende")
+                strCod_Cue = dsDepende1.Tables(0).Rows(0)(IIf(rbtno.Checked, "cod_depende", "cod_depende_niif"))
 
             End While
         End If
@@ -165,7 +165,7 @@ Public Class frmSeleccionarAno
 
     ''' <summary>
     ''' Performs the same upward walk as Sumar_Valor_Anterior, for the selected month's amounts. It
-    ''' has no cod_ter filter, and for the IFRS chart it follows cod_depende_niif.
+    ''' has no cod_ter filter.
     ''' </summary>
     Private Sub Sumar_Valor_Rango_Seleccionado(strCod_Depende As String, strDeb_2 As String, strCre_2 As String)
 
