@@ -140,6 +140,7 @@ Public Class frmSelCueConciliacion
             End If
         End With
         Me.Close()
+        Exit Sub
 
         Err_Renamed:
         Dim msg As String = ""
