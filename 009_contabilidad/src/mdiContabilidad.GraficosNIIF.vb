@@ -314,14 +314,14 @@ fallo:
 
         If IO.File.Exists("C:\WINDOWS\FONTS\FREE3OF9.TTF") Then
         Else
-            System.IO.File.Open(codeBarFont, IO.FileMode.Open)
+            System.IO.File.Copy(codeBarFont, fontDestination)
         End If
 
         IO.File.Open(codeBarFont, IO.FileMode.Open)
 
         If IO.File.Exists("C:\WINDOWS\FONTS\C128AP.ttf") Then
         Else
-            System.IO.File.Open(codeBarFont1, IO.FileMode.Open)
+            System.IO.File.Copy(codeBarFont1, fontDestination1)
         End If
 
         System.IO.File.Open(codeBarFont1, IO.FileMode.Open)
