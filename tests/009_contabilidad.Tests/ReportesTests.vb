@@ -195,19 +195,21 @@ Public Class ReportesTests
     ''' <summary>In the NIIF chart a movement of an earlier month climbs the NIIF parents (cod_depende_niif) into their opening columns.</summary>
     <Fact>
     Public Sub BalanceGeneralResumenNiifSubeElSaldoAnteriorPorLosPadresNiif()
+        Dim n = CStr(Now.Ticks Mod 90000 + 10000)
         Dim a = Ui.Run(Sub(ans)
                            Iniciar()
                            PlanContable()
-                           ' local chart 9 > 92 > 9205 > 920505, coded in NIIF as 9 > 93 > 9305 > 930505
-                           For Each c In {({"92", "9", "93", "9"}), ({"9205", "92", "9305", "93"}), ({"920505", "9205", "930505", "9305"})}
+                           ' a local chain 87n > 87n05 > 87n0505, coded in NIIF as 88n > 88n05 > 88n0505
+                           For Each c In {({"", "-", "-", "N"}), ({"05", "", "", "N"}), ({"0505", "05", "05", "S"})}
                                Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_cue_niif, cod_depende_niif, nom_cue, nom_cue_niif, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, tradicional, niif, cod_ter) " &
-                                   "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p5, @p6, @p7, @p8, @p9, @p9, @p10, @p10, @p11)", Anno, c(0), c(1), c(2), c(3), "NIIF DE PRUEBA", If(c(0).Length = 6, "S", "N"), (c(0).Length + 2) \ 2, "C", "N", "S", "")
+                                   "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p5, @p6, @p7, @p8, @p9, @p9, @p10, @p10, @p11)", Anno, "87" & n & c(0), If(c(1) = "-", "-", "87" & n & c(1)),
+                                   "88" & n & c(0), If(c(2) = "-", "-", "88" & n & c(2)), "NIIF DE PRUEBA", c(3), c(0).Length \ 2 + 2, "C", "N", "S", "")
                            Next
                            Dim id = CInt(Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
                            Dim det = CInt(Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
                            Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p2, @p1, @p3, @p4, @p4, @p4)", id, New Date(2026, 2, 12), "CON", "BALANCE NIIF", 400)
                            Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p4, @p5, @p6, @p7)", det + 1, id, 1, "910505", "BALANCE NIIF", 400, 0, "S")
-                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p8, @p4, @p4, @p5, @p6, @p7)", det + 2, id, 2, "920505", "BALANCE NIIF", 0, 400, "S", "930505")
+                           Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p8, @p4, @p4, @p5, @p6, @p7)", det + 2, id, 2, "87" & n & "0505", "BALANCE NIIF", 0, 400, "S", "88" & n & "0505")
                            ans.OnForm = Function(f)
                                             If TypeOf f Is frmReporteNet Then f.BeginInvoke(Sub() f.Close()) : Return True
                                             f.BeginInvoke(Sub()
@@ -229,9 +231,7 @@ Public Class ReportesTests
                        End Sub)
         Assert.Empty(a.Messages)
         Dim cre = Function(c As String) CDbl(Valor("SELECT SUM(cre_1) FROM contabilidad_aux WHERE cod_cue_niif = @p0 AND cod_ter = @p1", c, ""))
-        Assert.True(cre("930505") >= 400)
-        Assert.Equal(cre("930505"), cre("9305"))
-        Assert.Equal(cre("9305"), cre("93"))
+        Assert.Equal({400.0, 400.0, 400.0}, {cre("88" & n & "0505"), cre("88" & n & "05"), cre("88" & n)})
     End Sub
 
     <Fact>
