@@ -343,6 +343,16 @@ Public Class frmReporteFacturacion
             strWhere &= "nit_vendedor ='" & txtIdentificacionVendedor.Text.Replace("'", "''") & "'"
          End If
       End If
+      If tbpMarca IsNot Nothing Then
+         If chkMarca.Checked Then
+            If strWhere <> "" Then
+               strWhere &= " AND "
+            Else
+               strWhere &= " WHERE "
+            End If
+            strWhere &= "cod_marca ='" & pg.ItemData(cboMarca, cboMarca.SelectedIndex).Replace("'", "''") & "'"
+         End If
+      End If
       If rbtFacturaContado.Checked Then
          If strWhere <> "" Then
             strWhere &= " AND "

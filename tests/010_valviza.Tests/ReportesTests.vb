@@ -143,6 +143,26 @@ Public Class ReportesTests
     End Sub
 
     <Fact>
+    Public Sub Facturacion_PorMarca_SoloLaMarcaElegida()
+        Sesion.Iniciar()
+        Dim n = Unico(), art = Articulo(n), otro = Articulo(n + 500000)
+        Ejecutar("INSERT INTO alm_marca (cod_marca, nom_marca) VALUES (@p0, @p1)", "M" & n, "MARCA " & n)
+        Ejecutar("UPDATE alm_articulo SET cod_marca=@p0 WHERE cod_articulo=@p1", "M" & n, art)
+        Factura(n, Cliente(n), Cliente(n + 500000), art)
+        Linea(n, otro, 3, "OTRA MARCA")
+        Dim r = Imprimir(Of frmReporteFacturacion)("tsmReporteFacturacion", Sub(f)
+                                                                                  Ui.Ctl(Of RadioButton)(f, "rbtFacturacionMarca").Checked = True
+                                                                                  PorNumero(f, "Factura", n)
+                                                                                  Ui.Ctl(Of CheckBox)(f, "chkMarca").Checked = True
+                                                                                  Ui.Ctl(Of Button)(f, "btnRefrescarMarcas").PerformClick()
+                                                                                  Dim cbo = Ui.Ctl(Of ComboBox)(f, "cboMarca")
+                                                                                  cbo.SelectedIndex = cbo.FindStringExact("MARCA " & n)
+                                                                              End Sub).Single()
+        Assert.EndsWith("\Reportes\Factura_Marca.rpt", r.FileName)
+        Assert.Equal({art}, Filas(r, "cod_articulo"))
+    End Sub
+
+    <Fact>
     Public Sub ListaDePrecios_DeUnArticulo()
         Sesion.Iniciar()
         Dim n = Unico(), art = Articulo(n)
