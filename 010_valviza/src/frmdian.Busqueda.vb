@@ -276,6 +276,10 @@ L0:
     End Sub
     Private Sub dgvDatos_CellClick(ByVal sender As Object,
             ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDatos.CellClick
+        ' A header click (row -1) is on no row; a cell click works on its own row, not on the one last
+        ' entered in another grid.
+        If e.RowIndex < 0 Then Exit Sub
+        m_intRow = e.RowIndex
         With dgvDatos
             If e.ColumnIndex = .Columns("firmar").Index Then
                 'Firmar factura'
@@ -482,6 +486,9 @@ L0:
 
 
     Private Sub dgvpos_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvpos.CellClick
+        ' A header click (row -1) is on no row; a cell click works on its own row.
+        If e.RowIndex < 0 Then Exit Sub
+        m_intRow = e.RowIndex
         With dgvpos
             If e.ColumnIndex = .Columns("firmarp").Index Then
                 'Firmar factura'

@@ -11,6 +11,9 @@ Partial Public Class frmdian
     Private Sub dgvdocs_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvdocs.CellClick
         Dim vl_strcodter As String
         Dim vl_strnumenc As String
+        ' A header click (row -1) is on no row; a cell click works on its own row.
+        If e.RowIndex < 0 Then Exit Sub
+        m_intRow = e.RowIndex
         With dgvdocs
             If e.ColumnIndex = .Columns("firmars").Index Then
                 ' Only rows marked "N" are sent for signing. Any other value ignores the click.
@@ -102,6 +105,9 @@ Partial Public Class frmdian
         ' they are cells 13, 14 and 11. With 15 columns they are cells 12 and 13, and there is no
         ' order column.
         vl_mayor = dgvNomina.ColumnCount
+        ' A header click (row -1) is on no row; a cell click works on its own row.
+        If e.RowIndex < 0 Then Exit Sub
+        m_intRow = e.RowIndex
         With dgvNomina
             If e.ColumnIndex = .Columns("enviodiann").Index Then
                 ' A payroll that already has a consecutive number is not sent again.

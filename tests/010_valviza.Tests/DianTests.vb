@@ -96,6 +96,28 @@ Public Class DianTests
     End Sub
 
     <Fact>
+    Public Sub Factura_UnClicEnElEncabezadoNoFirmaNiDescargaOtraFila()
+        Empresa()
+        Dim n = Unico()
+        Factura(n, Cliente(n), Cliente(n + 500000), Articulo(n), Today, "FE" & n & ".json")
+        Dim r = Ui.Run(Sub(a)
+                           Menu("tsmDian")
+                           Dim f = Frm.frmdian
+                           Ui.Ctl(Of RadioButton)(f, "rbtBuscar_1").Checked = True
+                           Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = CStr(n)
+                           f.btnBuscar_Click(Nothing, EventArgs.Empty)
+                           f.dgvDatos.CurrentCell = f.dgvDatos.Rows(0).Cells("num_factura")
+                           ' the header of the sign column (row -1); then, with no invoice found, the header of the PDF column
+                           Ui.Invoke(f, "dgvDatos_CellClick", f.dgvDatos, New DataGridViewCellEventArgs(f.dgvDatos.Columns("firmar").Index, -1))
+                           Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = n & "9"
+                           f.btnBuscar_Click(Nothing, EventArgs.Empty)
+                           Ui.Invoke(f, "dgvDatos_CellClick", f.dgvDatos, New DataGridViewCellEventArgs(f.dgvDatos.Columns("pdf").Index, -1))
+                       End Sub, DialogResult.No)
+        Assert.DoesNotContain(r.Messages, Function(m) m.StartsWith("Desea enviar"))
+        Assert.Equal("N", Valor("SELECT enviodian FROM alm_factura_encabezado WHERE num_factura=@p0", CStr(n)))
+    End Sub
+
+    <Fact>
     Public Sub DocumentoPos_SeEnviaComoEquivalenteYGuardaSuCude()
         Empresa()
         Dim n = Unico(), cli = Cliente(n), art = Articulo(n)
