@@ -678,6 +678,7 @@ Public Class frmGenerarcesantias
                     ' stops here with a message.
                     If dtsCta_pre_prima.Rows.Count = 0 Then
                         MsgBox("No se encuentra la configuracion para primas")
+                        SqlS.DeshacerTransaccion(g_Tran)
                         Return False
                     End If
                     'Guardar el encabezado de la disponibilidad presupuestal
@@ -735,7 +736,6 @@ Public Class frmGenerarcesantias
                                                                "ide_seccion ='" & ItemData(cboSeccion) & "' AND " & _
                                                                "ide_periodo ='" & ItemData(cboPeriodo) & "'", "t", cn, g_Tran)
 
-                        SqlS.DeshacerTransaccion(g_Tran)
                         intEncabezadoCausacionId = f_intGuardar_Encabezado_Causacion(dtsTercero_cargo.Rows(intRow).Item("cod_ter"), strDescripcion)
                     End If
 
@@ -825,6 +825,7 @@ Public Class frmGenerarcesantias
                     "WHERE mes_periodo ='" & f_strSqlTexto(m_strNombreMes) & "' AND " & _
                             " ide_seccion ='" & ItemData(cboSeccion) & "' AND " & _
                             "per_desde ='" & Format(m_dtmFechaInicio, "yyyyMMdd") & "'", cn, g_Tran)
+            g_Tran.Commit()
 
             dsCerrar(dtsEncabezadoCausacion)
             dtCerrar(dtsSalario)

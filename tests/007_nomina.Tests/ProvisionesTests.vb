@@ -57,6 +57,61 @@ Public Class ProvisionesTests
         Next
     End Sub
 
+    ''' <summary>Runs Provisionar cesantías (causation mode) for the settled period 702, as the menu handler opens it.</summary>
+    Private Shared Sub Cesantias(ans As DialogAnswerer)
+        Variables.g_blnGenerarCausacion = True
+        AlDialogo(ans, Sub(dlg)
+                           Periodo(dlg)
+                           Llenar(dlg, Pares("cboSeccion=" & Datos.Seccion & ";txtDia=15"))
+                           Periodo(dlg)
+                           Ui.Invoke(dlg, "txtDia_Leave", Nothing, EventArgs.Empty)
+                           Clic(dlg, "btnBuscar")
+                           Clic(dlg, "btnAceptar")
+                       End Sub)
+        Formularios.Forma("frmGenerarcesantias").ShowDialog()
+    End Sub
+
+    ''' <summary>NOM-46: a cesantías provision that stops at an employee (a position without cost centre) leaves none of its vouchers.</summary>
+    <Fact>
+    Public Sub ProvisionarCesantiasQueSeDetieneNoDejaComprobantes()
+        Dim Contar = Function() CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND des_enc LIKE 'PROVISION DE CESANTIAS%'"))
+        Dim antes = Contar()
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           NominaTests.Liquidar(ans)
+                           Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_cesantias = 'S' WHERE ide_periodo = 701")
+                           ' the section's first employee is provisioned, then the second position stops the run
+                           Sql("UPDATE thu_tercero_cargo SET cod_centro_costo = NULL WHERE ide_tercero_cargo = 702")
+                           Cesantias(ans)
+                       End Sub, DialogResult.Yes, 150)
+        Sql("UPDATE thu_tercero_cargo SET cod_centro_costo = '01' WHERE ide_tercero_cargo = 702")
+        Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N', per_cerrado_cesantias = 'N' WHERE ide_periodo = 702")
+        Assert.True(antes = Contar(), "vouchers before " & antes & ", after " & Contar() & " | " & String.Join(" | ", a.Messages))
+    End Sub
+
+    ''' <summary>NOM-46: a cesantías provision refused for want of the year's concept leaves no transaction open: once the concept is set, the provision closes the period.</summary>
+    <Fact>
+    Public Sub ProvisionarCesantiasSinConceptoYLuegoConElCierraElPeriodo()
+        Dim cerrado As String = ""
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           NominaTests.Liquidar(ans)
+                           Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado_cesantias = 'S' WHERE ide_periodo = 701")
+                           Sql("UPDATE nom_aporte_cesantias SET año_aporte_cesantias = año_aporte_cesantias + 100 WHERE año_aporte_cesantias = @p0", Anno)
+                           Try
+                               Cesantias(ans)
+                           Finally
+                               Sql("UPDATE nom_aporte_cesantias SET año_aporte_cesantias = año_aporte_cesantias - 100 WHERE año_aporte_cesantias = @p0", Anno + 100)
+                           End Try
+                           Cesantias(ans)
+                           cerrado = CStr(Valor("SELECT per_cerrado_cesantias FROM nom_periodo_liquidacion_pago WHERE ide_periodo = 702"))
+                       End Sub, DialogResult.Yes, 180)
+        Sql("UPDATE nom_periodo_liquidacion_pago SET per_cerrado = 'N', per_cerrado_cesantias = 'N' WHERE ide_periodo = 702")
+        Assert.True(cerrado = "S", String.Join(" | ", a.Messages))
+    End Sub
+
     <Fact>
     Public Sub ProvisionarCesantiasCierraElPeriodo()
         Provisionar("frmGenerarcesantias", "per_cerrado_cesantias")
