@@ -799,6 +799,8 @@ Public Class frmGenerarcesantias
                                         dtsCta_pre_prima.Rows(0).Item("cod_cuenta_presupuesto"), _
                                         intDetalleRegistroId, _
                                         dblValor_Intereses, strDescripcion)
+                        dtsEncabezadoCausacion = f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intEncabezadoCausacionId & "'", "c", cn, g_Tran)
+                        f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dtsEncabezadoCausacion.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(dtsEncabezadoCausacion.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(dtsEncabezadoCausacion.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intEncabezadoCausacionId & "'", cn, g_Tran)
                     End If
 
                 End If

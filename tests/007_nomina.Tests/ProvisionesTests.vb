@@ -127,8 +127,9 @@ Public Class ProvisionesTests
         Provisionar("frmGenerarvacacionesNomina", "per_cerrado_vacaciones")
     End Sub
 
-    ''' <summary>NOM-47, 48: with two salaried employees in the section, each one's provision voucher carries its own totals.</summary>
+    ''' <summary>NOM-46…48: with two salaried employees in the section, each one's provision voucher carries its own totals.</summary>
     <Theory>
+    <InlineData("frmGenerarcesantias", "per_cerrado_cesantias", "PROVISION DE CESANTIAS%")>
     <InlineData("frmGenerarprimaservicios", "per_cerrado_primaservicios", "PROVISION DE PRIMA%")>
     <InlineData("frmGenerarvacacionesNomina", "per_cerrado_vacaciones", "PROVISION DE VACACIONES%")>
     Public Sub ProvisionarTotalizaCadaComprobante(Dialogo As String, Campo As String, Descripcion As String)
