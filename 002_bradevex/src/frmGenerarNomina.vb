@@ -424,6 +424,13 @@ E_Err:
                 .Rows(dgv.RowCount - 1).Cells(strField).Value = f_dblCalcularTotal(dgv, 0, .Columns(strField).Index, .RowCount - 2, .Columns(strField).Index)
             Next
 
+            dtTable = f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
+
+            For i = 0 To dtTable.Rows.Count - 1
+                strField = "incentivo_" & dtTable.Rows.Item(i).Item("ide_incentivo")
+                .Rows(dgv.RowCount - 1).Cells(strField).Value = f_dblCalcularTotal(dgv, 0, .Columns(strField).Index, .RowCount - 2, .Columns(strField).Index)
+            Next
+
             dtTable = f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
 
             For i = 0 To dtTable.Rows.Count - 1

@@ -818,6 +818,11 @@ ErrorHandler:
                 Dim strNombreColumna = "retroactivo_" & dt.Rows(I).Item("ide_retroactivo")
                 .Rows(dgv.RowCount - 1).Cells(strNombreColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strNombreColumna).Index, .RowCount - 2, .Columns(strNombreColumna).Index)
             Next
+            dt = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+            For I As Integer = 0 To dt.Rows.Count - 1
+                Dim strNombreColumna = "incentivo_" & dt.Rows(I).Item("ide_incentivo")
+                .Rows(dgv.RowCount - 1).Cells(strNombreColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strNombreColumna).Index, .RowCount - 2, .Columns(strNombreColumna).Index)
+            Next
             'Totalizando0 variables de auxilios
             dt = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
             For I As Integer = 0 To dt.Rows.Count - 1

@@ -1155,6 +1155,12 @@ ML:
                 .Rows(dgv.RowCount - 1).Cells(strColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumna).Index, .RowCount - 2, .Columns(strColumna).Index)
             Next
 
+            dtNovedad = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & cboPeriodo.ItemData & "'", g_strConexion)
+            For intX = 0 To dtNovedad.Rows.Count - 1
+                strColumna = "incentivo_" & dtNovedad.Rows(intX)("ide_incentivo")
+                .Rows(dgv.RowCount - 1).Cells(strColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumna).Index, .RowCount - 2, .Columns(strColumna).Index)
+            Next
+
             dtNovedad = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & cboPeriodo.ItemData & "'", g_strConexion)
             For intX = 0 To dtNovedad.Rows.Count - 1
                 strColumna = "auxilio_" & dtNovedad.Rows(intX)("ide_auxilio")

@@ -393,6 +393,19 @@ CtrlError:
             Next
 
             '------------------------------------------
+            'Totaliza el incentivo de acuerdo al periodo
+            '------------------------------------------
+            Dim dtIncentivo As DataTable
+
+            dtIncentivo = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+            m_intRegistros = dtIncentivo.Rows.Count - 1
+
+            For intContador = 0 To m_intRegistros
+                strBuscar = "incentivo_" & dtIncentivo.Rows(intContador)("ide_incentivo")
+                .Cells(strBuscar).Value = f_dblCalcularTotal(dgv, 0, dgv.Columns(strBuscar).Index, dgv.RowCount - 2, dgv.Columns(strBuscar).Index)
+            Next
+
+            '------------------------------------------
             'Totaliza el auxilio de acuerdo al periodo
             '------------------------------------------
             Dim dtAuxilio As DataTable

@@ -1372,6 +1372,14 @@ NombreError:
                 .Rows.Item(dgv.RowCount - 1).Cells(strColumnName).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumnName).Index, .RowCount - 2, .Columns(strColumnName).Index)
             Next
 
+            'Incentivos
+            dtsDatos = f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+
+            For i = 0 To dtsDatos.Rows.Count - 1
+                strColumnName = "incentivo_" & dtsDatos.Rows(i).Item("ide_incentivo")
+                .Rows.Item(dgv.RowCount - 1).Cells(strColumnName).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumnName).Index, .RowCount - 2, .Columns(strColumnName).Index)
+            Next
+
             'Auxilios
             dtsDatos = f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
 

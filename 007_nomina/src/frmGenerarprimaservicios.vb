@@ -836,6 +836,12 @@ Errores:
                 .Rows.Item(dgv.RowCount - 1).Cells.Item(strNombreColumnaTmp).Value = f_dblCalcularTotal(dgv, 0, .Columns.Item(strNombreColumnaTmp).Index, .RowCount - 2, .Columns.Item(strNombreColumnaTmp).Index)
             Next i
 
+            dtTmp = f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+            For i = 0 To dtTmp.Rows.Count - 1
+                strNombreColumnaTmp = "incentivo_" & dtTmp.Rows(i).Item("ide_incentivo")
+                .Rows.Item(dgv.RowCount - 1).Cells.Item(strNombreColumnaTmp).Value = f_dblCalcularTotal(dgv, 0, .Columns.Item(strNombreColumnaTmp).Index, .RowCount - 2, .Columns.Item(strNombreColumnaTmp).Index)
+            Next i
+
             dtTmp = f_dtDataTable("SELECT * FROM nom_novedad_auxilio WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
             For i = 0 To dtTmp.Rows.Count - 1
                 strNombreColumnaTmp = "auxilio_" & dtTmp.Rows(i).Item("ide_auxilio")

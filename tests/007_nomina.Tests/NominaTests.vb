@@ -94,6 +94,41 @@ Public Class NominaTests
         Assert.True(filas >= 2, "sheet rows: " & filas & " | " & String.Join(" | ", a.Messages))
     End Sub
 
+    ''' <summary>NOM-42: the printed sheet of the generated payroll totals an incentive change of the period, like the other changes.</summary>
+    <Fact>
+    Public Sub ImprimeElTotalDeLosIncentivos()
+        Dim total As Object = Nothing
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Generar(ans)
+                           Sql("DELETE FROM nom_novedad_incentivo WHERE ide_periodo = 702")
+                           Sql("INSERT INTO nom_novedad_incentivo (ide_novedad_incentivo, ide_incentivo, ide_periodo, cod_tercero, can_incentivo, val_novedad_incentivo) VALUES (7021, 701, 702, @p0, 1, 90000)", Datos.Tercero)
+                           Dim f = AbrirLista("frmGenerarNomina")
+                           Barra("tsbBuscar")
+                           Dim sec = Ui.Ctl(Of ComboBox)(f, "cboSeccion")
+                           sec.SelectedIndex = sec.FindStringExact(Datos.Seccion)
+                           Dim p = Ui.Ctl(Of ComboBox)(f, "cboPeriodo")
+                           For i = 0 To p.Items.Count - 1
+                               If CStr(Ui.Member(p.Items(i), "ItemData")) = "702" Then p.SelectedIndex = i
+                           Next
+                           Clic(f, "btnBuscar")
+                           ans.OnForm = Function(d)
+                                            ans.OnForm = Nothing
+                                            d.BeginInvoke(Sub()
+                                                              Dim g = Ui.Ctl(Of DataGridView)(d, "dgvNomina")
+                                                              If g.Columns.Contains("incentivo_701") Then total = g.Rows(g.RowCount - 1).Cells("incentivo_701").Value
+                                                              d.Close()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           Barra("tsbImprimir")
+                       End Sub, DialogResult.Yes, 90)
+        Sql("DELETE FROM nom_novedad_incentivo WHERE ide_novedad_incentivo = 7021")
+        ' 90,000 prorated over the 31 days of January for the 30 days worked: 87,097.
+        Assert.True(total IsNot Nothing AndAlso Math.Round(CDbl(total)) = 87097, "total: " & (total & "") & " | " & String.Join(" | ", a.Messages))
+    End Sub
+
     ''' <summary>NOM-43: the generated payroll of the open period is settled: rows in nom_liquidar_nomina, period closed.</summary>
     ''' <summary>Generates, causes and settles the payroll of the open period 2 (without changes); returns the settlement grid's rows.</summary>
     Public Shared Function Liquidar(ans As DialogAnswerer) As Integer
