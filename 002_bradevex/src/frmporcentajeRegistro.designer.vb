@@ -165,7 +165,7 @@ Partial Class frmporcentajeRegistro
         'por_salud_empleado
         '
         Me.por_salud_empleado.Location = New System.Drawing.Point(128, 49)
-        Me.por_salud_empleado.MaxLength = 3
+        Me.por_salud_empleado.MaxLength = 20
         Me.por_salud_empleado.Name = "por_salud_empleado"
         Me.por_salud_empleado.Size = New System.Drawing.Size(77, 20)
         Me.por_salud_empleado.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
@@ -182,7 +182,7 @@ Partial Class frmporcentajeRegistro
         'por_pension_empleado
         '
         Me.por_pension_empleado.Location = New System.Drawing.Point(128, 86)
-        Me.por_pension_empleado.MaxLength = 3
+        Me.por_pension_empleado.MaxLength = 20
         Me.por_pension_empleado.Name = "por_pension_empleado"
         Me.por_pension_empleado.Size = New System.Drawing.Size(77, 20)
         Me.por_pension_empleado.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
@@ -199,7 +199,7 @@ Partial Class frmporcentajeRegistro
         'por_fondo_solidaridad
         '
         Me.por_fondo_solidaridad.Location = New System.Drawing.Point(128, 124)
-        Me.por_fondo_solidaridad.MaxLength = 3
+        Me.por_fondo_solidaridad.MaxLength = 20
         Me.por_fondo_solidaridad.Name = "por_fondo_solidaridad"
         Me.por_fondo_solidaridad.Size = New System.Drawing.Size(77, 20)
         Me.por_fondo_solidaridad.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
@@ -216,7 +216,7 @@ Partial Class frmporcentajeRegistro
         'por_cesantias
         '
         Me.por_cesantias.Location = New System.Drawing.Point(128, 167)
-        Me.por_cesantias.MaxLength = 3
+        Me.por_cesantias.MaxLength = 20
         Me.por_cesantias.Name = "por_cesantias"
         Me.por_cesantias.Size = New System.Drawing.Size(77, 20)
         Me.por_cesantias.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
@@ -233,7 +233,7 @@ Partial Class frmporcentajeRegistro
         'por_primaservicios
         '
         Me.por_primaservicios.Location = New System.Drawing.Point(128, 205)
-        Me.por_primaservicios.MaxLength = 3
+        Me.por_primaservicios.MaxLength = 20
         Me.por_primaservicios.Name = "por_primaservicios"
         Me.por_primaservicios.Size = New System.Drawing.Size(77, 20)
         Me.por_primaservicios.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
@@ -250,7 +250,7 @@ Partial Class frmporcentajeRegistro
         'por_salud_empleador
         '
         Me.por_salud_empleador.Location = New System.Drawing.Point(318, 52)
-        Me.por_salud_empleador.MaxLength = 3
+        Me.por_salud_empleador.MaxLength = 20
         Me.por_salud_empleador.Name = "por_salud_empleador"
         Me.por_salud_empleador.Size = New System.Drawing.Size(77, 20)
         Me.por_salud_empleador.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
@@ -267,7 +267,7 @@ Partial Class frmporcentajeRegistro
         'por_pension_empleador
         '
         Me.por_pension_empleador.Location = New System.Drawing.Point(318, 90)
-        Me.por_pension_empleador.MaxLength = 3
+        Me.por_pension_empleador.MaxLength = 20
         Me.por_pension_empleador.Name = "por_pension_empleador"
         Me.por_pension_empleador.Size = New System.Drawing.Size(77, 20)
         Me.por_pension_empleador.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
@@ -284,7 +284,7 @@ Partial Class frmporcentajeRegistro
         'por_cesantias_intereces
         '
         Me.por_cesantias_intereces.Location = New System.Drawing.Point(319, 164)
-        Me.por_cesantias_intereces.MaxLength = 3
+        Me.por_cesantias_intereces.MaxLength = 20
         Me.por_cesantias_intereces.Name = "por_cesantias_intereces"
         Me.por_cesantias_intereces.Size = New System.Drawing.Size(77, 20)
         Me.por_cesantias_intereces.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info

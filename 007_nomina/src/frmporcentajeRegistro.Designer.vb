@@ -165,12 +165,12 @@ Partial Class frmporcentajeRegistro
         'por_salud_empleado
         '
         Me.por_salud_empleado.Location = New System.Drawing.Point(128, 49)
-        Me.por_salud_empleado.MaxLength = 3
+        Me.por_salud_empleado.MaxLength = 20
         Me.por_salud_empleado.Name = "por_salud_empleado"
         Me.por_salud_empleado.Size = New System.Drawing.Size(77, 20)
         Me.por_salud_empleado.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.por_salud_empleado.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.por_salud_empleado.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.eIntegerPositive
+        Me.por_salud_empleado.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.SySFloat
         Me.por_salud_empleado.SyS.FormatText = Nothing
         Me.por_salud_empleado.SyS.MaxValue = 1.7976931348623157E+308R
         Me.por_salud_empleado.SyS.MinValue = -1.7976931348623157E+308R
@@ -182,12 +182,12 @@ Partial Class frmporcentajeRegistro
         'por_pension_empleado
         '
         Me.por_pension_empleado.Location = New System.Drawing.Point(128, 86)
-        Me.por_pension_empleado.MaxLength = 3
+        Me.por_pension_empleado.MaxLength = 20
         Me.por_pension_empleado.Name = "por_pension_empleado"
         Me.por_pension_empleado.Size = New System.Drawing.Size(77, 20)
         Me.por_pension_empleado.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.por_pension_empleado.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.por_pension_empleado.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.eIntegerPositive
+        Me.por_pension_empleado.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.SySFloat
         Me.por_pension_empleado.SyS.FormatText = Nothing
         Me.por_pension_empleado.SyS.MaxValue = 1.7976931348623157E+308R
         Me.por_pension_empleado.SyS.MinValue = -1.7976931348623157E+308R
@@ -199,12 +199,12 @@ Partial Class frmporcentajeRegistro
         'por_fondo_solidaridad
         '
         Me.por_fondo_solidaridad.Location = New System.Drawing.Point(128, 124)
-        Me.por_fondo_solidaridad.MaxLength = 3
+        Me.por_fondo_solidaridad.MaxLength = 20
         Me.por_fondo_solidaridad.Name = "por_fondo_solidaridad"
         Me.por_fondo_solidaridad.Size = New System.Drawing.Size(77, 20)
         Me.por_fondo_solidaridad.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.por_fondo_solidaridad.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.por_fondo_solidaridad.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.eIntegerPositive
+        Me.por_fondo_solidaridad.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.SySFloat
         Me.por_fondo_solidaridad.SyS.FormatText = Nothing
         Me.por_fondo_solidaridad.SyS.MaxValue = 1.7976931348623157E+308R
         Me.por_fondo_solidaridad.SyS.MinValue = -1.7976931348623157E+308R
@@ -216,12 +216,12 @@ Partial Class frmporcentajeRegistro
         'por_cesantias
         '
         Me.por_cesantias.Location = New System.Drawing.Point(128, 167)
-        Me.por_cesantias.MaxLength = 3
+        Me.por_cesantias.MaxLength = 20
         Me.por_cesantias.Name = "por_cesantias"
         Me.por_cesantias.Size = New System.Drawing.Size(77, 20)
         Me.por_cesantias.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.por_cesantias.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.por_cesantias.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.eIntegerPositive
+        Me.por_cesantias.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.SySFloat
         Me.por_cesantias.SyS.FormatText = Nothing
         Me.por_cesantias.SyS.MaxValue = 1.7976931348623157E+308R
         Me.por_cesantias.SyS.MinValue = -1.7976931348623157E+308R
@@ -233,12 +233,12 @@ Partial Class frmporcentajeRegistro
         'por_primaservicios
         '
         Me.por_primaservicios.Location = New System.Drawing.Point(128, 205)
-        Me.por_primaservicios.MaxLength = 3
+        Me.por_primaservicios.MaxLength = 20
         Me.por_primaservicios.Name = "por_primaservicios"
         Me.por_primaservicios.Size = New System.Drawing.Size(77, 20)
         Me.por_primaservicios.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.por_primaservicios.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.por_primaservicios.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.eIntegerPositive
+        Me.por_primaservicios.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.SySFloat
         Me.por_primaservicios.SyS.FormatText = Nothing
         Me.por_primaservicios.SyS.MaxValue = 1.7976931348623157E+308R
         Me.por_primaservicios.SyS.MinValue = -1.7976931348623157E+308R
@@ -250,12 +250,12 @@ Partial Class frmporcentajeRegistro
         'por_salud_empleador
         '
         Me.por_salud_empleador.Location = New System.Drawing.Point(318, 52)
-        Me.por_salud_empleador.MaxLength = 3
+        Me.por_salud_empleador.MaxLength = 20
         Me.por_salud_empleador.Name = "por_salud_empleador"
         Me.por_salud_empleador.Size = New System.Drawing.Size(77, 20)
         Me.por_salud_empleador.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.por_salud_empleador.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.por_salud_empleador.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.eIntegerPositive
+        Me.por_salud_empleador.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.SySFloat
         Me.por_salud_empleador.SyS.FormatText = Nothing
         Me.por_salud_empleador.SyS.MaxValue = 1.7976931348623157E+308R
         Me.por_salud_empleador.SyS.MinValue = -1.7976931348623157E+308R
@@ -267,12 +267,12 @@ Partial Class frmporcentajeRegistro
         'por_pension_empleador
         '
         Me.por_pension_empleador.Location = New System.Drawing.Point(318, 90)
-        Me.por_pension_empleador.MaxLength = 3
+        Me.por_pension_empleador.MaxLength = 20
         Me.por_pension_empleador.Name = "por_pension_empleador"
         Me.por_pension_empleador.Size = New System.Drawing.Size(77, 20)
         Me.por_pension_empleador.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.por_pension_empleador.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.por_pension_empleador.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.eIntegerPositive
+        Me.por_pension_empleador.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.SySFloat
         Me.por_pension_empleador.SyS.FormatText = Nothing
         Me.por_pension_empleador.SyS.MaxValue = 1.7976931348623157E+308R
         Me.por_pension_empleador.SyS.MinValue = -1.7976931348623157E+308R
@@ -284,12 +284,12 @@ Partial Class frmporcentajeRegistro
         'por_cesantias_intereces
         '
         Me.por_cesantias_intereces.Location = New System.Drawing.Point(319, 164)
-        Me.por_cesantias_intereces.MaxLength = 3
+        Me.por_cesantias_intereces.MaxLength = 20
         Me.por_cesantias_intereces.Name = "por_cesantias_intereces"
         Me.por_cesantias_intereces.Size = New System.Drawing.Size(77, 20)
         Me.por_cesantias_intereces.SyS.BackColorGotFocus = System.Drawing.SystemColors.Info
         Me.por_cesantias_intereces.SyS.BackColorLostFocus = System.Drawing.SystemColors.Window
-        Me.por_cesantias_intereces.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.eIntegerPositive
+        Me.por_cesantias_intereces.SyS.DataType = SySObjects.SySTextBox.TextBoxDataType.SySFloat
         Me.por_cesantias_intereces.SyS.FormatText = Nothing
         Me.por_cesantias_intereces.SyS.MaxValue = 1.7976931348623157E+308R
         Me.por_cesantias_intereces.SyS.MinValue = -1.7976931348623157E+308R

@@ -248,8 +248,14 @@ Public Class CatalogosTests
                          d.por_pension_empleado.Text = "4" : d.por_pension_empleador.Text = "12"
                          d.por_fondo_solidaridad.Text = "1" : d.por_cesantias.Text = "8,33"
                          d.por_cesantias_intereces.Text = "12" : d.por_primaservicios.Text = "8,33"
+                         ' the severance rate typed key by key, with its decimals
+                         d.por_cesantias.Text = ""
+                         For Each k In "8,33"
+                             Ui.Invoke(d.por_cesantias, "WndProc", Message.Create(d.por_cesantias.Handle, &H102, New IntPtr(AscW(k)), IntPtr.Zero))
+                         Next
                      End Sub)
         Hay("nom_porcentaje_descuentos", "año_porcentaje", "2031", a)
+        Assert.Equal(8.33D, CDec(Valor("SELECT por_cesantias FROM nom_porcentaje_descuentos WHERE año_porcentaje = 2031")))
     End Sub
 
     ''' <summary>BRA-06: an employee of the section gets the year's salary, health, pension and severance funds, and accounts.</summary>

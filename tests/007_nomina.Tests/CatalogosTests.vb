@@ -49,11 +49,18 @@ Public Class CatalogosTests
                            Next
                            AlDialogo(ans, Sub(dlg)
                                               Ui.Ctl(Of TextBox)(dlg, "por_salud_empleador").Text = "9,5"
+                                              ' the severance rate typed key by key, with its decimals
+                                              Dim c = Ui.Ctl(Of TextBox)(dlg, "por_cesantias")
+                                              c.Text = ""
+                                              For Each k In "8,35"
+                                                  Ui.Invoke(c, "WndProc", Message.Create(c.Handle, &H102, New IntPtr(AscW(k)), IntPtr.Zero))
+                                              Next
                                               Clic(dlg, "btnAceptar")
                                           End Sub)
                            Barra("tsbModificar")
                        End Sub, DialogResult.Yes, 60)
         Assert.True(9.5D = CDec(Valor("SELECT por_salud_empleador FROM nom_porcentaje_descuentos WHERE ide_porcentaje = 701")), String.Join(" | ", a.Messages))
+        Assert.True(8.35D = CDec(Valor("SELECT por_cesantias FROM nom_porcentaje_descuentos WHERE ide_porcentaje = 701")), String.Join(" | ", a.Messages))
     End Sub
 
     ''' <summary>NOM-14: Modificar on the list of employer-contribution concepts renames the chosen one.</summary>
