@@ -502,10 +502,10 @@ ManejadorError:
                 End If
             End If
 
-            ' Names and IP strings are both resolved through DNS, and only the first address of
-            ' the entry is used, which may be IPv6. A failed lookup throws and ends in the error
+            ' A name is resolved through DNS and an IP string is taken as it is; only the first
+            ' address is used, which may be IPv6. A failed lookup throws and ends in the error
             ' text of the Catch block.
-            Dim objIp As System.Net.IPAddress = System.Net.Dns.GetHostEntry(strNombreServidor).AddressList(0)
+            Dim objIp As System.Net.IPAddress = System.Net.Dns.GetHostAddresses(strNombreServidor)(0)
             Dim sb As New System.Text.StringBuilder()
             Dim dtmHoraInicioProceso As Date = Date.Now
             Application.DoEvents()
@@ -611,9 +611,9 @@ ManejadorError:
         Try
             ConvertirIPv6_IPv4 = ""
             Dim strTemporal As String = ""
-            ' The address is resolved through DNS again, so an address without a DNS entry fails
-            ' here and yields "".
-            Dim objDirIPS As System.Net.IPAddress() = Net.Dns.GetHostEntry(ipAddr).AddressList
+            ' An address string gives that address itself, without a DNS query, so the line shows
+            ' the address that replied, also when it has no reverse record.
+            Dim objDirIPS As System.Net.IPAddress() = Net.Dns.GetHostAddresses(ipAddr)
             Dim cntIP As Integer
             Application.DoEvents()
 

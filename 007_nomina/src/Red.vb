@@ -506,8 +506,7 @@ LblError:
 
             ' Only the first resolved address is pinged. ConvertirIPv6_IPv4 changes the displayed
             ' text only. An empty address list throws, and the error text is returned.
-            Dim hostEntry As IPHostEntry = System.Net.Dns.GetHostEntry(xStr)
-            Dim ipHostNombreUsuario As IPAddress = hostEntry.AddressList(0)
+            Dim ipHostNombreUsuario As IPAddress = System.Net.Dns.GetHostAddresses(xStr)(0)
 
             Dim sb As New StringBuilder
 
@@ -606,18 +605,15 @@ LblError:
         Try
             Dim stIPV4 As String = ""
             Dim ipAddrs As IPAddress()
-            Dim host As IPHostEntry
 
             ConvertirIPv6_IPv4 = ""
 
-            ' For an address string this is a reverse lookup followed by the addresses of that
-            ' name. A hop with no reverse record throws, and the result is an empty string.
-            host = System.Net.Dns.GetHostEntry(ipAddr)
+            ' An address string gives that address itself, without a DNS query, so the line shows
+            ' the address that replied, also when it has no reverse record.
+            ipAddrs = System.Net.Dns.GetHostAddresses(ipAddr)
 
             'Mejorar la performance de la aplicación desapilando los mensajes de la pila de mensajes, acelera la respusta a las acciones, suavizando la pantalla
             Application.DoEvents()
-
-            ipAddrs = host.AddressList
 
             For i As Integer = 0 To ipAddrs.Length - 1
                 If ipAddrs(i).AddressFamily = AddressFamily.InterNetwork Then

@@ -88,7 +88,7 @@ Public Class InicioSesionTests
     ''' <summary>BRA-03: a double click on the login's logo opens the network diagnostics: ping and trace to this machine.</summary>
     <Fact>
     Public Sub DiagnosticoDeRed()
-        Dim ping As String = "", traza As String = ""
+        Dim ping As String = "", traza As String = "", traza2 As String = ""
         Ui.Run(Sub(ans)
                    Dim f = Abrir()
                    ans.OnForm = Function(d)
@@ -102,6 +102,10 @@ Public Class InicioSesionTests
                                                                  r.txtNombreIPRemotoTRAZA.Text = "127.0.0.1"
                                                                  r.btnTraza.PerformClick()
                                                                  traza = r.txtResumenTRAZA.Text
+                                                                 ' an address of this machine that has no name: its hop shows the address
+                                                                 r.txtNombreIPRemotoTRAZA.Text = "127.0.0.2"
+                                                                 r.btnTraza.PerformClick()
+                                                                 traza2 = r.txtResumenTRAZA.Text
                                                                  r.Close()
                                                              End Sub))
                                     Return True
@@ -110,6 +114,7 @@ Public Class InicioSesionTests
                End Sub, DialogResult.Yes)
         Assert.Contains("Ping realizado con éxito", ping)
         Assert.Contains("127.0.0.1", traza)
+        Assert.Contains("127.0.0.2", traza2)
     End Sub
 
     ''' <summary>A user whose full name is empty (NULL) logs in with every user global set.</summary>
