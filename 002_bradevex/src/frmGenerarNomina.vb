@@ -424,7 +424,10 @@ E_Err:
                 .Rows(dgv.RowCount - 1).Cells(strField).Value = f_dblCalcularTotal(dgv, 0, .Columns(strField).Index, .RowCount - 2, .Columns(strField).Index)
             Next
 
-            dtTable = f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & pg.ItemData(cboPeriodo) & "'", g_strConexion)
+            Dim daIncentivo As New SqlClient.SqlDataAdapter("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo = @ide_periodo", g_strConexion)
+            daIncentivo.SelectCommand.Parameters.AddWithValue("@ide_periodo", pg.ItemData(cboPeriodo))
+            dtTable = New DataTable
+            daIncentivo.Fill(dtTable)
 
             For i = 0 To dtTable.Rows.Count - 1
                 strField = "incentivo_" & dtTable.Rows.Item(i).Item("ide_incentivo")

@@ -818,7 +818,10 @@ ErrorHandler:
                 Dim strNombreColumna = "retroactivo_" & dt.Rows(I).Item("ide_retroactivo")
                 .Rows(dgv.RowCount - 1).Cells(strNombreColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strNombreColumna).Index, .RowCount - 2, .Columns(strNombreColumna).Index)
             Next
-            dt = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+            Dim daIncentivo As New SqlClient.SqlDataAdapter("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo = @ide_periodo", g_strConexion)
+            daIncentivo.SelectCommand.Parameters.AddWithValue("@ide_periodo", ItemData(cboPeriodo))
+            dt = New DataTable
+            daIncentivo.Fill(dt)
             For I As Integer = 0 To dt.Rows.Count - 1
                 Dim strNombreColumna = "incentivo_" & dt.Rows(I).Item("ide_incentivo")
                 .Rows(dgv.RowCount - 1).Cells(strNombreColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strNombreColumna).Index, .RowCount - 2, .Columns(strNombreColumna).Index)

@@ -1155,7 +1155,10 @@ ML:
                 .Rows(dgv.RowCount - 1).Cells(strColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumna).Index, .RowCount - 2, .Columns(strColumna).Index)
             Next
 
-            dtNovedad = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & cboPeriodo.ItemData & "'", g_strConexion)
+            Dim daIncentivo As New SqlClient.SqlDataAdapter("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo = @ide_periodo", g_strConexion)
+            daIncentivo.SelectCommand.Parameters.AddWithValue("@ide_periodo", cboPeriodo.ItemData)
+            dtNovedad = New DataTable
+            daIncentivo.Fill(dtNovedad)
             For intX = 0 To dtNovedad.Rows.Count - 1
                 strColumna = "incentivo_" & dtNovedad.Rows(intX)("ide_incentivo")
                 .Rows(dgv.RowCount - 1).Cells(strColumna).Value = f_dblCalcularTotal(dgv, 0, .Columns(strColumna).Index, .RowCount - 2, .Columns(strColumna).Index)

@@ -397,7 +397,10 @@ CtrlError:
             '------------------------------------------
             Dim dtIncentivo As DataTable
 
-            dtIncentivo = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+            Dim daIncentivo As New SqlClient.SqlDataAdapter("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo = @ide_periodo", g_strConexion)
+            daIncentivo.SelectCommand.Parameters.AddWithValue("@ide_periodo", ItemData(cboPeriodo))
+            dtIncentivo = New DataTable
+            daIncentivo.Fill(dtIncentivo)
             m_intRegistros = dtIncentivo.Rows.Count - 1
 
             For intContador = 0 To m_intRegistros

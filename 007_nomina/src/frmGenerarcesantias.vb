@@ -799,8 +799,10 @@ Public Class frmGenerarcesantias
                                         dtsCta_pre_prima.Rows(0).Item("cod_cuenta_presupuesto"), _
                                         intDetalleRegistroId, _
                                         dblValor_Intereses, strDescripcion)
-                        dtsEncabezadoCausacion = f_dsDataSet("SELECT SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM con_detalle_movimiento WHERE id_enc ='" & intEncabezadoCausacionId & "'", "c", cn, g_Tran)
-                        f_intSQL("UPDATE con_encabezado_movimiento SET deb_enc ='" & Str(dtsEncabezadoCausacion.Tables(0).Rows(0).Item("debito")) & "', cre_enc ='" & Str(dtsEncabezadoCausacion.Tables(0).Rows(0).Item("credito")) & "', vlr_doc ='" & Str(dtsEncabezadoCausacion.Tables(0).Rows(0).Item("debito")) & "' WHERE id_enc ='" & intEncabezadoCausacionId & "'", cn, g_Tran)
+                        Dim cmdTotales As New SqlClient.SqlCommand("UPDATE con_encabezado_movimiento SET deb_enc = (SELECT SUM(deb_det) FROM con_detalle_movimiento WHERE id_enc = @id_enc), " & _
+                            "cre_enc = (SELECT SUM(cre_det) FROM con_detalle_movimiento WHERE id_enc = @id_enc), vlr_doc = (SELECT SUM(deb_det) FROM con_detalle_movimiento WHERE id_enc = @id_enc) WHERE id_enc = @id_enc", cn, g_Tran)
+                        cmdTotales.Parameters.AddWithValue("@id_enc", intEncabezadoCausacionId)
+                        cmdTotales.ExecuteNonQuery()
                     End If
 
                 End If
@@ -1373,7 +1375,10 @@ NombreError:
             Next
 
             'Incentivos
-            dtsDatos = f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+            Dim daIncentivo As New SqlClient.SqlDataAdapter("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo = @ide_periodo", g_strConexion)
+            daIncentivo.SelectCommand.Parameters.AddWithValue("@ide_periodo", ItemData(cboPeriodo))
+            dtsDatos = New DataTable
+            daIncentivo.Fill(dtsDatos)
 
             For i = 0 To dtsDatos.Rows.Count - 1
                 strColumnName = "incentivo_" & dtsDatos.Rows(i).Item("ide_incentivo")

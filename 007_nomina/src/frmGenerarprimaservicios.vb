@@ -836,7 +836,10 @@ Errores:
                 .Rows.Item(dgv.RowCount - 1).Cells.Item(strNombreColumnaTmp).Value = f_dblCalcularTotal(dgv, 0, .Columns.Item(strNombreColumnaTmp).Index, .RowCount - 2, .Columns.Item(strNombreColumnaTmp).Index)
             Next i
 
-            dtTmp = f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(cboPeriodo) & "'", g_strConexion)
+            Dim daIncentivo As New SqlClient.SqlDataAdapter("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo = @ide_periodo", g_strConexion)
+            daIncentivo.SelectCommand.Parameters.AddWithValue("@ide_periodo", ItemData(cboPeriodo))
+            dtTmp = New DataTable
+            daIncentivo.Fill(dtTmp)
             For i = 0 To dtTmp.Rows.Count - 1
                 strNombreColumnaTmp = "incentivo_" & dtTmp.Rows(i).Item("ide_incentivo")
                 .Rows.Item(dgv.RowCount - 1).Cells.Item(strNombreColumnaTmp).Value = f_dblCalcularTotal(dgv, 0, .Columns.Item(strNombreColumnaTmp).Index, .RowCount - 2, .Columns.Item(strNombreColumnaTmp).Index)

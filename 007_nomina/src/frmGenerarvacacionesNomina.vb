@@ -887,7 +887,10 @@ Error_:
                 nom_columna = "retroactivo_" & dt.Rows(i).Item("ide_retroactivo")
                 dgv.Rows(.RowCount - 1).Cells(nom_columna).Value = f_dblCalcularTotal(dgv, 0, .Columns(nom_columna).Index, .RowCount - 2, .Columns(nom_columna).Index)
             Next
-            dt = SqlS.f_dtDataTable("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo ='" & ItemData(Me.cboPeriodo) & "'", g_strConexion)
+            Dim daIncentivo As New SqlClient.SqlDataAdapter("SELECT * FROM nom_novedad_incentivo WHERE ide_periodo = @ide_periodo", g_strConexion)
+            daIncentivo.SelectCommand.Parameters.AddWithValue("@ide_periodo", ItemData(Me.cboPeriodo))
+            dt = New DataTable
+            daIncentivo.Fill(dt)
             For i = 0 To dt.Rows.Count - 1
                 nom_columna = "incentivo_" & dt.Rows(i).Item("ide_incentivo")
                 dgv.Rows(.RowCount - 1).Cells(nom_columna).Value = f_dblCalcularTotal(dgv, 0, .Columns(nom_columna).Index, .RowCount - 2, .Columns(nom_columna).Index)
