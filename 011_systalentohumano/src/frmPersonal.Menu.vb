@@ -478,7 +478,7 @@ Salir:
     End Function
 
     Private Sub tsmImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmImprimir.Click, tsmTerceroNomina.Click
-        ImprimirTerceroNomina(True)
+        ImprimirTerceroNomina(False)
     End Sub
     Private Sub tsmTerceroNominaImagen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmTerceroNominaImagen.Click
         ImprimirTerceroNomina(True)

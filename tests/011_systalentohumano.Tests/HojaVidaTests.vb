@@ -113,7 +113,7 @@ Public Class HojaVidaTests
                    r.OnForm = Function(d)
                                   If TypeOf d Is frmReporteNet Then
                                       Dim rep = DirectCast(d, frmReporteNet).g_Reporte
-                                      If rep.FileName.EndsWith("terceronominaimagen.rpt") Then
+                                      If rep.FileName.EndsWith("\terceronomina.rpt") Then
                                           personas = rep.Rows.Count
                                           idioma = CStr(rep.Subreports("Idioma").Rows(0)("nom_idioma"))
                                       Else
