@@ -11,8 +11,8 @@ Public Class frmMunicipioRegistro
 
     ''' <summary>
     ''' New records are checked for a duplicate code and a duplicate name within the current
-    ''' department. Edits are checked for the same name under another code. Each check exits before
-    ''' BeginTransaction, so a rejected save leaves no transaction open.
+    ''' department. Edits are checked for the same name under another code of the department.
+    ''' Each check exits before BeginTransaction, so a rejected save leaves no transaction open.
     ''' </summary>
     Private Sub GuardarMunicipio()
         Dim blnIntegridadOK As Boolean = True
@@ -48,7 +48,7 @@ Public Class frmMunicipioRegistro
             Case True 'ACTUALIZAR REGISTRO
 
                 'Valida que el municipio no se encuentre registrado(nombre iguales)
-                If f_blnEncontrado("MUNICIPIO", "Nom_Mun='" & f_strTextoSQL(txtMunicipio.Text) & "' AND Cod_Mun <>'" & f_strTextoSQL(txtCodigo.Text) & "'", "Nom_Mun", g_strConexion) Then
+                If f_blnEncontrado("MUNICIPIO", "Nom_Mun='" & f_strTextoSQL(txtMunicipio.Text) & "' AND Cod_Mun <>'" & f_strTextoSQL(txtCodigo.Text) & "' AND Cod_Dep='" & f_strTextoSQL(g_strCodigoDepartamento) & "'", "Nom_Mun", g_strConexion) Then
                     MsgBox("El municipio se encuentra registrado con otro código.",
                            MsgBoxStyle.Information, My.Application.Info.ProductName)
                     txtMunicipio.Focus()

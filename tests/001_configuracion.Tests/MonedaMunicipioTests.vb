@@ -37,7 +37,7 @@ Public Class MonedaMunicipioTests
     Public Sub MunicipioNuevoYRenombradoSoloEnSuDepartamento()
         Dim Cod = Codigo(), D1 = Cod.Substring(0, 4), D2 = Cod.Substring(4, 4)
         Ejecutar("INSERT INTO departamento (cod_dep, ide_pais, nom_dep) VALUES (@p0, '57', @p1), (@p2, '57', @p3)", D1, "NORTE " & Cod, D2, "SUR " & Cod)
-        Ejecutar("INSERT INTO municipio (ide_mun, cod_mun, nom_mun, cod_dep) VALUES (@p0, '001', 'CAPITAL SUR', @p1)", D2 & "001", D2)
+        Ejecutar("INSERT INTO municipio (ide_mun, cod_mun, nom_mun, cod_dep) VALUES (@p0, '001', 'CAPITAL SUR', @p1), (@p2, '002', 'NUEVA CAPITAL', @p1)", D2 & "001", D2, D2 & "002")
         Ui.Run(Sub(a)
                    Dim f = Abrir(Iniciar(), "tsmMunicipio", "frmMunicipio")
                    Seleccionar(Grilla(f, "dgvDepartamento"), "cod_dep", D1)
