@@ -37,4 +37,53 @@ Public Class InicioSesionTests
         Assert.Null(Mdi)
         Assert.Contains("La contraseña de ADMIN es incorrecta.", a.Messages)
     End Sub
+
+    ''' <summary>A company of the catalogue on a host that answers the ping but runs no database server: the connection times
+    ''' out, the login warns, and is back once the user, who reads the warning for two seconds, clicks OK.</summary>
+    <Fact>
+    Public Sub EmpresaSinServidorAvisaYVuelveAlLogin()
+        Dim Ide = Codigo(), Base = "sys_sin_servidor" & Ide, Fb As String = Nothing, Visible = False
+        Try
+            Dim a = Ui.Run(Sub(r)
+                               Dim Abrir = Function()
+                                               Dim l = Ui.Show(Forma("frmInicioSesion2"))
+                                               For i = 1 To 300                          ' connected to the first company
+                                                   If Ui.Ctl(Of ComboBox)(l, "cboAño").Items.Count > 0 AndAlso Not DirectCast(Ui.Member(l, "tmr"), Timer).Enabled Then Exit For
+                                                   Ui.Pump(100)
+                                               Next
+                                               Return l
+                                           End Function
+                               Abrir().Close()
+                               Fb = CStr(Ui.GetGlobal(Programa, "g_strFb"))
+                               Using c As New FirebirdSql.Data.FirebirdClient.FbConnection(Fb),
+                                     cmd As New FirebirdSql.Data.FirebirdClient.FbCommand("INSERT INTO servidor_db (ide_servidor, servidor, base_datos, descripcion) VALUES (@p0, '127.0.0.2', @p1, @p1)", c)
+                                   c.Open() : cmd.Parameters.AddWithValue("@p0", CInt(Ide)) : cmd.Parameters.AddWithValue("@p1", Base) : cmd.ExecuteNonQuery()
+                               End Using
+                               Dim f = Abrir()
+                               Dim Lector = DirectCast(Ui.Member(r, "m_Timer"), Timer), Desde = Date.MaxValue
+                               Dim Lee As New Timer With {.Interval = 100}               ' the user reads the warning two seconds before OK
+                               AddHandler Lee.Tick, Sub()
+                                                        If Not Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Modal AndAlso x.Visible) Then Return
+                                                        If Desde = Date.MaxValue Then Desde = Now
+                                                        If Now > Desde.AddSeconds(2) Then Lee.Stop() : Lector.Start()
+                                                    End Sub
+                               Lector.Stop() : Lee.Start()
+                               Dim Empresas = Ui.Ctl(Of ComboBox)(f, "cboBaseDatos")
+                               Empresas.SelectedIndex = Empresas.FindStringExact(Base)
+                               For i = 1 To 900                                          ' until the connection times out and the warning is read
+                                   If r.Messages.Count > 0 Then Exit For
+                                   Ui.Pump(100)
+                               Next
+                               Ui.Pump(2500)
+                               Visible = f.Visible
+                           End Sub, DialogResult.OK)
+            Assert.Contains(a.Messages, Function(m) m.StartsWith("Se ha encontrado una excepción"))
+            Assert.True(Visible, "login left hidden")
+        Finally
+            Using c As New FirebirdSql.Data.FirebirdClient.FbConnection(Fb),
+                  cmd As New FirebirdSql.Data.FirebirdClient.FbCommand("DELETE FROM servidor_db WHERE base_datos = @p0", c)
+                c.Open() : cmd.Parameters.AddWithValue("@p0", Base) : cmd.ExecuteNonQuery()
+            End Using
+        End Try
+    End Sub
 End Class
