@@ -248,21 +248,23 @@ intError:f_blnError("") 'No existe o no tiene permisos para abrir la base de dat
             cboBaseDatos.Focus()
             m_blnTerminaHilo = True
         Catch ex As Exception
-            m_blnErrorConexion = True
-            Me.Hide()
-            m_blnTerminaHilo = True
-            m_blnNoConexion = True
-            m_tltMensajeProgreso.Active = False
-            MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbNewLine &
-                            "Origen: " & ex.Source & " " & vbNewLine & vbNewLine &
-                            "Descripción: " & vbNewLine & vbNewLine & ex.Message, g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            ActDesFormulario(True)
-            Me.Visible = True
-            Me.Focus()
-            Activate()
-            cboBaseDatos.Focus()
-            m_blnErrorConexion = False
-            Control.CheckForIllegalCrossThreadCalls = True
+            Me.Invoke(Sub()
+                          m_blnErrorConexion = True
+                          Me.Hide()
+                          m_blnTerminaHilo = True
+                          m_blnNoConexion = True
+                          m_tltMensajeProgreso.Active = False
+                          MessageBox.Show("Se ha encontrado una excepción que ha interrumpido el proceso actual " & vbNewLine &
+                                          "Origen: " & ex.Source & " " & vbNewLine & vbNewLine &
+                                          "Descripción: " & vbNewLine & vbNewLine & ex.Message, g_strApp, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                          ActDesFormulario(True)
+                          Me.Visible = True
+                          Me.Focus()
+                          Activate()
+                          cboBaseDatos.Focus()
+                          m_blnErrorConexion = False
+                          Control.CheckForIllegalCrossThreadCalls = True
+                      End Sub)
         End Try
     End Sub
 
