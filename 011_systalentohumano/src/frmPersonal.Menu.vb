@@ -113,6 +113,11 @@ Partial Public Class frmPersonal '2202
                 tsmTerceroNomina.Text = "Hoja de vida"
                 tsbImprimir.DropDownItems.Add(tsmTerceroNomina)
 
+                tsmTerceroNominaImagen = New ToolStripMenuItem
+                tsmTerceroNominaImagen.Name = "tsmTerceroNominaImagen"
+                tsmTerceroNominaImagen.Text = "Hoja de vida con foto"
+                tsbImprimir.DropDownItems.Add(tsmTerceroNominaImagen)
+
                 tsbSep = New ToolStripSeparator
                 tsbSep.Name = "tsbSep1"
                 tsbImprimir.DropDownItems.Add(tsbSep)

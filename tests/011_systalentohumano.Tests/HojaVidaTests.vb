@@ -99,7 +99,7 @@ Public Class HojaVidaTests
                                 "(SELECT COUNT(*) FROM thu_idioma_tercero WHERE cod_ter=@p0)", "H" & n))
     End Sub
 
-    ''' <summary>TH-06 the six list reports of the search, then TH-05 the CV with its language subreport; a CV-only
+    ''' <summary>TH-06 the six list reports of the search, then TH-05 the CV with its language subreport, and with its photo; a CV-only
     ''' delete in between must leave the list report on the search (not on the DELETE statements).</summary>
     <Fact>
     Public Sub Imprimir_ListaYHojaDeVidaConSubreportes()
@@ -107,7 +107,7 @@ Public Class HojaVidaTests
         Dim n = Unico()
         PersonaConHojaVida(n)
         Ejecutar("INSERT INTO thu_idioma_tercero(ide_idioma_tercero, ide_idioma, cod_ter, habla) VALUES(@p0, 2, @p1, 'B')", n, "H" & n)
-        Dim listas As New List(Of String), idioma = "", personas = -1
+        Dim listas As New List(Of String), idioma = "", personas = -1, conFoto = -1
         Ui.Run(Sub(r)
                    Dim l = Buscar(n)
                    r.OnForm = Function(d)
@@ -116,6 +116,8 @@ Public Class HojaVidaTests
                                       If rep.FileName.EndsWith("\terceronomina.rpt") Then
                                           personas = rep.Rows.Count
                                           idioma = CStr(rep.Subreports("Idioma").Rows(0)("nom_idioma"))
+                                      ElseIf rep.FileName.EndsWith("\terceronominaimagen.rpt") Then
+                                          conFoto = rep.Rows.Count
                                       Else
                                           listas.Add(rep.DataDefinition.FormulaFields("encabezado").Text & " " & rep.Rows.Count)
                                       End If
@@ -131,12 +133,14 @@ Public Class HojaVidaTests
                               End Function
                    Dim imprimir = DirectCast(Frm.mdiMenu.tsBarra.Items.Find("tsbImprimir", False).Last(), ToolStripSplitButton).DropDownItems
                    imprimir("tsmTerceroNomina").PerformClick()
+                   imprimir("tsmTerceroNominaImagen").PerformClick()
                    l.tsmEliminar.PerformClick()                                     ' CV only
                    For Each lista In {"", "FechaNacimiento", "TiempoLaboral", "Nacionalidad", "PaisNacimiento", "GrupoSanguineo"}
                        imprimir("tsmListaTerceroNomina" & lista & " ").PerformClick()
                    Next
                End Sub, DialogResult.Yes)
         Assert.Equal(1, personas)
+        Assert.Equal(1, conFoto)
         Assert.Equal("INGLES", idioma)
         Assert.Equal({"'LISTADO DE HOJAS DE VIDA' 1", "'LISTADO HOJAS DE VIDA POR FECHA NACIMIENTO' 1", "'LISTADO HOJAS DE VIDA TIEMPO LABORAL' 1",
                       "'LISTADO HOJAS DE VIDA NACIONALIDAD' 1", "'LISTADO HOJAS DE VIDA PAÍS NACIMIENTO' 1", "'LISTADO HOJAS DE VIDA GRUPO SANGUÍNEO' 1"}, listas)
