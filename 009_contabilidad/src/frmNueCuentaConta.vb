@@ -14,7 +14,8 @@ Public Class frmNueCuentaConta
     ''' <summary>
     ''' lngNivel, strCodigoDepende and strNombreCuenta are written by whichever txtNom_n Leave
     ''' handler last ran with text. They describe the last name box the user left, not necessarily
-    ''' the deepest code typed.
+    ''' the deepest code typed. A code box below the class that opens its name box for a new code
+    ''' clears strNombreCuenta, so that code must be named before Aceptar saves.
     ''' </summary>
     Private lngNivel As Integer
     Private strCodigoDepende As String
@@ -178,7 +179,8 @@ Public Class frmNueCuentaConta
 
     ''' <summary>
     ''' Each name box sets level n+1 and a parent made of the code boxes before its level, matching
-    ''' CodigoDependeNivel. If the box is empty, the previous name, level and parent stay in place.
+    ''' CodigoDependeNivel. If the box is empty, the previous name, level and parent stay in place,
+    ''' unless a new code below the class has cleared the name.
     ''' txtNom_1 to txtNom_7 follow the same pattern.
     ''' </summary>
     Private Sub txtNom_0_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNom_0.Leave
@@ -374,6 +376,7 @@ L0:     Dim strError As String = ""
                 Else
                     txtNom_1.Enabled = True
                     txtNom_1.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If (.Rows(0)("Rec_Mov") = "S") Then
@@ -425,6 +428,7 @@ L0:     Dim strError As String = ""
                 Else
                     txtNom_2.Enabled = True
                     txtNom_2.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If (.Rows(0)("Rec_Mov") = "S") Then
@@ -473,6 +477,7 @@ L0:     Dim strError As String = ""
                 Else
                     txtNom_3.Enabled = True
                     txtNom_3.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If (.Rows(0)("Rec_Mov") = "S") Then
@@ -522,6 +527,7 @@ L0:     Dim strError As String = ""
                 Else
                     txtNom_4.Enabled = True
                     txtNom_4.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If (.Rows(0)("Rec_Mov") = "S") Then
@@ -571,6 +577,7 @@ L0:     Dim strError As String = ""
                 Else
                     txtNom_5.Enabled = True
                     txtNom_5.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If (.Rows(0)("Rec_Mov") = "S") Then
@@ -619,6 +626,7 @@ L0:     Dim strError As String = ""
                 Else
                     txtNom_6.Enabled = True
                     txtNom_6.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If (.Rows(0)("Rec_Mov") = "S") Then
@@ -667,6 +675,7 @@ L0:     Dim strError As String = ""
                 Else
                     txtNom_7.Enabled = True
                     txtNom_7.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If (.Rows(0)("Rec_Mov") = "S") Then

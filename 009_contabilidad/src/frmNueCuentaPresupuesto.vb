@@ -77,7 +77,8 @@ Public Class frmNueCuentaPresupuesto
 
         ' strNombreCuenta is set only by the name boxes' Leave handlers. It holds the last
         ' non-empty name the user left, together with the parent code and level recorded at the
-        ' same moment. Those three values are what the insert below saves.
+        ' same moment. Those three values are what the insert below saves. A code box that opens
+        ' a deeper name box for a new code clears it, so that code must be named.
         If strNombreCuenta = "" Then
             MsgBox("Debe ingrese el nombre de la cuenta contable.", MsgBoxStyle.Information, g_strApp)
             Exit Sub
@@ -146,7 +147,7 @@ Public Class frmNueCuentaPresupuesto
     ''' <summary>
     ''' Each name box's Leave records the name, the parent code and the level of the row that box
     ''' names. Whichever non-empty box was left last decides what Aceptar saves. Leaving an empty
-    ''' box keeps the earlier values in place.
+    ''' box keeps the earlier values in place, unless a new code below Clase has cleared the name.
     ''' </summary>
     Private Sub txtNom_0_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNom_0.Leave
         If txtNom_0.Text = "" Then
@@ -334,6 +335,7 @@ PError:
                 Else
                     txtNom_1.Enabled = True
                     txtNom_1.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If dtCodigo.Rows(0).Item("Rec_Mov") = "S" Then
@@ -388,6 +390,7 @@ PError:
                 Else
                     txtNom_2.Enabled = True
                     txtNom_2.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If dtCodigo.Rows(0).Item("Rec_Mov") = "S" Then
@@ -440,6 +443,7 @@ PError:
                 Else
                     txtNom_3.Enabled = True
                     txtNom_3.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If dtCodigo.Rows(0).Item("Rec_Mov") = "S" Then
@@ -492,6 +496,7 @@ PError:
                 Else
                     txtNom_4.Enabled = True
                     txtNom_4.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If dtCodigo.Rows(0).Item("Rec_Mov") = "S" Then
@@ -544,6 +549,7 @@ PError:
                 Else
                     txtNom_5.Enabled = True
                     txtNom_5.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If dtCodigo.Rows(0).Item("Rec_Mov") = "S" Then
@@ -596,6 +602,7 @@ PError:
                 Else
                     txtNom_6.Enabled = True
                     txtNom_6.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If dtCodigo.Rows(0).Item("Rec_Mov") = "S" Then
@@ -648,6 +655,7 @@ PError:
                 Else
                     txtNom_7.Enabled = True
                     txtNom_7.Focus()
+                    strNombreCuenta = ""
                 End If
             Else
                 If dtCodigo.Rows(0).Item("Rec_Mov") = "S" Then

@@ -37,6 +37,28 @@ Public Class MenuPresupuestoTests
         Assert.Equal(CInt(Valor("SELECT COUNT(*) FROM presupuesto WHERE anno_pre = @p0", Anno)), CInt(Valor("SELECT COUNT(*) FROM presupuesto WHERE anno_pre = @p0", nuevo)))
     End Sub
 
+    ''' <summary>A new group named, then a new account below it whose name box is left empty: nothing is saved under the group's name.</summary>
+    <Fact>
+    Public Sub CuentaNuevaSinNombreNoTomaElNombreDelGrupo()
+        Sql("DELETE FROM presupuesto WHERE anno_pre = @p0 AND cod_cue LIKE @p1", Anno, "8%")
+        Sql("INSERT INTO presupuesto (anno_pre, cod_cue, cod_depende, nom_cue, rec_mov, tip_presupuesto, cla_presupuesto, nat_cue, tip_cuenta, niv_cuenta) " &
+            "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p5, @p6, @p7, @p8)", Anno, "8", "-", "CLASE DE PRUEBA", "N", "Gastos", "D", "M", 1)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           ans.OnForm = MenuConfiguracionTests.Dialogo(Of frmNueCuentaPresupuesto)(Sub(f)
+                                                                                                     For Each s In {({"txtCla", "8"}), ({"txtGru", "7"}), ({"txtNom_1", "GRUPO NUEVO"}), ({"txtCue", "05"}), ({"txtNom_2", ""})}
+                                                                                                         Ui.Ctl(Of Control)(f, s(0)).Text = s(1)
+                                                                                                         Ui.Invoke(f, s(0) & "_Leave", f, EventArgs.Empty)
+                                                                                                     Next
+                                                                                                     Ui.Ctl(Of Button)(f, "btnAceptar").PerformClick()
+                                                                                                 End Sub)
+                           ' tsmNuevo_Click of the budget
+                           Global.contabilidad.My.MyProject.Forms.frmNueCuentaPresupuesto.ShowDialog()
+                       End Sub, DialogResult.Yes)
+        Assert.Contains("Debe ingrese el nombre de la cuenta contable.", a.Messages)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM presupuesto WHERE anno_pre = @p0 AND cod_cue = @p1", Anno, "8705")))
+    End Sub
+
     <Fact>
     Public Sub SaldosInicialesDePresupuestoSeRegistranUnaVezPorAño()
         Dim desc = "SALDO PRESUPUESTO " & Now.Ticks
