@@ -364,7 +364,7 @@ Public Class frmSeleccionarAno
                     "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) ='" & g_bytMes & "' AND cod_tmc <> 'CCA' and tradicional = 'S' GROUP BY cod_cue ORDER BY cod_cue"
                 Else
                     strSQL = "SELECT cod_cue_niif, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _
-                    "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) ='" & g_bytMes & "' AND NIIF = 'S' AND cod_tmc <> 'ICC' GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
+                    "WHERE YEAR(fec_enc) ='" & g_intAñoActual & "' AND MONTH(fec_enc) ='" & g_bytMes & "' AND NIIF = 'S' AND cod_tmc <> 'CCA' GROUP BY cod_cue_niif ORDER BY cod_cue_niif"
                 End If
             ElseIf g_strTipoServidor = "FIREBIRDSQL" Then
                 strSQL = "SELECT cod_cue, SUM(deb_det) AS debito, SUM(cre_det) AS credito FROM view_con_encabezado_detalle " & _

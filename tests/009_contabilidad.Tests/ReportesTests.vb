@@ -234,6 +234,48 @@ Public Class ReportesTests
         Assert.Equal({400.0, 400.0, 400.0}, {cre("88" & n & "0505"), cre("88" & n & "05"), cre("88" & n)})
     End Sub
 
+    ''' <summary>In the NIIF chart the month's movement leaves out the closing voucher (CCA), as the earlier months do.</summary>
+    <Fact>
+    Public Sub BalanceGeneralResumenNiifDejaFueraElCierreDelMes()
+        Dim n = CStr(Now.Ticks Mod 90000 + 10000)
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           PlanContable()
+                           Sql("INSERT INTO contabilidad (anno_con, cod_cue, cod_depende, cod_cue_niif, cod_depende_niif, nom_cue, nom_cue_niif, rec_mov, niv_cuenta, nat_cue, aux_ter, pid_ter, tradicional, niif, cod_ter) " &
+                               "VALUES (@p0, @p1, @p2, @p3, @p2, @p4, @p4, @p5, @p6, @p7, @p8, @p8, @p5, @p5, @p9)", Anno, "87" & n, "-", "88" & n, "CIERRE NIIF", "S", 2, "C", "N", "")
+                           For Each v In {({"CON", "400"}), ({"CCA", "150"})}
+                               Dim id = CInt(Valor("SELECT COALESCE(MAX(id_enc), 0) + 1 FROM con_encabezado_movimiento"))
+                               Dim det = CInt(Valor("SELECT COALESCE(MAX(ide_det), 0) FROM con_detalle_movimiento"))
+                               Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p2, @p1, @p3, @p4, @p4, @p4)", id, New Date(2026, 3, 12), v(0), "CIERRE NIIF", CInt(v(1)))
+                               Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p4, @p5, @p6, @p7)", det + 1, id, 1, "910505", "CIERRE NIIF", CInt(v(1)), 0, "S")
+                               Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p8, @p4, @p4, @p5, @p6, @p7)", det + 2, id, 2, "87" & n, "CIERRE NIIF", 0, CInt(v(1)), "S", "88" & n)
+                           Next
+                           ans.OnForm = Function(f)
+                                            If TypeOf f Is frmReporteNet Then f.BeginInvoke(Sub() f.Close()) : Return True
+                                            f.BeginInvoke(Sub()
+                                                              Dim s = DirectCast(f, frmSeleccionarAno)
+                                                              s.txtAno.Text = CStr(Anno) : s.rbtsi.Checked = True
+                                                              pg.f_intEncontrarCombo(s.cboMes, MonthName(3, False))
+                                                              Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
+                                                              If f.Visible Then f.Close()
+                                                          End Sub)
+                                            Return True
+                                        End Function
+                           ' tsmBalanceGeneralResumen_Click, with the NIIF chart chosen
+                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
+                               .blnplancontable = False : .blnpresupuesto = False : .blnBalanceGeneralRes = True
+                           End With
+                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.blnImpBalanceGralRes = True
+                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
+                           Global.contabilidad.My.MyProject.Forms.mdiContabilidad.blnBalanceGeneralRes = False
+                           ' the closing voucher would close March for the other tests
+                           Sql("DELETE FROM con_detalle_movimiento WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento WHERE des_enc = @p0 AND cod_tmc = @p1)", "CIERRE NIIF", "CCA")
+                           Sql("DELETE FROM con_encabezado_movimiento WHERE des_enc = @p0 AND cod_tmc = @p1", "CIERRE NIIF", "CCA")
+                       End Sub)
+        Assert.Empty(a.Messages)
+        Assert.Equal(400.0, CDbl(Valor("SELECT SUM(cre_2) FROM contabilidad_aux WHERE cod_cue_niif = @p0 AND cod_ter = @p1", "88" & n, "")))
+    End Sub
+
     <Fact>
     Public Sub AuxiliarDeTercerosTotalizaPorMesCuentaYTercero()
         Dim n = Now.Ticks Mod 100000000
