@@ -381,6 +381,7 @@ Salir:
     End Sub
 
     Private Sub ImprimirTerceroNomina(Optional ByVal blnIcluyeImagen As Boolean = False)
+        Dim strSQL_Tercero As String ' the résumé's own statement; m_strSQL keeps the last search for the list reports
         Dim strSQL_EduacionSuperior As String
         Dim strSQL_Idioma As String
         Dim strSQL_ExperienciaLaboral As String
@@ -404,14 +405,12 @@ Salir:
                 .DataDefinition.FormulaFields("informacion").Text = "'" & UCase(g_strInformacion) & "'"
                 .DataDefinition.FormulaFields("encabezado").Text = "'" & UCase("Hoja de Vida") & "'"
                 With dgvPersonal
-                    ' m_strSQL is a form-level field, so the statement stored here is still in it
-                    ' after this method returns.
-                    m_strSQL = "SELECT * FROM view_tercero_nomina WHERE cod_ter='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
+                    strSQL_Tercero = "SELECT * FROM view_tercero_nomina WHERE cod_ter='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
                     strSQL_EduacionSuperior = "SELECT * FROM thu_educacion_superior_tercero WHERE cod_ter='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
                     strSQL_Idioma = "SELECT * FROM view_tercero_idioma WHERE cod_ter='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
                     strSQL_ExperienciaLaboral = "SELECT * FROM view_tercero_experiencia_laboral WHERE cod_ter='" & Replace(.Rows(.CurrentRow.Index).Cells("cod_ter").Value & "", "'", "''") & "'"
                 End With
-                .SetDataSource(SqlS.f_dtDataTable(m_strSQL, Variables.g_strConexion))
+                .SetDataSource(SqlS.f_dtDataTable(strSQL_Tercero, Variables.g_strConexion))
                 ' These subreport names must match the subreports defined in the .rpt files.
                 .Subreports("EducacionSuperior").SetDataSource(SqlS.f_dtDataTable(strSQL_EduacionSuperior, Variables.g_strConexion))
                 .Subreports("Idioma").SetDataSource(SqlS.f_dtDataTable(strSQL_Idioma, Variables.g_strConexion))

@@ -147,6 +147,32 @@ Public Class HojaVidaTests
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM tercero WHERE cod_ter=@p0", "H" & n))
     End Sub
 
+    ''' <summary>TH-05 then TH-06: after the CV of one person of a two-person search is printed, the list report lists the search.</summary>
+    <Fact>
+    Public Sub ImprimirHojaDeVidaYLuegoLaLista_ListaLaBusqueda()
+        Sesion.Iniciar()
+        Dim n = Unico(), lista = -1
+        PersonaConHojaVida(n)
+        Ejecutar("INSERT INTO tercero(cod_ter, nit_ter, num_identificacion, ide_tipo_identificacion, nom_ter, cod_tipo, est_tercero, dig_verificacion) " &
+                 "VALUES(@p0, @p1, @p1, 13, @p2, 'T', '1', '')", "H" & n & "B", "8" & n & "0", "HV" & n & " ANA B")
+        Ui.Run(Sub(r)
+                   Ui.Item(Ui.Show(Of mdiMenu)(Frm.mdiMenu), "tsmPersonal").PerformClick()
+                   Dim l = Frm.frmPersonal
+                   l.rbtPersonal.Checked = True : l.txtNombre.Text = "HV" & n & " ANA" : l.cboEstado.SelectedIndex = 0
+                   l.btnBuscar_Click(l.btnBuscar, EventArgs.Empty)
+                   Assert.Equal(2, l.dgvPersonal.RowCount)
+                   r.OnForm = Function(d)
+                                  Dim rep = TryCast(d, frmReporteNet)?.g_Reporte
+                                  If rep IsNot Nothing AndAlso rep.FileName.EndsWith("\terceronominalista.rpt") Then lista = rep.Rows.Count
+                                  Return False
+                              End Function
+                   Dim imprimir = DirectCast(Frm.mdiMenu.tsBarra.Items.Find("tsbImprimir", False).Last(), ToolStripSplitButton).DropDownItems
+                   imprimir("tsmTerceroNomina").PerformClick()
+                   imprimir("tsmListaTerceroNomina ").PerformClick()
+               End Sub, DialogResult.Yes)
+        Assert.Equal(2, lista)
+    End Sub
+
     ''' <summary>TH-03 Nuevo: a new person's CV with a photo chosen from a file, a study, a language, a specialty, a
     ''' profession, other knowledge, a past job and a reference, then a second person's in the same dialog without the
     ''' first's knowledge, specialty and profession; both in the seeded department and town.</summary>
