@@ -69,6 +69,8 @@ Partial Public Class frmdian
         ' note, so a failed send leaves the counter unchanged.
         consecutivonom = f_strMaximoMas1("alm_configuracion", "num_nominanota", cn, g_Tran)
 
+        ' The cancelled document's issue date is the FechaGen of its own XML, downloaded as its CUNE was when it was sent.
+        Dim fechapred As String = XDocument.Parse(Await client.GetStringAsync(g_strurlapi & "/api/download/" & g_strnit & "/NIS-NI" & consecutivonomina & ".xml")).Descendants().First(Function(el) el.Name.LocalName = "InformacionGeneral").Attribute("FechaGen").Value
 
         Dim urlApi As String
         ' The SETP prefix sends to the test-set endpoint, with the test-set id appended to the
@@ -100,7 +102,7 @@ Partial Public Class frmdian
   ""predecessor"": {{
     ""predecessor_number"": {JsonConvert.ToString(consecutivonomina)},
     ""predecessor_cune"": {JsonConvert.ToString(cunen)},
-  ""predecessor_issue_date"": ""{Format(Now(), "yyyy-MM-dd")}""
+  ""predecessor_issue_date"": {JsonConvert.ToString(fechapred)}
   }},
   ""period"": {{
     ""admision_date"": ""{formattedStartDate}"",

@@ -268,11 +268,24 @@ Public Class DianTests
         Next
     End Sub
 
+    ''' <summary>Payroll document NI n as the DIAN took it on day fecha (yyyy-MM-dd), sent straight to the stand-in: its CUNE.</summary>
+    Private Shared Function Enviada(n As Integer, fecha As String) As String
+        Using c As New HttpClient()
+            c.DefaultRequestHeaders.Add("Authorization", "Bearer token-de-pruebas-010")
+            Dim r = c.PostAsync("http://127.0.0.1:8585/api/ubl2.1/payroll", New StringContent("{""type_document_id"": 9, ""prefix"": ""NI"", ""consecutive"": """ & n & """," &
+                " ""period"": {""issue_date"": """ & fecha & """, ""settlement_start_date"": """ & Anno & "-11-01"", ""settlement_end_date"": """ & Anno & "-11-30""}," &
+                " ""worker"": {""identification_number"": ""9" & n & """}, ""accrued"": {""accrued_total"": ""1462000.00""}, ""deductions"": {""deductions_total"": ""104000.00""}}",
+                Text.Encoding.UTF8, "application/json")).Result
+            Return CStr(Newtonsoft.Json.Linq.JObject.Parse(r.Content.ReadAsStringAsync().Result)("cune"))
+        End Using
+    End Function
+
     <Fact>
     Public Sub NotaDeEliminacion_AnulaLaNominaEnviada()
         Empresa()
-        Dim n = Unico(), cune = String.Concat(Enumerable.Repeat(n.ToString("x8"), 12))
-        Nomina(n, "7", cune)
+        ' the payroll went to the DIAN on an earlier day: the note names that day as the cancelled document's
+        Dim n = Unico(), dia = Today.AddDays(-3).ToString("yyyy-MM-dd"), cune = Enviada(n, dia)
+        Nomina(n, CStr(n), cune)
         Dim nota = CInt(Valor("SELECT IFNULL(MAX(CAST(num_nominanota AS DECIMAL)), 0) + 1 FROM alm_configuracion"))
         Ui.Run(Sub(a)
                    Menu("tsmDian")
@@ -284,14 +297,14 @@ Public Class DianTests
                End Sub, DialogResult.Yes)
         Assert.Equal("/", Valor("SELECT CONCAT(cod_centro_utilidad, '/', nom_centro_utilidad) FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n))
         Assert.Equal(CStr(nota), Valor("SELECT num_nominanota FROM alm_configuracion"))
-        Assert.Contains("NumeroPred=""7"" CUNEPred=""" & cune & """", Servidor("/api/download/" & g_strnit & "/NAS-NA" & nota & ".xml"))
+        Assert.Contains("NumeroPred=""" & n & """ CUNEPred=""" & cune & """ FechaGenPred=""" & dia & """", Servidor("/api/download/" & g_strnit & "/NAS-NA" & nota & ".xml"))
     End Sub
 
     <Fact>
     Public Sub NotaDeEliminacion_SeEnviaConComillasEnLaDireccionDeLaEmpresa()
         Empresa()
         Dim n = Unico(), direccion = g_strdireccion
-        Nomina(n, "7", String.Concat(Enumerable.Repeat(n.ToString("x8"), 12)))
+        Nomina(n, CStr(n), Enviada(n, Today.ToString("yyyy-MM-dd")))
         Dim nota = CInt(Valor("SELECT IFNULL(MAX(CAST(num_nominanota AS DECIMAL)), 0) + 1 FROM alm_configuracion"))
         Try
             Ui.Run(Sub(a)
