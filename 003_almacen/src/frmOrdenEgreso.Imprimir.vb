@@ -204,6 +204,9 @@ L0:
         'Consulta BD de contabilidad
         Dim lngI, intConsulta As Byte
         intConsulta = 0
+        For Each dgvrFila As DataGridViewRow In dgvContabilidad.Rows
+            If dgvrFila.Cells("con_codigo_presupuesto").Value <> "" And Mid(dgvrFila.Cells("con_codigo_presupuesto").Value, 1, 1) = "2" Then strCuentasAfectan = dgvrFila.Cells("con_codigo_presupuesto").Value : Exit For
+        Next
         If strCuentasAfectan <> "" Then
             For lngI = 1 To 4
                 If intConsulta <= Len(strCuentasAfectan) Then

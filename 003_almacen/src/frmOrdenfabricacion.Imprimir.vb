@@ -162,6 +162,9 @@ Error_:
         SqlS.f_intSQL("DELETE FROM CON_IMPRIMIR_MOVIMIENTO;", cn, g_Transaccion)
         SqlS.f_intSQL("UPDATE CON_IMPRIMIR_MOVIMIENTO_CUENTAS SET Cod_Cuenta1 ='', Cod_Equivalente1 ='', Nom_Cuenta1 ='', Cod_Cuenta2 ='', Cod_Equivalente2 ='', Nom_Cuenta2 ='', Cod_Cuenta3 ='', Cod_Equivalente3 ='', Nom_Cuenta3 ='', Cod_Cuenta4 ='', Cod_Equivalente4 ='', Nom_Cuenta4 =''", cn, g_Transaccion)
         Dim i As Byte = 0
+        For l = 0 To dgvContabilidad.RowCount - 1
+            If dgvContabilidad.Rows(l).Cells("con_codigo_presupuesto").Value <> "" And Mid(dgvContabilidad.Rows(l).Cells("con_codigo_presupuesto").Value, 1, 1) = "2" Then strCuentasAfectan = dgvContabilidad.Rows(l).Cells("con_codigo_presupuesto").Value : Exit For
+        Next
         If strCuentasAfectan <> "" Then
             For l = 1 To 4
                 If i <= Len(strCuentasAfectan) Then
