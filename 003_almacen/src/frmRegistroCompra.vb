@@ -775,7 +775,7 @@ Public Class frmRegistroCompra
             .Cells("año").Value = txtAño.Text
             .Cells("mes_inicial").Value = Interaction.Switch(cboTrimestre.SelectedIndex = 0, "01", cboTrimestre.SelectedIndex = 1, "04", cboTrimestre.SelectedIndex = 2, "07", cboTrimestre.SelectedIndex = 3, "10")
             .Cells("mes_final").Value = Interaction.Switch(cboTrimestre.SelectedIndex = 0, "03", cboTrimestre.SelectedIndex = 1, "06", cboTrimestre.SelectedIndex = 2, "09", cboTrimestre.SelectedIndex = 3, "12")
-            .Cells("total_registros").Value = grdDetalle.RowCount - 2
+            .Cells("total_registros").Value = grdDetalle.RowCount
             .Cells("total_compras").Value = Trim(Replace(Str(m_dblTotalCompra), ",", "."))
             .Cells("total_recobros").Value = "0"
         End With

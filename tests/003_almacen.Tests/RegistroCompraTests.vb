@@ -39,6 +39,7 @@ Public Class RegistroCompraTests
                            Assert.Equal("04/R" & n & "/100.00/120/560/5", String.Join("/", {"mes_reporte", "cum", "precio_minimo", "precio_maximo", "compra_neta", "total_unidades"}.Select(Function(c) CStr(linea.Cells(c).Value))))
                            Dim entidad = f.grdEntidad.Rows(0)                                      ' the seeded company: its NIT and check digit
                            Assert.Equal("900000001/2", CStr(entidad.Cells("numero_entidad").Value) & "/" & CStr(entidad.Cells("digito_verificacion").Value))
+                           Assert.Equal("1", CStr(entidad.Cells("total_registros").Value))       ' one detail row
                            f.btnExportar.PerformClick()
                        End Sub)
         Assert.Equal(2, guardados.Count)
