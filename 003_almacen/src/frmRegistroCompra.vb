@@ -797,6 +797,6 @@ Error_btnBuscar_Click:
 
     Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportar.Click
         mdlExportarArchivo.f_blnExportarArchivoPlano(grdDetalle, "", ","c, False, True, Nothing, txtArchivoCompraMedicamento.Text, "csv", True, True)
-        mdlExportarArchivo.f_blnExportarArchivoPlano(grdDetalle, "", ","c, False, True, Nothing, txtArchivoEntidad.Text, "csv", True, True)
+        mdlExportarArchivo.f_blnExportarArchivoPlano(grdEntidad, "", ","c, False, True, Nothing, txtArchivoEntidad.Text, "csv", True, True)
     End Sub
 End Class

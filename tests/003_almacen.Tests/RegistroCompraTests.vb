@@ -46,5 +46,7 @@ Public Class RegistroCompraTests
         Assert.Contains("MEDCO20260630NI900000001", guardados(0))
         Assert.Contains("MEDEN20260630NI900000001", guardados(1))
         Assert.Contains("R" & n, IO.File.ReadAllText(archivos(0)))
+        Assert.DoesNotContain("R" & n, IO.File.ReadAllText(archivos(1)))                   ' the entity file holds the entity row
+        Assert.Contains("900000001", IO.File.ReadAllText(archivos(1)))
     End Sub
 End Class
