@@ -630,7 +630,7 @@ L0:
     ''' g_Tran, so each row is written on its own.
     ''' </summary>
     Private Sub GuardarPermisos(Fila As Int32, Columna As Int32)
-        On Error Resume Next
+        On Error GoTo L0
         Dim intRegistros As Integer
         Dim strSQL As String = ""
         If String.IsNullOrEmpty(Convert.ToString(dgvPermiso.Columns(Columna).Name)) Then Exit Sub
@@ -665,7 +665,9 @@ L0:
                 SqlS.f_intSQL(strSQL, cn)
             End If
         End With
-        On Error GoTo 0
+L0:
+        If pg.f_blnError Then
+        End If
     End Sub
 
     ''' <summary>

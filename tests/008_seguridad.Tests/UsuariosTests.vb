@@ -53,6 +53,29 @@ Public Class UsuariosTests
                End Sub, DialogResult.Yes)
     End Sub
 
+    ''' <summary>A permission the database refuses to update is reported, and no insert is tried in its place.</summary>
+    <Fact>
+    Public Sub PermisoRechazado_SeInforma()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Dim opcion = ProgramaConOpcion(n)
+        Ejecutar("INSERT INTO seg_usuario(ide_usuario, nom_usuario, nom_completo, con_usuario, adm_usuario, usuario_activo) VALUES(@p0, @p1, 'PERMISO', 'x', 'N', 'S')", n, "per" & n)
+        Ejecutar("INSERT INTO seg_permiso(ide_usuario, ide_opcion, per_select, per_insert, per_update, per_delete) VALUES(@p0, @p1, 'N', 'N', 'N', 'N')", n, opcion)
+        Ejecutar("CREATE TRIGGER seg_permiso_rechazado BEFORE UPDATE ON seg_permiso FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'permiso rechazado'")
+        Try
+            Dim a = Ui.Run(Sub()
+                               Ui.Show(Of mdiMenu)(Frm.mdiMenu)
+                               Dim f = Frm.frmUsuario
+                               f.tvwUsuario.SelectedNode = f.tvwUsuario.Nodes(CStr(n)).Nodes(CStr(n))
+                               Ui.Pump()
+                               Pulsar(f, "per_select")
+                           End Sub, DialogResult.Yes)
+            Assert.Contains("permiso rechazado", String.Join(" | ", a.Messages))
+        Finally
+            Ejecutar("DROP TRIGGER seg_permiso_rechazado")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Usuario_SeModificaSeDesactivaYSeElimina()
         Sesion.Iniciar()
