@@ -49,6 +49,34 @@ Public Class MovimientosTests
         Assert.Equal("1000", Valor("SELECT ROUND(SUM(cre_det)) FROM con_detalle_movimiento WHERE id_enc=@p0 AND cod_cue='2205'", enc))
     End Sub
 
+    ''' <summary>The saved receipt's accounting-voucher print fills con_imprimir_movimiento with the voucher's lines.</summary>
+    <Fact>
+    Public Sub OrdenIngreso_ImprimirComprobanteContableLlenaLasLineasDelComprobante()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Articulo(n)
+        Ejecutar("INSERT INTO tercero (cod_ter, nit_ter, nom_ter, dir_ter) VALUES (@p0, @p1, @p2, 'CALLE 1')", CStr(n), n & "3", "PROVEEDOR " & n)
+        Dim a = Ui.Run(Sub(ans)
+                           Dim f = Abrir(Frm.frmOrdenIngreso)
+                           Ui.Item(f, "tsmNuevo").PerformClick()
+                           f.cboTipoIngreso.SelectedIndex = f.cboTipoIngreso.FindStringExact("COMPRA " & n)
+                           f.txtIdentificacionTercero.Text = n & "3"
+                           f.txtObservacion.Text = "COMPRA IMPRESA " & n
+                           f.txtNumeroFactura.Text = "F" & n : f.mskFechaFactura.Text = Format(Today, "dd/MM/yyyy")
+                           f.txtCodigoArticulo.Text = "A" & n
+                           f.txtcan_articulo.Text = "5" : f.txtValor.Text = "200"
+                           Ui.Invoke(f, "txtUtilidad_KeyPress", f.txtUtilidad, New KeyPressEventArgs(ChrW(13)))
+                           Ui.Item(f, "tsmGuardar").PerformClick()
+                           Ui.Pump()
+                           ans.Messages.Clear()
+                           Ui.Item(f, "tsmImprimirComprobanteContabilidad").PerformClick()
+                           Ui.Pump()
+                       End Sub, DialogResult.Yes)
+        Dim enc = Valor("SELECT e.id_enc FROM con_encabezado_movimiento e INNER JOIN alm_orden_ingreso_encabezado o ON o.num_ingreso = e.num_orden_ingreso WHERE o.det_ingreso=@p0 AND e.cod_tmc='FCO'", "COMPRA IMPRESA " & n)
+        Assert.Equal(New String() {"La orden de ingreso se registro con éxito."}, a.Messages)
+        Assert.Equal("1435:1000:0,2205:0:1000", Valor("SELECT GROUP_CONCAT(CONCAT(cod_cue, ':', ROUND(deb_det), ':', ROUND(cre_det)) ORDER BY cod_cue) FROM con_imprimir_movimiento WHERE id_enc=@p0", enc))
+    End Sub
+
     ''' <summary>Two receipt lines whose local inventory accounts differ (1435, 1405) but share the NIIF account
     ''' keep one debit each on their own local account.</summary>
     <Fact>
