@@ -103,7 +103,7 @@ Err_Renamed:
             Case Is = True
                 g_Tran = cn.BeginTransaction()
 
-                If SqlS.f_blnEncontrado("nom_novedad_incentivo", "ide_incentivo = '" & ItemData(cboIncentivo, cboIncentivo.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "'", "ide_incentivo, ide_periodo, cod_tercero", g_strConexion) Then
+                If SqlS.f_blnEncontrado("nom_novedad_incentivo", "ide_incentivo = '" & ItemData(cboIncentivo, cboIncentivo.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "' AND ide_novedad_incentivo <> '" & frmNovedadIncentivo.dgvNovedadIncentivo.Rows(frmNovedadIncentivo.dgvNovedadIncentivo.CurrentRow.Index).Cells("ide_novedad_incentivo").Value & "'", "ide_incentivo, ide_periodo, cod_tercero", g_strConexion) Then
                     MsgBox("El incentivo ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
                     Exit Function
                 End If

@@ -93,4 +93,50 @@ Public Class NovedadesTests
         Dim valor = Empresa.Valor("SELECT val_novedad_descuento FROM nom_novedad_descuento WHERE cod_tercero = @p0 AND ide_periodo = 702", Datos.Tercero)
         Assert.True(valor IsNot Nothing AndAlso Not IsDBNull(valor) AndAlso CDec(valor) = 200000D, "saved: " & (valor & "") & "; " & String.Join(" | ", a.Messages))
     End Sub
+
+    ''' <summary>
+    ''' Opens the incentive change Ide of the open period through the list's Modificar, picks the concept Incentivo (a name)
+    ''' when one is given, types Cantidad and saves.
+    ''' </summary>
+    Private Shared Sub EditarIncentivo(ans As DialogAnswerer, Ide As Integer, Incentivo As String, Cantidad As String)
+        Dim f = AbrirLista("frmNovedadIncentivo")
+        Barra("tsbBuscar")
+        Dim sec = Ui.Ctl(Of ComboBox)(f, "cboSeccion")
+        sec.SelectedIndex = sec.FindStringExact(Datos.Seccion)
+        Dim p = Ui.Ctl(Of ComboBox)(f, "cboPeriodo")
+        For i = 0 To p.Items.Count - 1
+            If CStr(Ui.Member(p.Items(i), "ItemData")) = "702" Then p.SelectedIndex = i
+        Next
+        Clic(f, "btnBuscar")
+        Dim g = Ui.Ctl(Of DataGridView)(f, "dgvNovedadIncentivo")
+        For Each r As DataGridViewRow In g.Rows
+            If CStr(r.Cells("ide_novedad_incentivo").Value) = CStr(Ide) Then g.CurrentCell = r.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        Next
+        AlDialogo(ans, Sub(dlg)
+                           If Incentivo IsNot Nothing Then
+                               Dim c = Ui.Ctl(Of ComboBox)(dlg, "cboIncentivo")
+                               c.SelectedIndex = c.FindStringExact(Incentivo)
+                           End If
+                           Ui.Escribir(dlg, "txtCantidad", Cantidad)
+                           Clic(dlg, "btnAceptar")
+                       End Sub)
+        Barra("tsbModificar")
+    End Sub
+
+    Private Shared Function Cantidad(Ide As Integer) As Decimal
+        Return CDec(Valor("SELECT can_incentivo FROM nom_novedad_incentivo WHERE ide_novedad_incentivo = @p0", Ide))
+    End Function
+
+    ''' <summary>NOM-32: an incentive change edited in its quantity alone (same concept, period and person) is saved.</summary>
+    <Fact>
+    Public Sub IncentivoEditadoEnSuCantidad()
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Sql("DELETE FROM nom_novedad_incentivo WHERE cod_tercero = @p0", Datos.Tercero)
+                           Sql("INSERT INTO nom_novedad_incentivo (ide_novedad_incentivo, ide_incentivo, ide_periodo, cod_tercero, can_incentivo, val_novedad_incentivo) VALUES (7031, 701, 702, @p0, 1, 50000)", Datos.Tercero)
+                           EditarIncentivo(ans, 7031, Nothing, "3")
+                       End Sub, DialogResult.Yes, 60)
+        Assert.True(Cantidad(7031) = 3D, "quantity " & Cantidad(7031) & " | " & String.Join(" | ", a.Messages))
+    End Sub
 End Class
