@@ -105,6 +105,7 @@ Err_Renamed:
 
                 If SqlS.f_blnEncontrado("nom_novedad_incentivo", "ide_incentivo = '" & ItemData(cboIncentivo, cboIncentivo.SelectedIndex) & "'" & " AND " & "ide_periodo ='" & txtPeriodo.Tag & "' AND " & "cod_tercero ='" & txtCodigo.Text & "' AND ide_novedad_incentivo <> '" & frmNovedadIncentivo.dgvNovedadIncentivo.Rows(frmNovedadIncentivo.dgvNovedadIncentivo.CurrentRow.Index).Cells("ide_novedad_incentivo").Value & "'", "ide_incentivo, ide_periodo, cod_tercero", g_strConexion) Then
                     MsgBox("El incentivo ya se asiganó a la persona seleccionada.", MsgBoxStyle.Information, g_strApp)
+                    SqlS.DeshacerTransaccion(g_Tran)
                     Exit Function
                 End If
                 SqlS.f_intSQL("UPDATE nom_novedad_incentivo SET " & "ide_periodo ='" & txtPeriodo.Tag & "', " & "ide_incentivo ='" & ItemData(cboIncentivo, cboIncentivo.SelectedIndex) & "', " & "cod_tercero ='" & txtCodigo.Text & "', " & "can_incentivo ='" & Str(txtCantidad.Text) & "', " & "val_novedad_incentivo ='" & Str(dblValor) & "' " & "WHERE ide_novedad_incentivo ='" & frmNovedadIncentivo.dgvNovedadIncentivo.Rows(frmNovedadIncentivo.dgvNovedadIncentivo.CurrentRow.Index).Cells("ide_novedad_incentivo").Value & "'", cn, g_Tran)

@@ -139,4 +139,24 @@ Public Class NovedadesTests
                        End Sub, DialogResult.Yes, 60)
         Assert.True(Cantidad(7031) = 3D, "quantity " & Cantidad(7031) & " | " & String.Join(" | ", a.Messages))
     End Sub
+
+    ''' <summary>NOM-32: an edit refused because the person already has the chosen incentive in the period leaves no transaction open: the next edit is saved.</summary>
+    <Fact>
+    Public Sub IncentivoRepetidoRechazadoYLuegoOtraEdicion()
+        Dim a = Ui.Run(Sub(ans)
+                           Sesion.Iniciar()
+                           Datos.Preparar()
+                           Sql("REPLACE INTO nom_incentivo (ide_incentivo, nom_incentivo, año_incentivo, val_incentivo, por_incentivo, sal_desde, sal_hasta, cod_depende) " &
+                               "VALUES (7702, 'CONCEPTO INCENTIVO B', @p0, 50000, 0, 0, 90000000, 1)", Anno)
+                           Sql("UPDATE nom_incentivo SET " & Datos.Asignar() & " WHERE ide_incentivo = 7702", Datos.Valores())
+                           Sql("DELETE FROM nom_novedad_incentivo WHERE cod_tercero = @p0", Datos.Tercero)
+                           Sql("INSERT INTO nom_novedad_incentivo (ide_novedad_incentivo, ide_incentivo, ide_periodo, cod_tercero, can_incentivo, val_novedad_incentivo) " &
+                               "VALUES (7031, 701, 702, @p0, 1, 50000), (7032, 7702, 702, @p0, 1, 50000)", Datos.Tercero)
+                           EditarIncentivo(ans, 7032, "CONCEPTO INCENTIVO", "2")
+                           EditarIncentivo(ans, 7032, Nothing, "4")
+                       End Sub, DialogResult.Yes, 90)
+        Dim msg = String.Join(" | ", a.Messages)
+        Assert.Contains("El incentivo ya se asiganó a la persona seleccionada.", msg)
+        Assert.True(Cantidad(7032) = 4D, "quantity " & Cantidad(7032) & " | " & msg)
+    End Sub
 End Class
