@@ -233,35 +233,37 @@ L0:
             cn.ConnectionString = g_strConexion
             cn.Open()
 
-            blnTablaExiste = False
-            If m_blnRequiereAño Then
-                If f_blnTablaExiste("anno_trabajo", g_strConexion) Then
-                    Call CrearCampoRangoRegalias(cn, g_strConexion)
-                    Call SqlS.LlenarObjeto("anno_trabajo", "anno_trabajo.anno_trabajo", "anno_trabajo", "", "anno_trabajo.anno_trabajo DESC ", cboAño, g_strConexion, 0)
-                ElseIf f_blnTablaExiste("contabilidad", g_strConexion) Then
-                    Call SqlS.LlenarObjeto("contabilidad", "distinct anno_con", "", "", "anno_con DESC", cboAño, g_strConexion, 0)
-                Else
-                    blnTablaExiste = True
-                End If
-            Else
-                blnTablaExiste = True
-            End If
+            Me.Invoke(Sub()
+                          blnTablaExiste = False
+                          If m_blnRequiereAño Then
+                              If f_blnTablaExiste("anno_trabajo", g_strConexion) Then
+                                  Call CrearCampoRangoRegalias(cn, g_strConexion)
+                                  Call SqlS.LlenarObjeto("anno_trabajo", "anno_trabajo.anno_trabajo", "anno_trabajo", "", "anno_trabajo.anno_trabajo DESC ", cboAño, g_strConexion, 0)
+                              ElseIf f_blnTablaExiste("contabilidad", g_strConexion) Then
+                                  Call SqlS.LlenarObjeto("contabilidad", "distinct anno_con", "", "", "anno_con DESC", cboAño, g_strConexion, 0)
+                              Else
+                                  blnTablaExiste = True
+                              End If
+                          Else
+                              blnTablaExiste = True
+                          End If
 
-            If blnTablaExiste = True Then
-                g_dtmFechaServidor = f_dtmFechaServidor(g_strConexion)
-                cboAño.Items.Add(g_dtmFechaServidor.Year)
-                cboAño.SelectedIndex = 0
-                cboAño.Enabled = False
-            End If
+                          If blnTablaExiste = True Then
+                              g_dtmFechaServidor = f_dtmFechaServidor(g_strConexion)
+                              cboAño.Items.Add(g_dtmFechaServidor.Year)
+                              cboAño.SelectedIndex = 0
+                              cboAño.Enabled = False
+                          End If
 
-            tTip.SetToolTip(picLogin, ConexionA() & " - Tiempo de Espera para Conexión: " & CStr(m_strTimpoSegundosConexion) & " Seg.")
-            m_blnNoConexion = False
-            Cursor.Current = Cursors.Arrow
-            pgb.Visible = False
-            m_tltMensajeProgreso.Active = False
-            ActDesFormulario(True)
-            cboBaseDatos.Focus()
-            m_blnTerminaHilo = True
+                          tTip.SetToolTip(picLogin, ConexionA() & " - Tiempo de Espera para Conexión: " & CStr(m_strTimpoSegundosConexion) & " Seg.")
+                          m_blnNoConexion = False
+                          Cursor.Current = Cursors.Arrow
+                          pgb.Visible = False
+                          m_tltMensajeProgreso.Active = False
+                          ActDesFormulario(True)
+                          cboBaseDatos.Focus()
+                          m_blnTerminaHilo = True
+                      End Sub)
 
         Catch ex As Exception
             Me.Invoke(Sub()

@@ -218,35 +218,37 @@ intError:f_blnError("") 'No existe o no tiene permisos para abrir la base de dat
             cn.ConnectionString = g_strConexion
             cn.Open()
 
-            blnOmitir = False
-            If m_blnRequiereAño Then
-                If f_blnTablaExiste("anno_trabajo", g_strConexion) Then
-                    CrearCampoRangoRegalias(cn, g_strConexion)
-                    LlenarObjeto("anno_trabajo", "anno_trabajo.anno_trabajo", "anno_trabajo", "", "anno_trabajo.anno_trabajo DESC ", cboAño, g_strConexion, 0)
-                ElseIf f_blnTablaExiste("contabilidad", g_strConexion) Then
-                    LlenarObjeto("contabilidad", "distinct anno_con", "", "", "anno_con DESC", cboAño, g_strConexion, 0)
-                Else
-                    blnOmitir = True
-                End If
-            Else
-                blnOmitir = True
-            End If
+            Me.Invoke(Sub()
+                          blnOmitir = False
+                          If m_blnRequiereAño Then
+                              If f_blnTablaExiste("anno_trabajo", g_strConexion) Then
+                                  CrearCampoRangoRegalias(cn, g_strConexion)
+                                  LlenarObjeto("anno_trabajo", "anno_trabajo.anno_trabajo", "anno_trabajo", "", "anno_trabajo.anno_trabajo DESC ", cboAño, g_strConexion, 0)
+                              ElseIf f_blnTablaExiste("contabilidad", g_strConexion) Then
+                                  LlenarObjeto("contabilidad", "distinct anno_con", "", "", "anno_con DESC", cboAño, g_strConexion, 0)
+                              Else
+                                  blnOmitir = True
+                              End If
+                          Else
+                              blnOmitir = True
+                          End If
 
-            If blnOmitir Then
-                g_dtmFechaServidor = f_dtmFechaServidor(g_strConexion)
-                cboAño.Items.Add(g_dtmFechaServidor.Year)
-                cboAño.SelectedIndex = 0
-                cboAño.Enabled = False
-            End If
+                          If blnOmitir Then
+                              g_dtmFechaServidor = f_dtmFechaServidor(g_strConexion)
+                              cboAño.Items.Add(g_dtmFechaServidor.Year)
+                              cboAño.SelectedIndex = 0
+                              cboAño.Enabled = False
+                          End If
 
-            tTip.SetToolTip(picLogin, ConexionA() & " - Tiempo de Espera para Conexión: " & m_strTimpoSegundosConexion & " Seg.")
-            m_blnNoConexion = False
-            Cursor.Current = Cursors.Arrow
-            pgb.Visible = False
-            m_tltMensajeProgreso.Active = False
-            ActDesFormulario(True)
-            cboBaseDatos.Focus()
-            m_blnTerminaHilo = True
+                          tTip.SetToolTip(picLogin, ConexionA() & " - Tiempo de Espera para Conexión: " & m_strTimpoSegundosConexion & " Seg.")
+                          m_blnNoConexion = False
+                          Cursor.Current = Cursors.Arrow
+                          pgb.Visible = False
+                          m_tltMensajeProgreso.Active = False
+                          ActDesFormulario(True)
+                          cboBaseDatos.Focus()
+                          m_blnTerminaHilo = True
+                      End Sub)
         Catch ex As Exception
             Me.Invoke(Sub()
                           m_blnErrorConexion = True

@@ -139,4 +139,17 @@ Public Class InicioSesionTests
             Sql("DELETE FROM seg_usuario WHERE ide_usuario = 29501")
         End Try
     End Sub
+
+    ''' <summary>BRA-01: the company's years reach the login's year list on the form's own thread, not on the connection worker's.</summary>
+    <Fact>
+    Public Sub ListaDeAñosSeLlenaEnElHiloDelFormulario()
+        Dim hilos As New List(Of Integer), propio As Integer = -1
+        Ui.Run(Sub(ans)
+                   propio = Threading.Thread.CurrentThread.ManagedThreadId
+                   AddHandler Ui.Ctl(Of ComboBox)(Global.bradevex.My.MyProject.Forms.frmInicioSesion2, "cboAño").SelectedIndexChanged,
+                       Sub() hilos.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+                   Abrir()
+               End Sub)
+        Assert.True(hilos.Count > 0 AndAlso hilos.All(Function(h) h = propio), "form's thread " & propio & ", year list changed on " & String.Join(", ", hilos))
+    End Sub
 End Class

@@ -107,4 +107,17 @@ Public Class InicioSesionTests
         Assert.Contains("127.0.0.1", traza)
         Assert.Contains("127.0.0.2", traza2)
     End Sub
+
+    ''' <summary>NOM-01: the company's years reach the login's year list on the form's own thread, not on the connection worker's.</summary>
+    <Fact>
+    Public Sub ListaDeAñosSeLlenaEnElHiloDelFormulario()
+        Dim hilos As New List(Of Integer), propio As Integer = -1
+        Ui.Run(Sub(ans)
+                   propio = Threading.Thread.CurrentThread.ManagedThreadId
+                   AddHandler Ui.Ctl(Of ComboBox)(Global.nomina.My.MyProject.Forms.frmInicioSesion2, "cboAño").SelectedIndexChanged,
+                       Sub() hilos.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+                   Abrir(ans)
+               End Sub)
+        Assert.True(hilos.Count > 0 AndAlso hilos.All(Function(h) h = propio), "form's thread " & propio & ", year list changed on " & String.Join(", ", hilos))
+    End Sub
 End Class
