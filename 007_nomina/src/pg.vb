@@ -916,7 +916,7 @@ Module pg
         If Tipo = TipoHora.HoraSinAMPM Then
             Resultado = Format(Hora, "HH:mm")
         ElseIf Tipo = TipoHora.HoraAMPM Then
-            If Hora.Hour > 12 Then
+            If Hora.Hour >= 12 Then
                 AmPm = "PM"
             Else
                 AmPm = "AM"
