@@ -176,37 +176,39 @@ Err_Renamed:
             cn.ConnectionString = g_strConexion
             cn.Open()
 
-            blnVarificarEmpresaEstandar = False
+            Me.Invoke(Sub()
+                          blnVarificarEmpresaEstandar = False
 
-            If m_blnRequiereAño Then
-                If f_blnTablaExiste("anno_trabajo", g_strConexion) Then
-                    CrearCampoRangoRegalias(cn, g_strConexion, Nothing)
-                    SqlS.LlenarObjeto("anno_trabajo", "anno_trabajo.anno_trabajo", "anno_trabajo", "", "anno_trabajo.anno_trabajo DESC ", cboAño, g_strConexion, 0)
-                ElseIf f_blnTablaExiste("contabilidad", g_strConexion) Then
-                    SqlS.LlenarObjeto("contabilidad", "distinct anno_con", "", "", "anno_con DESC", cboAño, g_strConexion, 0)
-                Else
-                    blnVarificarEmpresaEstandar = True
-                End If
-            Else
-                blnVarificarEmpresaEstandar = True
-            End If
+                          If m_blnRequiereAño Then
+                              If f_blnTablaExiste("anno_trabajo", g_strConexion) Then
+                                  CrearCampoRangoRegalias(cn, g_strConexion, Nothing)
+                                  SqlS.LlenarObjeto("anno_trabajo", "anno_trabajo.anno_trabajo", "anno_trabajo", "", "anno_trabajo.anno_trabajo DESC ", cboAño, g_strConexion, 0)
+                              ElseIf f_blnTablaExiste("contabilidad", g_strConexion) Then
+                                  SqlS.LlenarObjeto("contabilidad", "distinct anno_con", "", "", "anno_con DESC", cboAño, g_strConexion, 0)
+                              Else
+                                  blnVarificarEmpresaEstandar = True
+                              End If
+                          Else
+                              blnVarificarEmpresaEstandar = True
+                          End If
 
-            If blnVarificarEmpresaEstandar = True Then
-                g_dtmFechaServidor = SqlS.f_dtmFechaServidor(g_strConexion)
-                cboAño.Items.Add(g_dtmFechaServidor.Year)
-                cboAño.SelectedIndex = 0
-                cboAño.Enabled = False
+                          If blnVarificarEmpresaEstandar = True Then
+                              g_dtmFechaServidor = SqlS.f_dtmFechaServidor(g_strConexion)
+                              cboAño.Items.Add(g_dtmFechaServidor.Year)
+                              cboAño.SelectedIndex = 0
+                              cboAño.Enabled = False
 
-            End If
+                          End If
 
-            tTip.SetToolTip(picLogin, ConexionA() & " - Tiempo de Espera para Conexión: " & CStr(m_strTimpoSegundosConexion) & " Seg.")
-            m_blnNoConexion = False
-            Cursor.Current = Cursors.Arrow
-            pgb.Visible = False
-            m_tltMensajeProgreso.Active = False
-            ActDesFormulario(True)
-            cboBaseDatos.Focus()
-            m_blnTerminaHilo = True
+                          tTip.SetToolTip(picLogin, ConexionA() & " - Tiempo de Espera para Conexión: " & CStr(m_strTimpoSegundosConexion) & " Seg.")
+                          m_blnNoConexion = False
+                          Cursor.Current = Cursors.Arrow
+                          pgb.Visible = False
+                          m_tltMensajeProgreso.Active = False
+                          ActDesFormulario(True)
+                          cboBaseDatos.Focus()
+                          m_blnTerminaHilo = True
+                      End Sub)
 
         Catch ex As Exception
 

@@ -38,6 +38,23 @@ Public Class InicioSesionTests
         Assert.Contains("La contraseña de ADMIN es incorrecta.", a.Messages)
     End Sub
 
+    ''' <summary>The company's years reach the login's year list on the form's own thread, not on the connection worker's.</summary>
+    <Fact>
+    Public Sub ListaDeAñosSeLlenaEnElHiloDelFormulario()
+        Dim Hilos As New List(Of Integer), Propio As Integer = -1
+        Ui.Run(Sub(r)
+                   Propio = Threading.Thread.CurrentThread.ManagedThreadId
+                   Dim f = Forma("frmInicioSesion2")
+                   AddHandler Ui.Ctl(Of ComboBox)(f, "cboAño").SelectedIndexChanged, Sub() Hilos.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+                   Ui.Show(f)
+                   For i = 1 To 300
+                       If Ui.Ctl(Of ComboBox)(f, "cboAño").Items.Count > 0 AndAlso Not DirectCast(Ui.Member(f, "tmr"), Timer).Enabled Then Exit For
+                       Ui.Pump(100)
+                   Next
+               End Sub)
+        Assert.True(Hilos.Count > 0 AndAlso Hilos.All(Function(h) h = Propio), "form's thread " & Propio & ", year list changed on " & String.Join(", ", Hilos))
+    End Sub
+
     ''' <summary>A company of the catalogue on a host that answers the ping but runs no database server: the connection times
     ''' out, the login warns, and is back once the user, who reads the warning for two seconds, clicks OK.</summary>
     <Fact>
