@@ -165,24 +165,7 @@ Public Class ReportesTests
                            Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p2, @p1, @p3, @p4, @p4, @p4)", id, New Date(2026, 3, 12), "CON", "BALANCE", 400)
                            Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p5, @p6, @p7)", det + 1, id, 1, "910505", "CAJA DE PRUEBA", "BALANCE", 400, 0)
                            Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p5, @p6, @p7)", det + 2, id, 2, "390505", "PATRIMONIO DE PRUEBA", "BALANCE", 0, 400)
-                           ans.OnForm = Function(f)
-                                            If TypeOf f Is frmReporteNet Then f.BeginInvoke(Sub() f.Close()) : Return True
-                                            f.BeginInvoke(Sub()
-                                                              Dim s = DirectCast(f, frmSeleccionarAno)
-                                                              s.txtAno.Text = CStr(Anno)
-                                                              pg.f_intEncontrarCombo(s.cboMes, MonthName(3, False))
-                                                              Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
-                                                              If f.Visible Then f.Close()
-                                                          End Sub)
-                                            Return True
-                                        End Function
-                           ' tsmBalanceGeneralResumen_Click
-                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
-                               .blnplancontable = False : .blnpresupuesto = False : .blnBalanceGeneralRes = True
-                           End With
-                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.blnImpBalanceGralRes = True
-                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
-                           Global.contabilidad.My.MyProject.Forms.mdiContabilidad.blnBalanceGeneralRes = False
+                           BalanceGeneralResumenDeMarzo(ans, False)
                        End Sub)
         Assert.Empty(a.Messages)
         Dim cre = Function(c As String) CDbl(Valor("SELECT SUM(cre_1 + cre_2) FROM contabilidad_aux WHERE cod_cue = @p0 AND cod_ter = @p1", c, ""))
@@ -210,24 +193,7 @@ Public Class ReportesTests
                            Sql("INSERT INTO con_encabezado_movimiento (id_enc, num_enc, cod_tmc, fec_enc, des_enc, vlr_doc, deb_enc, cre_enc) VALUES (@p0, @p0, @p2, @p1, @p3, @p4, @p4, @p4)", id, New Date(2026, 2, 12), "CON", "BALANCE NIIF", 400)
                            Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p4, @p5, @p6, @p7)", det + 1, id, 1, "910505", "BALANCE NIIF", 400, 0, "S")
                            Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p8, @p4, @p4, @p5, @p6, @p7)", det + 2, id, 2, "87" & n & "0505", "BALANCE NIIF", 0, 400, "S", "88" & n & "0505")
-                           ans.OnForm = Function(f)
-                                            If TypeOf f Is frmReporteNet Then f.BeginInvoke(Sub() f.Close()) : Return True
-                                            f.BeginInvoke(Sub()
-                                                              Dim s = DirectCast(f, frmSeleccionarAno)
-                                                              s.txtAno.Text = CStr(Anno) : s.rbtsi.Checked = True
-                                                              pg.f_intEncontrarCombo(s.cboMes, MonthName(3, False))
-                                                              Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
-                                                              If f.Visible Then f.Close()
-                                                          End Sub)
-                                            Return True
-                                        End Function
-                           ' tsmBalanceGeneralResumen_Click, with the NIIF chart chosen
-                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
-                               .blnplancontable = False : .blnpresupuesto = False : .blnBalanceGeneralRes = True
-                           End With
-                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.blnImpBalanceGralRes = True
-                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
-                           Global.contabilidad.My.MyProject.Forms.mdiContabilidad.blnBalanceGeneralRes = False
+                           BalanceGeneralResumenDeMarzo(ans, True)
                        End Sub)
         Assert.Empty(a.Messages)
         Dim cre = Function(c As String) CDbl(Valor("SELECT SUM(cre_1) FROM contabilidad_aux WHERE cod_cue_niif = @p0 AND cod_ter = @p1", c, ""))
@@ -250,24 +216,7 @@ Public Class ReportesTests
                                Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p3, @p4, @p4, @p5, @p6, @p7)", det + 1, id, 1, "910505", "CIERRE NIIF", CInt(v(1)), 0, "S")
                                Sql("INSERT INTO con_detalle_movimiento (ide_det, id_enc, item, cod_cue, nom_cue, cod_cue_niif, nom_cue_niif, des_det, deb_det, cre_det, niif) VALUES (@p0, @p1, @p2, @p3, @p4, @p8, @p4, @p4, @p5, @p6, @p7)", det + 2, id, 2, "87" & n, "CIERRE NIIF", 0, CInt(v(1)), "S", "88" & n)
                            Next
-                           ans.OnForm = Function(f)
-                                            If TypeOf f Is frmReporteNet Then f.BeginInvoke(Sub() f.Close()) : Return True
-                                            f.BeginInvoke(Sub()
-                                                              Dim s = DirectCast(f, frmSeleccionarAno)
-                                                              s.txtAno.Text = CStr(Anno) : s.rbtsi.Checked = True
-                                                              pg.f_intEncontrarCombo(s.cboMes, MonthName(3, False))
-                                                              Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
-                                                              If f.Visible Then f.Close()
-                                                          End Sub)
-                                            Return True
-                                        End Function
-                           ' tsmBalanceGeneralResumen_Click, with the NIIF chart chosen
-                           With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
-                               .blnplancontable = False : .blnpresupuesto = False : .blnBalanceGeneralRes = True
-                           End With
-                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.blnImpBalanceGralRes = True
-                           Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
-                           Global.contabilidad.My.MyProject.Forms.mdiContabilidad.blnBalanceGeneralRes = False
+                           BalanceGeneralResumenDeMarzo(ans, True)
                            ' the closing voucher would close March for the other tests
                            Sql("DELETE FROM con_detalle_movimiento WHERE id_enc IN (SELECT id_enc FROM con_encabezado_movimiento WHERE des_enc = @p0 AND cod_tmc = @p1)", "CIERRE NIIF", "CCA")
                            Sql("DELETE FROM con_encabezado_movimiento WHERE des_enc = @p0 AND cod_tmc = @p1", "CIERRE NIIF", "CCA")
@@ -309,5 +258,28 @@ Public Class ReportesTests
                                                        CDbl(r("deb_mes")), CDbl(r("cre_mes")), CDbl(r("cre_cuenta")), CDbl(r("cre_tercero")))
         Assert.Equal({cliente & " 2026-04-10 40 0 40 170 170", cliente & " 2026-05-15 100 0 130 170 170", cliente & " 2026-05-20 30 0 130 170 170",
                       proveedor & " 2026-05-15 70 0 70 70 70"}, filas.OrderBy(Function(r) CStr(r("cod_tercero"))).ThenBy(Function(r) CDate(r("fec_encabezado"))).Select(linea))
+    End Sub
+
+    ''' <summary>Runs Balance General Resumen for March of the working year, as tsmBalanceGeneralResumen_Click does, on the
+    ''' NIIF chart when Niif.</summary>
+    Private Shared Sub BalanceGeneralResumenDeMarzo(ans As DialogAnswerer, Niif As Boolean)
+        ans.OnForm = Function(f)
+                         If TypeOf f Is frmReporteNet Then f.BeginInvoke(Sub() f.Close()) : Return True
+                         f.BeginInvoke(Sub()
+                                           Dim s = DirectCast(f, frmSeleccionarAno)
+                                           s.txtAno.Text = CStr(Anno) : s.rbtsi.Checked = Niif : s.rbtno.Checked = Not Niif
+                                           pg.f_intEncontrarCombo(s.cboMes, MonthName(3, False))
+                                           Ui.Ctl(Of Button)(s, "btnAceptar").PerformClick()
+                                           If f.Visible Then f.Close()
+                                       End Sub)
+                         Return True
+                     End Function
+        ' tsmBalanceGeneralResumen_Click, with the NIIF chart when Niif
+        With Global.contabilidad.My.MyProject.Forms.mdiContabilidad
+            .blnplancontable = False : .blnpresupuesto = False : .blnBalanceGeneralRes = True
+        End With
+        Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.blnImpBalanceGralRes = True
+        Global.contabilidad.My.MyProject.Forms.frmSeleccionarAno.ShowDialog()
+        Global.contabilidad.My.MyProject.Forms.mdiContabilidad.blnBalanceGeneralRes = False
     End Sub
 End Class
