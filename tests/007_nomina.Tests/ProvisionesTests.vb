@@ -137,11 +137,14 @@ Public Class ProvisionesTests
                    "val_maximo_descuento, ide_entidad_aporte_salud, ide_entidad_aporte_pension, ide_aporte_cesantias, " & Datos.Cuentas("banco_pago") & ") " &
                    "VALUES (702, 'T702', @p0, 1500000, 50000, 6250, 30, 0, 701, 701, 701, " & Datos.Marcadores(1, Datos.Valores("banco_pago").Length) & ")",
                    New Object() {Anno}.Concat(Datos.Valores("banco_pago")).ToArray())
+        ' an earlier test's run on a concept without accounts may have left vouchers of no amount: only this run's count
+        Dim SinTotal = Function() CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND des_enc LIKE @p0 AND (deb_enc IS NULL OR deb_enc = 0)", Descripcion))
+        Dim antes = SinTotal()
         Try
             Provisionar(Dialogo, Campo)
         Finally
             Sql("DELETE FROM nom_salario_tercero WHERE ide_salario = 702")
         End Try
-        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_encabezado_movimiento WHERE cod_tmc = 'NOM' AND des_enc LIKE @p0 AND (deb_enc IS NULL OR deb_enc = 0)", Descripcion)))
+        Assert.Equal(antes, SinTotal())
     End Sub
 End Class
