@@ -71,7 +71,7 @@ Public Class frmSeleccionarNuevaCuentaContable
         Dim mstrSQL As String
         Dim mintI As Integer = 0
         Dim mdtbDatos As DataTable
-        Dim mstrOrder As String = ""
+        Dim mstrOrder As String = "CONTABILIDAD.COD_CUE"
         Dim mstrSubSql As String = ""
         Dim mstrSubSqlAux As String = ""
         Dim mstrSubSqlTer As String = ""

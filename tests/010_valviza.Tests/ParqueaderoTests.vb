@@ -186,4 +186,27 @@ Public Class ParqueaderoConfiguracionTests
                End Sub, DialogResult.Yes)
         Assert.Equal(horario & "/301001/301002", Valor("SELECT CONCAT(horario, '/', cod_contable_debito, '/', cod_contable_credito) FROM alm_parqueadero_conf WHERE codigo='1'"))
     End Sub
+
+    <Fact>
+    Public Sub Configuracion_ElSelectorConElCodigoEquivalenteMarcadoListaLasCuentas()
+        Sesion.Iniciar()
+        Dim filas = -1
+        Dim selector = Dialogo(Of frmSeleccionarNuevaCuentaContable)(Sub(s)
+                                                                        Ui.Ctl(Of RadioButton)(s, "rbtX").Checked = True
+                                                                        Ui.Ctl(Of TextBox)(s, "txtX").Text = "4170"
+                                                                        Ui.Ctl(Of Button)(s, "btnBuscar").PerformClick()
+                                                                        filas = s.dgvDatos.RowCount
+                                                                        s.Close()
+                                                                    End Sub)
+        Dim configurar = Dialogo(Of frmconfiguracion)(Sub(d)
+                                                         d.btnSeleccionarCodigoContable.PerformClick()
+                                                         d.Close()
+                                                     End Sub)
+        Dim r = Ui.Run(Sub(a)
+                           a.OnForm = Function(f) selector(f) OrElse configurar(f)
+                           Menu("tsmConfiguracionParqueadero")
+                       End Sub, DialogResult.Yes)
+        Assert.Empty(r.Messages)
+        Assert.NotEqual(0, filas)
+    End Sub
 End Class
