@@ -408,12 +408,13 @@ L0:
     End Sub
     Private Sub tsmEliminar_Click(ByVal sender As System.Object,
             ByVal e As System.EventArgs) Handles tsmEliminar.Click
+        On Error GoTo L0
         If dgvDatos.RowCount = 0 Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado?. ", MsgBoxStyle.Question + MsgBoxStyle.YesNo +
                 MsgBoxStyle.DefaultButton2, Me.Text) = MsgBoxResult.No Then Exit Sub
 
         ' The delete runs inside a transaction on cn and is committed before the grid row is
-        ' removed, so the grid only drops a row after the commit.
+        ' removed, so the grid only drops a row after the commit; a failure rolls it back at L0.
         g_Tran = cn.BeginTransaction()
         With dgvDatos
             SqlS.f_intSQL("DELETE FROM mesas" &
@@ -422,6 +423,8 @@ L0:
         End With
         g_Tran.Commit()
         dgvDatos.Rows.RemoveAt(m_intRow)
+L0:
+        If pg.f_blnError() Then SqlS.DeshacerTransaccion(g_Tran)
     End Sub
     Private Sub Imprimir()
         On Error GoTo L0

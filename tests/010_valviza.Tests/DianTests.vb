@@ -321,4 +321,23 @@ Public Class DianTests
         End Try
         Assert.Equal(CStr(nota), Valor("SELECT num_nominanota FROM alm_configuracion"))
     End Sub
+
+    <Fact>
+    Public Sub Eliminar_UnBorradoFallidoNoDejaLaTransaccionAbierta()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Factura(n, Cliente(n), Cliente(n + 500000), Articulo(n), Today, "FE" & n & ".json")
+        Dim r = Ui.Run(Sub(a)
+                           Menu("tsmDian")
+                           Dim f = Frm.frmdian
+                           Ui.Ctl(Of RadioButton)(f, "rbtBuscar_1").Checked = True
+                           Ui.Ctl(Of TextBox)(f, "txtCodigo").Text = CStr(n)
+                           f.btnBuscar_Click(Nothing, EventArgs.Empty)
+                           f.dgvDatos.CurrentCell = f.dgvDatos.Rows(0).Cells("num_factura")
+                           Ui.Item(Principal(), "tsbEliminar").PerformClick()
+                           ' the program's next save opens its own transaction on the same connection
+                           cn.BeginTransaction().Rollback()
+                       End Sub, DialogResult.Yes)
+        Assert.Equal(2, r.Messages.Count)
+    End Sub
 End Class
