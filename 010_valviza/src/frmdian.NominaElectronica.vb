@@ -98,7 +98,7 @@ Partial Public Class frmdian
         End If
 
 
-        pagoanterior = devengado
+        pagoanterior = CStr(pg.f_Val(devengado) + pg.f_Val(transporte))
         pagoadicional = salario
 
         pagodeduccion = "0.00"
@@ -268,7 +268,7 @@ Partial Public Class frmdian
     ""worked_days"": {diastrabajados},
     ""salary"": ""{pagoadicional}"",
     ""transportation_allowance"": ""{rigetransporte1}"",
-    ""accrued_total"": ""{pagoadicional}""
+    ""accrued_total"": ""{pagoanterior}""
   }},
   ""deductions"": {{
     ""eps_type_law_deductions_id"": 1,

@@ -340,4 +340,22 @@ Public Class DianTests
                        End Sub, DialogResult.Yes)
         Assert.Equal(2, r.Messages.Count)
     End Sub
+
+    ''' <summary>Half a month worked: the total accrued is the prorated salary plus the prorated transport allowance.</summary>
+    <Fact>
+    Public Sub Nomina_ElTotalDevengadoSumaElSalarioDevengadoYElAuxilio()
+        Empresa()
+        Dim n = Unico()
+        Nomina(n)
+        Ejecutar("UPDATE nom_liquidar_nomina SET dia_trabajados=15 WHERE ide_nomina=@p0", n)
+        Ui.Run(Sub(a)
+                   Menu("tsmDian")
+                   ComoEnLaAplicacion()
+                   Periodo(Frm.frmdian, n)
+                   Clic(Frm.frmdian, "dgvNomina", "enviodiann", 0)
+                   Esperar(Function() Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n) <> "")
+               End Sub, DialogResult.Yes)
+        Dim numero = Valor("SELECT cod_centro_utilidad FROM nom_liquidar_nomina WHERE ide_nomina=@p0", n)
+        Assert.Contains("<DevengadosTotal>731000.00</DevengadosTotal>", Servidor("/api/download/" & g_strnit & "/NIS-NI" & numero & ".xml"))
+    End Sub
 End Class
