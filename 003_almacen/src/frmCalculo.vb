@@ -220,7 +220,7 @@ Public Class frmCalculo
         Dim can_articuloFacturaAnulada_bienes As Integer
 
 
-        On Error Resume Next
+        ' An error goes to Calcular's handler, which rolls the open transaction back and ends the run.
 
         With dtKardex.Rows(lngFiladKardex)
             Select Case UCase(.Item("interno_externo"))
@@ -332,6 +332,7 @@ Public Class frmCalculo
 
     End Sub
     Private Sub Calcular()
+        On Error GoTo L0
         lblArticulo.Text = frmRecalcularKardex.dgvKardex.Rows.Count
 
         pgbArticulo.Maximum = Val(lblArticulo.Text)
@@ -379,7 +380,10 @@ Public Class frmCalculo
         Next
 
         MsgBox("El kárdex se recalculo con éxito.", MsgBoxStyle.Information, "Importante")
-
+        Exit Sub
+L0:     If pg.f_blnError() Then
+            SqlS.DeshacerTransaccion(g_Transaccion)
+        End If
     End Sub
 #End Region
 

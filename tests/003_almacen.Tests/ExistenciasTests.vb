@@ -16,6 +16,20 @@ Public Class ExistenciasTests
         Ejecutar("INSERT INTO alm_kardex (cod_articulo, num_ingreso_egreso, num_movimiento, interno_externo, fec_movimiento, can_entrada, can_salida, can_existencia, val_promedio) VALUES (@p0, @p1, 1, 'I', '20260401', 10, 0, 10, 100), (@p2, @p3, 2, 'E', '20260402', 0, 4, 7, 90), (@p4, @p5, 3, 'I', '20260403', 6, 0, 13, 95)", "K" & n, CStr(n * 10 + 1), "K" & n, CStr(n * 10 + 2), "K" & n, CStr(n * 10 + 3))
     End Sub
 
+    ''' <summary>Recalcular kardex on article K(n), its code typed in the window's grid; the messages shown.</summary>
+    Private Shared Function Recalcular(n As Integer) As DialogAnswerer
+        Return Ui.Run(Sub(ans)
+                          Dim f = Abrir(Frm.frmRecalcularKardex)
+                          Dim g = Ui.Ctl(Of DataGridView)(f, "dgvKardex")
+                          If g.RowCount = 0 Then Ui.Item(f, "tsmInsertarfila").PerformClick()
+                          g.Rows(0).Cells("cod_articulo").Value = "k" & n
+                          Ui.Invoke(f, "dgvArticulo_CellEndEdit", g, New DataGridViewCellEventArgs(0, 0))
+                          Assert.Equal("ARTICULO K" & n, CStr(g.Rows(0).Cells("nom_articulo").Value))
+                          Ui.Item(f, "tsmRecalcularKardex").PerformClick()
+                          Frm.frmCalculo.Dispose()         ' closed from its own Shown; left to a finalizer, Mono's X11 driver fails
+                      End Sub, DialogResult.Yes)
+    End Function
+
     <Fact>
     Public Sub TarjetaKardex_LlevaLosMovimientosDelArticulo()
         Sesion.Iniciar()
@@ -86,18 +100,22 @@ Public Class ExistenciasTests
         Sesion.Iniciar()
         Dim n = Unico()
         Movimientos(n)
-        Dim a = Ui.Run(Sub(ans)
-                           Dim f = Abrir(Frm.frmRecalcularKardex)
-                           Dim g = Ui.Ctl(Of DataGridView)(f, "dgvKardex")
-                           If g.RowCount = 0 Then Ui.Item(f, "tsmInsertarfila").PerformClick()
-                           g.Rows(0).Cells("cod_articulo").Value = "k" & n
-                           Ui.Invoke(f, "dgvArticulo_CellEndEdit", g, New DataGridViewCellEventArgs(0, 0))
-                           Assert.Equal("ARTICULO K" & n, CStr(g.Rows(0).Cells("nom_articulo").Value))
-                           Ui.Item(f, "tsmRecalcularKardex").PerformClick()
-                           Frm.frmCalculo.Dispose()         ' closed from its own Shown; left to a finalizer, Mono's X11 driver fails
-                       End Sub, DialogResult.Yes)
+        Dim a = Recalcular(n)
         Assert.Contains("El kárdex se recalculo con éxito.", a.Messages)
         Assert.Equal("10/100;6/100;12/150", Valor("SELECT GROUP_CONCAT(CONCAT(ROUND(can_existencia), '/', ROUND(val_promedio)) ORDER BY num_movimiento SEPARATOR ';') FROM alm_kardex WHERE cod_articulo=@p0", "K" & n))
         Assert.Equal("12/150", Valor("SELECT CONCAT(ROUND(can_articulo), '/', ROUND(val_promedio)) FROM alm_articulo WHERE cod_articulo=@p0", "K" & n))
+    End Sub
+
+    ''' <summary>A receipt line with no VAT rate (NULL) stops the recalculation with its error, instead of writing
+    ''' that movement with no entry and no cost and reporting success.</summary>
+    <Fact>
+    Public Sub RecalcularKardex_UnErrorSeInformaYNoSeDaPorTerminado()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Movimientos(n)
+        Ejecutar("UPDATE alm_orden_ingreso_detalle SET iva_articulo = NULL WHERE num_ingreso = @p0", CStr(n * 10 + 3))
+        Dim a = Recalcular(n)
+        Assert.DoesNotContain("El kárdex se recalculo con éxito.", a.Messages)
+        Assert.Equal("13/95", Valor("SELECT CONCAT(ROUND(can_existencia), '/', ROUND(val_promedio)) FROM alm_kardex WHERE cod_articulo=@p0 AND num_movimiento = 3", "K" & n))
     End Sub
 End Class
