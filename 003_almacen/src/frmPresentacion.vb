@@ -185,12 +185,13 @@ L0:
         g_blnEditando = True
         Err.Clear() : On Error GoTo L0
         Dim dt As DataTable
+        Dim strSQL As String ' the one record's statement; m_strSQL keeps the list's for Imprimir
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoUpdate Then Exit Sub
         ' With an empty grid CurrentRow is Nothing, and the error goes to L0.
         If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
         ' Single quotes are doubled so the code stays inside the SQL literal.
-        m_strSQL = "SELECT * FROM presentacion WHERE cod_presentacion ='" & Replace(Convert.ToString(dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value), "'", "''") & "'"
-        dt = SqlS.f_dtDataTable(m_strSQL, g_strConexion)
+        strSQL = "SELECT * FROM presentacion WHERE cod_presentacion ='" & Replace(Convert.ToString(dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value), "'", "''") & "'"
+        dt = SqlS.f_dtDataTable(strSQL, g_strConexion)
         With frmPresentacionRegistro
             If dt.Rows.Count > 0 Then
                 Des(.txtCodigo, False)

@@ -116,6 +116,21 @@ Public Class CatalogosTests
         Assert.Equal("0", Valor("SELECT COUNT(*) FROM presentacion WHERE cod_presentacion=@p0", codigo))
     End Sub
 
+    ''' <summary>After Modificar is opened on a presentation and cancelled, Imprimir still prints the whole list.</summary>
+    <Fact>
+    Public Sub Presentacion_TrasCancelarModificarSeImprimeLaListaEntera()
+        Sesion.Iniciar()
+        Dim codigo = CStr(Unico())
+        Ejecutar("INSERT INTO presentacion (cod_presentacion, nom_presentacion) VALUES (@p0, 'SACO'), (@p1, 'TARRO')", codigo, codigo & "1")
+        Dim rep = ReportesTests.Informe(Of frmPresentacionRegistro)(Sub(r) r.btnCancelar.PerformClick(), Abrir:=Sub()
+                                                                                                          Dim f = Abrir(Frm.frmPresentacion)
+                                                                                                          f.dgvPresentacion.CurrentCell = f.dgvPresentacion.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_presentacion").Value) = codigo).Cells(0)
+                                                                                                          Ui.Item(f, "tsmModificar").PerformClick()
+                                                                                                          Ui.Item(f, "tsmImprimir").PerformClick()
+                                                                                                      End Sub)
+        Assert.Equal(Valor("SELECT COUNT(*) FROM presentacion"), CStr(rep.Rows.Count))
+    End Sub
+
     <Fact>
     Public Sub UnidadMedida_SeRegistraConSuCodigoDian()
         Sesion.Iniciar()
