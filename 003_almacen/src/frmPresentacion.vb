@@ -188,7 +188,7 @@ L0:
         Dim strSQL As String ' the one record's statement; m_strSQL keeps the list's for Imprimir
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoUpdate Then Exit Sub
         ' With an empty grid CurrentRow is Nothing, and the error goes to L0.
-        If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
+        If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = "0" Then Exit Sub
         ' Single quotes are doubled so the code stays inside the SQL literal.
         strSQL = "SELECT * FROM presentacion WHERE cod_presentacion ='" & Replace(Convert.ToString(dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value), "'", "''") & "'"
         dt = SqlS.f_dtDataTable(strSQL, g_strConexion)
@@ -212,7 +212,7 @@ L0:
     Private Sub tsmEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEliminar.Click
         Err.Clear() : On Error GoTo L0
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.PRESENTACION, g_strConexion, dgvPresentacion), ts, tsmRegistro, dgvPresentacion).PermisoDelete Then Exit Sub
-        If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = 0 Then Exit Sub
+        If dgvPresentacion.Item("Cod_Presentacion", dgvPresentacion.CurrentRow.Index).Value = "0" Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", vbQuestion + vbYesNo + vbDefaultButton2, Me.Text) = vbNo Then Exit Sub
         ' The commit comes before the grid row is removed, so a failed delete leaves the row in
         ' place and L0 rolls the transaction back.

@@ -202,7 +202,7 @@ L0:
 
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("actualizar", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoUpdate Then Exit Sub
         ' A row whose code equals 0 is not opened for editing.
-        If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
+        If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = "0" Then Exit Sub
 
         ' Single quotes in the code are doubled so the value stays inside the SQL string literal.
         dtUnidadMedida = SqlS.f_dtDataTable("SELECT * FROM unidad_medida " & _
@@ -239,7 +239,7 @@ L0:
 
         If Not SqlS.f_ActBarraGeneral(SqlS.f_Permiso("delete", mdlVariable.UNIDAD_MEDIDA, g_strConexion, dgvUnidadMedida), ts, tsmRegistro, dgvUnidadMedida).PermisoDelete Then Exit Sub
 
-        If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = 0 Then Exit Sub
+        If dgvUnidadMedida("Cod_Unidad_Medida", dgvUnidadMedida.CurrentRow.Index).Value = "0" Then Exit Sub
         If MsgBox("Desea eliminar el registro seleccionado.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, Me.Text) = _
             MsgBoxResult.No Then Exit Sub
 

@@ -131,6 +131,29 @@ Public Class CatalogosTests
         Assert.Equal(Valor("SELECT COUNT(*) FROM presentacion"), CStr(rep.Rows.Count))
     End Sub
 
+    ''' <summary>Codes with letters, as the Registro dialogs take them: a presentation is modified and a unit deleted.</summary>
+    <Fact>
+    Public Sub CodigosConLetras_SeModificanYSeEliminan()
+        Sesion.Iniciar()
+        Dim n = Unico()
+        Ejecutar("INSERT INTO presentacion (cod_presentacion, nom_presentacion) VALUES (@p0, @p1)", "CJ" & n, "CAJA " & n)
+        Ejecutar("INSERT INTO unidad_medida (cod_unidad_medida, nom_unidad_medida, cod_dian) VALUES (@p0, @p1, '94')", "KG" & n, "KILO " & n)
+        Ui.Run(Sub(a)
+                   Dim f = Abrir(Frm.frmPresentacion)
+                   f.dgvPresentacion.CurrentCell = f.dgvPresentacion.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_presentacion").Value) = "CJ" & n).Cells(0)
+                   a.OnForm = Dialogo(Of frmPresentacionRegistro)(Sub(r)
+                                                                      r.txtPresentacion.Text = "CAJA " & n & " GRANDE"
+                                                                      r.btnAceptar.PerformClick()
+                                                                  End Sub)
+                   Ui.Item(f, "tsmModificar").PerformClick()
+                   Dim u = Abrir(Frm.frmUnidadMedida)
+                   u.dgvUnidadMedida.CurrentCell = u.dgvUnidadMedida.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_unidad_medida").Value) = "KG" & n).Cells(0)
+                   Ui.Item(u, "tsmEliminar").PerformClick()
+               End Sub, DialogResult.Yes)
+        Assert.Equal("CAJA " & n & " GRANDE", Valor("SELECT nom_presentacion FROM presentacion WHERE cod_presentacion=@p0", "CJ" & n))
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM unidad_medida WHERE cod_unidad_medida=@p0", "KG" & n))
+    End Sub
+
     <Fact>
     Public Sub UnidadMedida_SeRegistraConSuCodigoDian()
         Sesion.Iniciar()
