@@ -301,15 +301,15 @@ Err_tsbimprimir_Click:
         ' Both deletes share one transaction, so neither row set is removed unless both succeed.
         ' On any error the handler below rolls the transaction back through DeshacerTransaccion.
         g_Transaccion = cn.BeginTransaction
-        SqlS.f_intSQL("DELETE FROM con_politicas_niif WHERE cod_politica_seccion ='" & Replace(dgvSubgrupo.Item("cod_politica_seccion", dgvSubgrupo.CurrentRow.Index).Value & "", "'", "''") & "' and " & "cod_seccion='" & Replace(tipo, "'", "''") & "'", cn, g_Transaccion)
+        SqlS.f_intSQL("DELETE FROM con_politicas_niif WHERE cod_politica ='" & Replace(dgvSubgrupo.Item("cod_politica_seccion", dgvSubgrupo.CurrentRow.Index).Value & "", "'", "''") & "' and " & "cod_seccion='" & Replace(tipo, "'", "''") & "'", cn, g_Transaccion)
 
 
-        SqlS.f_intSQL("DELETE FROM con_politicas_seccion_niif WHERE cod_politica_seccion ='" & Replace(dgvSubgrupo.Item("cod_politica_seccion", dgvSubgrupo.CurrentRow.Index).Value & "", "'", "''") & "' and " & "cod_seccion = '" & Replace(tipo, "'", "''") & "' ", cn, g_Transaccion)
+        SqlS.f_intSQL("DELETE FROM con_politicas_seccion_niif WHERE cod_politica ='" & Replace(dgvSubgrupo.Item("cod_politica_seccion", dgvSubgrupo.CurrentRow.Index).Value & "", "'", "''") & "' and " & "cod_seccion = '" & Replace(tipo, "'", "''") & "' ", cn, g_Transaccion)
 
         dgvcuentas.Rows.Clear()
         dgvSubgrupo.Rows.Clear()
         g_Transaccion.Commit()
-        dgvSubgrupo.Rows.RemoveAt(m_intRow)
+        LlenarSubgrupo(dgvGrupo.CurrentRow.Index)
 
         oPermiso = SqlS.f_Permiso("Seleccionar", mdlVariable.PLAN_CONTABLE, g_strConexion, dgvGrupo)
         If Not SqlS.f_ActBarraGeneral(oPermiso, ts, tsmRegistro, dgvGrupo).PermisoSelect Then

@@ -205,6 +205,30 @@ Public Class CatalogosTests
         Assert.Equal({"Debe seleccionar una politica."}, a.Messages)
     End Sub
 
+    ''' <summary>CON-30: a policy deleted from its section goes with its rows, and the list keeps the section's other policy.</summary>
+    <Fact>
+    Public Sub PoliticaEliminadaSaleConSusFilasYLaListaGuardaLaOtra()
+        Dim cod = "E" & (Now.Ticks Mod 99999)
+        Dim quedan As String() = Nothing
+        Dim a = Ui.Run(Sub(ans)
+                           Iniciar()
+                           Sql("INSERT INTO con_seccion_niif (cod_seccion, nom_seccion) VALUES (@p0, @p1)", cod, "SECCION " & cod)
+                           For Each p In {cod & "A", cod & "B"}
+                               Sql("INSERT INTO con_politicas_niif (cod_politica, cod_seccion, anno, politica) VALUES (@p0, @p1, @p2, @p0)", p, cod, Anno)
+                           Next
+                           Sql("INSERT INTO con_politicas_seccion_niif (cod_politica_seccion, cod_politica, cod_seccion) VALUES (@p0, @p1, @p2)", "01", cod & "A", cod)
+                           Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmpoliticasniif)
+                           f.dgvGrupo.CurrentCell = f.dgvGrupo.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("cod_seccion").Value) = cod).Cells(0)
+                           f.dgvSubgrupo.CurrentCell = f.dgvSubgrupo.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = cod & "A").Cells(0)
+                           Ui.Item(f, "tsmEliminar").PerformClick()
+                           quedan = f.dgvSubgrupo.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
+                       End Sub, DialogResult.Yes)
+        Assert.Equal({"Desea eliminar el registro seleccionado."}, a.Messages)
+        Assert.Equal({cod & "B"}, quedan)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_politicas_niif WHERE cod_politica = @p0", cod & "A")))
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM con_politicas_seccion_niif WHERE cod_politica = @p0", cod & "A")))
+    End Sub
+
     <Fact>
     Public Sub PeriodoDeDeterioroNuevoQuedaEnLaLista()
         Dim codigo = "P" & (Now.Ticks Mod 999)
