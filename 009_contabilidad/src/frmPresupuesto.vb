@@ -294,6 +294,8 @@ Public Class frmPresupuesto
             strSQL = strSQL & "WHERE Cod_Cue  LIKE  '" & Replace(txtCodigo.Text, "'", "''") & "%' AND Anno_pre ='" & mdlVariable.g_intAñoActual & "'"
         ElseIf rbtBuscar_1.Checked = True Then
             strSQL = strSQL & "WHERE Nom_Cue  LIKE  '%" & Replace(txtCuenta.Text, "'", "''") & "%' AND Anno_pre ='" & mdlVariable.g_intAñoActual & "'"
+        ElseIf rbtBuscar_2.Checked = True Then
+            strSQL = strSQL & "WHERE Cod_Ter LIKE @p0 AND Anno_pre = @p1"
         End If
 
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -302,9 +304,13 @@ Public Class frmPresupuesto
 
         m_strSQL += " ORDER BY Cod_Cue"
         With Me.dgvPlanContable
-            ' DataMember must match the table name "t" passed to f_dsDataSet, or the grid shows
-            ' nothing.
-            .DataSource = f_dsDataSet(m_strSQL, "t", cn, Nothing)
+            ' DataMember must match the table name "t" filled here, or the grid shows nothing. The
+            ' third-party search takes its code and year as @p0 and @p1.
+            Dim Adaptador As New SqlDataAdapter(m_strSQL, cn), Ds As New DataSet
+            Adaptador.SelectCommand.Parameters.AddWithValue("@p0", txtCodTercero.Text & "%")
+            Adaptador.SelectCommand.Parameters.AddWithValue("@p1", mdlVariable.g_intAñoActual)
+            Adaptador.Fill(Ds, "t")
+            .DataSource = Ds
             .DataMember = "t"
         End With
         Windows.Forms.Cursor.Current = Cursors.Arrow

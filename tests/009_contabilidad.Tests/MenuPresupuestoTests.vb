@@ -37,6 +37,23 @@ Public Class MenuPresupuestoTests
         Assert.Equal(CInt(Valor("SELECT COUNT(*) FROM presupuesto WHERE anno_pre = @p0", Anno)), CInt(Valor("SELECT COUNT(*) FROM presupuesto WHERE anno_pre = @p0", nuevo)))
     End Sub
 
+    ''' <summary>The search by third party lists the budget accounts of that third party alone.</summary>
+    <Fact>
+    Public Sub BusquedaPorTerceroListaSoloSusCuentas()
+        Dim cod = "T" & (Now.Ticks Mod 999999)
+        PresupuestoDePrueba(Anno, cod) : PresupuestoDePrueba(Anno, cod & "1")
+        Sql("UPDATE presupuesto SET cod_ter = @p0 WHERE cod_cue = @p0", cod)
+        Dim filas As String() = Nothing
+        Ui.Run(Sub()
+                   Iniciar()
+                   Dim f = Ui.Show(Global.contabilidad.My.MyProject.Forms.frmPresupuesto)
+                   f.rbtBuscar_2.Checked = True : f.txtCodTercero.Text = cod
+                   f.btnBuscar_Click(Nothing, Nothing)
+                   filas = f.dgvPlanContable.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("cod_cue").Value)).ToArray()
+               End Sub)
+        Assert.Equal({cod}, filas)
+    End Sub
+
     ''' <summary>A new group named, then a new account below it whose name box is left empty: nothing is saved under the group's name.</summary>
     <Fact>
     Public Sub CuentaNuevaSinNombreNoTomaElNombreDelGrupo()
