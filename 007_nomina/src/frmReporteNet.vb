@@ -72,7 +72,11 @@ Public Class frmReporteNet
     End Sub
 
     Private Sub frmReporteNet_FormClosed(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        g_Reporte.Close()
+        g_Reporte.Dispose()
         g_Reporte = Nothing
+        g_Reporte1.Close()
+        g_Reporte1.Dispose()
         g_Reporte1 = Nothing
         g_lngZoom1 = 0
         g_lngZoom2 = 0

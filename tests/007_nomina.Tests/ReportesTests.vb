@@ -48,4 +48,19 @@ Public Class ReportesTests
         Assert.True(archivo.EndsWith(Reporte), "report: " & archivo & " | " & String.Join(" | ", a.Messages))
         Assert.True(filas > 0, "no rows in the report: " & String.Join(" | ", a.Messages))
     End Sub
+
+    ''' <summary>Closing the report viewer (Ventana › Cerrar) closes and disposes its two report documents.</summary>
+    <Fact>
+    Public Sub CerrarElVisorLiberaSusInformes()
+        Dim liberados = 0
+        Ui.Run(Sub()
+                   Dim r = Formularios.Forma("frmReporteNet")
+                   For Each c In {"g_Reporte", "g_Reporte1"}
+                       AddHandler DirectCast(Ui.Member(r, c), ComponentModel.Component).Disposed, Sub() liberados += 1
+                   Next
+                   Ui.Show(r)
+                   Ui.Invoke(r, "tsmCerrar_Click", r, EventArgs.Empty)
+               End Sub)
+        Assert.Equal(2, liberados)
+    End Sub
 End Class
