@@ -208,6 +208,7 @@ Err_Renamed:
                           ActDesFormulario(True)
                           cboBaseDatos.Focus()
                           m_blnTerminaHilo = True
+                          Control.CheckForIllegalCrossThreadCalls = True
                       End Sub)
 
         Catch ex As Exception

@@ -263,6 +263,7 @@ L0:
                           ActDesFormulario(True)
                           cboBaseDatos.Focus()
                           m_blnTerminaHilo = True
+                          Control.CheckForIllegalCrossThreadCalls = True
                       End Sub)
 
         Catch ex As Exception

@@ -248,6 +248,7 @@ intError:f_blnError("") 'No existe o no tiene permisos para abrir la base de dat
                           ActDesFormulario(True)
                           cboBaseDatos.Focus()
                           m_blnTerminaHilo = True
+                          Control.CheckForIllegalCrossThreadCalls = True
                       End Sub)
         Catch ex As Exception
             Me.Invoke(Sub()

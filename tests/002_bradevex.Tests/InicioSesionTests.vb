@@ -152,4 +152,15 @@ Public Class InicioSesionTests
                End Sub)
         Assert.True(hilos.Count > 0 AndAlso hilos.All(Function(h) h = propio), "form's thread " & propio & ", year list changed on " & String.Join(", ", hilos))
     End Sub
+
+    ''' <summary>BRA-01: once the connection worker has opened the database, the cross-thread checks it turned off are on again.</summary>
+    <Fact>
+    Public Sub TrasConectarVuelvenLasComprobacionesEntreHilos()
+        Dim activas As Boolean
+        Ui.Run(Sub()
+                   Abrir()
+                   activas = Control.CheckForIllegalCrossThreadCalls
+               End Sub)
+        Assert.True(activas)
+    End Sub
 End Class
