@@ -278,7 +278,7 @@ Module pg
                 End Select
 
                 If xInternal = 1 Then
-                    If Trim(lcRetorno) = "0" Then lcRetorno = "cero"
+                    If Val(lcNumero) = 0 Then lcRetorno = "cero"
                     ' For a number of three digits or fewer, a trailing "un" becomes "uno" unless
                     ' a singular currency word follows. With no currency word "021" gives
                     ' "veintiuno", while cents "01" keep "un centésimo".

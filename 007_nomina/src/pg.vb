@@ -198,7 +198,7 @@ Module pg
                 Case "9" : If (blnCentena Or blnDecena) Then Resultado = "novecientos" & " " & Resultado Else Resultado = "novecientos"
             End Select
             If xInternal = 1 Then
-                If Trim(Resultado) = "0" Then Resultado = "cero"
+                If Val(Num) = 0 Then Resultado = "cero"
 
                 ' When no singular currency name is given, a trailing "un" becomes "uno", so
                 ' "veintiun" turns into "veintiuno".

@@ -65,6 +65,25 @@ Public Class ClientesTests
         Assert.Equal("120.00/30.00/E", Valor("SELECT CONCAT(valor, '/', valor_puntos, '/', est_bono) FROM alm_bonos WHERE cod_bono=@p0 AND cod_ter=@p1", bono, cod))
     End Sub
 
+    ''' <summary>The bonus dialog reads a value of zero in words as "cero".</summary>
+    <Fact>
+    Public Sub Puntos_UnBonoDeCeroSeLeeCero()
+        Sesion.Iniciar()
+        Dim n = Unico(), letras = ""
+        Cliente(n, "100")
+        Ui.Run(Sub(a)
+                   Menu("tsmClientes")
+                   Buscar(Frm.frmClientes, "9" & n)
+                   a.OnForm = Dialogo(Of frmbonoregistro)(Sub(d)
+                                                              d.txtpuntospagados.Text = "0"
+                                                              letras = d.lblValorLetras.Text
+                                                              d.Close()
+                                                          End Sub)
+                   Registro("tsmNuevo")   ' Pagar Puntos
+               End Sub, DialogResult.Yes)
+        Assert.StartsWith("CERO", letras)
+    End Sub
+
     <Fact>
     Public Sub Puntos_SinPuntosNoAbreElCanje()
         Sesion.Iniciar()
